@@ -1,0 +1,95 @@
+Imports Business.Connection
+Imports Dapper
+
+''' <summary>
+''' Records reopenings of a payroll period and stamps each write with the current user, machine and
+''' local time.
+''' </summary>
+Public Class MovimentoReaberturaBusiness
+    Inherits Connection
+
+    Public Function GetMovimento(ByVal id As String) As List(Of MovimentoReabertura)
+
+        Try
+
+            ' Returns an empty list when the period has no reopenings. Returns Nothing, with no
+            ' message, when the query fails.
+            Dim listMov As List(Of MovimentoReabertura) = banco.Query(Of MovimentoReabertura)("SELECT Id,IDMovimento, motivo, Data FROM MovimentoReabertura WHERE IDMovimento = @id", New With {.id = id}).ToList
+
+            Return listMov
+
+        Catch ex As Exception
+            Return Nothing
+        End Try
+
+    End Function
+
+    Public Function VerificaCodigo(IDMovimento As String) As Integer
+
+        Try
+
+            Dim cont As Integer = banco.Query(Of Integer)("SELECT COUNT(*) FROM MovimentoReabertura where IDMovimento = @IDMovimento", New With {.IDMovimento = IDMovimento}).FirstOrDefault
+
+            Return cont
+
+        Catch ex As Exception
+            MsgBox("Erro ao verificar Código!", vbCritical)
+            ' On failure this returns 1, the same value as one existing record, after showing a
+            ' message.
+            Return 1
+        End Try
+
+    End Function
+
+    Public Function Insert(movimento As MovimentoReabertura) As Boolean
+
+        Try
+            ' The stamp is text in zero-padded year/month/day 24-hour form, so comparing it as
+            ' text also orders it by time.
+            Dim DATAHORA As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' movimento supplies @IDMovimento, @Motivo and @Data, and the stamp values are added
+            ' on top of those.
+            Dim parametros As New DynamicParameters(movimento)
+            parametros.Add("UsuarioReabertura", Usuario)
+            parametros.Add("MaquinaReabertura", Environment.MachineName)
+            parametros.Add("DataHoraReabertura", DATAHORA)
+            banco.Execute("INSERT INTO MovimentoReabertura ( IDMovimento, Motivo, Data, USUARIO, MAQUINA, DATAHORA ) VALUES ( @IDMovimento, @Motivo, @Data, @UsuarioReabertura, @MaquinaReabertura, @DataHoraReabertura )", parametros)
+            Return True
+
+        Catch ex As Exception
+            Return False
+        End Try
+
+    End Function
+
+    Public Function Update(movimento As MovimentoReabertura) As Boolean
+
+        Try
+            Dim DATAHORA As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim parametros As New DynamicParameters(movimento)
+            parametros.Add("UsuarioReabertura", Usuario)
+            parametros.Add("MaquinaReabertura", Environment.MachineName)
+            parametros.Add("DataHoraReabertura", DATAHORA)
+            ' The match is on IDMovimento alone, so every reopening row of that period gets the
+            ' same motive, date and stamp.
+            banco.Execute("Update MovimentoReabertura SET Motivo = @Motivo, Data = @Data, USUARIO = @UsuarioReabertura, MAQUINA = @MaquinaReabertura, DATAHORA = @DataHoraReabertura WHERE IDMovimento = @IDMovimento", parametros)
+            Return True
+
+        Catch ex As Exception
+            Return False
+        End Try
+
+    End Function
+
+    Public Function ListMovimentoReabertura() As List(Of MovimentoReabertura)
+        Try
+
+            Dim listMovimentos As List(Of MovimentoReabertura) = banco.Query(Of MovimentoReabertura)("SELECT Data,Motivo,Usuario,Maquina,DataHora FROM MovimentoReabertura WHERE DATA BETWEEN '2021-01-01' AND '2021-04-30' ORDER BY Data").ToList
+            Return listMovimentos
+
+        Catch ex As Exception
+            Return Nothing
+        End Try
+    End Function
+
+End Class

@@ -1,0 +1,140 @@
+Imports Dapper
+Imports MySql.Data
+Imports System.Windows.Forms
+Imports Microsoft
+Public Class TreinamentosProfRespBusiness
+    Inherits Connection
+
+    Public Sub New()
+        MyBase.New
+    End Sub
+
+    ''' <summary>
+    ''' Returns True only when the table can be read and holds at least one row. For Integer, 0
+    ''' equals Nothing, so an empty table also gives False.
+    ''' </summary>
+    Public Function VerificaTabelaTreinamentosProfResp() As Boolean
+        Try
+            Dim del = banco.Query(Of Integer)("SELECT COUNT(*) FROM TreinamentosProfResp").FirstOrDefault
+
+            Return Not del = Nothing
+        Catch ex As Exception
+
+            Return False
+        End Try
+
+
+    End Function
+    ''' <summary>
+    ''' Any failure, including the table already existing, returns False. DELETADO stays NULL for
+    ''' active rows, and the queries below treat only NULL as not deleted.
+    ''' </summary>
+    Public Function CreateTableTreinamentosProfResp() As Boolean
+
+        Try
+            banco.Execute("CREATE TABLE TreinamentosProfResp ( ID INT NOT NULL IDENTITY (1, 1), IDTreinamentos bigint, IDRespTreinamentos bigint, DELETADO BIT, MAQUINA VARCHAR (50) NOT NULL, USUARIO VARCHAR (50) NOT NULL, DATAHORA datetime PRIMARY KEY ( ID ))")
+
+            Return True
+
+        Catch ex As Exception
+            Return False
+        End Try
+
+
+    End Function
+    ''' <summary>
+    ''' The inner join drops links whose instructor has no RespTreinamentos row. Nothing means an
+    ''' error, while no matches give an empty list.
+    ''' </summary>
+    Public Function List(IDTreinamentos As String) As List(Of TreinamentosProfResp)
+
+        Try
+            Dim obj = banco.Query(Of TreinamentosProfResp)("SELECT T.ID, T.IDTreinamentos, T.IDRespTreinamentos, CONVERT ( VARCHAR (10), T.IDRespTreinamentos ) + ' - ' + R.NOME AS DescricaoRespTreinamentos FROM TreinamentosProfResp T INNER JOIN RespTreinamentos R ON R.ID = T.IDRespTreinamentos WHERE IDTreinamentos = @IDTreinamentos AND T.DELETADO IS NULL", New With {.IDTreinamentos = IDTreinamentos}).ToList
+
+            Return obj
+        Catch ex As Exception
+            Return Nothing
+        End Try
+
+    End Function
+    ''' <summary>
+    ''' Returns the highest ID in use, not the next one. It gives Nothing when the table is empty
+    ''' and -1 after a failure.
+    ''' </summary>
+    Public Function GeraCodigo() As Integer?
+        Try
+            Dim valor = banco.Query(Of Integer?)("SELECT MAX(ID) FROM TreinamentosProfResp").SingleOrDefault
+
+            Return valor
+
+        Catch ex As Exception
+
+            MsgBox("Erro ao gerar código!", MsgBoxStyle.Critical)
+            Return -1
+        End Try
+
+    End Function
+    ''' <summary>
+    ''' With no declared return type, this yields the Integer count of active links, or the Boolean
+    ''' False on failure.
+    ''' </summary>
+    Public Function VerificaProfRespIDTreinamentos(codigo As String)
+        Try
+            Dim del = banco.Query(Of Integer)("SELECT COUNT(IDTreinamentos) FROM TreinamentosProfResp  WHERE IDTreinamentos = @Codigo AND DELETADO IS NULL", New With {.Codigo = codigo}).FirstOrDefault
+
+            Return del
+        Catch ex As Exception
+
+            Return False
+        End Try
+
+    End Function
+    ''' <summary>
+    ''' A nonzero count means this instructor is already actively linked to this training.
+    ''' </summary>
+    Public Function VerificaRegistro(codigo As String, IDTreinamentos As String)
+        Try
+            Dim del = banco.Query(Of Integer)("SELECT COUNT(*) FROM TreinamentosProfResp WHERE IDRespTreinamentos = @Codigo AND IDTreinamentos = @IDTreinamentos AND DELETADO IS NULL", New With {.codigo = codigo, .IDTreinamentos = IDTreinamentos}).FirstOrDefault
+
+            Return del
+        Catch ex As Exception
+
+            Return False
+        End Try
+
+    End Function
+    ''' <summary>
+    ''' DELETADO is left out, so new rows start as NULL and appear in List.
+    ''' </summary>
+    Public Function Insert(profissional As TreinamentosProfResp) As Boolean
+        Try
+            Dim dataAtualizacao As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim parametros As New DynamicParameters(profissional)
+            parametros.Add("UsuarioLog", [Shared].Usuario)
+            parametros.Add("MaquinaLog", Environment.MachineName)
+            parametros.Add("DataHoraLog", dataAtualizacao)
+            banco.Execute("INSERT INTO TreinamentosProfResp ( IDTreinamentos, IDRespTreinamentos, USUARIO, MAQUINA, DATAHORA ) VALUES ( @IDTreinamentos, @IDRespTreinamentos, @UsuarioLog, @MaquinaLog, @DataHoraLog )", parametros)
+
+            Return True
+        Catch ex As Exception
+
+            Return False
+        End Try
+
+    End Function
+
+    ''' <summary>
+    ''' Only the ID property is read. The row stays in the table and its log columns are not
+    ''' touched.
+    ''' </summary>
+    Public Function DeleteUpdate(profissional As TreinamentosProfResp) As Boolean
+        Try
+            banco.Execute("UPDATE TreinamentosProfResp SET DELETADO = 1 WHERE ID = @ID", profissional)
+
+            Return True
+        Catch ex As Exception
+
+            Return False
+        End Try
+    End Function
+End Class

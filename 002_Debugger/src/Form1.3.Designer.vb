@@ -1,0 +1,4 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+End Class

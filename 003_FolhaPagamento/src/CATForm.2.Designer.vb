@@ -1,0 +1,55 @@
+Partial Class CATForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ArquivosToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripSplitButton1 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents InstrucoesDePreenchimentoDoFormularioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ManualDeInstrucoesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents botoesToolStrip As System.Windows.Forms.ToolStrip
+    Private WithEvents novoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents alterarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents salvarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents excluirButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents cancelarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents toolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents ultimoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents proximoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents anteriorButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents primeiroButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents pesquisarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents imprimirButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents principalPanel As System.Windows.Forms.Panel
+    Friend WithEvents TabPrincipal As System.Windows.Forms.TabControl
+    Friend WithEvents InicialPage As System.Windows.Forms.TabPage
+    Friend WithEvents DadosAcidentePage As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents EmpregadorDescricaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents EmpregadorTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents CGCTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents AutoridadeRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents SeguradoDependenteRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents MedicoRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents SindicatoRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents EmpregadorRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents EmissaoComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents DataCatTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents CatOrigemTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents ComunicacaoObitoRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents ReaberturaRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents InicialRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents ResponsavelTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents DataEmissaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents CodigoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TabDadosAcidente As System.Windows.Forms.TabControl
+    Friend WithEvents DadosDoAcidentePage As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+End Class

@@ -1,0 +1,53 @@
+Partial Class CATForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SituacaoDescricaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents SituacaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents TipoDescricaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents TipoESocialTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents TipoAcidenteComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents DataObitoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents MorteComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents RegistroPolicialComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents AfastamentoComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents UltimoDiaTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents HorasTrabalhadasTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents HoraTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents DataAcidenteTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents LocalAcidentePage As System.Windows.Forms.TabPage
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents TipoLocalComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents MunicipioDescricaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents NumeroTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents MunicipioTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents MunicipioCEPTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents MunicipioUFTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents LogradouroTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents CNPJTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents EspecificacaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents PartesAtingidasPage As System.Windows.Forms.TabPage
+    Friend WithEvents LateralidadeComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents ParteCorpoDescricaoTextBox As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,55 @@
+Partial Class CIPAForm
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents botoesToolStrip As System.Windows.Forms.ToolStrip
+    Private WithEvents novoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents alterarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents salvarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents excluirButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents cancelarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents toolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents ultimoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents proximoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents anteriorButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents primeiroButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents pesquisarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents imprimirButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents principalTabControl As System.Windows.Forms.TabControl
+    Friend WithEvents cadastroTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents integrantesTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents acoesTabPage As System.Windows.Forms.TabPage
+    Private WithEvents descricaoTreinamentoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Private WithEvents responsavelCapacitorTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents dataFinalTreinamentoDateTimePicker As System.Windows.Forms.DateTimePicker
+    Private WithEvents dataFinalTreinamentoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents dataInicialTreinamentoDateTimePicker As System.Windows.Forms.DateTimePicker
+    Private WithEvents dataInicialTreinamentoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Private WithEvents cadastroObservacoesTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents dataFinalMandatoDateTimePicker As System.Windows.Forms.DateTimePicker
+    Private WithEvents dataFinalMandatoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents dataInicialMandatoDateTimePicker As System.Windows.Forms.DateTimePicker
+    Private WithEvents dataInicialMandatoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents dataEleicaoDateTimePicker As System.Windows.Forms.DateTimePicker
+    Private WithEvents dataEleicaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Private WithEvents Label2 As System.Windows.Forms.Label
+    Private WithEvents nomeCadastroTextBox As System.Windows.Forms.TextBox
+    Private WithEvents codigoCadastroTextBox As System.Windows.Forms.TextBox
+    Private WithEvents label3 As System.Windows.Forms.Label
+    Private WithEvents principalPanel As System.Windows.Forms.Panel
+    Friend WithEvents atribicaoComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents mandatoComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents dataInicioIntegranteDateTimePicker As System.Windows.Forms.DateTimePicker
+    Private WithEvents dataInicioIntegranteTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents integrantesIncluirButton As System.Windows.Forms.Button
+    Friend WithEvents representividadeComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents descricaoFuncionarioTextBox As System.Windows.Forms.TextBox
+End Class

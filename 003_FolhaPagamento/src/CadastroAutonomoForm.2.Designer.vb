@@ -1,0 +1,57 @@
+Partial Class CadastroAutonomoForm
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents nomeTextBox As System.Windows.Forms.TextBox
+    Private WithEvents codigoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents toolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents botoesToolStrip As System.Windows.Forms.ToolStrip
+    Private WithEvents novoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents alterarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents salvarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents excluirButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents cancelarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents ultimoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents proximoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents anteriorButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents primeiroButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents pesquisarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents imprimirButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents label1 As System.Windows.Forms.Label
+    Private WithEvents label3 As System.Windows.Forms.Label
+    Private WithEvents principalPanel As System.Windows.Forms.Panel
+    Friend WithEvents ativoCheckBox As System.Windows.Forms.CheckBox
+    Private WithEvents CPFTextBox As System.Windows.Forms.TextBox
+    Private WithEvents dataNascimentoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label25 As System.Windows.Forms.Label
+    Private WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents TabControl As System.Windows.Forms.TabControl
+    Friend WithEvents dadosPessoaisTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Private WithEvents Label37 As System.Windows.Forms.Label
+    Private WithEvents Label36 As System.Windows.Forms.Label
+    Private WithEvents CEPTextBox As System.Windows.Forms.TextBox
+    Private WithEvents CEPComplementoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents DDDTextBox As System.Windows.Forms.TextBox
+    Private WithEvents descricaoCidadeEnderecoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label33 As System.Windows.Forms.Label
+    Private WithEvents codigoCidadeEnderecoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents ufEnderecoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label35 As System.Windows.Forms.Label
+    Private WithEvents numeroEnderecoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label31 As System.Windows.Forms.Label
+    Private WithEvents telefoneTextBox As System.Windows.Forms.TextBox
+    Private WithEvents bairroTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label29 As System.Windows.Forms.Label
+    Private WithEvents complementoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label30 As System.Windows.Forms.Label
+    Private WithEvents enderecoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label32 As System.Windows.Forms.Label
+    Private WithEvents descricaoLogadouroTextBox As System.Windows.Forms.TextBox
+    Private WithEvents codigoLogadouroTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Private WithEvents nomeMaeTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label14 As System.Windows.Forms.Label
+    Private WithEvents nomePaiTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label13 As System.Windows.Forms.Label
+End Class

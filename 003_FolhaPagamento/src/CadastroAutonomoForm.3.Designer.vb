@@ -1,0 +1,56 @@
+Partial Class CadastroAutonomoForm
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents anoChegadaTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents nacionalidadeComboBox As System.Windows.Forms.ComboBox
+    Private WithEvents Label4 As System.Windows.Forms.Label
+    Private WithEvents descricaoPaisTextBox As System.Windows.Forms.TextBox
+    Private WithEvents codigoPaisTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label5 As System.Windows.Forms.Label
+    Private WithEvents descricaoNaturalidadeTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label6 As System.Windows.Forms.Label
+    Private WithEvents codigoNaturalidadeTextBox As System.Windows.Forms.TextBox
+    Private WithEvents ufNaturalidadeTextBox As System.Windows.Forms.TextBox
+    Private WithEvents naturalidadeLabel As System.Windows.Forms.Label
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Private WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents tipoCaracteristicasComboBox As System.Windows.Forms.ComboBox
+    Private WithEvents tipoLabel As System.Windows.Forms.Label
+    Friend WithEvents deficienteFisicoComboBox As System.Windows.Forms.ComboBox
+    Private WithEvents deficienteFisicoLabel As System.Windows.Forms.Label
+    Friend WithEvents alvaraComboBox As System.Windows.Forms.ComboBox
+    Private WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents corComboBox As System.Windows.Forms.ComboBox
+    Private WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents sexoComboBox As System.Windows.Forms.ComboBox
+    Private WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents estadoCivilComboBox As System.Windows.Forms.ComboBox
+    Private WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents dadosContratuaisTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Private WithEvents descricaoSecaoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents secaoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label18 As System.Windows.Forms.Label
+    Private WithEvents ISSTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Private WithEvents numeroInscricaoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents tipoInscricaoComboBox As System.Windows.Forms.ComboBox
+    Private WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Private WithEvents Label40 As System.Windows.Forms.Label
+    Private WithEvents Label39 As System.Windows.Forms.Label
+    Private WithEvents numeroCarteiraTextBox As System.Windows.Forms.TextBox
+    Private WithEvents serieTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Private WithEvents RGTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label12 As System.Windows.Forms.Label
+    Private WithEvents dataDesligamentoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label43 As System.Windows.Forms.Label
+    Private WithEvents dataContratacaoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label42 As System.Windows.Forms.Label
+End Class

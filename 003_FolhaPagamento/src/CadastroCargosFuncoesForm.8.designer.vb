@@ -1,0 +1,53 @@
+Partial Class CadastroCargosFuncoesForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents atsComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents porcentagemTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents anosTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents sextaParteComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents progressaoFaixaSalCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents decimoTerceiroSalComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents decimoQuartoSalComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents evolucaoFuncionalComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents quinquenioComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents anuenioComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents atualizaCBOCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents pisoSalarialTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents atualizaFaixaCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents periodicidadeTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents descontoRPPSTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents valorFaixaTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents faixaIniTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents itemGridControl As DevExpress.XtraGrid.GridControl
+    Friend WithEvents itemGridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepositoryItemCheckEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents secretariaGridControl As DevExpress.XtraGrid.GridControl
+    Friend WithEvents secretariaGridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GroupBox12 As System.Windows.Forms.GroupBox
+    Friend WithEvents descricaoCarreiraPublicaTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents codigoCarreiraPublicaTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents descricaoCargoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents codigoCargoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents progressaoHorizontalPanel As System.Windows.Forms.Panel
+    Private WithEvents historicoToolStrip As ToolStrip
+    Private WithEvents novoHistoricoButton As ToolStripButton
+    Private WithEvents alterarHistoricoButton As ToolStripButton
+    Private WithEvents salvarHistoricoButton As ToolStripButton
+    Private WithEvents excluirHistoricoButton As ToolStripButton
+End Class

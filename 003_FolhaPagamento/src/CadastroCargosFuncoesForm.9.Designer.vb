@@ -1,0 +1,55 @@
+Partial Class CadastroCargosFuncoesForm
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents cancelarHistoricoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents historicoVagasPanel As System.Windows.Forms.Panel
+    Friend WithEvents cadastroHistoricoGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents naoRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents simRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents dataHistoricoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents vagaAlteracaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents tipoAlteracaoComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox13 As System.Windows.Forms.GroupBox
+    Friend WithEvents fundamentoLegalGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents buscarButton As System.Windows.Forms.Button
+    Friend WithEvents dataTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents anoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents numeroTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents idAtoComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents dataLabel As System.Windows.Forms.Label
+    Friend WithEvents anoLabel As System.Windows.Forms.Label
+    Friend WithEvents numeroLabel As System.Windows.Forms.Label
+    Friend WithEvents atoNormativoLabel As System.Windows.Forms.Label
+    Friend WithEvents historicoGridControl As DevExpress.XtraGrid.GridControl
+    Friend WithEvents historicoGridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents TCEPanel As System.Windows.Forms.Panel
+    Friend WithEvents codigoTCETextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents geraAudespCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox14 As System.Windows.Forms.GroupBox
+    Friend WithEvents regimeJuridicoGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents estatutarioRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents cltRadioButton As System.Windows.Forms.RadioButton
+    friend WithEvents vagasLabel As System.Windows.Forms.Label
+    friend WithEvents vagasTextBox As System.Windows.Forms.TextBox
+    friend WithEvents jornadaSemanalTextBox As System.Windows.Forms.TextBox
+    friend WithEvents jornadaSemanalLabel As System.Windows.Forms.Label
+    friend WithEvents jornadaMensalTextBox As System.Windows.Forms.TextBox
+    friend WithEvents jornadaMensalLabel As System.Windows.Forms.Label
+    friend WithEvents cargoPoliticoLabel As System.Windows.Forms.Label
+    friend WithEvents cargoPoliticoComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents RepositoryItemCheckEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents exercicioAtividadeLabel As System.Windows.Forms.Label
+    Friend WithEvents exercicioAtividadeComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents escolaridadeLabel As System.Windows.Forms.Label
+    Friend WithEvents escolaridadeComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents tipoCargoLabel As System.Windows.Forms.Label
+    Friend WithEvents tipoCargoComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents responsavelEntidadeCheckBox As System.Windows.Forms.CheckBox
+End Class

@@ -1,0 +1,59 @@
+Partial Class CadastroPensaoForm
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents botoesToolStrip As System.Windows.Forms.ToolStrip
+    Private WithEvents novoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents alterarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents salvarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents excluirButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents cancelarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents toolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents ultimoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents proximoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents anteriorButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents primeiroButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents pesquisarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents imprimirButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents principalPanel As System.Windows.Forms.Panel
+    Friend WithEvents TabControl As System.Windows.Forms.TabControl
+    Friend WithEvents dadosCadastraisTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Private WithEvents CEPTextBox As System.Windows.Forms.TextBox
+    Private WithEvents extensaoCEPTextBox As System.Windows.Forms.TextBox
+    Private WithEvents DDDTextBox As System.Windows.Forms.TextBox
+    Private WithEvents descricaoCidadeTextBox As System.Windows.Forms.TextBox
+    Private WithEvents codigoCidadeTextBox As System.Windows.Forms.TextBox
+    Private WithEvents ufTextBox As System.Windows.Forms.TextBox
+    Private WithEvents numeroEnderecoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents telefoneTextBox As System.Windows.Forms.TextBox
+    Private WithEvents bairroTextBox As System.Windows.Forms.TextBox
+    Private WithEvents complementoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents enderecoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label37 As System.Windows.Forms.Label
+    Private WithEvents Label36 As System.Windows.Forms.Label
+    Private WithEvents Label33 As System.Windows.Forms.Label
+    Private WithEvents Label35 As System.Windows.Forms.Label
+    Private WithEvents Label31 As System.Windows.Forms.Label
+    Private WithEvents Label29 As System.Windows.Forms.Label
+    Private WithEvents Label30 As System.Windows.Forms.Label
+    Private WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Private WithEvents descricaoSecaoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents codigoSecaoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Private WithEvents especificarTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label12 As System.Windows.Forms.Label
+    Private WithEvents dataExpedicaoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label10 As System.Windows.Forms.Label
+    Private WithEvents Label9 As System.Windows.Forms.Label
+    Private WithEvents orgaoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents RGTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label7 As System.Windows.Forms.Label
+    Private WithEvents dataInclusaoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents qualificacaoComboBox As System.Windows.Forms.ComboBox
+    Private WithEvents CPFTextBox As System.Windows.Forms.TextBox
+    Private WithEvents dataNascimentoTextBox As System.Windows.Forms.TextBox
+
+End Class

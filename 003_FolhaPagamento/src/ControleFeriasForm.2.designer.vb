@@ -1,0 +1,75 @@
+Partial Class ControleFeriasForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Private WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents RepositoryItemCheckEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cancelamentoConvoButton As System.Windows.Forms.Button
+    Friend WithEvents tipoComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents nomeTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents periodoGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Private WithEvents botoesToolStrip As System.Windows.Forms.ToolStrip
+    Private WithEvents novoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents alterarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents salvarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents excluirButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents cancelarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents toolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents ultimoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents proximoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents anteriorButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents primeiroButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents pesquisarButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents codigoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents principalPanel As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents dataAdmissaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents digitoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents principalFrame As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents TabPrincipal As System.Windows.Forms.TabControl
+    Friend WithEvents IndividualTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents dataVerificadoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents verificadoCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents ColetivoTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents finalAquisitivoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents inicialAquisitivoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents lancamentoGridControl As DevExpress.XtraGrid.GridControl
+    Friend WithEvents lancamentoGridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents prescritoLabel As System.Windows.Forms.Label
+    Friend WithEvents relacaoVerificadosButton As System.Windows.Forms.Button
+    Friend WithEvents pagarIntegralCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents observacaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents recibosGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents portariaTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents dataComunicacaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents periodoGozoGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents pecuniaTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents gozoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents finalGozoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents inicioGozoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox12 As System.Windows.Forms.GroupBox
+    Friend WithEvents competenciaCalculoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents limitePagamentoTextBox As System.Windows.Forms.TextBox
+End Class

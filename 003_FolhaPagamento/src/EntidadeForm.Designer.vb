@@ -1,0 +1,57 @@
+Partial Class EntidadeForm
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents botoesToolStrip As System.Windows.Forms.ToolStrip
+    Private WithEvents novoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents alterarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents salvarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents excluirButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents cancelarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents toolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents ultimoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents proximoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents anteriorButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents primeiroButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents pesquisarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents imprimirButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents arquivoToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents audespToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents principalPanel As System.Windows.Forms.Panel
+    Friend WithEvents cagedToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents eSocialToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents raisToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents dirfToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents imagemPictureBox As System.Windows.Forms.PictureBox
+    Friend WithEvents buscarImagButton As System.Windows.Forms.Button
+    Friend WithEvents excluirImagButton As System.Windows.Forms.Button
+    Friend WithEvents TabControl As System.Windows.Forms.TabControl
+    Friend WithEvents RPPSTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents cnpjTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents razaoSocialTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents codigoEmpresaTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents IRRFTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents valoresDiversosTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents planoSaudeTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents gestoresTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents INSSTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents salFamValor2INSSTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents salFamValor1INSSTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents salFamRenda2INSSTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents salFamRenda1INSSTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents tabPrevDed2TextBox As System.Windows.Forms.TextBox
+    Friend WithEvents tabPrevDed1TextBox As System.Windows.Forms.TextBox
+End Class

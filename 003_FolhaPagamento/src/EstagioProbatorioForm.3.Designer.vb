@@ -1,0 +1,57 @@
+Partial Class EstagioProbatorioForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents admissaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents descricaoFuncionarioTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents codigoFuncionarioTextBox As System.Windows.Forms.TextBox
+    Private WithEvents observacaoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label12 As System.Windows.Forms.Label
+    Private WithEvents qtdInsTextBox As System.Windows.Forms.TextBox
+    Private WithEvents qtdRegTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label8 As System.Windows.Forms.Label
+    Private WithEvents Label9 As System.Windows.Forms.Label
+    Private WithEvents qtdBomTextBox As System.Windows.Forms.TextBox
+    Private WithEvents qtdExcTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label10 As System.Windows.Forms.Label
+    Private WithEvents Label11 As System.Windows.Forms.Label
+    Private WithEvents acumuladosTextBox As System.Windows.Forms.TextBox
+    Private WithEvents pontosTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label5 As System.Windows.Forms.Label
+    Private WithEvents Label7 As System.Windows.Forms.Label
+    Private WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents descricaoFuncaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents codigoFuncaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents funcionarioGridControl As DevExpress.XtraGrid.GridControl
+    Friend WithEvents funcionarioGridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents RepositoryItemCheckEdit2 As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents mesProgressaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents anoProgressaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents marcaCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents arquivoProgressBar As DevExpress.XtraEditors.ProgressBarControl
+    Friend WithEvents conceitoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents buscaFuncionariosButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents aplicaProgressaoButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents limparConsultaButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents pesquisarButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents imprimirButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents estagioGridControl As DevExpress.XtraGrid.GridControl
+    Friend WithEvents EstagioProbatorioBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents estagioGridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents colSeq As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colDescricao As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colDataInicial As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colDataFinal As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colPontos As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colAcumulado As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colPromovido As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colConceito As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colQtdExc As DevExpress.XtraGrid.Columns.GridColumn
+End Class

@@ -1,0 +1,55 @@
+Partial Class FirmaForm
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents principalPanel As System.Windows.Forms.Panel
+    Friend WithEvents TabPrincipal As System.Windows.Forms.TabControl
+    Friend WithEvents TabCadastro As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents controlePontoComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents bairroTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents dddTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents telefoneTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents cidadeTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents numeroTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents cepTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents complementoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents ufTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents enderecoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents emailFirmaTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents quantProprietarioTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents codigoPrevFederalTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents codigoSATTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents codigoCEITextBox As System.Windows.Forms.TextBox
+    Friend WithEvents inscricaoEstadualTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents codigoCNAETextBox As System.Windows.Forms.TextBox
+    Friend WithEvents codigoRETextBox As System.Windows.Forms.TextBox
+    Friend WithEvents tipoIdentificacaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents arredondamentoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents cnpjTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents TabGeral As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents mensagemHollerithTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+End Class

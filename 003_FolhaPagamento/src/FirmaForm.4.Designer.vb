@@ -1,0 +1,52 @@
+Partial Class FirmaForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lancamentoAutomaticoCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents dataInicioContagemTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents faltaPermitidaTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents diaLicencaPremioTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents anoLicencaPremioTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents liquidoRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents brutoRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents smarPorcentagemTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents decimoTerceiroTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents rescisaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents FolhaMensalTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox14 As System.Windows.Forms.GroupBox
+    Friend WithEvents lancamentoPeriodoPrescritoCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents feriasAutomaticaCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents faltaMesCorrenteCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents faltaFinalSemanaCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox12 As System.Windows.Forms.GroupBox
+    Friend WithEvents cnpjSindicalTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox17 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox18 As System.Windows.Forms.GroupBox
+    Friend WithEvents deducoesSEFIPComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents INSSPatronalAdiantamentoComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents INSSDedusSalarioFamiliaComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents INSSPorcentagemPatronalTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents INSSIsencaoPatronalComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents INSSGeraSalarioFamiliaSEFIPComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox16 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents RPPSBaseApenasIncidenteCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+End Class

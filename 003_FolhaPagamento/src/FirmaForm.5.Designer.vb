@@ -1,0 +1,54 @@
+Partial Class FirmaForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RPPSPatronalAdiantamentoComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents RPPScalculaMaternidadeComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents RPPSsalarioFamiliaTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents RPPSdeficitAtuarialTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents RPPStaxaAdministrativaTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents RPPSInsencaoPatronalComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents RPPSDeduzSalarioFamiliaComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents RPPSrecolherFGTSComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox15 As System.Windows.Forms.GroupBox
+    Friend WithEvents tipoPrevidenciaComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents gerarObrigacoesPatronaisCheckBox As System.Windows.Forms.CheckBox
+    Private WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox19 As System.Windows.Forms.GroupBox
+    Friend WithEvents nomeFirmaTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents codigoFirmaTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents Tab13Salario As System.Windows.Forms.TabPage
+    Friend WithEvents TabCalculo As System.Windows.Forms.TabPage
+    Friend WithEvents TabLotacoesTributaria As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox20 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Private WithEvents ratAjustadoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents aliquotaRATTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents fapTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Friend WithEvents calculaProrrogSalMaternidadeComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents RPPSPorcentagemPatronalTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox22 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents mesFechamentoComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents adiantamentoCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents obgPatronalCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox23 As System.Windows.Forms.GroupBox
+    Friend WithEvents faixaPosteriorCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox24 As System.Windows.Forms.GroupBox
+End Class

@@ -1,0 +1,310 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FornecedorForm
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FornecedorForm))
+        Me.label1 = New System.Windows.Forms.Label()
+        Me.label2 = New System.Windows.Forms.Label()
+        Me.codigoTextBox = New System.Windows.Forms.TextBox()
+        Me.principalPanel = New System.Windows.Forms.Panel()
+        Me.digitoTextBox = New System.Windows.Forms.TextBox()
+        Me.razaoSocialTextBox = New System.Windows.Forms.TextBox()
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.imprimirButton = New System.Windows.Forms.ToolStripButton()
+        Me.pesquisarButton = New System.Windows.Forms.ToolStripButton()
+        Me.primeiroButton = New System.Windows.Forms.ToolStripButton()
+        Me.anteriorButton = New System.Windows.Forms.ToolStripButton()
+        Me.proximoButton = New System.Windows.Forms.ToolStripButton()
+        Me.ultimoButton = New System.Windows.Forms.ToolStripButton()
+        Me.toolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.cancelarButton = New System.Windows.Forms.ToolStripButton()
+        Me.excluirButton = New System.Windows.Forms.ToolStripButton()
+        Me.salvarButton = New System.Windows.Forms.ToolStripButton()
+        Me.alterarButton = New System.Windows.Forms.ToolStripButton()
+        Me.novoButton = New System.Windows.Forms.ToolStripButton()
+        Me.botoesToolStrip = New System.Windows.Forms.ToolStrip()
+        Me.principalFrame = New Microsoft.VisualBasic.PowerPacks.RectangleShape()
+        Me.ShapeContainer1 = New Microsoft.VisualBasic.PowerPacks.ShapeContainer()
+        Me.principalPanel.SuspendLayout()
+        Me.botoesToolStrip.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'label1
+        '
+        Me.label1.AutoSize = True
+        Me.label1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.label1.Location = New System.Drawing.Point(6, 6)
+        Me.label1.Name = "label1"
+        Me.label1.Size = New System.Drawing.Size(46, 13)
+        Me.label1.TabIndex = 4
+        Me.label1.Text = "Código*"
+        '
+        'label2
+        '
+        Me.label2.AutoSize = True
+        Me.label2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.label2.Location = New System.Drawing.Point(104, 6)
+        Me.label2.Name = "label2"
+        Me.label2.Size = New System.Drawing.Size(73, 13)
+        Me.label2.TabIndex = 8
+        Me.label2.Text = "Razão Social*"
+        '
+        'codigoTextBox
+        '
+        Me.codigoTextBox.BackColor = System.Drawing.SystemColors.Window
+        Me.codigoTextBox.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.codigoTextBox.Location = New System.Drawing.Point(9, 23)
+        Me.codigoTextBox.MaxLength = 8
+        Me.codigoTextBox.Name = "codigoTextBox"
+        Me.codigoTextBox.Size = New System.Drawing.Size(54, 21)
+        Me.codigoTextBox.TabIndex = 0
+        '
+        'principalPanel
+        '
+        Me.principalPanel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.principalPanel.Controls.Add(Me.ShapeContainer1)
+        Me.principalPanel.Controls.Add(Me.digitoTextBox)
+        Me.principalPanel.Controls.Add(Me.razaoSocialTextBox)
+        Me.principalPanel.Controls.Add(Me.codigoTextBox)
+        Me.principalPanel.Controls.Add(Me.Label3)
+        Me.principalPanel.Controls.Add(Me.label1)
+        Me.principalPanel.Controls.Add(Me.label2)
+        Me.principalPanel.Controls.Add(Me.Label10)
+        Me.principalPanel.Location = New System.Drawing.Point(12, 28)
+        Me.principalPanel.Name = "principalPanel"
+        Me.principalPanel.Size = New System.Drawing.Size(558, 70)
+        Me.principalPanel.TabIndex = 11
+        '
+        'digitoTextBox
+        '
+        Me.digitoTextBox.BackColor = System.Drawing.SystemColors.Window
+        Me.digitoTextBox.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.digitoTextBox.Location = New System.Drawing.Point(69, 23)
+        Me.digitoTextBox.MaxLength = 1
+        Me.digitoTextBox.Name = "digitoTextBox"
+        Me.digitoTextBox.Size = New System.Drawing.Size(31, 21)
+        Me.digitoTextBox.TabIndex = 1
+        '
+        'razaoSocialTextBox
+        '
+        Me.razaoSocialTextBox.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.razaoSocialTextBox.Location = New System.Drawing.Point(106, 23)
+        Me.razaoSocialTextBox.MaxLength = 255
+        Me.razaoSocialTextBox.Name = "razaoSocialTextBox"
+        Me.razaoSocialTextBox.Size = New System.Drawing.Size(442, 21)
+        Me.razaoSocialTextBox.TabIndex = 2
+        '
+        'Label10
+        '
+        Me.Label10.AutoSize = True
+        Me.Label10.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label10.Location = New System.Drawing.Point(435, 49)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(114, 13)
+        Me.Label10.TabIndex = 31
+        Me.Label10.Text = "* Campos obrigatórios"
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.Location = New System.Drawing.Point(66, 6)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(34, 13)
+        Me.Label3.TabIndex = 9
+        Me.Label3.Text = "Dígito"
+        '
+        'imprimirButton
+        '
+        Me.imprimirButton.Image = Global.FolhaPagamento.My.Resources.Resources.imprimirButton
+        Me.imprimirButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.imprimirButton.Name = "imprimirButton"
+        Me.imprimirButton.Size = New System.Drawing.Size(65, 22)
+        Me.imprimirButton.Text = "&Imprimir"
+        '
+        'pesquisarButton
+        '
+        Me.pesquisarButton.Image = Global.FolhaPagamento.My.Resources.Resources.pesquisarButton
+        Me.pesquisarButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.pesquisarButton.Name = "pesquisarButton"
+        Me.pesquisarButton.Size = New System.Drawing.Size(73, 22)
+        Me.pesquisarButton.Text = "&Pesquisar"
+        '
+        'primeiroButton
+        '
+        Me.primeiroButton.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.primeiroButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.primeiroButton.Image = Global.FolhaPagamento.My.Resources.Resources.primeiroButton
+        Me.primeiroButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.primeiroButton.Name = "primeiroButton"
+        Me.primeiroButton.Size = New System.Drawing.Size(23, 22)
+        Me.primeiroButton.Text = "Primeiro Registro"
+        '
+        'anteriorButton
+        '
+        Me.anteriorButton.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.anteriorButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.anteriorButton.Image = Global.FolhaPagamento.My.Resources.Resources.anteriorButton
+        Me.anteriorButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.anteriorButton.Name = "anteriorButton"
+        Me.anteriorButton.Size = New System.Drawing.Size(23, 22)
+        Me.anteriorButton.Text = "Registro Anterior"
+        '
+        'proximoButton
+        '
+        Me.proximoButton.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.proximoButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.proximoButton.Image = Global.FolhaPagamento.My.Resources.Resources.proximoButton
+        Me.proximoButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.proximoButton.Name = "proximoButton"
+        Me.proximoButton.Size = New System.Drawing.Size(23, 22)
+        Me.proximoButton.Text = "Próximo Registro"
+        '
+        'ultimoButton
+        '
+        Me.ultimoButton.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.ultimoButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ultimoButton.Image = Global.FolhaPagamento.My.Resources.Resources.ultimoButton
+        Me.ultimoButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ultimoButton.Name = "ultimoButton"
+        Me.ultimoButton.Size = New System.Drawing.Size(23, 22)
+        Me.ultimoButton.Text = "Último Registro"
+        '
+        'toolStripSeparator1
+        '
+        Me.toolStripSeparator1.Name = "toolStripSeparator1"
+        Me.toolStripSeparator1.Size = New System.Drawing.Size(6, 25)
+        '
+        'cancelarButton
+        '
+        Me.cancelarButton.Image = Global.FolhaPagamento.My.Resources.Resources.cancelarButton
+        Me.cancelarButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.cancelarButton.Name = "cancelarButton"
+        Me.cancelarButton.Size = New System.Drawing.Size(69, 22)
+        Me.cancelarButton.Text = "&Cancelar"
+        '
+        'excluirButton
+        '
+        Me.excluirButton.Image = Global.FolhaPagamento.My.Resources.Resources.excluirButton
+        Me.excluirButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.excluirButton.Name = "excluirButton"
+        Me.excluirButton.Size = New System.Drawing.Size(58, 22)
+        Me.excluirButton.Text = "&Excluir"
+        '
+        'salvarButton
+        '
+        Me.salvarButton.Image = Global.FolhaPagamento.My.Resources.Resources.salvarButton
+        Me.salvarButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.salvarButton.Name = "salvarButton"
+        Me.salvarButton.Size = New System.Drawing.Size(57, 22)
+        Me.salvarButton.Text = "&Salvar"
+        '
+        'alterarButton
+        '
+        Me.alterarButton.Image = Global.FolhaPagamento.My.Resources.Resources.alterarButton
+        Me.alterarButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.alterarButton.Name = "alterarButton"
+        Me.alterarButton.Size = New System.Drawing.Size(60, 22)
+        Me.alterarButton.Text = "&Alterar"
+        '
+        'novoButton
+        '
+        Me.novoButton.Image = Global.FolhaPagamento.My.Resources.Resources.novoButton
+        Me.novoButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.novoButton.Name = "novoButton"
+        Me.novoButton.Size = New System.Drawing.Size(52, 22)
+        Me.novoButton.Text = "&Novo"
+        '
+        'botoesToolStrip
+        '
+        Me.botoesToolStrip.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.botoesToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.novoButton, Me.alterarButton, Me.salvarButton, Me.excluirButton, Me.cancelarButton, Me.toolStripSeparator1, Me.ultimoButton, Me.proximoButton, Me.anteriorButton, Me.primeiroButton, Me.pesquisarButton, Me.imprimirButton})
+        Me.botoesToolStrip.Location = New System.Drawing.Point(0, 0)
+        Me.botoesToolStrip.Name = "botoesToolStrip"
+        Me.botoesToolStrip.Size = New System.Drawing.Size(584, 25)
+        Me.botoesToolStrip.TabIndex = 10
+        '
+        'principalFrame
+        '
+        Me.principalFrame.BorderColor = System.Drawing.Color.Transparent
+        Me.principalFrame.Location = New System.Drawing.Point(2, 2)
+        Me.principalFrame.Name = "principalFrame"
+        Me.principalFrame.SelectionColor = System.Drawing.Color.Transparent
+        Me.principalFrame.Size = New System.Drawing.Size(551, 63)
+        '
+        'ShapeContainer1
+        '
+        Me.ShapeContainer1.Location = New System.Drawing.Point(0, 0)
+        Me.ShapeContainer1.Margin = New System.Windows.Forms.Padding(0)
+        Me.ShapeContainer1.Name = "ShapeContainer1"
+        Me.ShapeContainer1.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.principalFrame})
+        Me.ShapeContainer1.Size = New System.Drawing.Size(556, 68)
+        Me.ShapeContainer1.TabIndex = 32
+        Me.ShapeContainer1.TabStop = False
+        '
+        'FornecedorForm
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(584, 109)
+        Me.Controls.Add(Me.principalPanel)
+        Me.Controls.Add(Me.botoesToolStrip)
+        Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.MaximizeBox = False
+        Me.Name = "FornecedorForm"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Cadastro de Fornecedores [FornecedorForm]"
+        Me.principalPanel.ResumeLayout(False)
+        Me.principalPanel.PerformLayout()
+        Me.botoesToolStrip.ResumeLayout(False)
+        Me.botoesToolStrip.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Private WithEvents label1 As System.Windows.Forms.Label
+    Private WithEvents label2 As System.Windows.Forms.Label
+    Private WithEvents codigoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents principalPanel As System.Windows.Forms.Panel
+    Private WithEvents razaoSocialTextBox As System.Windows.Forms.TextBox
+    Private WithEvents imprimirButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents pesquisarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents primeiroButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents anteriorButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents proximoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents ultimoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents toolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents cancelarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents excluirButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents salvarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents alterarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents novoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents botoesToolStrip As System.Windows.Forms.ToolStrip
+    Private WithEvents Label3 As System.Windows.Forms.Label
+    Private WithEvents digitoTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents principalFrame As Microsoft.VisualBasic.PowerPacks.RectangleShape
+End Class

@@ -1,0 +1,56 @@
+Partial Class ItemForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents licencaPremioComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents feriasComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents decimoTerceiroComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents IncidenciasGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents contribuicaoSindicalLaboralCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents decimoTerceiroCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents feriasCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents rescisaoCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents tetoConstitucionalComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents descricaoRaisTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents raisTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents irrfComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents fgtsComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents rppsComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents inssComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents formulaTabPage As System.Windows.Forms.TabPage
+    Friend WithEvents ShapeContainer5 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents principalFrame3 As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents FxSalRefButton As System.Windows.Forms.Button
+    Friend WithEvents GroupBox14 As System.Windows.Forms.GroupBox
+    Friend WithEvents divisorComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents percentualTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents variavelTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents operadorComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents divisorLabel As System.Windows.Forms.Label
+    Friend WithEvents jornadaSemanalLabel As System.Windows.Forms.Label
+    Friend WithEvents jornadaMensalLabel As System.Windows.Forms.Label
+    Friend WithEvents operadorLabel As System.Windows.Forms.Label
+    Friend WithEvents regimeJuridicoGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents valorReferenciaTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents tipoCadastroGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents FxSalRefTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents calcularPropDiasTrabaCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents baseTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents atualizarBaseAcorSalaMinCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+End Class

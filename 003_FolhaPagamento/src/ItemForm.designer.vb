@@ -1,0 +1,53 @@
+Partial Class ItemForm
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents botoesToolStrip As System.Windows.Forms.ToolStrip
+    Private WithEvents alterarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents salvarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents excluirButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents cancelarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents toolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents ultimoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents proximoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents anteriorButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents primeiroButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents pesquisarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents imprimirButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents arquivoToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents clonarItemStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents principalPanel As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents processosAdministrativoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents inativarItensToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents itensESocialToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents manutencoesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents naturezaESocialToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents criaItensESocialToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents descricaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents codigoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents geraAudespCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents ativoCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents descricaoTipoVerbaTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents tipoVerbaTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents tipoVerbaTCELabel As System.Windows.Forms.Label
+    Friend WithEvents descricaoNaturezaTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents naturezaTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents descricaoClassificacaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents classificacaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents naturezaComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents resumoHolerithTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents prioridadeNumericUpDown As System.Windows.Forms.NumericUpDown
+    Friend WithEvents BaseCalculoBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents ItemSubElementoBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents itemSistemaLabel As System.Windows.Forms.Label
+    Private WithEvents novoButton As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents NovoVencimentoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,55 @@
+Partial Class LancamentosFaltasForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lancamentoGridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents lancamentoGridControl As DevExpress.XtraGrid.GridControl
+    Friend WithEvents principalPanel As System.Windows.Forms.Panel
+    Friend WithEvents funcionarioGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents tempoServicoComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents salarioComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label As System.Windows.Forms.Label
+    Friend WithEvents especificacaoComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents licencaPremioComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents feriasComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents tipoFaltaComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents descricaoSecundarioTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents codigoSecundarioTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents horaTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents descricaoPrimarioTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents horaRetornoLabel As System.Windows.Forms.Label
+    Friend WithEvents codigoPrimarioTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents horaRetornoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents horaInicioLabel As System.Windows.Forms.Label
+    Friend WithEvents horaInicioTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents diasTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents nomeTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents codigoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents dataRetornoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents dataInicioTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents ToolStripButton2 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents imprimirButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents pesquisarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents toolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents primeiroButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents anteriorButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents proximoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents ultimoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents cancelarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents excluirButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents salvarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents alterarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents novoButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents botoesToolStrip As System.Windows.Forms.ToolStrip
+End Class

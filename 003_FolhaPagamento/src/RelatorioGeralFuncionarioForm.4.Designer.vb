@@ -1,0 +1,57 @@
+Partial Class RelatorioGeralFuncionarioForm
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents rhResponsavelTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label8 As System.Windows.Forms.Label
+    Private WithEvents Label9 As System.Windows.Forms.Label
+    Private WithEvents descricaoRhControleTextBox As System.Windows.Forms.TextBox
+    Private WithEvents rhControleTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents descricaoRhResponsavelTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents outrosFiltrosGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents outrosFiltDemissaoGroupBox As System.Windows.Forms.GroupBox
+    Private WithEvents demissaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents maiorQueRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents igualARadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents menorQueRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents tipoAgenteGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents politicoCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents naoPoliticoCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents tempoContratoGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents determinadoCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents indeterminadoCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents regimeJuridicoGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents estatutarioCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents celetistaCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents vencimentoCNHGroupBox As System.Windows.Forms.GroupBox
+    Private WithEvents Label17 As System.Windows.Forms.Label
+    Private WithEvents dataFinalVencTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label18 As System.Windows.Forms.Label
+    Private WithEvents dataInicialVencTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents admissaoGroupBox As System.Windows.Forms.GroupBox
+    Private WithEvents Label15 As System.Windows.Forms.Label
+    Private WithEvents dataFinalAdmTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label16 As System.Windows.Forms.Label
+    Private WithEvents dataInicialAdmTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents vinculoGroupBox As System.Windows.Forms.GroupBox
+    Private WithEvents vinculoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents demissaoGroupBox As System.Windows.Forms.GroupBox
+    Private WithEvents Label11 As System.Windows.Forms.Label
+    Private WithEvents dataFinalDemTextBox As System.Windows.Forms.TextBox
+    Private WithEvents Label13 As System.Windows.Forms.Label
+    Private WithEvents dataInicialDemTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents mesAniversarianteGroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents anualCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents mesAniversarianteComboBox As System.Windows.Forms.ComboBox
+    Private WithEvents Label3 As System.Windows.Forms.Label
+    Private WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents anualFucaoCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents FlyoutPanel1 As DevExpress.Utils.FlyoutPanel
+    Friend WithEvents principalFlyoutPanel As DevExpress.Utils.FlyoutPanelControl
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox18 As System.Windows.Forms.GroupBox
+    Friend WithEvents naoOrdenaRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents rhControleRadioButton As System.Windows.Forms.RadioButton
+    Private WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Private WithEvents continuarButton As System.Windows.Forms.ToolStripButton
+    Private WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+End Class

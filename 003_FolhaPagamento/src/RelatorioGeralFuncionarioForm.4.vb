@@ -1,0 +1,404 @@
+Imports Business
+Imports DevExpress.XtraEditors
+Imports DevExpress.XtraGrid
+Imports DevExpress.XtraGrid.Columns
+Imports DevExpress.XtraPrinting
+Imports DevExpress.XtraSplashScreen
+Imports System.Drawing.Printing
+Imports System.Data.OleDb
+Imports Stimulsoft.Report
+Imports Stimulsoft.Report.Dictionary
+Imports Stimulsoft.Report.Components
+Imports System.IO
+
+Partial Public Class RelatorioGeralFuncionarioForm
+    Inherits Form
+
+    ''' <summary>
+    ''' Builds the report chosen by the option buttons. Screen filters become SQL AND clauses in
+    ''' ordem, the matching .mrt layout is loaded, the rows are sorted as chosen, and the preview
+    ''' opens. Every exit path must also restore the form and close the splash screen.
+    ''' </summary>
+    Public Sub ImprimirSQL()
+        Try
+            ' Reset on each run so selections from an earlier run are not reused by the
+            ' SelecaoSecoes/SelecaoFuncionarios/SelecaoFuncoes calls below.
+            secoesSelecionadas = Nothing
+            funcionariosSelecionados = Nothing
+            funcoesSelecionadas = Nothing
+
+            ContarTodos.Clear()
+            Dim report As New StiReport
+            Dim dadosFirma As Firma = (New FirmaBusiness()).GetFirma()
+
+            ' Every fragment starts with " AND ", so ordem must be appended after an existing
+            ' WHERE condition. Example: employee 10 to 20 gives " AND A9.CHAPA >= 10 AND A9.CHAPA
+            ' <= 20".
+            Dim ordem As String = ""
+
+            If funcionarioInicialTextBox.Text <> "" Then
+                ' CLng puts a number into the SQL rather than the raw text, so "007" becomes 7. A
+                ' blank box adds no bound, so either end of a range can be left open.
+                ordem &= " AND A9.CHAPA >= " & CLng(funcionarioInicialTextBox.Text)
+            End If
+            If funcionarioFinalTextBox.Text <> "" Then
+                ordem &= " AND A9.CHAPA <= " & CLng(funcionarioFinalTextBox.Text)
+            End If
+
+            If funcaoInicialTextBox.Text <> "" Then
+                ordem &= " AND A7.CGFUNCAO >= " & CLng(funcaoInicialTextBox.Text)
+            End If
+            If funcaoFinalTextBox.Text <> "" Then
+                ordem &= " AND A7.CGFUNCAO <= " & CLng(funcaoFinalTextBox.Text)
+            End If
+
+            If secaoInicialTextBox.Text <> "" Then
+                ordem &= " AND A7.SECAO >= " & CLng(secaoInicialTextBox.Text)
+            End If
+            If secaoFinalTextBox.Text <> "" Then
+                ordem &= " AND A7.SECAO <= " & CLng(secaoFinalTextBox.Text)
+            End If
+
+            ' A date is accepted only if IsDate passes and it is exactly 10 characters, so
+            ' "05/03/2021" passes but "5/3/2021" is rejected. Both termination dates are checked
+            ' before either is appended.
+            If dataInicialDemTextBox.Text <> "" And (Not IsDate(dataInicialDemTextBox.Text) Or dataInicialDemTextBox.Text.Length <> 10) Then
+                MsgBox("Campo Data Inicial Demissão invalido!", MsgBoxStyle.Information)
+                dataInicialDemTextBox.Focus()
+                Exit Sub
+            End If
+            If dataFinalDemTextBox.Text <> "" And (Not IsDate(dataFinalDemTextBox.Text) Or dataFinalDemTextBox.Text.Length <> 10) Then
+                MsgBox("Campo Data Final Demissão invalido!", MsgBoxStyle.Information)
+                dataFinalDemTextBox.Focus()
+                Exit Sub
+            End If
+            ' Setting either termination bound also requires DTDEMISSAO to be filled, so employees
+            ' with no termination date drop out of the result.
+            If dataInicialDemTextBox.Text <> "" Or dataFinalDemTextBox.Text <> "" Then
+                ordem &= " AND A7.DTDEMISSAO IS NOT NULL"
+                If dataInicialDemTextBox.Text <> "" Then
+                    ' CDate parses with the current culture, and the "/" in the format string is
+                    ' replaced by the culture's date separator. The literal depends on the
+                    ' machine's regional settings.
+                    ordem &= " AND A7.DTDEMISSAO >= '" & CDate(dataInicialDemTextBox.Text).ToString("yyyy/MM/dd") & "'"
+                End If
+                If dataFinalDemTextBox.Text <> "" Then
+                    ordem &= " AND A7.DTDEMISSAO <= '" & CDate(dataFinalDemTextBox.Text).ToString("yyyy/MM/dd") & "'"
+                End If
+            End If
+
+            ' Admission dates are checked and appended one at a time. An invalid final date exits
+            ' after the initial date was already added, but ordem is discarded on exit anyway.
+            If dataInicialAdmTextBox.Text <> "" And (Not IsDate(dataInicialAdmTextBox.Text) Or dataInicialAdmTextBox.Text.Length <> 10) Then
+                MsgBox("Campo Data de Admissão Inicial invalido!", MsgBoxStyle.Information)
+                dataInicialAdmTextBox.Focus()
+                Exit Sub
+            End If
+            If dataInicialAdmTextBox.Text <> "" Then
+                ordem &= " AND A7.DTAADMISSAO >= '" & CDate(dataInicialAdmTextBox.Text).ToString("yyyy/MM/dd") & "'"
+            End If
+
+            If dataFinalAdmTextBox.Text <> "" And (Not IsDate(dataFinalAdmTextBox.Text) Or dataFinalAdmTextBox.Text.Length <> 10) Then
+                MsgBox("Campo Data de Admissão Final invalido!", MsgBoxStyle.Information)
+                dataFinalAdmTextBox.Focus()
+                Exit Sub
+            End If
+            If dataFinalAdmTextBox.Text <> "" Then
+                ordem &= " AND A7.DTAADMISSAO <= '" & CDate(dataFinalAdmTextBox.Text).ToString("yyyy/MM/dd") & "'"
+            End If
+
+            If categoriaTextBox.Text <> "" Then
+                ordem &= " AND A7.CATEGORIA = " & CLng(categoriaTextBox.Text)
+            End If
+
+            If vinculoTextBox.Text <> "" Then
+                ordem &= " AND A7.VINCRAIS = " & CLng(vinculoTextBox.Text)
+            End If
+
+            If especialidadeInicialTextBox.Text <> "" Then
+                ordem &= " AND A7.Especialidade >= " & CLng(especialidadeInicialTextBox.Text)
+            End If
+            If especialidadeFinalTextBox.Text <> "" Then
+                ordem &= " AND A7.Especialidade <= " & CLng(especialidadeFinalTextBox.Text)
+            End If
+
+            ' With this option checked, only rows whose ATIVID is 0 are kept.
+            If naoRelacionarDemitidosRadioButton.Checked Then
+                ordem &= " AND A7.ATIVID = 0"
+            End If
+
+            ' One branch per report option. Each branch fetches its rows, refreshes the
+            ' selections, checks that its fixed .mrt path exists, loads it and registers the rows
+            ' as "Funcionario".
+            If servAdmNascSecrCarFunSecRadioButton.Checked Then
+                ContarTodos = (New RelatorioGeralFuncionarioBusiness()).VerificaFuncionarioSecretaria(ordem)
+                SelecaoSecoes()
+                SelecaoFuncionarios()
+                SelecaoFuncoes()
+
+                If Not File.Exists("C:\SyveLio\Folha_Net\relatorios\relatorio_GeralMedTrabalho.mrt") Then
+                    ' This restore sequence is repeated before every early Exit Sub. Leaving it
+                    ' out would leave the cursor and splash screen as they were and the form
+                    ' possibly disabled.
+                    Enabled = True
+                    Cursor = Cursors.Arrow
+                    Application.DoEvents()
+                    SplashScreenManager.CloseForm(False, True)
+                    Enabled = True
+                    MsgBox("Arquivo do relatório não encontrado. Favor contatar o Suporte!", MsgBoxStyle.Critical)
+                    Exit Sub
+                End If
+
+                report.Load("C:\SyveLio\Folha_Net\relatorios\relatorio_GeralMedTrabalho.mrt")
+
+                If codigoRadioButton.Checked Then
+                    ' OrderBy is stable, so rows with equal keys keep the order the business layer
+                    ' returned. Each report accepts only its own subset of sort choices.
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.Codigo).ToList())
+                ElseIf nomeRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.Nome).ToList())
+                ElseIf secaoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.SECAO).ToList())
+                ElseIf dataAdmissaoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.DTAADMISSAO).ToList())
+                ElseIf codigoFuncaoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.CGFUNCAO).ToList())
+                ElseIf descricaoFuncaoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.FUNCDESCR).ToList())
+                End If
+            ElseIf tempoAnteriorRadioButton.Checked Then
+                ' This branch passes an empty filter instead of ordem, so none of the screen
+                ' filters above reach this query.
+                ContarTodos = (New RelatorioGeralFuncionarioBusiness).VerificaFuncionarioTempoAnterior("")
+                SelecaoSecoes()
+                SelecaoFuncionarios()
+                SelecaoFuncoes()
+
+                If Not File.Exists("C:\SyveLio\Folha_Net\relatorios\relatorio_GeralTempoAnterior.mrt") Then
+                    Enabled = True
+                    Cursor = Cursors.Arrow
+                    Application.DoEvents()
+                    SplashScreenManager.CloseForm(False, True)
+                    Enabled = True
+                    MsgBox("Arquivo do relatório não encontrado. Favor contatar o Suporte!", MsgBoxStyle.Critical)
+                    Exit Sub
+                End If
+
+                report.Load("C:\SyveLio\Folha_Net\relatorios\relatorio_GeralTempoAnterior.mrt")
+
+                If codigoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.Codigo).ToList())
+                ElseIf nomeRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.Nome).ToList())
+                End If
+            ElseIf informacoesCTPSRadioButton.Checked Then
+                ContarTodos = (New RelatorioGeralFuncionarioBusiness()).VerificaFuncionarioCTPS(ordem)
+                SelecaoSecoes()
+                SelecaoFuncionarios()
+                SelecaoFuncoes()
+
+                ' Only the work-card report stops with a message when nothing matches. The other
+                ' branches open the report even with no rows.
+                If ContarTodos IsNot Nothing AndAlso ContarTodos.Count > 0 Then
+                    For Each item In ContarTodos
+                        ' One lookup per row. DescricaoCBO becomes the code, " - ", then the
+                        ' looked-up text, e.g. "X" and "Y" give "X - Y".
+                        Dim s As String = (New CBOBusiness).GetSingleFolhaAuxiliar(item.CBO)
+                        item.DescricaoCBO = item.CBO & " - " & s
+                    Next
+                Else
+                    Enabled = True
+                    Cursor = Cursors.Arrow
+                    Application.DoEvents()
+                    SplashScreenManager.CloseForm(False, True)
+                    Enabled = True
+                    MsgBox("Não existem Registros com as opções selecionadas!", MsgBoxStyle.Information)
+                    Exit Sub
+                End If
+
+                If Not File.Exists("C:\SyveLio\Folha_Net\relatorios\relatorio_GeralCTPS.mrt") Then
+                    Enabled = True
+                    Cursor = Cursors.Arrow
+                    Application.DoEvents()
+                    SplashScreenManager.CloseForm(False, True)
+                    Enabled = True
+                    MsgBox("Arquivo do relatório não encontrado. Favor contatar o Suporte!", MsgBoxStyle.Critical)
+                    Exit Sub
+                End If
+
+                report.Load("C:\SyveLio\Folha_Net\relatorios\relatorio_GeralCTPS.mrt")
+                If codigoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.Codigo).ToList())
+                ElseIf nomeRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.Nome).ToList())
+                ElseIf secaoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.SECAO).ToList())
+                ElseIf dataAdmissaoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.DTAADMISSAO).ToList())
+                ElseIf codigoFuncaoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.CGFUNCAO).ToList())
+                ElseIf descricaoFuncaoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.FUNCDESCR).ToList())
+                ElseIf CPFRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.CPF).ToList())
+                ElseIf RGRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.RG).ToList())
+                ElseIf PISRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.PIS).ToList())
+                End If
+            ElseIf nomFuncAtivSecaoRadioButton.Checked Or nomAtivSecaoRadioButton.Checked Then
+                ContarTodos = New RelatorioGeralFuncionarioBusiness().VerificaFuncionarioAtividade(ordem)
+                SelecaoSecoes()
+                SelecaoFuncionarios()
+                SelecaoFuncoes()
+
+                If Not File.Exists("C:\SyveLio\Folha_Net\relatorios\relatorio_GeralAtividade.mrt") Then
+                    Enabled = True
+                    Cursor = Cursors.Arrow
+                    Application.DoEvents()
+                    SplashScreenManager.CloseForm(False, True)
+                    Enabled = True
+                    MsgBox("Arquivo do relatório não encontrado. Favor contatar o Suporte!", MsgBoxStyle.Critical)
+                    Exit Sub
+                End If
+                report.Load("C:\SyveLio\Folha_Net\relatorios\relatorio_GeralAtividade.mrt")
+                If codigoRadioButton.Checked Then
+                    ' In this report the rows are always grouped by SECAO first, and the chosen
+                    ' key only orders rows within a section. Choosing the section order sorts by
+                    ' code inside each section.
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.SECAO).ThenBy(Function(x) x.Codigo).ToList())
+                ElseIf nomeRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.SECAO).ThenBy(Function(x) x.Nome).ToList())
+                ElseIf secaoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.SECAO).ThenBy(Function(x) x.Codigo).ToList())
+                ElseIf atividadeRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.SECAO).ThenBy(Function(x) x.ATIVID).ToList())
+                ElseIf codigoFuncaoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.SECAO).ThenBy(Function(x) x.CGFUNCAO).ToList())
+                ElseIf descricaoFuncaoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.SECAO).ThenBy(Function(x) x.FUNCDESCR).ToList())
+                End If
+                ' These names must match components in relatorio_GeralAtividade.mrt, because they
+                ' are looked up by name at run time.
+                Dim funcaoTituloText As StiText = report.GetComponentByName("funcaoTituloText")
+                Dim funcaoDescricaoText As StiText = report.GetComponentByName("funcaoDescricaoText")
+
+                If nomAtivSecaoRadioButton.Checked Then
+                    funcaoTituloText.Enabled = False
+                    funcaoDescricaoText.Enabled = False
+                Else
+                    funcaoTituloText.Enabled = True
+                    funcaoDescricaoText.Enabled = True
+                End If
+            ElseIf nomFuncAdmFuncInstFormRadioButton.Checked Then
+                ContarTodos = New RelatorioGeralFuncionarioBusiness().VerificaFuncionarioFormacao(ordem)
+                SelecaoSecoes()
+                SelecaoFuncionarios()
+                SelecaoFuncoes()
+
+                If Not File.Exists("C:\SyveLio\Folha_Net\relatorios\relatorio_GeralFormacao.mrt") Then
+                    Enabled = True
+                    Cursor = Cursors.Arrow
+                    Application.DoEvents()
+                    SplashScreenManager.CloseForm(False, True)
+                    Enabled = True
+                    MsgBox("Arquivo do relatório não encontrado. Favor contatar o Suporte!", MsgBoxStyle.Critical)
+                    Exit Sub
+                End If
+
+                report.Load("C:\SyveLio\Folha_Net\relatorios\relatorio_GeralFormacao.mrt")
+                If codigoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.Codigo).ToList())
+                ElseIf nomeRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.Nome).ToList())
+                ElseIf dataAdmissaoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.DTAADMISSAO).ToList())
+                ElseIf codigoFuncaoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.CGFUNCAO).ToList())
+                ElseIf descricaoFuncaoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.FUNCDESCR).ToList())
+                ElseIf ordemEscolaridadeRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.INSTRAIS).ToList())
+                End If
+
+            ElseIf nomFuncFuncComProvAtivRadioButton.Checked Then
+
+                ContarTodos = (New RelatorioGeralFuncionarioBusiness()).VerificaFuncionariosEfetivoComissao(ordem)
+                SelecaoSecoes()
+                SelecaoFuncionarios()
+                SelecaoFuncoes()
+
+                If Not File.Exists("C:\SyveLio\Folha_Net\relatorios\relatorio_GeralEfetivoComissao.mrt") Then
+                    Enabled = True
+                    Cursor = Cursors.Arrow
+                    Application.DoEvents()
+                    SplashScreenManager.CloseForm(False, True)
+                    Enabled = True
+                    MsgBox("Arquivo do relatório não encontrado. Favor contatar o Suporte!", MsgBoxStyle.Critical)
+                    Exit Sub
+                End If
+                report.Load("C:\SyveLio\Folha_Net\relatorios\relatorio_GeralEfetivoComissao.mrt")
+                If codigoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.Codigo).ToList())
+                ElseIf nomeRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.Nome).ToList())
+                ElseIf codigoFuncaoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.CGFUNCAO).ToList())
+                ElseIf descricaoFuncaoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.FUNCDESCR).ToList())
+                ElseIf ordemEscolaridadeRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.INSTRAIS).ToList())
+                End If
+
+            ElseIf nomFuncFuncComProvAtivLotHistRadioButton.Checked Then
+                ContarTodos = (New RelatorioGeralFuncionarioBusiness()).VerificaFuncionariosEfetivoComissaoLotacaoHistorico(ordem)
+                SelecaoSecoes()
+                SelecaoFuncionarios()
+                SelecaoFuncoes()
+                If Not File.Exists("C:\SyveLio\Folha_Net\relatorios\relatorio_GeralLotacaoHistorico.mrt") Then
+                    Enabled = True
+                    Cursor = Cursors.Arrow
+                    Application.DoEvents()
+                    SplashScreenManager.CloseForm(False, True)
+                    Enabled = True
+                    MsgBox("Arquivo do relatório não encontrado. Favor contatar o Suporte!", MsgBoxStyle.Critical)
+                    Exit Sub
+                End If
+
+                report.Load("C:\SyveLio\Folha_Net\relatorios\relatorio_GeralLotacaoHistorico.mrt")
+                If codigoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.Codigo).ToList())
+                ElseIf nomeRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.Nome).ToList())
+                ElseIf codigoFuncaoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.CGFUNCAO).ToList())
+                ElseIf descricaoFuncaoRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.FUNCDESCR).ToList())
+                ElseIf ordemEscolaridadeRadioButton.Checked Then
+                    report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.INSTRAIS).ToList())
+                End If
+            End If
+
+            Application.DoEvents()
+            ' Removes the database connections stored in the layout, so the report draws only on
+            ' the objects registered with RegData.
+            report.Dictionary.Databases.Clear()
+            ' Every layout loaded above must declare a "usuario" variable for this assignment to
+            ' work.
+            report.Dictionary.Variables("usuario").Value = [Shared].Usuario
+
+            Enabled = True
+            Cursor = Cursors.Arrow
+            Application.DoEvents()
+            SplashScreenManager.CloseForm(False, True)
+            Enabled = True
+            ' All data must be registered before Compile. Show then opens the report preview.
+            report.RegData("Firma", dadosFirma)
+            report.Compile()
+            report.Show()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+End Class
