@@ -288,7 +288,7 @@ Partial Public Class AtuarialBusiness
                 ' end day: from 01/01/2000 to 31/12/2000 it gives 365.
                 Dim t2 As List(Of TempoAnterior) = New TempoAnteriorBusiness().TempoAnteriorAtuarial(CInt(i.Matricula))
 
-                For Each left In t2
+                For Each left As TempoAnterior In t2
 
                     If i.TempoContribuicaoAntRPPS1 = "" Then
                         i.TempoContribuicaoAntRPPS1 = DateDiff("d", left.Inicio, left.Fim)

@@ -35,11 +35,11 @@ Public Class BackupBusiness : Inherits Connection
             Dim com As New SqlCommand
 
             com.CommandText = "BACKUP DATABASE @banco TO DISK = @caminho"
-            com.Parameters.AddWithValue("@banco", Banco)
+            com.Parameters.AddWithValue("@banco", [Shared].Banco)
             ' caminhoServidor is joined without a separator, so it must end with a backslash. The
             ' restore methods add their own backslash instead. The date follows the current
             ' culture's short format with the slashes removed.
-            com.Parameters.AddWithValue("@caminho", caminhoServidor & Banco & Replace(Now.ToShortDateString, "/", "") & ".bak")
+            com.Parameters.AddWithValue("@caminho", caminhoServidor & [Shared].Banco & Replace(Now.ToShortDateString, "/", "") & ".bak")
             ' In seconds, so long backups are not cut off.
             com.CommandTimeout = 99999999
             com.Connection = sqlconn
@@ -62,7 +62,7 @@ Public Class BackupBusiness : Inherits Connection
             ' The text after the first "Folha" in Banco names the eSocial database, so "Folha01"
             ' gives "eSocial01". Without "Folha" there is no second part, the index throws, and
             ' the method reports failure.
-            Dim partes = Split(Banco, "Folha")
+            Dim partes = Split([Shared].Banco, "Folha")
             Dim eSocial = "eSocial" + partes(1)
 
             Dim com As New SqlCommand
@@ -101,7 +101,7 @@ Public Class BackupBusiness : Inherits Connection
                 sqlconn.Execute("RESTORE DATABASE @banco FROM DISK = @arquivo 
                 WITH FILE = 1, 
                 MOVE @dataLogico TO @dataFisico, 
-                MOVE @logLogico TO @logFisico", New With {.banco = Banco, .arquivo = caminhoServidor & "\" & nomeArquivo, .dataLogico = logicalNames.dataLogicalName.ToString, .dataFisico = dataFolder & "\" & Banco & ".mdf", .logLogico = logicalNames.logLogicalName.ToString, .logFisico = dataFolder & "\" & Banco & "_1.ldf"}, commandTimeout:=999999999)
+                MOVE @logLogico TO @logFisico", New With {.banco = [Shared].Banco, .arquivo = caminhoServidor & "\" & nomeArquivo, .dataLogico = logicalNames.dataLogicalName.ToString, .dataFisico = dataFolder & "\" & [Shared].Banco & ".mdf", .logLogico = logicalNames.logLogicalName.ToString, .logFisico = dataFolder & "\" & [Shared].Banco & "_1.ldf"}, commandTimeout:=999999999)
 
             Catch ex As Exception
                 ' Any failure of the first attempt leads here, and this attempt differs only in
@@ -109,7 +109,7 @@ Public Class BackupBusiness : Inherits Connection
                 sqlconn.Execute("RESTORE DATABASE @banco FROM DISK = @arquivo 
                 WITH FILE = 1, 
                 MOVE @dataLogico TO @dataFisico, 
-                MOVE @logLogico TO @logFisico", New With {.banco = Banco, .arquivo = caminhoServidor & "\" & nomeArquivo, .dataLogico = logicalNames.dataLogicalName.ToString, .dataFisico = dataFolder & "\" & Banco & ".mdf", .logLogico = logicalNames.logLogicalName.ToString, .logFisico = dataFolder & "\" & Banco & "_1.log"}, commandTimeout:=999999999)
+                MOVE @logLogico TO @logFisico", New With {.banco = [Shared].Banco, .arquivo = caminhoServidor & "\" & nomeArquivo, .dataLogico = logicalNames.dataLogicalName.ToString, .dataFisico = dataFolder & "\" & [Shared].Banco & ".mdf", .logLogico = logicalNames.logLogicalName.ToString, .logFisico = dataFolder & "\" & [Shared].Banco & "_1.log"}, commandTimeout:=999999999)
 
 
             End Try
@@ -131,7 +131,7 @@ Public Class BackupBusiness : Inherits Connection
             Dim logicalNames = GetLogicalNames(sqlconn, caminhoServidor, nomeArquivo)
 
 
-            Dim partes = Split(Banco, "Folha")
+            Dim partes = Split([Shared].Banco, "Folha")
             Dim eSocial = "eSocial" + partes(1)
             Try
                 sqlconn.Execute("RESTORE DATABASE @banco FROM DISK = @arquivo 
@@ -233,7 +233,7 @@ Public Class BackupBusiness : Inherits Connection
             ' DROP DATABASE takes no variable, so the name is bracketed with QUOTENAME and run as
             ' dynamic SQL. Single-user mode with immediate rollback disconnects other sessions and
             ' rolls back their transactions so the drop is not blocked.
-            sqlconn.Execute("DECLARE @sql nvarchar(max) = N'alter database ' + QUOTENAME(@banco) + N' set single_user with rollback immediate;' + N'DROP DATABASE ' + QUOTENAME(@banco); EXEC(@sql)", New With {.banco = Banco}, commandTimeout:=999999999)
+            sqlconn.Execute("DECLARE @sql nvarchar(max) = N'alter database ' + QUOTENAME(@banco) + N' set single_user with rollback immediate;' + N'DROP DATABASE ' + QUOTENAME(@banco); EXEC(@sql)", New With {.banco = [Shared].Banco}, commandTimeout:=999999999)
 
             Return True
         Catch ex As Exception
@@ -245,7 +245,7 @@ Public Class BackupBusiness : Inherits Connection
 
     Public Function DeleteBancoESocial(ByVal sqlconn As SqlConnection) As Boolean
         Try
-            Dim partes = Split(Banco, "Folha")
+            Dim partes = Split([Shared].Banco, "Folha")
             Dim eSocial = "eSocial" + partes(1)
 
             sqlconn.Execute("DECLARE @sql nvarchar(max) = N'alter database ' + QUOTENAME(@banco) + N' set single_user with rollback immediate;' + N'DROP DATABASE ' + QUOTENAME(@banco); EXEC(@sql)", New With {.banco = eSocial}, commandTimeout:=999999999)
@@ -276,7 +276,7 @@ Public Class BackupBusiness : Inherits Connection
 
             ' COUNT always yields one row, so the result is 0 or 1. On error 1 is returned, so
             ' callers treat the database as present.
-            Dim quantidade = sqlconn.Query(Of Integer)("SELECT COUNT(*) FROM sysdatabases WHERE name = @banco", New With {.banco = Banco}).SingleOrDefault
+            Dim quantidade = sqlconn.Query(Of Integer)("SELECT COUNT(*) FROM sysdatabases WHERE name = @banco", New With {.banco = [Shared].Banco}).SingleOrDefault
 
             Return quantidade
         Catch ex As Exception
@@ -288,7 +288,7 @@ Public Class BackupBusiness : Inherits Connection
 
     Public Function VerificaBancoESocial(ByVal sqlconn As SqlConnection) As Integer
         Try
-            Dim partes = Split(Banco, "Folha")
+            Dim partes = Split([Shared].Banco, "Folha")
             Dim eSocial = "eSocial" + partes(1)
 
             ' Same 0 or 1 result and error fallback as VerificaBanco.

@@ -23,7 +23,7 @@ Public Class BloqueioBusiness
     ''' </summary>
     Public Function VerificaBloqueioFuncao(item As Integer, funcao As Integer) As Integer
         Try
-            Dim bloqueio As Integer = banco.Query(Of Integer)("SELECT COUNT(*) FROM ItemBloqueadoFuncao WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND ANO = " & [Shared].Ano & " AND MES = " & [Shared].Mes & " AND CodFuncao = " & funcao & " AND Item = " & item, Nothing, Nothing, True, Nothing, Nothing).SingleOrDefault
+            Dim bloqueio As Integer = banco.Query(Of Integer)("SELECT COUNT(*) FROM ItemBloqueadoFuncao WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND ANO = " & [Shared].Ano & " AND MES = " & [Shared].Mes & " AND CodFuncao = " & funcao & " AND Item = " & item).SingleOrDefault
             Return bloqueio
         Catch ex As Exception
             MsgBox("Erro ao verificar bloqueio do item na função!", 16)

@@ -11,7 +11,7 @@ Public Class CadastroLaboratorioBusiness
         Try
             ' False covers both zero rows and a failed query, so the caller cannot tell them
             ' apart.
-            Dim quantidade As Integer = banco.Query(Of Integer)("SELECT COUNT(*) FROM Laboratorios WHERE CODEMP = " & Empresa & "", Nothing, Nothing, True).FirstOrDefault
+            Dim quantidade As Integer = banco.Query(Of Integer)("SELECT COUNT(*) FROM Laboratorios WHERE CODEMP = " & Empresa & "").FirstOrDefault
             If quantidade <> 0 Then Return True Else Return False
         Catch
             Return False
@@ -78,7 +78,7 @@ Public Class CadastroLaboratorioBusiness
 
     Public Function List() As List(Of CadastroLaboratorio)
         Try
-            Return banco.Query(Of CadastroLaboratorio)("SELECT ID, CNPJ, RazaoSocial FROM Laboratorios WHERE DELETADO IS NULL ORDER BY ID ", Nothing, Nothing, True).ToList
+            Return banco.Query(Of CadastroLaboratorio)("SELECT ID, CNPJ, RazaoSocial FROM Laboratorios WHERE DELETADO IS NULL ORDER BY ID ").ToList
         Catch
             Return Nothing
         End Try
@@ -95,7 +95,7 @@ Public Class CadastroLaboratorioBusiness
         Try
             ' Browsing skips deleted rows; at either end of the set the navigation methods return
             ' Nothing.
-            Return banco.Query(Of CadastroLaboratorio)("SELECT ID, CNPJ, RazaoSocial FROM Laboratorios WHERE DELETADO IS NULL ORDER BY ID DESC", Nothing, Nothing, True).FirstOrDefault
+            Return banco.Query(Of CadastroLaboratorio)("SELECT ID, CNPJ, RazaoSocial FROM Laboratorios WHERE DELETADO IS NULL ORDER BY ID DESC").FirstOrDefault
         Catch
             Return Nothing
         End Try
@@ -103,7 +103,7 @@ Public Class CadastroLaboratorioBusiness
 
     Public Function GetFirst() As CadastroLaboratorio
         Try
-            Return banco.Query(Of CadastroLaboratorio)("SELECT ID, CNPJ, RazaoSocial FROM Laboratorios WHERE DELETADO IS NULL ORDER BY ID ASC", Nothing, Nothing, True).FirstOrDefault
+            Return banco.Query(Of CadastroLaboratorio)("SELECT ID, CNPJ, RazaoSocial FROM Laboratorios WHERE DELETADO IS NULL ORDER BY ID ASC").FirstOrDefault
         Catch ex As Exception
             MsgBox("Erro ao carregar Primeiro registro!", MsgBoxStyle.Critical)
             Return Nothing

@@ -11,4 +11,5 @@ Public Class Especialidade
     Public Property CBO As String
     Public Property DescricaoCBO As String
     Public Property Selecionado As Boolean
+    Public Property bpc As Integer
 End Class

@@ -117,7 +117,7 @@ Public Class IntegracaoSIAMCBusiness
                                                                                             "AND A12.MES = " & [Shared].Mes & " " &
                                                                                             "AND A12.MOVTO = 99 " &
                                                                                             "AND ((A9.PensaoJudicial IS NULL) OR A9.PensaoJudicial <> 'S' ) " &
-                                                                                            "ORDER BY A12.CHAPA", Nothing, Nothing, True).ToList
+                                                                                            "ORDER BY A12.CHAPA").ToList
             Return listaFuncionarios
 
         Catch ex As Exception
@@ -158,7 +158,7 @@ Public Class IntegracaoSIAMCBusiness
 
     Public Function VerificaRegistroConsigNet() As Integer
         Try
-            Dim count As Integer = banco.Query(Of Integer)("SELECT COUNT(*) FROM ConsigNet WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND ANO = " & [Shared].Ano & " AND MES = " & [Shared].Mes & "", Nothing, Nothing, True).SingleOrDefault()
+            Dim count As Integer = banco.Query(Of Integer)("SELECT COUNT(*) FROM ConsigNet WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND ANO = " & [Shared].Ano & " AND MES = " & [Shared].Mes & "").SingleOrDefault()
             Return count
         Catch ex As Exception
             MsgBox("Erro ao verificar Item!", MsgBoxStyle.Critical)
@@ -182,7 +182,7 @@ Public Class IntegracaoSIAMCBusiness
                                                                                             "AND C.CODFIRMA = " & [Shared].Firma & " " &
                                                                                             "AND C.ANO = " & [Shared].Ano & " " &
                                                                                             "AND C.MES = " & [Shared].Mes & " " &
-                                                                                            "ORDER BY C.CHAPA", Nothing, Nothing, True).ToList
+                                                                                            "ORDER BY C.CHAPA").ToList
             Return listaFuncionarios
 
         Catch ex As Exception
@@ -275,7 +275,7 @@ Public Class IntegracaoSIAMCBusiness
 
     Public Function VerificaParametros()
         Try
-            Dim itemparametro As IntegracaoSIAMC = banco.Query(Of IntegracaoSIAMC)("SELECT Convenio AS Convenio, Digito AS DigitoConvenio, Versao FROM SIAMCParametros WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & "", Nothing, Nothing, True).SingleOrDefault()
+            Dim itemparametro As IntegracaoSIAMC = banco.Query(Of IntegracaoSIAMC)("SELECT Convenio AS Convenio, Digito AS DigitoConvenio, Versao FROM SIAMCParametros WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & "").SingleOrDefault()
             Return itemparametro
         Catch ex As Exception
             Return Nothing

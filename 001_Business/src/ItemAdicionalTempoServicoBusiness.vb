@@ -14,7 +14,7 @@ Public Class ItemAdicionalTempoServicoBusiness
                                                                                         "FROM AFPAI12 A12 " &
                                                                                         "INNER JOIN AFPAI09 A9 ON A9.CODEMP = A12.CODEMP AND A9.CODFIRMA = A12.CODFIRMA AND A9.CHAPA = A12.CHAPA " &
                                                                                         "INNER JOIN AFPAI07 A7 ON A7.CODEMP = A12.CODEMP AND A7.CODFIRMA = A12.CODFIRMA AND A7.ANO = A12.ANO AND A7.MES = A12.MES AND A7.CHAPA = A12.CHAPA " &
-                                                                                        "WHERE " & Sql & "", Nothing, Nothing, True).ToList
+                                                                                        "WHERE " & Sql & "").ToList
             Return listaFuncionarios
 
         Catch ex As Exception

@@ -13,9 +13,9 @@ Public Class LancamentoMensalBusiness
                 str = " and movto = " & movimento
             End If
             If codigoFuncionario Is Nothing Then
-                Return banco.Query(Of LancamentoMensal)("select chapa as Funcionario, codvendes as Item, hvendes as Horas, valvendes as Valor, codtab as CodigoTabela, movto as Movimento from AFTAI10 where codemp = " & Empresa & " and codfirma = " & Firma & " and ano = " & Ano & " and mes = " & Mes & str, Nothing, Nothing, True, Nothing, Nothing).ToList()
+                Return banco.Query(Of LancamentoMensal)("select chapa as Funcionario, codvendes as Item, hvendes as Horas, valvendes as Valor, codtab as CodigoTabela, movto as Movimento from AFTAI10 where codemp = " & Empresa & " and codfirma = " & Firma & " and ano = " & Ano & " and mes = " & Mes & str).ToList()
             Else
-                Return banco.Query(Of LancamentoMensal)("select chapa as Funcionario, codvendes as Item, hvendes as Horas, valvendes as Valor, codtab as CodigoTabela, movto as Movimento from AFTAI10 where codemp = " & Empresa & " and codfirma = " & Firma & " and ano = " & Ano & " and mes = " & Mes & str & " and chapa = " & codigoFuncionario, Nothing, Nothing, True, Nothing, Nothing).ToList()
+                Return banco.Query(Of LancamentoMensal)("select chapa as Funcionario, codvendes as Item, hvendes as Horas, valvendes as Valor, codtab as CodigoTabela, movto as Movimento from AFTAI10 where codemp = " & Empresa & " and codfirma = " & Firma & " and ano = " & Ano & " and mes = " & Mes & str & " and chapa = " & codigoFuncionario).ToList()
             End If
         Catch ex As Exception
             MsgBox("Erro ao listar lançamentos mensais!", MsgBoxStyle.Critical)
@@ -27,7 +27,7 @@ Public Class LancamentoMensalBusiness
     'Modificado.:01/11/2018 
     Public Function LancamentoList(quer As String) As List(Of LancamentoMensal)
         Try
-            Return banco.Query(Of LancamentoMensal)(quer, Nothing, Nothing, True, Nothing, Nothing).ToList()
+            Return banco.Query(Of LancamentoMensal)(quer).ToList()
 
         Catch ex As Exception
             MsgBox("Erro ao listar lançamentos!", MsgBoxStyle.Critical)
@@ -37,7 +37,7 @@ Public Class LancamentoMensalBusiness
 
     Public Function ListFuncionario(funcionario As Funcionario) As List(Of LancamentoMensal)
         Try
-            Return banco.Query(Of LancamentoMensal)("select chapa as Funcionario, codvendes as Item, hvendes as Horas, valvendes as Valor, codtab as CodigoTabela, movto as Movimento from AFTAI10 where codemp = " & Empresa & " and codfirma = " & Firma & " and ano = " & Ano & " and mes = " & Mes & " and chapa = " & funcionario.Codigo, Nothing, Nothing, True, Nothing, Nothing).ToList()
+            Return banco.Query(Of LancamentoMensal)("select chapa as Funcionario, codvendes as Item, hvendes as Horas, valvendes as Valor, codtab as CodigoTabela, movto as Movimento from AFTAI10 where codemp = " & Empresa & " and codfirma = " & Firma & " and ano = " & Ano & " and mes = " & Mes & " and chapa = " & funcionario.Codigo).ToList()
         Catch ex As Exception
             MsgBox("Erro ao listar lançamentos mensais do funcionário: " & funcionario.Codigo & " - " & funcionario.Nome & " !", MsgBoxStyle.Critical)
             Return Nothing

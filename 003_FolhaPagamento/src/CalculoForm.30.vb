@@ -3,10 +3,6 @@ Imports Business
 Partial Public Class CalculoForm
     Inherits System.Windows.Forms.Form
 
-    Private Property consultarButton As System.Windows.Forms.ToolStripButton
-    Private Property calcularButton As System.Windows.Forms.ToolStripButton
-    Private Property botoesToolStrip As System.Windows.Forms.ToolStrip
-
     ''' <summary>
     ''' Adds other-job values into the fields Base, PREV1 and IRRFMultiploVinc. It never resets
     ''' them, so repeated calls keep adding. It always returns True.

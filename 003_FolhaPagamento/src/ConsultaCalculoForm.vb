@@ -38,9 +38,9 @@ Partial Public Class ConsultaCalculoForm
     Friend WithEvents colDesconto As DevExpress.XtraGrid.Columns.GridColumn
     Friend WithEvents colLiquido As DevExpress.XtraGrid.Columns.GridColumn
     Friend WithEvents consultaGridControl As DevExpress.XtraGrid.GridControl
-    Friend WithEvents mesComboBox As ComboBox
-    Friend WithEvents exercicioComboBox As ComboBox
-    Friend WithEvents movimentoComboBox As ComboBox
+    Friend WithEvents mesComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents exercicioComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents movimentoComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents alfabericaButton As ToolStripButton
 
 #Region " Variáveis "

@@ -25,11 +25,11 @@ Partial Class EntidadeForm
     Friend WithEvents Label20 As Label
     Friend WithEvents GroupBox9 As GroupBox
     Friend WithEvents Label33 As Label
-    Friend WithEvents reciboComboBox As ComboBox
+    Friend WithEvents reciboComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents Label32 As Label
-    Friend WithEvents hollerithComboBox As ComboBox
+    Friend WithEvents hollerithComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents Label31 As Label
-    Friend WithEvents incorporarRescisaoComboBox As ComboBox
+    Friend WithEvents incorporarRescisaoComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents Label30 As Label
     Friend WithEvents tetoConstitucionalTextBox As TextBox
     Friend WithEvents Label26 As Label

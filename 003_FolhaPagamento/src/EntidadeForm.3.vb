@@ -4,9 +4,6 @@ Imports System.IO
 Partial Public Class EntidadeForm
     Inherits System.Windows.Forms.Form
 
-    Private Property botoesToolStrip As System.Windows.Forms.ToolStrip
-    Private Property alterarButton As System.Windows.Forms.ToolStripButton
-
     Public Function VerificaAbertura()
 
         ' Also True when the only open one is this instance.

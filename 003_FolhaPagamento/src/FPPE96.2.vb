@@ -39,7 +39,7 @@ Partial Public Class FPPE96
     Dim geral13MensalList As New List(Of Business.Valores)
     Dim geralMensalList As New List(Of Business.Valores)
     Dim func As New Business.Valores
-    Dim sqlda1 As New ADODB.Recordset
+    ' Dim sqlda1 As New ADODB.Recordset (never used; ADODB is COM, which this build has not)
 
     <System.Diagnostics.DebuggerNonUserCode()> Public Sub New()
         MyBase.New()

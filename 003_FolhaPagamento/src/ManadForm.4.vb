@@ -15,33 +15,12 @@ Imports DevExpress.XtraBars
 Partial Public Class ManadForm
     Inherits System.Windows.Forms.Form
 
-    Dim REG As String,
-        CodigoFinalidade As Integer,
-        DataInicial As String,
-        DataFinal As String,
-        Ind_Mov As Integer,
-        Emp_Tec As String,
-        Dt_ini_Serv_inf As String,
-        FoneEmp As String
+    Dim REG As String
 
 
-    ''' <summary>
-    ''' Each record builder adds to these counters as it emits lines, and the 0990, K990, 9990 and
-    ''' 9900 totals are read from them, so the builders must run in file order.
-    ''' </summary>
-    Dim countB0 As Integer,
-        countB50 As Integer,
-        countB9 As Integer,
-        countK001 As Integer,
-        countK50 As Integer,
-        countK100 As Integer,
-        countK150 As Integer,
-        countK200 As Integer,
-        countK250 As Integer,
-        countK300 As Integer,
-        countK990 As Integer,
-        count9900 As Integer,
-        tipodecalculo As String
+    ' Each record builder adds to the counters (countB0 ... count9900, declared in ManadForm.vb) as it
+    ' emits lines, and the 0990, K990, 9990 and 9900 totals are read from them, so the builders must
+    ' run in file order.
 
     ''' <summary>
     ''' Must run after every K-block builder. The +1 counts this K990 line itself, which is counted

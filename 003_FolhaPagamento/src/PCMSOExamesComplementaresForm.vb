@@ -38,7 +38,7 @@ Public Class PCMSOExamesComplementaresForm
         botoesToolStrip.Focus()
         novoButton.Select()
     End Sub
-    Private Sub Trava(botoes As FolhaPagamento.EnumHelper.Botoes)
+    Private Sub Trava(botoes As EnumHelper.Botoes)
         Call Utils.Trava(botoesToolStrip, botoes, principalFrame, Nothing)
         principalFrame2.Visible = True
         principalFrame2.Select()

@@ -49,10 +49,6 @@ Partial Public Class RelatorioFolhaPagamentoForm
         End If
     End Sub
 
-    Private funcionariosNaoSelecionadosList
-    Private fucaoNaoSelecionadosList
-    Private itemNaoSelecionadosList
-
     Private Sub selecaoButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles selecaoButton.Click
         Dim selecaoForm As New SelecaoForm
         selecaoForm.gbtela = Me.Name

@@ -3,9 +3,6 @@ Imports Business
 Partial Public Class RelatorioFolhaPagamentoForm
     Inherits System.Windows.Forms.Form
 
-    Private secoesSelecionadas As IEnumerable(Of Integer)
-    Private funcoesSelecionadas As IEnumerable(Of Integer)
-
 
 #Region "Gerar CSV"
     Public Sub GeraCSV(transparencia As List(Of RelatorioFolhaPagamento))

@@ -26,7 +26,7 @@ Partial Public Class RelatorioGeralFuncionarioForm
     Friend WithEvents nomFuncFuncComProvAtivRadioButton As System.Windows.Forms.RadioButton
     Friend WithEvents SeparFunTodosRadioButton As System.Windows.Forms.RadioButton
     Friend WithEvents cargoFuncaoGroupBox As System.Windows.Forms.GroupBox
-    Friend WithEvents provimentoComboBox As ComboBox
+    Friend WithEvents provimentoComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents audespCheckBox As CheckBox
     Friend WithEvents Label19 As Label
     Friend WithEvents funcoesAtivasCheckBox As CheckBox

@@ -12,7 +12,7 @@ Partial Public Class TrabalhadorAdmissaoForm
     Private WithEvents salvarButton As System.Windows.Forms.ToolStripButton
     Private WithEvents voltarButton As System.Windows.Forms.ToolStripButton
     Private WithEvents toolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
-    Public WithEvents houveEntregaDeclaracaoBensComboBox As ComboBox
+    Public WithEvents houveEntregaDeclaracaoBensComboBox As System.Windows.Forms.ComboBox
     Public WithEvents houveEntregaDeclaracaoBensLabel As Label
     ''' <summary>
     ''' Each tab page below groups one part of the hiring record, so a control moved between tabs
@@ -20,12 +20,12 @@ Partial Public Class TrabalhadorAdmissaoForm
     ''' </summary>
     Public WithEvents SSTab2 As TabControl
     Public WithEvents estatutarioTabPage As TabPage
-    Public WithEvents segregacaoMassaComboBox As ComboBox
+    Public WithEvents segregacaoMassaComboBox As System.Windows.Forms.ComboBox
     Public WithEvents planoSegregacaoMassaLabel As Label
     Public WithEvents celetistaTabPage As TabPage
-    Public WithEvents naturezaAtividadeComboBox As ComboBox
-    Public WithEvents regimeJornadaComboBox As ComboBox
-    Public WithEvents tipoAdmissaoComboBox As ComboBox
+    Public WithEvents naturezaAtividadeComboBox As System.Windows.Forms.ComboBox
+    Public WithEvents regimeJornadaComboBox As System.Windows.Forms.ComboBox
+    Public WithEvents tipoAdmissaoComboBox As System.Windows.Forms.ComboBox
     Public WithEvents tipoAdmissaoLabel As Label
     Public WithEvents naturezaAtividadeLabel As Label
     Public WithEvents regimeJornadaLabel As Label

@@ -3,9 +3,7 @@ Imports Business
 Partial Public Class TransparenciaForm
     Inherits Form
 
-    Private firmaSelecionadas, funcoesSelecionadas,
-       funcionariosSelecionados, localTrabalhoSelecionados,
-         rhControleSelecionados, rhResponsavelSelecionados As IEnumerable(Of Integer)
+    Private firmaSelecionadas As IEnumerable(Of Integer)
 
 
     ''' <summary>

@@ -33,7 +33,7 @@ Partial Public Class TransparenciaForm
 
 
             ' Every company is crossed with every employee code, with one query per pair.
-            For Each firma In FirmaList
+            For Each firma As Firma In FirmaList
 
 
                 Dim CodigoFirma = firma.CODFIRMA

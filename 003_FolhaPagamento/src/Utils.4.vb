@@ -184,9 +184,147 @@ Proximo:
         End Try
 
     End Sub
+    ''' <summary>
+    ''' Sets a register screen's toolbar and frame for the state of its record: Inicio (browsing)
+    ''' enables every button but Salvar and Cancelar and shows the frame; Editar enables only Salvar
+    ''' and Cancelar and hides the frame. The screen's own Trava adjusts single buttons afterwards.
+    ''' </summary>
+    Public Shared Sub Trava(ByVal barra As ToolStrip, ByVal botoes As EnumHelper.Botoes, ByVal frame As Object, Optional ByVal frame2 As Object = Nothing)
+        Dim editar As Boolean = (botoes = EnumHelper.Botoes.Editar)
+        If barra IsNot Nothing Then
+            For Each item As ToolStripItem In barra.Items
+                If TypeOf item Is ToolStripSeparator Then Continue For
+                Select Case LCase(item.Name)
+                    Case "salvarbutton", "cancelarbutton"
+                        item.Enabled = editar
+                    Case Else
+                        item.Enabled = Not editar
+                End Select
+            Next
+        End If
+        If frame IsNot Nothing Then frame.Visible = Not editar
+        If frame2 IsNot Nothing Then frame2.Visible = Not editar
+    End Sub
+
+    ''' <summary>
+    ''' Empties the input controls inside a container, nested boxes included: text boxes get "",
+    ''' combo boxes lose their selection and check boxes are unchecked. The control passed as
+    ''' excecao (or Nothing) keeps its value.
+    ''' </summary>
+    Public Shared Sub Limpar(ByVal container As Control, ByVal excecao As Object)
+        If container Is Nothing Then Return
+        For Each c As Control In container.Controls
+            If c Is excecao Then Continue For
+            If TypeOf c Is TextBoxBase Then
+                c.Text = ""
+            ElseIf TypeOf c Is System.Windows.Forms.ComboBox Then
+                CType(c, System.Windows.Forms.ComboBox).SelectedIndex = -1
+                If CType(c, System.Windows.Forms.ComboBox).DropDownStyle <> ComboBoxStyle.DropDownList Then c.Text = ""
+            ElseIf TypeOf c Is CheckBox Then
+                CType(c, CheckBox).Checked = False
+            End If
+            If c.HasChildren Then Limpar(c, excecao)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Date mask for a text box's TextChanged: keeps the first 8 digits and writes them as
+    ''' dd/MM/yyyy while they are typed ("25032024" shows "25/03/2024").
+    ''' </summary>
+    Public Shared Sub TextBoxData(ByVal txt As TextBox)
+        If txt Is Nothing Then Return
+        Dim digitos As String = ExtrairNumero(txt.Text)
+        If digitos.Length > 8 Then digitos = digitos.Substring(0, 8)
+        Dim data As String = digitos
+        If digitos.Length > 4 Then
+            data = digitos.Substring(0, 2) & "/" & digitos.Substring(2, 2) & "/" & digitos.Substring(4)
+        ElseIf digitos.Length > 2 Then
+            data = digitos.Substring(0, 2) & "/" & digitos.Substring(2)
+        End If
+        If data <> txt.Text Then
+            txt.Text = data
+            txt.SelectionStart = txt.Text.Length
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Validating of an hour box: "1230" or "12:30" is written back as "12:30" and accepted; a
+    ''' blank box is accepted; anything that is not a time from 00:00 to 23:59 returns False.
+    ''' </summary>
+    Public Shared Function FormatTime(ByVal txt As TextBox) As Boolean
+        If Trim(txt.Text) = "" Then Return True
+        Dim digitos As String = ExtrairNumero(txt.Text)
+        If digitos.Length <> 4 Or txt.Text.Replace(":", "").Length <> 4 Then Return False
+        If CInt(digitos.Substring(0, 2)) > 23 Or CInt(digitos.Substring(2, 2)) > 59 Then Return False
+        txt.Text = digitos.Substring(0, 2) & ":" & digitos.Substring(2, 2)
+        Return True
+    End Function
 #End Region
 
 #Region "Funções"
+    ''' <summary>
+    ''' Formats an amount with the given number of decimal places and no thousands separator, in the
+    ''' current culture (1234.5 with 2 gives "1234,50" in pt-BR). Nothing, DBNull or "" count as 0.
+    ''' </summary>
+    Public Shared Function FormatDecimal(ByVal valor As Object, ByVal casas As Integer) As String
+        If valor Is Nothing OrElse IsDBNull(valor) OrElse Trim(valor.ToString) = "" Then valor = 0
+        Return FormatNumber(CDec(valor), casas, TriState.True, TriState.False, TriState.False)
+    End Function
+
+    ''' <summary>
+    ''' KeyPress filter: returns the key code for a digit (48-57), Backspace (8) or a character of
+    ''' outros, and 0 for any other key, which the caller then discards.
+    ''' </summary>
+    Public Shared Function SoNumeros(ByVal KeyAscii As Integer, ByVal outros As String) As Integer
+        If (KeyAscii >= 48 And KeyAscii <= 57) Or KeyAscii = 8 Then Return KeyAscii
+        If outros <> "" AndAlso KeyAscii > 0 AndAlso InStr(outros, Chr(KeyAscii)) > 0 Then Return KeyAscii
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' KeyPress filter for amounts: digits and Backspace, and one decimal separator ("," or ".")
+    ''' while the box (sender) holds none yet. Returns 0 for a key to discard.
+    ''' </summary>
+    Public Shared Function SoDecimal(ByVal KeyAscii As Integer, ByVal sender As Object) As Integer
+        If (KeyAscii >= 48 And KeyAscii <= 57) Or KeyAscii = 8 Then Return KeyAscii
+        If KeyAscii = 44 Or KeyAscii = 46 Then
+            Dim texto As String = ""
+            If TypeOf sender Is Control Then texto = CType(sender, Control).Text
+            If InStr(texto, ",") = 0 And InStr(texto, ".") = 0 Then Return KeyAscii
+        End If
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' KeyPress filter for an hour box ("12:30"): digits and Backspace, and ":" after the two
+    ''' hour digits. Returns 0 for a key to discard.
+    ''' </summary>
+    Public Shared Function SoHora(ByVal KeyAscii As Integer, ByVal texto As String) As Integer
+        If (KeyAscii >= 48 And KeyAscii <= 57) Or KeyAscii = 8 Then Return KeyAscii
+        If KeyAscii = 58 And Len(texto) = 2 Then Return KeyAscii
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' Checks a CNPJ's two check digits; punctuation is ignored ("11.222.333/0001-81" is valid).
+    ''' Fourteen equal digits or any other length are invalid.
+    ''' </summary>
+    Public Shared Function ValidaCNPJ(ByVal CNPJ As String) As Boolean
+        Dim digitos As String = ExtrairNumero(If(CNPJ, ""))
+        If digitos.Length <> 14 OrElse digitos = New String(digitos(0), 14) Then Return False
+        Dim pesos As String = "6543298765432"
+        For d = 0 To 1
+            Dim soma As Integer = 0
+            For i = 0 To 11 + d
+                soma += Val(digitos(i)) * Val(pesos(i + 1 - d))
+            Next
+            Dim resto As Integer = soma Mod 11
+            Dim digito As Integer = If(resto < 2, 0, 11 - resto)
+            If digito <> Val(digitos(12 + d)) Then Return False
+        Next
+        Return True
+    End Function
+
     Public Shared Function FormataCNPJ(CNPJ As String) As String
         Dim resultado As String
         If (Not CNPJ = "") Then

@@ -1,0 +1,3 @@
+Public Class ComposicaoContribuicoesRPPS
+    Inherits ComposicaoContribuicoesPrev
+End Class

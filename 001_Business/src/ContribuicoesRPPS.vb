@@ -1,0 +1,5 @@
+Public Class ContribuicoesRPPS
+    Inherits ContribuicoesPrev
+    Public Property TipoEntidade As String
+    Public Property TIPMOVTO As Integer
+End Class

@@ -1,0 +1,34 @@
+Public Class Dependente
+    Public Property DataNascimento As Date?
+    Public Property Deficiente As String
+    Public Property TipoDependente As Integer
+    Public Property Chapa As Integer
+    Public Property CPF As String
+    Public Property CODIGO As Integer
+    Public Property Nome As String
+    Public Property SEXO As String
+    Public Property TipoDependenteDescricao As String
+    Public Property DEPENIR As String
+    Public Property IMPOSTORENDA As String
+    Public Property DEPENSF As String
+    Public Property SALARIOFAMILIA As String
+    Public Property Id As Integer
+    Public Property TotalDependente As Integer
+    Public Property NomeResponsavel As String
+    Public Property PARENTESCO As String
+    Public Property DIGITO As Integer
+    Public Property TRABALHA As String
+    Public Property USACPF As String
+    Public Property ESTUDANTE As String
+    Public Property IncapacitadoTrabalho As String
+    Public Property PLANOSAUDE As String
+    Public Property DataValidade As Date?
+    Public Property Dependente As String
+    Public Property Item As Integer
+    Public Property Idade As Integer
+    Public Property ItemDescricao As String
+    Public Property TELEFONE As String
+    Public Property DataNascimentoDependente As Date?
+    Public Property CPFDependente As String
+    Public Property Valor As Decimal?
+End Class

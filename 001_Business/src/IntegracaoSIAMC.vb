@@ -1,0 +1,31 @@
+Public Class IntegracaoSIAMC
+    Public Property ParcelaAtual As String
+    Public Property ParcelaTotal As String
+    Public Property Matricula As String
+    Public Property NOME As String
+    Public Property CPF As String
+    Public Property DataNascimento As Date?
+    Public Property DataAdmissao As Date?
+    Public Property DataDemissao As Date?
+    Public Property TIPMOVTO As Integer
+    Public Property SituacaoFuncional As String
+    Public Property PROVIMENTO As String
+    Public Property Vinculo As String
+    Public Property Unidade As String
+    Public Property CodigoEvento As String
+    Public Property ValorDescontoCalculo As Decimal?
+    Public Property Convenio As String
+    Public Property DigitoConvenio As String
+    Public Property Versao As String
+    Public Property ValorDescontar As Decimal?
+    Public Property NRContrato As String
+    Public Property Lancamento As String
+    Public Property CODTAB As Integer
+    Public Property ValorMargem As Decimal?
+    Public Property MotivoDesconto As String
+    Public Property Codigo As Integer
+    Public Property ValorProventosBase As Decimal?
+    Public Property ProventosBase As String
+    Public Property ValorDescontoBase As Decimal?
+    Public Property DescontoBase As String
+End Class

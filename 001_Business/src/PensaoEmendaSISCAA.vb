@@ -1,0 +1,3 @@
+Public Class PensaoEmendaSISCAA
+    Public Property Status As Integer
+End Class

@@ -1,0 +1,15 @@
+Public Class ReformaTransferanciaSISCAA
+    Public Property Exercicio As Integer
+    Public Property Elaborador As String
+    Public Property Responsavel As String
+    Public Property Codigo As Integer
+    Public Property Nome As String
+    Public Property PIS As String
+    Public Property DataDemissao As Date?
+    Public Property ReformaTransferencia As String
+    Public Property RegraAposentadoriaSisCAA As Integer?
+    Public Property NumeroProcesso As String
+    Public Property NumeroRegistro As String
+    Public Property Status As Integer
+    Public Property StatusDescricao As String
+End Class

@@ -1,0 +1,3 @@
+Public Class ResumoDepartamento
+    Inherits Liquidos
+End Class

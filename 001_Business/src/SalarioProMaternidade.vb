@@ -1,0 +1,3 @@
+Public Class SalarioProMaternidade
+    Inherits AuxilioDoenca
+End Class

@@ -1,0 +1,4 @@
+Public Class SefipCodMot
+    Public Property CODIGO As Integer
+    Public Property DESCRICAO As String
+End Class

@@ -1,0 +1,3 @@
+Public Class SelecaoVinculo
+    Public Property Codigo As Integer
+End Class

@@ -1,0 +1,4 @@
+Public Class TipoLogradouro
+    Public Property Codigo As Integer
+    Public Property Descricao As String
+End Class

@@ -1,0 +1,29 @@
+Public Class TrabalhadorAdmissao
+    Public Property IdAtosNormativo As String
+    Public Property DataExercicio As Date?
+    Public Property Codigo As Integer
+    Public Property IndicativoAdmissao As String
+    Public Property IdProcesso As Integer
+    Public Property IdConcurso As String
+    Public Property ClassificacaoConcurso As String
+    Public Property DataNomeacao As Date?
+    Public Property DataPosse As Date?
+    Public Property DataPrazoDeterminado As Date?
+    Public Property HipoteseLegal As String
+    Public Property DescricaoFato As String
+    Public Property TipoInclusao As String
+    Public Property TpRegJorn As String
+    Public Property NatAtividade As String
+    Public Property TpAdmissao As String
+    Public Property TpPlanRP As Integer
+    Public Property TipoContrato As String
+    Public Property TrabalhoParcial As String
+    Public Property Teletrabalho As String
+    Public Property TrabalhoIntermitente As String
+    Public Property TempoParcial As String
+    Public Property ClausulaAssecuratoria As String
+    Public Property houveEntregaDeclaracaoBens As String
+    Public Property admissaoTemporariaSemProcessoSeletivo As String
+    Public Property CodigoTipoGrupoEspecial As String
+    Public Property codigoTipoConvocacao As String
+End Class

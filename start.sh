@@ -1,0 +1,22 @@
+#!/usr/bin/env bash
+# The README's start command: starts the SQL Server stand-in and MariaDB on this machine,
+# points the Folha\Padrao settings at them and opens the launcher (under Xvfb when there is no
+# DISPLAY). Build first with: dotnet build FolhaPagamento.sln
+set -u
+cd "$(dirname "$0")"
+export MONO_IOMAP=all
+porta=${FOLHA_PORTA:-14330}
+dados=${FOLHA_DADOS:-$HOME/.folha/dados}
+mkdir -p "$dados"
+mono stubs/SqlServer/bin/Debug/SqlServerStub.exe "$porta" "$dados" 001_Business/sql >"$dados/sqlserver.log" 2>&1 &
+stub=$!
+trap 'kill $stub 2>/dev/null' EXIT
+[ -f 001_Business/sql/mariadb.sh ] && bash 001_Business/sql/mariadb.sh start
+r="$HOME/.mono/registry/CurrentUser/software/vb and vba program settings/folha/padrao"
+mkdir -p "$r"
+valor() { printf '<value name="%s"\ntype="string">%s</value>\n' "$1" "$2"; }
+{ echo "<values>"; valor IP "127.0.0.1,$porta"; valor UltimoBanco "${FOLHA_BANCO:-Folha}"
+  valor USUARIO sa; valor SENHA sa; valor IPMySQL 127.0.0.1; valor IPGestorPrev 127.0.0.1; echo "</values>"; } >"$r/values.xml"
+sleep 2
+cd 002_Debugger/src/bin/Debug
+if [ -n "${DISPLAY:-}" ]; then mono Debugger.exe; else xvfb-run -a mono Debugger.exe; fi

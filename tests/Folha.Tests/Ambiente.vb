@@ -1,0 +1,55 @@
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports Xunit
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts the SQL Server stand-in on a free port with a fresh data folder and points the
+''' Folha\Padrao settings at it before any Business class reads them.
+''' </summary>
+Public Class Ambiente
+    Implements IDisposable
+
+    Public Shared ReadOnly Raiz As String = AcharRaiz()
+    Public Shared ReadOnly Dados As String = Path.Combine(Path.GetTempPath(), "folha-testes-" & Process.GetCurrentProcess().Id)
+    Private ReadOnly servidor As Process
+
+    Public Sub New()
+        Directory.CreateDirectory(Dados)
+        Dim escuta As New TcpListener(IPAddress.Loopback, 0)
+        escuta.Start()
+        Dim porta = CType(escuta.LocalEndpoint, IPEndPoint).Port
+        escuta.Stop()
+        Dim exe = Path.Combine(Raiz, "stubs", "SqlServer", "bin", "Debug", "SqlServerStub.exe")
+        Dim schema = Path.Combine(Raiz, "001_Business", "sql")
+        servidor = Process.Start(New ProcessStartInfo("mono", $"""{exe}"" {porta} ""{Dados}"" ""{schema}""") With {
+            .UseShellExecute = False, .RedirectStandardOutput = True})
+        servidor.StandardOutput.ReadLine()
+        Task.Run(Sub() servidor.StandardOutput.ReadToEnd())
+        SaveSetting("Folha", "Padrao", "IP", "127.0.0.1," & porta)
+        SaveSetting("Folha", "Padrao", "UltimoBanco", "FolhaTeste")
+        SaveSetting("Folha", "Padrao", "USUARIO", "sa")
+        SaveSetting("Folha", "Padrao", "SENHA", "sa")
+        Environment.SetEnvironmentVariable("FOLHA_REPORT_DIR", Dados)
+        Environment.SetEnvironmentVariable("FOLHA_PRINTER_FILE", Path.Combine(Dados, "impressora.txt"))
+    End Sub
+
+    Private Shared Function AcharRaiz() As String
+        Dim d = New DirectoryInfo(Path.GetDirectoryName(GetType(Ambiente).Assembly.Location))
+        While d IsNot Nothing AndAlso Not File.Exists(Path.Combine(d.FullName, "FolhaPagamento.sln"))
+            d = d.Parent
+        End While
+        Return d.FullName
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not servidor.HasExited Then servidor.Kill()
+    End Sub
+End Class
+
+<CollectionDefinition("Banco")>
+Public Class BancoCollection
+    Implements ICollectionFixture(Of Ambiente)
+End Class
