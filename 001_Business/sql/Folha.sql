@@ -43,7 +43,7 @@ CREATE TABLE AFPAI01 (
     cargahorariadiferente BIT NULL,
     CNPJ VARCHAR(255) NULL,
     DATA DATETIME NULL,
-    dataassinatura DATETIME NULL,
+    dataassinatura BIT NULL,
     DataSegregacao DATETIME NULL,
     DataTetoFMSINSS DATETIME NULL,
     DEDIRDEP DECIMAL(18,2) NULL,
@@ -1508,7 +1508,7 @@ CREATE TABLE BasesItemIRDependente (
 GO
 
 CREATE TABLE Brazao (
-    Brazao VARCHAR(255) NULL
+    Brazao VARBINARY(MAX) NULL
 )
 GO
 
@@ -1552,7 +1552,7 @@ CREATE TABLE CADEPI (
     Codigo INT NULL,
     DESCRICAO VARCHAR(4000) NULL,
     Certificado INT NULL,
-    ValidadeCertificado DECIMAL(18,2) NULL,
+    ValidadeCertificado DATETIME NULL,
     ValidadeUtilizacao DECIMAL(18,2) NULL,
     SaldoInicial DECIMAL(18,2) NULL
 )
@@ -2130,10 +2130,10 @@ CREATE TABLE InformacaoEmpregador (
     VersaoeSocial VARCHAR(255) NULL,
     cnpjEmpregador VARCHAR(255) NULL,
     RazaoSocial VARCHAR(255) NULL,
-    ParcelaUnica13 VARCHAR(255) NULL,
+    ParcelaUnica13 BIT NULL,
     geraApenas13Salario VARCHAR(255) NULL,
     gera13Ano VARCHAR(255) NULL,
-    NaoGeraAdiantamento13Salario VARCHAR(255) NULL,
+    NaoGeraAdiantamento13Salario BIT NULL,
     gera13AnoAdiantamento VARCHAR(255) NULL,
     NaoGeraFeriasESocial VARCHAR(255) NULL
 )
@@ -3255,8 +3255,8 @@ CREATE TABLE TempoAnterior (
     MES INT NULL,
     dtini DATETIME NULL,
     DTFIM DATETIME NULL,
-    SEXTAPARTE VARCHAR(255) NULL,
-    QUINQUENIO VARCHAR(255) NULL,
+    SEXTAPARTE BIT NULL,
+    QUINQUENIO BIT NULL,
     OBS VARCHAR(4000) NULL,
     MAQUINA VARCHAR(255) NULL,
     USUARIO VARCHAR(255) NULL,

@@ -8,4 +8,5 @@ Public Class AuxilioDoenca
     Public Property Valor As Decimal
     Public Property Horas As Decimal
     Public Property Movimento As Integer
+    Public Property DataInicialAfastamento As Date?
 End Class

@@ -21,7 +21,7 @@ Public Class CadastroAutonomo
     Public Property UFPROF As String
     Public Property INSTRAIS As String
     Public Property NACRAIS As Integer
-    Public Property ANOCHEGRAIS As Integer
+    Public Property ANOCHEGRAIS As Integer?
     Public Property ESTCIVIL As String
     Public Property SEXO As String
     Public Property COR As String

@@ -6,7 +6,7 @@ Public Class CargosRPPS
     Public Property NomeCargo As String
     Public Property Acumulavel As String
     Public Property JornadaTrabalhoSemanal As String
-    Public Property RegimeJuridico As Integer
+    Public Property RegimeJuridico As Integer?
     Public Property Especial As String
     Public Property Cargo As String
     Public Property Status As Integer

@@ -5,7 +5,7 @@ Public Class DeducaoTempoContribuicaoRPPS
     Public Property CodigoCargo As Integer
     Public Property DataPosseCargo As Date?
     Public Property DataInicio As Date?
-    Public Property DataFinal As Date?
+    Public Property DataFinal As Date
     Public Property CodigoTipoDeducao As Integer
     Public Property DescricaoTipoDeducao As String
     Public Property CPF As String

@@ -1,5 +1,5 @@
 Public Class Faltas
-    Public Property dias As Integer
+    Public Property dias As Integer?
     Public Property Codigo As Integer
     Public Property DIGITO As Integer
     Public Property INICIO As Date?

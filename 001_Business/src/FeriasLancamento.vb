@@ -4,7 +4,7 @@ Public Class FeriasLancamento
     Public Property aquisitivoFinal As Date?
     Public Property gozoInicial As Date?
     Public Property gozoFinal As Date?
-    Public Property datapagamento As Date?
+    Public Property datapagamento As Date
     Public Property tipoconcessao As String
     Public Property Item As Integer
     Public Property Gozo As Integer

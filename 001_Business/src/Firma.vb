@@ -5,7 +5,7 @@ Public Class Firma
     Public Property ARREDONDAMENTO As String
     Public Property TipoIdentificacao As String
     Public Property CodigoRE As String
-    Public Property CodigoCNAE As Integer
+    Public Property CodigoCNAE As Integer?
     Public Property InscricaoESTADUAL As String
     Public Property CodigoEmpresaCEI As String
     Public Property CodigoEmpresaSAT As String
@@ -57,26 +57,26 @@ Public Class Firma
     Public Property AnoLicencaPremio As String
     Public Property DiaLicencaPremio As String
     Public Property FaltaPermitida As String
-    Public Property LancamentoAutomatico As Integer
-    Public Property BackupDiarioAutomatico As Integer
+    Public Property LancamentoAutomatico As Integer?
+    Public Property BackupDiarioAutomatico As Integer?
     Public Property PeriodoMomentoExcedeFalta As String
     Public Property DataInicioContagem As Date?
-    Public Property EmpenhoBruto As Integer
-    Public Property EmpenhoLiquido As Integer
+    Public Property EmpenhoBruto As Integer?
+    Public Property EmpenhoLiquido As Integer?
     Public Property SMARPorcentagem As String
     Public Property Mensal As String
     Public Property Rescisao As String
     Public Property DecimoTerceiro As String
     Public Property CNPJSindical As String
-    Public Property FeriasAutomatica As Integer
-    Public Property LancamentoPeriodoPrescrito As Integer
-    Public Property FaltaFinalSemana As Integer
-    Public Property FaltaMesCorrente As Integer
+    Public Property FeriasAutomatica As Integer?
+    Public Property LancamentoPeriodoPrescrito As Integer?
+    Public Property FaltaFinalSemana As Integer?
+    Public Property FaltaMesCorrente As Integer?
     Public Property contApr As String
     Public Property NrProcJudApr As String
     Public Property ContEntEd As String
     Public Property NrInscEntEd As String
-    Public Property contPCD As Integer
+    Public Property contPCD As Integer?
     Public Property nrProcJudPCD As String
     Public Property TipoPrevidencia As String
     Public Property INSSPorcentagemPatronal As Decimal?
@@ -86,8 +86,8 @@ Public Class Firma
     Public Property INSSPatronalAdiantamento As String
     Public Property AliquotaRAT As Decimal?
     Public Property FAP As String
-    Public Property RATAjustado As Decimal
-    Public Property gerarObrigacoesPatronais As Integer
+    Public Property RATAjustado As Decimal?
+    Public Property gerarObrigacoesPatronais As Integer?
     Public Property RPPSPorcentagemPatronal As String
     Public Property RPPSPatronalValor As Decimal?
     Public Property RPPSTaxaAdministrativa As Decimal?
@@ -101,16 +101,16 @@ Public Class Firma
     Public Property RPPSCalculaMaternidade As String
     Public Property ProrrogacaoMaternidade As String
     Public Property RPPSPatronalAdiantamento As String
-    Public Property RPPSBaseApenasIncidente As Integer
-    Public Property ObrigacaoPatronal As Integer
-    Public Property Adiantamento13 As Integer
-    Public Property MesFechamento13 As String
+    Public Property RPPSBaseApenasIncidente As Integer?
+    Public Property ObrigacaoPatronal As Integer?
+    Public Property Adiantamento13 As Integer?
+    Public Property MesFechamento13 As Integer?
     Public Property QuinquenioPErcentual As String
     Public Property QuinquenioPosterior As String
-    Public Property FaixaPosterior As Integer
+    Public Property FaixaPosterior As Integer?
     Public Property LotacaoTributaria As String
-    Public Property CodigoFPAS As Integer
-    Public Property CodigoTERCEIRO As Integer
+    Public Property CodigoFPAS As Integer?
+    Public Property CodigoTERCEIRO As Integer?
     Public Property PorcentagemFPAS As Decimal?
     Public Property ApenasIRRF13ad As String
     Public Property CodEstabelecimento As String

@@ -9,4 +9,5 @@ Public Class Funcao
     Public Property SextaPartePorcentagem As Decimal?
     Public Property DTEXERCICIO As Date?
     Public Property DTLOTACAO As Date?
+    Public Property Selecionado As Boolean
 End Class

@@ -77,4 +77,8 @@ Public Class FuncionarioEstagioProbatorio
     Public Property CBom6 As String
     Public Property CReg6 As String
     Public Property CIns6 As String
+    Public Property Ano As String
+    Public Property Mes As String
+    Public Property Dia As String
+    Public Property TipoPrevidencia As String
 End Class

@@ -45,4 +45,5 @@ Public Class HistoricoFuncionalRPPS
     Public Property IdTipoVinculo As Integer
     Public Property Status As Integer
     Public Property StatusDescricao As String
+    Public Property MovimentacaoFuncional As String
 End Class

@@ -13,7 +13,7 @@ Public Class IntegracaoSIAMC
     Public Property Vinculo As String
     Public Property Unidade As String
     Public Property CodigoEvento As String
-    Public Property ValorDescontoCalculo As Decimal?
+    Public Property ValorDescontoCalculo As String
     Public Property Convenio As String
     Public Property DigitoConvenio As String
     Public Property Versao As String
@@ -21,7 +21,7 @@ Public Class IntegracaoSIAMC
     Public Property NRContrato As String
     Public Property Lancamento As String
     Public Property CODTAB As Integer
-    Public Property ValorMargem As Decimal?
+    Public Property ValorMargem As String
     Public Property MotivoDesconto As String
     Public Property Codigo As Integer
     Public Property ValorProventosBase As Decimal?

@@ -1,11 +1,11 @@
 Public Class LotacaoHistorico
-    Public Property DataLotacao As String
+    Public Property DataLotacao As Date?
     Public Property ExercicioAtividade As String
     Public Property CHAPA As Integer
     Public Property NOME As String
     Public Property funcao As Integer
-    Public Property DataExercicio As String
-    Public Property DataHistorico As String
+    Public Property DataExercicio As Date?
+    Public Property DataHistorico As Date?
     Public Property funcaogoverno As String
     Public Property formaprovimento As String
     Public Property cargoRemunerado As String

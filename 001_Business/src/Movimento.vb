@@ -20,4 +20,5 @@ Public Class Movimento
     Public Property Natureza As String
     Public Property Empenho As String
     Public Property PortalTransparencia As String
+    Public Property Movimento As Integer
 End Class

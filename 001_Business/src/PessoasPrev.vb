@@ -47,4 +47,28 @@ Public Class PessoasPrev
     Public Property PIS As String
     Public Property SetorDepartamento As String
     Public Property PortariaDePosseNoCargo As String
+    Public Property NumeroRegNascimento As String
+    Public Property LivroRegNascimento As String
+    Public Property FolhaRegNascimento As String
+    Public Property Cargo As String
+    Public Property DataConcursoPublico As Date?
+    Public Property PortariaDataDePosseNoCargo As Date?
+    Public Property AposentadoriaData As Date?
+    Public Property AposentadoriaPortaria As String
+    Public Property AposentadoriaValorBeneficioInicial As String
+    Public Property ApontadoriaValorBeneficioAtual As String
+    Public Property AposentadoriaRegra As Integer
+    Public Property PensaoDataInicio As Date?
+    Public Property PensaoPortaria As String
+    Public Property PensaoValorBeneficioInicial As String
+    Public Property PensaoValorBeneficioAtual As String
+    Public Property AposentadoriaPortariaData As Date?
+    Public Property NIT As String
+    Public Property PensaoPortariaData As Date?
+    Public Property DataExoneracao As Date?
+    Public Property AbonoPermanenciaData As Date?
+    Public Property AposentadoriaNumeroProcesso As String
+    Public Property AposentadoriaNumeroArquivo As String
+    Public Property Status As Integer
+    Public Property StatusDescricao As String
 End Class

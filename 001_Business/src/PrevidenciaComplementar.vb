@@ -56,4 +56,33 @@ Public Class PrevidenciaComplementar
     Public Property ANO As Integer
     Public Property CPFSegurado As String
     Public Property CodigoDependente As Integer?
+    Public Property PercentualContribuicao As String
+    Public Property AdesaoAutomatica As String
+    Public Property Migracao As String
+    Public Property Banco As String
+    Public Property Agencia As String
+    Public Property ContaCorrente As String
+    Public Property CentroCusto As String
+    Public Property Departamento As String
+    Public Property Secao As String
+    Public Property NomeConjuge As String
+    Public Property Classe As String
+    Public Property Funcao As String
+    Public Property UnidadeOrgao As String
+    Public Property Setor As String
+    Public Property EnderecoFuncional As String
+    Public Property NumeroEnderecoFuncional As String
+    Public Property ComplementoEnderecoFuncional As String
+    Public Property BairroEnderecoFuncional As String
+    Public Property CEPEnderecoFuncional As String
+    Public Property CidadeEnderecoFuncional As String
+    Public Property UFEnderecoFuncional As String
+    Public Property TelefoneFuncional As String
+    Public Property CelularFuncional As String
+    Public Property EmailFuncional As String
+    Public Property ManutencaoAliquota As String
+    Public Property OpcaoTributacao As String
+    Public Property DataAtualizacao As Date?
+    Public Property DataDemissao As Date?
+    Public Property DataNascimentoConjuge As Date?
 End Class

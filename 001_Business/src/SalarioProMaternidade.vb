@@ -1,3 +1,4 @@
 Public Class SalarioProMaternidade
     Inherits AuxilioDoenca
+    Public Property DataRetorno As Date?
 End Class

@@ -5,5 +5,9 @@ Public Enum TipoPrevidencia
 
     Federal = 1
     Propria = 2
+    ' The names the screens use: INSS is the federal regime, RPPS/MUNICIPAL the body's own.
+    INSS = 1
+    RPPS = 2
+    MUNICIPAL = 2
 
 End Enum

@@ -539,4 +539,27 @@ Fim:
 
     End Function
 
+    Public Function AlimentaAgenteCausador()
+
+        Dim CATAgenteCausador As New Business.CATAgentesCausadores
+
+        CATAgenteCausador.ImagemDelete = My.Resources.excluirButton
+
+        ' As with the body parts, the row carries the CAT code and the agent's code, with the
+        ' description built as code & " - " & description for the grid.
+        CATAgenteCausador.ID = IDAgenteCausador
+        CATAgenteCausador.CodigoCAT = CodigoTextBox.Text
+        CATAgenteCausador.CodAgenteCausador = AgenteCausadorTextBox.Text
+        CATAgenteCausador.Tipo = TipoAgenteCausadorTextBox.Text
+        CATAgenteCausador.Descricao = AgenteCausadorTextBox.Text & " - " & AgenteCausadorDescricaoTextBox.Text
+
+        Return CATAgenteCausador
+
+    End Function
+
+    Private Sub Trava(ByVal botoes As EnumHelper.Botoes)
+        'Trava os botões localizado na ToolStrip e o painel (frame) principal.
+        Utils.Trava(botoesToolStrip, botoes, principalFrame, Nothing)
+    End Sub
+
 End Class

@@ -432,4 +432,87 @@ Partial Public Class CIPAForm
 
 #End Region
 
+#Region "Carregar"
+
+    ''' <summary>
+    ''' Shows a committee and keeps it as Me.cipa, with its last member and last action, so that
+    ''' the navigation buttons can show those next. Nothing clears the three tabs.
+    ''' </summary>
+    Private Sub CarregarCipa(ByVal _cipa As CIPA)
+        If _cipa Is Nothing Then
+            Utils.Limpar(cadastroTabPage, Nothing)
+            Utils.Limpar(integrantesTabPage, Nothing)
+            Utils.Limpar(acoesTabPage, Nothing)
+            integrantesGridControl.DataSource = Nothing
+            acaoGridControl.DataSource = Nothing
+            Exit Sub
+        End If
+        Me.cipa = _cipa
+        codigoCadastroTextBox.Text = _cipa.Codigo
+        nomeCadastroTextBox.Text = _cipa.Nome
+        dataEleicaoTextBox.Text = If(_cipa.DataEleicao Is Nothing, "", Format(_cipa.DataEleicao, "dd/MM/yyyy"))
+        dataInicialMandatoTextBox.Text = If(_cipa.DataInicioMandato Is Nothing, "", Format(_cipa.DataInicioMandato, "dd/MM/yyyy"))
+        dataFinalMandatoTextBox.Text = If(_cipa.DataFinalMandato Is Nothing, "", Format(_cipa.DataFinalMandato, "dd/MM/yyyy"))
+        cadastroObservacoesTextBox.Text = _cipa.Observacao
+        dataInicialTreinamentoTextBox.Text = If(_cipa.DataInicioTreinamento Is Nothing, "", Format(_cipa.DataInicioTreinamento, "dd/MM/yyyy"))
+        dataFinalTreinamentoTextBox.Text = If(_cipa.DataTerminoTreinamento Is Nothing, "", Format(_cipa.DataTerminoTreinamento, "dd/MM/yyyy"))
+        responsavelCapacitorTextBox.Text = _cipa.ResponsavelCapacitor
+        descricaoTreinamentoTextBox.Text = _cipa.DescricaoTreinamento
+        Me.cipaIntegrante = New CIPAIntegranteBusiness().GetLast(_cipa.Codigo)
+        Me.cipaAcao = New CIPAAcaoBusiness().GetLast(_cipa.Codigo)
+    End Sub
+
+    ''' <summary>
+    ''' The combos take back the item position that AlimentaObjetoCipaIntegrante stored.
+    ''' </summary>
+    Private Sub CarregarCipaIntegrante(ByVal _cipaIntegrante As CIPAIntegrante)
+        LimpaObjetoCipaIntegrante()
+        If _cipaIntegrante Is Nothing Then Exit Sub
+        codigoFuncionarioTextBox.Text = _cipaIntegrante.Chapa
+        descricaoFuncionarioTextBox.Text = _cipaIntegrante.NomeFuncionario
+        tipoComboBox.SelectedIndex = If(_cipaIntegrante.Tipo, -1)
+        atribicaoComboBox.SelectedIndex = If(_cipaIntegrante.Atribuicao, -1)
+        mandatoComboBox.SelectedIndex = If(_cipaIntegrante.Mandato, -1)
+        dataInicioIntegranteTextBox.Text = If(_cipaIntegrante.DataInicio Is Nothing, "", Format(_cipaIntegrante.DataInicio, "dd/MM/yyyy"))
+        representividadeComboBox.SelectedIndex = If(_cipaIntegrante.Representividade, -1)
+    End Sub
+
+    Private Sub CarregarCipaAcao(ByVal _cipaAcao As CIPAAcao)
+        LimpaObjetoCipaAcao()
+        If _cipaAcao Is Nothing Then
+            codigoAcaoTextBox.Text = ""
+            Exit Sub
+        End If
+        codigoAcaoTextBox.Text = _cipaAcao.Codigo
+        acaoDescricaoTextBox.Text = _cipaAcao.Descricao
+        acaoTipoComboBox.SelectedIndex = If(_cipaAcao.Tipo, -1)
+        dataPrevistaTextBox.Text = If(_cipaAcao.DataPrevista Is Nothing, "", Format(_cipaAcao.DataPrevista, "dd/MM/yyyy"))
+        acaoObservacoesTextBox.Text = _cipaAcao.Observacoes
+        dataRealizacaoTextBox.Text = If(_cipaAcao.DataRealizacao Is Nothing, "", Format(_cipaAcao.DataRealizacao, "dd/MM/yyyy"))
+        conclusaoResumidaTextBox.Text = _cipaAcao.ConclusaoResumida
+    End Sub
+
+    ''' <summary>
+    ''' The grids list the members and actions stored under the committee on screen.
+    ''' </summary>
+    Private Sub AlimentaGridCipaIntegrante()
+        If Me.cipa Is Nothing Then Exit Sub
+        integrantesGridControl.DataSource = New CIPAIntegranteBusiness().List(Me.cipa.Codigo)
+        integrantesGridControl.Refresh()
+    End Sub
+
+    Private Sub AlimentaGridCipaAcao()
+        If Me.cipa Is Nothing Then Exit Sub
+        acaoGridControl.DataSource = New CIPAAcaoBusiness().List(Me.cipa.Codigo)
+        acaoGridControl.Refresh()
+    End Sub
+
+    Private Sub Trava(ByVal botoes As EnumHelper.Botoes)
+        'Trava os botões localizado na ToolStrip e os painéis (frames) das três abas.
+        Utils.Trava(botoesToolStrip, botoes, principalFrame, principalFrame1)
+        principalFrame2.Visible = principalFrame.Visible
+    End Sub
+
+#End Region
+
 End Class

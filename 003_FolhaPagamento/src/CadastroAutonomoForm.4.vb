@@ -696,4 +696,21 @@ Partial Public Class CadastroAutonomoForm
     End Sub
 
 #End Region
+
+    ''' <summary>
+    ''' Finds the IBGE code of the birthplace by its name; writing the code lets
+    ''' codigoNaturalidadeTextBox_TextChanged fill the city and state back from it. An unknown
+    ''' name leaves the boxes as they are.
+    ''' </summary>
+    Private Sub AlimentaCidadeIBGE(ByVal cidade As String)
+        If Trim(cidade) = "" Then Exit Sub
+        Dim VCidade As CidadesIBGE = New CidadesIBGEBusiness().GetNome(cidade)
+        If VCidade IsNot Nothing Then codigoNaturalidadeTextBox.Text = VCidade.Codigo
+    End Sub
+
+    Private Sub Trava(ByVal botoes As EnumHelper.Botoes)
+        'Trava os botões localizado na ToolStrip e os painéis (frames).
+        Utils.Trava(botoesToolStrip, botoes, principalFrame, principalFrame1)
+    End Sub
+
 End Class

@@ -1121,4 +1121,81 @@ Partial Public Class FichaFinanceiraForm
         End Try
 
     End Function
+
+#Region "Seleção e bases"
+
+    ' A selection saved for this screen (SelecaoForm, keyed by Me.Name) wins; without one, the lists
+    ' SelecaoForm handed back in selecaoButton_Click narrow the rows, as on the other report screens.
+    Public Sub SelecaoFuncionarios()
+        Try
+            Dim selecao = New SelecaoFuncionarioBusiness().List(Me.Name).Select(Function(x) x.Codigo).ToList()
+            If selecao.Count > 0 Then
+                ContarTodos = ContarTodos.Where(Function(x) selecao.Contains(x.Codigo)).ToList
+            ElseIf funcionariosSelecionadosList IsNot Nothing Then
+                ContarTodos = ContarTodos.Where(Function(x) x.Codigo <> 0 And funcionariosSelecionadosList.Contains(x.Codigo) = True).ToList
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Public Sub SelecaoFuncoes()
+        Try
+            Dim selecao = New SelecaoFuncaoBusiness().List(Me.Name).Select(Function(x) x.Codigo).ToList()
+            If selecao.Count > 0 Then
+                ContarTodos = ContarTodos.Where(Function(x) selecao.Contains(CInt(Val(x.CGFUNCAO)))).ToList
+            ElseIf fucaoNaoSelecionadosList IsNot Nothing Then
+                ContarTodos = ContarTodos.Where(Function(x) Val(x.CGFUNCAO) <> 0 And fucaoNaoSelecionadosList.Contains(CInt(Val(x.CGFUNCAO))) = True).ToList
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Public Sub SelecaoItens()
+        Try
+            Dim selecao = New SelecaoItemBusiness().List(Me.Name).Select(Function(x) x.Item).ToList
+            If selecao.Count > 0 Then
+                consultaCalculoList = consultaCalculoList.Where(Function(x) selecao.Contains(x.Item)).ToList
+            ElseIf itemNaoSelecionadosList IsNot Nothing Then
+                consultaCalculoList = consultaCalculoList.Where(Function(x) x.Item <> 0 And itemNaoSelecionadosList.Contains(x.Item) = False).ToList
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The IRRF base of an employee's month: the items calculated that month (monthly, 13th or
+    ''' termination tables) whose item has IRRF incidence, leaving out tables 11 and 14, as the
+    ''' payslip sums it.
+    ''' </summary>
+    Private Function BaseIRRF(ByVal codigo As Integer, ByVal ano As Integer, ByVal mes As Integer) As Decimal
+        Return SomaBaseIRRF(New FichaFinanceiraBusiness().VerificaItem(codigo, ano, mes), ano, mes)
+    End Function
+
+    Private Function BaseIRRF13(ByVal codigo As Integer, ByVal ano As Integer, ByVal mes As Integer) As Decimal
+        Return SomaBaseIRRF(New FichaFinanceiraBusiness().VerificaItem13(codigo, ano, mes), ano, mes)
+    End Function
+
+    Private Function BaseIRRFRescisao(ByVal codigo As Integer, ByVal ano As Integer, ByVal mes As Integer) As Decimal
+        Return SomaBaseIRRF(New FichaFinanceiraBusiness().VerificaItemRescisao(codigo, ano, mes), ano, mes)
+    End Function
+
+    Private Function SomaBaseIRRF(ByVal itens As List(Of Business.FichaFinanceira), ByVal ano As Integer, ByVal mes As Integer) As Decimal
+        Dim total As Decimal = 0
+        If itens Is Nothing Then Return 0
+        For Each itemCalculo In itens
+            Dim tabela As IDictionary(Of String, Object) = New FichaFinanceiraBusiness().VerificaCODTAB(itemCalculo.Item, ano, mes)
+            If tabela Is Nothing Then Continue For
+            Dim codTab As String = Trim(If(tabela("CODTAB"), "").ToString)
+            If Trim(If(tabela("INCIRRF"), "").ToString) = "S" And codTab <> "14" And codTab <> "11" Then
+                total += If(itemCalculo.Valor, 0)
+            End If
+        Next
+        Return total
+    End Function
+
+#End Region
+
 End Class

@@ -9,6 +9,9 @@ Public Module Globais
     Public ChapaGlobal As Integer
     Public DigGlobal As Integer
     Public codigoFuncionarioGlobal As Long
+    ' The screen that starts a calculation run (EstagioProbatorioForm sets "frmavaliacao" while it
+    ' recalculates back months).
+    Public gbtela_aux As String = ""
 
     Public ReadOnly Property Empresa As Integer
         Get
@@ -25,4 +28,10 @@ Public Module Globais
             Return [Shared].Movimento
         End Get
     End Property
+
+    ' Files that import System.Windows.Forms see its Day enum before VB's Day function; this one is
+    ' found first, so Day(date) is the day of the month again.
+    Public Function Day(ByVal data As Date) As Integer
+        Return DateAndTime.Day(data)
+    End Function
 End Module

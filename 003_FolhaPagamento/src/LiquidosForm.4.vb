@@ -377,4 +377,33 @@ Partial Public Class LiquidosForm
             Exit Function
         End Try
     End Function
+
+    ' A selection saved for this screen (SelecaoForm, keyed by Me.Name) wins; without one, the lists
+    ' SelecaoForm handed back narrow the rows, as on the other report screens.
+    Public Sub SelecaoFuncionarios()
+        Try
+            Dim selecao = New SelecaoFuncionarioBusiness().List(Me.Name).Select(Function(x) x.Codigo).ToList()
+            If selecao.Count > 0 Then
+                ContarTodos = ContarTodos.Where(Function(x) selecao.Contains(x.Codigo)).ToList
+            ElseIf funcionariosSelecionadosList IsNot Nothing Then
+                ContarTodos = ContarTodos.Where(Function(x) x.Codigo <> 0 And funcionariosSelecionadosList.Contains(x.Codigo) = True).ToList
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Public Sub SelecaoSecoes()
+        Try
+            Dim selecao = New SelecaoSecaoBusiness().List(Me.Name).Select(Function(x) x.Codigo).ToList()
+            If selecao.Count > 0 Then
+                ContarTodos = ContarTodos.Where(Function(x) selecao.Contains(x.SECAO)).ToList
+            ElseIf secoesNaoSelecionadosList IsNot Nothing Then
+                ContarTodos = ContarTodos.Where(Function(x) x.SECAO <> 0 And secoesNaoSelecionadosList.Contains(x.SECAO) = True).ToList
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
 End Class

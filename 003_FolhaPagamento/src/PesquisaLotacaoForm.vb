@@ -1,5 +1,7 @@
 Public Class PesquisaLotacaoForm
     Public codigo As String
+    ' Set by the caller to list only the lotações recorded by the logged user ([Shared].Usuario).
+    Public ConsultaLimitada As Boolean
 
     Private Sub PesquisaLotacaoForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim filtro As String = ""

@@ -6,6 +6,12 @@ Imports DevExpress.XtraGrid
 Partial Public Class SISCAAForm
     Inherits System.Windows.Forms.Form
 
+    ' The check result stored in a SISCAA line's Status column (the values of EnumHelper.Status).
+    Private Enum Valores
+        Invalido = 0
+        Pendente = 2
+    End Enum
+
     ''' <summary>
     ''' Builds every checked file in a fixed order: public exam, temporary contract, pension,
     ''' Emenda70 pension, retirement, reform or transfer, supplement, temporary contract exit,

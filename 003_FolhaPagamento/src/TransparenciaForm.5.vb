@@ -186,4 +186,129 @@ Partial Public Class TransparenciaForm
 
     End Function
 
+#Region "Seleção"
+
+    ' The selection saved for this screen (keyed by its Name) comes first; without one the lists the
+    ' selection dialog handed back apply, as on ResumoDepartamentoForm.
+    Public Sub SelecaoEmpresa()
+        Try
+            Dim selecao = New SelecaoFirmaBusiness().List(Name).Select(Function(x) x.Firma).ToList()
+            If selecao.Count > 0 Then
+                ContarTodos = ContarTodos.Where(Function(x) x.CODFIRMA <> 0 And selecao.Contains(x.CODFIRMA)).ToList
+            ElseIf Not firmaNaoSelecionadosList Is Nothing Then
+                ContarTodos = ContarTodos.Where(Function(x) x.CODFIRMA <> 0 And firmaNaoSelecionadosList.Contains(x.CODFIRMA) = True).ToList
+            End If
+        Catch
+        End Try
+    End Sub
+
+    Public Sub SelecaoFuncoes()
+        Try
+            Dim selecao = New SelecaoFuncaoBusiness().List(Name).Select(Function(x) x.Codigo).ToList()
+            If selecao.Count > 0 Then
+                ContarTodos = ContarTodos.Where(Function(x) Val(x.CGFUNCAO) <> 0 And selecao.Contains(CInt(Val(x.CGFUNCAO)))).ToList
+            ElseIf Not fucaoNaoSelecionadosList Is Nothing Then
+                ContarTodos = ContarTodos.Where(Function(x) Val(x.CGFUNCAO) <> 0 And fucaoNaoSelecionadosList.Contains(CInt(Val(x.CGFUNCAO))) = True).ToList
+            End If
+        Catch
+        End Try
+    End Sub
+
+    Public Sub SelecaoFuncionarios()
+        Try
+            Dim selecao = New SelecaoFuncionarioBusiness().List(Name).Select(Function(x) x.Codigo).ToList()
+            If selecao.Count > 0 Then
+                ContarTodos = ContarTodos.Where(Function(x) x.Codigo <> 0 And selecao.Contains(x.Codigo)).ToList
+            ElseIf Not funcionariosNaoSelecionadosList Is Nothing Then
+                ContarTodos = ContarTodos.Where(Function(x) x.Codigo <> 0 And funcionariosNaoSelecionadosList.Contains(x.Codigo) = True).ToList
+            End If
+        Catch
+        End Try
+    End Sub
+
+    Public Sub SelecaoLocalTrabalho()
+        Try
+            Dim selecao = New SelecaoLocalTrabalhoBusiness().List(Name).Select(Function(x) x.LocalTrabalho).ToList()
+            If selecao.Count > 0 Then
+                ContarTodos = ContarTodos.Where(Function(x) x.LocalTrabalho <> 0 And Not selecao.Contains(x.LocalTrabalho)).ToList
+            ElseIf Not localTrabalhoNaoSelecionadosList Is Nothing Then
+                ContarTodos = ContarTodos.Where(Function(x) x.LocalTrabalho <> 0 And Not localTrabalhoNaoSelecionadosList.Contains(x.LocalTrabalho)).ToList
+            End If
+        Catch
+        End Try
+    End Sub
+
+    Public Sub SelecaoRHControle()
+        Try
+            Dim selecao = New SelecaoRHControleBusiness().List(Name).Select(Function(x) x.RHControle).ToList()
+            If selecao.Count > 0 Then
+                ContarTodos = ContarTodos.Where(Function(x) x.RHControle <> 0 And Not selecao.Contains(x.RHControle)).ToList
+            ElseIf Not rhControleNaoSelecionadosList Is Nothing Then
+                ContarTodos = ContarTodos.Where(Function(x) x.RHControle <> 0 And Not rhControleNaoSelecionadosList.Contains(x.RHControle)).ToList
+            End If
+        Catch
+        End Try
+    End Sub
+
+    Public Sub SelecaoRHResponsavel()
+        Try
+            Dim selecao = New SelecaoRHResponsavelBusiness().List(Name).Select(Function(x) x.RHResponsavel).ToList()
+            If selecao.Count > 0 Then
+                ContarTodos = ContarTodos.Where(Function(x) x.RHResponsavel <> 0 And Not selecao.Contains(x.RHResponsavel)).ToList
+            ElseIf Not rhResponsavelNaoSelecionadosList Is Nothing Then
+                ContarTodos = ContarTodos.Where(Function(x) x.RHResponsavel <> 0 And Not rhResponsavelNaoSelecionadosList.Contains(x.RHResponsavel)).ToList
+            End If
+        Catch
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Padrão e CSV"
+
+    ''' <summary>
+    ''' The screen's options as the default Carregar applies: Ordem "A"/"N", TipoRelatorio the
+    ''' number of the checked report button, IncluirReferencia and Resumido "S" when checked,
+    ''' Relacao "N" (nominal) or "C", Funcionario "E" (efetivo) or "C".
+    ''' </summary>
+    Private Function AlimentaObjeto() As PadraoTransparencia
+        Dim p As New PadraoTransparencia
+        p.Ordem = If(alfabeticaRadioButton.Checked, "A", "N")
+        p.TipoRelatorio = ""
+        For i = 1 To 14
+            Dim achados = Me.Controls.Find("tipoRelatorio" & i & "RadioButton", True)
+            If achados.Length > 0 AndAlso TypeOf achados(0) Is RadioButton AndAlso CType(achados(0), RadioButton).Checked Then p.TipoRelatorio = CStr(i)
+        Next
+        p.IncluirReferencia = If(incluiReferenciaCheckBox.Checked, "S", "")
+        p.Resumido = If(resumidoCheckBox.Checked, "S", "")
+        p.Relacao = If(relacaoNominalRadioButton.Checked, "N", "C")
+        p.Funcionario = If(efetivoRadioButton.Checked, "E", "C")
+        Return p
+    End Function
+
+    ''' <summary>
+    ''' Writes the transparency records to C:\Transparencia.csv (";"-separated, one line per record,
+    ''' in the order chosen on screen), replacing an earlier file, as the payroll report's CSV does.
+    ''' </summary>
+    Public Sub GeraCSV(transparencia As List(Of Transparencia))
+        Try
+            Dim sb As New Text.StringBuilder
+            Dim csvfile As String = "C:\Transparencia.csv"
+            sb.AppendLine("Codigo;Nome;Empresa;Cargo;Provimento;FuncaoComissao;CargaHoraria;Situacao;DataAdmissao;Secao;TotalBruto;DescontosObrigatorios;DescontosFacultativos;AbatimentoRemuneratorio;Indenizacoes;TotalLiquido")
+            Dim lista = If(alfabeticaRadioButton.Checked, transparencia.OrderBy(Function(x) x.NOME).ToList, transparencia.OrderBy(Function(x) x.Codigo).ToList)
+            For Each i In lista
+                sb.AppendLine(i.Codigo & ";" & Utils.RemoveAcent(i.NOME) & ";" & i.NomeEmpresa & ";" & i.DESCRICAO & ";" & i.Provimento & ";" &
+                              i.DescricaoFComissao & ";" & i.CargaHoraria & ";" & i.Situacao & ";" & Format(i.DataAdmissao, "dd/MM/yyyy") & ";" &
+                              i.DescricaoSecao & ";" & i.TotalBruto & ";" & i.DescontosObrigatorios & ";" & i.DescontosFacultativos & ";" &
+                              i.AbatimentoRemuneratorio & ";" & i.INDENIZACOES & ";" & i.TotalLiquido)
+            Next
+            If System.IO.File.Exists(csvfile) Then System.IO.File.Delete(csvfile)
+            System.IO.File.WriteAllText(csvfile, sb.ToString)
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+#End Region
+
 End Class

@@ -296,6 +296,17 @@ Proximo:
     End Function
 
     ''' <summary>
+    ''' KeyPress filter for a date box (sender): digits, Backspace and "/" while the box holds fewer
+    ''' than 10 characters. Returns 0 for a key to discard.
+    ''' </summary>
+    Public Shared Function SoData(ByVal sender As Object, ByVal KeyAscii As Integer) As Integer
+        If KeyAscii = 8 Then Return KeyAscii
+        If TypeOf sender Is Control AndAlso Len(CType(sender, Control).Text) >= 10 Then Return 0
+        If (KeyAscii >= 48 And KeyAscii <= 57) Or KeyAscii = 47 Then Return KeyAscii
+        Return 0
+    End Function
+
+    ''' <summary>
     ''' KeyPress filter for an hour box ("12:30"): digits and Backspace, and ":" after the two
     ''' hour digits. Returns 0 for a key to discard.
     ''' </summary>

@@ -100,6 +100,59 @@ Partial Public Class Utils
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Reads key chave of section [secao] from an .ini file (lines "chave=valor"); a missing file,
+    ''' section or key gives padrao.
+    ''' </summary>
+    Public Function LeArquivoINI(ByVal arquivo As String, ByVal secao As String, ByVal chave As String, ByVal padrao As String) As String
+        Try
+            If Not File.Exists(arquivo) Then Return padrao
+            Dim naSecao As Boolean = False
+            For Each linha In File.ReadAllLines(arquivo, System.Text.Encoding.Default)
+                Dim l = linha.Trim()
+                If l.StartsWith("[") Then
+                    naSecao = String.Equals(l.Trim("["c, "]"c), secao, StringComparison.OrdinalIgnoreCase)
+                ElseIf naSecao AndAlso l.Contains("=") AndAlso String.Equals(l.Substring(0, l.IndexOf("=")).Trim(), chave, StringComparison.OrdinalIgnoreCase) Then
+                    Return l.Substring(l.IndexOf("=") + 1).Trim()
+                End If
+            Next
+        Catch ex As Exception
+        End Try
+        Return padrao
+    End Function
+
+    ''' <summary>
+    ''' Writes chave=valor into section [secao] of an .ini file, creating the file, section or key
+    ''' as needed. Returns "1" when written and "0" when not (no path, or the file can't be written).
+    ''' </summary>
+    Public Function EscreverIni(ByVal arquivo As String, ByVal secao As String, ByVal chave As String, ByVal valor As String) As String
+        Try
+            If String.IsNullOrEmpty(arquivo) Then Return "0"
+            Dim linhas As New List(Of String)
+            If File.Exists(arquivo) Then linhas.AddRange(File.ReadAllLines(arquivo, System.Text.Encoding.Default))
+            Dim inicio As Integer = linhas.FindIndex(Function(x) String.Equals(x.Trim(), "[" & secao & "]", StringComparison.OrdinalIgnoreCase))
+            If inicio < 0 Then
+                linhas.Add("[" & secao & "]")
+                linhas.Add(chave & "=" & valor)
+            Else
+                Dim i As Integer = inicio + 1
+                Do While i < linhas.Count AndAlso Not linhas(i).Trim().StartsWith("[")
+                    If linhas(i).Contains("=") AndAlso String.Equals(linhas(i).Substring(0, linhas(i).IndexOf("=")).Trim(), chave, StringComparison.OrdinalIgnoreCase) Then Exit Do
+                    i += 1
+                Loop
+                If i < linhas.Count AndAlso Not linhas(i).Trim().StartsWith("[") Then
+                    linhas(i) = chave & "=" & valor
+                Else
+                    linhas.Insert(i, chave & "=" & valor)
+                End If
+            End If
+            File.WriteAllLines(arquivo, linhas, System.Text.Encoding.Default)
+            Return "1"
+        Catch ex As Exception
+            Return "0"
+        End Try
+    End Function
+
     Public Function VerificaStimul() As Boolean
         Try
 

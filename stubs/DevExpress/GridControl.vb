@@ -30,9 +30,61 @@ Namespace DevExpress.XtraGrid
         Public Event ViewRegistered(sender As Object, e As ViewOperationEventArgs)
         Public Event ViewRemoved(sender As Object, e As ViewOperationEventArgs)
 
+        ' The auto-filter row: a text box above the rows that keeps only rows whose value in one column contains the text.
+        Private ReadOnly FilterPanel As New Panel With {.Dock = DockStyle.Top, .Height = 22, .Visible = False}
+        Private ReadOnly FilterLabel As New Label With {.Dock = DockStyle.Left, .AutoSize = True, .TextAlign = ContentAlignment.MiddleLeft}
+        Private WithEvents FilterBox As New TextBox With {.Dock = DockStyle.Fill}
+        Private _filterColumn As GridColumn
+
         Public Sub New()
             Grid = New GridGrid(Me) With {.Dock = DockStyle.Fill}
             Controls.Add(Grid)
+            FilterPanel.Controls.Add(FilterBox)
+            FilterPanel.Controls.Add(FilterLabel)
+            Controls.Add(FilterPanel)
+        End Sub
+
+        Friend Sub ShowFilterRow(visible As Boolean)
+            FilterPanel.Visible = visible
+        End Sub
+
+        ''' <summary>Puts the cursor in the auto-filter box for this column.</summary>
+        Friend Sub EditFilter(col As GridColumn)
+            If col Is Nothing OrElse View Is Nothing OrElse Not View.OptionsView.ShowAutoFilterRow Then Return
+            _filterColumn = col
+            FilterPanel.Visible = True
+            FilterLabel.Text = col.ToString() & ":"
+            FilterBox.Text = View.FilterText(col)
+            FilterBox.SelectAll()
+            If Not FilterBox.Focus() Then
+                Try
+                    FindForm().ActiveControl = FilterBox
+                Catch ex As Exception
+                End Try
+            End If
+        End Sub
+
+        Private Sub FilterBox_Enter(sender As Object, e As EventArgs) Handles FilterBox.Enter
+            Dim c = If(View?.FocusedColumn, View?.ShownColumns().FirstOrDefault())
+            If c IsNot _filterColumn Then EditFilter(c)
+        End Sub
+
+        Private Sub FilterBox_TextChanged(sender As Object, e As EventArgs) Handles FilterBox.TextChanged
+            If _filterColumn IsNot Nothing Then View?.SetFilter(_filterColumn, FilterBox.Text)
+        End Sub
+
+        Private Sub FilterBox_KeyDown(sender As Object, e As KeyEventArgs) Handles FilterBox.KeyDown
+            If e.KeyCode = Keys.Down Then
+                Grid.Focus()
+                e.Handled = True
+            Else
+                DoKeyDown(e)
+            End If
+        End Sub
+
+        Private Sub FilterBox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles FilterBox.KeyPress
+            DoKeyPress(e)
+            If e.KeyChar = ChrW(13) Then e.Handled = True
         End Sub
 
         ''' <summary>A list of objects, a BindingSource, a DataTable/DataView, any IEnumerable, or Nothing.</summary>
@@ -161,6 +213,7 @@ Namespace DevExpress.XtraGrid
                         Columns.Add(MakeColumn(view, c))
                     Next
                 End If
+                _owner.ShowFilterRow(view IsNot Nothing AndAlso view.OptionsView.ShowAutoFilterRow)
                 If view IsNot Nothing Then
                     RowHeadersVisible = view.OptionsView.ShowIndicator
                     If view.ColumnPanelRowHeight > 0 Then ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing : ColumnHeadersHeight = view.ColumnPanelRowHeight
@@ -311,6 +364,7 @@ Namespace DevExpress.XtraGrid
             If (k = Keys.Enter OrElse k = Keys.Escape) AndAlso Not IsCurrentCellInEditMode Then
                 Dim e As New KeyEventArgs(keyData)
                 _owner.DoKeyDown(e)
+                If k = Keys.Enter AndAlso Not e.Handled Then _owner.DoKeyPress(New KeyPressEventArgs(ChrW(13)))
                 If e.Handled OrElse k = Keys.Enter Then Return True
             End If
             Return MyBase.ProcessDialogKey(keyData)

@@ -69,9 +69,15 @@ Namespace DevExpress.Utils
 
         Public Sub ShowPopup()
             If _host Is Nothing OrElse _host.IsDisposed Then
-                _host = New Form With {.FormBorderStyle = FormBorderStyle.None, .ShowInTaskbar = False, .StartPosition = FormStartPosition.Manual, .ClientSize = Size}
-                Dim ownerForm = If(OwnerControl, Parent)?.FindForm()
+                Dim home = Parent
+                _host = New Form With {.FormBorderStyle = FormBorderStyle.None, .ShowInTaskbar = False, .StartPosition = FormStartPosition.Manual, .ClientSize = Size, .KeyPreview = True}
+                Dim ownerForm = If(OwnerControl, home)?.FindForm()
                 If ownerForm IsNot Nothing Then _host.Owner = ownerForm
+                If home IsNot Nothing AndAlso home.IsHandleCreated Then _host.Location = home.PointToScreen(Location)
+                AddHandler _host.KeyDown, Sub(s, e) OnKeyDown(e)
+                AddHandler _host.FormClosing, Sub(s, e)
+                                                  If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True : _host.Hide()
+                                              End Sub
                 Parent = _host
                 Dock = DockStyle.Fill
             End If

@@ -113,8 +113,31 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return New List(Of Object) From {src}
         End Function
 
+        Private ReadOnly _filters As New Dictionary(Of GridColumn, String)
+
+        Friend Function FilterText(c As GridColumn) As String
+            Dim t As String = Nothing
+            Return If(_filters.TryGetValue(c, t), t, "")
+        End Function
+
+        Friend Sub SetFilter(c As GridColumn, text As String)
+            If String.IsNullOrEmpty(text) Then _filters.Remove(c) Else _filters(c) = text
+            DataChanged(False)
+        End Sub
+
+        Private Function PassesFilter(item As Object) As Boolean
+            For Each f In _filters
+                If IndexOfText(f.Key.DisplayFormat.Format(GetValue(item, f.Key.FieldName)), f.Value) < 0 Then Return False
+            Next
+            Return True
+        End Function
+
+        Private Shared Function IndexOfText(text As String, part As String) As Integer
+            Return Globalization.CultureInfo.CurrentCulture.CompareInfo.IndexOf(text, part, Globalization.CompareOptions.IgnoreCase Or Globalization.CompareOptions.IgnoreNonSpace)
+        End Function
+
         Private Sub SortRows()
-            Dim idx = Enumerable.Range(0, _list.Count)
+            Dim idx = Enumerable.Range(0, _list.Count).Where(Function(i) _filters.Count = 0 OrElse PassesFilter(_list(i)))
             Dim sorted As IOrderedEnumerable(Of Integer) = Nothing
             Dim cmp As New ValueComparer
             For Each s In SortInfo
@@ -290,6 +313,10 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Public Sub ShowEditor()
             If Not IsMain Then Return
+            If _focused = DevExpress.XtraGrid.GridControl.AutoFilterRowHandle Then
+                GridControl.EditFilter(If(FocusedColumn, ShownColumns().FirstOrDefault()))
+                Return
+            End If
             Dim g = GridControl.Grid
             g.ShowFocus()
             If g.CurrentCell IsNot Nothing AndAlso Not g.CurrentCell.ReadOnly Then g.BeginEdit(True)

@@ -15,9 +15,12 @@ Public Module Engine
         Return Path.Combine(DataDir, db.ToLowerInvariant() & ".db")
     End Function
 
+    Private ReadOnly Names As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+
     Public Sub Open(db As String)
         SyncLock Lk
             GetConn(db)
+            If Not Names.ContainsKey(db) Then Names(db) = db
         End SyncLock
     End Sub
 
@@ -75,7 +78,7 @@ Public Module Engine
             End Try
         Next
         Exec(c, "COMMIT")
-        Console.Error.WriteLine("schema " & Path.GetFileName(f) & " applied to " & db & If(bad > 0, " (" & bad & " errors)", ""))
+        If bad > 0 Then Console.Error.WriteLine("schema " & Path.GetFileName(f) & " applied to " & db & " with " & bad & " errors")
     End Sub
 
     ''' <summary>Runs one batch; stops at the first error, which goes to err.</summary>
@@ -198,10 +201,11 @@ Public Module Engine
             Else
                 hasStr = True
                 Dim s = CStr(v)
+                If s = "" Then Continue For
                 If Not (s.Length = 19 AndAlso s(4) = "-"c AndAlso s(10) = " "c AndAlso s(13) = ":"c) Then allDate = False
             End If
         Next
-        If hasStr AndAlso allDate AndAlso Not hasInt Then
+        If hasStr AndAlso allDate AndAlso Not hasInt AndAlso rows.Any(Function(r) TypeOf r(i) Is String AndAlso CStr(r(i)) <> "") Then
             c.K = Kind.DateTime
         ElseIf rows.Count > 0 AndAlso rows.All(Function(r) Funcs.IsNul(r(i)) OrElse TypeOf r(i) Is Date) AndAlso rows.Any(Function(r) TypeOf r(i) Is Date) Then
             c.K = Kind.DateTime
@@ -246,7 +250,7 @@ Public Module Engine
         If msg.Contains("UNIQUE constraint failed") Then Return New SqlErr(2627, "Violation of PRIMARY KEY constraint. Cannot insert duplicate key. (" & msg & ")")
         m = Regex.Match(msg, "no such function: (.+)$")
         If m.Success Then Return New SqlErr(195, "'" & m.Groups(1).Value & "' is not a recognized built-in function name.")
-        If msg.Contains("syntax error") Then Return New SqlErr(102, "Incorrect syntax: " & msg)
+        If msg.Contains("syntax error") OrElse msg.Contains("incomplete input") OrElse msg.Contains("unrecognized token") Then Return New SqlErr(102, "Incorrect syntax: " & msg)
         Return New SqlErr(50000, msg)
     End Function
 
@@ -289,8 +293,9 @@ Public Module Engine
         Exec(c, "DELETE FROM temp.sysdatabases")
         Dim names As New List(Of String) From {"master", "tempdb", "model", "msdb"}
         For Each f In Directory.GetFiles(DataDir, "*.db")
-            Dim n = Path.GetFileNameWithoutExtension(f)
-            If Not names.Contains(n) Then names.Add(n)
+            Dim n = Path.GetFileNameWithoutExtension(f), known As String = Nothing
+            If Engine.Names.TryGetValue(n, known) Then n = known
+            If Not names.Contains(n, StringComparer.OrdinalIgnoreCase) Then names.Add(n)
         Next
         For i = 0 To names.Count - 1
             Exec(c, "INSERT INTO temp.sysdatabases VALUES ('" & names(i).Replace("'", "''") & "', " & (i + 1) & ")")
@@ -357,6 +362,7 @@ Public Module Engine
             If Not File.Exists(src) Then Throw New SqlErr(3201, "Cannot open backup device '" & src & "'. Operating system error 2(The system cannot find the file specified.).")
             CloseAll()
             File.Copy(src, FilePath(db), True)
+            Names(db) = db
             res.Add(New StmtResult)
             Return True
         End If

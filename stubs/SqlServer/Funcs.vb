@@ -114,7 +114,7 @@ Public Module Funcs
         If TypeOf a Is Long AndAlso TypeOf b Is Long Then Return CLng(a) + CLng(b)
         Dim x, y As Double
         If IsNumber(a, x) AndAlso IsNumber(b, y) Then
-            If TypeOf a Is String AndAlso CStr(a).Length >= 8 AndAlso ToDate(a) IsNot Nothing Then Return Canon(ToDate(a).Value.AddDays(y))
+            If TypeOf a Is String AndAlso CStr(a).Length >= 8 AndAlso (CStr(a).Contains("-") OrElse CStr(a).Contains("/")) AndAlso ToDate(a) IsNot Nothing Then Return Canon(ToDate(a).Value.AddDays(y))
             Dim r = x + y
             If Math.Floor(r) = r AndAlso Not (TypeOf a Is Double OrElse TypeOf b Is Double) AndAlso Math.Abs(r) < 9.0E+18 Then Return CLng(r)
             Return r
@@ -270,10 +270,19 @@ Public Module Funcs
                     Return CLng(t.IndexOf(s, st - 1, StringComparison.OrdinalIgnoreCase) + 1)
                 Case "tpatindex"
                     If IsNul(a(1)) Then Return DBNull.Value
-                    Dim re = Regex.Escape(s).Replace("%", ".*").Replace("_", ".").Replace("\[", "[")
-                    Dim m = Regex.Match(ToStr(a(1)), "^" & re.TrimStart("."c, "*"c).TrimEnd("*"c).TrimEnd("."c), RegexOptions.IgnoreCase)
-                    If s.StartsWith("%") Then m = Regex.Match(ToStr(a(1)), re.Substring(2).TrimEnd("*"c).TrimEnd("."c), RegexOptions.IgnoreCase)
+                    Dim pat = LikeRegex(s)
+                    If pat.EndsWith(".*$") Then pat = pat.Substring(0, pat.Length - 3)
+                    If pat.StartsWith("^.*") Then pat = pat.Substring(3)
+                    Dim m = Regex.Match(ToStr(a(1)), pat, RegexOptions.IgnoreCase Or RegexOptions.Singleline)
                     Return CLng(If(m.Success, m.Index + 1, 0))
+                Case "tlike"
+                    If IsNul(a(1)) Then Return DBNull.Value
+                    Return If(Regex.IsMatch(s, LikeRegex(ToStr(a(1))), RegexOptions.IgnoreCase Or RegexOptions.Singleline), 1L, 0L)
+                Case "tformat"
+                    Dim f = ToStr(a(1)), ts As TimeSpan
+                    If TypeOf a(0) Is String AndAlso s.Length <= 16 AndAlso s.Contains(":") AndAlso TimeSpan.TryParse(s, ts) Then Return ts.ToString(f, Inv)
+                    If TypeOf a(0) Is String AndAlso ToDate(a(0)) IsNot Nothing Then Return ToDate(a(0)).Value.ToString(f, Inv)
+                    Return ToDouble(a(0)).ToString(f, Inv)
                 Case "tround"
                     Dim d = ToDouble(a(0)), n = If(a.Length > 1, CInt(ToLong(a(1))), 0)
                     Dim f = Math.Pow(10, n)
@@ -287,6 +296,26 @@ Public Module Funcs
             Console.Error.WriteLine("function " & name & ": " & ex.Message)
         End Try
         Return DBNull.Value
+    End Function
+
+    ''' <summary>A LIKE pattern (with [a-z] classes) as an anchored regular expression.</summary>
+    Private Function LikeRegex(s As String) As String
+        Dim re As New Text.StringBuilder("^"), i = 0
+        While i < s.Length
+            Dim ch = s(i)
+            If ch = "%"c Then
+                re.Append(".*")
+            ElseIf ch = "_"c Then
+                re.Append(".")
+            ElseIf ch = "["c AndAlso s.IndexOf("]"c, i) > i Then
+                Dim j = s.IndexOf("]"c, i)
+                re.Append(s.Substring(i, j - i + 1).Replace("\", "\\")) : i = j
+            Else
+                re.Append(Regex.Escape(ch.ToString()))
+            End If
+            i += 1
+        End While
+        Return re.Append("$").ToString()
     End Function
 
     ''' <summary>SQL Server's default collation: case-insensitive, trailing spaces ignored; dates compare as dates.</summary>
@@ -349,6 +378,8 @@ End Class
 <SqliteFunction(Name:="tspace", Arguments:=1)> Public Class FSpace : Inherits Fn : End Class
 <SqliteFunction(Name:="tcharindex", Arguments:=-1)> Public Class FCharIndex : Inherits Fn : End Class
 <SqliteFunction(Name:="tpatindex", Arguments:=2)> Public Class FPatIndex : Inherits Fn : End Class
+<SqliteFunction(Name:="tlike", Arguments:=2)> Public Class FLike : Inherits Fn : End Class
+<SqliteFunction(Name:="tformat", Arguments:=2)> Public Class FFormat : Inherits Fn : End Class
 <SqliteFunction(Name:="tround", Arguments:=-1)> Public Class FRound : Inherits Fn : End Class
 <SqliteFunction(Name:="tquotename", Arguments:=1)> Public Class FQuoteName : Inherits Fn : End Class
 <SqliteFunction(Name:="treverse", Arguments:=1)> Public Class FReverse : Inherits Fn : End Class

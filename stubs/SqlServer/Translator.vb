@@ -43,7 +43,7 @@ Public Module Translator
         {"ISNULL", "ifnull"}, {"LEN", "tlen"}, {"LEFT", "tleft"}, {"RIGHT", "tright"}, {"REPLICATE", "treplicate"},
         {"CHARINDEX", "tcharindex"}, {"PATINDEX", "tpatindex"}, {"YEAR", "tyear"}, {"MONTH", "tmonth"}, {"DAY", "tday"},
         {"GETDATE", "tgetdate"}, {"DATEFROMPARTS", "tdatefromparts"}, {"ISDATE", "tisdate"}, {"QUOTENAME", "tquotename"},
-        {"REVERSE", "treverse"}, {"SPACE", "tspace"}, {"SUBSTRING", "substr"}, {"CEILING", "ceil"}, {"SYSDATETIME", "tgetdate"}}
+        {"REVERSE", "treverse"}, {"SPACE", "tspace"}, {"SUBSTRING", "substr"}, {"CEILING", "ceil"}, {"FORMAT", "tformat"}, {"SYSDATETIME", "tgetdate"}}
 
     ' ---------------- tokens ----------------
     Public Function Tokenize(sql As String, prm As Dictionary(Of String, Object)) As List(Of Nd)
@@ -93,7 +93,8 @@ Public Module Translator
                 Dim name = sql.Substring(i + 1, j - i - 1)
                 i = j
                 Dim v As Object = Nothing
-                If prm IsNot Nothing AndAlso prm.TryGetValue(name, v) Then cur.Add(Literal(v)) Else cur.Add(New Nd With {.K = "p"c, .T = "@" & name})
+                If prm Is Nothing OrElse Not prm.TryGetValue(name, v) Then Throw New SqlErr(137, "Must declare the scalar variable ""@" & name & """.")
+                cur.Add(Literal(v))
                 Continue While
             End If
             If Char.IsDigit(c) OrElse (c = "."c AndAlso i + 1 < n AndAlso Char.IsDigit(sql(i + 1))) Then
@@ -269,6 +270,13 @@ Public Module Translator
                 Exit For
             End If
         Next
+        For k = res.Count - 2 To 1 Step -1
+            If res(k).Up() = "LIKE" AndAlso res(k + 1).K = "s"c AndAlso res(k + 1).T.Contains("[") AndAlso IsOperand(res(k - 1)) AndAlso res(k - 1).K <> "g"c Then
+                Dim args As New List(Of Nd) From {res(k - 1), New Nd With {.K = ","c, .T = ","}, res(k + 1)}
+                res.RemoveRange(k - 1, 3)
+                res.Insert(k - 1, Nd.Id("tlike")) : res.Insert(k, Nd.Grp(args))
+            End If
+        Next
         res = Plus(res)
         For k = 0 To res.Count - 1
             Dim nearCmp = (k > 0 AndAlso res(k - 1).K = "o"c AndAlso Cmp.Contains(res(k - 1).T)) OrElse (k + 1 < res.Count AndAlso res(k + 1).K = "o"c AndAlso Cmp.Contains(res(k + 1).T))
@@ -419,7 +427,7 @@ Public Module Translator
                 cur = New List(Of Nd)
                 Continue For
             End If
-            If cur.Count > 0 AndAlso starts.Contains(x.Up()) AndAlso cur(cur.Count - 1).Up() <> "ON" AndAlso Not (x.Up() = "DELETE" AndAlso cur(0).Up() = "CREATE") Then
+            If cur.Count > 0 AndAlso starts.Contains(x.Up()) AndAlso cur(cur.Count - 1).Up() <> "ON" AndAlso Not (cur(0).Up() = "WITH" AndAlso cur(cur.Count - 1).K = "g"c) AndAlso Not (x.Up() = "DELETE" AndAlso cur(0).Up() = "CREATE") Then
                 res.Add(cur) : cur = New List(Of Nd)
             End If
             cur.Add(x)
