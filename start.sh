@@ -4,7 +4,7 @@
 # DISPLAY). Build first with: dotnet build FolhaPagamento.sln
 set -u
 cd "$(dirname "$0")"
-export MONO_IOMAP=all
+export MONO_IOMAP=all LANG=pt_BR.UTF-8
 porta=${FOLHA_PORTA:-14330}
 dados=${FOLHA_DADOS:-$HOME/.folha/dados}
 mkdir -p "$dados"

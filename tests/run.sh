@@ -4,7 +4,7 @@
 # stand-in themselves; MariaDB is started here.
 set -u
 cd "$(dirname "$0")/.."
-export MONO_IOMAP=all
+export MONO_IOMAP=all LANG=pt_BR.UTF-8
 dotnet build FolhaPagamento.sln -nologo -v q -clp:ErrorsOnly || { echo "0 passed, 1 failed"; exit 1; }
 [ -f 001_Business/sql/mariadb.sh ] && bash 001_Business/sql/mariadb.sh start
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"

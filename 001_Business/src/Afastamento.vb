@@ -25,4 +25,6 @@ Public Class Afastamento
     Property NaoCalculo As Boolean
     Property CodigoESocial As String
     Property Licenca As Integer
+    ' Set by the calculation for a leave that moves the employee's pay; no query fills it.
+    Property Movimentacao As Boolean
 End Class

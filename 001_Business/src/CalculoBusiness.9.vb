@@ -315,6 +315,13 @@ Partial Public Class CalculoBusiness
         End Try
     End Function
 
+    ''' <summary>
+    ''' A base item enters an item's DSR base when the employee has it calculated in the year.
+    ''' </summary>
+    Public Shared Function ItemIntegraBaseDeCalculo(funcionario As Funcionario, item As Item, itemBase As Integer) As Boolean
+        Return New CalculoBusiness().VerificaCalculoMensalItem(funcionario.Codigo, itemBase) > 0
+    End Function
+
     Public Function VerificaCalculoFeriasVencidas(codigo As String, Item As Integer, ano As Integer, mes As Integer) As Integer
         Try
             ' Unlike the item counts above, this one is limited to a single month.

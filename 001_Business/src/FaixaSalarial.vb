@@ -20,4 +20,7 @@ Public Class FaixaSalarial
     Public Property DescricaoFaixaAtiva As String
     Public Property Referencia As String
     Public Property SalarioMinimo As String
+    ' Commission-role brackets (calculation): the role and the bracket letter; no query fills them.
+    Public Property Funcao As String
+    Public Property Faixa As String
 End Class

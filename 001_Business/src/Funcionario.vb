@@ -239,6 +239,8 @@ Public Class Funcionario
     ''' conversion can fail on empty or malformed text.
     ''' </summary>
     Property Salario As String
+    ' The payroll ("C" credit payroll) a record belongs to; the calculation reads it, no query fills it.
+    Property TipoFolha As String = ""
     Property ProximoSalario As String
     Property TipoMovimento As Integer
     Property Tipo As Integer

@@ -13,4 +13,13 @@ Public Class LancamentoMensal
     ''' Nullable, so Movimento may be Nothing; Horas and Valor default to zero.
     ''' </summary>
     Public Property Movimento As Integer?
+
+    ''' <summary>Rows of AFTAI10 are the variable entries ("V"); the calculation matches them by this.</summary>
+    Public Property TipoLancamento As String = "V"
+    ''' <summary>1 (Lancamento.MONETARIO.SIM) when the entry carries an amount, 0 when it only carries hours.</summary>
+    Public ReadOnly Property Monetario As Integer
+        Get
+            Return If(Valor <> 0, 1, 0)
+        End Get
+    End Property
 End Class

@@ -55,4 +55,55 @@ Partial Public Class CadastroCargosFuncoesForm
 
     End Sub
 
+#Region "Trava e vagas"
+
+    Private Sub Trava(ByVal botoes As EnumHelper.Botoes)
+        'Trava os botões localizado na ToolStrip e os painéis (frames) das abas.
+        Utils.Trava(botoesToolStrip, botoes, principalFrame, principalFrame1)
+        For Each frame In {principalFrame2, principalFrame3, principalFrame4, principalFrame5}
+            frame.Visible = principalFrame.Visible
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The vacancy-history toolbar and its entry box: the box is open only while a history entry
+    ''' is being written.
+    ''' </summary>
+    Private Sub TravaHistorico(ByVal botoes As BotoesHistorico)
+        Utils.TravaHistorico(historicoToolStrip, botoes, historicoPrincipalFrame)
+        cadastroHistoricoGroupBox.Enabled = (botoes = BotoesHistorico.Editar)
+    End Sub
+
+    Private Sub LimparHistoricoVagas()
+        Utils.Limpar(cadastroHistoricoGroupBox, Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' With a vacancy history, the position's vacancies are what it adds up to: creation (01) and
+    ''' increase (03) add their vacancies, extinction (02) and reduction (04) take them away.
+    ''' </summary>
+    Private Sub AtualizaVagas()
+        If Val(codigoTextBox.Text) = 0 Then Exit Sub
+        Dim historicoVagas = New Business.HistoricoVagasBusiness().VerificaVagas(CInt(Val(codigoTextBox.Text)))
+        If historicoVagas Is Nothing OrElse historicoVagas.Count = 0 Then Exit Sub
+        Dim total As Integer = 0
+        For Each h In historicoVagas
+            If h.TipoAlteracao = 1 Or h.TipoAlteracao = 3 Then total += If(h.Vagas, 0)
+            If h.TipoAlteracao = 2 Or h.TipoAlteracao = 4 Then total -= If(h.Vagas, 0)
+        Next
+        vagasTextBox.Text = total
+    End Sub
+
+    ''' <summary>
+    ''' The vacancies show in red when the position has more active employees this month than
+    ''' vacancies.
+    ''' </summary>
+    Private Sub VerificaVagas()
+        Dim ocupadas As Integer = 0
+        If Val(codigoTextBox.Text) <> 0 Then ocupadas = New Business.HistoricoVagasBusiness().VerificaFuncionario(CInt(Val(codigoTextBox.Text)))
+        vagasTextBox.ForeColor = If(Val(vagasTextBox.Text) > 0 And ocupadas > Val(vagasTextBox.Text), Color.Red, SystemColors.WindowText)
+    End Sub
+
+#End Region
+
 End Class

@@ -160,7 +160,6 @@ Partial Class CadastroLaboratorioForm
         'obrigatorioLabel
         '
         Me.obrigatorioLabel.AutoSize = True
-        Me.obrigatorioLabel.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.obrigatorioLabel.Location = New System.Drawing.Point(410, 42)
         Me.obrigatorioLabel.Name = "obrigatorioLabel"
         Me.obrigatorioLabel.Size = New System.Drawing.Size(114, 13)
@@ -210,7 +209,6 @@ Partial Class CadastroLaboratorioForm
         Me.Controls.Add(Me.principalPanel)
         Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
-        Me.KeyPreview = False
         Me.MaximizeBox = False
         Me.Name = "CadastroLaboratorioForm"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

@@ -93,7 +93,7 @@ Partial Public Class CalculoForm
         End If
 
         contar = (From it In afastamentoList
-                     Where it.ProntuarioID = prontuario
+                     Where it.Funcionario = funcionarioAtual.Codigo
                      Select it).Count
         ' When no leaves exist, only the disciplinary suspension is applied. On the "calcular"
         ' screen processing continues, so the final overrides still run.
@@ -106,13 +106,13 @@ Partial Public Class CalculoForm
         ' Motives 50, 13 and 70 are excluded from the loop. The list is sorted by Inicio
         ' ascending, so each later leave adjusts the TRABALHOU left by earlier ones.
         Dim varqh = (From it In afastamentoList
-                        Where it.ProntuarioID = prontuario And it.CodigoMotivo <> "50" _
+                        Where it.Funcionario = funcionarioAtual.Codigo And it.CodigoMotivo <> "50" _
                     And it.CodigoMotivo <> "13" And it.CodigoMotivo <> "70"
                         Select it).ToList().OrderBy(Function(x) x.Inicio)
 
         For Each ObjAState In varqh
             Dim ObjAfastamento = (From it In afastamentoList
-                        Where it.ProntuarioID = prontuario
+                        Where it.Funcionario = funcionarioAtual.Codigo
                         Order By it.Inicio Descending
                         Select it).FirstOrDefault
             Dim temAfast As Boolean = ObjAfastamento IsNot Nothing
@@ -360,7 +360,7 @@ Partial Public Class CalculoForm
                                     ' This takes the first motive "1" leave of the prontuario in
                                     ' list order, whatever its dates.
                                     Dim afas1 = (From it In afastamentoList
-                                                Where it.ProntuarioID = prontuario And it.CodigoMotivo = "1"
+                                                Where it.Funcionario = funcionarioAtual.Codigo And it.CodigoMotivo = "1"
                                                 Select it).FirstOrDefault
                                     If afas1 Is Nothing Then
                                         If ObjAState.Tipo = 2 Then
@@ -650,7 +650,7 @@ Partial Public Class CalculoForm
 
         If (funcionarioAtual.TipoPrevidencia = TipoPrevidencia.RPPS) And funcionarioAtual.Atividade = "1" And (ImprimeMeses = "Sim") Then
             Dim afas1 = (From it In afastamentoList
-                            Where it.ProntuarioID = prontuario And it.CodigoMotivo = "70"
+                            Where it.Funcionario = funcionarioAtual.Codigo And it.CodigoMotivo = "70"
                             Order By it.Inicio Descending
                             Select it).FirstOrDefault
             If afas1 IsNot Nothing Then

@@ -18,8 +18,8 @@ Partial Public Class CalculoForm
         Dim tempoSuspenso = 0
 
         For Each adv In (From a In advertenciasList
-                         Where a.IdBeneficiario = funcionarioAtual.Codigo AndAlso
-                             a.Suspensao
+                         Where a.Codigo = funcionarioAtual.Codigo AndAlso
+                             a.TempoServico = 1
                          Order By a.Data).ToList()
 
             ' Both dates must be set, since .Value throws on an empty Nullable.
@@ -94,7 +94,7 @@ Partial Public Class CalculoForm
         If Me.IdTipoCalculo = 40 Then
             ' Item 41 counts only when a vacation record has its payment in the pay month; item 42
             ' below follows the same rule.
-            Dim lmFeria = lancamentoMensalList.Where(Function(x) x.IdItem = 41).FirstOrDefault
+            Dim lmFeria = lancamentoMensalList.Where(Function(x) x.Item = 41).FirstOrDefault
             If lmFeria IsNot Nothing Then
                 Dim ferias = New FeriasLancamentoBusiness().List(funcionarioAtual.Codigo)
                 Dim feria = ferias.Where(Function(x) x.DataPagamento.Year = Business.Shared.Ano And x.DataPagamento.Month = Business.Shared.Mes).FirstOrDefault
@@ -103,7 +103,7 @@ Partial Public Class CalculoForm
                 End If
             End If
             ' PECUNIA
-            Dim lmFeria1 = lancamentoMensalList.Where(Function(x) x.IdItem = 42).FirstOrDefault
+            Dim lmFeria1 = lancamentoMensalList.Where(Function(x) x.Item = 42).FirstOrDefault
             If lmFeria1 IsNot Nothing Then
                 Dim ferias = New FeriasLancamentoBusiness().List(funcionarioAtual.Codigo)
                 Dim feria = ferias.Where(Function(x) x.DataPagamento.Year = Business.Shared.Ano And x.DataPagamento.Month = Business.Shared.Mes).FirstOrDefault
@@ -150,7 +150,7 @@ Partial Public Class CalculoForm
                         TRABALHOU += resc.Horas
                     End If
                 Else
-                    Dim soma = lancamentoMensalList.Where(Function(x) x.IdItem = item.Codigo).Sum(Function(x) x.Horas)
+                    Dim soma = lancamentoMensalList.Where(Function(x) x.Item = item.Codigo).Sum(Function(x) x.Horas)
                     TRABALHOU += soma
                 End If
 
@@ -204,7 +204,7 @@ Partial Public Class CalculoForm
 
     Sub BuscaDiasLicencaEleicaoPreventivo(funcionarioAtual As Funcionario)
         Dim a = (From x In afastamentoList
-                        Where x.IdBeneficiario = funcionarioAtual.Codigo AndAlso
+                        Where x.Funcionario = funcionarioAtual.Codigo AndAlso
                             (x.Motivo = "35" OrElse x.Motivo = "36" OrElse x.Motivo = "37")
                         Order By x.Codigo)
         For Each lancAfas In a
@@ -299,7 +299,7 @@ Partial Public Class CalculoForm
 
         ' A monthly entry for item 375 overrides the computed days, and with several entries the
         ' last one wins.
-        Dim a = lancamentoMensalList.Where(Function(x) x.IdItem = 375).ToList
+        Dim a = lancamentoMensalList.Where(Function(x) x.Item = 375).ToList
         If a.Count > 0 Then
             For Each lancMens In a
                 DiasAfast = Convert.ToInt32(lancMens.Horas)
@@ -347,7 +347,7 @@ Partial Public Class CalculoForm
 
         ' Picks the first earlier sick leave in list order and counts from its start to the
         ' earlier of its return and the previous month's last day, end exclusive.
-        Dim afast1 = afastamentoList.Where(Function(x) x.IdBeneficiario = funcionarioAtual.Codigo AndAlso
+        Dim afast1 = afastamentoList.Where(Function(x) x.Funcionario = funcionarioAtual.Codigo AndAlso
             (x.Motivo = "40" OrElse x.Motivo = "10" OrElse x.Motivo = "20" OrElse x.Motivo = "30") AndAlso
             x.Inicio < INICIO).FirstOrDefault
 
@@ -356,7 +356,7 @@ Partial Public Class CalculoForm
             Dim final As Date = If(afast1.Retorno > dtPrimeiroDia, dtPrimeiroDia, afast1.Retorno)
             Dim diff = DateDiff("d", afast1.Inicio, final)
 
-            Dim afast2 = afastamentoList.Where(Function(x) x.IdBeneficiario = funcionarioAtual.Codigo AndAlso
+            Dim afast2 = afastamentoList.Where(Function(x) x.Funcionario = funcionarioAtual.Codigo AndAlso
             (x.Motivo = "40" OrElse x.Motivo = "10" OrElse x.Motivo = "20" OrElse x.Motivo = "30") AndAlso
             x.Inicio = DateSerial(Year(x.Retorno), Month(x.Retorno), 1)).FirstOrDefault
             If afast2 IsNot Nothing Then

@@ -144,7 +144,7 @@ Partial Public Class CalculoForm
         ' Only items that already appear in the employee's monthly calculations are averaged.
         Dim itensSalarioMaternidade As List(Of Item) = itemList.Where(Function(x) calculoItens.Contains(x.Codigo)).ToList
 
-        Dim licencas As IEnumerable(Of Afastamento) = afastamentoList.Where(Function(x) x.Situacao = TpAfastamento.MATERNIDADE Or x.Dias120 = True)
+        Dim licencas As IEnumerable(Of Afastamento) = afastamentoList.Where(Function(x) x.MotivoTipo = TpAfastamento.MATERNIDADE)
         ' Sorting descending means this picks the most recently started leave, not the earliest.
         Dim primeiraLicenca As Afastamento = licencas.OrderByDescending(Function(x) x.Inicio).FirstOrDefault
         Dim inicioLicenca As New Date

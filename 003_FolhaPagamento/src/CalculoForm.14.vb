@@ -20,7 +20,7 @@ Partial Public Class CalculoForm
                 InconsistenciaCalculo += 1
                 calculoTextBox.Text &= vbCrLf & "Funcionário: " & funcionarioAtual.Codigo & " - " & funcionarioAtual.Nome & ". Não foi encontrado nenhum item definido com código de tabela 41 - Auxílio Doença, o cálculo não será efetuado automaticamente!" & vbCrLf
             Else
-                contar = bloqueioList.Where(Function(x) x.CodigoFuncionario = funcionarioAtual.Codigo And x.CodigoItem = custom2.Codigo).Count
+                contar = bloqueioList.Where(Function(x) x.Funcionario = funcionarioAtual.Codigo And x.Item = custom2.Codigo).Count
                 If contar = 0 Then
                     If TipoCalc = "D" Then
                         ' Trab is Int64, so the decimal month count is rounded to a whole number

@@ -66,7 +66,7 @@ Partial Public Class CalculoForm
                 Else
                     Dim lancamentoMensalLista As LancamentoMensal = (From lancamentoMensal As LancamentoMensal In lancamentoMensalList
                                                                      Where
-                                lancamentoMensal.FuncionarioCodigo = Funcionario.Codigo And
+                                lancamentoMensal.Funcionario = Funcionario.Codigo And
                                 lancamentoMensal.Monetario = Lancamento.MONETARIO.SIM).FirstOrDefault()
 
                     If Not lancamentoMensalLista Is Nothing Then
@@ -82,7 +82,7 @@ Partial Public Class CalculoForm
                 End If
             ElseIf Not TipoCalc = "REC" Then
                 contar = (From lancamentoMensal As LancamentoMensal In lancamentoMensalList
-                          Where lancamentoMensal.FuncionarioCodigo = Funcionario.Codigo And
+                          Where lancamentoMensal.Funcionario = Funcionario.Codigo And
                                 lancamentoMensal.Monetario = Lancamento.MONETARIO.SIM).Count()
                 If contar > 0 Then
                     Dim lancamentoMensalLista As LancamentoMensal
@@ -91,15 +91,15 @@ Partial Public Class CalculoForm
                     If Business.Shared.Movimento = 98 Then
                         lancamentoMensalLista = (From lancamentoMensal As LancamentoMensal In lancamentoMensalList
                                                  Where
-                                        lancamentoMensal.FuncionarioCodigo = Funcionario.Codigo And
+                                        lancamentoMensal.Funcionario = Funcionario.Codigo And
                                         lancamentoMensal.Monetario = Lancamento.MONETARIO.SIM And
-                                        lancamentoMensal.Cancela = Item.Codigo).FirstOrDefault()
+                                        lancamentoMensal.Item = Item.Codigo).FirstOrDefault()
                     Else
                         lancamentoMensalLista = (From lancamentoMensal As LancamentoMensal In lancamentoMensalList
                                                  Where
-                                        lancamentoMensal.FuncionarioCodigo = Funcionario.Codigo And
+                                        lancamentoMensal.Funcionario = Funcionario.Codigo And
                                         lancamentoMensal.Monetario = Lancamento.MONETARIO.SIM And
-                                        lancamentoMensal.ItemCodigo = Item.Codigo).FirstOrDefault()
+                                        lancamentoMensal.Item = Item.Codigo).FirstOrDefault()
                     End If
 
                     If Not lancamentoMensalLista Is Nothing Then
@@ -360,8 +360,8 @@ Partial Public Class CalculoForm
                 Else
                     Dim lancamentoMensalLista As LancamentoMensal = (From lancamentoMensal As LancamentoMensal In lancamentoMensalList
                                                                      Where
-                                lancamentoMensal.FuncionarioCodigo = Funcionario.Codigo And
-                                lancamentoMensal.ItemCodigo = Item.Codigo).FirstOrDefault()
+                                lancamentoMensal.Funcionario = Funcionario.Codigo And
+                                lancamentoMensal.Item = Item.Codigo).FirstOrDefault()
 
                     If Not lancamentoMensalLista Is Nothing Then
                         VALOR_SEXTORESCISAO = lancamentoMensalLista.Horas
@@ -376,8 +376,8 @@ Partial Public Class CalculoForm
                 Else
                     Dim lancamentoMensalLista As LancamentoMensal = (From lancamentoMensal As LancamentoMensal In lancamentoMensalList
                                                                      Where
-                                lancamentoMensal.FuncionarioCodigo = Funcionario.Codigo And
-                                lancamentoMensal.ItemCodigo = Item.Codigo).FirstOrDefault()
+                                lancamentoMensal.Funcionario = Funcionario.Codigo And
+                                lancamentoMensal.Item = Item.Codigo).FirstOrDefault()
 
                     If Not lancamentoMensalLista Is Nothing Then
                         VALOR_SEXTORESCISAO = lancamentoMensalLista.Horas
@@ -390,8 +390,8 @@ Partial Public Class CalculoForm
                 Dim lancamentoMensalLista As LancamentoMensal =
                     (From lancamentoMensal As LancamentoMensal In lancamentoMensalList
                      Where
-                                lancamentoMensal.FuncionarioCodigo = Funcionario.Codigo And
-                                lancamentoMensal.ItemCodigo = Item.Codigo).FirstOrDefault()
+                                lancamentoMensal.Funcionario = Funcionario.Codigo And
+                                lancamentoMensal.Item = Item.Codigo).FirstOrDefault()
 
                 If Not lancamentoMensalLista Is Nothing Then
                     VALOR_SEXTORESCISAO = lancamentoMensalLista.Horas
@@ -452,8 +452,8 @@ Partial Public Class CalculoForm
                 If codigoFixo <> "3" Or Convert.ToString(codigoFixo) = "" Then
 
                     Dim lancamentoFixoLista As LancamentoFixo = (From lancamentoFixo As LancamentoFixo In lancamentoFixoList
-                                                                 Where lancamentoFixo.FuncionarioCodigo = Funcionario.Codigo And
-                                lancamentoFixo.ItemCodigo = Item.Codigo).FirstOrDefault()
+                                                                 Where lancamentoFixo.Funcionario = Funcionario.Codigo And
+                                lancamentoFixo.Item = Item.Codigo).FirstOrDefault()
 
                     If Not lancamentoFixoLista Is Nothing Then
                         VALOR_DO_FIXO = CDec(lancamentoFixoLista.Valor)
@@ -484,7 +484,7 @@ Partial Public Class CalculoForm
                             If TRABALHOU < 30 Then
 
                                 baseCalculoObj = (From baseCalculo As BaseCalculo In baseCalculoList
-                                                  Where baseCalculo.Codigo = Item.CodigoBase).FirstOrDefault()
+                                                  Where baseCalculo.Item = Item.Codigo).FirstOrDefault()
 
                                 If Not baseCalculoObj Is Nothing Then
                                     If baseCalculoObj.Proporcional = 1 Then
@@ -613,8 +613,8 @@ Partial Public Class CalculoForm
             Else
 
                 Dim lancamentoFixoLista As LancamentoFixo = (From lancamentoFixo As LancamentoFixo In lancamentoFixoList
-                                                             Where lancamentoFixo.FuncionarioCodigo = Funcionario.Codigo And
-                                lancamentoFixo.ItemCodigo = Item.Codigo).FirstOrDefault()
+                                                             Where lancamentoFixo.Funcionario = Funcionario.Codigo And
+                                lancamentoFixo.Item = Item.Codigo).FirstOrDefault()
 
                 If Not lancamentoFixoLista Is Nothing Then
 

@@ -28,7 +28,7 @@ Partial Public Class CalculoForm
 
         ' Base is a form field, so it is reset on every call before accumulating.
         Base = 0
-        For Each baseCalc In baseCalculoList.Where(Function(x) x.ItemDehBase = BHT).ToList
+        For Each baseCalc In baseCalculoList.Where(Function(x) x.Item = BHT).ToList
             If TipoCalc = "D" Then
                 Dim calc = New CalculoBusiness().GetCalculo13Anterior(Ano, Mes, funcionarioAtual.Codigo, baseCalc.ItemBase).FirstOrDefault
                 If Not calc Is Nothing Then
@@ -149,7 +149,7 @@ Partial Public Class CalculoForm
         If itemAtual.Rescisao = "Último Salário" Then
             ' Month is padded to two digits, so month 3 becomes "03".
             Dim ano_mes = [Shared].Ano & [Shared].Mes.ToString.PadLeft(2, "0"c)
-            Dim ultimoMensal = New CalculoBusiness _
+            Dim ultimoMensal = New CalculoBusiness() _
            .GetCalculoMensal(funcionarioAtual.Codigo, itemAtual.Codigo, False, True, 0, 0, 0, Nothing, Nothing).Where(Function(x) x.Ano & x.Mes = ano_mes).OrderByDescending(Function(x) x.Ano And x.Mes).FirstOrDefault
 
             ' Without a salary item in the current month, Horas and Total keep their previous

@@ -14,7 +14,7 @@ Partial Public Class CalculoForm
 
     Public Sub ALIMENTA_CALCULAR99(ByVal funcionarioAtual As Funcionario)
         Dim lancMensalList As List(Of LancamentoMensal) = (From lancamentoMensal As LancamentoMensal In lancamentoMensalList
-                                                           Where lancamentoMensal.CodigoFuncionario = funcionarioAtual.Codigo).ToList()
+                                                           Where lancamentoMensal.Funcionario = funcionarioAtual.Codigo).ToList()
         Dim lancFixoList As List(Of LancamentoFixo) = (From lan As LancamentoFixo In lancamentoFixoList
                                                    Where lan.Funcionario = funcionarioAtual.Codigo).ToList()
         Dim oLancamento13Business As New Lancamento13Business()
@@ -174,7 +174,7 @@ Partial Public Class CalculoForm
                 If itemBO.Rescisao <> "Não" Then
                     Dim rescisao As Calculo = New CalculoBusiness().GetCalculoRescisorio(funcionarioAtual.Codigo, itemBO.Codigo).FirstOrDefault
                     If rescisao Is Nothing Then
-1:                      contar = bloqueioList.Where(Function(x) x.CodigoItem = itemBO.Codigo).Count
+1:                      contar = bloqueioList.Where(Function(x) x.Item = itemBO.Codigo).Count
                         If contar > 0 Then
                             Return True
                         Else

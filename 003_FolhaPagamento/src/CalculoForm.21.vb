@@ -243,7 +243,7 @@ proximo:    Next
 
                 If Funcao.Provimento <> "3" Then
                     Total = itemAtual.ValorReferencia
-                    If Empresa = 15 Then
+                    If [Shared].Empresa = 15 Then
                         Total = INCORP_RALNOBEX(Total, funcionarioAtual, Funcao)
                     End If
                     Grava12(funcionarioAtual, itemAtual)

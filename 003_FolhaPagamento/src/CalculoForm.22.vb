@@ -38,14 +38,14 @@ Partial Public Class CalculoForm
 
                     BASE_DE_CALCULO(funcionarioAtual, itemAtual)
 
-                    Dim faixaSalarial = faixaSalarialList.Where(Function(x) x.Campo = funcionarioAtual.FuncaoComissao).FirstOrDefault
+                    Dim faixaSalarial = faixaSalarialList.Where(Function(x) x.Codigo = funcionarioAtual.FuncaoComissao).FirstOrDefault
                     If faixaSalarial Is Nothing Then
                         MsgBox("Funcionário " & funcionarioAtual.Codigo & "-" & funcionarioAtual.Nome & ", está sem faixa salarial da função comissionada.", vbCritical)
                         canccalc = True
                         Exit Sub
 
                     End If
-                    Dim faixaSalarial1a4 = faixaSalarialList.Where(Function(x) x.Campo = "1a4").FirstOrDefault
+                    Dim faixaSalarial1a4 = faixaSalarialList.Where(Function(x) x.Codigo = "1a4").FirstOrDefault
 
                     Dim funcionarioCreditoRemuneratorio = funcionarioList.Where(Function(g) g.Codigo = funcionarioAtual.Codigo And g.TipoFolha.ToUpper() = "C").FirstOrDefault
                     If funcionarioCreditoRemuneratorio IsNot Nothing Then

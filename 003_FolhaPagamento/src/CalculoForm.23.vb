@@ -200,7 +200,7 @@ Partial Public Class CalculoForm
                             If TRABALHOU > 0 And
                                 (JORESP = parcialTempoServHora Or
                                 DiasMaternidade > 0 Or DiasProMaternidade > 0) Or
-                                TRABALHOU > 0 And IdTipoCalculo = TipoCalculo.Ferias Then
+                                TRABALHOU > 0 And IdTipoCalculo = 40 Then
                                 Total = (Total / 30) * TRABALHOU
                             End If
                         Else

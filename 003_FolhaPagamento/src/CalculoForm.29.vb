@@ -28,7 +28,7 @@ Partial Public Class CalculoForm
 
         If funcaoAtual.EvolucaoFuncional = "S" Then
 
-            If Empresa = Empresas.ZenreLio Then
+            If [Shared].Empresa = Empresas.ZenreLio Then
 
                 Total = 0
                 ADIC_VALOR_EVOLUCAOFUNCIONAL(funcionarioAtual, itemAtual)
@@ -139,7 +139,7 @@ Partial Public Class CalculoForm
                     Total = (Total / 30) * TRABALHOU
                 End If
 
-                If TipoCalc = "REC" And Empresa <> Empresas.ZenreLio Then
+                If TipoCalc = "REC" And [Shared].Empresa <> Empresas.ZenreLio Then
                     Total = (Total / 30) * TRABALHOU
                 End If
 
@@ -169,7 +169,7 @@ Partial Public Class CalculoForm
         Dim funcaoAtual As Funcao = funcaoList.Where(Function(x) x.Codigo = CodFuncao).FirstOrDefault
         FxIni = funcaoAtual.FaixaInicial
 
-        If Empresa = Empresas.ZenreLio Then 'Começo da Evolução Funcional
+        If [Shared].Empresa = Empresas.ZenreLio Then 'Começo da Evolução Funcional
 
             ' Staff admitted before the cutoff count service from the cutoff, and everyone else
             ' from admission. DataFim is set only for ZenreLio.
@@ -249,7 +249,7 @@ Partial Public Class CalculoForm
         Dim oCalculoBD = New CalculoBusiness().GetCalculoAnual(funcionarioAtual.Codigo, Nothing)
         ' This only uses entries from the calendar year before dismissal, for the listed table
         ' codes.
-        Dim oCalculos = From c In oCalculoBD Where (c.Ano = Year(DateAdd(DateInterval.Year, -1, funcionarioAtual.DataDemissao))) AndAlso (c.CodigoTabela = "2" Or c.CodigoTabela = "19" Or c.CodigoTabela = "35" Or c.CodigoTabela = "36" Or c.CodigoTabela = "37" Or c.CodigoTabela = "40" Or c.CodigoTabela = "55")
+        Dim oCalculos = From c In oCalculoBD Where (c.Ano = Year(DateAdd(DateInterval.Year, -1, funcionarioAtual.DataDemissao.Value))) AndAlso (c.CodigoTabela = "2" Or c.CodigoTabela = "19" Or c.CodigoTabela = "35" Or c.CodigoTabela = "36" Or c.CodigoTabela = "37" Or c.CodigoTabela = "40" Or c.CodigoTabela = "55")
 
         Dim oCalculoList = oCalculos.ToList
 

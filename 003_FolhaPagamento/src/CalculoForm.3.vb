@@ -22,7 +22,7 @@ Partial Public Class CalculoForm
             mesAnterior = Business.[Shared].Mes - 1
         End If
 
-        For Each bc In (From x In baseCalculoList Where x.CodigoFuncionario = funcionarioAtual.Codigo And x.ItemPrincipal = itemAtual.Codigo Order By x.ItemBase).ToList
+        For Each bc In (From x In baseCalculoList Where x.Item = itemAtual.Codigo Order By x.ItemBase).ToList
             Dim itemBase As New Item
             ' Each base item must exist in itemList, or the next check throws
             ' NullReferenceException.
@@ -45,7 +45,7 @@ Partial Public Class CalculoForm
                         If mesesProporcional13 IsNot Nothing AndAlso mesesProporcional13 <> 12 AndAlso itemAtual.CodigoTabela = "42" Then
                             ' An item with CodTabelaOriginal "41" must exist in itemList, or this
                             ' line throws.
-                            Dim CodItemBase = itemList.Where(Function(i) i.CodTabelaOriginal = "41").FirstOrDefault.CodigoTabela
+                            Dim CodItemBase = itemList.Where(Function(i) i.CodigoTabela = "41").FirstOrDefault.CodigoTabela
                             If bc.Proporcional = 2 Then
                                 ' Proporcional = 2 scales the value to 30 hours. For example, 600
                                 ' * 30 / 20 gives 900. Zero Horas throws DivideByZeroException.

@@ -50,7 +50,7 @@ Partial Public Class CalculoForm
                 calculoList = New CalculoBusiness().GetCalculoRescisorio(FuncionarioMultiploVinculo.Codigo, Nothing)
             End If
 
-            For Each calculo In calculoList
+            For Each calculo As Calculo In calculoList
                 Dim contaMultVinc, MultVinc As Integer
                 Dim itemAtualBase As Item
 

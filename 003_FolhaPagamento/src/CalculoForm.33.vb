@@ -283,7 +283,7 @@ Partial Public Class CalculoForm
     End Sub
     Public Sub DSR(ByVal funcionarioAtual As Funcionario, ByVal itemAtual As Item)
         ' Distinct keeps a base item listed twice from adding its annual values twice.
-        Dim codigosItensBase As List(Of Integer) = baseCalculoList.Where(Function(x) x.ItemCadastro = itemAtual.Codigo AndAlso CalculoBusiness.ItemIntegraBaseDeCalculo(funcionarioAtual, itemAtual, x.ItemBase)).Select(Function(x) x.ItemBase).Distinct().ToList()
+        Dim codigosItensBase As List(Of Integer) = baseCalculoList.Where(Function(x) x.Item = itemAtual.Codigo AndAlso CalculoBusiness.ItemIntegraBaseDeCalculo(funcionarioAtual, itemAtual, x.ItemBase)).Select(Function(x) x.ItemBase).Distinct().ToList()
 
         If Not codigosItensBase.Any() Then
             Exit Sub

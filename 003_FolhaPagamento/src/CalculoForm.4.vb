@@ -28,9 +28,9 @@ Partial Public Class CalculoForm
                 Dim ValorFerias As Decimal
                 ValorFerias = 0
                 Dim baseCalculoGrid As List(Of Business.BaseCalculo)
-                baseCalculoGrid = Me.baseCalculoList.Where(Function(y) y.Codigo = itemAtual.Codigo).ToList
+                baseCalculoGrid = Me.baseCalculoList.Where(Function(y) y.Item = itemAtual.Codigo).ToList
                 For Each linhaBC As BaseCalculo In baseCalculoGrid
-                    Dim itemAtualBC As Item = itemList.Where(Function(x) x.Codigo = linhaBC.Referencia).FirstOrDefault
+                    Dim itemAtualBC As Item = itemList.Where(Function(x) x.Codigo = linhaBC.ItemBase).FirstOrDefault
                     If Me.TipoCalc = "D" Then 'Calculo de 13o
                         Dim CalculoMensal13 As Calculo = New Business.CalculoBusiness().GetCalculo13(funcionarioAtual.Codigo, itemAtual.Codigo).FirstOrDefault
                         Dim CodTab As String = itemAtualBC.CodigoTabela

@@ -170,7 +170,7 @@ Partial Public Class CalculoForm
                     ' DiasAfast instead of by maternity days. Example: Total 3000, TRABALHOU 20,
                     ' DiasAfast 10 gives 1000.00 and leaves 2000 in Total. When TRABALHOU is 30,
                     ' nothing is recomputed here.
-                    If Empresa = "28" Then
+                    If [Shared].Empresa = 28 Then
                         If TRABALHOU <> 30 Then
                             If TRABALHOU + DiasAfast <> 30 Then
                                 Dim DiasTrab As Integer
@@ -276,7 +276,7 @@ Partial Public Class CalculoForm
                     If TRABALHOU = 15 Then
                         valorAtual = CDec(FormatNumber(Total / 30 * DiasAfast, 2))
                     End If
-                    If Empresa = "28" Then
+                    If [Shared].Empresa = 28 Then
                         If TRABALHOU <> 30 Then
                             If TRABALHOU + DiasAfast <> 30 Then
                                 Dim DiasTrab As Integer

@@ -16,6 +16,8 @@ Partial Public Class CalculoForm
 
 
             movimentacaoativaGlobal = False
+            ' The form's ano/mes fields hide [Shared].Ano/Mes in the routines that import Business.[Shared].
+            ano = [Shared].Ano : mes = [Shared].Mes
             If TipoCalc = "REC" Then LimparVariaveis()
 
             ' "basecalcular" is set further down during one employee's run and is cleared at the
@@ -58,7 +60,7 @@ Partial Public Class CalculoForm
                 Dim Anos = 0
 
                 Dim tempoAnteriorList = New TempoAnteriorBusiness().List(funcionarioAtual.Codigo)
-                For Each tempoAnterior In tempoAnteriorList
+                For Each tempoAnterior As Business.TempoAnterior In tempoAnteriorList
                     If tempoAnterior.Ano IsNot Nothing Then
                         Anos += tempoAnterior.Ano
                     End If
@@ -191,7 +193,7 @@ calcatividade:
                         ' With monthly entries, DataDemissao must be set, since .Value is read.
                         ' Without entries the month stays 0, so only REC can reach the first
                         ' branch.
-                        contar = lancamentoMensalList.Where(Function(x) x.Codigo = funcionarioAtual.Codigo).Count
+                        contar = lancamentoMensalList.Where(Function(x) x.Funcionario = funcionarioAtual.Codigo).Count
                         Dim mesCalculo As Nullable(Of Integer) = 0
                         Dim anoCalculo As Nullable(Of Integer) = 0
                         If contar > 0 Then

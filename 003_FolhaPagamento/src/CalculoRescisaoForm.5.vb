@@ -345,7 +345,7 @@ Partial Public Class CalculoRescisaoForm
 
                 ' Holidays are matched by month only, whatever their year. Each one moves a day
                 ' from working days to rest days.
-                Dim feri = New FeriadoBusiness().List().Where(Function(y) CDate(y.Data).Month = mesCalculo).ToList
+                Dim feri = New FeriadoBusiness().List().Where(Function(y) CDate(y.DataFeriado).Month = mesCalculo).ToList
 
                 CONTADOR_FERIADOS_S = feri.Count
 

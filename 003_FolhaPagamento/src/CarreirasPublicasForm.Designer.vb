@@ -39,11 +39,20 @@ Partial Class CarreirasPublicasForm
         Me.codigoTextBox = New System.Windows.Forms.TextBox()
         Me.label2 = New System.Windows.Forms.Label()
         Me.descricaoTextBox = New System.Windows.Forms.TextBox()
+        Me.label3 = New System.Windows.Forms.Label()
+        Me.atoTextBox = New System.Windows.Forms.TextBox()
+        Me.atoDescricaoTextBox = New System.Windows.Forms.TextBox()
+        Me.label4 = New System.Windows.Forms.Label()
+        Me.situacaoComboBox = New System.Windows.Forms.ComboBox()
+        Me.incluirAtoButton = New System.Windows.Forms.Button()
+        Me.removerAtoButton = New System.Windows.Forms.Button()
+        Me.legislacaoDataGridView = New System.Windows.Forms.DataGridView()
         Me.Label10 = New System.Windows.Forms.Label()
         Me.ShapeContainer1 = New Microsoft.VisualBasic.PowerPacks.ShapeContainer()
         Me.principalFrame = New Microsoft.VisualBasic.PowerPacks.RectangleShape()
         Me.botoesToolStrip.SuspendLayout()
         Me.principalPanel.SuspendLayout()
+        CType(Me.legislacaoDataGridView, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'botoesToolStrip
@@ -155,11 +164,19 @@ Partial Class CarreirasPublicasForm
         Me.principalPanel.Controls.Add(Me.codigoTextBox)
         Me.principalPanel.Controls.Add(Me.label2)
         Me.principalPanel.Controls.Add(Me.descricaoTextBox)
+        Me.principalPanel.Controls.Add(Me.label3)
+        Me.principalPanel.Controls.Add(Me.atoTextBox)
+        Me.principalPanel.Controls.Add(Me.atoDescricaoTextBox)
+        Me.principalPanel.Controls.Add(Me.label4)
+        Me.principalPanel.Controls.Add(Me.situacaoComboBox)
+        Me.principalPanel.Controls.Add(Me.incluirAtoButton)
+        Me.principalPanel.Controls.Add(Me.removerAtoButton)
+        Me.principalPanel.Controls.Add(Me.legislacaoDataGridView)
         Me.principalPanel.Controls.Add(Me.Label10)
         Me.principalPanel.Controls.Add(Me.ShapeContainer1)
         Me.principalPanel.Location = New System.Drawing.Point(7, 28)
         Me.principalPanel.Name = "principalPanel"
-        Me.principalPanel.Size = New System.Drawing.Size(556, 63)
+        Me.principalPanel.Size = New System.Drawing.Size(556, 240)
         Me.principalPanel.TabIndex = 20
         '
         'label1
@@ -196,10 +213,89 @@ Partial Class CarreirasPublicasForm
         Me.descricaoTextBox.Size = New System.Drawing.Size(463, 21)
         Me.descricaoTextBox.TabIndex = 3
         '
+        'label3
+        '
+        Me.label3.AutoSize = True
+        Me.label3.Location = New System.Drawing.Point(4, 44)
+        Me.label3.Name = "label3"
+        Me.label3.Size = New System.Drawing.Size(78, 13)
+        Me.label3.TabIndex = 4
+        Me.label3.Text = "Ato Normativo"
+        '
+        'atoTextBox
+        '
+        Me.atoTextBox.Location = New System.Drawing.Point(7, 60)
+        Me.atoTextBox.MaxLength = 6
+        Me.atoTextBox.Name = "atoTextBox"
+        Me.atoTextBox.Size = New System.Drawing.Size(60, 21)
+        Me.atoTextBox.TabIndex = 5
+        '
+        'atoDescricaoTextBox
+        '
+        Me.atoDescricaoTextBox.BackColor = System.Drawing.SystemColors.ControlLight
+        Me.atoDescricaoTextBox.Location = New System.Drawing.Point(73, 60)
+        Me.atoDescricaoTextBox.Name = "atoDescricaoTextBox"
+        Me.atoDescricaoTextBox.ReadOnly = True
+        Me.atoDescricaoTextBox.Size = New System.Drawing.Size(220, 21)
+        Me.atoDescricaoTextBox.TabIndex = 6
+        Me.atoDescricaoTextBox.TabStop = False
+        '
+        'label4
+        '
+        Me.label4.AutoSize = True
+        Me.label4.Location = New System.Drawing.Point(296, 44)
+        Me.label4.Name = "label4"
+        Me.label4.Size = New System.Drawing.Size(48, 13)
+        Me.label4.TabIndex = 7
+        Me.label4.Text = "Situação"
+        '
+        'situacaoComboBox
+        '
+        Me.situacaoComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.situacaoComboBox.FormattingEnabled = True
+        Me.situacaoComboBox.Items.AddRange(New Object() {"1 - Criação", "2 - Extinção", "3 - Reestruturação"})
+        Me.situacaoComboBox.Location = New System.Drawing.Point(299, 60)
+        Me.situacaoComboBox.Name = "situacaoComboBox"
+        Me.situacaoComboBox.Size = New System.Drawing.Size(105, 21)
+        Me.situacaoComboBox.TabIndex = 8
+        '
+        'incluirAtoButton
+        '
+        Me.incluirAtoButton.Location = New System.Drawing.Point(410, 59)
+        Me.incluirAtoButton.Name = "incluirAtoButton"
+        Me.incluirAtoButton.Size = New System.Drawing.Size(65, 23)
+        Me.incluirAtoButton.TabIndex = 9
+        Me.incluirAtoButton.Text = "Incluir"
+        Me.incluirAtoButton.UseVisualStyleBackColor = True
+        '
+        'removerAtoButton
+        '
+        Me.removerAtoButton.Location = New System.Drawing.Point(481, 59)
+        Me.removerAtoButton.Name = "removerAtoButton"
+        Me.removerAtoButton.Size = New System.Drawing.Size(65, 23)
+        Me.removerAtoButton.TabIndex = 10
+        Me.removerAtoButton.Text = "Remover"
+        Me.removerAtoButton.UseVisualStyleBackColor = True
+        '
+        'legislacaoDataGridView
+        '
+        Me.legislacaoDataGridView.AllowUserToAddRows = False
+        Me.legislacaoDataGridView.AllowUserToDeleteRows = False
+        Me.legislacaoDataGridView.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
+        Me.legislacaoDataGridView.BackgroundColor = System.Drawing.Color.White
+        Me.legislacaoDataGridView.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.legislacaoDataGridView.Location = New System.Drawing.Point(7, 88)
+        Me.legislacaoDataGridView.Name = "legislacaoDataGridView"
+        Me.legislacaoDataGridView.ReadOnly = True
+        Me.legislacaoDataGridView.RowHeadersVisible = False
+        Me.legislacaoDataGridView.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.legislacaoDataGridView.Size = New System.Drawing.Size(539, 130)
+        Me.legislacaoDataGridView.TabIndex = 11
+        '
         'Label10
         '
         Me.Label10.AutoSize = True
-        Me.Label10.Location = New System.Drawing.Point(435, 44)
+        Me.Label10.Location = New System.Drawing.Point(435, 221)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(114, 13)
         Me.Label10.TabIndex = 31
@@ -211,7 +307,7 @@ Partial Class CarreirasPublicasForm
         Me.ShapeContainer1.Margin = New System.Windows.Forms.Padding(0)
         Me.ShapeContainer1.Name = "ShapeContainer1"
         Me.ShapeContainer1.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.principalFrame})
-        Me.ShapeContainer1.Size = New System.Drawing.Size(554, 61)
+        Me.ShapeContainer1.Size = New System.Drawing.Size(554, 238)
         Me.ShapeContainer1.TabIndex = 32
         Me.ShapeContainer1.TabStop = False
         '
@@ -221,13 +317,13 @@ Partial Class CarreirasPublicasForm
         Me.principalFrame.Location = New System.Drawing.Point(2, 2)
         Me.principalFrame.Name = "principalFrame"
         Me.principalFrame.SelectionColor = System.Drawing.Color.Transparent
-        Me.principalFrame.Size = New System.Drawing.Size(549, 56)
+        Me.principalFrame.Size = New System.Drawing.Size(549, 233)
         '
         'CarreirasPublicasForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(571, 99)
+        Me.ClientSize = New System.Drawing.Size(571, 276)
         Me.Controls.Add(Me.botoesToolStrip)
         Me.Controls.Add(Me.principalPanel)
         Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -238,6 +334,7 @@ Partial Class CarreirasPublicasForm
         Me.Text = "Cadastro de Carreiras Públicas [CarreirasPublicasForm]"
         Me.botoesToolStrip.ResumeLayout(False)
         Me.botoesToolStrip.PerformLayout()
+        CType(Me.legislacaoDataGridView, System.ComponentModel.ISupportInitialize).EndInit()
         Me.principalPanel.ResumeLayout(False)
         Me.principalPanel.PerformLayout()
         Me.ResumeLayout(False)
@@ -261,6 +358,14 @@ Partial Class CarreirasPublicasForm
     Friend WithEvents codigoTextBox As System.Windows.Forms.TextBox
     Friend WithEvents label2 As System.Windows.Forms.Label
     Friend WithEvents descricaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents label3 As System.Windows.Forms.Label
+    Friend WithEvents atoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents atoDescricaoTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents label4 As System.Windows.Forms.Label
+    Friend WithEvents situacaoComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents incluirAtoButton As System.Windows.Forms.Button
+    Friend WithEvents removerAtoButton As System.Windows.Forms.Button
+    Friend WithEvents legislacaoDataGridView As System.Windows.Forms.DataGridView
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
     Friend WithEvents principalFrame As Microsoft.VisualBasic.PowerPacks.RectangleShape

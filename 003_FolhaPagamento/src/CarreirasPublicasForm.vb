@@ -6,6 +6,10 @@ Public Class CarreirasPublicasForm
 
 #Region "Atributos"
     Dim operacao As OperacaoNet
+    ''' <summary>
+    ''' The acts (laws) that created, ended or restructured the career on screen, in the grid's order.
+    ''' </summary>
+    Dim legislacoes As New List(Of CarreirasPublicasLegislacao)
 #End Region
 
 #Region "Métodos"
@@ -19,6 +23,9 @@ Public Class CarreirasPublicasForm
         Dim negocio As New CarreirasPublicasBusiness
         If Not negocio.VerificaTabelaBanco() Then
             negocio.CreateTableCarreiraPublica()
+        End If
+        If Not (New CarreirasPublicasLegialacaoBusiness).VerificaTabelaBancoLegislacao() Then
+            Dim tabela As Boolean = (New CarreirasPublicasLegialacaoBusiness).CreateTableCarreiraPublicaLegislacao()
         End If
 
         ' Pega o ultimo
@@ -36,13 +43,24 @@ Public Class CarreirasPublicasForm
         If registro IsNot Nothing Then
             codigoTextBox.Text = registro.Codigo
             descricaoTextBox.Text = registro.Descricao
+            CarregarLegislacao()
         Else
             Limpar()
         End If
     End Sub
 
+    Private Sub CarregarLegislacao()
+        legislacoes = Nothing
+        If codigoTextBox.Text <> "" Then legislacoes = (New CarreirasPublicasLegialacaoBusiness).List(CInt(codigoTextBox.Text))
+        If legislacoes Is Nothing Then legislacoes = New List(Of CarreirasPublicasLegislacao)
+        legislacaoDataGridView.DataSource = legislacoes.Select(Function(l) New With {.Ato = l.IDAtosNormativo, l.Tipo, l.Numero, l.Ano, .Publicacao = l.Data.ToShortDateString, l.Situacao}).ToList
+    End Sub
+
     Private Sub Trava(ByVal estado As Botoes)
         Utils.Trava(botoesToolStrip, estado, principalFrame, Nothing)
+        ' Acts are linked at once, so they need a stored career: only while one is altered.
+        incluirAtoButton.Enabled = (estado = Botoes.Editar And operacao = OperacaoNet.Alteracao)
+        removerAtoButton.Enabled = incluirAtoButton.Enabled
         ' The code is the key of Update and Delete, so it is locked while a record is altered.
         If estado = Botoes.Editar And operacao = OperacaoNet.Alteracao Then
             codigoTextBox.ReadOnly = True
@@ -56,6 +74,9 @@ Public Class CarreirasPublicasForm
     Private Sub Limpar()
         codigoTextBox.Clear()
         descricaoTextBox.Clear()
+        atoTextBox.Clear()
+        situacaoComboBox.SelectedIndex = -1
+        CarregarLegislacao()
     End Sub
 
     Private Function AlimentaObjeto() As CarreirasPublicas
@@ -178,6 +199,51 @@ Public Class CarreirasPublicasForm
         End If
     End Sub
 
+    Private Sub incluirAtoButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles incluirAtoButton.Click
+        If atoTextBox.Text = "" Or atoDescricaoTextBox.Text = "" Then
+            MsgBox("Campo Ato Normativo inválido!", MsgBoxStyle.Information)
+            atoTextBox.Focus()
+        ElseIf situacaoComboBox.SelectedIndex = -1 Then
+            MsgBox("Campo Situação obrigatório em branco!", MsgBoxStyle.Information)
+            situacaoComboBox.Focus()
+        Else
+            Dim registro As New CarreirasPublicasLegislacao With {.IDCARREIRAPUBLICA = CInt(codigoTextBox.Text), .IDAtosNormativo = CInt(atoTextBox.Text), .Situacao = situacaoComboBox.Text}
+            ' An act already linked only has its situation changed.
+            If (New CarreirasPublicasLegialacaoBusiness).VerificaRegistro(registro.IDAtosNormativo, registro.IDCARREIRAPUBLICA) > 0 Then
+                If Not (New CarreirasPublicasLegialacaoBusiness).UpdateLegislacao(registro) Then MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
+            Else
+                Dim ok As Boolean = (New CarreirasPublicasLegialacaoBusiness).InsertLegislacao(registro)
+            End If
+            CarregarLegislacao()
+            atoTextBox.Clear()
+            situacaoComboBox.SelectedIndex = -1
+        End If
+    End Sub
+
+    Private Sub removerAtoButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles removerAtoButton.Click
+        ' The grid shows the list in the same order, so the row index is the list index.
+        If legislacaoDataGridView.CurrentRow Is Nothing Then Exit Sub
+        If MsgBox("Deseja realmente excluir esse ato normativo da carreira?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
+        If Not (New CarreirasPublicasLegialacaoBusiness).DeleteLegislacao(legislacoes(legislacaoDataGridView.CurrentRow.Index)) Then MsgBox("Erro ao excluir registro!", MsgBoxStyle.Critical)
+        CarregarLegislacao()
+    End Sub
+
+    Private Sub atoTextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles atoTextBox.TextChanged
+        ' The act's type, number and year follow the typed code.
+        Dim ato As AtoNormativo = If(atoTextBox.Text = "", Nothing, (New AtoNormativoBusiness).GetAtoNormativo(atoTextBox.Text))
+        atoDescricaoTextBox.Text = If(ato Is Nothing, "", ato.TipoDescricao & " " & ato.Numero & "/" & ato.Ano)
+    End Sub
+
+    Private Sub atoTextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles atoTextBox.KeyPress
+        If Utils.SoNumeros(Asc(e.KeyChar), "") = 0 Then e.Handled = True
+    End Sub
+
+    Private Sub atoTextBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles atoTextBox.KeyDown, situacaoComboBox.KeyDown
+        If e.KeyCode = Keys.Enter And sender Is atoTextBox Then situacaoComboBox.Focus()
+        If e.KeyCode = Keys.Enter And sender Is situacaoComboBox Then incluirAtoButton.PerformClick()
+        If e.KeyCode = Keys.Delete And sender Is situacaoComboBox Then situacaoComboBox.SelectedIndex = -1
+    End Sub
+
     Private Sub imprimirButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imprimirButton.Click
         Dim relatorio As New StiReport
         Dim lista As List(Of CarreirasPublicas) = (New CarreirasPublicasBusiness).List
@@ -188,6 +254,7 @@ Public Class CarreirasPublicasForm
         relatorio.Dictionary.Variables("usuario").Value = Business.[Shared].Usuario
         relatorio.RegData("Firma", firma)
         relatorio.RegData("CarreirasPublicas", lista)
+        relatorio.RegData("CarreirasPublicasLegislacao", (New CarreirasPublicasLegialacaoBusiness).CarreirasPublicasLegislacaoList)
         relatorio.Compile()
         relatorio.Show()
     End Sub

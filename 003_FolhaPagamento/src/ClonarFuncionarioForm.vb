@@ -72,7 +72,7 @@ Public Class ClonarFuncionarioForm
         Close()
     End Sub
 
-    Private Sub firmaTextBox_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles firmaTextBox.Validated
+    Private Sub firmaTextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles firmaTextBox.TextChanged
         SugereCodigo()
     End Sub
 

@@ -100,9 +100,13 @@ Public Class ComprovanteRendimentoForm
             dialogo.Title = "Arquivo da DIRF"
             dialogo.Filter = "Arquivos texto (*.txt)|*.txt|Todos (*.*)|*.*"
             If dialogo.ShowDialog <> DialogResult.OK Then Exit Sub
-            arquivoTextBox.Text = dialogo.FileName
+            Abrir(dialogo.FileName)
         End Using
-        comprovanteList = LerDirf(arquivoTextBox.Text)
+    End Sub
+
+    Public Sub Abrir(ByVal arquivo As String)
+        arquivoTextBox.Text = arquivo
+        comprovanteList = LerDirf(arquivo)
         If comprovanteList.Count = 0 Then MsgBox("Nenhum beneficiário encontrado no arquivo!", MsgBoxStyle.Information)
         Carregar()
     End Sub

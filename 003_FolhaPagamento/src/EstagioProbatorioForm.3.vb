@@ -501,7 +501,7 @@ b:
                                 ' UI thread.
                                 Application.DoEvents()
 
-                                For Each item In lista
+                                For Each item As FuncionarioEstagioProbatorio In lista
                                     Dim reportParcial As New StiReport
                                     Dim Firma = New FirmaBusiness().GetFirma
 
@@ -542,7 +542,7 @@ b:
                                 RelatorioProgressBar.Properties.Maximum = lista.Count
                                 Application.DoEvents()
 
-                                For Each item In lista
+                                For Each item As FuncionarioEstagioProbatorio In lista
                                     Dim reportParcial As New StiReport
                                     Dim Firma = New FirmaBusiness().GetFirma
 

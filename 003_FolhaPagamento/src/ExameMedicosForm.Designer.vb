@@ -194,7 +194,6 @@ Partial Class ExameMedicosForm
         Me.Controls.Add(Me.exameGridControl)
         Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
-        Me.KeyPreview = False
         Me.MaximizeBox = False
         Me.Name = "ExameMedicosForm"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

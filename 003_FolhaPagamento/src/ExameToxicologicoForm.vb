@@ -463,4 +463,28 @@ Public Class ExameToxicologicoForm
         Carregar(exame)
     End Sub
 
+    ''' <summary>
+    ''' Shows a stored exam. The laboratory box takes the laboratory's CNPJ (its TextChanged fills
+    ''' the name and IDLaboratorio back), the doctor box the professional's code. Nothing clears the
+    ''' panel.
+    ''' </summary>
+    Private Sub Carregar(ByVal exameAtual As Business.ExameToxicologico)
+        If exameAtual Is Nothing Then
+            Utils.Limpar(principalPanel, Nothing)
+            ID = 0
+            Exit Sub
+        End If
+        ID = exameAtual.ID
+        Me.codigoTextBox.Text = exameAtual.Codigo
+        Me.exameTextBox.Text = exameAtual.CodigoExame
+        Me.dataTextBox.Text = If(exameAtual.DataExame Is Nothing, "", Format(exameAtual.DataExame, "dd/MM/yyyy"))
+        Me.recusouComboBox.Text = If(exameAtual.Recusou = "S", "Sim", "Não")
+        Me.laboratorioTextBox.Text = ""
+        If exameAtual.IDLaboratorio IsNot Nothing Then
+            Dim laboratorio = New Business.CadastroLaboratorioBusiness().GetLaboratorioCNPJ(exameAtual.IDLaboratorio)
+            If laboratorio IsNot Nothing Then Me.laboratorioTextBox.Text = laboratorio.CNPJ
+        End If
+        Me.medicoTextBox.Text = If(exameAtual.IDProfissionalSaude Is Nothing, "", CStr(exameAtual.IDProfissionalSaude))
+    End Sub
+
 End Class

@@ -40,7 +40,7 @@ Public Class ExclusaoCalculoForm
         Me.WindowState() = FormWindowState.Normal
         ' Dividing with "/" gives a Double. An odd difference rounds to the nearest even integer,
         ' so 709.5 becomes 710.
-        Me.Location = New Point((Screen.PrimaryScreen.WorkingArea.Width - Me.Width) / 2, (Screen.PrimaryScreen.WorkingArea.Height - Me.Height) / 2)
+        Me.Location = New System.Drawing.Point((Screen.PrimaryScreen.WorkingArea.Width - Me.Width) / 2, (Screen.PrimaryScreen.WorkingArea.Height - Me.Height) / 2)
         Activate()
 
         'Verificar se existe movimento com este ID

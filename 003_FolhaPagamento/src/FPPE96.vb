@@ -43,6 +43,7 @@ Partial Public Class FPPE96
     Friend WithEvents FuncionalCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents ContribuicaoPrevRadioButton As System.Windows.Forms.RadioButton
     Friend WithEvents TaxaRadioButton As System.Windows.Forms.RadioButton
+    Friend WithEvents VelsadexRadioButton As System.Windows.Forms.RadioButton
     Friend WithEvents PatroRadioButton As System.Windows.Forms.RadioButton
     Friend WithEvents FuncRadioButton As System.Windows.Forms.RadioButton
     Friend WithEvents TodosRadioButton As System.Windows.Forms.RadioButton

@@ -84,7 +84,7 @@ Partial Public Class FichaFinanceiraForm
 
             anolist.Clear()
             anolistfinal.Clear()
-            For Each ano In exercicioList
+            For Each ano As String In exercicioList
                 anolist.Add(ano)
                 anolistfinal.Add(ano)
             Next

@@ -218,4 +218,16 @@ Partial Public Class FrmLotacao
         End If
     End Sub
 
+    ' Cleared before each concurso scan and set to "N" when another employee holds the same
+    ' classification in the same function (VerificaConcurso).
+    Private pode As String = ""
+    ' 1 while VerificaPeriodosAquisitivos builds the missing acquisition periods.
+    Private CadLotacao As Integer
+
+    ' Left by the VB6 upgrade, as on FPPE96: the screen binds no ADO data.
+    Public Sub VB6_AddADODataBinding()
+    End Sub
+    Public Sub VB6_RemoveADODataBinding()
+    End Sub
+
 End Class

@@ -61,8 +61,12 @@ Public Class IntegracaoConsigNetForm
         Using dialogo As New OpenFileDialog
             dialogo.Filter = "Arquivos de texto (*.txt)|*.txt|Todos os Arquivos|*.*"
             If dialogo.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
-            integracaoList = LerRetorno(dialogo.FileName)
+            CarregarRetorno(dialogo.FileName)
         End Using
+    End Sub
+
+    Public Sub CarregarRetorno(ByVal arquivo As String)
+        integracaoList = LerRetorno(arquivo)
         integracaoDataGridView.DataSource = integracaoList.OrderBy(Function(x) x.NOME).Select(Function(i) New With {i.Unidade, i.Matricula, i.NOME, i.CPF, .Item = i.CodigoEvento, .Valor = i.ValorDescontar, .Parcela = i.ParcelaAtual & "/" & i.ParcelaTotal}).ToList
         situacaoLabel.Text = integracaoList.Count & " desconto(s) no arquivo"
         importarButton.Enabled = integracaoList.Count > 0

@@ -340,5 +340,24 @@ Partial Public Class ItemForm
         End Try
     End Function
 
+    ' The other eSocial codes of the item, by the rules in ItemESocialIncidencia.
+    Public Function ItemESocial_NatRubr(ByVal CODVENDES As Long, ByVal tipocalculo As String) As String
+        Return ItemESocialIncidencia.NatRubr(New ItemBusiness().ItemeSocial(CODVENDES))
+    End Function
+    Public Function ItemESocial_codIncCP(ByVal CODVENDES As Long, ByVal tipocalculo As String) As String
+        Return ItemESocialIncidencia.CodIncCP(New ItemBusiness().ItemeSocial(CODVENDES), tipocalculo)
+    End Function
+    Public Function ItemESocial_codIncCPRP(ByVal CODVENDES As Long, ByVal tipocalculo As String) As String
+        Return ItemESocialIncidencia.CodIncCPRP(New ItemBusiness().ItemeSocial(CODVENDES), tipocalculo)
+    End Function
+    Public Function ItemESocial_codIncFGTS(ByVal CODVENDES As Long, ByVal tipocalculo As String) As String
+        Return ItemESocialIncidencia.CodIncFGTS(New ItemBusiness().ItemeSocial(CODVENDES), tipocalculo)
+    End Function
+    Public Function ItemESocial_codIncPisPasep(ByVal CODVENDES As Long, ByVal tipocalculo As String) As String
+        Return ItemESocialIncidencia.CodIncPisPasep(New ItemBusiness().ItemeSocial(CODVENDES))
+    End Function
+    Public Function ItemESocial_codIncSIND(ByVal CODVENDES As Long) As String
+        Return ItemESocialIncidencia.CodIncSIND(New ItemBusiness().ItemeSocial(CODVENDES))
+    End Function
 
 End Class

@@ -399,5 +399,55 @@ Partial Public Class LancamentosFaltasForm
         End If
     End Sub
 
+    ''' <summary>
+    ''' The absence on screen, the inverse of Carregar: type, vacation, premium leave, 13th and
+    ''' length-of-service combos are stored 1-based; blank dates, days and doctor are Nothing.
+    ''' </summary>
+    Private Function AlimentaObjeto() As Faltas
+        Dim f As New Faltas
+        Dim posicao = Function(combo As System.Windows.Forms.ComboBox) If(combo.SelectedIndex < 0, Nothing, CStr(combo.SelectedIndex + 1))
+        f.Codigo = CInt(Val(codigoTextBox.Text))
+        f.Digito = Digito
+        f.Inicio = If(IsDate(dataInicioTextBox.Text), CDate(dataInicioTextBox.Text), CType(Nothing, Date?))
+        f.Retorno = If(IsDate(dataRetornoTextBox.Text), CDate(dataRetornoTextBox.Text), CType(Nothing, Date?))
+        f.Dias = If(Trim(diasTextBox.Text) = "", CType(Nothing, Integer?), CInt(Val(diasTextBox.Text)))
+        f.HoraInicio = horaInicioTextBox.Text
+        f.HoraRetorno = horaRetornoTextBox.Text
+        f.Horas = horaTextBox.Text
+        f.TipoFalta = posicao(tipoFaltaComboBox)
+        f.Especificacao = especificacaoComboBox.Text
+        f.IdProfissionalSaude = If(medicoTextBox.Text = "", Nothing, medicoTextBox.Text)
+        f.CID = codigoPrimarioTextBox.Text
+        f.NomeCID = descricaoPrimarioTextBox.Text
+        f.CID1 = codigoSecundarioTextBox.Text
+        f.NomeCid1 = descricaoSecundarioTextBox.Text
+        f.Ferias = posicao(feriasComboBox)
+        f.LicencaPremio = If(licencaPremioComboBox.SelectedIndex < 0, CType(Nothing, Integer?), licencaPremioComboBox.SelectedIndex + 1)
+        f.DecimoTerceiro = posicao(salarioComboBox)
+        f.Adicional = posicao(tempoServicoComboBox)
+        f.Observacao = observacaoTextBox.Text
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' A suspension (type 13) is posted as this month's entry of the suspension item (table 75),
+    ''' with the absence's days, replacing an earlier suspension entry of the employee.
+    ''' </summary>
+    Private Sub GravaSuspensao()
+        Dim itemSuspensao As IDictionary(Of String, Object) = New Business.FaltasBusiness().VerificaItemSuspensao()
+        If itemSuspensao Is Nothing Then
+            MsgBox("Não foi encontrado nenhum item com código de tabela 75 (Suspensão)." & vbCrLf & "Verifique o cadastro de itens.", MsgBoxStyle.Information)
+            Exit Sub
+        End If
+        Dim lancamento As New Business.LancamentoMensalBusiness
+        lancamento.DeleteSuspensao(CInt(Val(codigoTextBox.Text)), Digito, Ano, Mes, 75)
+        lancamento.InsertFaltas(CInt(Val(codigoTextBox.Text)), Digito, Ano, Mes, CStr(itemSuspensao("CODVENDES")), CDec(Val(diasTextBox.Text)), 13)
+    End Sub
+
+    ' After a save the New button takes the focus, ready for the next absence.
+    Private Sub FocoNovo()
+        botoesToolStrip.Focus()
+        novoButton.Select()
+    End Sub
 
 End Class

@@ -246,4 +246,53 @@ Partial Public Class ManadForm
         Me.Trava(False)
     End Sub
 
+    ''' <summary>
+    ''' Loads what GerarArquivo writes: the period typed on screen (DataInicial/DataFinal as
+    ''' ddMMyyyy, first and last day), the purpose code of the checked option (61, 62 or 90), the
+    ''' technician's name, start date and phone, the firm (ManadBusiness.GetFirma), the people
+    ''' responsible for the electronic information, the workers of every competência of the period
+    ''' (by the worker option, each once) and the items of the last month. Returns False, with a
+    ''' message, when the firm or the period can't be read.
+    ''' </summary>
+    Private Function CarregarDados() As Boolean
+        Try
+            AnoIni = CInt(AnoIniTextBox.Text)
+            MesIni = CInt(MesIniTextBox.Text)
+            AnoFim = CInt(AnoFimTextBox.Text)
+            MesFim = CInt(MesFimTextBox.Text)
+            DataInicial = Format(New Date(AnoIni, MesIni, 1), "ddMMyyyy")
+            DataFinal = Format(New Date(AnoFim, MesFim, 1).AddMonths(1).AddDays(-1), "ddMMyyyy")
+            CodigoFinalidade = If(SessentaUmRadioButton.Checked, 61, If(SessentaDoisRadioButton.Checked, 62, 90))
+            Emp_Tec = NomeEmpresaTextBox.Text
+            Dt_ini_Serv_inf = Utils.ExtrairNumero(DataServicoTextBox.Text)
+            FoneEmp = Utils.ExtrairNumero(TelEmpresaTextBox.Text)
+
+            empresa = New ManadBusiness().GetFirma()
+            If empresa Is Nothing Then
+                MsgBox("Contribuinte não encontrado na competência!", MsgBoxStyle.Information)
+                Return False
+            End If
+            responsavelInformacoes = New ResponsavelInformacoesEletronicaBusiness().List()
+            If responsavelInformacoes Is Nothing Then responsavelInformacoes = New List(Of ResponsavelInformacoesEletronica)
+
+            trabalhadorList = New List(Of Business.Funcionario)
+            For Each competencia In New ManadBusiness().BuscaTpCalc(AnoIni, MesIni, AnoFim, MesFim)
+                Dim lista As New List(Of Business.Funcionario)
+                If Not ApenasAutonoRadioButton.Checked Then lista.AddRange(If(New FuncionarioBusiness().GetFuncionarioManad(competencia.Codfirma, competencia.Ano, competencia.Mes), New List(Of Business.Funcionario)))
+                If Not ApenasFuncioRadioButton.Checked Then lista.AddRange(If(New FuncionarioBusiness().GetAutonomosManad(competencia.Codfirma, competencia.Ano, competencia.Mes), New List(Of Business.Funcionario)))
+                For Each trabalhador In lista
+                    If Not trabalhadorList.Any(Function(x) x.Codigo = trabalhador.Codigo) Then trabalhadorList.Add(trabalhador)
+                Next
+            Next
+            Ind_Mov = If(trabalhadorList.Count > 0, 0, 1)
+
+            itensList = New ManadBusiness().ListItensRubricas(AnoFim, MesFim)
+            If itensList Is Nothing Then itensList = New List(Of Business.Item)
+            Return True
+        Catch ex As Exception
+            MsgBox("Erro ao carregar os dados do período!", MsgBoxStyle.Critical, "CarregarDados")
+            Return False
+        End Try
+    End Function
+
 End Class

@@ -246,4 +246,24 @@ Partial Public Class ManutencaoEsocialForm
 
 #End Region
 
+    ' The other eSocial codes of the item, by the rules in ItemESocialIncidencia.
+    Public Function ItemESocial_NatRubr(ByVal CODVENDES As Long, ByVal tipocalculo As String, ByVal Ano As Integer, ByVal Mes As Integer) As String
+        Return ItemESocialIncidencia.NatRubr(New ItemBusiness().ItemeSocialManutencao(CODVENDES, Ano, Mes))
+    End Function
+    Public Function ItemESocial_codIncCP(ByVal CODVENDES As Long, ByVal tipocalculo As String, ByVal Ano As Integer, ByVal Mes As Integer) As String
+        Return ItemESocialIncidencia.CodIncCP(New ItemBusiness().ItemeSocialManutencao(CODVENDES, Ano, Mes), tipocalculo)
+    End Function
+    Public Function ItemESocial_codIncCPRP(ByVal CODVENDES As Long, ByVal tipocalculo As String, ByVal Ano As Integer, ByVal Mes As Integer) As String
+        Return ItemESocialIncidencia.CodIncCPRP(New ItemBusiness().ItemeSocialManutencao(CODVENDES, Ano, Mes), tipocalculo)
+    End Function
+    Public Function ItemESocial_codIncFGTS(ByVal CODVENDES As Long, ByVal tipocalculo As String, ByVal Ano As Integer, ByVal Mes As Integer) As String
+        Return ItemESocialIncidencia.CodIncFGTS(New ItemBusiness().ItemeSocialManutencao(CODVENDES, Ano, Mes), tipocalculo)
+    End Function
+    Public Function ItemESocial_codIncPisPasep(ByVal CODVENDES As Long, ByVal tipocalculo As String, ByVal Ano As Integer, ByVal Mes As Integer) As String
+        Return ItemESocialIncidencia.CodIncPisPasep(New ItemBusiness().ItemeSocialManutencao(CODVENDES, Ano, Mes))
+    End Function
+    Public Function ItemESocial_codIncSIND(ByVal CODVENDES As Long, ByVal Ano As Integer, ByVal Mes As Integer) As String
+        Return ItemESocialIncidencia.CodIncSIND(New ItemBusiness().ItemeSocialManutencao(CODVENDES, Ano, Mes))
+    End Function
+
 End Class

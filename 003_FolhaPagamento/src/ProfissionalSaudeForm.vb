@@ -34,7 +34,7 @@ Public Class ProfissionalSaudeForm
     Private Sub Carregar(ByVal registro As ProfissionalSaude)
         If registro IsNot Nothing Then
             codigoTextBox.Text = registro.ID
-            tipoComboBox.SelectedIndex = If(IsNumeric(registro.TIPO), CInt(registro.TIPO), -1)
+            tipoComboBox.SelectedIndex = If(Val(registro.TIPO) < tipoComboBox.Items.Count, Val(registro.TIPO), -1)
             nomeTextBox.Text = registro.NOME
             cpfTextBox.Text = registro.CPF
             nisTextBox.Text = registro.NIS

@@ -107,4 +107,98 @@ Partial Public Class ReciboPagamentoForm
         End Try
     End Sub
 
+#Region "Apoio"
+
+    ''' <summary>
+    ''' The 13th-salary bank receipt: GERA_TP3 reads the 13th tables while TipoCalc is "D".
+    ''' </summary>
+    Function GERA_TP3_13()
+        Return GERA_TP3()
+    End Function
+
+    ''' <summary>
+    ''' The employee's payslip message of the competência (AFPAI11), or "" when there is none.
+    ''' </summary>
+    Public Function BuscaMensagem(ByVal codigo As Integer) As String
+        Dim holerith = New HolerithBusiness().GetFuncionario(codigo)
+        If holerith Is Nothing OrElse holerith.Mensagem Is Nothing Then Return ""
+        Return holerith.Mensagem
+    End Function
+
+    ''' <summary>
+    ''' The matrix receipts keep only the employees of the selection saved for this screen, or
+    ''' those the selection dialog handed back; Nothing prints everyone.
+    ''' </summary>
+    Public Sub SelecaoFuncionariosMatricial()
+        Try
+            Dim selecao = New SelecaoFuncionarioBusiness().List(Me.Name).Select(Function(x) x.Codigo).ToList()
+            If selecao.Count > 0 Then
+                funcionariosSelecionados = selecao
+            ElseIf funcionariosNaoSelecionadosList IsNot Nothing Then
+                funcionariosSelecionados = CType(funcionariosNaoSelecionadosList, IEnumerable).Cast(Of Object).Select(Function(x) CInt(x)).ToList()
+            End If
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Before printing: a calculation type must be chosen and calculated in the competência;
+    ''' otherwise WkErro is set and the user is told why.
+    ''' </summary>
+    Private Sub Verifica()
+        If tipoCalculoComboBox.SelectedIndex = -1 Then
+            MsgBox("Selecione o Tipo de Cálculo!", MsgBoxStyle.Information)
+            tipoCalculoComboBox.Focus()
+            WkErro = True
+            Exit Sub
+        End If
+        Dim calculado = New ReciboPagamentoBusiness().VerificaTipoCalculoAlimentado(Mid(tipoCalculoComboBox.Text, 1, 2), Ano, Mes)
+        If calculado Is Nothing OrElse calculado.Count = 0 Then
+            MsgBox("Não existe cálculo para o tipo selecionado na competência " & Mes & "/" & Ano & "!", MsgBoxStyle.Information)
+            WkErro = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Lists the calculation types calculated in the competência as "10 - Descrição (Id)", as
+    ''' RelatorioFolhaPagamentoForm does.
+    ''' </summary>
+    Private Sub AlimentaTipocalculo(ByVal Ano As Integer, Mes As Integer)
+        Try
+            Dim dt As New DataTable
+            dt.Columns.Add("id", GetType(String))
+            dt.Columns.Add("descricao", GetType(String))
+            Dim lista As Object = New ReciboPagamentoBusiness().VerificaTipoCalculo(Ano, Mes)
+            For Each linha In lista
+                Dim texto As String = linha.IdTipoCalculo & " - " & linha.Descricao & " (" & linha.Id & ")"
+                dt.Rows.Add(Mid(texto, 1, 2), texto)
+            Next
+            tipoCalculoComboBox.DisplayMember = "descricao"
+            tipoCalculoComboBox.ValueMember = "id"
+            tipoCalculoComboBox.DataSource = dt.DefaultView
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The chosen calculation type: 10-13 and 40 are monthly ("M"), 20-22 the 13th salary ("D"),
+    ''' 30-31 terminations ("REC").
+    ''' </summary>
+    Public Sub TipoCalculo()
+        If tipoCalculoComboBox.SelectedIndex = -1 Then Exit Sub
+        IDTipoCalculo = Val(Mid(tipoCalculoComboBox.Text, 1, 2))
+        Select Case IDTipoCalculo
+            Case 10, 11, 12, 13, 40
+                TipoCalc = "M"
+            Case 20, 21, 22
+                TipoCalc = "D"
+            Case 30, 31
+                TipoCalc = "REC"
+        End Select
+    End Sub
+
+#End Region
+
 End Class

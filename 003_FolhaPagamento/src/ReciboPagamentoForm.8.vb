@@ -33,17 +33,17 @@ Partial Public Class ReciboPagamentoForm
 
             ' This returns the employees to visit. Each one is queried again below to get its full
             ' data for the year and month.
-            ContarTodos = New ReciboPagamentoBusiness().VerificaTodosFuncionarioGERA_TP3(filtro, Ano, Mes)
+            ContarTodos = If(TipoCalc = "D", New ReciboPagamentoBusiness().VerificaTodosFuncionarioGERA_TP3_13(filtro, Ano, Mes), New ReciboPagamentoBusiness().VerificaTodosFuncionarioGERA_TP3(filtro, Ano, Mes))
 
             SelecaoSecoes()
             SelecaoFuncionarios()
 
             For Each rec In ContarTodos
 
-                Dim funcionarios = New ReciboPagamentoBusiness().VerificaFuncionarioGERA_TP3(rec.Codigo, Ano, mes)
+                Dim funcionarios = If(TipoCalc = "D", New ReciboPagamentoBusiness().VerificaFuncionarioGERA_TP3_13(rec.Codigo, Ano, mes), New ReciboPagamentoBusiness().VerificaFuncionarioGERA_TP3(rec.Codigo, Ano, mes))
                 If funcionarios.Count() > 0 Then
                     For Each item In funcionarios
-                        consultaCalculoList = New ReciboPagamentoBusiness().VerificaItemCalculoGERA_TP3(item.Codigo, Ano, mes)
+                        consultaCalculoList = If(TipoCalc = "D", New ReciboPagamentoBusiness().VerificaItemCalculoGERA_TP3_13(item.Codigo, Ano, mes), New ReciboPagamentoBusiness().VerificaItemCalculoGERA_TP3(item.Codigo, Ano, mes))
                         For Each calculo In consultaCalculoList
 
                             ' The pension filter is checked per calculation item, before any field

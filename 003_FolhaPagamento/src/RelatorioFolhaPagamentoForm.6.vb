@@ -153,5 +153,115 @@ Partial Public Class RelatorioFolhaPagamentoForm
        
     End Function
 
+#Region "GERAR LISTAS"
+
+    ''' <summary>
+    ''' The full payroll listing: one row per calculated item of each selected employee (earnings
+    ''' below 500 on the Vencimento side, deductions on the Desconto side), with the employee's
+    ''' address, function, section and salary band, as GERA_RESUMIDA and GeraResBrutoLiq build theirs.
+    ''' </summary>
+    Public Function Gera(Sql, Sqlano)
+        Return GeraListaDetalhada(Sql, Sqlano, False)
+    End Function
+
+    ''' <summary>The same listing over the education payroll (the *Educacao queries).</summary>
+    Public Function GaraEducacao(Sql, Sqlano)
+        Return GeraListaDetalhada(Sql, Sqlano, True)
+    End Function
+
+    Private Function GeraListaDetalhada(Sql As Object, Sqlano As Object, educacao As Boolean)
+        Try
+            secoesSelecionadas = Nothing
+            funcionariosSelecionados = Nothing
+            funcoesSelecionadas = Nothing
+            ContarTodos.Clear()
+            reciboList.Clear()
+            reciboListTotal.Clear()
+            consultaCalculoList.Clear()
+            Application.DoEvents()
+            Dim negocio As New RelatorioFolhaPagamentoBusiness
+            If TipoCalc = "D" Then
+                ContarTodos = If(educacao, negocio.VerificaTodosFuncionario_13Educacao(Sqlano, Sql), negocio.VerificaTodosFuncionario_13(Sqlano, Sql))
+            ElseIf TipoCalc = "REC" Then
+                ContarTodos = If(educacao, negocio.VerificaTodosFuncionario_RECEducacao(Sqlano, Sql), negocio.VerificaTodosFuncionario_REC(Sqlano, Sql))
+            Else
+                ContarTodos = DirectCast(If(educacao, negocio.VerificaTodosFuncionarioEducacao(Sqlano, Sql), negocio.VerificaTodosFuncionario(Sqlano, Sql)), List(Of RelatorioFolhaPagamento))
+            End If
+            filtroItem = False
+            SelecaoFuncionarios()
+            SelecaoSecoes()
+            SelecaoFuncoes()
+            SelecaoLocalTrabalho()
+            For Each funcionario As RelatorioFolhaPagamento In ContarTodos
+                Dim dados As List(Of RelatorioFolhaPagamento)
+                If TipoCalc = "D" Then
+                    dados = If(educacao, negocio.VerificaFuncionario_13Educacao(funcionario.Codigo, funcionario.Ano, funcionario.Mes), negocio.VerificaFuncionario_13(funcionario.Codigo, funcionario.Ano, funcionario.Mes))
+                ElseIf TipoCalc = "REC" Then
+                    dados = If(educacao, negocio.VerificaFuncionario_RECEducacao(funcionario.Codigo, funcionario.Ano, funcionario.Mes), negocio.VerificaFuncionario_REC(funcionario.Codigo, funcionario.Ano, funcionario.Mes))
+                Else
+                    dados = If(educacao, negocio.VerificaFuncionarioEducacao(funcionario.Codigo, funcionario.Ano, funcionario.Mes), negocio.VerificaFuncionario(funcionario.Codigo, funcionario.Ano, funcionario.Mes))
+                End If
+                If dados Is Nothing Then Continue For
+                For Each i In dados
+                    If TipoCalc = "D" Then
+                        consultaCalculoList = negocio.VerificaItemCalculo_13(i.Codigo, i.Ano, i.Mes, ContarTodos, filtroItem)
+                    ElseIf TipoCalc = "REC" Then
+                        consultaCalculoList = negocio.VerificaItemCalculo_REC(i.Codigo, i.Ano, i.Mes, ContarTodos, filtroItem)
+                    Else
+                        consultaCalculoList = negocio.VerificaItemCalculo(i.Codigo, i.Ano, i.Mes, ContarTodos, filtroItem)
+                    End If
+                    SelecaoCalculoItens()
+                    Dim descricaoSecao = New SecaoBusiness().GetSecaoDescricao(i.SECAO, i.Ano, i.Mes)
+                    For Each reciboCalculo In consultaCalculoList
+                        folhaPagamento.Ano = i.Ano
+                        folhaPagamento.Mes = i.Mes
+                        folhaPagamento.Codigo = i.Codigo
+                        folhaPagamento.NOME = i.Nome
+                        folhaPagamento.ENDERECO = i.Endereco
+                        folhaPagamento.BAIRRO = i.Bairro
+                        folhaPagamento.CIDADE = i.Cidade
+                        folhaPagamento.UF = i.UF
+                        folhaPagamento.CEP = If(Not IsNothing(i.CEP) And Not IsNothing(i.EXT_CEP), i.CEP & "-" & i.EXT_CEP, "")
+                        folhaPagamento.DDD = i.DDD
+                        folhaPagamento.TELEFONE = i.Telefone
+                        folhaPagamento.CGFUNCAO = i.CGFUNCAO
+                        If i.MostrarSegunda = True Then
+                            folhaPagamento.CGFUNCAO = i.FuncaoComissao
+                            folhaPagamento.FUNCDESCR = i.DescricaoFComissao
+                        Else
+                            folhaPagamento.FUNCDESCR = i.FUNCDESCR
+                        End If
+                        folhaPagamento.LocalTrabalho = i.LocalTrabalho
+                        folhaPagamento.ATIVID = i.ATIVID
+                        folhaPagamento.DataDemissao = CType(i.DataDemissao, System.Nullable(Of Date))
+                        folhaPagamento.DataAdmissao = i.DataAdmissao
+                        folhaPagamento.FaixaSalarial = i.FaixaSalarial
+                        folhaPagamento.VincRais = i.VincRais
+                        folhaPagamento.TIPMOVTO = i.TIPMOVTO
+                        folhaPagamento.TipoMovimento = i.TipoMovimento
+                        folhaPagamento.SECAO = i.SECAO
+                        folhaPagamento.DESCRICAO = If(descricaoSecao IsNot Nothing, descricaoSecao, "Seção não encontrada")
+                        If reciboCalculo.Item < 500 Then
+                            folhaPagamento.Item = reciboCalculo.Item
+                            folhaPagamento.VencimentoRecibo = If(Me.ocultarValorCheckBox.CheckState = CheckState.Checked, Nothing, reciboCalculo.Valor)
+                            folhaPagamento.DescricaoItemVencimento = reciboCalculo.Item & " - " & reciboCalculo.Descricao & ""
+                        Else
+                            folhaPagamento.DescontoRecibo = If(Me.ocultarValorCheckBox.CheckState = CheckState.Checked, Nothing, reciboCalculo.Valor)
+                            folhaPagamento.DescricaoItemDesconto = reciboCalculo.Item & " - " & reciboCalculo.Descricao & ""
+                        End If
+                        reciboList.Add(folhaPagamento)
+                        folhaPagamento = New RelatorioFolhaPagamento()
+                    Next
+                Next
+                reciboListTotal.AddRange(reciboList)
+                reciboList = New List(Of RelatorioFolhaPagamento)()
+            Next
+        Catch ex As Exception
+
+        End Try
+        Return Nothing
+    End Function
+
+#End Region
 
 End Class

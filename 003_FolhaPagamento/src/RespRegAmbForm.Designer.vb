@@ -145,7 +145,6 @@ Partial Class RespRegAmbForm
         'obrigatorioLabel
         '
         Me.obrigatorioLabel.AutoSize = True
-        Me.obrigatorioLabel.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.obrigatorioLabel.Location = New System.Drawing.Point(426, 42)
         Me.obrigatorioLabel.Name = "obrigatorioLabel"
         Me.obrigatorioLabel.Size = New System.Drawing.Size(114, 13)
@@ -276,7 +275,6 @@ Partial Class RespRegAmbForm
         Me.Controls.Add(Me.responsavelGridControl)
         Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
-        Me.KeyPreview = False
         Me.MaximizeBox = False
         Me.Name = "RespRegAmbForm"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

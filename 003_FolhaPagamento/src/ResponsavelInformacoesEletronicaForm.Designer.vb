@@ -449,7 +449,6 @@ Partial Class ResponsavelInformacoesEletronicaForm
         'obrigatorioLabel
         '
         Me.obrigatorioLabel.AutoSize = True
-        Me.obrigatorioLabel.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.obrigatorioLabel.Location = New System.Drawing.Point(482, 202)
         Me.obrigatorioLabel.Name = "obrigatorioLabel"
         Me.obrigatorioLabel.Size = New System.Drawing.Size(114, 13)
@@ -537,7 +536,6 @@ Partial Class ResponsavelInformacoesEletronicaForm
         Me.Controls.Add(Me.principalPanel)
         Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
-        Me.KeyPreview = False
         Me.MaximizeBox = False
         Me.Name = "ResponsavelInformacoesEletronicaForm"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

@@ -36,7 +36,7 @@ Public Class ResponsavelInformacoesEletronicaForm
             nomeTextBox.Text = registro.NomeResponsavel
             dataNascimentoTextBox.Text = registro.DataNascimento.ToString("dd/MM/yyyy")
             ' Tipo segue ResponsavelInformacoesEletronica.TipoDescricao (0 CNPJ, 1 CEI, 2 CPF).
-            tipoComboBox.SelectedIndex = registro.Tipo
+            tipoComboBox.SelectedIndex = If(registro.Tipo < tipoComboBox.Items.Count, registro.Tipo, -1)
             numeroDocumentoTextBox.Text = registro.NumeroDocumento
             cpfTextBox.Text = registro.CPF
             rgTextBox.Text = registro.RG

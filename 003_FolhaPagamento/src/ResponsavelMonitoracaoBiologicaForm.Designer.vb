@@ -215,7 +215,6 @@ Partial Class ResponsavelMonitoracaoBiologicaForm
         'obrigatorioLabel
         '
         Me.obrigatorioLabel.AutoSize = True
-        Me.obrigatorioLabel.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.obrigatorioLabel.Location = New System.Drawing.Point(406, 82)
         Me.obrigatorioLabel.Name = "obrigatorioLabel"
         Me.obrigatorioLabel.Size = New System.Drawing.Size(114, 13)
@@ -331,7 +330,6 @@ Partial Class ResponsavelMonitoracaoBiologicaForm
         Me.Controls.Add(Me.responsavelGridControl)
         Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
-        Me.KeyPreview = False
         Me.MaximizeBox = False
         Me.Name = "ResponsavelMonitoracaoBiologicaForm"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

@@ -116,7 +116,8 @@ Public Class ResponsavelMonitoracaoBiologicaForm
             If Not resultado Then
                 MsgBox("Erro ao salvar", MsgBoxStyle.Critical)
             Else
-                If operacao = OperacaoNet.Novo Then Carregar((New ResponsavelMonitoracaoBiologicaBusiness).GetMonitoracaoBiologica(Val(servicoTextBox.Text)))
+                ' O novo registro é o de maior ID.
+                If operacao = OperacaoNet.Novo Then codigoTextBox.Text = (New ResponsavelMonitoracaoBiologicaBusiness).GeraCodigo
                 CarregarGrid()
                 Trava(Botoes.Inicio)
             End If

@@ -200,7 +200,6 @@ Partial Class ServicoSaudeForm
         'obrigatorioLabel
         '
         Me.obrigatorioLabel.AutoSize = True
-        Me.obrigatorioLabel.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.obrigatorioLabel.Location = New System.Drawing.Point(390, 82)
         Me.obrigatorioLabel.Name = "obrigatorioLabel"
         Me.obrigatorioLabel.Size = New System.Drawing.Size(114, 13)
@@ -256,7 +255,6 @@ Partial Class ServicoSaudeForm
         Me.Controls.Add(Me.principalPanel)
         Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
-        Me.KeyPreview = False
         Me.MaximizeBox = False
         Me.Name = "ServicoSaudeForm"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

@@ -554,4 +554,56 @@ Partial Public Class TrabalhadorAdmissaoForm
             numeroConcursoTextBox.Text = ""
         End If
     End Sub
+
+    ' Cleared before each scan of the worker's records and set to "N" when one of them stops the
+    ' save (see salvarButton_Click).
+    Private pode As String = ""
+
+    ''' <summary>
+    ''' Shows a stored admission: the inverse of AlimentaObjeto. Combos stored as SelectedIndex get
+    ''' that index back, those stored as SelectedIndex + 1 the index minus one; a blank, -1 or 0 code
+    ''' leaves the combo blank. The act is loaded through CarregarAto.
+    ''' </summary>
+    Public Sub Carregar(ByVal dados As Business.TrabalhadorAdmissao)
+        If dados Is Nothing Then Exit Sub
+        Dim indice = Sub(combo As System.Windows.Forms.ComboBox, valor As String, deslocamento As Integer)
+                         Dim n As Integer = CInt(Val(If(valor, "")))
+                         If Trim(If(valor, "")) = "" OrElse n - deslocamento < 0 OrElse n - deslocamento >= combo.Items.Count OrElse (deslocamento = 1 And n <= 0) Then
+                             combo.SelectedIndex = -1
+                         Else
+                             combo.SelectedIndex = n - deslocamento
+                         End If
+                     End Sub
+        Dim data = Function(d As Date?) If(d Is Nothing, "", Format(d, "dd/MM/yyyy"))
+        indice(indicativoAdmissaoComboBox, dados.IndicativoAdmissao, 0)
+        processoTextBox.Text = If(dados.IdProcesso = 0, "", CStr(dados.IdProcesso))
+        If Trim(If(dados.IdAtosNormativo, "")) <> "" Then CarregarAto(dados.IdAtosNormativo)
+        IdConcursoTextBox.Text = dados.IdConcurso
+        classificacaoConcursoTextBox.Text = dados.ClassificacaoConcurso
+        dataNomeacaoTextBox.Text = data(dados.DataNomeacao)
+        dataPosseTextBox.Text = data(dados.DataPosse)
+        dataExercicioTextBox.Text = data(dados.DataExercicio)
+        dataTerminoTextBox.Text = data(dados.DataPrazoDeterminado)
+        indice(hipoteseLegalComboBox, dados.HipoteseLegal, 1)
+        descricaoFatoTextBox.Text = dados.DescricaoFato
+        indice(tipoInclusaoComboBox, dados.TipoInclusao, 1)
+        indice(tipoAdmissaoComboBox, dados.TpAdmissao, 1)
+        indice(regimeJornadaComboBox, dados.TpRegJorn, 1)
+        indice(naturezaAtividadeComboBox, dados.NatAtividade, 1)
+        indice(segregacaoMassaComboBox, CStr(dados.TpPlanRP), 0)
+        tipoContratoComboBox.SelectedIndex = -1
+        For i = 0 To tipoContratoComboBox.Items.Count - 1
+            If Trim(If(dados.TipoContrato, "")) <> "" AndAlso Mid(tipoContratoComboBox.Items(i).ToString, 1, 2) = dados.TipoContrato Then tipoContratoComboBox.SelectedIndex = i
+        Next
+        trabalhoParcialCheckBox.CheckState = CInt(Val(If(dados.TrabalhoParcial, "")))
+        teletrabalhoCheckBox.CheckState = CInt(Val(If(dados.Teletrabalho, "")))
+        trabalhoIntermitenteCheckBox.CheckState = CInt(Val(If(dados.TrabalhoIntermitente, "")))
+        indice(tempoParcialComboBox, dados.TempoParcial, 0)
+        clausulaCheckBox.Checked = (dados.ClausulaAssecuratoria = "True" Or dados.ClausulaAssecuratoria = "1")
+        houveEntregaDeclaracaoBensComboBox.Text = If(dados.houveEntregaDeclaracaoBens = "S", "Sim", If(dados.houveEntregaDeclaracaoBens = "N", "Não", ""))
+        admissaoTemporariaSemProcessoSeletivoCheckBox.CheckState = CInt(Val(If(dados.admissaoTemporariaSemProcessoSeletivo, "")))
+        indice(grupoEspecialComboBox, dados.CodigoTipoGrupoEspecial, 1)
+        indice(tipoConvocacaoComboBox, dados.codigoTipoConvocacao, 1)
+    End Sub
+
 End Class

@@ -194,16 +194,20 @@ Proximo:
         If barra IsNot Nothing Then
             For Each item As ToolStripItem In barra.Items
                 If TypeOf item Is ToolStripSeparator Then Continue For
-                Select Case LCase(item.Name)
-                    Case "salvarbutton", "cancelarbutton"
-                        item.Enabled = editar
-                    Case Else
-                        item.Enabled = Not editar
-                End Select
+                ' Salvar and Cancelar (salvarButton, salvarHistoricoButton...) work while editing.
+                item.Enabled = (LCase(item.Name).StartsWith("salvar") Or LCase(item.Name).StartsWith("cancelar")) = editar
             Next
         End If
         If frame IsNot Nothing Then frame.Visible = Not editar
         If frame2 IsNot Nothing Then frame2.Visible = Not editar
+    End Sub
+
+    ''' <summary>
+    ''' The same lock for a screen's second toolbar (history, base, subelement), whose states
+    ''' (BotoesHistorico, BotoesBase) have the values of Botoes.
+    ''' </summary>
+    Public Shared Sub TravaHistorico(ByVal barra As ToolStrip, ByVal botoes As Object, Optional ByVal frame As Object = Nothing)
+        Trava(barra, CType(CInt(botoes), EnumHelper.Botoes), frame)
     End Sub
 
     ''' <summary>
@@ -259,6 +263,36 @@ Proximo:
         txt.Text = digitos.Substring(0, 2) & ":" & digitos.Substring(2, 2)
         Return True
     End Function
+    ''' <summary>
+    ''' Shows a check's report of inconsistencies in a window of its own, with Salvar to keep it as
+    ''' a text file (the reports ask the user to save them before closing).
+    ''' </summary>
+    Public Shared Sub RelatorioInconsistencia(ByVal texto As String)
+        Using janela As New Form, caixa As New TextBox, salvar As New Button
+            janela.Text = "Relatório de Inconsistências"
+            janela.Size = New Size(700, 500)
+            janela.StartPosition = FormStartPosition.CenterScreen
+            caixa.Multiline = True
+            caixa.ReadOnly = True
+            caixa.ScrollBars = ScrollBars.Both
+            caixa.Dock = DockStyle.Fill
+            caixa.Font = New Font(FontFamily.GenericMonospace, 9)
+            caixa.Text = Replace(Replace(texto, vbCrLf, vbLf), vbLf, vbCrLf)
+            salvar.Text = "Salvar"
+            salvar.Dock = DockStyle.Bottom
+            AddHandler salvar.Click, Sub()
+                                         Using dialogo As New SaveFileDialog
+                                             dialogo.Filter = "Texto (*.txt)|*.txt"
+                                             dialogo.FileName = "Inconsistencias.txt"
+                                             If dialogo.ShowDialog(janela) = DialogResult.OK Then File.WriteAllText(dialogo.FileName, caixa.Text)
+                                         End Using
+                                     End Sub
+            janela.Controls.Add(caixa)
+            janela.Controls.Add(salvar)
+            janela.ShowDialog()
+        End Using
+    End Sub
+
 #End Region
 
 #Region "Funções"

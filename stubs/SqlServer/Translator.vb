@@ -583,7 +583,7 @@ Public Module Translator
     End Function
 
     ''' <summary>One column definition in SQLite form; pk tells whether it holds PRIMARY KEY.</summary>
-    Private Function ColumnDef(a As List(Of Nd), forAlter As Boolean, ByRef pk As Boolean) As String
+    Private Function ColumnDef(a As List(Of Nd), forAlter As Boolean, ByRef pk As Boolean, Optional ByRef pkCols As String = Nothing) As String
         Dim name = Emit1(a(0)), k = 1
         Dim typ = "", g As Nd = Nothing
         If k < a.Count AndAlso a(k).K = "i"c Then
@@ -601,7 +601,9 @@ Public Module Translator
                 Case "NOT"
                     If k + 1 < a.Count AndAlso a(k + 1).Up() = "NULL" Then notNull = True : k += 2 Else k += 1
                 Case "PRIMARY"
-                    mods.Append(" PRIMARY KEY") : pk = True : k += 2
+                    k += 2
+                    ' "col type PRIMARY KEY (other)" keys the table on the listed columns
+                    If k < a.Count AndAlso a(k).K = "g"c Then pkCols = Emit(cg_kids(a(k))) : k += 1 Else mods.Append(" PRIMARY KEY") : pk = True
                 Case "UNIQUE"
                     mods.Append(" UNIQUE") : k += 1
                 Case "DEFAULT"
@@ -648,7 +650,7 @@ Public Module Translator
                 End If
                 Continue For
             End If
-            defs.Add(ColumnDef(a, False, pk))
+            defs.Add(ColumnDef(a, False, pk, pkCols))
         Next
         If pkCols IsNot Nothing AndAlso Not pk Then defs.Add("PRIMARY KEY (" & pkCols & ")")
         res.Add(Q("CREATE TABLE " & Emit1(name) & " (" & String.Join(", ", defs) & ")"))

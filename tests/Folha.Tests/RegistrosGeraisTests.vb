@@ -145,6 +145,17 @@ Public Class RegistrosGeraisTests
             Assert.Empty(Clicar(f.salvarButton))
             Dim codigo = CInt(f.codigoTextBox.Text)
             Assert.Equal("Magistério", (New CarreirasPublicasBusiness).GetCarreirasPublicas(codigo).Descricao)
+
+            ' The law that created the career is linked while it is altered.
+            Assert.True((New AtoNormativoBusiness).Insert(New AtoNormativo With {.Tipo = "6", .Numero = "120", .Ano = "2019", .Descricao = "Plano de carreira", .DataVigencia = #5/2/2019#}))
+            f.alterarButton.PerformClick()
+            f.atoTextBox.Text = (New AtoNormativoBusiness).GetLast.ID
+            Assert.StartsWith("6 - Lei 120/2019", f.atoDescricaoTextBox.Text)
+            f.situacaoComboBox.SelectedIndex = 0
+            Assert.Empty(Dialogos.Capturar(Sub() f.incluirAtoButton.PerformClick()))
+            Assert.Equal("1 - Criação", Assert.Single((New CarreirasPublicasLegialacaoBusiness).List(codigo)).Situacao)
+            f.cancelarButton.PerformClick()
+
             ' Deleting only marks the row, so its code stays taken.
             Assert.Single(Clicar(f.excluirButton))
             Assert.Null((New CarreirasPublicasBusiness).GetCarreirasPublicas(codigo))

@@ -47,7 +47,7 @@ Public Class SaudeSegurancaTests
             f.orgaoClasseComboBox.SelectedIndex = 1
             f.ufComboBox.Text = "PR"
             f.numeroInscricaoTextBox.Text = "4455"
-            f.salvarButton.PerformClick()
+            Assert.Empty(Dialogos.Capturar(Sub() f.salvarButton.PerformClick()))
         End Using
         Dim salvo = (New ProfissionalSaudeBusiness).GetLast()
         Assert.Equal("Ana Medica", salvo.NOME)
@@ -80,7 +80,7 @@ Public Class SaudeSegurancaTests
             f.cnpjTextBox.Text = "11222333000181"
             f.cnesTextBox.Text = "1234567"
             f.formaContratoTextBox.Text = "Contratado"
-            f.salvarButton.PerformClick()
+            Assert.Empty(Dialogos.Capturar(Sub() f.salvarButton.PerformClick()))
         End Using
         Dim salvo = (New ServicoSaudeBusiness).GetLast()
         Assert.Equal("Clinica Centro", salvo.NOME)
@@ -103,7 +103,7 @@ Public Class SaudeSegurancaTests
             f.profissionalTextBox.Text = idProfissional
             Assert.Equal("Bruno Biologo", f.profissionalDescricaoTextBox.Text)
             f.dataInicioTextBox.Text = "01/02/2018"
-            f.salvarButton.PerformClick()
+            Assert.Empty(Dialogos.Capturar(Sub() f.salvarButton.PerformClick()))
         End Using
         Dim lista = (New ResponsavelMonitoracaoBiologicaBusiness).List()
         Assert.Contains(lista, Function(x) x.NomeProfissionalSaude = idProfissional & " - Bruno Biologo" And x.DataInicio = #2/1/2018#)
@@ -123,7 +123,7 @@ Public Class SaudeSegurancaTests
             f.emailTextBox.Text = "carla@exemplo.com"
             f.dddCelularTextBox.Text = "41"
             f.celularTextBox.Text = "999887766"
-            f.salvarButton.PerformClick()
+            Assert.Empty(Dialogos.Capturar(Sub() f.salvarButton.PerformClick()))
         End Using
         Dim salvo = (New ResponsavelInformacoesEletronicaBusiness).GetLast()
         Assert.Equal("Carla Contadora", salvo.NomeResponsavel)
@@ -141,7 +141,7 @@ Public Class SaudeSegurancaTests
                 f.cnpjTextBox.Text = "04252011000110"
                 f.razaoSocialTextBox.Text = nome
                 Dim msgs = Dialogos.Capturar(Sub() f.salvarButton.PerformClick())
-                If nome = "Lab Dois" Then Assert.Contains("CNPJ Já existente!", msgs)
+                If nome = "Lab Um" Then Assert.Empty(msgs) Else Assert.Contains("CNPJ Já existente!", msgs)
             Next
         End Using
         Assert.Equal("Lab Um", (New CadastroLaboratorioBusiness).GetLaboratorio("04252011000110").RazaoSocial)
@@ -158,7 +158,7 @@ Public Class SaudeSegurancaTests
             f.nomeTextBox.Text = "Audiometria"
             f.tipoComboBox.SelectedIndex = 1
             f.motivoTextBox.Text = "Ruido"
-            f.salvarButton.PerformClick()
+            Assert.Empty(Dialogos.Capturar(Sub() f.salvarButton.PerformClick()))
         End Using
         Dim salvo = (New CadastroExameBusiness).GetCadastroExame(codigo)
         Assert.Equal("Audiometria", salvo.Nome)
@@ -196,7 +196,7 @@ Public Class SaudeSegurancaTests
             f.profissionalTextBox.Text = idProfissional
             f.dataInicioTextBox.Text = "01/03/2019"
             f.dataTerminoTextBox.Text = "31/12/2019"
-            f.salvarButton.PerformClick()
+            Assert.Empty(Dialogos.Capturar(Sub() f.salvarButton.PerformClick()))
             Assert.Equal(1, f.responsavelGridView.DataRowCount)
         End Using
         Dim salvo = (New RespRegAmbBusiness).List().Single()
@@ -212,7 +212,7 @@ Public Class SaudeSegurancaTests
             f.novoButton.PerformClick()
             f.profissionalTextBox.Text = idProfissional
             f.dataInicioTextBox.Text = "01/04/2019"
-            f.salvarButton.PerformClick()
+            Assert.Empty(Dialogos.Capturar(Sub() f.salvarButton.PerformClick()))
         End Using
         Dim salvo = (New RespPCMSOBusiness).List().Single()
         Assert.Equal(idProfissional & " - Fabio Medico", salvo.NomeProfissionalSaude)

@@ -1,0 +1,215 @@
+Imports System.Globalization
+Imports System.Threading
+Imports Business
+Imports FolhaPagamento
+Imports Xunit
+
+''' <summary>
+''' The employee screens and those that hang on an employee, opened as the launcher opens them:
+''' each is driven through its buttons and what it saved is read back through its Business class.
+''' </summary>
+<Collection("Banco")>
+Partial Public Class FuncionarioTests
+    Implements IDisposable
+
+    ' The screens read and write dates as dd/MM/yyyy.
+    Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
+
+    Public Sub New()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Thread.CurrentThread.CurrentCulture = culturaAnterior
+    End Sub
+
+    Private Shared Sub Contexto(empresa As Integer, ano As Integer, mes As Integer, Optional firma As Integer = 1)
+        Dim u As New Utils
+        u.AlimentaShared(empresa, firma, ano, mes, "BW", False, 99)
+    End Sub
+
+    Private Shared Function Clicar(botao As ToolStripButton) As List(Of String)
+        Return Dialogos.Capturar(Sub() botao.PerformClick())
+    End Function
+
+    Private Shared Sub Executa(sql As String, Optional parametros As Object = Nothing)
+        Dapper.SqlMapper.Execute((New Connection).banco, sql, parametros)
+    End Sub
+
+    ''' <summary>An employee of the [Shared] period (AFPAI09 and AFPAI07), as the admission screens leave it.</summary>
+    Private Shared Sub CriaFuncionario(chapa As Integer, nome As String, Optional cpf As String = "", Optional admissao As Date = #1/10/2015#, Optional demissao As Date? = Nothing, Optional ano As Integer = 0, Optional mes As Integer = 0)
+        Dim p = New With {.e = [Shared].Empresa, .f = [Shared].Firma, .a = If(ano = 0, [Shared].Ano, ano), .m = If(mes = 0, [Shared].Mes, mes), .c = chapa, .n = nome, .cpf = cpf, .adm = admissao, .dem = demissao}
+        Executa("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, CPF, DTNASC) VALUES (@e, @f, @c, 1, @n, @cpf, '1980-05-01')", p)
+        Executa("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, DTAADMISSAO, DTDEMISSAO, CGFUNCAO, FUNCDESCR, FXSAL, ATIVID, SALARIO) VALUES (@e, @f, @a, @m, @c, 1, @adm, @dem, 12, 'PROFESSOR', 'A1', 0, 2500)", p)
+    End Sub
+
+    <Fact>
+    Public Sub INSSGravaVinculoERecusaRepetido()
+        Contexto(21, 2025, 12)
+        CriaFuncionario(1095, "Carlos Vinculo")
+        Using f As New INSSForm
+            f.chapaAtual = 1095
+            f.Show()
+            Assert.Equal("Carlos Vinculo", f.nomeTextBox.Text)
+            f.novoButton.PerformClick()
+            Assert.Equal("1", f.vinculoTextBox.Text)
+            f.cnpjTextBox.Text = "11222333000181"
+            f.razaoTextBox.Text = "Outra Empresa"
+            f.categoriaTextBox.Text = "101"
+            f.baseTextBox.Text = "3000,00"
+            f.valorTextBox.Text = "330,00"
+            f.indMVComboBox.SelectedIndex = 0
+            Assert.Empty(Clicar(f.salvarButton))
+
+            ' The same link in the same period is refused.
+            f.novoButton.PerformClick()
+            f.vinculoTextBox.Text = "1"
+            f.cnpjTextBox.Text = "11222333000181"
+            f.razaoTextBox.Text = "Outra Empresa"
+            f.categoriaTextBox.Text = "101"
+            f.baseTextBox.Text = "100"
+            f.valorTextBox.Text = "11"
+            Assert.Contains("Vínculo já cadastrado nesta competência!", Clicar(f.salvarButton))
+        End Using
+        Dim lista = (New INSSBusiness).List(1095, "")
+        Assert.Single(lista)
+        Assert.Equal("Outra Empresa", lista(0).RAZAO)
+        Assert.Equal(Of Decimal)(3000D, lista(0).BaseINSS.Value)
+        Assert.Equal(1, lista(0).IndMV.Value)
+    End Sub
+
+    <Fact>
+    Public Sub TempoAnteriorGravaPeriodoERecusaSobreposto()
+        Contexto(16, 2023, 1)
+        CriaFuncionario(5210, "Dora Tempo")
+        Using f As New TempoAnteriorForm
+            f.Codigo = 5210
+            f.Show()
+            f.novoButton.PerformClick()
+            f.inicioTextBox.Text = "01/02/2010"
+            f.fimTextBox.Text = "31/01/2015"
+            f.anoTextBox.Text = "5"
+            f.previdenciaComboBox.SelectedIndex = 3
+            f.quinquenioCheckBox.Checked = True
+            Assert.Empty(Clicar(f.salvarButton))
+
+            f.novoButton.PerformClick()
+            f.inicioTextBox.Text = "01/01/2012"
+            f.fimTextBox.Text = "31/12/2012"
+            Assert.Contains("Período já cadastrado para este funcionário!", Clicar(f.salvarButton))
+        End Using
+        Dim periodo = Assert.Single((New TempoAnteriorBusiness).ListTempoAnterior(5210))
+        Assert.Equal(#2/1/2010#, periodo.Inicio.Value)
+        Assert.Equal(5, periodo.Ano.Value)
+        Assert.Equal("RPPS", periodo.PrevidenciaDescricao)
+        Assert.Equal("S", periodo.QuinquenioDescricao)
+    End Sub
+
+    <Fact>
+    Public Sub ClonarFuncionarioCopiaParaNovoCodigo()
+        Contexto(22, 2023, 2)
+        CriaFuncionario(5794, "Eva Clone")
+        Dim novo As Integer
+        Using f As New ClonarFuncionarioForm
+            f.Codigo = 5794
+            f.Show()
+            ' The next free code of the firm is offered.
+            novo = CInt(f.novoCodigoTextBox.Text)
+            Assert.True(novo > 5794)
+            Assert.Contains("Funcionário clonado com sucesso!", Dialogos.Capturar(Sub() f.clonarButton.PerformClick()))
+            ' The code just used is taken now.
+            f.novoCodigoTextBox.Text = novo
+            Assert.Contains("Código Já existente!", Dialogos.Capturar(Sub() f.clonarButton.PerformClick()))
+        End Using
+        Assert.Equal(1, (New FuncionarioBusiness).VerificaExisteFuncionario(1, novo))
+        Assert.Equal("Eva Clone", (New FuncionarioBusiness).GetNome(novo))
+    End Sub
+
+    <Fact>
+    Public Sub BeneficioPrevidenciarioGravaERecusaSemNumero()
+        Contexto(20, 2025, 10)
+        CriaFuncionario(142, "Gil Pensao")
+        Using f As New TrabalhadorBeneficioPrevidenciarioForm
+            f.Codigo = 142
+            f.Show()
+            f.novoButton.PerformClick()
+            f.tipoTextBox.Text = "0101"
+            Assert.Contains("Campo Nº Benefício obrigatorio em branco!", Clicar(f.salvarButton))
+            f.numeroTextBox.Text = "1234567890"
+            f.pensionistaTextBox.Text = "Helena"
+            f.nascimentoTextBox.Text = "10/03/1975"
+            f.paridadeCheckBox.Checked = True
+            Assert.Empty(Clicar(f.salvarButton))
+        End Using
+        Dim salvo = (New TrabalhadorBeneficioPrevBusiness).GetTrabalhadorBeneficio("142")
+        Assert.Equal("1234567890", salvo.NumeroBeneficio)
+        Assert.Equal(#3/10/1975#, salvo.DataNascimento.Value)
+        Assert.True(salvo.Paridade)
+    End Sub
+
+    <Fact>
+    Public Sub TempoCovidGravaPeriodoEMarcaFuncionario()
+        Contexto(15, 2026, 5)
+        CriaFuncionario(5360, "Ivo Covid", admissao:=#8/1/2020#)
+        Using f As New TempoCovidForm
+            f.chapaAtual = 5360
+            f.Show()
+            ' Admitted after the law began: the period starts at the admission.
+            Assert.Equal("01/08/2020", f.dataIniTextBox.Text)
+            f.alterarButton.PerformClick()
+            f.leiCheckBox.Checked = True
+            f.dataFimTextBox.Text = ""
+            Assert.Contains("Campo Fim obrigatorio em branco!", Clicar(f.salvarButton))
+            f.dataFimTextBox.Text = "31/12/2021"
+            Assert.Empty(Clicar(f.salvarButton))
+        End Using
+        Dim salvo = (New TempoCovidBusiness).BuscaDados(5360)
+        Assert.Equal(1, salvo.Lei191)
+        Assert.Equal(#8/1/2020#, salvo.DataIni.Value)
+        Assert.Equal(#12/31/2021#, salvo.DataFim.Value)
+    End Sub
+
+    <Fact>
+    Public Sub FichaContagemTempoSomaVinculoAnterior()
+        Contexto(16, 2022, 9)
+        ' The same person had a closed link before the current one.
+        CriaFuncionario(7001, "Joana Ficha", "52998224725", #3/1/2021#)
+        CriaFuncionario(7002, "Joana Ficha", "52998224725", #1/1/2020#, #1/10/2020#)
+        Using f As New FichaContagemTempoForm
+            f.Show()
+            f.dataBaseTextBox.Text = "31/03/2021"
+            Assert.Empty(Dialogos.Capturar(Sub() f.processarButton.PerformClick()))
+            f.dataBaseTextBox.Text = ""
+            Assert.Contains("Campo Data Base obrigatorio em branco!", Dialogos.Capturar(Sub() f.processarButton.PerformClick()))
+        End Using
+        Assert.Equal(1, (New FichaContagemTempoBusiness).VerificaCodigo("7001"))
+        Dim ficha = Dapper.SqlMapper.Query(Of FichaContagemTempo)((New Connection).banco, "SELECT DIAS_ANT, DIAS_ATUAL, TOTAL FROM TBAtribuicaoAula WHERE CODEMP = 16 AND CHAPA = 7001").Single
+        Assert.Equal(10, ficha.DIAS_ANT)
+        Assert.Equal(31, ficha.DIAS_ATUAL)
+        Assert.Equal(Of Decimal)(41D, ficha.TOTAL)
+    End Sub
+
+    <Fact>
+    Public Sub ItemeSocialGravaTipoERecusaRepetido()
+        Contexto(16, 2022, 7)
+        Executa("INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESDET) VALUES (16, 1, 2022, 7, 1, 'SALARIO BASE')")
+        Using f As New ItemeSocialForm
+            f.item = 1
+            f.Show()
+            Assert.Equal("SALARIO BASE", f.descricaoItemTextBox.Text)
+            For vez As Integer = 1 To 2
+                f.novoButton.PerformClick()
+                f.tipoCalculoTextBox.Text = "11"
+                f.naturezaTextBox.Text = "1000"
+                f.cpTextBox.Text = "11"
+                f.irrfTextBox.Text = "11"
+                f.fgtsTextBox.Text = "11"
+                Dim msgs = Clicar(f.salvarButton)
+                If vez = 1 Then Assert.DoesNotContain("Erro ao salvar!", msgs) Else Assert.Contains("Tipo de Cálculo já cadastrado para este item!", msgs)
+            Next
+        End Using
+        Dim salvo = Assert.Single((New ItemeSocialBusiness).ListItem(1))
+        Assert.Equal(11, salvo.IdTipoCalculo)
+        Assert.Equal("1000", salvo.NatRubr)
+    End Sub
+End Class
