@@ -117,7 +117,8 @@ Partial Public Class CalculoForm
     ''' Calculates every item marked for the employee (AFPAI03.CALCULAR99, set by
     ''' ALIMENTA_CALCULAR99): earnings and other items first, then the pension contribution
     ''' (tables 11/14, 13th 23/20), then the income tax (tables 13 and 21), each by its table's
-    ''' routine. Items blocked for the employee or the role are skipped.
+    ''' routine; the termination parcels only in a termination, the other tables by OUTRAS_CLASSI.
+    ''' Items blocked for the employee or the role, or filtered by the selection, are skipped.
     ''' </summary>
     Public Function ITEM_CODVENDES(ByVal funcionarioAtual As Funcionario) As Boolean
         itemList = New ItemBusiness().List()
@@ -140,17 +141,25 @@ Partial Public Class CalculoForm
                     Case "01"
                         SALARIO_BASE(funcionarioAtual, itemAtual)
                     Case "03", "08"
-                        SALARIO_FAMILIA(funcionarioAtual, itemAtual)
+                        ' The family allowance is monthly pay: not in a 13th-salary run.
+                        If TipoCalc <> "D" Then SALARIO_FAMILIA(funcionarioAtual, itemAtual)
                     Case "05"
                         ADICIONAL_TEMPSERV(funcionarioAtual, itemAtual)
+                    Case "10"
+                        SALARIO_HORAS(funcionarioAtual, itemAtual)
+                    Case "24", "40"
+                        InseriMaternidade(funcionarioAtual)
+                    Case "41"
+                        InseriAuxilioDoenca(funcionarioAtual, itemAtual)
                     Case "29", "30", "31"
                         If TipoCalc = "" Then CalculoFerias(funcionarioAtual, itemAtual) Else OUTRAS_CLASSI(funcionarioAtual, itemAtual)
-                    Case "11", "14", "20", "23"
-                        CALCULA_PREVIDENCIA(funcionarioAtual, itemAtual)
-                    Case "13", "21"
-                        CALCULA_IRRF(funcionarioAtual, itemAtual)
+                    Case "11", "14", "13"
+                        ' The monthly contribution and tax: not in a 13th-salary run.
+                        If TipoCalc <> "D" Then If itemAtual.CodigoTabela = "13" Then CALCULA_IRRF(funcionarioAtual, itemAtual) Else CALCULA_PREVIDENCIA(funcionarioAtual, itemAtual)
+                    Case "20", "23", "21"
+                        ' The 13th salary's contribution and tax: in a 13th-salary run or a termination.
+                        If TipoCalc <> "" Then If itemAtual.CodigoTabela = "21" Then CALCULA_IRRF(funcionarioAtual, itemAtual) Else CALCULA_PREVIDENCIA(funcionarioAtual, itemAtual)
                     Case "32", "35", "36", "37", "39", "67", "76", "77", "82", "87", "88", "89"
-                        ' The termination parcels (ItensRescisorios) are calculated only in a termination.
                         If TipoCalc = "REC" Then ItensRescisorios(funcionarioAtual, itemAtual)
                     Case Else
                         OUTRAS_CLASSI(funcionarioAtual, itemAtual)
@@ -395,20 +404,23 @@ Partial Public Class CalculoForm
     ''' <summary>
     ''' Service time up to the end of the competence (or the dismissal) from dataInicio, or from the
     ''' admission, in ANO_TRAB/MES_TRAB/DIAS_TRAB; leaves that do not count for service time
-    ''' (AdicionalTempoServico = 1) are taken off.
+    ''' (AdicionalTempoServico = 1) are taken off. Returns the whole years. Another screen (tipo,
+    ''' its name) gets the employee's leaves read here.
     ''' </summary>
-    Public Sub TEMPO_SERVICO(ByVal funcionarioAtual As Funcionario, ByVal itemAtual As Item, ByVal dataInicio As Date?, ByVal tipo As String)
+    Public Function TEMPO_SERVICO(ByVal funcionarioAtual As Funcionario, ByVal itemAtual As Item, ByVal dataInicio As Date?, ByVal tipo As String) As Integer
         ANO_TRAB = 0 : MES_TRAB = 0 : DIAS_TRAB = 0
         Dim inicio As Date? = If(dataInicio, funcionarioAtual.DataAdmissao)
-        If inicio Is Nothing Then Exit Sub
+        If inicio Is Nothing Then Return 0
         Dim fim As Date = DateSerial([Shared].Ano, [Shared].Mes + 1, 0)
         If funcionarioAtual.DataDemissao IsNot Nothing AndAlso funcionarioAtual.DataDemissao.Value < fim Then fim = funcionarioAtual.DataDemissao.Value
-        For Each afastamento In afastamentoList.Where(Function(x) x.Funcionario = funcionarioAtual.Codigo AndAlso If(x.AdicionalTempoServico, 0) = 1 AndAlso x.Inicio <= fim)
+        Dim afastamentos = If(String.IsNullOrEmpty(tipo), afastamentoList, New AfastamentoBusiness().List(funcionarioAtual.Codigo))
+        For Each afastamento In afastamentos.Where(Function(x) x.Funcionario = funcionarioAtual.Codigo AndAlso If(x.AdicionalTempoServico, 0) = 1 AndAlso x.Inicio <= fim)
             Dim retorno As Date = If(afastamento.Retorno IsNot Nothing AndAlso afastamento.Retorno.Value < fim, afastamento.Retorno.Value, fim)
             If retorno >= afastamento.Inicio Then fim = fim.AddDays(-((retorno - afastamento.Inicio).Days + 1))
         Next
         TempoEntre(inicio.Value, fim)
-    End Sub
+        Return ANO_TRAB
+    End Function
 
     Private Sub TempoEntre(ByVal inicio As Date, ByVal fim As Date)
         Dim ate As Date = fim.AddDays(1)
@@ -534,13 +546,14 @@ Partial Public Class CalculoForm
     ''' <summary>
     ''' The employee's pension contribution: table 11 (INSS, 23 on the 13th) by the company's
     ''' progressive table (SMTAB/ALIQTAB), table 14 (RPPS, 20 on the 13th) at the item's percentage,
-    ''' over the run's items that bear INSS or RPPS (earnings add, discounts subtract), with other
-    ''' jobs' bases when the employee has several (MultiploVinculo).
+    ''' over the run's items that bear INSS or RPPS (earnings add, discounts subtract; the 13th salary's
+    ''' items, tables 04/82/87, only for the 13th's tables), with other jobs' bases when the employee
+    ''' has several (MultiploVinculo).
     ''' </summary>
     Public Sub CALCULA_PREVIDENCIA(ByVal funcionarioAtual As Funcionario, ByVal itemAtual As Item)
         Dim rpps As Boolean = itemAtual.CodigoTabela = "14" Or itemAtual.CodigoTabela = "20"
         If rpps <> (funcionarioAtual.TipoPrevidencia = 2) Then Exit Sub
-        Base = BaseIncidente(funcionarioAtual, Function(x) If(rpps, x.IncideRPPS, x.IncideINSS) = "S")
+        Base = BaseIncidente(funcionarioAtual, itemAtual, Function(x) If(rpps, x.IncideRPPS, x.IncideINSS) = "S")
         PREV1 = 0
         If Convert.ToString(funcionarioAtual.MultiploVinculoPREV) = "S" Then MultiploVinculo(funcionarioAtual, itemAtual)
         If Base <= 0 Then Exit Sub
@@ -574,8 +587,9 @@ Partial Public Class CalculoForm
     ''' in the hours column (FXIRRF).
     ''' </summary>
     Public Sub CALCULA_IRRF(ByVal funcionarioAtual As Funcionario, ByVal itemAtual As Item)
-        Base = BaseIncidente(funcionarioAtual, Function(x) x.IncideIRRF = "S" AndAlso Not EhPrevidencia(x))
-        Dim contribuicao As Decimal = CalculosDoItem(funcionarioAtual.Codigo, Nothing).Where(Function(c) itemList.Any(Function(x) x.Codigo = c.Item AndAlso EhPrevidencia(x))).Sum(Function(c) c.Valor)
+        Base = BaseIncidente(funcionarioAtual, itemAtual, Function(x) x.IncideIRRF = "S" AndAlso Not EhPrevidencia(x))
+        Dim decimo As Boolean = itemAtual.CodigoTabela = "21"
+        Dim contribuicao As Decimal = CalculosDoItem(funcionarioAtual.Codigo, Nothing).Where(Function(c) itemList.Any(Function(x) x.Codigo = c.Item AndAlso EhPrevidencia(x) AndAlso (x.CodigoTabela = "20" Or x.CodigoTabela = "23") = decimo)).Sum(Function(c) c.Valor)
         Base -= contribuicao
         Base -= New Utils().busca_dependente_qtd(funcionarioAtual.Codigo) * If(empresa.DeducaoPorDependente, 0)
         IRRFMultiploVinc = 0
@@ -601,12 +615,17 @@ Partial Public Class CalculoForm
         Return itemAtual.CodigoTabela = "11" Or itemAtual.CodigoTabela = "14" Or itemAtual.CodigoTabela = "20" Or itemAtual.CodigoTabela = "23"
     End Function
 
-    ' The run's results for the employee on the items that incide: earnings (< 500) add, discounts subtract.
-    Private Function BaseIncidente(ByVal funcionarioAtual As Funcionario, ByVal incide As Func(Of Item, Boolean)) As Decimal
+    ' The run's results for the employee on the items that incide: earnings (< 500) add, discounts
+    ' subtract. The 13th's tables (20, 21, 23) take the whole 13th-salary run, or in a termination the
+    ' 13th salary's items (04, 82, 87); the monthly tables take the other items.
+    Private Function BaseIncidente(ByVal funcionarioAtual As Funcionario, ByVal itemAtual As Item, ByVal incide As Func(Of Item, Boolean)) As Decimal
+        Dim decimo As Boolean = itemAtual.CodigoTabela = "20" Or itemAtual.CodigoTabela = "21" Or itemAtual.CodigoTabela = "23"
         Dim soma As Decimal = 0
         For Each calculo As Calculo In CalculosDoItem(funcionarioAtual.Codigo, Nothing)
             Dim itemCalculado As Item = itemList.Where(Function(x) x.Codigo = calculo.Item).FirstOrDefault
             If itemCalculado Is Nothing OrElse Not incide(itemCalculado) Then Continue For
+            Dim doDecimo As Boolean = TipoCalc = "D" OrElse itemCalculado.CodigoTabela = "04" OrElse itemCalculado.CodigoTabela = "82" OrElse itemCalculado.CodigoTabela = "87"
+            If doDecimo <> decimo Then Continue For
             soma += If(itemCalculado.Codigo < 500, calculo.Valor, -calculo.Valor)
         Next
         Return soma

@@ -466,6 +466,102 @@ Partial Public Class EntidadeForm
         gestoresGridControl.Enabled = True
     End Sub
 
+    Private Sub Trava(ByVal botoes As EnumHelper.Botoes)
+        'Trava os botões localizado na ToolStrip e os painéis (frames) das abas.
+        Utils.Trava(botoesToolStrip, botoes, principalFrame, principalFrame1)
+        For Each frame In {principalFrame3, principalFrame4, principalFrame5, principalFrame6, principalFrame7}
+            frame.Visible = principalFrame.Visible
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Shows the entity's settings: amounts with two decimals (blank when not set), whole numbers
+    ''' as they are, flags as check boxes ("S"/"Sim" or True checks them), the coded options as the
+    ''' text stored for them, the payslip model by its 1-based number. Nothing leaves the screen
+    ''' as it is.
+    ''' </summary>
+    Private Sub Carregar(ByVal dados As Entidade)
+        If dados Is Nothing Then Exit Sub
+        Dim valor = Function(v As Decimal?) If(v Is Nothing, "", Utils.FormatDecimal(v, 2))
+        Dim numero = Function(v As Integer?) If(v Is Nothing, "", CStr(v))
+        Dim marca = Sub(caixa As CheckBox, v As Object)
+                        caixa.Checked = (v IsNot Nothing AndAlso (TypeOf v Is Boolean AndAlso CBool(v) OrElse v.ToString = "S" OrElse v.ToString = "Sim"))
+                    End Sub
+        codigoEmpresaTextBox.Text = dados.CODEMP
+        razaoSocialTextBox.Text = dados.NOMEMP
+        cnpjTextBox.Text = dados.CNPJ
+        tabPrevRenda1TextBox.Text = valor(dados.SMTAB_01) : tabPrevRenda2TextBox.Text = valor(dados.SMTAB_02)
+        tabPrevRenda3TextBox.Text = valor(dados.SMTAB_03) : tabPrevRenda4TextBox.Text = valor(dados.SMTAB_04)
+        tabPrevAliq1TextBox.Text = valor(dados.ALIQTAB_01) : tabPrevAliq2TextBox.Text = valor(dados.ALIQTAB_02)
+        tabPrevAliq3TextBox.Text = valor(dados.ALIQTAB_03) : tabPrevAliq4TextBox.Text = valor(dados.ALIQTAB_04)
+        tabPrevDed1TextBox.Text = valor(dados.DeduINSS_01) : tabPrevDed2TextBox.Text = valor(dados.DeduINSS_02)
+        tabPrevDed3TextBox.Text = valor(dados.DeduINSS_03) : tabPrevDed4TextBox.Text = valor(dados.DeduINSS_04)
+        salFamRenda1INSSTextBox.Text = valor(dados.FXSALFAM_01) : salFamRenda2INSSTextBox.Text = valor(dados.FXSALFAM_02)
+        salFamValor1INSSTextBox.Text = valor(dados.SALFAM_01) : salFamValor2INSSTextBox.Text = valor(dados.SALFAM_02)
+        salFamRenda1RPPSTextBox.Text = valor(dados.REFER) : salFamRenda2RPPSTextBox.Text = valor(dados.REFER2)
+        salFamValor1RPPSTextBox.Text = valor(dados.SALFAM_EST1) : salFamValor2RPPSTextBox.Text = valor(dados.SALFAM_EST2)
+        tetoFMSSTextBox.Text = valor(dados.TETO_FMSS)
+        percFMSSTextBox.Text = valor(dados.PERC_FMSS)
+        marca(RPPSAcimaTetoCheckBox, dados.RPPSAcimaTeto)
+        marca(tetoINSSCheckBox, dados.TetoFMSINSS)
+        dataTetoFMSInssTextBox.Text = If(dados.DataTetoFMSINSS Is Nothing, "", Format(dados.DataTetoFMSINSS, "dd/MM/yyyy"))
+        tabIRRFRenda1TextBox.Text = valor(dados.FXIRRF_01) : tabIRRFRenda2TextBox.Text = valor(dados.FXIRRF_02)
+        tabIRRFRenda3TextBox.Text = valor(dados.FXIRRF_03) : tabIRRFRenda4TextBox.Text = valor(dados.FXIRRF_04)
+        tabIRRFAliq1TextBox.Text = valor(dados.ALIQIRRF_01) : tabIRRFAliq2TextBox.Text = valor(dados.ALIQIRRF_02)
+        tabIRRFAliq3TextBox.Text = valor(dados.ALIQIRRF_03) : tabIRRFAliq4TextBox.Text = valor(dados.ALIQIRRF_04)
+        tabIRRFDed1TextBox.Text = valor(dados.DEDIRRF_01) : tabIRRFDed2TextBox.Text = valor(dados.DEDIRRF_02)
+        tabIRRFDed3TextBox.Text = valor(dados.DEDIRRF_03) : tabIRRFDed4TextBox.Text = valor(dados.DEDIRRF_04)
+        tetoIsencaoTextBox.Text = valor(dados.TETOIR)
+        descAcima65TextBox.Text = valor(dados.MINIR)
+        valorMinimoTextBox.Text = valor(dados.MINIMO_IR)
+        deducaoDependenteTextBox.Text = valor(dados.DEDIRDEP)
+        salMinFederalTextBox.Text = valor(dados.SALMIN)
+        salarioEsposaTextBox.Text = valor(dados.SAL_ESPOSA)
+        pisoSalarialTextBox.Text = valor(dados.PISO)
+        horasMesTextBox.Text = numero(dados.HMES)
+        tetoConstitucionalTextBox.Text = valor(dados.TetoConstitucional)
+        incorporarRescisaoComboBox.Text = If(dados.RESCISAO, "")
+        inicioTempoServicoTextBox.Text = numero(dados.INITEMPSERV)
+        sobrepoeAdicionalComboBox.Text = If(dados.ADIC_SOB, "")
+        limiteAnosTextBox.Text = numero(dados.FimTempServ)
+        hollerithComboBox.SelectedIndex = If(dados.HOLERITH Is Nothing OrElse dados.HOLERITH < 1 OrElse dados.HOLERITH > hollerithComboBox.Items.Count, -1, CInt(dados.HOLERITH) - 1)
+        reciboComboBox.Text = If(dados.Recibo, "")
+        marca(assinaturaCheckBox, dados.Assinatura)
+        marca(dataAssinaturaCheckBox, dados.DataAssinatura)
+        marca(dataNascCarHorMenCheckBox, dados.Dt_Nasc_Carga_Horaria_Mensal)
+        marca(faixaSalarialCheckBox, dados.FaixaSalarial)
+        sextaParteQuantAnosTextBox.Text = numero(dados.PARTE6)
+        sextaPartePorcTextBox.Text = valor(dados.PorcSextaParte)
+        porcAnuenioTextBox.Text = valor(dados.ANUENIO)
+        anuCalTempoAnteriorComboBox.Text = If(dados.AnuenioTempAnt, "")
+        anuenioLimiteAnosTextBox.Text = numero(dados.LimiteAnuenio)
+        anuenioLimiteFaltasTextBox.Text = numero(dados.AnuenioFaltas)
+        diasAuxilioDoencaRPPSTextBox.Text = numero(dados.DiasAuxDoencaRPPS)
+        diasAuxilioDoencaRGPSTextBox.Text = numero(dados.DiasAuxDoencaRGPS)
+        marca(calAuxilioDoencaCheckBox, dados.AuxDoenca)
+        marca(prim15DiaNaoTribCheckBox, dados.Prim15DiaNaoTrib)
+        marca(calAuxilioDoencaIntegralCheckBox, dados.AuxDoencaIntegral)
+        marca(calLicencaSaudeCheckBox, dados.Licenca_Saude)
+        marca(calDiasTrabalhadoCheckBox, dados.Dias_Trabalhados)
+        topoTextBox.Text = valor(dados.TOPO)
+        esquerdaTextBox.Text = valor(dados.MARG)
+        verbaPrefeitoTextBox.Text = valor(dados.Vrp)
+        verbaVicePrefeitoTextBox.Text = valor(dados.Vrvp)
+        verbaPresidenteCamaraTextBox.Text = valor(dados.Vrpc)
+        verbaVereadorTextBox.Text = valor(dados.Vrv)
+        marca(calcPropFuncComCheckBox, dados.CalcFcProp)
+        marca(calcDiferCargaHorariaCheckBox, dados.CargaHorariaDiferente)
+        marca(geraSaldoNegativoCheckBox, dados.MsgSaldoNegativo)
+        marca(relTerminoLancFixoCheckBox, dados.MsgLancFixo)
+        marca(devolverINSSCheckBox, dados.DevolverINSS13)
+        marca(qtdQuinquenioCheckBox, dados.QtdQuinquenio)
+        DtSegregacaoTextBox.Text = If(dados.DataSegregacao Is Nothing, "", Format(dados.DataSegregacao, "dd/MM/yyyy"))
+        ' The managers of the entity fill their grid.
+        gestoresList = New CadastroGestoresBusiness().List()
+        gestoresGridControl.DataSource = gestoresList
+    End Sub
+
+
     Public Sub LIMPAR()
         nomeTextBox.Clear()
         documentoTextBox.Clear()

@@ -88,7 +88,7 @@ Public Class FrmRelAbonada
                         funcionario.Retorno = aux.Retorno
                         ' Counts days from Inicio to Retorno, so the return day itself is not
                         ' counted: starting on the 3rd and returning on the 5th gives 2.
-                        funcionario.DIAS = DateDiff(DateInterval.Day, aux.Inicio, aux.Retorno)
+                        funcionario.DIAS = DateDiff(DateInterval.Day, CDate(aux.Inicio), CDate(aux.Retorno))
                         funcionario.MotFaltaAfas = aux.CODMOT
                         funcionario.DescricaoMotivo = aux.Motivo
                         funcionario.DescricaoTipoFalta = aux.CODMOT & " - " & aux.Motivo

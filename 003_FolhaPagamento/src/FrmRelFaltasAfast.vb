@@ -252,7 +252,7 @@ Public Class FrmRelFaltasAfast
                                 Me.funcionario.Retorno = af.Retorno
                                 ' Leave days are counted from the dates, not read from the record.
                                 ' For example, Inicio on the 1st and Retorno on the 11th give 10.
-                                Me.funcionario.DIAS = DateDiff(DateInterval.Day, af.Inicio, af.Retorno)
+                                Me.funcionario.DIAS = DateDiff(DateInterval.Day, CDate(af.Inicio), CDate(af.Retorno))
                                 Me.funcionario.MotFaltaAfas = af.CODMOT
                                 Me.funcionario.DescricaoMotivo = af.Motivo
                                 Me.funcionario.DescricaoTipoFalta = af.CODMOT & " - " & af.Motivo

@@ -26,6 +26,25 @@ Partial Public Class ItemForm
         Return False
     End Function
 
+    ''' <summary>
+    ''' Table 97 holds the family allowance paid by deduction (ValoresBusiness reads it as
+    ''' VerificaValoresDeducaoSalarioFamilia, CalculaValores sums it with tables 03 and 08). A firm
+    ''' without one gets it on opening the items: a copy of its family-allowance item (table 03,
+    ''' ItemBusiness.VerificaItemClonar) under the first free earning code after it. A firm without
+    ''' a family-allowance item is left as it is.
+    ''' </summary>
+    Private Sub ManutencaoItem()
+        Dim origem As String = New ItemBusiness().VerificaItemClonar()
+        If String.IsNullOrEmpty(origem) OrElse Val(origem) = 0 Then Exit Sub
+        Dim codigo As Integer = CInt(Val(origem)) + 1
+        Do While codigo < 500 AndAlso New ItemBusiness().GeraCodigo(codigo) <> 0
+            codigo += 1
+        Loop
+        If codigo >= 500 Then Exit Sub
+        Call New ItemBusiness().ClonarAFPAI03Manutencao([Shared].Firma, CInt(Val(origem)), "SAL.FAMILIA DEDUCAO", "SALÁRIO FAMÍLIA - DEDUÇÃO", codigo)
+    End Sub
+
+
     Private Sub ItemForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.WindowState = FormWindowState.Normal
         ' Centres on the primary screen's working area. For example, a width of 1366 and a form

@@ -186,6 +186,106 @@ Partial Public Class ItemForm
     End Sub
 
     ''' <summary>
+    ''' Shows an item: the inverse of AlimentaObjeto. Yes/no combos take "Sim"/"Não" back from
+    ''' "S"/"N", the average combos (13th, vacation, premium leave) the entry whose text starts with
+    ''' the stored code and " - ", the index-coded combos their index. The item's base
+    ''' parameter, base items and subelements fill their boxes and grids, and a built-in item is
+    ''' locked again. Nothing leaves the form empty.
+    ''' </summary>
+    Public Sub Carregar(ByVal itemAtual As Item)
+        Limpar()
+        If itemAtual Is Nothing Then Exit Sub
+        Dim simNao = Function(valor As String) If(valor = "S", "Sim", If(valor = "N", "Não", ""))
+        Dim porCodigo = Sub(combo As System.Windows.Forms.ComboBox, codigo As String)
+                            combo.SelectedIndex = -1
+                            For i = 0 To combo.Items.Count - 1
+                                If Trim(If(codigo, "")) <> "" AndAlso combo.Items(i).ToString.StartsWith(codigo & " - ") Then combo.SelectedIndex = i
+                            Next
+                        End Sub
+        Dim porIndice = Sub(combo As System.Windows.Forms.ComboBox, indice As Integer?)
+                            combo.SelectedIndex = If(indice Is Nothing OrElse indice < 0 OrElse indice >= combo.Items.Count, -1, CInt(indice))
+                        End Sub
+        Dim marca = Sub(caixa As CheckBox, valor As Boolean) caixa.CheckState = If(valor, CheckState.Checked, CheckState.Unchecked)
+
+        codigoTextBox.Text = itemAtual.Codigo
+        prioridadeNumericUpDown.Value = Math.Max(prioridadeNumericUpDown.Minimum, Math.Min(prioridadeNumericUpDown.Maximum, If(itemAtual.Prioridade, 0)))
+        descricaoTextBox.Text = itemAtual.DESDET
+        resumoHolerithTextBox.Text = itemAtual.DESRES
+        porIndice(naturezaComboBox, itemAtual.Natureza)
+        classificacaoTextBox.Text = itemAtual.CODTAB
+        naturezaTextBox.Text = itemAtual.NatRubr
+        tipoVerbaTextBox.Text = If(itemAtual.TipoVerba Is Nothing, "", CStr(itemAtual.TipoVerba))
+        ativoCheckBox.CheckState = itemAtual.Ativo
+        geraAudespCheckBox.CheckState = If(itemAtual.GeraAudesp, 0)
+        lancamentoComboBox.Text = If(itemAtual.LANC = "F", "Fixo", If(itemAtual.LANC = "H", "Horas", If(itemAtual.LANC = "V", "Valores", "")))
+        itemComboBox.Text = If(itemAtual.Geral = "D", "Direto", If(itemAtual.Geral = "V", "Variável", ""))
+        calculaComboBox.Text = simNao(itemAtual.ANIV_CALC)
+        mesAniversarioComboBox.Text = If(itemAtual.OPCAO13 = "1", "01 - Mês Corrente", If(itemAtual.OPCAO13 = "2", "02 - Mês Posterior", ""))
+        anivVinculo01TextBox.Text = If(If(itemAtual.ANIV_VINCULO_01, 0) = 0, "", CStr(itemAtual.ANIV_VINCULO_01))
+        anivVinculo02TextBox.Text = If(If(itemAtual.ANIV_VINCULO_02, 0) = 0, "", CStr(itemAtual.ANIV_VINCULO_02))
+        anivVinculo03TextBox.Text = If(If(itemAtual.ANIV_VINCULO_03, 0) = 0, "", CStr(itemAtual.ANIV_VINCULO_03))
+        marca(naoPagaProAnoAdmCheckBox, If(itemAtual.Admissao, False))
+        marca(janCalAniJanFevCheckBox, itemAtual.Jan_Fev)
+        marca(quantMesesAteMesAniCheckBox, itemAtual.Horas_Mes13)
+        marca(novCalcAniNovDezCheckBox, itemAtual.Nov_Dez)
+        marca(valItemIntCheckBox, itemAtual.ValorIntegral)
+        marca(oculHolWebCheckBox, itemAtual.OcultoHollerith)
+        marca(naoCalLincMatCheckBox, itemAtual.CalculaLicencaMaternidade)
+        marca(naoUnifLincMaterCheckBox, itemAtual.UnificaLicencaMaternidade)
+        marca(propTempServicoCheckBox, itemAtual.Propts)
+        marca(naoCalAuxDoencaCheckBox, itemAtual.CalculaAuxilioDoenca)
+        marca(naoUnificaAuxDoencaCheckBox, itemAtual.UnificaAuxilioDoenca)
+        marca(calcuAuxDoeSomAcidTraCheckBox, itemAtual.AuxDoencaAcidTrabalho)
+        marca(portTranTotalMesCheckBox, itemAtual.Transparencia)
+        marca(portTranpTotalBrutoLiquidoCheckBox, itemAtual.TransparenciaBruto)
+        marca(margConsignavelDVDCheckBox, itemAtual.MargemCons)
+        marca(margConsigCompulsorioDVDCheckBox, itemAtual.MargemComp)
+        marca(atuarialCheckBox, itemAtual.Atuarial)
+        marca(recalBasePrevidenciaCheckBox, itemAtual.RecalcularBP)
+        marca(recalFinalCalculoCheckBox, itemAtual.Recalcular)
+        marca(siopeRemuneracaoCheckBox, If(itemAtual.Siope, 0) = 1)
+        marca(siopeVencimentoCheckBox, itemAtual.SalarioBase)
+        marca(calcuPropDiasTrabCheckBox, itemAtual.ProporcionalFeriasLicencaPremio)
+        marca(IncorporarSBCheckBox, itemAtual.IncorporarSB)
+        marca(naoCalcula12CheckBox, itemAtual.NaoCalcula12)
+        marca(itemPensaoCheckBox, itemAtual.ItemPensao)
+        inssComboBox.Text = simNao(itemAtual.INCINSS)
+        rppsComboBox.Text = simNao(itemAtual.Incrpps)
+        fgtsComboBox.Text = simNao(itemAtual.INCFGTS)
+        irrfComboBox.Text = simNao(itemAtual.INCIRRF)
+        porIndice(tetoConstitucionalComboBox, If(itemAtual.TetoConstitucional Is Nothing, Nothing, itemAtual.TetoConstitucional - 1))
+        raisTextBox.Text = itemAtual.REMUN
+        lancamentoReceitaOrcamenComboBox.Text = simNao(itemAtual.RECEITA)
+        marca(rescisaoCheckBox, itemAtual.Rescisao = "Sim")
+        marca(contribuicaoSindicalLaboralCheckBox, itemAtual.CodIncSIND)
+        codIncPisPasepComboBox.Text = simNao(itemAtual.codIncPisPasep)
+        porCodigo(decimoTerceiroComboBox, itemAtual.Variavel)
+        porCodigo(feriasComboBox, itemAtual.VariavelFerias)
+        porCodigo(licencaPremioComboBox, itemAtual.VariavelLP)
+        licencaMaternidadeComboBox.Text = itemAtual.SalarioMaternidade
+        rescisaoComboBox.Text = itemAtual.CALC_AFASTADO
+        marca(calcularPropDiasTrabaCheckBox, itemAtual.Proporcional = 1)
+        marca(baseCalculoNuncaMenorSalMinCheckBox, If(itemAtual.BaseSalarioMinimo, 0) = 1)
+        marca(baseCalCompeAnteriorCheckBox, itemAtual.BaseAnterior = 1)
+        marca(baseSalRefCarEfetivoCheckBox, itemAtual.BaseCargoEfetivo)
+        empenhoComboBox.Text = simNao(itemAtual.BREMUN)
+        cancelarEmpenhoComboBox.Text = If(itemAtual.CancelaEmpenho, "")
+        porIndice(comprovanteRendimentoComboBox, itemAtual.CLASSIFICA)
+        observacaoTextBox.Text = itemAtual.Observacao
+        codigoBancoTextBox.Text = itemAtual.eConsignadoBanco
+
+        Dim baseParametro = New ItemBaseCalculoBusiness().GetItemBaseCalculo(itemAtual.Codigo)
+        parametroBaseCalculoTextBox.Text = If(baseParametro Is Nothing, "", baseParametro.Parametro)
+        baseGridControl.DataSource = New BaseCalculoreciBusiness().ListBaseCalculo(itemAtual.Codigo)
+        subElementoGridControl.DataSource = New ItemSubElementoBusiness().ListSubElemento(itemAtual.Codigo)
+
+        ItemSistema = itemAtual.ItemSistema
+        itemSistemaLabel.Visible = ItemSistema
+        TravaitemSistema()
+    End Sub
+
+
+    ''' <summary>
     ''' Editing requires a loaded item. An empty code means nothing is selected, and the handler
     ''' stops before changing the operation or the lock state.
     ''' </summary>

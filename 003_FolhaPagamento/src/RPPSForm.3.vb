@@ -2628,7 +2628,7 @@ Partial Public Class RPPSForm
                         ' DataInicio. For example, 1 March to 10 March gives 10, and an absence
                         ' that starts and ends on the same day gives 1. DataFinal must hold a
                         ' date.
-                        Dim dias As Integer = DateDiff(DateInterval.Day, item.DataInicio, item.DataFinal.AddDays(1))
+                        Dim dias As Integer = DateDiff(DateInterval.Day, CDate(item.DataInicio), item.DataFinal.AddDays(1))
                         _DeducaoTempoContribuicaoRPPS1.Dias = dias
                         _DeducaoTempoContribuicaoRPPS1.CodigoTipoDeducao = item.CodigoTipoDeducao
                         _DeducaoTempoContribuicaoRPPS1.DescricaoTipoDeducao = item.DescricaoTipoDeducao
@@ -2664,7 +2664,7 @@ Partial Public Class RPPSForm
                         _DeducaoTempoContribuicaoRPPS1.DataInicio = item.DataInicio
                         _DeducaoTempoContribuicaoRPPS1.DataFinal = item.DataFinal
 
-                        Dim dias As Integer = DateDiff(DateInterval.Day, item.DataInicio, item.DataFinal.AddDays(1))
+                        Dim dias As Integer = DateDiff(DateInterval.Day, CDate(item.DataInicio), item.DataFinal.AddDays(1))
                         _DeducaoTempoContribuicaoRPPS1.Dias = dias
                         _DeducaoTempoContribuicaoRPPS1.CodigoTipoDeducao = item.CodigoTipoDeducao
                         _DeducaoTempoContribuicaoRPPS1.DescricaoTipoDeducao = item.DescricaoTipoDeducao

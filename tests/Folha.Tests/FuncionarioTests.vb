@@ -212,4 +212,97 @@ Partial Public Class FuncionarioTests
         Assert.Equal(11, salvo.IdTipoCalculo)
         Assert.Equal("1000", salvo.NatRubr)
     End Sub
+
+    <Fact>
+    Public Sub LancamentosVariaveisGravaItemERecusaRepetido()
+        Contexto(100, 2020, 6)
+        CriaFuncionario(12, "Nina Lanc")
+        Executa("INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESDET) VALUES (100, 1, 2020, 6, 15, 'HORA EXTRA')")
+        Using f As New LancamentosVariaveisForm
+            f.TipoCalc = ""
+            f.chapa = 12
+            f.Show()
+            Assert.Equal("Nina Lanc", f.nomeTextBox.Text)
+            For vez As Integer = 1 To 2
+                f.novoButton.PerformClick()
+                f.itemTextBox.Text = "15"
+                f.horasTextBox.Text = "10"
+                f.valorTextBox.Text = "150,50"
+                Dim msgs = Clicar(f.salvarButton)
+                If vez = 1 Then Assert.Empty(msgs) Else Assert.Contains("Item já lançado para este funcionário!", msgs)
+            Next
+        End Using
+        Dim lancamento = Assert.Single((New LancamentosVariaveisBusiness).GetFuncionario(12, "M"))
+        Assert.Equal(15, lancamento.Item)
+        Assert.Equal(150.5, Val(Replace(lancamento.Valor, ",", ".")))
+    End Sub
+
+    <Fact>
+    Public Sub BloqueioItemGravaERecusaRepetido()
+        Contexto(46, 2023, 1)
+        CriaFuncionario(300, "Otto Bloq")
+        Executa("INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESDET) VALUES (46, 1, 2023, 1, 20, 'VALE')")
+        Using f As New BloqueioItemForm
+            f.Show()
+            For vez As Integer = 1 To 2
+                f.novoButton.PerformClick()
+                f.codigoTextBox.Text = "300"
+                Assert.Equal("Otto Bloq", f.nomeTextBox.Text)
+                f.itemTextBox.Text = "20"
+                Assert.Equal("20 - VALE", f.descricaoItemTextBox.Text)
+                f.quantidadeTextBox.Text = "2"
+                f.parcelaTextBox.Text = "3"
+                Dim msgs = Clicar(f.salvarButton)
+                If vez = 1 Then Assert.Empty(msgs) Else Assert.Contains("Item já bloqueado para este funcionário!", msgs)
+            Next
+        End Using
+        Assert.Equal(1, (New BloqueioItemBusiness).VerificaItem("300", 20))
+    End Sub
+
+    <Fact>
+    Public Sub TrabalhadorEstagioGravaUmPorTrabalhador()
+        Contexto(18, 2020, 4, 7)
+        CriaFuncionario(400, "Pia Estagio")
+        Using f As New TrabalhadorEstagioForm
+            f.Show()
+            f.codigoTextBox.Text = "400"
+            Assert.Equal("Pia Estagio", f.nomeTextBox.Text)
+            f.novoButton.PerformClick()
+            f.naturezaComboBox.SelectedIndex = 1
+            f.nivelComboBox.SelectedIndex = 3
+            Assert.Contains("Campo Previsão Término obrigatorio em branco!", Clicar(f.salvarButton))
+            f.dataPrevTermTextBox.Text = "30/06/2021"
+            f.razaoEnsTextBox.Text = "Escola Tecnica"
+            f.codMunAgTextBox.Text = "3550308"
+            Assert.Empty(Clicar(f.salvarButton))
+            ' A worker has one internship record.
+            Assert.Contains("Código Já existente!", Clicar(f.novoButton))
+        End Using
+        Dim salvo = (New TrabalhadorEstagioBusiness).GetLast(400)
+        Assert.Equal("N", salvo.NaturezaEst)
+        Assert.Equal("4", salvo.NivelEst)
+        Assert.Equal("Escola Tecnica", salvo.RazaoEns)
+        Assert.Equal(3550308, salvo.CodMunAg)
+    End Sub
+
+    <Fact>
+    Public Sub TrabalhadorReintegracaoExigeProcessoJudicial()
+        Contexto(20, 2020, 9)
+        CriaFuncionario(700, "Rui Volta")
+        Using f As New TrabalhadorReintegracaoForm
+            f.Chapa = 700
+            f.Show()
+            Assert.Equal("Rui Volta", f.nomeTextBox.Text)
+            f.novoButton.PerformClick()
+            f.tipoComboBox.SelectedIndex = 0
+            f.dataTextBox.Text = "01/09/2020"
+            Assert.Contains("Campo Nº Processo Judicial obrigatorio em branco!", Clicar(f.salvarButton))
+            f.processoTextBox.Text = "12345"
+            Assert.Empty(Clicar(f.salvarButton))
+        End Using
+        Dim salvo = (New TrabalhadorReintegracaoBusiness).GetLast(700)
+        Assert.Equal("1", salvo.TpReint)
+        Assert.Equal("12345", salvo.NrProcJud)
+        Assert.Equal(#9/1/2020#, salvo.DataReintegracao.Value)
+    End Sub
 End Class

@@ -1,0 +1,108 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class PesquisaSecaoForm
+    Inherits System.Windows.Forms.Form
+
+    'Descartar substituições de formulário para limpar a lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Exigido pelo Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.consultaGridControl = New DevExpress.XtraGrid.GridControl()
+        Me.consultaGridView = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.colCodigo = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.colDescricao = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.tituloLabel = New System.Windows.Forms.Label()
+        CType(Me.consultaGridControl, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.consultaGridView, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'consultaGridControl
+        '
+        Me.consultaGridControl.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.consultaGridControl.Location = New System.Drawing.Point(0, 24)
+        Me.consultaGridControl.MainView = Me.consultaGridView
+        Me.consultaGridControl.Name = "consultaGridControl"
+        Me.consultaGridControl.Size = New System.Drawing.Size(564, 339)
+        Me.consultaGridControl.TabIndex = 0
+        Me.consultaGridControl.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.consultaGridView})
+        '
+        'consultaGridView
+        '
+        Me.consultaGridView.Appearance.EvenRow.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.consultaGridView.Appearance.EvenRow.Options.UseBackColor = True
+        Me.consultaGridView.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.colCodigo, Me.colDescricao})
+        Me.consultaGridView.FocusRectStyle = DevExpress.XtraGrid.Views.Grid.DrawFocusRectStyle.None
+        Me.consultaGridView.GridControl = Me.consultaGridControl
+        Me.consultaGridView.Name = "consultaGridView"
+        Me.consultaGridView.OptionsBehavior.Editable = False
+        Me.consultaGridView.OptionsFind.FindNullPrompt = "Digite sua pesquisa..."
+        Me.consultaGridView.OptionsView.EnableAppearanceEvenRow = True
+        Me.consultaGridView.OptionsView.ShowAutoFilterRow = True
+        Me.consultaGridView.OptionsView.ShowGroupPanel = False
+        Me.consultaGridView.OptionsView.ShowIndicator = False
+        '
+        'colCodigo
+        '
+        Me.colCodigo.Caption = "Código"
+        Me.colCodigo.FieldName = "Codigo"
+        Me.colCodigo.Name = "colCodigo"
+        Me.colCodigo.Visible = True
+        Me.colCodigo.VisibleIndex = 0
+        Me.colCodigo.Width = 80
+        '
+        'colDescricao
+        '
+        Me.colDescricao.Caption = "Descrição"
+        Me.colDescricao.FieldName = "DESCRICAO"
+        Me.colDescricao.Name = "colDescricao"
+        Me.colDescricao.Visible = True
+        Me.colDescricao.VisibleIndex = 1
+        Me.colDescricao.Width = 480
+        '
+        'tituloLabel
+        '
+        Me.tituloLabel.BackColor = System.Drawing.Color.MidnightBlue
+        Me.tituloLabel.Dock = System.Windows.Forms.DockStyle.Top
+        Me.tituloLabel.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tituloLabel.ForeColor = System.Drawing.Color.White
+        Me.tituloLabel.Location = New System.Drawing.Point(0, 0)
+        Me.tituloLabel.Name = "tituloLabel"
+        Me.tituloLabel.Size = New System.Drawing.Size(564, 24)
+        Me.tituloLabel.TabIndex = 1
+        Me.tituloLabel.Text = "PESQUISA SEÇÃO  (Tecle ESC para sair)"
+        Me.tituloLabel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'PesquisaSecaoForm
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(564, 363)
+        Me.Controls.Add(Me.consultaGridControl)
+        Me.Controls.Add(Me.tituloLabel)
+        Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Name = "PesquisaSecaoForm"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Pesquisa Seção  [PesquisaSecaoForm]"
+        CType(Me.consultaGridControl, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.consultaGridView, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents consultaGridControl As DevExpress.XtraGrid.GridControl
+    Friend WithEvents consultaGridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents colCodigo As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colDescricao As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents tituloLabel As System.Windows.Forms.Label
+End Class
