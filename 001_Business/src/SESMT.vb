@@ -1,4 +1,33 @@
 Public Class SESMT
     Public Property Codigo As Integer
     Public Property Nome As String
+    Public Property Chapa As Integer
+    Public Property Funcao_mt As String
+    Public Property RegOrgaoClasse As String
+    Public Property OrgaoEmissorClasse As String
+    Public Property Especialidade_MT As String
+    Public Property Ativo As Integer
+    Public Property VigenciaIni As Date?
+    Public Property VigenciaFim As Date?
+    Public Property RG As String
+    Public Property CPF As String
+    Public Property NroProf As String
+    Public Property TipoInscricao As String
+    Public Property PIS As String
+    Public Property Nascimento As Date?
+    Public Property Naturalidade As String
+    Public Property Sexo As String
+    Public Property Endereco As String
+    Public Property Numero As String
+    Public Property Complemento As String
+    Public Property Bairro As String
+    Public Property Cidade As String
+    Public Property Uf As String
+    Public Property CEP As String
+    Public Property ExtCep As String
+    Public Property DDD As String
+    Public Property Telefone As String
+    Public Property CelDDD As String
+    Public Property Celular As String
+    Public Property Email As String
 End Class

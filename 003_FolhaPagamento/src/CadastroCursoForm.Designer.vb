@@ -200,9 +200,10 @@ Partial Class CadastroCursoForm
         Me.descricaoTextBox.Name = "descricaoTextBox"
         Me.descricaoTextBox.Size = New System.Drawing.Size(258, 21)
         Me.descricaoTextBox.TabIndex = 8
-        Me.totalLabel.AutoSize = True
+        Me.totalLabel.AutoSize = False
         Me.totalLabel.Location = New System.Drawing.Point(7, 128)
         Me.totalLabel.Name = "totalLabel"
+        Me.totalLabel.Size = New System.Drawing.Size(420, 15)
         Me.obrigatorioLabel.AutoSize = True
         Me.obrigatorioLabel.Location = New System.Drawing.Point(439, 130)
         Me.obrigatorioLabel.Name = "obrigatorioLabel"

@@ -58,7 +58,7 @@ Partial Public Class LancamentosFixosForm
         descricaoItemTextBox.Text = (New ItemBusiness).GetDescricaoDetalhada(registro.Item)
         lancamentoComboBox.SelectedIndex = lancamentoComboBox.FindString(Trim(registro.Tipo) & " ")
         baseComboBox.SelectedIndex = baseComboBox.FindString(Trim(registro.Classe) & " ")
-        valorTextBox.Text = registro.Valor
+        valorTextBox.Text = FormatNumber(Val(registro.Valor), 2)
         quantidadeComboBox.Text = If(registro.Quantidade Is Nothing, "", registro.Quantidade.ToString)
         parcelasComboBox.Text = If(registro.Parcelas Is Nothing, "", registro.Parcelas.ToString)
         dataInicioTextBox.Text = If(registro.DataInicio Is Nothing, "", registro.DataInicio.Value.ToString("dd/MM/yyyy"))
@@ -102,15 +102,15 @@ Partial Public Class LancamentosFixosForm
         registro.Tipo = Split(lancamentoComboBox.Text, " ")(0)
         registro.Classe = Split(baseComboBox.Text, " ")(0)
         registro.Valor = Trim(Str(CDec(valorTextBox.Text)))
-        registro.Quantidade = If(IsNumeric(quantidadeComboBox.Text), CDec(quantidadeComboBox.Text), Nothing)
-        registro.Parcelas = If(IsNumeric(parcelasComboBox.Text), CDec(parcelasComboBox.Text), Nothing)
-        registro.DataInicio = If(IsDate(dataInicioTextBox.Text), CDate(dataInicioTextBox.Text), Nothing)
+        registro.Quantidade = If(IsNumeric(quantidadeComboBox.Text), CDec(quantidadeComboBox.Text), New Decimal?)
+        registro.Parcelas = If(IsNumeric(parcelasComboBox.Text), CDec(parcelasComboBox.Text), New Decimal?)
+        registro.DataInicio = If(IsDate(dataInicioTextBox.Text), CDate(dataInicioTextBox.Text), New Date?)
         registro.DataFinal = CDate(dataFinalTextBox.Text)
         registro.ReferenciaItem = ReferenciaItemTextBox.Text
         registro.ContratoConsignado = ContratoConsignadoTextBox.Text
         registro.Observacao = obsTextBox.Text
-        registro.CodigoDependente = If(IsNumeric(codigoDependenteTextBox.Text), CInt(codigoDependenteTextBox.Text), Nothing)
-        registro.Secao = If(IsNumeric(secaoTextBox.Text), CInt(secaoTextBox.Text), Nothing)
+        registro.CodigoDependente = If(IsNumeric(codigoDependenteTextBox.Text), CInt(codigoDependenteTextBox.Text), New Integer?)
+        registro.Secao = If(IsNumeric(secaoTextBox.Text), CInt(secaoTextBox.Text), New Integer?)
         registro.DecimoTerceiro = If(naoPagaNo13CheckBox.Checked, "N", "S")
         registro.Pensao = If(IsNumeric(codigoFuncPagTextBox.Text), CInt(codigoFuncPagTextBox.Text), 0)
         registro.DigPensao = DigPensao
@@ -118,7 +118,7 @@ Partial Public Class LancamentosFixosForm
         registro.TipoAto = idAtoComboBox.SelectedIndex + 1
         registro.NroAto = numeroTextBox.Text
         registro.AnoAto = Val(anoTextBox.Text)
-        registro.DataAto = If(IsDate(dataTextBox.Text), CDate(dataTextBox.Text), Nothing)
+        registro.DataAto = If(IsDate(dataTextBox.Text), CDate(dataTextBox.Text), New Date?)
         Return registro
     End Function
 

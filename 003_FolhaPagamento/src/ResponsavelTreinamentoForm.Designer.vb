@@ -130,7 +130,7 @@ Partial Class ResponsavelTreinamentoForm
         Me.label3.AutoSize = True
         Me.label3.Location = New System.Drawing.Point(406, 4)
         Me.label3.Name = "label3"
-        Me.label3.Text = "CPF*"
+        Me.label3.Text = "CPF"
         Me.cpfTextBox.Location = New System.Drawing.Point(409, 20)
         Me.cpfTextBox.MaxLength = 11
         Me.cpfTextBox.Name = "cpfTextBox"

@@ -83,15 +83,16 @@ Public Class ResponsavelTreinamentoForm
         If nomeTextBox.Text = "" Then
             MsgBox("Campo Nome obrigatorio em branco!", MsgBoxStyle.Information)
             nomeTextBox.Focus()
-        ElseIf cpfTextBox.Text = "" Then
-            MsgBox("Campo CPF obrigatorio em branco!", MsgBoxStyle.Information)
-            cpfTextBox.Focus()
-        ElseIf Not Utils.ValidaCPF(cpfTextBox.Text) Then
-            MsgBox("Campo CPF inválido!", MsgBoxStyle.Information)
-            cpfTextBox.Focus()
         ElseIf nacionalidadeComboBox.SelectedIndex = -1 Then
             MsgBox("Campo Nacionalidade obrigatorio em branco!", MsgBoxStyle.Information)
             nacionalidadeComboBox.Focus()
+        ElseIf cpfTextBox.Text = "" And nacionalidadeComboBox.SelectedIndex = 0 Then
+            ' O CPF só é exigido do profissional brasileiro.
+            MsgBox("Campo CPF obrigatorio em branco!", MsgBoxStyle.Information)
+            cpfTextBox.Focus()
+        ElseIf cpfTextBox.Text <> "" AndAlso Not Utils.ValidaCPF(cpfTextBox.Text) Then
+            MsgBox("Campo CPF inválido!", MsgBoxStyle.Information)
+            cpfTextBox.Focus()
         ElseIf tipoComboBox.SelectedIndex = -1 Then
             MsgBox("Campo Tipo obrigatorio em branco!", MsgBoxStyle.Information)
             tipoComboBox.Focus()
