@@ -26,7 +26,7 @@ Partial Public Class CIPAForm
         End If
     End Function
 
-    Private Sub CIPAForm_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub CIPAForm_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
 
         ' Forced to Normal first, so that the Width and Height used below are the restored size

@@ -175,7 +175,7 @@ Partial Class LancamentosFixosForm
         Me.ToolStripButton3.Name = "ToolStripButton3"
         'lancamentoGridControl
         Me.lancamentoGridControl.MainView = Me.lancamentoGridView
-        Me.lancamentoGridControl.Location = New System.Drawing.Point(8, 603)
+        Me.lancamentoGridControl.Location = New System.Drawing.Point(8, 513)
         Me.lancamentoGridControl.Name = "lancamentoGridControl"
         Me.lancamentoGridControl.Size = New System.Drawing.Size(768, 180)
         Me.lancamentoGridControl.TabIndex = 2
@@ -314,7 +314,7 @@ Partial Class LancamentosFixosForm
         Me.opcaoParaPagamentoGroupBox.Controls.Add(Me.Label15)
         Me.opcaoParaPagamentoGroupBox.Controls.Add(Me.Label14)
         Me.opcaoParaPagamentoGroupBox.Controls.Add(Me.Label5)
-        Me.opcaoParaPagamentoGroupBox.Location = New System.Drawing.Point(8, 403)
+        Me.opcaoParaPagamentoGroupBox.Location = New System.Drawing.Point(8, 313)
         Me.opcaoParaPagamentoGroupBox.Name = "opcaoParaPagamentoGroupBox"
         Me.opcaoParaPagamentoGroupBox.Size = New System.Drawing.Size(752, 113)
         Me.opcaoParaPagamentoGroupBox.TabIndex = 22
@@ -406,7 +406,7 @@ Partial Class LancamentosFixosForm
         Me.lancamentoGroupBox.Controls.Add(Me.vencimentoDescontoLabel)
         Me.lancamentoGroupBox.Location = New System.Drawing.Point(8, 69)
         Me.lancamentoGroupBox.Name = "lancamentoGroupBox"
-        Me.lancamentoGroupBox.Size = New System.Drawing.Size(768, 528)
+        Me.lancamentoGroupBox.Size = New System.Drawing.Size(768, 438)
         Me.lancamentoGroupBox.TabIndex = 1
         Me.lancamentoGroupBox.Text = "Lançamento"
         'numeroParcelaGroupBox
@@ -418,7 +418,7 @@ Partial Class LancamentosFixosForm
         Me.numeroParcelaGroupBox.Controls.Add(Me.Label13)
         Me.numeroParcelaGroupBox.Location = New System.Drawing.Point(8, 165)
         Me.numeroParcelaGroupBox.Name = "numeroParcelaGroupBox"
-        Me.numeroParcelaGroupBox.Size = New System.Drawing.Size(372, 84)
+        Me.numeroParcelaGroupBox.Size = New System.Drawing.Size(368, 84)
         Me.numeroParcelaGroupBox.TabIndex = 20
         Me.numeroParcelaGroupBox.Text = "Quantidade / Parcelas"
         'Label9
@@ -514,9 +514,9 @@ Partial Class LancamentosFixosForm
         Me.atoNormativoGroupBox.Controls.Add(Me.anoLabel)
         Me.atoNormativoGroupBox.Controls.Add(Me.numeroLabel)
         Me.atoNormativoGroupBox.Controls.Add(Me.atoNormativoLabel)
-        Me.atoNormativoGroupBox.Location = New System.Drawing.Point(8, 255)
+        Me.atoNormativoGroupBox.Location = New System.Drawing.Point(390, 165)
         Me.atoNormativoGroupBox.Name = "atoNormativoGroupBox"
-        Me.atoNormativoGroupBox.Size = New System.Drawing.Size(372, 142)
+        Me.atoNormativoGroupBox.Size = New System.Drawing.Size(368, 142)
         Me.atoNormativoGroupBox.TabIndex = 21
         Me.atoNormativoGroupBox.Text = "Ato Normativo"
         'buscarButton
@@ -667,33 +667,36 @@ Partial Class LancamentosFixosForm
         Me.p.Controls.Add(Me.funcionarioGroupBox)
         Me.p.Location = New System.Drawing.Point(8, 33)
         Me.p.Name = "p"
-        Me.p.Size = New System.Drawing.Size(784, 795)
+        Me.p.Size = New System.Drawing.Size(784, 705)
         Me.p.TabIndex = 1
         'ShapeContainer1
         Me.ShapeContainer1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ShapeContainer1.Location = New System.Drawing.Point(0, 0)
         Me.ShapeContainer1.Name = "ShapeContainer1"
         Me.ShapeContainer1.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.principalFrame2, Me.principalFrame1, Me.principalFrame})
-        Me.ShapeContainer1.Size = New System.Drawing.Size(784, 795)
+        Me.ShapeContainer1.Size = New System.Drawing.Size(784, 705)
         Me.ShapeContainer1.TabStop = False
         'principalFrame2
+        Me.principalFrame2.BorderColor = System.Drawing.Color.Transparent
         Me.principalFrame2.Location = New System.Drawing.Point(5, 5)
         Me.principalFrame2.Name = "principalFrame2"
         Me.principalFrame2.Size = New System.Drawing.Size(773, 60)
         'principalFrame1
-        Me.principalFrame1.Location = New System.Drawing.Point(5, 600)
+        Me.principalFrame1.BorderColor = System.Drawing.Color.Transparent
+        Me.principalFrame1.Location = New System.Drawing.Point(5, 510)
         Me.principalFrame1.Name = "principalFrame1"
         Me.principalFrame1.Size = New System.Drawing.Size(773, 185)
         'principalFrame
+        Me.principalFrame.BorderColor = System.Drawing.Color.Transparent
         Me.principalFrame.Location = New System.Drawing.Point(5, 66)
         Me.principalFrame.Name = "principalFrame"
-        Me.principalFrame.Size = New System.Drawing.Size(773, 533)
+        Me.principalFrame.Size = New System.Drawing.Size(773, 443)
         '
         'LancamentosFixosForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(800, 846)
+        Me.ClientSize = New System.Drawing.Size(800, 756)
         Me.Controls.Add(Me.p)
         Me.Controls.Add(Me.botoesToolStrip)
         Me.KeyPreview = True

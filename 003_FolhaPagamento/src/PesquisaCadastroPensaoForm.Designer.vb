@@ -2,7 +2,6 @@
 Partial Class PesquisaCadastroPensaoForm
     Inherits System.Windows.Forms.Form
 
-    'Descartar substituições de formulário para limpar a lista de componentes.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
@@ -14,7 +13,6 @@ Partial Class PesquisaCadastroPensaoForm
         End Try
     End Sub
 
-    'Exigido pelo Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
     <System.Diagnostics.DebuggerStepThrough()> _
@@ -32,27 +30,19 @@ Partial Class PesquisaCadastroPensaoForm
         'consultaGridControl
         '
         Me.consultaGridControl.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.consultaGridControl.Location = New System.Drawing.Point(0, 24)
         Me.consultaGridControl.MainView = Me.consultaGridView
         Me.consultaGridControl.Name = "consultaGridControl"
         Me.consultaGridControl.Size = New System.Drawing.Size(584, 339)
-        Me.consultaGridControl.TabIndex = 0
         Me.consultaGridControl.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.consultaGridView})
         '
         'consultaGridView
         '
-        Me.consultaGridView.Appearance.EvenRow.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.consultaGridView.Appearance.EvenRow.Options.UseBackColor = True
         Me.consultaGridView.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.colCodigo, Me.colNome, Me.colAtivid})
-        Me.consultaGridView.FocusRectStyle = DevExpress.XtraGrid.Views.Grid.DrawFocusRectStyle.None
         Me.consultaGridView.GridControl = Me.consultaGridControl
         Me.consultaGridView.Name = "consultaGridView"
         Me.consultaGridView.OptionsBehavior.Editable = False
-        Me.consultaGridView.OptionsFind.FindNullPrompt = "Digite sua pesquisa..."
-        Me.consultaGridView.OptionsView.EnableAppearanceEvenRow = True
         Me.consultaGridView.OptionsView.ShowAutoFilterRow = True
         Me.consultaGridView.OptionsView.ShowGroupPanel = False
-        Me.consultaGridView.OptionsView.ShowIndicator = False
         '
         'colCodigo
         '
@@ -87,10 +77,8 @@ Partial Class PesquisaCadastroPensaoForm
         Me.tituloLabel.Dock = System.Windows.Forms.DockStyle.Top
         Me.tituloLabel.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tituloLabel.ForeColor = System.Drawing.Color.White
-        Me.tituloLabel.Location = New System.Drawing.Point(0, 0)
         Me.tituloLabel.Name = "tituloLabel"
         Me.tituloLabel.Size = New System.Drawing.Size(584, 24)
-        Me.tituloLabel.TabIndex = 1
         Me.tituloLabel.Text = "PESQUISA PENSIONISTA  (Tecle ESC para sair)"
         Me.tituloLabel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
