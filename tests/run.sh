@@ -9,12 +9,15 @@ dotnet build FolhaPagamento.sln -nologo -v q -clp:ErrorsOnly || { echo "0 passed
 [ -f 001_Business/sql/mariadb.sh ] && bash 001_Business/sql/mariadb.sh start
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
 log=$(mktemp)
-xvfb-run -a -s "-screen 0 1600x1200x24" mono "$runner" tests/Folha.Tests/bin/Debug/Folha.Tests.dll \
-    -noshadow -parallel none -noappdomain "$@" 2>&1 | tee "$log"
-line=$(grep -E 'Total: [0-9]+' "$log" | tail -1)
-total=$(sed -E 's/.*Total: ([0-9]+).*/\1/' <<<"$line"); errors=$(sed -E 's/.*Errors: ([0-9]+).*/\1/' <<<"$line")
-failed=$(sed -E 's/.*Failed: ([0-9]+).*/\1/' <<<"$line"); skipped=$(sed -E 's/.*Skipped: ([0-9]+).*/\1/' <<<"$line")
-[ -z "$line" ] && { total=0; errors=1; failed=0; skipped=0; }
-failed=$((failed + errors))
+rodar() {
+    local antes; antes=$(grep -cE 'Total: [0-9]+' "$log")
+    timeout 2400 xvfb-run -a -s "-screen 0 1600x1200x24" mono "$runner" tests/Folha.Tests/bin/Debug/Folha.Tests.dll \
+        -noshadow -parallel none -noappdomain "$@" 2>&1 | tee -a "$log"
+    [ "$(grep -cE 'Total: [0-9]+' "$log")" -gt "$antes" ] || echo "Total: 0, Errors: 1, Failed: 0, Skipped: 0" >>"$log"
+}
+# The launcher test opens every screen; it runs in a process of its own after the others.
+if [ $# -gt 0 ]; then rodar "$@"; else rodar -notrait "Grupo=Lancador"; rodar -trait "Grupo=Lancador"; fi
+soma() { grep -oE "$1: [0-9]+" "$log" | awk '{s += $2} END {print s + 0}'; }
+total=$(soma Total); failed=$(( $(soma Failed) + $(soma Errors) )); skipped=$(soma Skipped)
 echo "$((total - failed - skipped)) passed, $failed failed"
 [ "$failed" -eq 0 ] && [ "$total" -gt 0 ]

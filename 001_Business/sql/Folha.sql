@@ -60,7 +60,7 @@ CREATE TABLE AFPAI01 (
     DiasAuxDoencaRGPS INT NULL,
     DiasAuxDoencaRPPS INT NULL,
     dias_trabalhados INT NULL,
-    dt_nasc_carga_horaria_mensal DATETIME NULL,
+    dt_nasc_carga_horaria_mensal BIT NULL,
     FaixaSalarial VARCHAR(255) NULL,
     FimTempServ INT NULL,
     FXIRRF_01 DECIMAL(18,2) NULL,
@@ -179,7 +179,7 @@ CREATE TABLE AFPAI02 (
     FaltaFinalSemana VARCHAR(255) NULL,
     Faltas INT NULL,
     FALTAS_LP INT NULL,
-    FAP DECIMAL(18,2) NULL,
+    FAP DECIMAL(18,4) NULL,
     feriasaut BIT NULL,
     ferias_prescrita BIT NULL,
     FGTS_ESTATUT VARCHAR(255) NULL,
@@ -226,7 +226,7 @@ CREATE TABLE AFPAI02 (
     ProrrogacaoMaternidade VARCHAR(255) NULL,
     QuinquenioPErcentual DECIMAL(18,2) NULL,
     QuinquenioPosterior VARCHAR(255) NULL,
-    RATAjustado DECIMAL(18,2) NULL,
+    RATAjustado DECIMAL(18,4) NULL,
     RECOLPAT_FMSS VARCHAR(255) NULL,
     RECOLPAT_INSS VARCHAR(255) NULL,
     Rescisao VARCHAR(255) NULL,
@@ -2131,11 +2131,11 @@ CREATE TABLE InformacaoEmpregador (
     cnpjEmpregador VARCHAR(255) NULL,
     RazaoSocial VARCHAR(255) NULL,
     ParcelaUnica13 BIT NULL,
-    geraApenas13Salario VARCHAR(255) NULL,
-    gera13Ano VARCHAR(255) NULL,
+    geraApenas13Salario BIT NULL,
+    gera13Ano BIT NULL,
     NaoGeraAdiantamento13Salario BIT NULL,
-    gera13AnoAdiantamento VARCHAR(255) NULL,
-    NaoGeraFeriasESocial VARCHAR(255) NULL
+    gera13AnoAdiantamento BIT NULL,
+    NaoGeraFeriasESocial BIT NULL
 )
 GO
 
@@ -2207,6 +2207,19 @@ CREATE TABLE ItemSubelemento (
     Subelemento INT NULL,
     DESCRICAO VARCHAR(4000) NULL,
     TIPMOVTO VARCHAR(255) NULL
+)
+GO
+
+CREATE TABLE LeiauteBradesco (
+    CODEMP INT NULL,
+    LayoutArquivo NVARCHAR(3) NULL,
+    LayoutLote NVARCHAR(3) NULL,
+    Leiaute NVARCHAR(2) NULL,
+    RazaoEntidade NVARCHAR(5) NULL,
+    RazaoTrabalhador NVARCHAR(5) NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
 )
 GO
 
@@ -2564,6 +2577,18 @@ CREATE TABLE SALDONEGATIVO (
     NOME VARCHAR(255) NULL,
     ValorNegativo DECIMAL(18,2) NULL,
     Movimento INT NULL
+)
+GO
+
+CREATE TABLE SISCAA (
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    Exercicio INT NULL,
+    IDResponsavelInformacoesEletronicaElaborador INT NULL,
+    IDResponsavelInformacoesEletronicaResponsavel INT NULL,
+    Caminho NVARCHAR(200) NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
 )
 GO
 
@@ -3250,7 +3275,7 @@ CREATE TABLE TempoAnterior (
     CODEMP INT NULL,
     CODFIRMA INT NULL,
     CHAPA INT NULL,
-    Matricula VARCHAR(255) NULL,
+    Matricula INT NULL,
     ANO INT NULL,
     MES INT NULL,
     dtini DATETIME NULL,
@@ -3262,8 +3287,8 @@ CREATE TABLE TempoAnterior (
     USUARIO VARCHAR(255) NULL,
     DATAHORA DATETIME NULL,
     Previdencia INT NULL,
-    DIA VARCHAR(255) NULL,
-    FaixaSalarial VARCHAR(255) NULL,
+    DIA INT NULL,
+    FaixaSalarial BIT NULL,
     CNPJ VARCHAR(255) NULL
 )
 GO
@@ -3283,7 +3308,7 @@ GO
 
 CREATE TABLE TipoCalculo (
     ID INT NULL,
-    DESCRICAO VARCHAR(4000) NULL,
+    Descricao VARCHAR(4000) NULL,
     Tabela VARCHAR(255) NULL
 )
 GO
@@ -3326,6 +3351,21 @@ CREATE TABLE TrabalhadorAdmissao (
 )
 GO
 
+CREATE TABLE TrabalhadorAmbienteTrabalho (
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    CODEMP INT NOT NULL,
+    CODFIRMA INT NOT NULL,
+    CHAPA BIGINT NULL,
+    IDAmbienteTrabalho INT NULL,
+    Data DATETIME NULL,
+    DescricaoAtividades NVARCHAR(999) NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
 CREATE TABLE TrabalhadorBeneficioPrevidenciario (
     ID INT IDENTITY(1,1) PRIMARY KEY,
     CODEMP INT NULL,
@@ -3350,6 +3390,22 @@ CREATE TABLE TrabalhadorBeneficioPrevidenciario (
     CnpjOrigem VARCHAR(255) NULL,
     Paridade BIT NULL,
     PensaoJudicial BIT NULL
+)
+GO
+
+CREATE TABLE TRABALHADORJORNADA (
+    CODEMP INT NOT NULL,
+    CODFIRMA INT NOT NULL,
+    ANO INT NOT NULL,
+    MES INT NOT NULL,
+    CHAPA INT NOT NULL,
+    IDJORNADA INT NOT NULL,
+    CARTAOPONTO BIT NULL,
+    HORARIOTRABALHO BIT NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
 )
 GO
 
@@ -3474,6 +3530,18 @@ GO
 CREATE TABLE Vinculo (
     Codigo INT NULL,
     DESCRICAO VARCHAR(4000) NULL
+)
+GO
+CREATE TABLE PadraoTransparencia (
+    CODEMP INT NOT NULL,
+    CODFIRMA INT NOT NULL,
+    Ordem NVARCHAR(1) NULL,
+    TipoRelatorio NVARCHAR(2) NULL,
+    Relacao NVARCHAR(1) NULL,
+    Resumido NVARCHAR(1) NULL,
+    IncluirReferencia NVARCHAR(1) NULL,
+    Funcionario NVARCHAR(1) NULL,
+    PRIMARY KEY (CODEMP, CODFIRMA)
 )
 GO
 

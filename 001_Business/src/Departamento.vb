@@ -22,11 +22,7 @@ Public Class Departamento
     End Property
     Private m_SecaoDescricao As String
 
-    ''' <summary>
-    ''' The property bpa stores into m_Departamento. Name-based mappers match the property name bpa,
-    ''' not the field name, so renaming either side changes different things.
-    ''' </summary>
-    Public Property bpa() As String
+    Public Property Departamento() As String
         Get
             Return m_Departamento
         End Get

@@ -423,7 +423,7 @@ Public Class FuncionarioBusiness
                     func.CODFIRMA = funcionarioAux.CODFIRMA
                     func.AtividadeDescricao = CType(IIf(funcionarioAux.Atividade = 0, "00-Ativo",
                                                     IIf(funcionarioAux.Atividade = 2, "02-Afastado",
-                                                    IIf(funcionarioAux.Atividade = 1, "01-Desligado " + CType(funcionarioAux.DataDemissao, String) & "", "03-Segurado"))), String)
+                                                    IIf(funcionarioAux.Atividade = 1, "01-Desligado " + CType(CObj(funcionarioAux.DataDemissao), String) & "", "03-Segurado"))), String)
                     listFunc.Add(func)
                     func = New Funcionario()
                 Next

@@ -15,4 +15,6 @@ Public Class IntegracaoConsigNet
     Public Property CodigoEvento As String
     Public Property ValorDescontoCalculo As Decimal?
     Public Property ITEM As Integer
+    Public Property ValorDescontar As Decimal
+    Public Property NRContrato As String
 End Class

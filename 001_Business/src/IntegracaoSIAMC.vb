@@ -4,9 +4,9 @@ Public Class IntegracaoSIAMC
     Public Property Matricula As String
     Public Property NOME As String
     Public Property CPF As String
-    Public Property DataNascimento As Date?
-    Public Property DataAdmissao As Date?
-    Public Property DataDemissao As Date?
+    Public Property DataNascimento As String
+    Public Property DataAdmissao As String
+    Public Property DataDemissao As String
     Public Property TIPMOVTO As Integer
     Public Property SituacaoFuncional As String
     Public Property PROVIMENTO As String

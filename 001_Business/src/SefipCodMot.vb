@@ -1,4 +1,4 @@
 Public Class SefipCodMot
-    Public Property CODIGO As Integer
+    Public Property CODIGO As String
     Public Property DESCRICAO As String
 End Class

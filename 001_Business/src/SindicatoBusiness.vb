@@ -105,13 +105,13 @@ Public Class SindicatoBusiness
 
     Function Insert(sindicato As Sindicato) As Boolean
         Try
-            ' CODEMP comes from [Shared]. Codigo must already be set on the record by the caller.
+            ' CODEMP and CODFIRMA come from [Shared]. Codigo must already be set on the record by the caller.
             ' Failure returns False without a message.
             banco.Execute("INSERT INTO CadSindicato " & _
-                            "(CODEMP,Codigo,Nome,Fantasia,CodigoEntidade,CNPJ,TipoContribuicao," & _
+                            "(CODEMP,CODFIRMA,Codigo,Nome,Fantasia,CodigoEntidade,CNPJ,TipoContribuicao," & _
                                             "TelSindicato,Endereco,Numero,Complemento,Bairro,Cep,Cidade,UF,Email,DadosSindicato,NomeResponsavel," & _
                                             "RG,CPF,TelResponsavel,Celular,EmailResponsavel,DadosResponsavel)" & _
-                            "values(" & [Shared].Empresa & ",@Codigo,@Nome,@Fantasia,@CodigoEntidade,@CNPJ,@TipoContribuicao," & _
+                            "values(" & [Shared].Empresa & "," & [Shared].Firma & ",@Codigo,@Nome,@Fantasia,@CodigoEntidade,@CNPJ,@TipoContribuicao," & _
                                             "@TelSindicato,@Endereco,@Numero,@Complemento,@Bairro,@Cep,@Cidade,@UF,@Email,@DadosSindicato,@NomeResponsavel," & _
                                             "@RG,@CPF,@TelResponsavel,@Celular,@EmailResponsavel,@DadosResponsavel )", sindicato)
             Return True

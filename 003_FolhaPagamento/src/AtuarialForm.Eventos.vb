@@ -1,4 +1,5 @@
 Imports Business
+Imports System.Text.RegularExpressions
 
 ''' <summary>
 ''' Export of the consulted actuarial data to an Excel workbook: one sheet for each grid (active
@@ -25,7 +26,8 @@ Partial Public Class AtuarialForm
                 Dim colunas = grades(g).VisibleColumns
                 informacaoLabel.Text = "Exportando dados para planilha do excel..."
                 For c = 0 To colunas.Count - 1
-                    planilha.Cells(1, c + 1) = colunas(c).Caption
+                    ' Captions carry display markup ("<b>...</b>") and line breaks.
+                    planilha.Cells(1, c + 1) = Trim(Regex.Replace(Regex.Replace(colunas(c).Caption, "<[^>]*>", ""), "\s+", " "))
                     For r = 0 To grades(g).DataRowCount - 1
                         Dim valor = grades(g).GetRowCellValue(r, colunas(c))
                         planilha.Cells(r + 2, c + 1) = If(valor Is Nothing, "", valor)

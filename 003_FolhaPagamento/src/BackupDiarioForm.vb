@@ -158,6 +158,8 @@ Public Class BackupDiarioForm
                 Next
             End Using
             Return filePath.Replace(driveLetter, networkDrive)
+        Catch ex As NotImplementedException ' no WMI (Mono): no mapped drive to resolve, the path stays as given
+            Return filePath
         Catch
             Return ""
         End Try

@@ -235,13 +235,10 @@ Partial Public Class CATForm
 
             If IncluirNaAlteracaoParteCorpo = True Then
                 If CATPartesCorpoList Is Nothing = False Then
-                    ' CATPartesCorpoList is not re-read from the grid in edit mode. It holds the
-                    ' list last assigned in IncluirParteCorpoButton_Click, which keeps add order,
-                    ' not the ID order the grid shows. Only indexes from ExistenteGridParteCorpo
-                    ' on are inserted. For example, with ExistenteGridParteCorpo = 3 and 5 items,
-                    ' indexes 3 and 4 are inserted.
-                    For i = ExistenteGridParteCorpo To CATPartesCorpoList.Count - 1
-                        result = (New Business.CATPartesCorpoBusiness).Insert(CATPartesCorpoList(i))
+                    ' The list may be the grid's, sorted by ID, so the parts added in this edit
+                    ' are the ones not stored yet (ID 0), wherever they stand.
+                    For Each novaParte In CATPartesCorpoList.Where(Function(x) x.ID = 0).ToList
+                        result = (New Business.CATPartesCorpoBusiness).Insert(novaParte)
                         If result = False Then GoTo Fim
                     Next
                 End If
@@ -252,8 +249,8 @@ Partial Public Class CATForm
 
             If IncluirNaAlteracaoAgenteCausador = True Then
                 If CATAgenteCausadorList IsNot Nothing Then
-                    For i = ExistenteGridAgenteCausador To CATAgenteCausadorList.Count - 1
-                        result = (New Business.CATAgentesCausadoresBusiness).Insert(CATAgenteCausadorList(i))
+                    For Each novoAgente In CATAgenteCausadorList.Where(Function(x) x.ID = 0).ToList
+                        result = (New Business.CATAgentesCausadoresBusiness).Insert(novoAgente)
                         ' Exit For falls straight through to Fim, so a failed insert ends the same
                         ' way as the loops above.
                         If result = False Then Exit For

@@ -15,13 +15,13 @@ Partial Public Class CATForm
     Private Sub novoButton_Click(sender As Object, e As EventArgs) Handles novoButton.Click
         operacao = EnumHelper.OperacaoNet.Novo
         Trava(EnumHelper.Botoes.Editar)
-        ' Clearing the lookup boxes puts their "[ENTER]" placeholder back through TextChanged.
         Utils.Limpar(principalPanel, Nothing)
+        For Each caixa In {AcidentadoTextBox, TipoESocialTextBox, SituacaoTextBox, MunicipioTextBox, ParteCorpoTextBox, AgenteCausadorTextBox}
+            If caixa.Text = "" Then caixa.Text = "[ENTER]"
+        Next
         LimparListas()
         PartesCorpoGridControl.DataSource = CATPartesCorpoList
         AgenteCausadorGridControl.DataSource = CATAgenteCausadorList
-        ExistenteGridParteCorpo = 0
-        ExistenteGridAgenteCausador = 0
         ' GeraCodigo gives Nothing for the firm's first CAT.
         CodigoTextBox.Text = If(New CATBusiness().GeraCodigo(), 0) + 1
         Dim empregador = New CATBusiness().GetEmpregador()
@@ -387,7 +387,6 @@ Partial Public Class CATForm
                     MsgBox("Erro ao excluir registro!", MsgBoxStyle.Critical)
                     Exit Sub
                 End If
-                ExistenteGridParteCorpo -= 1
             End If
             CATPartesCorpoList = PartesCorpoGridControl.DataSource
             CATPartesCorpoList.Remove(parte)
@@ -414,7 +413,6 @@ Partial Public Class CATForm
                     MsgBox("Erro ao excluir registro!", MsgBoxStyle.Critical)
                     Exit Sub
                 End If
-                ExistenteGridAgenteCausador -= 1
             End If
             CATAgenteCausadorList = AgenteCausadorGridControl.DataSource
             CATAgenteCausadorList.Remove(agente)

@@ -50,6 +50,7 @@ Partial Public Class CIPAForm
     ''' <summary>Shows a committee with its members and actions; Nothing clears the tabs.</summary>
     Private Sub Mostrar(_cipa As CIPA)
         CarregarCipa(_cipa)
+        If _cipa Is Nothing Then Exit Sub
         CarregarCipaIntegrante(Me.cipaIntegrante)
         AlimentaGridCipaIntegrante()
         CarregarCipaAcao(Me.cipaAcao)

@@ -40,7 +40,7 @@ Partial Public Class CadastroAutonomoForm
         End If
     End Function
 
-    Private Sub CadastroAutonomoForm_Load(sender As Object, e As EventArgs)
+    Private Sub CadastroAutonomoForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Restores a minimized or maximized window first, so the centring below applies to its
         ' normal size.
         WindowState = FormWindowState.Normal

@@ -1157,7 +1157,7 @@ Partial Public Class CadastroCargosFuncoesForm
             ' The vacancy count is written to its box before AtualizaVagas and VerificaVagas run,
             ' and after the department grid has been loaded. Both calls therefore run with this
             ' record's count and departments already in place.
-            vagasTextBox.Text = cargos.Vagas
+            vagasTextBox.Text = If(cargos.Vagas Is Nothing, "", CStr(cargos.Vagas))
             AtualizaVagas()
             VerificaVagas()
 

@@ -49,6 +49,9 @@ Partial Public Class ConsultaCalculoForm
         Location = New Point(CInt((Screen.PrimaryScreen.WorkingArea.Width - Width) / 2), CInt((Screen.PrimaryScreen.WorkingArea.Height - Height) / 2))
         Activate()
         codigoTextBox.Focus()
+        ' The launcher sets no period on this screen: it is the competence AlimentaShared gave.
+        If Ano = 0 Then Ano = [Shared].Ano
+        If Mes = 0 Then Mes = [Shared].Mes
 
         alimentacompetencia()
         AlimentaExercicio()
@@ -59,7 +62,7 @@ Partial Public Class ConsultaCalculoForm
         If verifica <= 12 Then
             Dim i As Integer = mesComboBox.Items.Count
             Dim x As Integer
-            For x = 0 To i
+            For x = 0 To i - 1
                 mesComboBox.SelectedIndex = x
                 ' The month is matched on the first two characters of each entry, so entries must
                 ' begin with the two-digit month.

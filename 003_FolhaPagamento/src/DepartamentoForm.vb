@@ -28,7 +28,7 @@ Public Class DepartamentoForm
     ''' </summary>
     Private Sub Carregar(ByVal registro As Departamento)
         If registro IsNot Nothing Then
-            codigoTextBox.Text = registro.bpa
+            codigoTextBox.Text = registro.Departamento
             descricaoTextBox.Text = registro.Descricao
             secaoTextBox.Text = registro.Secao
         Else
@@ -57,7 +57,7 @@ Public Class DepartamentoForm
 
     Private Function AlimentaObjeto() As Departamento
         Dim registro As New Departamento
-        registro.bpa = codigoTextBox.Text
+        registro.Departamento = codigoTextBox.Text
         registro.Descricao = descricaoTextBox.Text
         registro.Secao = secaoTextBox.Text
         registro.SecaoDescricao = secaoDescricaoTextBox.Text

@@ -559,6 +559,7 @@ Partial Public Class EntidadeForm
         ' The managers of the entity fill their grid.
         gestoresList = New CadastroGestoresBusiness().List()
         gestoresGridControl.DataSource = gestoresList
+        CarregarPlanoChefes()
     End Sub
 
 

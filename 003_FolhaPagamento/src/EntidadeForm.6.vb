@@ -218,7 +218,7 @@ Partial Public Class EntidadeForm
             tabIRRFDed4TextBox.Focus()
         End If
     End Sub
-    Private Sub tabIRRFDed4TextBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub tabIRRFDed4TextBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tabIRRFDed4TextBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             tetoIsencaoTextBox.Focus()
         End If

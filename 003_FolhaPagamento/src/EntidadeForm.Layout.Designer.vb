@@ -385,10 +385,10 @@ Partial Class EntidadeForm
         Me.audespToolStripMenuItem.Name = "audespToolStripMenuItem"
         Me.audespToolStripMenuItem.Text = "Audesp"
         'principalPanel
-        Me.principalPanel.Controls.Add(Me.ShapeContainer1)
         Me.principalPanel.Controls.Add(Me.GroupBox2)
         Me.principalPanel.Controls.Add(Me.GroupBox1)
         Me.principalPanel.Controls.Add(Me.TabControl)
+        Me.principalPanel.Controls.Add(Me.ShapeContainer1)
         Me.principalPanel.Location = New System.Drawing.Point(8, 58)
         Me.principalPanel.Name = "principalPanel"
         Me.principalPanel.Size = New System.Drawing.Size(824, 653)
@@ -448,21 +448,21 @@ Partial Class EntidadeForm
         Me.excluirImagButton.TabIndex = 2
         Me.excluirImagButton.Text = "Excluir"
         'TabControl
+        Me.TabControl.Controls.Add(Me.INSSTabPage)
         Me.TabControl.Controls.Add(Me.RPPSTabPage)
         Me.TabControl.Controls.Add(Me.IRRFTabPage)
         Me.TabControl.Controls.Add(Me.valoresDiversosTabPage)
         Me.TabControl.Controls.Add(Me.planoSaudeTabPage)
         Me.TabControl.Controls.Add(Me.gestoresTabPage)
-        Me.TabControl.Controls.Add(Me.INSSTabPage)
         Me.TabControl.Location = New System.Drawing.Point(8, 171)
         Me.TabControl.Name = "TabControl"
         Me.TabControl.Size = New System.Drawing.Size(808, 470)
         Me.TabControl.TabIndex = 2
         'RPPSTabPage
-        Me.RPPSTabPage.Controls.Add(Me.ShapeContainer3)
         Me.RPPSTabPage.Controls.Add(Me.GroupBox6)
         Me.RPPSTabPage.Controls.Add(Me.GroupBox5)
         Me.RPPSTabPage.Controls.Add(Me.GroupBox11)
+        Me.RPPSTabPage.Controls.Add(Me.ShapeContainer3)
         Me.RPPSTabPage.Location = New System.Drawing.Point(4, 22)
         Me.RPPSTabPage.Name = "RPPSTabPage"
         Me.RPPSTabPage.Padding = New System.Windows.Forms.Padding(3)
@@ -505,8 +505,8 @@ Partial Class EntidadeForm
         Me.Label47.TabIndex = 0
         Me.Label47.Text = "Código"
         'IRRFTabPage
-        Me.IRRFTabPage.Controls.Add(Me.ShapeContainer4)
         Me.IRRFTabPage.Controls.Add(Me.GroupBox8)
+        Me.IRRFTabPage.Controls.Add(Me.ShapeContainer4)
         Me.IRRFTabPage.Location = New System.Drawing.Point(4, 22)
         Me.IRRFTabPage.Name = "IRRFTabPage"
         Me.IRRFTabPage.Padding = New System.Windows.Forms.Padding(3)
@@ -515,7 +515,6 @@ Partial Class EntidadeForm
         Me.IRRFTabPage.TabIndex = 0
         Me.IRRFTabPage.Text = "IRRF"
         'valoresDiversosTabPage
-        Me.valoresDiversosTabPage.Controls.Add(Me.ShapeContainer5)
         Me.valoresDiversosTabPage.Controls.Add(Me.GroupBox9)
         Me.valoresDiversosTabPage.Controls.Add(Me.GroupBox16)
         Me.valoresDiversosTabPage.Controls.Add(Me.GroupBox15)
@@ -524,6 +523,7 @@ Partial Class EntidadeForm
         Me.valoresDiversosTabPage.Controls.Add(Me.GroupBox12)
         Me.valoresDiversosTabPage.Controls.Add(Me.calDiasTrabalhadoGroupBox)
         Me.valoresDiversosTabPage.Controls.Add(Me.GroupBox10)
+        Me.valoresDiversosTabPage.Controls.Add(Me.ShapeContainer5)
         Me.valoresDiversosTabPage.Location = New System.Drawing.Point(4, 22)
         Me.valoresDiversosTabPage.Name = "valoresDiversosTabPage"
         Me.valoresDiversosTabPage.Padding = New System.Windows.Forms.Padding(3)
@@ -532,9 +532,9 @@ Partial Class EntidadeForm
         Me.valoresDiversosTabPage.TabIndex = 0
         Me.valoresDiversosTabPage.Text = "Valores Diversos"
         'planoSaudeTabPage
-        Me.planoSaudeTabPage.Controls.Add(Me.ShapeContainer6)
         Me.planoSaudeTabPage.Controls.Add(Me.GroupBox18)
         Me.planoSaudeTabPage.Controls.Add(Me.GroupBox17)
+        Me.planoSaudeTabPage.Controls.Add(Me.ShapeContainer6)
         Me.planoSaudeTabPage.Location = New System.Drawing.Point(4, 22)
         Me.planoSaudeTabPage.Name = "planoSaudeTabPage"
         Me.planoSaudeTabPage.Padding = New System.Windows.Forms.Padding(3)
@@ -543,10 +543,10 @@ Partial Class EntidadeForm
         Me.planoSaudeTabPage.TabIndex = 0
         Me.planoSaudeTabPage.Text = "Plano de Saúde"
         'gestoresTabPage
-        Me.gestoresTabPage.Controls.Add(Me.ShapeContainer7)
         Me.gestoresTabPage.Controls.Add(Me.GroupBox19)
         Me.gestoresTabPage.Controls.Add(Me.GroupBox20)
         Me.gestoresTabPage.Controls.Add(Me.gestoresGridControl)
+        Me.gestoresTabPage.Controls.Add(Me.ShapeContainer7)
         Me.gestoresTabPage.Location = New System.Drawing.Point(4, 22)
         Me.gestoresTabPage.Name = "gestoresTabPage"
         Me.gestoresTabPage.Padding = New System.Windows.Forms.Padding(3)
@@ -555,10 +555,10 @@ Partial Class EntidadeForm
         Me.gestoresTabPage.TabIndex = 0
         Me.gestoresTabPage.Text = "Gestores"
         'INSSTabPage
-        Me.INSSTabPage.Controls.Add(Me.ShapeContainer2)
         Me.INSSTabPage.Controls.Add(Me.GroupBox4)
         Me.INSSTabPage.Controls.Add(Me.GroupBox3)
         Me.INSSTabPage.Controls.Add(Me.devolverINSSCheckBox)
+        Me.INSSTabPage.Controls.Add(Me.ShapeContainer2)
         Me.INSSTabPage.Location = New System.Drawing.Point(4, 22)
         Me.INSSTabPage.Name = "INSSTabPage"
         Me.INSSTabPage.Padding = New System.Windows.Forms.Padding(3)
@@ -606,22 +606,22 @@ Partial Class EntidadeForm
         Me.GroupBox3.TabIndex = 0
         Me.GroupBox3.Text = "Tabela de Previdência"
         'salFamValor2INSSTextBox
-        Me.salFamValor2INSSTextBox.Location = New System.Drawing.Point(220, 49)
+        Me.salFamValor2INSSTextBox.Location = New System.Drawing.Point(232, 49)
         Me.salFamValor2INSSTextBox.Name = "salFamValor2INSSTextBox"
         Me.salFamValor2INSSTextBox.Size = New System.Drawing.Size(90, 20)
         Me.salFamValor2INSSTextBox.TabIndex = 7
         'salFamValor1INSSTextBox
-        Me.salFamValor1INSSTextBox.Location = New System.Drawing.Point(220, 20)
+        Me.salFamValor1INSSTextBox.Location = New System.Drawing.Point(232, 20)
         Me.salFamValor1INSSTextBox.Name = "salFamValor1INSSTextBox"
         Me.salFamValor1INSSTextBox.Size = New System.Drawing.Size(90, 20)
         Me.salFamValor1INSSTextBox.TabIndex = 3
         'salFamRenda2INSSTextBox
-        Me.salFamRenda2INSSTextBox.Location = New System.Drawing.Point(62, 49)
+        Me.salFamRenda2INSSTextBox.Location = New System.Drawing.Point(74, 49)
         Me.salFamRenda2INSSTextBox.Name = "salFamRenda2INSSTextBox"
         Me.salFamRenda2INSSTextBox.Size = New System.Drawing.Size(90, 20)
         Me.salFamRenda2INSSTextBox.TabIndex = 5
         'salFamRenda1INSSTextBox
-        Me.salFamRenda1INSSTextBox.Location = New System.Drawing.Point(62, 20)
+        Me.salFamRenda1INSSTextBox.Location = New System.Drawing.Point(74, 20)
         Me.salFamRenda1INSSTextBox.Name = "salFamRenda1INSSTextBox"
         Me.salFamRenda1INSSTextBox.Size = New System.Drawing.Size(90, 20)
         Me.salFamRenda1INSSTextBox.TabIndex = 1
@@ -630,25 +630,25 @@ Partial Class EntidadeForm
         Me.Label3.Location = New System.Drawing.Point(8, 23)
         Me.Label3.Name = "Label3"
         Me.Label3.TabIndex = 0
-        Me.Label3.Text = ""
+        Me.Label3.Text = "Renda até"
         'Label4
         Me.Label4.AutoSize = True
-        Me.Label4.Location = New System.Drawing.Point(166, 23)
+        Me.Label4.Location = New System.Drawing.Point(178, 23)
         Me.Label4.Name = "Label4"
         Me.Label4.TabIndex = 2
-        Me.Label4.Text = ""
+        Me.Label4.Text = "Valor"
         'Label5
         Me.Label5.AutoSize = True
         Me.Label5.Location = New System.Drawing.Point(8, 52)
         Me.Label5.Name = "Label5"
         Me.Label5.TabIndex = 4
-        Me.Label5.Text = ""
+        Me.Label5.Text = "Renda até"
         'Label6
         Me.Label6.AutoSize = True
-        Me.Label6.Location = New System.Drawing.Point(166, 52)
+        Me.Label6.Location = New System.Drawing.Point(178, 52)
         Me.Label6.Name = "Label6"
         Me.Label6.TabIndex = 6
-        Me.Label6.Text = ""
+        Me.Label6.Text = "Valor"
         'Label2
         Me.Label2.Location = New System.Drawing.Point(58, 23)
         Me.Label2.Name = "Label2"
@@ -826,26 +826,26 @@ Partial Class EntidadeForm
         Me.GroupBox5.Controls.Add(Me.Label10)
         Me.GroupBox5.Location = New System.Drawing.Point(8, 8)
         Me.GroupBox5.Name = "GroupBox5"
-        Me.GroupBox5.Size = New System.Drawing.Size(384, 142)
+        Me.GroupBox5.Size = New System.Drawing.Size(384, 84)
         Me.GroupBox5.TabIndex = 0
         Me.GroupBox5.Text = "Salário Família RPPS"
         'salFamValor2RPPSTextBox
-        Me.salFamValor2RPPSTextBox.Location = New System.Drawing.Point(140, 107)
+        Me.salFamValor2RPPSTextBox.Location = New System.Drawing.Point(232, 49)
         Me.salFamValor2RPPSTextBox.Name = "salFamValor2RPPSTextBox"
         Me.salFamValor2RPPSTextBox.Size = New System.Drawing.Size(90, 20)
         Me.salFamValor2RPPSTextBox.TabIndex = 7
         'salFamValor1RPPSTextBox
-        Me.salFamValor1RPPSTextBox.Location = New System.Drawing.Point(140, 49)
+        Me.salFamValor1RPPSTextBox.Location = New System.Drawing.Point(232, 20)
         Me.salFamValor1RPPSTextBox.Name = "salFamValor1RPPSTextBox"
         Me.salFamValor1RPPSTextBox.Size = New System.Drawing.Size(90, 20)
         Me.salFamValor1RPPSTextBox.TabIndex = 3
         'salFamRenda2RPPSTextBox
-        Me.salFamRenda2RPPSTextBox.Location = New System.Drawing.Point(140, 78)
+        Me.salFamRenda2RPPSTextBox.Location = New System.Drawing.Point(74, 49)
         Me.salFamRenda2RPPSTextBox.Name = "salFamRenda2RPPSTextBox"
         Me.salFamRenda2RPPSTextBox.Size = New System.Drawing.Size(90, 20)
         Me.salFamRenda2RPPSTextBox.TabIndex = 5
         'salFamRenda1RPPSTextBox
-        Me.salFamRenda1RPPSTextBox.Location = New System.Drawing.Point(140, 20)
+        Me.salFamRenda1RPPSTextBox.Location = New System.Drawing.Point(74, 20)
         Me.salFamRenda1RPPSTextBox.Name = "salFamRenda1RPPSTextBox"
         Me.salFamRenda1RPPSTextBox.Size = New System.Drawing.Size(90, 20)
         Me.salFamRenda1RPPSTextBox.TabIndex = 1
@@ -854,25 +854,25 @@ Partial Class EntidadeForm
         Me.Label7.Location = New System.Drawing.Point(8, 23)
         Me.Label7.Name = "Label7"
         Me.Label7.TabIndex = 0
-        Me.Label7.Text = "Sal Fam Renda 1 RPPS"
+        Me.Label7.Text = "Renda até"
         'Label8
         Me.Label8.AutoSize = True
-        Me.Label8.Location = New System.Drawing.Point(8, 52)
+        Me.Label8.Location = New System.Drawing.Point(178, 23)
         Me.Label8.Name = "Label8"
         Me.Label8.TabIndex = 2
-        Me.Label8.Text = "Sal Fam Valor 1 RPPS"
+        Me.Label8.Text = "Valor"
         'Label9
         Me.Label9.AutoSize = True
-        Me.Label9.Location = New System.Drawing.Point(8, 81)
+        Me.Label9.Location = New System.Drawing.Point(8, 52)
         Me.Label9.Name = "Label9"
         Me.Label9.TabIndex = 4
-        Me.Label9.Text = "Sal Fam Renda 2 RPPS"
+        Me.Label9.Text = "Renda até"
         'Label10
         Me.Label10.AutoSize = True
-        Me.Label10.Location = New System.Drawing.Point(8, 110)
+        Me.Label10.Location = New System.Drawing.Point(178, 52)
         Me.Label10.Name = "Label10"
         Me.Label10.TabIndex = 6
-        Me.Label10.Text = "Sal Fam Valor 2 RPPS"
+        Me.Label10.Text = "Valor"
         'GroupBox8
         Me.GroupBox8.Controls.Add(Me.Label25)
         Me.GroupBox8.Controls.Add(Me.Label24)
@@ -2030,7 +2030,6 @@ Partial Class EntidadeForm
         'RepositoryItemCheckEdit1
         Me.RepositoryItemCheckEdit1.Name = "RepositoryItemCheckEdit1"
         'ShapeContainer1
-        Me.ShapeContainer1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ShapeContainer1.Location = New System.Drawing.Point(0, 0)
         Me.ShapeContainer1.Name = "ShapeContainer1"
         Me.ShapeContainer1.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.principalFrame})
@@ -2042,11 +2041,10 @@ Partial Class EntidadeForm
         Me.principalFrame.Name = "principalFrame"
         Me.principalFrame.Size = New System.Drawing.Size(565, 118)
         'ShapeContainer4
-        Me.ShapeContainer4.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ShapeContainer4.Location = New System.Drawing.Point(0, 0)
         Me.ShapeContainer4.Name = "ShapeContainer4"
         Me.ShapeContainer4.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.principalFrame3})
-        Me.ShapeContainer4.Size = New System.Drawing.Size(840, 640)
+        Me.ShapeContainer4.Size = New System.Drawing.Size(800, 252)
         Me.ShapeContainer4.TabStop = False
         'principalFrame3
         Me.principalFrame3.BorderColor = System.Drawing.Color.Transparent
@@ -2054,11 +2052,10 @@ Partial Class EntidadeForm
         Me.principalFrame3.Name = "principalFrame3"
         Me.principalFrame3.Size = New System.Drawing.Size(789, 243)
         'ShapeContainer6
-        Me.ShapeContainer6.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ShapeContainer6.Location = New System.Drawing.Point(0, 0)
         Me.ShapeContainer6.Name = "ShapeContainer6"
         Me.ShapeContainer6.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.principalFrame5})
-        Me.ShapeContainer6.Size = New System.Drawing.Size(840, 640)
+        Me.ShapeContainer6.Size = New System.Drawing.Size(800, 400)
         Me.ShapeContainer6.TabStop = False
         'principalFrame5
         Me.principalFrame5.BorderColor = System.Drawing.Color.Transparent
@@ -2066,11 +2063,10 @@ Partial Class EntidadeForm
         Me.principalFrame5.Name = "principalFrame5"
         Me.principalFrame5.Size = New System.Drawing.Size(789, 224)
         'ShapeContainer7
-        Me.ShapeContainer7.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ShapeContainer7.Location = New System.Drawing.Point(0, 0)
         Me.ShapeContainer7.Name = "ShapeContainer7"
         Me.ShapeContainer7.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.principalFrame7, Me.principalFrame6})
-        Me.ShapeContainer7.Size = New System.Drawing.Size(840, 640)
+        Me.ShapeContainer7.Size = New System.Drawing.Size(800, 414)
         Me.ShapeContainer7.TabStop = False
         'principalFrame7
         Me.principalFrame7.BorderColor = System.Drawing.Color.Transparent
@@ -2117,11 +2113,10 @@ Partial Class EntidadeForm
         Me.prim15DiaNaoTribCheckBox.Text = "Primeiros 15 dias não tributáveis"
         Me.prim15DiaNaoTribCheckBox.UseVisualStyleBackColor = True
         'ShapeContainer5
-        Me.ShapeContainer5.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ShapeContainer5.Location = New System.Drawing.Point(0, 0)
         Me.ShapeContainer5.Name = "ShapeContainer5"
         Me.ShapeContainer5.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.principalFrame4})
-        Me.ShapeContainer5.Size = New System.Drawing.Size(840, 640)
+        Me.ShapeContainer5.Size = New System.Drawing.Size(800, 440)
         Me.ShapeContainer5.TabStop = False
         'principalFrame4
         Me.principalFrame4.BorderColor = System.Drawing.Color.Transparent
@@ -2140,11 +2135,10 @@ Partial Class EntidadeForm
         Me.Label80.TabIndex = 5
         Me.Label80.Text = "Data Teto FMSS/INSS"
         'ShapeContainer2
-        Me.ShapeContainer2.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ShapeContainer2.Location = New System.Drawing.Point(0, 0)
         Me.ShapeContainer2.Name = "ShapeContainer2"
         Me.ShapeContainer2.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.principalFrame1})
-        Me.ShapeContainer2.Size = New System.Drawing.Size(840, 640)
+        Me.ShapeContainer2.Size = New System.Drawing.Size(800, 204)
         Me.ShapeContainer2.TabStop = False
         'principalFrame1
         Me.principalFrame1.BorderColor = System.Drawing.Color.Transparent
@@ -2152,17 +2146,16 @@ Partial Class EntidadeForm
         Me.principalFrame1.Name = "principalFrame1"
         Me.principalFrame1.Size = New System.Drawing.Size(389, 166)
         'ShapeContainer3
-        Me.ShapeContainer3.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ShapeContainer3.Location = New System.Drawing.Point(0, 0)
         Me.ShapeContainer3.Name = "ShapeContainer3"
         Me.ShapeContainer3.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.principalFrame2})
-        Me.ShapeContainer3.Size = New System.Drawing.Size(840, 640)
+        Me.ShapeContainer3.Size = New System.Drawing.Size(800, 268)
         Me.ShapeContainer3.TabStop = False
         'principalFrame2
         Me.principalFrame2.BorderColor = System.Drawing.Color.Transparent
         Me.principalFrame2.Location = New System.Drawing.Point(5, 5)
         Me.principalFrame2.Name = "principalFrame2"
-        Me.principalFrame2.Size = New System.Drawing.Size(389, 147)
+        Me.principalFrame2.Size = New System.Drawing.Size(389, 89)
         '
         'EntidadeForm
         '

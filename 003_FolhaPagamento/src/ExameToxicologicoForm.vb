@@ -50,6 +50,7 @@ Public Class ExameToxicologicoForm
         Application.EnableVisualStyles()
 
         ' The screen opens on the last stored record.
+        If Not (New Business.ExameToxicologicoBusiness).VerificaTabelaExamesToxicologicos() Then Call (New Business.ExameToxicologicoBusiness).CreateTableExamesToxicologicos()
         Me.exame = (New Business.ExameToxicologicoBusiness).GetLast
 
         Carregar(Me.exame)

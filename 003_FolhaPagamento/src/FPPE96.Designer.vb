@@ -404,6 +404,9 @@ Partial Class FPPE96
         Me.Frame9.BackColor = System.Drawing.SystemColors.Control
         Me.Frame9.Controls.Add(Me.VelsadexRadioButton)
         Me.Frame9.Controls.Add(Me.GRPSRadioButton)
+        ' The Seprem guide option, read by the guide and RPPS handlers, had lost its layout.
+        Me.SepremRadioButton = New System.Windows.Forms.RadioButton() With {.AutoSize = True, .Font = New System.Drawing.Font("Tahoma", 8.25!), .Location = New System.Drawing.Point(11, 66), .Name = "SepremRadioButton", .Text = "Seprem"}
+        Me.Frame9.Controls.Add(Me.SepremRadioButton)
         Me.Frame9.Controls.Add(Me.FraJuros)
         Me.Frame9.Enabled = False
         Me.Frame9.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

@@ -284,7 +284,7 @@ Public Class FichaReceitaForm
 
         If Me.operacao = EnumHelper.OperacaoNet.Novo Then
 
-            Dim numCodigoRegistro As Integer = New Business.FichaDespesaBusiness().VerificaCodigo(Me.codigoTextBox.Text)
+            Dim numCodigoRegistro As Integer = New Business.FichaReceitaBusiness().VerificaCodigo(Me.codigoTextBox.Text)
 
             ' A count above zero means the code is already in use. The form is cleared and nothing
             ' is inserted.

@@ -30,7 +30,7 @@ Partial Public Class FirmaForm
         ' SelectedValue is matched against the string "id" column that AlimentaMes fills, so the
         ' months must be bound first and the value must match that column's text exactly.
         If Not firma Is Nothing AndAlso firma.MesFechamento13.HasValue Then
-            Me.mesFechamentoComboBox.SelectedValue = firma.MesFechamento13.ToString
+            Me.mesFechamentoComboBox.SelectedValue = Format(firma.MesFechamento13, "00")
         End If
 
         Trava(EnumHelper.Botoes.Inicio)

@@ -330,9 +330,8 @@ Partial Public Class FirmaForm
         ElseIf tipoPrevidenciaComboBox.Text = "Mista" Then
             dadosFirma.TipoPrevidencia = "M"
         End If
-        ' The comma separator is swapped for a point, so "20,5" becomes "20.5". The result is
-        ' still a string, and an empty box stores "".
-        dadosFirma.INSSPorcentagemPatronal = INSSPorcentagemPatronalTextBox.Text.Replace(",", ".")
+        ' The property is a Decimal, so the text converts in the current culture ("20,5" is 20.5).
+        dadosFirma.INSSPorcentagemPatronal = INSSPorcentagemPatronalTextBox.Text
         ' Unlike most fields, no selection stores "" here rather than Nothing.
         If INSSIsencaoPatronalComboBox.SelectedIndex = -1 Then
             dadosFirma.INSSIsencaoPatronal = ""
@@ -364,7 +363,7 @@ Partial Public Class FirmaForm
             dadosFirma.INSSPatronalAdiantamento = IIf(INSSPatronalAdiantamentoComboBox.SelectedIndex = 1, "S", "N")
         End If
         dadosFirma.AliquotaRAT = aliquotaRATTextBox.Text
-        dadosFirma.FAP = fapTextBox.Text
+        dadosFirma.FAP = fapTextBox.Text.Replace(",", ".")
         dadosFirma.RATAjustado = ratAjustadoTextBox.Text
         If gerarObrigacoesPatronaisCheckBox.Checked = True Then
             dadosFirma.GerarObrigacoesPatronais = 1
@@ -383,12 +382,12 @@ Partial Public Class FirmaForm
             ' whitespace-only input stores zero.
             dadosFirma.RPPSPatronalValor = Decimal.Parse(RPPSPatronalValorTextBox.Text, New Globalization.CultureInfo("pt-BR"))
         End If
-        dadosFirma.RPPSTaxaAdministrativa = RPPStaxaAdministrativaTextBox.Text.Replace(",", ".")
+        dadosFirma.RPPSTaxaAdministrativa = RPPStaxaAdministrativaTextBox.Text
         dadosFirma.RPPSDeficitAtuarial = RPPSdeficitAtuarialTextBox.Text.Replace(",", ".")
         If String.IsNullOrWhiteSpace(RPPSdeficitAtuarialValorTextBox.Text) Then
             dadosFirma.RPPSDeficitAtuarialValor = Decimal.Zero
         Else
-            dadosFirma.RPPSDeficitAtuarialValor = Decimal.Parse(RPPSdeficitAtuarialValorTextBox.Text, New Globalization.CultureInfo("pt-BR"))
+            dadosFirma.RPPSDeficitAtuarialValor = Decimal.Parse(RPPSdeficitAtuarialValorTextBox.Text, New Globalization.CultureInfo("pt-BR")).ToString(Globalization.CultureInfo.InvariantCulture)
         End If
         If RPPSDeduzSalarioFamiliaComboBox.Text = "Pessoal" Then
             dadosFirma.RPPSDeduzSalarioFamilia = "P"
@@ -478,7 +477,7 @@ Partial Public Class FirmaForm
             ' 0 cannot be told apart later.
             dadosFirma.QuinquenioPercentual = Decimal.Zero
         Else
-            dadosFirma.QuinquenioPercentual = quinquenioTextBox.Text
+            dadosFirma.QuinquenioPercentual = quinquenioTextBox.Text.Replace(",", ".")
         End If
 
         If quinquenioPosteriorCheckBox.CheckState = CheckState.Checked Then
@@ -500,7 +499,7 @@ Partial Public Class FirmaForm
         Else
             dadosFirma.CodigoTerceiro = codigoFPASTerceirosTextBox.Text
         End If
-        dadosFirma.PorcentagemFPAS = pescentucalFPASTextBox.Text.Replace(",", ".")
+        dadosFirma.PorcentagemFPAS = pescentucalFPASTextBox.Text
         dadosFirma.CodEstabelecimento = codigoEstabelecimentoTextBox.Text
         If PatronalComplementarTextBox.Text = "" Then
             dadosFirma.PatronalComplementar = Decimal.Zero

@@ -245,11 +245,11 @@ Public Class ImportarFaixaSalarialExcelForm
         Finally
             If objBook IsNot Nothing Then
                 objBook.Close(False)
-                Marshal.ReleaseComObject(objBook)
+                If Marshal.IsComObject(objBook) Then Marshal.ReleaseComObject(objBook)
             End If
             If objExcel IsNot Nothing Then
                 objExcel.Quit()
-                Marshal.ReleaseComObject(objExcel)
+                If Marshal.IsComObject(objExcel) Then Marshal.ReleaseComObject(objExcel)
             End If
         End Try
     End Function
@@ -298,11 +298,11 @@ Public Class ImportarFaixaSalarialExcelForm
         Finally
             If objBook IsNot Nothing Then
                 objBook.Close(False)
-                Marshal.ReleaseComObject(objBook)
+                If Marshal.IsComObject(objBook) Then Marshal.ReleaseComObject(objBook)
             End If
             If objExcel IsNot Nothing Then
                 objExcel.Quit()
-                Marshal.ReleaseComObject(objExcel)
+                If Marshal.IsComObject(objExcel) Then Marshal.ReleaseComObject(objExcel)
             End If
         End Try
     End Function

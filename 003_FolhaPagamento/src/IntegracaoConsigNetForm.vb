@@ -9,16 +9,7 @@ Imports Stimulsoft.Report
 ''' </summary>
 Public Class IntegracaoConsigNetForm
 
-    ''' <summary>
-    ''' A line of the return file. ValorDescontar is the amount the Business binds as @ValorDescontar.
-    ''' </summary>
-    Public Class IntegracaoConsigNetArquivo
-        Inherits IntegracaoConsigNet
-        Public Property ValorDescontar As Decimal
-        Public Property NRContrato As String
-    End Class
-
-    Dim integracaoList As New List(Of IntegracaoConsigNetArquivo)
+    Dim integracaoList As New List(Of IntegracaoConsigNet)
 
     Private Sub IntegracaoConsigNetForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         WindowState = FormWindowState.Normal
@@ -37,11 +28,11 @@ Public Class IntegracaoConsigNetForm
     ''' Fixed-width return lines: unidade (2), matrícula (12), CPF (11), item (10), value (15, with
     ''' a decimal point), current instalment (3), instalments (3), contract (12).
     ''' </summary>
-    Public Function LerRetorno(ByVal arquivo As String) As List(Of IntegracaoConsigNetArquivo)
-        Dim lista As New List(Of IntegracaoConsigNetArquivo)
+    Public Function LerRetorno(ByVal arquivo As String) As List(Of IntegracaoConsigNet)
+        Dim lista As New List(Of IntegracaoConsigNet)
         For Each linha As String In System.IO.File.ReadAllLines(arquivo, System.Text.Encoding.Default)
             If linha.Length < 56 Then Continue For
-            Dim item As New IntegracaoConsigNetArquivo
+            Dim item As New IntegracaoConsigNet
             item.Unidade = linha.Substring(0, 2)
             item.Matricula = linha.Substring(2, 12).TrimStart("0"c)
             item.CPF = linha.Substring(14, 11)

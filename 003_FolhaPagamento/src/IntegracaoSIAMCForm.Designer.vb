@@ -214,7 +214,7 @@ Partial Class IntegracaoSIAMCForm
         '
         Me.integracaoGridView.Appearance.EvenRow.BackColor = System.Drawing.Color.WhiteSmoke
         Me.integracaoGridView.Appearance.EvenRow.Options.UseBackColor = True
-        Me.integracaoGridView.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.colMatricula1, Me.colCodigo1, Me.colNome1, Me.colProventosBase, Me.DescontoBase, Me.colValorMargem})
+        Me.integracaoGridView.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.colMatricula1, Me.colCodigo1, Me.colNome1, Me.colProventosBase, Me.DescontoBase, Me.colValorMargem, Me.colCodigo, Me.colValorDescontar, Me.colDescontoBase, Me.colDescontoCalculo})
         Me.integracaoGridView.FocusRectStyle = DevExpress.XtraGrid.Views.Grid.DrawFocusRectStyle.None
         Me.integracaoGridView.GridControl = Me.integracaoGridControl
         Me.integracaoGridView.Name = "integracaoGridView"

@@ -278,6 +278,7 @@ Partial Public Class ItemForm
         parametroBaseCalculoTextBox.Text = If(baseParametro Is Nothing, "", baseParametro.Parametro)
         baseGridControl.DataSource = New BaseCalculoreciBusiness().ListBaseCalculo(itemAtual.Codigo)
         subElementoGridControl.DataSource = New ItemSubElementoBusiness().ListSubElemento(itemAtual.Codigo)
+        CarregarComplementos(itemAtual.Codigo)
 
         ItemSistema = itemAtual.ItemSistema
         itemSistemaLabel.Visible = ItemSistema

@@ -234,6 +234,12 @@ Partial Class ItemForm
         Me.Label10 = New System.Windows.Forms.Label()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.baseCalculoPanel = New System.Windows.Forms.Panel()
+        Me.baseCalculoToolStrip = New System.Windows.Forms.ToolStrip()
+        Me.novoBaseButton = New System.Windows.Forms.ToolStripButton()
+        Me.salvarBaseButton = New System.Windows.Forms.ToolStripButton()
+        Me.excluirBaseButton = New System.Windows.Forms.ToolStripButton()
+        Me.cancelarBaseButton = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
         Me.contabilizacaoTabPage = New System.Windows.Forms.TabPage()
         Me.ShapeContainer6 = New Microsoft.VisualBasic.PowerPacks.ShapeContainer()
         Me.principalFrame5 = New Microsoft.VisualBasic.PowerPacks.RectangleShape()
@@ -335,6 +341,7 @@ Partial Class ItemForm
         Me.baseCalculoPage.SuspendLayout()
         Me.GroupBox7.SuspendLayout()
         Me.baseCalculoPanel.SuspendLayout()
+        Me.baseCalculoToolStrip.SuspendLayout()
         Me.contabilizacaoTabPage.SuspendLayout()
         Me.receitaOrcamentariaGroupBox.SuspendLayout()
         Me.fichaReceitaGroupBox.SuspendLayout()
@@ -409,12 +416,12 @@ Partial Class ItemForm
         Me.clonarItemStripMenuItem.Name = "clonarItemStripMenuItem"
         Me.clonarItemStripMenuItem.Text = "Clonar Item"
         'principalPanel
-        Me.principalPanel.Controls.Add(Me.ShapeContainer2)
         Me.principalPanel.Controls.Add(Me.GroupBox4)
         Me.principalPanel.Controls.Add(Me.TabPrincipal)
+        Me.principalPanel.Controls.Add(Me.ShapeContainer2)
         Me.principalPanel.Location = New System.Drawing.Point(8, 58)
         Me.principalPanel.Name = "principalPanel"
-        Me.principalPanel.Size = New System.Drawing.Size(824, 617)
+        Me.principalPanel.Size = New System.Drawing.Size(824, 598)
         Me.principalPanel.TabIndex = 0
         'GroupBox4
         Me.GroupBox4.Controls.Add(Me.descricaoTextBox)
@@ -444,7 +451,7 @@ Partial Class ItemForm
         Me.GroupBox4.Controls.Add(Me.classificacaoButton)
         Me.GroupBox4.Location = New System.Drawing.Point(8, 8)
         Me.GroupBox4.Name = "GroupBox4"
-        Me.GroupBox4.Size = New System.Drawing.Size(808, 161)
+        Me.GroupBox4.Size = New System.Drawing.Size(808, 142)
         Me.GroupBox4.TabIndex = 0
         Me.GroupBox4.Text = "Item"
         'processosAdministrativoToolStripMenuItem
@@ -490,9 +497,9 @@ Partial Class ItemForm
         Me.Label47.Text = "Código"
         'Label19
         Me.Label19.AutoSize = True
-        Me.Label19.Location = New System.Drawing.Point(498, 129)
+        Me.Label19.Location = New System.Drawing.Point(498, 110)
         Me.Label19.Name = "Label19"
-        Me.Label19.TabIndex = 23
+        Me.Label19.TabIndex = 22
         Me.Label19.Text = "Prioridade"
         'geraAudespCheckBox
         Me.geraAudespCheckBox.Location = New System.Drawing.Point(640, 20)
@@ -509,80 +516,80 @@ Partial Class ItemForm
         Me.ativoCheckBox.Text = "Ativo"
         Me.ativoCheckBox.UseVisualStyleBackColor = True
         'descricaoTipoVerbaTextBox
-        Me.descricaoTipoVerbaTextBox.Location = New System.Drawing.Point(198, 68)
+        Me.descricaoTipoVerbaTextBox.Location = New System.Drawing.Point(198, 49)
         Me.descricaoTipoVerbaTextBox.Name = "descricaoTipoVerbaTextBox"
         Me.descricaoTipoVerbaTextBox.Size = New System.Drawing.Size(260, 20)
-        Me.descricaoTipoVerbaTextBox.TabIndex = 9
+        Me.descricaoTipoVerbaTextBox.TabIndex = 8
         'tipoVerbaTextBox
-        Me.tipoVerbaTextBox.Location = New System.Drawing.Point(104, 68)
+        Me.tipoVerbaTextBox.Location = New System.Drawing.Point(104, 49)
         Me.tipoVerbaTextBox.Name = "tipoVerbaTextBox"
         Me.tipoVerbaTextBox.Size = New System.Drawing.Size(90, 20)
-        Me.tipoVerbaTextBox.TabIndex = 8
+        Me.tipoVerbaTextBox.TabIndex = 7
         'tipoVerbaTCELabel
         Me.tipoVerbaTCELabel.AutoSize = True
-        Me.tipoVerbaTCELabel.Location = New System.Drawing.Point(8, 71)
+        Me.tipoVerbaTCELabel.Location = New System.Drawing.Point(8, 52)
         Me.tipoVerbaTCELabel.Name = "tipoVerbaTCELabel"
-        Me.tipoVerbaTCELabel.TabIndex = 7
+        Me.tipoVerbaTCELabel.TabIndex = 6
         Me.tipoVerbaTCELabel.Text = "Tipo Verba TCE"
         'descricaoNaturezaTextBox
-        Me.descricaoNaturezaTextBox.Location = New System.Drawing.Point(210, 97)
+        Me.descricaoNaturezaTextBox.Location = New System.Drawing.Point(210, 78)
         Me.descricaoNaturezaTextBox.Name = "descricaoNaturezaTextBox"
         Me.descricaoNaturezaTextBox.Size = New System.Drawing.Size(260, 20)
-        Me.descricaoNaturezaTextBox.TabIndex = 15
+        Me.descricaoNaturezaTextBox.TabIndex = 14
         'naturezaTextBox
-        Me.naturezaTextBox.Location = New System.Drawing.Point(116, 97)
+        Me.naturezaTextBox.Location = New System.Drawing.Point(116, 78)
         Me.naturezaTextBox.Name = "naturezaTextBox"
         Me.naturezaTextBox.Size = New System.Drawing.Size(90, 20)
-        Me.naturezaTextBox.TabIndex = 14
+        Me.naturezaTextBox.TabIndex = 13
         'Label16
         Me.Label16.AutoSize = True
-        Me.Label16.Location = New System.Drawing.Point(8, 100)
+        Me.Label16.Location = New System.Drawing.Point(8, 81)
         Me.Label16.Name = "Label16"
-        Me.Label16.TabIndex = 13
+        Me.Label16.TabIndex = 12
         Me.Label16.Text = "Natureza eSocial"
         'descricaoClassificacaoTextBox
-        Me.descricaoClassificacaoTextBox.Location = New System.Drawing.Point(192, 126)
+        Me.descricaoClassificacaoTextBox.Location = New System.Drawing.Point(192, 107)
         Me.descricaoClassificacaoTextBox.Name = "descricaoClassificacaoTextBox"
         Me.descricaoClassificacaoTextBox.Size = New System.Drawing.Size(260, 20)
-        Me.descricaoClassificacaoTextBox.TabIndex = 21
+        Me.descricaoClassificacaoTextBox.TabIndex = 20
         'classificacaoTextBox
-        Me.classificacaoTextBox.Location = New System.Drawing.Point(98, 126)
+        Me.classificacaoTextBox.Location = New System.Drawing.Point(98, 107)
         Me.classificacaoTextBox.Name = "classificacaoTextBox"
         Me.classificacaoTextBox.Size = New System.Drawing.Size(90, 20)
-        Me.classificacaoTextBox.TabIndex = 20
+        Me.classificacaoTextBox.TabIndex = 19
         'Label15
         Me.Label15.AutoSize = True
-        Me.Label15.Location = New System.Drawing.Point(8, 129)
+        Me.Label15.Location = New System.Drawing.Point(8, 110)
         Me.Label15.Name = "Label15"
-        Me.Label15.TabIndex = 19
+        Me.Label15.TabIndex = 18
         Me.Label15.Text = "Classificação"
         'naturezaComboBox
-        Me.naturezaComboBox.Location = New System.Drawing.Point(564, 68)
+        Me.naturezaComboBox.Location = New System.Drawing.Point(564, 49)
         Me.naturezaComboBox.Name = "naturezaComboBox"
         Me.naturezaComboBox.Size = New System.Drawing.Size(170, 21)
-        Me.naturezaComboBox.TabIndex = 12
+        Me.naturezaComboBox.TabIndex = 11
         'Label14
         Me.Label14.AutoSize = True
-        Me.Label14.Location = New System.Drawing.Point(504, 71)
+        Me.Label14.Location = New System.Drawing.Point(504, 52)
         Me.Label14.Name = "Label14"
-        Me.Label14.TabIndex = 11
+        Me.Label14.TabIndex = 10
         Me.Label14.Text = "Natureza"
         'resumoHolerithTextBox
-        Me.resumoHolerithTextBox.Location = New System.Drawing.Point(618, 97)
+        Me.resumoHolerithTextBox.Location = New System.Drawing.Point(618, 78)
         Me.resumoHolerithTextBox.Name = "resumoHolerithTextBox"
         Me.resumoHolerithTextBox.Size = New System.Drawing.Size(90, 20)
-        Me.resumoHolerithTextBox.TabIndex = 18
+        Me.resumoHolerithTextBox.TabIndex = 17
         'Label13
         Me.Label13.AutoSize = True
-        Me.Label13.Location = New System.Drawing.Point(516, 100)
+        Me.Label13.Location = New System.Drawing.Point(516, 81)
         Me.Label13.Name = "Label13"
-        Me.Label13.TabIndex = 17
+        Me.Label13.TabIndex = 16
         Me.Label13.Text = "Resumo Holerith"
         'prioridadeNumericUpDown
-        Me.prioridadeNumericUpDown.Location = New System.Drawing.Point(570, 126)
+        Me.prioridadeNumericUpDown.Location = New System.Drawing.Point(570, 107)
         Me.prioridadeNumericUpDown.Name = "prioridadeNumericUpDown"
         Me.prioridadeNumericUpDown.Size = New System.Drawing.Size(60, 20)
-        Me.prioridadeNumericUpDown.TabIndex = 24
+        Me.prioridadeNumericUpDown.TabIndex = 23
         'BaseCalculoBindingSource
         Me.BaseCalculoBindingSource.DataSource = GetType(Business.BaseCalculo)
         'ItemSubElementoBindingSource
@@ -590,9 +597,9 @@ Partial Class ItemForm
         'itemSistemaLabel
         Me.itemSistemaLabel.AutoSize = True
         Me.itemSistemaLabel.Visible = False
-        Me.itemSistemaLabel.Location = New System.Drawing.Point(8, 52)
+        Me.itemSistemaLabel.Location = New System.Drawing.Point(644, 110)
         Me.itemSistemaLabel.Name = "itemSistemaLabel"
-        Me.itemSistemaLabel.TabIndex = 6
+        Me.itemSistemaLabel.TabIndex = 24
         Me.itemSistemaLabel.Text = "Item do sistema"
         'novoButton
         Me.novoButton.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NovoVencimentoToolStripMenuItem, Me.NovoDescontoToolStripMenuItem, Me.ManutençãoCompetenciaESocialToolStripMenuItem})
@@ -611,35 +618,34 @@ Partial Class ItemForm
         'ToolStripSeparator6
         Me.ToolStripSeparator6.Name = "ToolStripSeparator6"
         'tipoVerbaButton
-        Me.tipoVerbaButton.Location = New System.Drawing.Point(462, 68)
+        Me.tipoVerbaButton.Location = New System.Drawing.Point(462, 49)
         Me.tipoVerbaButton.Name = "tipoVerbaButton"
         Me.tipoVerbaButton.Size = New System.Drawing.Size(28, 22)
-        Me.tipoVerbaButton.TabIndex = 10
+        Me.tipoVerbaButton.TabIndex = 9
         Me.tipoVerbaButton.Text = "..."
         'naturezaButton
-        Me.naturezaButton.Location = New System.Drawing.Point(474, 97)
+        Me.naturezaButton.Location = New System.Drawing.Point(474, 78)
         Me.naturezaButton.Name = "naturezaButton"
         Me.naturezaButton.Size = New System.Drawing.Size(28, 22)
-        Me.naturezaButton.TabIndex = 16
+        Me.naturezaButton.TabIndex = 15
         Me.naturezaButton.Text = "..."
         'classificacaoButton
-        Me.classificacaoButton.Location = New System.Drawing.Point(456, 126)
+        Me.classificacaoButton.Location = New System.Drawing.Point(456, 107)
         Me.classificacaoButton.Name = "classificacaoButton"
         Me.classificacaoButton.Size = New System.Drawing.Size(28, 22)
-        Me.classificacaoButton.TabIndex = 22
+        Me.classificacaoButton.TabIndex = 21
         Me.classificacaoButton.Text = "..."
         'ShapeContainer2
-        Me.ShapeContainer2.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ShapeContainer2.Location = New System.Drawing.Point(0, 0)
         Me.ShapeContainer2.Name = "ShapeContainer2"
         Me.ShapeContainer2.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.principalFrame})
-        Me.ShapeContainer2.Size = New System.Drawing.Size(824, 617)
+        Me.ShapeContainer2.Size = New System.Drawing.Size(824, 598)
         Me.ShapeContainer2.TabStop = False
         'principalFrame
         Me.principalFrame.BorderColor = System.Drawing.Color.Transparent
         Me.principalFrame.Location = New System.Drawing.Point(5, 5)
         Me.principalFrame.Name = "principalFrame"
-        Me.principalFrame.Size = New System.Drawing.Size(813, 166)
+        Me.principalFrame.Size = New System.Drawing.Size(813, 147)
         'FlyoutPanel1
         Me.FlyoutPanel1.Controls.Add(Me.principalFlyoutPanel)
         Me.FlyoutPanel1.Location = New System.Drawing.Point(110, 50)
@@ -912,17 +918,17 @@ Partial Class ItemForm
         Me.TabPrincipal.Controls.Add(Me.DIRFTabPage)
         Me.TabPrincipal.Controls.Add(Me.eSocialTabPage)
         Me.TabPrincipal.Controls.Add(Me.eConsignadoTabPage)
-        Me.TabPrincipal.Location = New System.Drawing.Point(8, 175)
+        Me.TabPrincipal.Location = New System.Drawing.Point(8, 156)
         Me.TabPrincipal.Name = "TabPrincipal"
         Me.TabPrincipal.Size = New System.Drawing.Size(808, 430)
         Me.TabPrincipal.TabIndex = 1
         'parametrosPage
-        Me.parametrosPage.Controls.Add(Me.ShapeContainer1)
         Me.parametrosPage.Controls.Add(Me.lancamentoGroupBox)
         Me.parametrosPage.Controls.Add(Me.parametrosGroupBox)
         Me.parametrosPage.Controls.Add(Me.calculoAniversarioGroupBox)
         Me.parametrosPage.Controls.Add(Me.categoriaGroupBox)
         Me.parametrosPage.Controls.Add(Me.OutrosParametrosGroupBox)
+        Me.parametrosPage.Controls.Add(Me.ShapeContainer1)
         Me.parametrosPage.Location = New System.Drawing.Point(4, 22)
         Me.parametrosPage.Name = "parametrosPage"
         Me.parametrosPage.Padding = New System.Windows.Forms.Padding(3)
@@ -1224,11 +1230,11 @@ Partial Class ItemForm
         Me.IncorporarSBCheckBox.Text = "Incorpora no salário base"
         Me.IncorporarSBCheckBox.UseVisualStyleBackColor = True
         'IncidenciasPage
-        Me.IncidenciasPage.Controls.Add(Me.ShapeContainer4)
         Me.IncidenciasPage.Controls.Add(Me.GroupBox6)
         Me.IncidenciasPage.Controls.Add(Me.tipoMediaGroupBox)
         Me.IncidenciasPage.Controls.Add(Me.IncidenciasGroupBox)
         Me.IncidenciasPage.Controls.Add(Me.GroupBox8)
+        Me.IncidenciasPage.Controls.Add(Me.ShapeContainer4)
         Me.IncidenciasPage.Location = New System.Drawing.Point(4, 22)
         Me.IncidenciasPage.Name = "IncidenciasPage"
         Me.IncidenciasPage.Padding = New System.Windows.Forms.Padding(3)
@@ -1237,11 +1243,10 @@ Partial Class ItemForm
         Me.IncidenciasPage.TabIndex = 0
         Me.IncidenciasPage.Text = "Incidências"
         'ShapeContainer4
-        Me.ShapeContainer4.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ShapeContainer4.Location = New System.Drawing.Point(0, 0)
         Me.ShapeContainer4.Name = "ShapeContainer4"
         Me.ShapeContainer4.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.principalFrame2})
-        Me.ShapeContainer4.Size = New System.Drawing.Size(840, 640)
+        Me.ShapeContainer4.Size = New System.Drawing.Size(800, 304)
         Me.ShapeContainer4.TabStop = False
         'principalFrame2
         Me.principalFrame2.BorderColor = System.Drawing.Color.Transparent
@@ -1481,10 +1486,10 @@ Partial Class ItemForm
         Me.Label6.TabIndex = 2
         Me.Label6.Text = "RPPS"
         'formulaTabPage
-        Me.formulaTabPage.Controls.Add(Me.ShapeContainer5)
         Me.formulaTabPage.Controls.Add(Me.GroupBox14)
         Me.formulaTabPage.Controls.Add(Me.regimeJuridicoGroupBox)
         Me.formulaTabPage.Controls.Add(Me.tipoCadastroGroupBox)
+        Me.formulaTabPage.Controls.Add(Me.ShapeContainer5)
         Me.formulaTabPage.Location = New System.Drawing.Point(4, 22)
         Me.formulaTabPage.Name = "formulaTabPage"
         Me.formulaTabPage.Padding = New System.Windows.Forms.Padding(3)
@@ -1493,11 +1498,10 @@ Partial Class ItemForm
         Me.formulaTabPage.TabIndex = 0
         Me.formulaTabPage.Text = "Fórmula"
         'ShapeContainer5
-        Me.ShapeContainer5.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ShapeContainer5.Location = New System.Drawing.Point(0, 0)
         Me.ShapeContainer5.Name = "ShapeContainer5"
         Me.ShapeContainer5.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.principalFrame3})
-        Me.ShapeContainer5.Size = New System.Drawing.Size(840, 640)
+        Me.ShapeContainer5.Size = New System.Drawing.Size(800, 265)
         Me.ShapeContainer5.TabStop = False
         'principalFrame3
         Me.principalFrame3.BorderColor = System.Drawing.Color.Transparent
@@ -1657,7 +1661,6 @@ Partial Class ItemForm
         Me.Label23.TabIndex = 4
         Me.Label23.Text = "Vínculos"
         'baseCalculoPage
-        Me.baseCalculoPage.Controls.Add(Me.ShapeContainer3)
         Me.baseCalculoPage.Controls.Add(Me.parametroBaseCalculoTextBox)
         Me.baseCalculoPage.Controls.Add(Me.itemTextBox)
         Me.baseCalculoPage.Controls.Add(Me.descricaoItemTextBox)
@@ -1667,6 +1670,7 @@ Partial Class ItemForm
         Me.baseCalculoPage.Controls.Add(Me.Label42)
         Me.baseCalculoPage.Controls.Add(Me.Label10)
         Me.baseCalculoPage.Controls.Add(Me.baseCalculoPanel)
+        Me.baseCalculoPage.Controls.Add(Me.ShapeContainer3)
         Me.baseCalculoPage.Location = New System.Drawing.Point(4, 22)
         Me.baseCalculoPage.Name = "baseCalculoPage"
         Me.baseCalculoPage.Padding = New System.Windows.Forms.Padding(3)
@@ -1675,11 +1679,10 @@ Partial Class ItemForm
         Me.baseCalculoPage.TabIndex = 0
         Me.baseCalculoPage.Text = "Base de Cálculo"
         'ShapeContainer3
-        Me.ShapeContainer3.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ShapeContainer3.Location = New System.Drawing.Point(0, 0)
         Me.ShapeContainer3.Name = "ShapeContainer3"
         Me.ShapeContainer3.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.principalFrame4})
-        Me.ShapeContainer3.Size = New System.Drawing.Size(840, 640)
+        Me.ShapeContainer3.Size = New System.Drawing.Size(800, 384)
         Me.ShapeContainer3.TabStop = False
         'principalFrame4
         Me.principalFrame4.BorderColor = System.Drawing.Color.Transparent
@@ -1711,28 +1714,28 @@ Partial Class ItemForm
         Me.GroupBox7.Controls.Add(Me.Label7)
         Me.GroupBox7.Location = New System.Drawing.Point(8, 71)
         Me.GroupBox7.Name = "GroupBox7"
-        Me.GroupBox7.Size = New System.Drawing.Size(784, 113)
+        Me.GroupBox7.Size = New System.Drawing.Size(784, 132)
         Me.GroupBox7.TabIndex = 6
         Me.GroupBox7.Text = "Base de Cálculo"
         'baseSalRefCarEfetivoCheckBox
-        Me.baseSalRefCarEfetivoCheckBox.Location = New System.Drawing.Point(8, 49)
+        Me.baseSalRefCarEfetivoCheckBox.Location = New System.Drawing.Point(8, 68)
         Me.baseSalRefCarEfetivoCheckBox.Name = "baseSalRefCarEfetivoCheckBox"
         Me.baseSalRefCarEfetivoCheckBox.Size = New System.Drawing.Size(290, 17)
-        Me.baseSalRefCarEfetivoCheckBox.TabIndex = 3
+        Me.baseSalRefCarEfetivoCheckBox.TabIndex = 4
         Me.baseSalRefCarEfetivoCheckBox.Text = "Salário de referência do cargo efetivo"
         Me.baseSalRefCarEfetivoCheckBox.UseVisualStyleBackColor = True
         'baseCalCompeAnteriorCheckBox
-        Me.baseCalCompeAnteriorCheckBox.Location = New System.Drawing.Point(312, 49)
+        Me.baseCalCompeAnteriorCheckBox.Location = New System.Drawing.Point(312, 68)
         Me.baseCalCompeAnteriorCheckBox.Name = "baseCalCompeAnteriorCheckBox"
         Me.baseCalCompeAnteriorCheckBox.Size = New System.Drawing.Size(164, 17)
-        Me.baseCalCompeAnteriorCheckBox.TabIndex = 4
+        Me.baseCalCompeAnteriorCheckBox.TabIndex = 5
         Me.baseCalCompeAnteriorCheckBox.Text = "Competência anterior"
         Me.baseCalCompeAnteriorCheckBox.UseVisualStyleBackColor = True
         'baseCalculoNuncaMenorSalMinCheckBox
-        Me.baseCalculoNuncaMenorSalMinCheckBox.Location = New System.Drawing.Point(8, 78)
+        Me.baseCalculoNuncaMenorSalMinCheckBox.Location = New System.Drawing.Point(8, 97)
         Me.baseCalculoNuncaMenorSalMinCheckBox.Name = "baseCalculoNuncaMenorSalMinCheckBox"
         Me.baseCalculoNuncaMenorSalMinCheckBox.Size = New System.Drawing.Size(248, 17)
-        Me.baseCalculoNuncaMenorSalMinCheckBox.TabIndex = 5
+        Me.baseCalculoNuncaMenorSalMinCheckBox.TabIndex = 6
         Me.baseCalculoNuncaMenorSalMinCheckBox.Text = "Nunca menor que o salário mínimo"
         Me.baseCalculoNuncaMenorSalMinCheckBox.UseVisualStyleBackColor = True
         'valorBaseIntegralRadioButton
@@ -1751,7 +1754,7 @@ Partial Class ItemForm
         Me.valorBaseProporcionalRadioButton.UseVisualStyleBackColor = True
         'baseGridControl
         Me.baseGridControl.MainView = Me.baseGridView
-        Me.baseGridControl.Location = New System.Drawing.Point(8, 209)
+        Me.baseGridControl.Location = New System.Drawing.Point(8, 228)
         Me.baseGridControl.Name = "baseGridControl"
         Me.baseGridControl.Size = New System.Drawing.Size(784, 150)
         Me.baseGridControl.TabIndex = 8
@@ -1800,23 +1803,43 @@ Partial Class ItemForm
         Me.Label11.Text = "Valor da base:"
         'Label10
         Me.Label10.AutoSize = True
-        Me.Label10.Location = New System.Drawing.Point(8, 193)
+        Me.Label10.Location = New System.Drawing.Point(8, 212)
         Me.Label10.Name = "Label10"
         Me.Label10.TabIndex = 7
         Me.Label10.Text = "Itens da base de cálculo"
         'Label7
         Me.Label7.AutoSize = True
-        Me.Label7.Location = New System.Drawing.Point(270, 81)
+        Me.Label7.Location = New System.Drawing.Point(8, 52)
         Me.Label7.Name = "Label7"
-        Me.Label7.TabIndex = 6
-        Me.Label7.Text = ""
+        Me.Label7.TabIndex = 3
+        Me.Label7.Text = "Opções da base"
         'baseCalculoPanel
+        Me.baseCalculoPanel.Controls.Add(Me.baseCalculoToolStrip)
         Me.baseCalculoPanel.Location = New System.Drawing.Point(8, 8)
         Me.baseCalculoPanel.Name = "baseCalculoPanel"
         Me.baseCalculoPanel.Size = New System.Drawing.Size(784, 28)
         Me.baseCalculoPanel.TabIndex = 0
+        'baseCalculoToolStrip
+        Me.baseCalculoToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.novoBaseButton, Me.salvarBaseButton, Me.excluirBaseButton, Me.cancelarBaseButton, Me.ToolStripSeparator2})
+        Me.baseCalculoToolStrip.Location = New System.Drawing.Point(0, 0)
+        Me.baseCalculoToolStrip.Name = "baseCalculoToolStrip"
+        Me.baseCalculoToolStrip.Size = New System.Drawing.Size(840, 25)
+        Me.baseCalculoToolStrip.TabIndex = 0
+        'novoBaseButton
+        Me.novoBaseButton.Name = "novoBaseButton"
+        Me.novoBaseButton.Text = "Novo"
+        'salvarBaseButton
+        Me.salvarBaseButton.Name = "salvarBaseButton"
+        Me.salvarBaseButton.Text = "Salvar"
+        'excluirBaseButton
+        Me.excluirBaseButton.Name = "excluirBaseButton"
+        Me.excluirBaseButton.Text = "Excluir"
+        'cancelarBaseButton
+        Me.cancelarBaseButton.Name = "cancelarBaseButton"
+        Me.cancelarBaseButton.Text = "Cancelar"
+        'ToolStripSeparator2
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
         'contabilizacaoTabPage
-        Me.contabilizacaoTabPage.Controls.Add(Me.ShapeContainer6)
         Me.contabilizacaoTabPage.Controls.Add(Me.receitaOrcamentariaGroupBox)
         Me.contabilizacaoTabPage.Controls.Add(Me.fichaReceitaGroupBox)
         Me.contabilizacaoTabPage.Controls.Add(Me.cancelarEmpenhoComboBox)
@@ -1828,6 +1851,7 @@ Partial Class ItemForm
         Me.contabilizacaoTabPage.Controls.Add(Me.descricaobancoTextBox)
         Me.contabilizacaoTabPage.Controls.Add(Me.Label52)
         Me.contabilizacaoTabPage.Controls.Add(Me.Label53)
+        Me.contabilizacaoTabPage.Controls.Add(Me.ShapeContainer6)
         Me.contabilizacaoTabPage.Location = New System.Drawing.Point(4, 22)
         Me.contabilizacaoTabPage.Name = "contabilizacaoTabPage"
         Me.contabilizacaoTabPage.Padding = New System.Windows.Forms.Padding(3)
@@ -1836,11 +1860,10 @@ Partial Class ItemForm
         Me.contabilizacaoTabPage.TabIndex = 0
         Me.contabilizacaoTabPage.Text = "Contabilização"
         'ShapeContainer6
-        Me.ShapeContainer6.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ShapeContainer6.Location = New System.Drawing.Point(0, 0)
         Me.ShapeContainer6.Name = "ShapeContainer6"
         Me.ShapeContainer6.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.principalFrame5})
-        Me.ShapeContainer6.Size = New System.Drawing.Size(840, 640)
+        Me.ShapeContainer6.Size = New System.Drawing.Size(800, 400)
         Me.ShapeContainer6.TabStop = False
         'principalFrame5
         Me.principalFrame5.BorderColor = System.Drawing.Color.Transparent
@@ -1917,7 +1940,7 @@ Partial Class ItemForm
         Me.Label38.Location = New System.Drawing.Point(264, 23)
         Me.Label38.Name = "Label38"
         Me.Label38.TabIndex = 2
-        Me.Label38.Text = ""
+        Me.Label38.Text = "Código, dígito e descrição"
         'Label37
         Me.Label37.AutoSize = True
         Me.Label37.Location = New System.Drawing.Point(8, 110)
@@ -2073,9 +2096,9 @@ Partial Class ItemForm
         Me.Label32.TabIndex = 0
         Me.Label32.Text = "Subelemento"
         'DIRFTabPage
-        Me.DIRFTabPage.Controls.Add(Me.ShapeContainer7)
         Me.DIRFTabPage.Controls.Add(Me.comprovanteRendimentoComboBox)
         Me.DIRFTabPage.Controls.Add(Me.Label39)
+        Me.DIRFTabPage.Controls.Add(Me.ShapeContainer7)
         Me.DIRFTabPage.Location = New System.Drawing.Point(4, 22)
         Me.DIRFTabPage.Name = "DIRFTabPage"
         Me.DIRFTabPage.Padding = New System.Windows.Forms.Padding(3)
@@ -2084,11 +2107,10 @@ Partial Class ItemForm
         Me.DIRFTabPage.TabIndex = 0
         Me.DIRFTabPage.Text = "DIRF"
         'ShapeContainer7
-        Me.ShapeContainer7.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ShapeContainer7.Location = New System.Drawing.Point(0, 0)
         Me.ShapeContainer7.Name = "ShapeContainer7"
         Me.ShapeContainer7.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.principalFrame6})
-        Me.ShapeContainer7.Size = New System.Drawing.Size(840, 640)
+        Me.ShapeContainer7.Size = New System.Drawing.Size(800, 37)
         Me.ShapeContainer7.TabStop = False
         'principalFrame6
         Me.principalFrame6.BorderColor = System.Drawing.Color.Transparent
@@ -2107,9 +2129,9 @@ Partial Class ItemForm
         Me.Label39.TabIndex = 0
         Me.Label39.Text = "Comprovante de Rendimentos"
         'eSocialTabPage
-        Me.eSocialTabPage.Controls.Add(Me.ShapeContainer8)
         Me.eSocialTabPage.Controls.Add(Me.observacaoTextBox)
         Me.eSocialTabPage.Controls.Add(Me.Label41)
+        Me.eSocialTabPage.Controls.Add(Me.ShapeContainer8)
         Me.eSocialTabPage.Location = New System.Drawing.Point(4, 22)
         Me.eSocialTabPage.Name = "eSocialTabPage"
         Me.eSocialTabPage.Padding = New System.Windows.Forms.Padding(3)
@@ -2118,11 +2140,10 @@ Partial Class ItemForm
         Me.eSocialTabPage.TabIndex = 0
         Me.eSocialTabPage.Text = "eSocial"
         'ShapeContainer8
-        Me.ShapeContainer8.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ShapeContainer8.Location = New System.Drawing.Point(0, 0)
         Me.ShapeContainer8.Name = "ShapeContainer8"
         Me.ShapeContainer8.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.principalFrame7})
-        Me.ShapeContainer8.Size = New System.Drawing.Size(840, 640)
+        Me.ShapeContainer8.Size = New System.Drawing.Size(800, 37)
         Me.ShapeContainer8.TabStop = False
         'principalFrame7
         Me.principalFrame7.BorderColor = System.Drawing.Color.Transparent
@@ -2141,8 +2162,8 @@ Partial Class ItemForm
         Me.Label41.TabIndex = 0
         Me.Label41.Text = "Observação"
         'eConsignadoTabPage
-        Me.eConsignadoTabPage.Controls.Add(Me.ShapeContainer9)
         Me.eConsignadoTabPage.Controls.Add(Me.eConsignadoFrame)
+        Me.eConsignadoTabPage.Controls.Add(Me.ShapeContainer9)
         Me.eConsignadoTabPage.Location = New System.Drawing.Point(4, 22)
         Me.eConsignadoTabPage.Name = "eConsignadoTabPage"
         Me.eConsignadoTabPage.Padding = New System.Windows.Forms.Padding(3)
@@ -2157,11 +2178,10 @@ Partial Class ItemForm
         Me.GridView2.Name = "GridView2"
         Me.GridView2.OptionsView.ShowGroupPanel = False
         'ShapeContainer9
-        Me.ShapeContainer9.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ShapeContainer9.Location = New System.Drawing.Point(0, 0)
         Me.ShapeContainer9.Name = "ShapeContainer9"
         Me.ShapeContainer9.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.principalFrame8})
-        Me.ShapeContainer9.Size = New System.Drawing.Size(840, 640)
+        Me.ShapeContainer9.Size = New System.Drawing.Size(800, 69)
         Me.ShapeContainer9.TabStop = False
         'principalFrame8
         Me.principalFrame8.BorderColor = System.Drawing.Color.Transparent
@@ -2183,11 +2203,10 @@ Partial Class ItemForm
         Me.itemPensaoCheckBox.Text = "Item de pensão"
         Me.itemPensaoCheckBox.UseVisualStyleBackColor = True
         'ShapeContainer1
-        Me.ShapeContainer1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ShapeContainer1.Location = New System.Drawing.Point(0, 0)
         Me.ShapeContainer1.Name = "ShapeContainer1"
         Me.ShapeContainer1.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.principalFrame1})
-        Me.ShapeContainer1.Size = New System.Drawing.Size(840, 640)
+        Me.ShapeContainer1.Size = New System.Drawing.Size(800, 400)
         Me.ShapeContainer1.TabStop = False
         'principalFrame1
         Me.principalFrame1.BorderColor = System.Drawing.Color.Transparent
@@ -2224,30 +2243,30 @@ Partial Class ItemForm
         Me.codigoBancoTextBox.Location = New System.Drawing.Point(62, 246)
         Me.codigoBancoTextBox.Name = "codigoBancoTextBox"
         Me.codigoBancoTextBox.Size = New System.Drawing.Size(90, 20)
-        Me.codigoBancoTextBox.TabIndex = 7
+        Me.codigoBancoTextBox.TabIndex = 8
         'descricaobancoTextBox
         Me.descricaobancoTextBox.Location = New System.Drawing.Point(156, 246)
         Me.descricaobancoTextBox.Name = "descricaobancoTextBox"
         Me.descricaobancoTextBox.Size = New System.Drawing.Size(260, 20)
-        Me.descricaobancoTextBox.TabIndex = 8
+        Me.descricaobancoTextBox.TabIndex = 9
         'Label52
         Me.Label52.AutoSize = True
         Me.Label52.Location = New System.Drawing.Point(8, 249)
         Me.Label52.Name = "Label52"
-        Me.Label52.TabIndex = 6
-        Me.Label52.Text = "Banco"
+        Me.Label52.TabIndex = 7
+        Me.Label52.Text = "Código"
         'Label53
         Me.Label53.AutoSize = True
-        Me.Label53.Location = New System.Drawing.Point(430, 249)
+        Me.Label53.Location = New System.Drawing.Point(406, 188)
         Me.Label53.Name = "Label53"
-        Me.Label53.TabIndex = 9
-        Me.Label53.Text = ""
+        Me.Label53.TabIndex = 6
+        Me.Label53.Text = "Banco"
         '
         'ItemForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(840, 689)
+        Me.ClientSize = New System.Drawing.Size(840, 670)
         Me.Controls.Add(Me.principalPanel)
         Me.Controls.Add(Me.FlyoutPanel1)
         Me.Controls.Add(Me.botoesToolStrip)
@@ -2287,6 +2306,8 @@ Partial Class ItemForm
         Me.receitaOrcamentariaGroupBox.PerformLayout()
         Me.contabilizacaoTabPage.ResumeLayout(False)
         Me.contabilizacaoTabPage.PerformLayout()
+        Me.baseCalculoToolStrip.ResumeLayout(False)
+        Me.baseCalculoToolStrip.PerformLayout()
         Me.baseCalculoPanel.ResumeLayout(False)
         Me.baseCalculoPanel.PerformLayout()
         Me.GroupBox7.ResumeLayout(False)

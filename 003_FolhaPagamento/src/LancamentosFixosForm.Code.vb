@@ -275,6 +275,38 @@ Partial Public Class LancamentosFixosForm
         Carregar((New LancamentoFixoBusiness).Getlast())
     End Sub
 
+    Private Sub pesquisarButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pesquisarButton.Click
+        Dim pesquisa As New PesquisaFuncionarioForm
+        pesquisa.Ano = [Shared].Ano
+        pesquisa.Mes = [Shared].Mes
+        pesquisa.ShowDialog()
+        If pesquisa.codigo Is Nothing OrElse Not IsNumeric(pesquisa.codigo) Then Exit Sub
+        Dim registro = (New LancamentoFixoBusiness).GetFuncionario(CInt(pesquisa.codigo)).FirstOrDefault
+        If registro Is Nothing Then
+            MsgBox("Nenhum lançamento fixo para o funcionário!", MsgBoxStyle.Information)
+        Else
+            Carregar(registro)
+        End If
+    End Sub
+
+    Private Sub buscarButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buscarButton.Click
+        If idAtoComboBox.Text = "" Then
+            MsgBox("Preencha o campo Ato Normativo antes de consultar!", MsgBoxStyle.Information)
+            idAtoComboBox.Focus()
+            Exit Sub
+        End If
+        Dim pesquisa As New PesquisaAtoNormativoForm
+        pesquisa.ato = Split(idAtoComboBox.Text, "-")(0)
+        pesquisa.ShowDialog()
+        If pesquisa.codigo Is Nothing Then Exit Sub
+        Dim ato As AtoNormativo = (New AtoNormativoBusiness).GetAtoNormativo(pesquisa.codigo)
+        If ato Is Nothing Then Exit Sub
+        idAtoComboBox.SelectedIndex = CInt(ato.Tipo) - 1
+        numeroTextBox.Text = ato.Numero
+        anoTextBox.Text = ato.Ano
+        dataTextBox.Text = ato.DataVigencia.ToString("dd/MM/yyyy")
+    End Sub
+
     ' Lista os funcionários com lançamentos fixos na competência; um clique na grade escolhe o funcionário
     Private Sub funcionarioButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles funcionarioButton.Click
         lancamentoGridControl.DataSource = (New LancamentoFixoBusiness).LancamentoFixoList()

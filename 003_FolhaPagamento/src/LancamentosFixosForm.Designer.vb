@@ -661,16 +661,15 @@ Partial Class LancamentosFixosForm
         Me.codigoTextBox.Size = New System.Drawing.Size(90, 20)
         Me.codigoTextBox.TabIndex = 0
         'p
-        Me.p.Controls.Add(Me.ShapeContainer1)
         Me.p.Controls.Add(Me.lancamentoGridControl)
         Me.p.Controls.Add(Me.lancamentoGroupBox)
         Me.p.Controls.Add(Me.funcionarioGroupBox)
+        Me.p.Controls.Add(Me.ShapeContainer1)
         Me.p.Location = New System.Drawing.Point(8, 33)
         Me.p.Name = "p"
         Me.p.Size = New System.Drawing.Size(784, 705)
         Me.p.TabIndex = 1
         'ShapeContainer1
-        Me.ShapeContainer1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ShapeContainer1.Location = New System.Drawing.Point(0, 0)
         Me.ShapeContainer1.Name = "ShapeContainer1"
         Me.ShapeContainer1.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me.principalFrame2, Me.principalFrame1, Me.principalFrame})

@@ -6,9 +6,9 @@ Imports Business
 ''' </summary>
 Partial Public Class ManutencaoEsocialForm
 
-    ''' <summary>Months of the chosen year up to the logged one (the whole year for a past year).</summary>
+    ''' <summary>Months of the chosen year up to the logged one (the whole year for a past year, none for a later one).</summary>
     Private Function UltimoMes(ano As Integer) As Integer
-        Return If(ano < Business.[Shared].Ano, 12, Business.[Shared].Mes)
+        Return If(ano < Business.[Shared].Ano, 12, If(ano = Business.[Shared].Ano, Business.[Shared].Mes, 0))
     End Function
 
     Private Sub manutencaoButton_Click(sender As Object, e As EventArgs) Handles manutencaoButton.Click

@@ -11,7 +11,8 @@ Public Class PesquisaUsoEpiForm
     Private lista As List(Of PesquisaUsoEpi)
 
     Private Sub PesquisaUsoEpiForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        lista = New PesquisaUsoEpiBusiness().Listar(Tipo, Codigo)
+        ' With no type chosen (0) there is nothing to list.
+        If Tipo > 0 Then lista = New PesquisaUsoEpiBusiness().Listar(Tipo, Codigo)
         consultaGridControl.DataSource = lista
         consultaGridControl.Refresh()
         consultaGridView.Focus()

@@ -41,7 +41,7 @@ Partial Public Class ReciboPagamentoForm
 
     End Sub
 
-    Private Sub funcaoFinalTextBox_TextChanged(sender As Object, e As EventArgs)
+    Private Sub funcaoFinalTextBox_TextChanged(sender As Object, e As EventArgs) Handles funcaoFinalTextBox.TextChanged
         Me.descricaoFuncaoFinalTextBox.Text = New FuncaoBusiness().GetSingleRecibo(Me.funcaoFinalTextBox.Text, Me.Ano, Me.Mes)
 
 
@@ -77,7 +77,7 @@ Partial Public Class ReciboPagamentoForm
 
     End Sub
 
-    Private Sub funcaoFinalTextBox_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub funcaoFinalTextBox_KeyDown(sender As Object, e As KeyEventArgs) Handles funcaoFinalTextBox.KeyDown
         If Me.funcaoFinalTextBox.Text = "" Then
             If e.KeyCode = Windows.Forms.Keys.Enter Then
                 Dim pesquisa As New PesquisaFuncaoForm()
@@ -107,7 +107,7 @@ Partial Public Class ReciboPagamentoForm
         End If
     End Sub
 
-    Private Sub funcaoFinalTextBox_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub funcaoFinalTextBox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles funcaoFinalTextBox.KeyPress
         Dim ch As Short = Asc(e.KeyChar)
         ch = Utils.SoNumeros(ch, "")
         If ch = 0 Then

@@ -44,7 +44,7 @@ Public Class RelatorioCNHForm
             ' An empty box leaves the filter empty and lists every employee. Otherwise only
             ' licences with CNHValidade on or before the typed date are kept, and the text is read
             ' and written back using the current culture.
-            filtro &= " AND A9.CNHValidade <= cdate('" & dtCNH & "')"
+            filtro &= " AND A9.CNHValidade <= CONVERT(datetime, '" & dtCNH.ToString("dd/MM/yyyy") & "', 103)"
         End If
 
         funcionarioList = New FuncionarioBusiness().ListFuncionarioCNH(filtro)

@@ -114,7 +114,7 @@ Public Class RelatorioFolhaAutonomoForm
         Dim relatorio As New Stimulsoft.Report.StiReport
         Dim dadosFirma As Firma = (New FirmaBusiness).GetFirma
         ' Runs before the empty-box checks and compares the codes as text.
-        If funcionarioFinalTextBox.Text < funcionarioInicialTextBox.Text Then MsgBox("Funcionário Inicial maior que o Final!", MsgBoxStyle.Information) : funcionarioInicialTextBox.Focus() : Exit Sub
+        If Val(funcionarioFinalTextBox.Text) < Val(funcionarioInicialTextBox.Text) Then MsgBox("Funcionário Inicial maior que o Final!", MsgBoxStyle.Information) : funcionarioInicialTextBox.Focus() : Exit Sub
 
         ' With both boxes empty no code filter is added and stringchapa stays "".
         If funcionarioInicialTextBox.Text <> "" And funcionarioFinalTextBox.Text <> "" Then

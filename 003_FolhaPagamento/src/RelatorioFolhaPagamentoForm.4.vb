@@ -28,21 +28,21 @@ Partial Public Class RelatorioFolhaPagamentoForm
 
         ' An empty final field means no upper bound, so it is excluded from this check. The same
         ' rule applies to section and função.
-        If funcionarioFinalTextBox.Text < funcionarioInicialTextBox.Text And funcionarioFinalTextBox.Text <> "" Then
+        If Val(funcionarioFinalTextBox.Text) < Val(funcionarioInicialTextBox.Text) And funcionarioFinalTextBox.Text <> "" Then
             MsgBox("Funcionário final deve ser maior que o funcionário inicial", MsgBoxStyle.Information)
             funcionarioFinalTextBox.Focus()
             Return
         End If
 
 
-        If secaoFinalTextBox.Text < secaoInicialTextBox.Text And secaoFinalTextBox.Text <> "" Then
+        If Val(secaoFinalTextBox.Text) < Val(secaoInicialTextBox.Text) And secaoFinalTextBox.Text <> "" Then
             MsgBox("Seção final deve ser maior que o seção inicial", MsgBoxStyle.Information)
             secaoFinalTextBox.Focus()
             Return
         End If
 
 
-        If funcaoFinalTextBox.Text < funcaoInicialTextBox.Text And funcaoFinalTextBox.Text <> "" Then
+        If Val(funcaoFinalTextBox.Text) < Val(funcaoInicialTextBox.Text) And funcaoFinalTextBox.Text <> "" Then
             MsgBox("Função final deve ser maior que a seção inicial.", MsgBoxStyle.Information)
             funcaoFinalTextBox.Focus()
             Exit Sub

@@ -779,7 +779,7 @@ Public Class ResumoDepartamentoForm
 
         ' Data is gathered only when Geral is chosen.
         If geralRadioButton.Checked = True Then
-            Gera(Sql)
+            report.RegData("ResumoDepartamento", Gera(Sql))
         End If
 
         'OBTEM INFORMACOES GERAIS 

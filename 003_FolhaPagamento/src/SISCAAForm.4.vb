@@ -109,7 +109,7 @@ Partial Public Class SISCAAForm
                     Linha += CDate(row.Homologado).ToString("dd/MM/yyyy")
                     Linha += row.Descricao.ToString.ToString.PadRight(40, " ") 'Preencher com Brancos a Direita
                     Linha += row.Vagas.ToString.PadLeft(5, "0") 'Preencher com Zeros a Esquerda
-                    Linha += row.DataInicial.ToString("dd/MM/yyyy")
+                    Linha += row.DataInicial.Value.ToString("dd/MM/yyyy")
                     If IsNothing(row.DataProrrogado) Then
                         ' Ten blanks keep this column as wide as a dd/MM/yyyy date when there is
                         ' no extension date, so later fields stay in place.
@@ -152,7 +152,7 @@ Partial Public Class SISCAAForm
                     ' Zeros are added on the left only up to 11 digits; a longer PIS stays whole
                     ' and widens the line.
                     Linha += row.PIS.ToString.PadLeft(11, "0") 'Preencher com Zeros a Esquerda
-                    Linha += row.DataAdmissao.ToString("dd/MM/yyyy")
+                    Linha += row.DataAdmissao.Value.ToString("dd/MM/yyyy")
 
                     ' With no field overflowing, this line is 2+5+60+11+10 = 88 characters.
                     Resultados.Add(Linha)
@@ -262,7 +262,7 @@ Partial Public Class SISCAAForm
 
                     Linha += row.Nome.ToString.PadRight(60, " ").ToString  'Preencher com Brancos a Direita
                     Linha += row.PIS.ToString.PadLeft(11, "0") 'Preencher com Zeros a Esquerda
-                    Linha += row.DataAdmissao.ToString("dd/MM/yyyy")
+                    Linha += row.DataAdmissao.Value.ToString("dd/MM/yyyy")
                     ' .Value throws when DataTermino is empty, and the Catch below ends the list
                     ' at this record.
                     Linha += row.DataTermino.Value.ToString("dd/MM/yyyy")

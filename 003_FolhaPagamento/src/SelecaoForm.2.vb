@@ -5,7 +5,7 @@ Partial Public Class SelecaoForm
 
 #Region "Load"
 
-    Private Sub SelecaoForm_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub SelecaoForm_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         'Controle para os Tabs
         TravaTab()

@@ -81,6 +81,8 @@ Partial Public Class TransparenciaForm
 
             End If
         End If
+        ' What was saved is the default the next click compares with.
+        If ret Then padrao = padraoTransparencia
 
         Dim report As StiReport
         Dim firmaRelatorio As Firma

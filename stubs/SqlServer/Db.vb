@@ -115,7 +115,7 @@ Public Module Engine
             cmd.CommandText = st.Sql
             Using r = cmd.ExecuteReader()
                 If st.Kind = "x" Then Return Nothing
-                If r.FieldCount > 0 Then Return New StmtResult With {.Rs = ReadRs(r)}
+                If r.FieldCount > 0 Then Return New StmtResult With {.Rs = ReadRs(r, st.Sql)}
                 Dim u = st.Sql.TrimStart().ToUpperInvariant()
                 Dim dml = u.StartsWith("INSERT") OrElse u.StartsWith("UPDATE") OrElse u.StartsWith("DELETE")
                 Return New StmtResult With {.Count = If(dml, Math.Max(0, r.RecordsAffected), 0), .HasCount = dml}
@@ -123,12 +123,16 @@ Public Module Engine
         End Using
     End Function
 
-    Private Function ReadRs(r As SqliteDataReader) As ResultSet
+    Private Function ReadRs(r As SqliteDataReader, sql As String) As ResultSet
         Dim rs As New ResultSet, n = r.FieldCount
         Dim decl(n - 1) As String
         For i = 0 To n - 1
             decl(i) = If(r.GetDataTypeName(i), "").ToUpperInvariant()
-            rs.Cols.Add(New Col With {.Name = r.GetName(i)})
+            ' SQLite names a plain column by its schema spelling; SQL Server by the spelling written
+            ' in the statement, which Dapper's dynamic rows depend on.
+            Dim nome = r.GetName(i)
+            Dim escrito = Regex.Match(If(sql, ""), "(?<![\w@])" & Regex.Escape(nome) & "(?![\w])", RegexOptions.IgnoreCase)
+            rs.Cols.Add(New Col With {.Name = If(escrito.Success, escrito.Value, nome)})
         Next
         While r.Read()
             Dim row(n - 1) As Object

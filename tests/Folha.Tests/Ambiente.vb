@@ -15,6 +15,27 @@ Public Class Ambiente
     Public Shared ReadOnly Raiz As String = AcharRaiz()
     Public Shared ReadOnly Dados As String = Path.Combine(Path.GetTempPath(), "folha-testes-" & Process.GetCurrentProcess().Id)
     Private ReadOnly servidor As Process
+    ' A dialog no test answers (a message box or a modal screen) is cancelled after 20 seconds, so a
+    ' test fails instead of hanging the run.
+    Private ReadOnly vigia As New Threading.Timer(AddressOf Vigiar, Nothing, 5000, 5000)
+    Private Shared ReadOnly abertos As New Dictionary(Of Form, Date)
+
+    Private Shared Sub Vigiar(estado As Object)
+        Try
+            For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+                If Not f.Modal Then Continue For
+                SyncLock abertos
+                    If Not abertos.ContainsKey(f) Then
+                        abertos(f) = Now
+                    ElseIf (Now - abertos(f)).TotalSeconds > 20 Then
+                        abertos.Remove(f)
+                        f.BeginInvoke(New Action(Sub() f.DialogResult = DialogResult.Cancel))
+                    End If
+                End SyncLock
+            Next
+        Catch
+        End Try
+    End Sub
 
     Public Sub New()
         Directory.CreateDirectory(Dados)
@@ -45,6 +66,7 @@ Public Class Ambiente
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        vigia.Dispose()
         If Not servidor.HasExited Then servidor.Kill()
     End Sub
 End Class

@@ -243,8 +243,10 @@ Public Class CalculoTests
         Prepara()
         Calcula()
         Using f As New ConsultaCalculoForm
-            CType(GetType(ConsultaCalculoForm).GetProperty("codigoTextBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), TextBox).Text = "1"
-            f.ATUALIZA()
+            Dialogos.Capturar(Sub()
+                                  CType(GetType(ConsultaCalculoForm).GetProperty("codigoTextBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), TextBox).Text = "1"
+                                  f.ATUALIZA()
+                              End Sub)
             Dim linhas = CType(f.consultaGridControl.DataSource, List(Of ConsultaCalculo))
             Assert.Equal("1 - SALARIO", linhas(0).Descricao)
             Assert.Equal("TOTAL", linhas.Last().Descricao)

@@ -9,7 +9,7 @@ Imports Xunit
 ''' each is driven through its buttons and what it saved is read back through its Business class.
 ''' </summary>
 <Collection("Banco")>
-Partial Public Class FuncionarioTests
+Public Class FuncionarioTests
     Implements IDisposable
 
     ' The screens read and write dates as dd/MM/yyyy.
@@ -37,10 +37,36 @@ Partial Public Class FuncionarioTests
     End Sub
 
     ''' <summary>An employee of the [Shared] period (AFPAI09 and AFPAI07), as the admission screens leave it.</summary>
-    Private Shared Sub CriaFuncionario(chapa As Integer, nome As String, Optional cpf As String = "", Optional admissao As Date = #1/10/2015#, Optional demissao As Date? = Nothing, Optional ano As Integer = 0, Optional mes As Integer = 0)
-        Dim p = New With {.e = [Shared].Empresa, .f = [Shared].Firma, .a = If(ano = 0, [Shared].Ano, ano), .m = If(mes = 0, [Shared].Mes, mes), .c = chapa, .n = nome, .cpf = cpf, .adm = admissao, .dem = demissao}
+    Private Shared Sub CriaFuncionario(chapa As Integer, nome As String, Optional cpf As String = "", Optional admissao As Date = #1/10/2015#, Optional demissao As Date? = Nothing)
+        Dim p = New With {.e = [Shared].Empresa, .f = [Shared].Firma, .a = [Shared].Ano, .m = [Shared].Mes, .c = chapa, .n = nome, .cpf = cpf, .adm = admissao, .dem = demissao}
         Executa("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, CPF, DTNASC) VALUES (@e, @f, @c, 1, @n, @cpf, '1980-05-01')", p)
         Executa("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, DTAADMISSAO, DTDEMISSAO, CGFUNCAO, FUNCDESCR, FXSAL, ATIVID, SALARIO) VALUES (@e, @f, @a, @m, @c, 1, @adm, @dem, 12, 'PROFESSOR', 'A1', 0, 2500)", p)
+    End Sub
+
+    <Fact>
+    Public Sub FuncionarioAlteraAtividadeEFaixa()
+        Contexto(16, 2023, 8)
+        Executa("INSERT INTO AFPAI19 (CODEMP, CODFIRMA, ANO, MES, FAIXA, VALOR, FAIXAATIVA) VALUES (16, 1, 2023, 8, 'A1', 2500, 1)")
+        Executa("INSERT INTO AFPAI19 (CODEMP, CODFIRMA, ANO, MES, FAIXA, VALOR, FAIXAATIVA) VALUES (16, 1, 2023, 8, 'B2', 3100, 1)")
+        CriaFuncionario(99001, "Leo Cadastro")
+        Using f As New FPPE45
+            f.Show()
+            Assert.Equal("99001", f.codigoTextBox.Text)
+            Assert.Equal("Leo Cadastro", f.nomeTextBox.Text)
+            f.alterarButton.PerformClick()
+            f.faixaTextBox.Text = "ZZ"
+            Assert.Contains("Faixa Salarial não cadastrada!", Clicar(f.salvarButton))
+            f.atividadeComboBox.SelectedIndex = 2
+            f.faixaTextBox.Text = "B2"
+            Assert.Equal("3100,00", f.salarioTextBox.Text)
+            f.previdenciaComplementarCheckBox.Checked = True
+            Assert.Empty(Clicar(f.salvarButton))
+        End Using
+        Dim salvo = (New FuncionarioBusiness).GetFuncionario("99001")
+        Assert.Equal(2, salvo.Atividade)
+        Assert.Equal("B2", salvo.FxsAL)
+        Assert.Equal(3100.0, Val(Replace(salvo.Salario, ",", ".")))
+        Assert.Equal(1, salvo.PrevidenciaComplementar)
     End Sub
 
     <Fact>

@@ -276,8 +276,12 @@ Public Class ProcessosTests
         Contexto(38, 1, 2025, 7)
         CriaFuncionario(5101, "Sergio Relatado")
         CriaFuncionario(5102, "Tania Outra")
+        ' The tables of the journey screens, which create them on first use.
+        Call (New TrabalhadorJornadaBusiness).CreateTableProfissional()
+        Call (New JornadaTrabalhoBusiness).CreateTableJornada()
+        Call (New JornadaTrabalhoBusiness).AlteraTableJORNADA()
         Using f As New RelatorioForm
-            f.Show()
+            Assert.Empty(Dialogos.Capturar(Sub() f.Show()))
             f.filtroTextBox.Text = "relatado"
             Assert.Equal(1, f.funcionariosDataGridView.RowCount)
             f.imprimirButton.PerformClick()

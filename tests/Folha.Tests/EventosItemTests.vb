@@ -1,0 +1,123 @@
+Imports System.Globalization
+Imports System.Threading
+Imports Business
+Imports FolhaPagamento
+Imports Xunit
+
+''' <summary>
+''' The items register, opened as its launcher button opens it and driven through the handlers
+''' joined for it; what it saved is read back through its Business classes.
+''' </summary>
+<Collection("Banco")>
+Public Class EventosItemTests
+    Implements IDisposable
+
+    Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
+
+    Public Sub New()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
+        Dim u As New Utils
+        u.AlimentaShared(22, 1, 2025, 12, "BW", False, 99)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Thread.CurrentThread.CurrentCulture = culturaAnterior
+    End Sub
+
+    ''' <summary>A control of the form by name, private ones included.</summary>
+    Private Shared Function C(Of T As Control)(f As Form, nome As String) As T
+        Return CType(f.Controls.Find(nome, True)(0), T)
+    End Function
+
+    Private Shared Function Clicar(f As Form, barra As String, botao As String) As List(Of String)
+        Return Dialogos.Capturar(Sub() C(Of ToolStrip)(f, barra).Items(botao).PerformClick())
+    End Function
+
+    Private Shared Function NovoVencimento(f As ItemForm) As List(Of String)
+        Return Dialogos.Capturar(Sub() f.NovoVencimentoToolStripMenuItem.PerformClick())
+    End Function
+
+    <Fact>
+    Public Sub ItemIncluiAlteraEExcluiPelaTela()
+        Using f As New ItemForm
+            f.Show()
+            NovoVencimento(f)
+            Dim codigo As Integer = CInt(f.codigoTextBox.Text)
+            Assert.True(codigo > 0 And codigo < 500)
+            f.descricaoTextBox.Text = "ADICIONAL DE TESTE"
+            C(Of TextBox)(f, "resumoHolerithTextBox").Text = "ADIC TESTE"
+            f.inssComboBox.Text = "Sim"
+            f.lancamentoComboBox.Text = "Valores"
+            C(Of TextBox)(f, "percentualTextBox").Text = "10,00"
+            f.parametroBaseCalculoTextBox.Text = "Salario"
+            Assert.Equal({"Registro salvo com sucesso!"}, Clicar(f, "botoesToolStrip", "salvarButton"))
+
+            Dim salvo = New ItemBusiness().GetItem(codigo)
+            Assert.Equal("ADICIONAL DE TESTE", salvo.DESDET)
+            Assert.Equal("S", salvo.INCINSS)
+            Assert.Equal("V", salvo.LANC)
+            Assert.Equal(10.0, Val(New ItemFormulaBusiness().VerificaFormula(codigo).Porcentagem))
+            Assert.Equal("10,00", C(Of TextBox)(f, "percentualTextBox").Text)
+            Assert.Equal("salario", New ItemBaseCalculoBusiness().GetItemBaseCalculo(codigo).Parametro)
+
+            ' The item enters its own calculation base and gets a sub-element.
+            Clicar(f, "baseCalculoToolStrip", "novoBaseButton")
+            C(Of TextBox)(f, "itemTextBox").Text = codigo
+            Assert.Equal("ADICIONAL DE TESTE", C(Of TextBox)(f, "descricaoItemTextBox").Text)
+            Assert.Empty(Clicar(f, "baseCalculoToolStrip", "salvarBaseButton"))
+            Assert.Equal(1, New BaseCalculoreciBusiness().ListBaseCalculo(codigo).Count)
+            Clicar(f, "SubElementoToolStrip", "novoSubElementoButton")
+            C(Of TextBox)(f, "subelementoTextBox").Text = "1"
+            f.tipoMovimentoComboBox.Text = "D"
+            Assert.Empty(Clicar(f, "SubElementoToolStrip", "salvarSubElementoButton"))
+            Assert.Equal("D", New ItemSubElementoBusiness().ListSubElemento(codigo).Single().TipMovto)
+
+            Clicar(f, "botoesToolStrip", "alterarButton")
+            f.descricaoTextBox.Text = "ADICIONAL ALTERADO"
+            Assert.Equal({"Registro salvo com sucesso!"}, Clicar(f, "botoesToolStrip", "salvarButton"))
+            Assert.Equal("ADICIONAL ALTERADO", New ItemBusiness().GetItem(codigo).DESDET)
+
+            ' Arquivos > Clonar Item copies it, with its base, under the next free code.
+            Dim avisos = Dialogos.Capturar(Sub() f.clonarItemStripMenuItem.PerformClick())
+            Assert.Equal("Item clonado com sucesso!", avisos.Last())
+            Dim clone As Integer = CInt(f.codigoTextBox.Text)
+            Assert.NotEqual(codigo, clone)
+            Assert.Equal("ADICIONAL ALTERADO", New ItemBusiness().GetItem(clone).DESDET)
+            Assert.Equal(1, New BaseCalculoreciBusiness().ListBaseCalculo(clone).Count)
+            Clicar(f, "botoesToolStrip", "excluirButton")
+            Assert.Null(New ItemBusiness().GetItem(clone))
+
+            f.codigoTextBox.Text = codigo
+            Dim mensagens = Clicar(f, "botoesToolStrip", "excluirButton")
+            Assert.StartsWith("Tem certeza que deseja excluir o item " & codigo, mensagens(0))
+            Assert.Null(New ItemBusiness().GetItem(codigo))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ItemRecusaCodigoRepetidoESemDescricao()
+        Using f As New ItemForm
+            f.Show()
+            NovoVencimento(f)
+            Dim codigo As Integer = CInt(f.codigoTextBox.Text)
+            Assert.Equal({"Campo Descrição Obrigatório!"}, Clicar(f, "botoesToolStrip", "salvarButton"))
+            f.descricaoTextBox.Text = "PRIMEIRO"
+            Assert.Equal({"Registro salvo com sucesso!"}, Clicar(f, "botoesToolStrip", "salvarButton"))
+            NovoVencimento(f)
+            Assert.NotEqual(CStr(codigo), f.codigoTextBox.Text)
+            f.codigoTextBox.Text = codigo
+            f.descricaoTextBox.Text = "REPETIDO"
+            Assert.Equal({"Código já cadastrado!"}, Clicar(f, "botoesToolStrip", "salvarButton"))
+            Assert.Equal("PRIMEIRO", New ItemBusiness().GetItem(codigo).DESDET)
+            Clicar(f, "botoesToolStrip", "cancelarButton")
+            ' The report of the period lists it.
+            Clicar(f, "botoesToolStrip", "imprimirButton")
+            Assert.Empty(Dialogos.Capturar(Sub() f.cancelarRelatorioButton.Owner.Items("imprimirRelatorioButton").PerformClick()))
+            Assert.True(f.Enabled)
+            Dim listagem = IO.File.ReadAllText(IO.Path.Combine(Environment.GetEnvironmentVariable("FOLHA_REPORT_DIR"), "relatorio_Item.txt"))
+            Assert.Contains("PRIMEIRO", listagem)
+            Call New ItemBusiness().Delete(codigo)
+        End Using
+    End Sub
+
+End Class

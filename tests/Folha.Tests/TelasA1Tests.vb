@@ -1,0 +1,540 @@
+Imports System.IO
+Imports Business
+Imports FolhaPagamento
+Imports Xunit
+
+''' <summary>
+''' Launcher screens AberturaContaCSVForm to ConvenioForm, opened with their launcher buttons'
+''' context: each one's job on data made here, then a refusal of its checks.
+''' </summary>
+<Collection("Banco")>
+Public Class TelasA1Tests
+
+    Private Shared Function Clicar(botao As Object) As List(Of String)
+        Return Dialogos.Capturar(Sub() botao.PerformClick())
+    End Function
+
+    ''' <summary>A control or toolstrip item of the screen by its field name (most are Private).</summary>
+    Private Shared Function Ctl(f As Object, nome As String) As Object
+        Dim t = f.GetType()
+        Const b = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+        Dim p = t.GetProperty(nome, b)
+        Return If(p IsNot Nothing, p.GetValue(f), t.GetField(nome, b).GetValue(f))
+    End Function
+
+    Private Shared Sub Contexto(empresa As Integer, ano As Integer, mes As Integer, Optional firma As Integer = 1)
+        Dim u As New Utils
+        u.AlimentaShared(empresa, firma, ano, mes, "BW", False, 99)
+    End Sub
+
+    Private Shared Sub Executa(sql As String, Optional parametros As Object = Nothing)
+        Dapper.SqlMapper.Execute((New Connection).banco, sql, parametros)
+    End Sub
+
+    Private Shared Sub ExecutaAuxiliar(sql As String, Optional parametros As Object = Nothing)
+        Dapper.SqlMapper.Execute((New Connection).bancoAuxiliar, sql, parametros)
+    End Sub
+
+    <Fact>
+    Public Sub AgenciaGravaERecusaCodigoRepetido()
+        Contexto(146, 2025, 6)
+        ExecutaAuxiliar("INSERT INTO Bancos (ID, NOME) VALUES (977, 'BANCO ITAU TESTE')")
+        Using f As New AgenciaForm
+            f.Show()
+            Ctl(f, "novoButton").PerformClick()
+            Dim codigo = Ctl(f, "codigoTextBox").Text
+            Ctl(f, "codigoBancoTextBox").Text = "999"
+            Assert.Equal({"Campo Banco invalido!"}, Clicar(Ctl(f, "salvarButton")))
+            Ctl(f, "codigoBancoTextBox").Text = "977"
+            Assert.Equal("BANCO ITAU TESTE", Ctl(f, "descricaoTextBox").Text)
+            Ctl(f, "agenciaTextBox").Text = "4321"
+            Ctl(f, "nomeAgenciaTextBox").Text = "AGENCIA PRACA"
+            Ctl(f, "ufComboBox").Text = "SP"
+            Ctl(f, "transmitirComboBox").SelectedIndex = 0
+            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            Dim a = (New AgenciaBusiness).GetAgencia(CInt(codigo))
+            Assert.Equal("AGENCIA PRACA", a.NomeAgencia)
+            Assert.Equal("4321", a.Agencia)
+            Assert.Equal("SP", a.UF)
+            Assert.Equal("Sim", a.TransmitirDados)
+
+            Ctl(f, "novoButton").PerformClick()
+            Ctl(f, "codigoTextBox").Text = codigo
+            Ctl(f, "codigoBancoTextBox").Text = "977"
+            Ctl(f, "agenciaTextBox").Text = "1"
+            Ctl(f, "nomeAgenciaTextBox").Text = "OUTRA"
+            Ctl(f, "ufComboBox").Text = "RJ"
+            Assert.Equal({"Código já existente!"}, Clicar(Ctl(f, "salvarButton")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AmbienteTrabalhoGravaERecusaCnpjInvalido()
+        Contexto(16, 2020, 11)
+        Using f As New AmbienteTrabalhoForm
+            f.Show()
+            Ctl(f, "novoButton").PerformClick()
+            Dim codigo = CInt(Ctl(f, "codigoTextBox").Text)
+            Ctl(f, "nomeTextBox").Text = "OFICINA"
+            Ctl(f, "descricaoDetalhadaTextBox").Text = "Oficina mecanica de terceiros"
+            Ctl(f, "estabTerceiro02RadioButton").Checked = True
+            Assert.Equal({"Quando o local do ambiente for '02' ou '03' é obrigatório preencher o campo CNPJ."}, Clicar(Ctl(f, "salvarButton")))
+            Ctl(f, "cnpjTextBox").Text = "11222333000100"
+            Assert.Equal({"CNPJ inválido."}, Clicar(Ctl(f, "salvarButton")))
+            Ctl(f, "cnpjTextBox").Text = "11222333000181"
+            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            Dim a = (New AmbienteTrabalhoBusiness).GetAmbiente(codigo)
+            Assert.Equal("OFICINA", a.Descricao)
+            Assert.Equal(2, a.LocalAmbiente)
+            Assert.Equal("11222333000181", a.CNPJ)
+
+            Ctl(f, "ultimoButton").PerformClick()
+            Assert.Single(Clicar(Ctl(f, "excluirButton")))
+            Assert.Null((New AmbienteTrabalhoBusiness).GetAmbiente(codigo))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AtoNormativoGravaERecusaRepetido()
+        Contexto(115, 2023, 1)
+        Using f As New AtosNormativosForm
+            f.Show()
+            Ctl(f, "novoButton").PerformClick()
+            Ctl(f, "numeroTextBox").Text = "77"
+            Ctl(f, "anoTextBox").Text = "2023"
+            Ctl(f, "tipoComboBox").SelectedIndex = 5
+            Ctl(f, "descricaoTextBox").Text = "Reajuste dos servidores"
+            Ctl(f, "dataPublicacaoTextBox").Text = "10/01/2023"
+            Ctl(f, "dataVigenciaTextBox").Text = "31/02/2023"
+            Assert.Equal({"Data de Vigência invalido !"}, Clicar(Ctl(f, "salvarButton")))
+            Ctl(f, "dataVigenciaTextBox").Text = "01/02/2023"
+            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            Dim a = (New AtoNormativoBusiness).GetLast()
+            Assert.Equal("77", a.Numero)
+            Assert.Equal("6", a.Tipo)
+            Assert.Equal(#1/10/2023#, a.DataPublicacao.Value)
+
+            Ctl(f, "novoButton").PerformClick()
+            Ctl(f, "numeroTextBox").Text = "77"
+            Ctl(f, "anoTextBox").Text = "2023"
+            Ctl(f, "tipoComboBox").SelectedIndex = 5
+            Ctl(f, "descricaoTextBox").Text = "Outro"
+            Ctl(f, "dataVigenciaTextBox").Text = "01/03/2023"
+            Assert.Equal({"Já existe registro cadastrado com este Número, Ano ou Tipo."}, Clicar(Ctl(f, "salvarButton")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CboGravaAlteraERecusaRepetido()
+        Contexto(95, 2018, 12)
+        Using f As New CBOForm
+            f.Show()
+            Ctl(f, "novoButton").PerformClick()
+            Ctl(f, "codigoTextBox").Text = "514320"
+            Ctl(f, "descricaoTextBox").Text = "Faxineiro"
+            Assert.Equal({"Campo Tipo obrigatório em branco!"}, Clicar(Ctl(f, "salvarButton")))
+            Ctl(f, "tipoComboBox").SelectedIndex = 0
+            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            Ctl(f, "alterarButton").PerformClick()
+            Ctl(f, "descricaoTextBox").Text = "Faxineiro predial"
+            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            Dim c = (New CBOBusiness).GetCBO(514320)
+            Assert.Equal("Faxineiro predial", c.Descricao)
+
+            Ctl(f, "novoButton").PerformClick()
+            Ctl(f, "codigoTextBox").Text = "514320"
+            Ctl(f, "descricaoTextBox").Text = "Outro"
+            Ctl(f, "tipoComboBox").SelectedIndex = 1
+            Assert.Equal({"Código Já existente!"}, Clicar(Ctl(f, "salvarButton")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CadastroCargoGravaERecusaRepetido()
+        Contexto(20, 2021, 8)
+        Executa("INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO) VALUES (20, 1, 2021, 8, 12, 'MOTORISTA')")
+        Using f As New CadastroCargoForm
+            f.Show()
+            Ctl(f, "novoButton").PerformClick()
+            Ctl(f, "funcaoTextBox").Text = "12"
+            Assert.Equal("MOTORISTA", Ctl(f, "descricaoFuncaoTextBox").Text)
+            Ctl(f, "dataAvaliacaoTextBox").Text = "05/08/2021"
+            Ctl(f, "situacaoTextBox").Text = "Ativo"
+            Assert.Equal({"Campo Atribuições obrigatório em branco!"}, Clicar(Ctl(f, "salvarButton")))
+            Ctl(f, "atribuicoesTextBox").Text = "Conduzir veiculos da frota"
+            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            Dim c = (New CadastroCargoBusiness).GetLast()
+            Assert.Equal(12, CInt(c.Funcao))
+            Assert.Equal(#8/5/2021#, c.Data.Value)
+            Assert.Equal("Conduzir veiculos da frota", c.Atribuicoes)
+
+            Ctl(f, "novoButton").PerformClick()
+            Ctl(f, "funcaoTextBox").Text = "12"
+            Ctl(f, "dataAvaliacaoTextBox").Text = "05/08/2021"
+            Ctl(f, "situacaoTextBox").Text = "Ativo"
+            Ctl(f, "atribuicoesTextBox").Text = "Conduzir veiculos da frota"
+            Assert.Equal({"Registro Já existente"}, Clicar(Ctl(f, "salvarButton")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ContaEconomicaGravaERecusaCodigoCurto()
+        Contexto(95, 2018, 12)
+        Using f As New ContaEconomicaForm
+            f.Show()
+            Ctl(f, "novoButton").PerformClick()
+            Ctl(f, "codigoTextBox").Text = "3190"
+            Ctl(f, "grauTextBox").Text = "2"
+            Ctl(f, "nomeTextBox").Text = "Pessoal civil"
+            Assert.Equal({"Campo Código deve conter 6 dígitos!"}, Clicar(Ctl(f, "salvarButton")))
+            Ctl(f, "codigoTextBox").Text = "319011"
+            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            Dim c = (New ContaEconomicaBusiness).GetContaEconomica(319011)
+            Assert.Equal("Pessoal civil", c.Nome)
+            Assert.Equal("2", c.Grau)
+
+            Ctl(f, "novoButton").PerformClick()
+            Ctl(f, "codigoTextBox").Text = "319011"
+            Ctl(f, "grauTextBox").Text = "1"
+            Ctl(f, "nomeTextBox").Text = "Outro"
+            Assert.Equal({"Código Já existente!"}, Clicar(Ctl(f, "salvarButton")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ConvenioGravaPelaContaDaEntidade()
+        Contexto(17, 2023, 10)
+        ExecutaAuxiliar("INSERT INTO Bancos (ID, NOME) VALUES (978, 'BANCO CONVENIO')")
+        Executa("INSERT INTO AFPAI04 (CODEMPRESA, COD_BANCO, CODBANCO, NOMBCO, COD_AGENCIA) VALUES ('17', '978', '5', 'AGENCIA CONV', '0101')")
+        Dim ce As New ContasEntidadeBusiness
+        ce.CreateTableContasEntidade()
+        Assert.True(ce.Insert(New ContasEntidade With {.CodBanco = "5", .Operacao = "", .Conta = "777", .ContaDV = "1"}))
+        Dim conta = Dapper.SqlMapper.ExecuteScalar(Of Integer)((New Connection).banco, "SELECT MAX(ID) FROM ContasEntidade WHERE CODEMP = 17")
+        Using f As New ConvenioForm
+            f.Show()
+            Ctl(f, "novoButton").PerformClick()
+            Dim codigo = Ctl(f, "codigoTextBox").Text
+            Ctl(f, "codigoEntidadeTextBox").Text = "9999"
+            Assert.Equal({"Campo Código da Entidade invalido!"}, Clicar(Ctl(f, "salvarButton")))
+            Ctl(f, "codigoEntidadeTextBox").Text = CStr(conta)
+            Assert.Equal("BANCO CONVENIO", Ctl(f, "descricaoTextBox").Text)
+            Assert.Equal("0101", Ctl(f, "agenciaTextBox").Text)
+            Ctl(f, "codigoConvenioTextBox").Text = "A1B2"
+            Ctl(f, "nomeConvenioTextBox").Text = "CONVENIO FARMACIA"
+            Ctl(f, "cnpjConvenioTextBox").Text = "11222333000100"
+            Assert.Equal({"CNPJ Inválido!"}, Clicar(Ctl(f, "salvarButton")))
+            Ctl(f, "cnpjConvenioTextBox").Text = "11222333000181"
+            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            Dim c = (New ConvenioBusiness).GetConvenio(codigo)
+            Assert.Equal("CONVENIO FARMACIA", c.NomeConvenio)
+            Assert.Equal(CStr(conta), CStr(c.IdContasEntidade))
+            Assert.True(CBool(c.GeraCreditosBancarios))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CadastroRiscoGravaPelaFuncao()
+        Contexto(16, 2019, 9)
+        Executa("INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO) VALUES (16, 1, 2019, 9, 33, 'SOLDADOR')")
+        Using f As New CadastroRiscoForm
+            f.Show()
+            Ctl(f, "novoButton").PerformClick()
+            Dim codigo = CInt(Ctl(f, "CodigoTextBox").Text)
+            Ctl(f, "FuncaoRadioButton").PerformClick()
+            Ctl(f, "CodigoAtuacaoTextBox").Text = "34"
+            Ctl(f, "DescricaoTextBox").Text = "Fumos metalicos"
+            Ctl(f, "TipoComboBox").SelectedIndex = 0
+            Assert.Equal({"Código da Atuação é Obrigatório!"}, Clicar(Ctl(f, "salvarButton")))
+            Ctl(f, "CodigoAtuacaoTextBox").Text = "33"
+            Assert.Equal("SOLDADOR", Ctl(f, "AtuacaoDescricaoTextBox").Text)
+            Ctl(f, "FonteTextBox").Text = "Solda"
+            Assert.Equal({"Cadastro de Risco Realizado com SUCESSO!"}, Clicar(Ctl(f, "salvarButton")))
+            Dim r = (New CadastroRiscoBusiness).GetRisco(codigo)
+            Assert.Equal(33, r.Cod_Atuacao)
+            Assert.Equal(Ctl(f, "FuncaoRadioButton").Text, r.Atuacao)
+            Assert.Equal("Fumos metalicos", r.Descricao)
+            Assert.Equal("Solda", r.Fonte)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CagedGravaEAlteraPorte()
+        Contexto(39, 2018, 3)
+        Using f As New CagedForm
+            f.Show()
+            Ctl(f, "alterarButton").PerformClick()
+            Ctl(f, "porteEstabelecimentoComboBox").SelectedIndex = -1
+            Assert.Equal({"Campo porte do estabelecimento obrigatório em branco!"}, Clicar(Ctl(f, "salvarButton")))
+            Ctl(f, "porteEstabelecimentoComboBox").SelectedIndex = 1
+            Dim porte As String = Ctl(f, "porteEstabelecimentoComboBox").Text
+            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            Assert.Equal(porte, (New CagedBusiness).GetLast().PorteEstabelecimento)
+            Ctl(f, "alterarButton").PerformClick()
+            Ctl(f, "porteEstabelecimentoComboBox").SelectedIndex = 0
+            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            Assert.Equal(Ctl(f, "porteEstabelecimentoComboBox").Text, (New CagedBusiness).GetLast().PorteEstabelecimento)
+        End Using
+    End Sub
+
+    ''' <summary>Answers the dialogs the action opens: a file or folder dialog with OK (its AcceptButton), the Seleção with Salvar (what it ticks by default).</summary>
+    Private Shared Function Aceitando(f As Form, acao As Action) As List(Of String)
+        Dim relogio As New Timer With {.Interval = 50}
+        AddHandler relogio.Tick, Sub()
+                                     For Each janela In Application.OpenForms.Cast(Of Form)().ToList()
+                                         If janela Is f OrElse Not janela.Visible OrElse Not janela.Modal OrElse janela.GetType().Name.Contains("MessageBox") Then Continue For
+                                         If TypeOf janela Is SelecaoForm Then
+                                             If CType(janela, SelecaoForm).funcionarioList IsNot Nothing Then Ctl(janela, "salvarButton").PerformClick()
+                                         ElseIf janela.AcceptButton IsNot Nothing Then
+                                             janela.AcceptButton.PerformClick()
+                                         End If
+                                     Next
+                                 End Sub
+        relogio.Start()
+        Try
+            Return Dialogos.Capturar(acao)
+        Finally
+            relogio.Stop()
+            relogio.Dispose()
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub ArquivoRetornoBancoLeRegistrosA()
+        Contexto(162, 2021, 1)
+        Dim arquivo = Path.Combine(Ambiente.Dados, "retorno162.ret")
+        Dim a = Function(nome As String, reais As String, centavos As String) "0000000000000A" & New String("0"c, 29) & nome.PadRight(30) & New String(" "c, 47) & reais.PadLeft(12, "0"c) & centavos & "  "
+        File.WriteAllLines(arquivo, {"0000000000000H CABECALHO", a("ZECA PAGO", "1234", "56"), "0000000000000B OUTRO REGISTRO", a("ANA PAGA", "99", "05"), "TRAILER DO ARQUIVO"})
+        Using f As New ArquivoRetornoBancoForm
+            f.Show()
+            f.OpenFileDialog1.InitialDirectory = Ambiente.Dados
+            f.OpenFileDialog1.FileName = arquivo
+            Assert.Empty(Aceitando(f, Sub() Ctl(f, "consultarButton").PerformClick()))
+            Dim lista = CType(Ctl(f, "retornoGridControl").DataSource, List(Of ArquivoRetornoBanco))
+            Assert.Equal({"ANA PAGA", "ZECA PAGO"}, lista.Select(Function(x) x.Nome.Trim()))
+            Assert.Equal({99.05D, 1234.56D}, lista.Select(Function(x) x.ValorPagamento))
+            Assert.True(Ctl(f, "imprimirButton").Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BackupDiarioCopiaOBancoNaPastaDoIni()
+        Contexto(96, 2022, 6)
+        Executa("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (96, 1, 1, 1, 'Copia Segura')")
+        Dim destino = Path.Combine(Ambiente.Dados, "servidor96")
+        ' The INI is read by its Windows path, which names a file of the working folder: under
+        ' MONO_IOMAP File.Exists looks for the name as written, while reading maps it to C:/SyveLio/.
+        Dim ini = "[CaminhoBancoDados]" & vbLf & "1=" & destino & vbLf
+        Directory.CreateDirectory(Path.Combine(Ambiente.Dados, "C:", "SyveLio"))
+        File.WriteAllText(Path.Combine(Ambiente.Dados, "C:", "SyveLio", "Folha.ini"), ini)
+        Process.Start(New ProcessStartInfo("sh", "-c ""cp C:/SyveLio/Folha.ini 'C:\SyveLio\Folha.ini'""") With {.WorkingDirectory = Ambiente.Dados, .UseShellExecute = False}).WaitForExit()
+        Dim pasta = Environment.CurrentDirectory
+        Dim msgs As List(Of String)
+        Try
+            Environment.CurrentDirectory = Ambiente.Dados
+            Using f As New BackupDiarioForm
+                msgs = Dialogos.Capturar(Sub() f.Show())
+            End Using
+        Finally
+            Environment.CurrentDirectory = pasta
+            Directory.Delete(Path.Combine(Ambiente.Dados, "C:"), True)
+            File.Delete(Path.Combine(Ambiente.Dados, "C:\SyveLio\Folha.ini"))
+        End Try
+        Assert.Empty(msgs)
+        Dim copias = Directory.GetFiles(destino, "*.bak", SearchOption.AllDirectories)
+        Assert.Contains(copias, Function(c) c.Contains("servidor96") AndAlso c.EndsWith([Shared].Banco & Now.ToString("ddMMyyyy") & ".bak"))
+    End Sub
+
+    <Fact>
+    Public Sub CsvExportaFuncionariosDaCompetencia()
+        Contexto(43, 2021, 4)
+        Executa("INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA, CIDADE) VALUES (43, 1, 2021, 4, 'PREFEITURA CSV', 'SANTOS')")
+        Executa("INSERT INTO AFPAI35 (CODEMP, CODFIRMA, ANO, MES, SECAO, DESCRICAO) VALUES (43, 1, 2021, 4, 3, 'Educação')")
+        Executa("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, SEXO, DTNASC, CELDDD, CELFONE) VALUES (43, 1, 501, 1, 'José Exportado', 'M', '1980-03-09', 13, '999990000')")
+        Executa("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, ATIVID) VALUES (43, 1, 2021, 4, 501, 1, 3, 0)")
+        Dim pasta = Path.Combine(Ambiente.Dados, "csv43")
+        Directory.CreateDirectory(pasta)
+        Using f As New CSVForm
+            f.Show()
+            Assert.False(Ctl(f, "gerarButton").Enabled)
+            Ctl(f, "consultarButton").PerformClick()
+            Assert.True(Ctl(f, "gerarButton").Enabled)
+            f.FolderBrowserDialog1.SelectedPath = pasta
+            Assert.Equal({"Dados exportados com sucesso!"}, Aceitando(f, Sub() Ctl(f, "gerarButton").PerformClick()))
+        End Using
+        Dim linhas = File.ReadAllLines(Path.Combine(pasta, "SANTOS" & Now.ToString("ddMMyyyy") & " .csv"))
+        Assert.Equal("Coluna 1;Coluna 2;Coluna 3;Coluna 4;Coluna 5;Coluna 6;Coluna 7", linhas(0))
+        Dim campos = linhas(1).Split(";"c)
+        Assert.Equal({"1", "Jose Exportado", "M", "09/03/1980"}, campos.Take(4))
+        Assert.Equal({"Educacao", "Nao"}, campos.Skip(5))
+    End Sub
+
+    <Fact>
+    Public Sub AberturaContaCsvGeraArquivoEListaOQueFalta()
+        Contexto(43, 2021, 10)
+        Executa("INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA, CIDADE) VALUES (43, 1, 2021, 10, 'PREFEITURA CONTA', 'GUARUJA')")
+        Executa("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, CPF, Naturalidade, DTNASC, NACRAIS, SEXO, RG, RGOrgao, RGDtExp, ESTCIVIL, INSTRAIS, CEP, ENDERECO, BAIRRO, Numero, CIDADE, UF, celddd, celfone) " &
+                "VALUES (43, 1, 601, 1, 'Márcia Completa', '12345678909', 'Santos', '1985-05-20', 10, 'F', '12.345.678-9', 'SSP', '2005-01-10', 'C', 7, '11400000', 'Rua das Flores', 'Centro', '45', 'Guarujá', 'SP', 13, 988887777)")
+        Executa("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, SEXO) VALUES (43, 1, 602, 1, 'Paulo Incompleto', 'M')")
+        For Each chapa In {601, 602}
+            Executa("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, ATIVID, DTAADMISSAO, CategoriaEsocial) VALUES (43, 1, 2021, 10, @chapa, 1, 1, 0, '2015-02-01', 101)", New With {chapa})
+            Executa("INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, CODVENDES, VALVENDES) VALUES (43, 1, 2021, 10, 99, @chapa, 1, 2500.5)", New With {chapa})
+        Next
+        Dim pasta = Path.Combine(Ambiente.Dados, "conta43")
+        Directory.CreateDirectory(pasta)
+        Dim relatorio = Path.Combine(Ambiente.Dados, "relatorio_AberturaContaMassiva.txt")
+        If File.Exists(relatorio) Then File.Delete(relatorio)
+        Using f As New AberturaContaCSVForm
+            f.Show()
+            Assert.False(Ctl(f, "GerarButton").Enabled)
+            Assert.Empty(Aceitando(f, Sub() Ctl(f, "SelecaoButton").PerformClick()))
+            Assert.True(Ctl(f, "GerarButton").Enabled)
+            f.FolderBrowserDialog1.SelectedPath = pasta
+            Assert.Empty(Aceitando(f, Sub() Ctl(f, "GerarButton").PerformClick()))
+            Assert.Equal("Arquivo Gerado com Inconsistências", Ctl(f, "informacaoLabel").Text)
+        End Using
+        Dim linhas = File.ReadAllLines(Path.Combine(pasta, "GUARUJA" & Now.ToString("ddMMyyyy") & ".csv"))
+        Assert.Equal(2, linhas.Length)
+        Assert.StartsWith("MARCIA COMPLETA;12345678909;SANTOS;20/05/1985;10;F;", linhas(0))
+        Assert.Matches(";2500,50*;", linhas(0))
+        Assert.StartsWith("PAULO INCOMPLETO;;", linhas(1))
+        Dim texto = File.ReadAllText(relatorio)
+        Assert.Contains("Paulo Incompleto(602). Faltando: CPF", texto)
+        Assert.Contains("Márcia Completa(601). Faltando: Situação(Brasileiro?) | " & vbCrLf, texto)
+    End Sub
+
+    <Fact>
+    Public Sub Atuarial2021AvisaForaDeDezembroEConsultaSemRegistros()
+        Contexto(38, 2025, 11)
+        Using f As New Atuarial2021Form
+            Assert.Single(Dialogos.Capturar(Sub() f.Show()))
+        End Using
+        Contexto(38, 2024, 12)
+        Using f As New Atuarial2021Form
+            Assert.Empty(Dialogos.Capturar(Sub() f.Show()))
+            Assert.Empty(Clicar(Ctl(f, "consultarButton")))
+            Assert.Equal("Não foram encontrados registros para exportação", Ctl(f, "informacaoLabel").Text)
+            Assert.False(Ctl(f, "exportarButton").Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AudespGravaParametrosDaEntidade()
+        Contexto(16, 2019, 7)
+        Using f As New AudespForm
+            f.Show()
+            Ctl(f, "novoButton").PerformClick()
+            Ctl(f, "tipoEntidadeComboBox").SelectedIndex = 1
+            Ctl(f, "cadastroEntidadeAudespTextBox").Text = "12345"
+            Assert.Equal({"Campo codigo do municipio obrigatório em branco"}, Clicar(Ctl(f, "salvarButton")))
+            Ctl(f, "codigoMunicipioTextBox").Text = "6291"
+            Ctl(f, "nomeEntidadeTextBox").Text = "PREFEITURA AUDESP"
+            Ctl(f, "geraVerbaFirmaCheckBox").Checked = True
+            Ctl(f, "historicoLotacaoAtivoCheckBox").Checked = True
+            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            Dim a = (New AudespBusiness).GetLast()
+            Assert.Equal("2", a.TipoEntidade)
+            Assert.Equal("12345", a.CadastroEntidade)
+            Assert.Equal("6291", a.Codigo)
+            Assert.Equal(1, CInt(a.GeraFirmaVerba))
+            Assert.Equal(1, a.HistoricoLotacaoAtivo)
+            Ctl(f, "alterarButton").PerformClick()
+            Ctl(f, "cadastroEntidadeAudespTextBox").Text = "54321"
+            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            Assert.Equal("54321", (New AudespBusiness).GetLast().CadastroEntidade)
+            Assert.Single((New AudespBusiness).List())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CatAtestadoMedicoGravaPelaCat()
+        Contexto(15, 2022, 3)
+        Executa("INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA) VALUES (15, 1, 2022, 3, 'PREFEITURA CAT')")
+        Executa("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (15, 1, 77, 1, 'Rui Acidentado')")
+        Executa("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, ATIVID) VALUES (15, 1, 2022, 3, 77, 1, 1, 0)")
+        Executa("INSERT INTO CAT (CODEMP, CODFIRMA, Codigo, Emitente, TipoCAT, Acidentado, DataAcidente, HoraAcidente) VALUES (15, 1, 31, 0, 0, 77, '2022-03-02', '0930')")
+        Dim ps As New ProfissionalSaudeBusiness
+        ps.CreateTableProfissional()
+        Executa("INSERT INTO PROFISSIONALSAUDE (CODEMP, CODFIRMA, TIPO, NOME, NUMEROINSCRICAO, ORGAOCLASSE, UF, MAQUINA, USUARIO) VALUES (15, 1, 1, 'Dra. Lia', '12345', 1, 'SP', 'M', 'U')")
+        Dim medico = Dapper.SqlMapper.ExecuteScalar(Of Integer)((New Connection).banco, "SELECT MAX(ID) FROM PROFISSIONALSAUDE WHERE CODEMP = 15")
+        Using f As New CATAtestadoMedicoForm
+            f.Show()
+            Ctl(f, "novoButton").PerformClick()
+            Ctl(f, "CodigoTextBox").Text = "31"
+            Assert.Equal("Rui Acidentado", Ctl(f, "ServidorTextBox").Text)
+            Assert.Equal("Inicial", Ctl(f, "TipoCATTextBox").Text)
+            Ctl(f, "UnidadeAtendimentoTextBox").Text = "UPA Centro"
+            Ctl(f, "CodigoCNESTextBox").Text = "1234567"
+            Ctl(f, "DataAtendimentoTextBox").Text = "02/03/2022"
+            Ctl(f, "HoraAtendimentoTextBox").Text = "1015"
+            Ctl(f, "DuracaoTratamentoTextBox").Text = "5"
+            Ctl(f, "descLesaoTextBox").Text = "702000000"
+            Ctl(f, "DiagnosticoTextBox").Text = "Fratura"
+            Ctl(f, "CidTextBox").Text = "S620"
+            Ctl(f, "LocalTextBox").Text = "Santos"
+            Ctl(f, "DataTextBox").Text = "02/03/2022"
+            Ctl(f, "MedicoTextBox").Text = CStr(medico)
+            Assert.Equal("Dra. Lia", Ctl(f, "MedicoDescricaoTextBox").Text)
+            Assert.Equal({"Informe a Data de Recebimento (INSS)"}, Clicar(Ctl(f, "salvarButton")))
+            Ctl(f, "RecebidaTextBox").Text = "03/03/2022"
+            Ctl(f, "CodigoUnidadeTextBox").Text = "21"
+            Dim msgs = Clicar(Ctl(f, "salvarButton"))
+            Assert.Equal("Salvo com SUCESSO!", msgs.Last())
+            Assert.Equal(3, msgs.Count)
+        End Using
+        Dim a = (New CATAtestadoMedicoBusiness).GetLast()
+        Assert.Equal("31", CStr(a.CodigoCAT))
+        Assert.Equal("UPA Centro", a.UnidadeAtendimento)
+        Assert.Equal("Dra. Lia", a.Medico)
+        Assert.Equal("Rui Acidentado", a.Servidor)
+    End Sub
+
+    <Fact>
+    Public Sub CadastroPensaoGravaPensionistaComConvenio()
+        Contexto(12, 2024, 10)
+        ExecutaAuxiliar("INSERT INTO Bancos (ID, NOME) VALUES (979, 'BANCO PENSAO')")
+        Executa("INSERT INTO AFPAI04 (CODEMPRESA, COD_BANCO, CODBANCO, NOMBCO, COD_AGENCIA, AGENCIA) VALUES ('12', '979', '6', 'AG PENSAO', '0202', 'AG PENSAO')")
+        Dim ce As New ContasEntidadeBusiness
+        ce.CreateTableContasEntidade()
+        Assert.True(ce.Insert(New ContasEntidade With {.CodBanco = "6", .Operacao = "", .Conta = "888", .ContaDV = "2"}))
+        Dim conta = Dapper.SqlMapper.ExecuteScalar(Of Integer)((New Connection).banco, "SELECT MAX(ID) FROM ContasEntidade WHERE CODEMP = 12")
+        Executa("INSERT INTO CONVENIO (CODEMP, IDContasEntidade, NomeConvenio) VALUES (12, @conta, 'CONV PENSAO')", New With {conta})
+        Dim convenio = Dapper.SqlMapper.ExecuteScalar(Of Integer)((New Connection).banco, "SELECT MAX(ID) FROM CONVENIO WHERE CODEMP = 12")
+        Executa("INSERT INTO AFPAI35 (CODEMP, CODFIRMA, ANO, MES, SECAO, DESCRICAO) VALUES (12, 1, 2024, 10, 4, 'Saúde')")
+        Executa("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (12, 1, 90, 1, 'Jorge Provedor')")
+        Executa("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, ATIVID) VALUES (12, 1, 2024, 10, 90, 1, 4, 0)")
+        Using f As New CadastroPensaoForm
+            f.Show()
+            Ctl(f, "novoButton").PerformClick()
+            Dim codigo = Ctl(f, "codigoTextBox").Text
+            Assert.NotEqual("", codigo)
+            Ctl(f, "nomeTextBox").Text = "Clara Pensionista"
+            Ctl(f, "dataNascimentoTextBox").Text = "10/10/2010"
+            Ctl(f, "CPFTextBox").Text = "12345678900"
+            Assert.Equal({"Campo CPF inválido!"}, Clicar(Ctl(f, "salvarButton")))
+            Ctl(f, "CPFTextBox").Text = "12345678909"
+            Ctl(f, "qualificacaoComboBox").SelectedIndex = 2
+            Ctl(f, "codigoSecaoTextBox").Text = "4"
+            Ctl(f, "codigoProvedorTextBox").Text = "90"
+            Assert.Equal("Jorge Provedor", Ctl(f, "descricaoProvedorTextBox").Text)
+            Ctl(f, "convenioTextBox").Text = CStr(convenio)
+            Assert.Equal("BANCO PENSAO", Ctl(f, "descricaoBancoTextBox").Text)
+            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            Dim nome = Dapper.SqlMapper.ExecuteScalar(Of String)((New Connection).banco, "SELECT NOME FROM AFPAI09 WHERE CODEMP = 12 AND CHAPA = @c", New With {.c = CInt(codigo)})
+            Assert.Equal("Clara Pensionista", nome)
+            Dim secao = Dapper.SqlMapper.ExecuteScalar(Of Integer)((New Connection).banco, "SELECT SECAO FROM AFPAI07 WHERE CODEMP = 12 AND ANO = 2024 AND MES = 10 AND CHAPA = @c", New With {.c = CInt(codigo)})
+            Assert.Equal(4, secao)
+
+            Ctl(f, "novoButton").PerformClick()
+            Ctl(f, "codigoTextBox").Text = codigo
+            Ctl(f, "nomeTextBox").Text = "Outra"
+            Ctl(f, "dataNascimentoTextBox").Text = "10/10/2011"
+            Ctl(f, "CPFTextBox").Text = "12345678909"
+            Ctl(f, "qualificacaoComboBox").SelectedIndex = 2
+            Ctl(f, "codigoSecaoTextBox").Text = "4"
+            Ctl(f, "codigoProvedorTextBox").Text = "90"
+            Ctl(f, "convenioTextBox").Text = CStr(convenio)
+            Assert.Equal({"Código Já existente!"}, Clicar(Ctl(f, "salvarButton")))
+        End Using
+    End Sub
+
+End Class
