@@ -15,8 +15,12 @@ trap 'kill $stub 2>/dev/null' EXIT
 r="$HOME/.mono/registry/CurrentUser/software/vb and vba program settings/folha/padrao"
 mkdir -p "$r"
 valor() { printf '<value name="%s"\ntype="string">%s</value>\n' "$1" "$2"; }
-{ echo "<values>"; valor IP "127.0.0.1,$porta"; valor UltimoBanco "${FOLHA_BANCO:-Folha}"
-  valor USUARIO sa; valor SENHA sa; valor IPMySQL 127.0.0.1; valor IPGestorPrev 127.0.0.1; echo "</values>"; } >"$r/values.xml"
+# Keeps the other settings the program saved; replaces these six.
+chaves='^<value name="(IP|UltimoBanco|USUARIO|SENHA|IPMySQL|IPGestorPrev)"'
+antigos=$( [ -f "$r/values.xml" ] && awk -v k="$chaves" '$0 ~ k {pula = ($0 !~ /<\/value>/); next} pula {pula = ($0 !~ /<\/value>/); next} !/^<\/?values>$/' "$r/values.xml")
+{ echo "<values>"; [ -n "$antigos" ] && echo "$antigos"; valor IP "127.0.0.1,$porta"; valor UltimoBanco "${FOLHA_BANCO:-Folha}"
+  valor USUARIO sa; valor SENHA sa; valor IPMySQL 127.0.0.1; valor IPGestorPrev 127.0.0.1; echo "</values>"; } >"$r/values.xml.novo"
+mv "$r/values.xml.novo" "$r/values.xml"
 sleep 2
 cd 002_Debugger/src/bin/Debug
 if [ -n "${DISPLAY:-}" ]; then mono Debugger.exe; else xvfb-run -a mono Debugger.exe; fi

@@ -131,7 +131,8 @@ Public Module Engine
             ' SQLite names a plain column by its schema spelling; SQL Server by the spelling written
             ' in the statement, which Dapper's dynamic rows depend on.
             Dim nome = r.GetName(i)
-            Dim escrito = Regex.Match(If(sql, ""), "(?<![\w@])" & Regex.Escape(nome) & "(?![\w])", RegexOptions.IgnoreCase)
+            Dim lista = Regex.Match(If(sql, ""), "^\s*SELECT\s+(?:DISTINCT\s+)?(?:TOP\s*\(?\s*\d+\s*\)?\s+)?\*\s+FROM\s", RegexOptions.IgnoreCase)
+            Dim escrito = If(lista.Success, Match.Empty, Regex.Match(If(sql, ""), "(?<![\w@])" & Regex.Escape(nome) & "(?![\w])", RegexOptions.IgnoreCase))
             rs.Cols.Add(New Col With {.Name = If(escrito.Success, escrito.Value, nome)})
         Next
         While r.Read()

@@ -358,6 +358,11 @@ Public Module Translator
                 End If
             Case "ROUND"
                 If SplitArgs(g.Kids).Count = 3 Then name.Parts(0) = "tround"
+            Case "YEAR", "MONTH", "DAY"
+                ' CAST gives the result INTEGER affinity, so a string compared with it converts as in SQL Server.
+                name.Parts(0) = "CAST"
+                g.Kids = New List(Of Nd) From {Nd.Id("t" & u.ToLowerInvariant()), Nd.Grp(Tr(g.Kids, db)), Nd.Id("AS"), Nd.Id("INTEGER")}
+                Return g
         End Select
         Dim r As String = Nothing
         If u <> "" AndAlso Renames.TryGetValue(u, r) Then name.Parts(0) = r

@@ -225,7 +225,7 @@ Public Class TelasA1Tests
             Assert.Equal({"CNPJ Inválido!"}, Clicar(Ctl(f, "salvarButton")))
             Ctl(f, "cnpjConvenioTextBox").Text = "11222333000181"
             Assert.Empty(Clicar(Ctl(f, "salvarButton")))
-            Dim c = (New ConvenioBusiness).GetConvenio(codigo)
+            Dim c = (New ConvenioBusiness).GetLast()
             Assert.Equal("CONVENIO FARMACIA", c.NomeConvenio)
             Assert.Equal(CStr(conta), CStr(c.IdContasEntidade))
             Assert.True(CBool(c.GeraCreditosBancarios))

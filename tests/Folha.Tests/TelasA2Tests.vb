@@ -348,6 +348,8 @@ Public Class TelasA2Tests
         Contexto(90, 2023, 1)
         Using f As New ExclusaoCalculoForm
             Dialogos.Capturar(Sub() f.Show())
+            Assert.Contains("Tipo de Calculo não encontrado!", Dialogos.Capturar(Sub() X(f, "confirmaButton").PerformClick()))
+            X(f, "todosCheckBox").Checked = False
             Assert.Contains("Favor selecionar funcionário!", Dialogos.Capturar(Sub() X(f, "confirmaButton").PerformClick()))
         End Using
     End Sub

@@ -445,8 +445,8 @@ Public Class TelasB2Tests
     Public Sub SISCAAGeraArquivoDoConcursoPublico()
         Contexto(16, 2018, 12)
         Call New ResponsavelInformacoesEletronicaBusiness().CreateTableResponsavelInformacoesEletronica()
-        Executar("INSERT INTO ResponsavelInformacoesEletronica (Codigo, NomeResponsavel) VALUES (1, 'Rita Responsavel')",
-                 "INSERT INTO ResponsavelInformacoesEletronica (Codigo, NomeResponsavel) VALUES (2, 'Elio Elaborador')",
+        Executar("INSERT INTO ResponsavelInformacoesEletronica (Codigo, NomeResponsavel) VALUES (901, 'Rita Responsavel')",
+                 "INSERT INTO ResponsavelInformacoesEletronica (Codigo, NomeResponsavel) VALUES (902, 'Elio Elaborador')",
                  "INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, PROVIMENTO, VAGAS) VALUES (16, 1, 2018, 12, 3, 'Professor', 2, 10)",
                  "INSERT INTO CONCURSO (CODEMP, CODFIRMA, ANO, Numero, DESCRICAO, DATA, HOMOLOGADO) VALUES (16, 1, 2017, '1', 'Concurso Magisterio', '2017-05-02', '2017-09-01')")
         Dim concurso = CInt(Valor("SELECT MAX(ID) FROM CONCURSO WHERE CODEMP = 16"))
@@ -458,10 +458,10 @@ Public Class TelasB2Tests
             f.Show()
             Assert.Contains("Favor selecionar um arquivo para Gerar!", Clicar(f, "gerarButton"))
             f.concursoPublicoCheckBox01.Checked = True
-            T(f, "codigoResponsavelTextBox").Text = "1"
+            T(f, "codigoResponsavelTextBox").Text = "901"
             Assert.Equal("Rita Responsavel", T(f, "nomeResponsavelTextBox").Text)
             Assert.Contains("Campo Elaborador obrigatório em branco!", Clicar(f, "gerarButton"))
-            T(f, "codigoElaboradorTextBox").Text = "2"
+            T(f, "codigoElaboradorTextBox").Text = "902"
             T(f, "caminhoTextBox").Text = pasta
             Assert.Empty(Clicar(f, "gerarButton"))
         End Using
