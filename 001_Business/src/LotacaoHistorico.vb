@@ -3,7 +3,7 @@ Public Class LotacaoHistorico
     Public Property ExercicioAtividade As String
     Public Property CHAPA As Integer
     Public Property NOME As String
-    Public Property funcao As Integer
+    Public Property funcao As String
     Public Property DataExercicio As Date?
     Public Property DataHistorico As Date?
     Public Property funcaogoverno As String

@@ -54,6 +54,7 @@ Partial Public Class ControleFeriasForm
         If controle IsNot Nothing Then
 
             codigoTextBox.Text = controle.Codigo
+            codigo = controle.Codigo
             digitoTextBox.Text = controle.DIGITO
             nomeTextBox.Text = controle.Nome
             dataAdmissaoTextBox.Text = IIf(IsDate(controle.DTAADMISSAO) = False, "", controle.DTAADMISSAO)

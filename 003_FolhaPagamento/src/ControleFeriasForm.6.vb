@@ -36,7 +36,7 @@ Partial Public Class ControleFeriasForm
         Dim derfio As DateTime = inicioGozoTextBox.Text
         Dim derftw As DateTime = finalGozoTextBox.Text
 
-        Dim dpgto As String = Format(cpgto, "MM/dd/yyyy")
+        Dim dpgto As String = Format(CDate(cpgto), "MM/dd/yyyy")
         Dim ddtcom As Object = IIf(dataComunicacaoTextBox.Text = "", Nothing, Replace(Format(dataComunicacaoTextBox.Text, "MM/dd/yyyy"), "'", "''"))
         Dim varmesp As String = Mid(dpgto, 1, 2)
         Dim varanop As Integer = Year(dpgto)
@@ -146,6 +146,7 @@ Partial Public Class ControleFeriasForm
                 MsgBox("Não foi encontrado o item com código de tabela (29 - 1/3 de férias), se já existe o item criado apenas redefina o código de tabela para (29)!", MsgBoxStyle.Information)
                 Exit Sub
             End If
+            Item = variab
 
             If pagarIntegralCheckBox.CheckState = CheckState.Checked And Not operacao = OperacaoNet.Alteracao Then
                 feriasLancamentoList = New FeriasLancamentoBusiness().FeriasLancamentoList("SELECT * FROM TbControleFeriasLancamento WHERE CODEMP = " & Empresa & " And CODFIRMA = " & Firma & " And chapa = " & codigo & " And AQUISITIVOINICIAL = '" & dvalow & "'")
@@ -217,7 +218,7 @@ Partial Public Class ControleFeriasForm
 
             Dim inserilancatipo As Boolean = New FeriasLancamentoBusiness().Insert("INSERT INTO TbControleFeriasLancamento" &
                                                                                         "(CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, Item, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS, AFASTADO, GozoInicial, GozoFinal, Gozo, Pecunia, DataPagamento, DataComunicacao, TipoConcessao, Integral,maquina,usuario,datahora,Portaria,Observacao)" &
-                                                                                        " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & variab & ", '" & dvalow & "', '" & dvalop & "', '" & Replace(Format(limitePagamentoTextBox.Text, "MM/dd/yyyy"), "'", "''") & "', " & 0 & ", " & 0 & ", '" & derfio & "', '" & derftw & "', '" & Replace(gozoTextBox.Text, "'", "''") & "', '" & Replace(pecuniaTextBox.Text, "'", "''") & "', " & "'" & dpgto & "', '" & ddtcom & "', '" & Replace(cbo(0), "'", "''") & "','" & vintegral & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & Replace(portariaTextBox.Text, "'", "''") & "','" & Replace(observacaoTextBox.Text, "'", "''") & "')")
+                                                                                        " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & variab & ", '" & dvalow & "', '" & dvalop & "', '" & Replace(Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy"), "'", "''") & "', " & 0 & ", " & 0 & ", '" & derfio & "', '" & derftw & "', '" & Replace(gozoTextBox.Text, "'", "''") & "', '" & Replace(pecuniaTextBox.Text, "'", "''") & "', " & "'" & dpgto & "', '" & ddtcom & "', '" & Replace(cbo(0), "'", "''") & "','" & vintegral & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & Replace(portariaTextBox.Text, "'", "''") & "','" & Replace(observacaoTextBox.Text, "'", "''") & "')")
 
             If inserilancatipo = False Then
                 MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)

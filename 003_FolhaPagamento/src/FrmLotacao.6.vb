@@ -473,7 +473,7 @@ Partial Public Class FrmLotacao
             DtLotacao = dataLotacaoTextBox.Text
 
             ' Updated only after the reload, so the lookup above used the previous ID.
-            IDAntigo = LBLID.Text
+            IDAntigo = Val(LBLID.Text)
 
             ' GravaFuncaoAtual needs a cargo record with at least one current flag. EncerraLotacao
             ' needs a 06/07 history entry whose removal the user confirmed.

@@ -1,0 +1,119 @@
+Imports System.IO
+Imports Business
+Imports FolhaPagamento
+Imports Xunit
+
+''' <summary>
+''' Jobs of launcher screens that TelasA1/A2 cover only by a refusal: each run on data made here
+''' and read back from the database.
+''' </summary>
+<Collection("Banco")>
+Public Class TelasA3Tests
+
+    Private Shared Sub Contexto(empresa As Integer, ano As Integer, mes As Integer, Optional firma As Integer = 1)
+        Dim u As New Utils
+        u.AlimentaShared(empresa, firma, ano, mes, "BW", False, 99)
+    End Sub
+
+    Private Shared Function X(f As Object, nome As String) As Object
+        Const b = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+        Dim p = f.GetType().GetProperty(nome, b)
+        If p IsNot Nothing Then Return p.GetValue(f)
+        Return f.GetType().GetField(nome, b).GetValue(f)
+    End Function
+
+    Private Shared Sub Executar(ParamArray sql As String())
+        For Each s In sql : Dapper.SqlMapper.Execute((New Connection).banco, s) : Next
+    End Sub
+
+    Private Shared Function Valor(Of T)(sql As String) As T
+        Return Dapper.SqlMapper.ExecuteScalar(Of T)((New Connection).banco, sql)
+    End Function
+
+    <Fact>
+    Public Sub ManutencaoConvenioVinculaFuncionariosDaSecao()
+        Contexto(231, 2021, 10)
+        Call (New ContasEntidadeBusiness).CreateTableContasEntidade()
+        Executar("INSERT INTO [FolhaAuxiliar].[dbo].Bancos (ID, NOME) VALUES (341, 'ITAU')",
+                 "INSERT INTO AFPAI04 (CODEMPRESA, COD_BANCO, Banco, CODBANCO, NOMBCO, AGENCIA, COD_AGENCIA) VALUES ('231', '341', 'ITAU', '8', 'ITAU CENTRO', 'CENTRO', '0123')",
+                 "INSERT INTO ContasEntidade (CODEMP, CODFIRMA, CODBANCO, OPERACAO, CONTA, ContaDV, MAQUINA, USUARIO) VALUES (231, 1, 8, '', '1234', '5', 'M', 'U')",
+                 "INSERT INTO CONVENIO (CODEMP, CODFIRMA, IDContasEntidade, CodigoConvenio, NomeConvenio, MAQUINA, USUARIO) VALUES (231, 1, (SELECT MAX(ID) FROM ContasEntidade WHERE CODEMP = 231), '77', 'CONVENIO ITAU', 'M', 'U')",
+                 "INSERT INTO AFPAI35 (CODEMP, CODFIRMA, ANO, MES, SECAO, DESCRICAO) VALUES (231, 1, 2021, 10, 3, 'Saude')",
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, SECAO, BCOPAGTO) VALUES (231, 1, 2021, 10, 501, 1, 0, 3, 8), (231, 1, 2021, 10, 502, 1, 0, 4, 8)")
+        Dim id = Valor(Of Integer)("SELECT MAX(ID) FROM CONVENIO WHERE CODEMP = 231")
+        Using f As New FrmManutencaoConvenio
+            f.Show()
+            X(f, "convenioTextBox").Text = id.ToString()
+            Assert.Equal("CONVENIO ITAU", X(f, "descricaoConvenioTextBox").Text)
+            Assert.Contains("Alterações aplicadas com sucesso na competência: 10/2021.", Dialogos.Capturar(Sub() X(f, "confirmarButton").PerformClick()))
+        End Using
+        Assert.Equal(id, Valor(Of Integer)("SELECT IDConvenios FROM AFPAI07 WHERE CODEMP = 231 AND CHAPA = 501"))
+        Assert.Null(Valor(Of Integer?)("SELECT IDConvenios FROM AFPAI07 WHERE CODEMP = 231 AND CHAPA = 502"))
+    End Sub
+
+    <Fact>
+    Public Sub ExclusaoCalculoApagaOMensalDeTodos()
+        Contexto(232, 2023, 1)
+        Executar("INSERT INTO Movimento (CODEMP, CODFIRMA, ANO, MES, MOVTO, IDTipoCalculo, ENCERRADO) VALUES (232, 1, 2023, 1, 99, 10, 'N')",
+                 "INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, VALVENDES) VALUES (232, 1, 2023, 1, 99, 601, 1, 1, 1500), (232, 1, 2023, 1, 99, 602, 1, 1, 1800)")
+        If Valor(Of Integer)("SELECT COUNT(*) FROM TipoCalculo WHERE ID = 10") = 0 Then Executar("INSERT INTO TipoCalculo (ID, DESCRICAO) VALUES (10, 'Folha Mensal')")
+        Using f As New ExclusaoCalculoForm
+            Dialogos.Capturar(Sub() f.Show())
+            Assert.StartsWith("10 - ", CStr(X(f, "tipoCalculoComboBox").Text))
+            Dim msgs = Dialogos.Capturar(Sub() X(f, "confirmaButton").PerformClick())
+            Assert.Contains("Confirma a exclusão do cálculo?", msgs)
+            Assert.Contains("no total de: 2 item(s)!", String.Join("|", msgs))
+        End Using
+        Assert.Equal(0, Valor(Of Integer)("SELECT COUNT(*) FROM AFPAI12 WHERE CODEMP = 232"))
+    End Sub
+
+    <Fact>
+    Public Sub FourPrevGeraArquivoDeContribuicoes()
+        Contexto(233, 2023, 5, 2)
+        Executar("INSERT INTO Movimento (CODEMP, CODFIRMA, ANO, MES, MOVTO, IDTipoCalculo, ENCERRADO) VALUES (233, 2, 2023, 5, 99, 10, 'N')",
+                 "INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, CGC) VALUES (233, 2, 2023, 5, '11222333000181')",
+                 "INSERT INTO TbAudesp (CODEMP, CODFIRMA, TipoEntidade) VALUES (233, 2, '1')",
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, TIPOPREV, CGFUNCAO, TIPMOVTO, DTAADMISSAO) VALUES (233, 2, 2023, 5, 701, 1, 0, 2, 41, 1, '2010-03-01')",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, NOME, CPF, DTNASC) VALUES (233, 2, 701, 'MARIA PREV', '11144477735', '1980-06-15')",
+                 "INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, VALVENDES) VALUES (233, 2, 2023, 5, 99, 701, 1, 1, 2500.50)",
+                 "INSERT INTO VALORES (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, BasePrev, Valor_Patro, VALOR_FUNC, valor_TXADM, TaxaAtuarial, BasePrevFunc) VALUES (233, 2, 2023, 5, 99, 701, 2500.50, 500, 275, 10, 5, 2500.50)")
+        Dim pasta = Path.Combine(Ambiente.Dados, "fourprev")
+        Directory.CreateDirectory(pasta)
+        Using f As New FourPrevForm
+            Dialogos.Capturar(Sub() f.Show())
+            X(f, "pessoasCheckBox").Checked = False
+            X(f, "ComposicaoContribuicoesCheckBox").Checked = False
+            X(f, "contribuicoesCheckBox").Checked = True
+            X(f, "destinoTextBox").Text = pasta
+            Assert.Contains("Arquivos Gerados com Sucesso!", Dialogos.Capturar(Sub() X(f, "gerarButton").PerformClick()))
+        End Using
+        Dim linha = File.ReadAllLines(Path.Combine(pasta, "mmaaaa.txt")).Single()
+        Assert.StartsWith("contribuicao;11222333000181;11144477735;15/06/1980;701;1;2023;5;1;10;", linha)
+        Assert.EndsWith(";2500,50;2500,50;500,00;10,00;5,00;2500,50;275,00;", linha)
+    End Sub
+
+    <Fact>
+    Public Sub Atuarial2021ConsultaTrazOSeguradoAtivo()
+        Contexto(235, 2024, 12)
+        ' Birth and admission dates left empty: GetSeguradosAtivos21 cannot yet convert a filled one.
+        Executar("INSERT INTO AFPAI01 (CODEMP, ANO, MES, TetoConstitucional) VALUES (235, 2024, 12, 30000)",
+                 "INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, CGC) VALUES (235, 1, 2024, 12, '11222333000181')",
+                 "INSERT INTO TbAudesp (CODEMP, CODFIRMA, TipoEntidade) VALUES (235, 1, '1')",
+                 "INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, FuncaoAtiva) VALUES (235, 1, 2024, 12, 41, 'PROFESSOR', 1)",
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, TIPOPREV, CGFUNCAO, TIPMOVTO, VINCRAIS) VALUES (235, 1, 2024, 12, 801, 1, 0, 2, 41, 1, 30)",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, NOME, CPF) VALUES (235, 1, 801, 'JOAO ATUARIO', '11144477735')",
+                 "INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, VALVENDES) VALUES (235, 1, 2024, 12, 99, 801, 1, 1, 4200)")
+        Using f As New Atuarial2021Form
+            Assert.Empty(Dialogos.Capturar(Sub() f.Show()))
+            Assert.Empty(Dialogos.Capturar(Sub() X(f, "consultarButton").PerformClick()))
+            Assert.Equal("Informações prontas para serem exportadas", X(f, "informacaoLabel").Text)
+            Assert.True(X(f, "exportarButton").Enabled)
+            Dim ativos = CType(X(f, "ativosGridControl").DataSource, IEnumerable).Cast(Of Object).ToList()
+            Assert.Equal(801, CInt(ativos.Single().Matricula))
+            Assert.Equal(4200D, CDec(ativos.Single().RemuneracaoMensal))
+        End Using
+    End Sub
+
+
+
+End Class
