@@ -75,3 +75,17 @@ End Class
 Public Class BancoCollection
     Implements ICollectionFixture(Of Ambiente)
 End Class
+
+''' <summary>Runs the statements that set up a test's data on the current database.</summary>
+Public Module BancoTeste
+    Public Sub Executar(ParamArray comandos As String())
+        Using banco = (New Business.Connection).banco
+            banco.Open()
+            For Each comando In comandos
+                Using cmd As New SqlClient.SqlCommand(comando, banco)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+        End Using
+    End Sub
+End Module

@@ -7,14 +7,6 @@ Imports Xunit
 <Collection("Banco")>
 Public Class BackupMovimentoTests
 
-    Private Shared Sub Executar(comando As String)
-        Using banco As New SqlConnection("Server=" & [Shared].Servidor & ";Database=" & [Shared].Banco & ";User Id=sa;Password=sa;")
-            banco.Open()
-            Using cmd As New SqlCommand(comando, banco)
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
-    End Sub
 
     <Fact>
     Public Sub BackupERestauracaoDevolvemOBanco()

@@ -30,16 +30,6 @@ Public Class EventosCatCipaTests
         u.AlimentaShared(empresa, 1, ano, mes, "BW", False, 99)
     End Sub
 
-    Private Shared Sub Executar(ParamArray comandos As String())
-        Using banco = (New Connection).banco
-            banco.Open()
-            For Each comando In comandos
-                Using cmd As New SqlCommand(comando, banco)
-                    cmd.ExecuteNonQuery()
-                End Using
-            Next
-        End Using
-    End Sub
 
     ''' <summary>A control of the form by name, private ones included.</summary>
     Private Shared Function C(Of T As Control)(f As Form, nome As String) As T

@@ -23,16 +23,6 @@ Public Class EventosFirmaTests
         Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
-    Private Shared Sub Executar(ParamArray comandos As String())
-        Using banco = (New Connection).banco
-            banco.Open()
-            For Each comando In comandos
-                Using cmd As New SqlCommand(comando, banco)
-                    cmd.ExecuteNonQuery()
-                End Using
-            Next
-        End Using
-    End Sub
 
     Private Shared Function C(Of T As Control)(f As Form, nome As String) As T
         Return CType(f.Controls.Find(nome, True)(0), T)

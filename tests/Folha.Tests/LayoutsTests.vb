@@ -25,16 +25,6 @@ Public Class LayoutsTests
         Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
-    Private Shared Sub Executar(ParamArray comandos As String())
-        Using banco = (New Connection).banco
-            banco.Open()
-            For Each comando In comandos
-                Using cmd As New SqlCommand(comando, banco)
-                    cmd.ExecuteNonQuery()
-                End Using
-            Next
-        End Using
-    End Sub
 
     <Fact>
     Public Sub LancamentosFixosGravaListaEExclui()

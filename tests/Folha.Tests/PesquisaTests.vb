@@ -30,14 +30,6 @@ Public Class PesquisaTests
                  "INSERT INTO MovimentoCadastro (CODEMP, CODFIRMA, ANO, MES, Movimento, Descricao) VALUES (97, 1, 2024, 1, 3, 'COMPLEMENTAR')")
     End Sub
 
-    Private Shared Sub Executar(ParamArray comandos As String())
-        Using c As New SqlConnection("Server=" & [Shared].Servidor & ";Database=" & [Shared].Banco & ";User Id=" & [Shared].UsuarioBanco & ";Password=" & [Shared].SenhaBanco)
-            c.Open()
-            For Each comando In comandos
-                Using cmd As New SqlCommand(comando, c) : cmd.ExecuteNonQuery() : End Using
-            Next
-        End Using
-    End Sub
 
     ''' <summary>
     ''' Shows the dialog with ShowDialog and, once it is up, records the values of campo in its rows,

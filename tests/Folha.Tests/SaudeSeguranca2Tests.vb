@@ -16,16 +16,6 @@ Public Class SaudeSeguranca2Tests
         u.AlimentaShared(empresa, 1, ano, mes, "BW", False, 99)
     End Sub
 
-    Private Shared Sub Executar(ParamArray comandos As String())
-        Using banco = (New Connection).banco
-            banco.Open()
-            For Each comando In comandos
-                Using cmd As New SqlCommand(comando, banco)
-                    cmd.ExecuteNonQuery()
-                End Using
-            Next
-        End Using
-    End Sub
 
     Private Shared Sub NovoFuncionario(empresa As Integer, ano As Integer, mes As Integer, chapa As Integer, nome As String)
         Executar($"INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO) VALUES ({empresa}, 1, {ano}, {mes}, {chapa}, 2)",

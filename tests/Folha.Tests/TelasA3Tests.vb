@@ -22,9 +22,6 @@ Public Class TelasA3Tests
         Return f.GetType().GetField(nome, b).GetValue(f)
     End Function
 
-    Private Shared Sub Executar(ParamArray sql As String())
-        For Each s In sql : Dapper.SqlMapper.Execute((New Connection).banco, s) : Next
-    End Sub
 
     Private Shared Function Valor(Of T)(sql As String) As T
         Return Dapper.SqlMapper.ExecuteScalar(Of T)((New Connection).banco, sql)

@@ -30,16 +30,6 @@ Public Class TelasB2Tests
         u.AlimentaShared(empresa, 1, ano, mes, "BW", False, 99)
     End Sub
 
-    Private Shared Sub Executar(ParamArray comandos As String())
-        Using banco = (New Connection).banco
-            banco.Open()
-            For Each comando In comandos
-                Using cmd As New SqlCommand(comando, banco)
-                    cmd.ExecuteNonQuery()
-                End Using
-            Next
-        End Using
-    End Sub
 
     Private Shared Function Valor(comando As String) As Object
         Using banco = (New Connection).banco
