@@ -244,20 +244,23 @@ Partial Public Class AtuarialBusiness
                 End If
 
                 ' In VB a Nothing string compares equal to "", so both null and empty dates skip
-                ' the conversion. Parsing and output both use the current culture. Under pt-BR,
-                ' for example, "1960-03-15" becomes "15/03/1960".
+                ' the conversion. Dapper hands the query's dates over as invariant text; the
+                ' output uses the current culture. Under pt-BR, for example, 15 March 1960 becomes
+                ' "15/03/1960".
                 If i.DataNascimento <> "" Then
-                    i.DataNascimento = Convert.ToDateTime(i.DataNascimento).ToShortDateString
+                    i.DataNascimento = Convert.ToDateTime(i.DataNascimento, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
                 If i.DataNascimentoConjuge <> "" Then
-                    i.DataNascimentoConjuge = Convert.ToDateTime(i.DataNascimentoConjuge).ToShortDateString
+                    i.DataNascimentoConjuge = Convert.ToDateTime(i.DataNascimentoConjuge, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
                 If i.DataAposentadoria <> "" Then
-                    i.DataAposentadoria = Convert.ToDateTime(i.DataAposentadoria).ToShortDateString
+                    i.DataAposentadoria = Convert.ToDateTime(i.DataAposentadoria, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
                 If i.DataIngressoEnte <> "" Then
-                    i.DataIngressoEnte = Convert.ToDateTime(i.DataIngressoEnte).ToShortDateString
+                    i.DataIngressoEnte = Convert.ToDateTime(i.DataIngressoEnte, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
+                If i.TetoConstitucional <> "" Then i.TetoConstitucional = Convert.ToDecimal(i.TetoConstitucional, Globalization.CultureInfo.InvariantCulture)
+                If i.DataIngressoServicoPublico <> "" Then i.DataIngressoServicoPublico = Convert.ToDateTime(i.DataIngressoServicoPublico, Globalization.CultureInfo.InvariantCulture).ToShortDateString
 
 
                 ' A "-1" result is reported as "0,00". Amounts are kept as strings with a comma as
@@ -472,11 +475,12 @@ Partial Public Class AtuarialBusiness
                 If i.PensionistaMatricula = 8 Then flag = 1
 
                 If i.PensionistaNascimento <> "" Then
-                    i.PensionistaNascimento = Convert.ToDateTime(i.PensionistaNascimento).ToShortDateString
+                    i.PensionistaNascimento = Convert.ToDateTime(i.PensionistaNascimento, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
                 If i.InicioPensao <> "" Then
-                    i.InicioPensao = Convert.ToDateTime(i.InicioPensao).ToShortDateString
+                    i.InicioPensao = Convert.ToDateTime(i.InicioPensao, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
+                If i.TetoConstitucional <> "" Then i.TetoConstitucional = Convert.ToDecimal(i.TetoConstitucional, Globalization.CultureInfo.InvariantCulture)
 
                 Dim f As Funcionario
 
@@ -519,7 +523,7 @@ Partial Public Class AtuarialBusiness
                 ' DateDiff "yyyy" counts calendar-year boundaries crossed, not full years. From
                 ' 31/12/2020 to 01/01/2021 it gives 1.
                 If i.DuracaoBeneficio = 2 Then
-                    i.TempoDeducaoBeneficio = DateDiff("yyyy", i.InicioPensao, i.EncerraPensao)
+                    i.TempoDeducaoBeneficio = DateDiff("yyyy", i.InicioPensao, Convert.ToDateTime(i.EncerraPensao, Globalization.CultureInfo.InvariantCulture))
                 End If
 
                 ' As with retirees, a "-1" result is reported as "0,00".

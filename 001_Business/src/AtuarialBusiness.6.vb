@@ -72,6 +72,7 @@ Partial Public Class AtuarialBusiness
                     servidor.TempoContribuicaoAntRPPSMunicipal = tempoAnteriorRGPSRPPS.TempoContribuicaoAntRPPSMunicipal
                 End If
 
+                If servidor.DataIngressoCarreiraAtual <> "" Then servidor.DataIngressoCarreiraAtual = Convert.ToDateTime(servidor.DataIngressoCarreiraAtual, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 ' The current post's date replaces the admission date the query used for
                 ' DataIngressoCarreiraAtual.
                 Dim lotacaoAtual = New LotacaoHistoricoBusiness().GetLotacaoHistoricoAtual(servidor.Matricula, servidor.Cargo)
@@ -95,10 +96,11 @@ Partial Public Class AtuarialBusiness
                 End If
 
                 ' Empty or null dates are skipped so Convert.ToDateTime is never called on
-                ' them.
-                If servidor.DataNascimento <> "" Then servidor.DataNascimento = Convert.ToDateTime(servidor.DataNascimento).ToShortDateString
-                If servidor.DataIngressoEnte <> "" Then servidor.DataIngressoEnte = Convert.ToDateTime(servidor.DataIngressoEnte).ToShortDateString
-                If servidor.DataNascimentoConjuge <> "" Then servidor.DataNascimentoConjuge = Convert.ToDateTime(servidor.DataNascimentoConjuge).ToShortDateString
+                ' them. Dapper hands the query's dates over as invariant text.
+                If servidor.DataNascimento <> "" Then servidor.DataNascimento = Convert.ToDateTime(servidor.DataNascimento, Globalization.CultureInfo.InvariantCulture).ToShortDateString
+                If servidor.DataIngressoEnte <> "" Then servidor.DataIngressoEnte = Convert.ToDateTime(servidor.DataIngressoEnte, Globalization.CultureInfo.InvariantCulture).ToShortDateString
+                If servidor.DataNascimentoConjuge <> "" Then servidor.DataNascimentoConjuge = Convert.ToDateTime(servidor.DataNascimentoConjuge, Globalization.CultureInfo.InvariantCulture).ToShortDateString
+                If servidor.TetoConstitucional <> "" Then servidor.TetoConstitucional = Convert.ToDecimal(servidor.TetoConstitucional, Globalization.CultureInfo.InvariantCulture)
                 If servidor.CondicaoConjuge Is Nothing Then servidor.CondicaoConjuge = 1
 
                 servidor.RemuneracaoMensal = New CalculoBusiness().RemuneracaoMensalAtuarial(servidor.Matricula)

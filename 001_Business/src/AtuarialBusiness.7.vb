@@ -331,23 +331,25 @@ Partial Public Class AtuarialBusiness
                 End If
 
                 ' In VB a Nothing string compares equal to "", so null dates are skipped as well
-                ' as empty ones. A non-empty value must parse as a date under the current culture,
-                ' or the report aborts.
+                ' as empty ones. Dapper hands the query's dates over as invariant text, which must
+                ' parse as a date, or the report aborts.
                 If item.DataNascimento <> "" Then
-                    item.DataNascimento = Convert.ToDateTime(item.DataNascimento).ToShortDateString
+                    item.DataNascimento = Convert.ToDateTime(item.DataNascimento, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
 
                 If item.DataSituacaoAtual <> "" Then
-                    item.DataSituacaoAtual = Convert.ToDateTime(item.DataSituacaoAtual).ToShortDateString
+                    item.DataSituacaoAtual = Convert.ToDateTime(item.DataSituacaoAtual, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
 
                 If item.DataIngressoEnte <> "" Then
-                    item.DataIngressoEnte = Convert.ToDateTime(item.DataIngressoEnte).ToShortDateString
+                    item.DataIngressoEnte = Convert.ToDateTime(item.DataIngressoEnte, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
 
                 If item.DataNascimentoConjuge <> "" Then
-                    item.DataNascimentoConjuge = Convert.ToDateTime(item.DataNascimentoConjuge).ToShortDateString
+                    item.DataNascimentoConjuge = Convert.ToDateTime(item.DataNascimentoConjuge, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
+                If item.TetoConstitucional <> "" Then item.TetoConstitucional = Convert.ToDecimal(item.TetoConstitucional, Globalization.CultureInfo.InvariantCulture)
+                If item.DataIngressoServicoPublico <> "" Then item.DataIngressoServicoPublico = Convert.ToDateTime(item.DataIngressoServicoPublico, Globalization.CultureInfo.InvariantCulture).ToShortDateString
 
                 ' Only Nothing gets the default 1; an empty string is kept as it is.
                 If item.CondicaoConjuge Is Nothing Then
@@ -566,24 +568,26 @@ Partial Public Class AtuarialBusiness
                 ' DataSituacao is DTDEMISSAO without the CONVERT to DATE used for DataNascimento,
                 ' so any time part is dropped only here, by ToShortDateString.
                 If item.DataSituacao <> "" Then
-                    item.DataSituacao = Convert.ToDateTime(item.DataSituacao).ToShortDateString
+                    item.DataSituacao = Convert.ToDateTime(item.DataSituacao, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
 
                 If item.DataNascimento <> "" Then
-                    item.DataNascimento = Convert.ToDateTime(item.DataNascimento).ToShortDateString
+                    item.DataNascimento = Convert.ToDateTime(item.DataNascimento, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
 
                 If item.DataNascimentoConjuge <> "" Then
-                    item.DataNascimentoConjuge = Convert.ToDateTime(item.DataNascimentoConjuge).ToShortDateString
+                    item.DataNascimentoConjuge = Convert.ToDateTime(item.DataNascimentoConjuge, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
 
                 If item.DataAposentadoria <> "" Then
-                    item.DataAposentadoria = Convert.ToDateTime(item.DataAposentadoria).ToShortDateString
+                    item.DataAposentadoria = Convert.ToDateTime(item.DataAposentadoria, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
 
                 If item.DataIngressoEnte <> "" Then
-                    item.DataIngressoEnte = Convert.ToDateTime(item.DataIngressoEnte).ToShortDateString
+                    item.DataIngressoEnte = Convert.ToDateTime(item.DataIngressoEnte, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
+                If item.TetoConstitucional <> "" Then item.TetoConstitucional = Convert.ToDecimal(item.TetoConstitucional, Globalization.CultureInfo.InvariantCulture)
+                If item.DataIngressoServicoPublico <> "" Then item.DataIngressoServicoPublico = Convert.ToDateTime(item.DataIngressoServicoPublico, Globalization.CultureInfo.InvariantCulture).ToShortDateString
 
                 ' Calcula Valor Aposentadoria / 12
                 item.ValorAposentadoria = New CalculoBusiness().ValorAposentadoria(item.Matricula)

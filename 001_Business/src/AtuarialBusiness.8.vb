@@ -88,8 +88,9 @@ Partial Public Class AtuarialBusiness
 
                 ' Empty strings are skipped. A non-empty value that cannot be parsed throws, and
                 ' the whole method then returns Nothing.
-                If registro.PensionistaNascimento <> "" Then registro.PensionistaNascimento = Convert.ToDateTime(registro.PensionistaNascimento).ToShortDateString()
-                If registro.InicioPensao <> "" Then registro.InicioPensao = Convert.ToDateTime(registro.InicioPensao).ToShortDateString()
+                If registro.PensionistaNascimento <> "" Then registro.PensionistaNascimento = Convert.ToDateTime(registro.PensionistaNascimento, Globalization.CultureInfo.InvariantCulture).ToShortDateString()
+                If registro.InicioPensao <> "" Then registro.InicioPensao = Convert.ToDateTime(registro.InicioPensao, Globalization.CultureInfo.InvariantCulture).ToShortDateString()
+                If registro.TetoConstitucional <> "" Then registro.TetoConstitucional = Convert.ToDecimal(registro.TetoConstitucional, Globalization.CultureInfo.InvariantCulture)
 
                 Dim instituidor As Funcionario
                 ' When there is no founder registration, all founder fields stay unset.
@@ -128,7 +129,7 @@ Partial Public Class AtuarialBusiness
                 ' DuracaoBeneficio is 2 only when EncerraPensao is not null. DateDiff with "yyyy"
                 ' counts year boundaries crossed, not full years. For example, 31/12/2020 to
                 ' 01/01/2021 gives 1.
-                If registro.DuracaoBeneficio = 2 Then registro.TempoDeducaoBeneficio = DateDiff("yyyy", registro.InicioPensao, registro.EncerraPensao)
+                If registro.DuracaoBeneficio = 2 Then registro.TempoDeducaoBeneficio = DateDiff("yyyy", registro.InicioPensao, Convert.ToDateTime(registro.EncerraPensao, Globalization.CultureInfo.InvariantCulture))
 
                 ' These codes and the ones below cover every DEMRAIS value the query admits, so
                 ' Situacao is always 12 or 13.

@@ -1,0 +1,130 @@
+Imports System.IO
+Imports Business
+Imports FolhaPagamento
+Imports Xunit
+
+''' <summary>
+''' Atuarial2021Form, opened with its two launcher buttons' contexts (company 38, 12/2024 and
+''' 11/2025): the census query and its seven export files, then the rules the query rests on.
+''' </summary>
+<Collection("Banco")>
+Public Class AtuarialTests
+    Implements IDisposable
+
+    ''' <summary>Company 38 at 12/2024 is also where TelasA1Tests expects no census rows.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        BancoTeste.Executar({"AFPAI07", "AFPAI08", "AFPAI09", "AFPAI12", "TbAtuario"}.Select(Function(t) $"DELETE FROM {t} WHERE CODEMP = 38 AND CHAPA BETWEEN 701 AND 901").ToArray())
+    End Sub
+
+    Private Shared Function Ctl(f As Object, nome As String) As Object
+        Const b = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+        Dim t = f.GetType()
+        Dim p = t.GetProperty(nome, b)
+        Return If(p IsNot Nothing, p.GetValue(f), t.GetField(nome, b).GetValue(f))
+    End Function
+
+    Private Shared Function Clicar(f As Form, botao As String) As List(Of String)
+        ' Accepts the folder dialog the export opens; message boxes are answered by Capturar.
+        Dim relogio As New Timer With {.Interval = 50}
+        AddHandler relogio.Tick, Sub()
+                                     For Each j In Application.OpenForms.Cast(Of Form)().ToList()
+                                         If j IsNot f AndAlso j.Visible AndAlso j.Modal AndAlso j.AcceptButton IsNot Nothing AndAlso Not j.GetType().Name.Contains("MessageBox") Then j.AcceptButton.PerformClick()
+                                     Next
+                                 End Sub
+        relogio.Start()
+        Try
+            Return Dialogos.Capturar(Sub() Ctl(f, botao).PerformClick())
+        Finally
+            relogio.Stop()
+            relogio.Dispose()
+        End Try
+    End Function
+
+    ''' <summary>Company, firm, function and ceiling rows every census query joins.</summary>
+    Private Shared Sub Entidade(ano As Integer, mes As Integer)
+        Call New Utils().AlimentaShared(38, 1, ano, mes, "BW", False, 99)
+        BancoTeste.Executar(
+            $"INSERT INTO AFPAI01 (CODEMP, ANO, MES, TetoConstitucional) VALUES (38, {ano}, {mes}, 30000)",
+            $"INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA, CGC, CodigoCidadeIBGE) VALUES (38, 1, {ano}, {mes}, 'PREFEITURA ATUARIAL', '12345678000195', '3550308')",
+            $"INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, TipoCargo) VALUES (38, 1, {ano}, {mes}, 5, 'PROFESSOR', 1)",
+            "DELETE FROM TbAudesp WHERE CODEMP = 38",
+            "INSERT INTO TbAudesp (CODEMP, CODFIRMA, TipoEntidade) VALUES (38, 1, '1')")
+    End Sub
+
+    ''' <summary>One person of the period: register, contract (TIPOPREV 2, VINCRAIS 30) and one pay item.</summary>
+    Private Shared Sub Pessoa(ano As Integer, mes As Integer, chapa As Integer, nome As String, cpf As String, nasc As String, ativid As Integer, tipmovto As Integer, admissao As String, valor As String, codtab As Integer, Optional extra As String = "", Optional extraValores As String = "")
+        BancoTeste.Executar(
+            $"INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, CPF, SEXO, DTNASC, Qualificacao) VALUES (38, 1, {chapa}, 1, '{nome}', '{cpf}', 'F', '{nasc}', 1)",
+            $"INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, TIPMOVTO, TIPOPREV, VINCRAIS, CGFUNCAO, DTAADMISSAO{extra}) VALUES (38, 1, {ano}, {mes}, {chapa}, 1, {ativid}, {tipmovto}, 2, 30, 5, '{admissao}'{extraValores})",
+            $"INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, CODVENDES, VALVENDES, CodTab) VALUES (38, 1, {ano}, {mes}, 99, {chapa}, 1, {valor}, {codtab})")
+    End Sub
+
+    <Fact>
+    Public Sub ConsultaEExportaOsSeteArquivosDoCensoComDatas()
+        Entidade(2024, 12)
+        Pessoa(2024, 12, 701, "Ana Ativa", "12345678909", "1975-04-20", 0, 0, "2003-08-25", "4500.75", 0)
+        Pessoa(2024, 12, 702, "Bia Aposentada", "11122233396", "1950-01-22", 0, 9, "1990-03-05", "3200.1", 1)
+        Pessoa(2024, 12, 703, "Cida Instituidora", "22233344405", "1948-07-30", 1, 0, "1980-02-01", "0", 0, ", DTDEMISSAO, DEMRAIS", ", '2020-06-14', 60")
+        Pessoa(2024, 12, 704, "Dora Pensionista", "33344455501", "1955-09-14", 0, 6, "2020-06-15", "2100", 70, ", ProvedorPensao, EncerraPensao", ", 703, '2030-06-14'")
+        Pessoa(2024, 12, 705, "Eva Falecida", "44455566602", "1960-05-25", 1, 0, "1995-10-16", "1800", 0, ", DTDEMISSAO, DEMRAIS", ", '2024-12-10', 60")
+        Pessoa(2024, 12, 706, "Fia Aposentada Falecida", "55566677703", "1940-02-11", 1, 9, "1985-04-18", "2500", 1, ", DTDEMISSAO, DEMRAIS", ", '2024-11-03', 60")
+        Pessoa(2024, 12, 707, "Gina Pensionista Falecida", "66677788804", "1945-08-19", 1, 6, "2021-01-13", "1500", 70, ", DTDEMISSAO, DEMRAIS, ProvedorPensao, EncerraPensao", ", '2024-09-21', 60, 703, '2024-09-21'")
+        BancoTeste.Executar("INSERT INTO AFPAI08 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, CODIGO, NOMDEP, DTNASC, TipoDependente, SEXO, DEPDEFFIS, CPF) VALUES (38, 1, 2024, 12, 701, 1, 1, 'Filho Dependente', '2010-11-30', 3, 'M', 'N', '98765432100')")
+        Dim pasta = Path.Combine(Ambiente.Dados, "atuarial38")
+        Directory.CreateDirectory(pasta)
+        Using f As New Atuarial2021Form
+            Assert.Empty(Dialogos.Capturar(Sub() f.Show()))
+            Assert.Empty(Clicar(f, "consultarButton"))
+            Assert.Equal("Informações prontas para serem exportadas", Ctl(f, "informacaoLabel").Text)
+            For Each grade In {"ativos", "aposentados", "pensionistas", "dependentes", "ativoFalecidos", "aposentadoFalecidos", "pensionistaFalecidos"}
+                Assert.Single(CType(Ctl(f, grade & "GridControl").DataSource, IEnumerable).Cast(Of Object)())
+            Next
+            f.FolderBrowserDialog1.SelectedPath = pasta
+            Assert.Equal({"Dados exportados com sucesso!"}, Clicar(f, "exportarButton"))
+        End Using
+        Dim linha = Function(arquivo As String) File.ReadAllLines(Path.Combine(pasta, arquivo))(1)
+        Assert.StartsWith("2024;12;3550308;São Paulo;SP;1;;12.345.678/0001-95;PREFEITURA ATUARIAL;1;1;1;7;5;701;123.456.789-09;", linha("1.SERVIDORES.csv"))
+        Assert.Contains(";20/04/1975;1;;;25/08/2003;25/08/2003;PROFESSOR;;PROFESSOR;0,00;4500,75;0,00;0;;;;1;2;;2;30000,00;", linha("1.SERVIDORES.csv"))
+        Assert.Contains(";702;111.222.333-96;;1;;22/01/1950;05/03/1990;05/03/1990;05/03/1990;3200,10;0,00;0,00;;2;0;", linha("2.APOSENTADOS.csv"))
+        Assert.Contains(";703;222.333.444-05;;1;30/07/1948;14/06/2020;704;333.444.555-01;1;14/09/1955;1;15/06/2020;2100,00;2100,00;;0,00;0,00;;2;2;10;2;30000,00", linha("3.PENSIONISTAS.csv"))
+        Assert.EndsWith(";701;123.456.789-09;;1;1;987.654.321-00;30/11/2010;2;1;6", linha("4.DEPENDENTES.csv"))
+        Assert.Contains(";705;444.555.666-02;;1;;25/05/1960;13;10/12/2024;;16/10/1995;16/10/1995;;PROFESSOR;", linha("5.SERV_FALEC_EXON.csv"))
+        Assert.Contains(";706;555.666.777-03;;1;;11/02/1940;13;03/11/2024;18/04/1985;18/04/1985;18/04/1985;2500,00;", linha("6.APOS_FALEC.csv"))
+        Assert.Contains(";707;666.777.888-04;1;19/08/1945;13;21/09/2024;1;13/01/2021;1500,00;", linha("7.PENS_FALEC.csv"))
+    End Sub
+
+    <Fact>
+    Public Sub ForaDeDezembroSoOMesLogadoEDescartaQuemNaoRecebeu()
+        ' The other launcher button's context; the servant is only on October's payroll.
+        Entidade(2025, 10)
+        Pessoa(2025, 10, 801, "Hugo Outubro", "77788899905", "1981-12-24", 0, 0, "2010-09-13", "3000", 0)
+        Call New Utils().AlimentaShared(38, 1, 2025, 11, "BW", False, 99)
+        Using f As New Atuarial2021Form
+            Assert.Single(Dialogos.Capturar(Sub() f.Show()))
+            Assert.Empty(Clicar(f, "consultarButton"))
+            Assert.Equal("Não foram encontrados registros para exportação", Ctl(f, "informacaoLabel").Text)
+            CType(Ctl(f, "gerarApenasMesAtualCheckBox"), CheckBox).Checked = False
+            Assert.Empty(Clicar(f, "consultarButton"))
+            Assert.False(Ctl(f, "exportarButton").Enabled)
+            CType(Ctl(f, "naoGerarTrabalhadoresCheckBox"), CheckBox).Checked = True
+            Assert.Empty(Clicar(f, "consultarButton"))
+            Assert.True(Ctl(f, "exportarButton").Enabled)
+            Dim ativo = CType(Ctl(f, "ativosGridControl").DataSource, List(Of AtuarialAtivos)).Single()
+            Assert.Equal({"801", "24/12/1981", "13/09/2010", "0,00"}, {ativo.Matricula, ativo.DataNascimento, ativo.DataIngressoEnte, ativo.RemuneracaoMensal})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ConsultaOfereceLimparConjugesNascidosEm1900()
+        Entidade(2023, 12)
+        BancoTeste.Executar("INSERT INTO TbAtuario (CODEMP, CODFIRMA, ANO, MES, CHAPA, DtNasConj, nomeConj) VALUES (38, 1, 2023, 12, 901, '1900-01-01', 'Conjuge Convertido')")
+        Using f As New Atuarial2021Form
+            f.Show()
+            Dim msgs = Clicar(f, "consultarButton")
+            Assert.Equal(2, msgs.Count)
+            Assert.StartsWith("Foram encontrados 1 registros de cônjuges com data de nascimento '01/01/1900'.", msgs(0))
+            Assert.StartsWith("Registros alterados com sucesso.", msgs(1))
+        End Using
+        Assert.Equal(0, (New FuncionarioBusiness).VerificaDtNasConj())
+    End Sub
+End Class
