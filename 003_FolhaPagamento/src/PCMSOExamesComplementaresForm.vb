@@ -28,6 +28,10 @@ Public Class PCMSOExamesComplementaresForm
         Me.Activate()
         Application.EnableVisualStyles()
 
+        ' Creates the table when the company has no exam yet; the CREATE fails harmlessly when it exists.
+        Dim negocio As New Business.PCMSOExamesComplementaresBusiness
+        If Not negocio.VerificaPCMSOExamesComplementares() Then negocio.CreateTablePCMSOExamesComplementares()
+
         ' IdOcupacionais and IDTrabalhador must be set before the form loads, because they filter
         ' this list and are written into every saved record.
         examesComplementaresList = New Business.PCMSOExamesComplementaresBusiness().List(IdOcupacionais, IDTrabalhador)

@@ -176,7 +176,8 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Property
 
         Public Function GetRow(rowHandle As Integer) As Object
-            Return If(rowHandle >= 0 AndAlso rowHandle < _order.Count, _list(_order(rowHandle)), Nothing)
+            ' The bound list may have shrunk since the rows were last read (a row removed before RefreshData).
+            Return If(rowHandle >= 0 AndAlso rowHandle < _order.Count AndAlso _order(rowHandle) < _list.Count, _list(_order(rowHandle)), Nothing)
         End Function
 
         Public Function GetFocusedRow() As Object
