@@ -45,6 +45,25 @@ Public Class DialogosAutonomoPcmsoTests
         vista.GetType().GetMethod("RaiseRowCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(vista, {New DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs(MouseButtons.Left, 1, 0, 0, linha, Nothing)})
     End Sub
 
+    ''' <summary>Opens a search through abrir, records the codes it lists and double-clicks the row of codigo.</summary>
+    Private Shared Function Pesquisar(Of T As Form)(abrir As Action, codigo As String) As List(Of String)
+        Dim codigos As New List(Of String)
+        NoDialogo(Of T)(abrir,
+            Sub(p)
+                Dim grade = C(Of DevExpress.XtraGrid.GridControl)(p, "consultaGridControl")
+                Dim vista = CType(grade.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
+                For i = 0 To vista.DataRowCount - 1 : codigos.Add(CStr(vista.GetRowCellValue(i, "Codigo"))) : Next
+                vista.FocusedRowHandle = codigos.IndexOf(codigo)
+                GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grade, {EventArgs.Empty})
+            End Sub)
+        Return codigos
+    End Function
+
+    ''' <summary>Enter pressed in a box.</summary>
+    Private Shared Sub Enter(caixa As Control)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(caixa, {New KeyEventArgs(Keys.Enter)})
+    End Sub
+
     ''' <summary>The entries of worker 501's calculation in the self-employed calculation table.</summary>
     Private Shared Function Lancamentos() As Integer
         Using banco = (New Connection).banco
@@ -65,6 +84,8 @@ Public Class DialogosAutonomoPcmsoTests
                  "DELETE FROM CalculoAutonomo WHERE CODEMP = 56 AND CodAut = '501'",
                  "DELETE FROM tbinssemp WHERE CODEMP = 56 AND CHAPA = 501",
                  "DELETE FROM InformacaoEmpregador",
+                 "DELETE FROM OCORRENCIA WHERE Codigo = 5",
+                 "INSERT INTO OCORRENCIA (Codigo, DESCRICAO) VALUES (5, 'Mais de um vínculo')",
                  "INSERT INTO InformacaoEmpregador (ClassificacaoTributaria) VALUES (" & classificacao & ")",
                  "INSERT INTO AFPAI01 (CODEMP, ANO, MES, SMTAB_04, TETOIR, FXIRRF_01, ALIQIRRF_01, DEDIRRF_01, FXIRRF_02, ALIQIRRF_02, DEDIRRF_02, FXIRRF_03, ALIQIRRF_03, DEDIRRF_03, FXIRRF_04, ALIQIRRF_04, DEDIRRF_04, MINIMO_IR) " &
                  "VALUES (56, 2026, 7, 8475.55, 2428.80, 2826.65, 7.5, 182.16, 3751.05, 15, 394.16, 4664.68, 22.5, 675.49, 999999, 27.5, 908.73, 10)",
@@ -156,8 +177,6 @@ Public Class DialogosAutonomoPcmsoTests
     <Fact>
     Public Sub CalculoAutonomoComSefipExigeOcorrenciaEExcluiOCalculo()
         DadosAutonomo("85")
-        Executar("DELETE FROM OCORRENCIA WHERE Codigo = 5",
-                 "INSERT INTO OCORRENCIA (Codigo, DESCRICAO) VALUES (5, 'Mais de um vínculo')")
         Using cadastro As New CadastroAutonomoForm
             Using f = AbrirCalculo(cadastro, True)
                 Assert.Equal("Ocorrência*", C(Of Label)(f, "ocorrenciaLabel").Text)
@@ -181,16 +200,7 @@ Public Class DialogosAutonomoPcmsoTests
                 Assert.Equal(2000D, (New CalculoAutonomoBusiness).GetCalculoAutonomo(501).RENDIMENTO.Value)
                 Assert.Equal(4, Lancamentos())
                 ' Pesquisar lists the month's calculations and loads the one chosen.
-                Dim codigos As New List(Of String)
-                NoDialogo(Of PesquisaCalculoAutonomoForm)(Sub() Clicar(f, "pesquisarButton"),
-                    Sub(p)
-                        Dim grade = C(Of DevExpress.XtraGrid.GridControl)(p, "consultaGridControl")
-                        Dim vista = CType(grade.MainView, DevExpress.XtraGrid.Views.Grid.GridView)
-                        For i = 0 To vista.DataRowCount - 1 : codigos.Add(CStr(vista.GetRowCellValue(i, "Codigo"))) : Next
-                        vista.FocusedRowHandle = codigos.IndexOf("501")
-                        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grade, {EventArgs.Empty})
-                    End Sub)
-                Assert.Contains("501", codigos)
+                Assert.Contains("501", Pesquisar(Of PesquisaCalculoAutonomoForm)(Sub() Clicar(f, "pesquisarButton"), "501"))
                 Assert.Equal("2.000,00", C(Of TextBox)(f, "rendimentoTextBox").Text)
                 ' Excluir removes it and its entries.
                 Clicar(f, "excluirButton")
@@ -202,8 +212,29 @@ Public Class DialogosAutonomoPcmsoTests
     End Sub
 
     <Fact>
+    Public Sub CalculoAutonomoPesquisaOcorrenciaECategorias()
+        DadosAutonomo("85")
+        Executar("DELETE FROM CATEGORIA WHERE Codigo = 13", "INSERT INTO CATEGORIA (Codigo, DESCRICAO) VALUES (13, 'Contribuinte individual')")
+        Using cadastro As New CadastroAutonomoForm, f = AbrirCalculo(cadastro)
+            Clicar(f, "alterarButton")
+            Dim ocorrencia = C(Of TextBox)(f, "ocorrenciaTextBox"), categoria = C(Of TextBox)(f, "categoriaTextBox"), eSocial = C(Of TextBox)(f, "categoriaeSocialTextBox")
+            ocorrencia.Text = ""
+            eSocial.Text = ""
+            ' Enter on an empty box opens its search; the code chosen fills it and its description.
+            Assert.Equal({"5"}, Pesquisar(Of PesquisaOcorrenciaForm)(Sub() Enter(ocorrencia), "5"))
+            Assert.Equal("Mais de um vínculo", C(Of TextBox)(f, "descricaoOcorrenciaTextBox").Text)
+            Assert.Contains("13", Pesquisar(Of PesquisaCategoriaForm)(Sub() Enter(categoria), "13"))
+            Assert.Equal("Contribuinte individual", C(Of TextBox)(f, "descricaoCategoriaTextBox").Text)
+            ' Only the categories of workers with no employment bond are offered.
+            Dim categorias = Pesquisar(Of PesquisaESocialCategoriaForm)(Sub() Enter(eSocial), "701")
+            Assert.DoesNotContain("101", categorias)
+            Assert.Equal("701", eSocial.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ExamesComplementaresIncluiNoExameOcupacional()
-        Dim msgs As New List(Of String), linhas As Integer
+        Dim msgs As New List(Of String), linhas As Integer, procedimentos As New List(Of String)
         Using f = ExameOcupacional(91)
             NoDialogo(Of PCMSOExamesComplementaresForm)(Sub() f.complementaresButton.PerformClick(),
                 Sub(d)
@@ -213,13 +244,15 @@ Public Class DialogosAutonomoPcmsoTests
                     C(Of System.Windows.Forms.ComboBox)(d, "ordemComboBox").SelectedIndex = 0
                     C(Of System.Windows.Forms.ComboBox)(d, "resultadoComboBox").SelectedIndex = 1
                     msgs.AddRange(Clicar(d, "salvarButton"))
-                    C(Of TextBox)(d, "codigoProcedimentoTextBox").Text = "0583"
+                    ' Enter on the empty procedure opens its search.
+                    procedimentos.AddRange(Pesquisar(Of PesquisaTabela27Form)(Sub() Enter(C(Of TextBox)(d, "codigoProcedimentoTextBox")), "0583"))
                     msgs.AddRange(Clicar(d, "salvarButton"))
-                    linhas = CType(d.Controls.Find("examesGridControl", True)(0), DevExpress.XtraGrid.GridControl).DataSource.Count
+                    linhas = C(Of DevExpress.XtraGrid.GridControl)(d, "examesGridControl").DataSource.Count
                 End Sub)
         End Using
         ' The procedure is required.
         Assert.Equal({"Campo Procedimento obrigatório em branco!"}, msgs)
+        Assert.Contains("0583", procedimentos)
         Assert.Equal(1, linhas)
         Dim idExame = (New PCMSOExamesOcupacionaisBusiness).List(91).Single().Id
         Dim salvo = (New PCMSOExamesComplementaresBusiness).List(idExame, 91).Single()
