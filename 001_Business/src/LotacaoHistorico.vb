@@ -42,10 +42,10 @@ Public Class LotacaoHistorico
     Public Property FuncaoConfiancaAtual As String
     Public Property FUNCAOReadaptadaAtual As String
     Public Property cnpjCess As String
-    Public Property respRemun As String
+    Public Property respRemun As Boolean
     Public Property matricCed As String
     Public Property dtAdmCed As Date?
-    Public Property indRemunCargo As String
+    Public Property indRemunCargo As Boolean
     Public Property DtExercicioAnt As Date?
     Public Property DtLotacaoAnt As Date?
     Public Property Codigo As Integer

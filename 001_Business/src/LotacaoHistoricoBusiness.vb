@@ -249,7 +249,7 @@ Public Class LotacaoHistoricoBusiness
                                    "FORMAPROVIMENTO = @FORMAPROVIMENTO, " &
                                    "EXERCICIOATIVIDADE = @EXERCICIOATIVIDADE, " &
                                    "CARGOREMUNERADO = @CARGOREMUNERADO, " &
-                                   "UNDLOTACAO = @UNDLOTACAO, " &
+                                   "UNDLOTACAO = @UnidadeLotacao, " &
                                    "SITUACAO = @SITUACAO, " &
                                    "TIPOAPOSENTADORIA = @TIPOAPOSENTADORIA, " &
                                    "CODENT = @CODENT, " &
@@ -289,7 +289,7 @@ Public Class LotacaoHistoricoBusiness
                                    "FORMAPROVIMENTO = @FORMAPROVIMENTO, " &
                                    "EXERCICIOATIVIDADE = @EXERCICIOATIVIDADE, " &
                                    "CARGOREMUNERADO = @CARGOREMUNERADO, " &
-                                   "UNDLOTACAO = @UNDLOTACAO, " &
+                                   "UNDLOTACAO = @UnidadeLotacao, " &
                                    "SITUACAO = @SITUACAO, " &
                                    "TIPOAPOSENTADORIA = @TIPOAPOSENTADORIA, " &
                                    "CODENT = @CODENT, " &
@@ -449,10 +449,10 @@ Public Class LotacaoHistoricoBusiness
                                    "'', " &
                                    "1, " &
                                    "NULL, " &
-                                   "CODENT, " &
-                                   "CODMUN, " &
-                                   "MUNCEDIDO, " &
-                                   "ENTCEDIDO, " &
+                                   "@CODENT, " &
+                                   "@CODMUN, " &
+                                   "@MUNCEDIDO, " &
+                                   "@ENTCEDIDO, " &
                                    "NULL, " &
                                    "0, " &
                                    "0, " &

@@ -453,9 +453,9 @@ Partial Public Class FrmLotacao
 
                 End If
 
-                ' IDAntigo still holds the ID from before this save. Ler refills the controls, so
-                ' the values stored below come from the reloaded record.
-                With New LotacaoHistoricoBusiness().GetLotacaoHistorico("Select ID from LOTACAOAGP where id = " & IDAntigo)
+                ' ID holds the record clicked in the grid. Ler refills the controls, so the values
+                ' stored below come from the reloaded record.
+                With New LotacaoHistoricoBusiness().GetLotacaoHistorico("Select ID from LOTACAOAGP where id = " & ID)
                     If Not IsNothing(.ID) Then
                         ID = .ID
                         Me.Ler(ID)

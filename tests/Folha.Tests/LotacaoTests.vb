@@ -1,0 +1,100 @@
+Imports Business
+Imports FolhaPagamento
+Imports Xunit
+
+''' <summary>FrmLotacao as the launcher opens it: an employee's lotação and its 'ATIVO' history.</summary>
+<Collection("Banco")>
+Public Class LotacaoTests
+
+    Private Shared Function X(f As Object, nome As String) As Object
+        Const b = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+        Dim p = f.GetType().GetProperty(nome, b)
+        If p IsNot Nothing Then Return p.GetValue(f)
+        Return f.GetType().GetField(nome, b).GetValue(f)
+    End Function
+
+    Private Shared Function Valor(Of T)(sql As String) As T
+        Return Dapper.SqlMapper.ExecuteScalar(Of T)((New Connection).banco, sql)
+    End Function
+
+    ''' <summary>The launcher's context (firm 16, 07/2023) with employee chapa, admitted 03/02/2020, and function 41.</summary>
+    Private Shared Function Abrir(chapa As Integer) As FrmLotacao
+        Call (New Utils).AlimentaShared(16, 1, 2023, 7, "BW", False, 99)
+        If Valor(Of Integer)("SELECT COUNT(*) FROM AFPAI06 WHERE CODEMP = 16 AND ANO = 2023 AND MES = 7 AND CODFUN = 41") = 0 Then
+            Executar("INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, FuncaoAtiva, TipoCadastro, GeraAudesp, ExercicioAtividade, PROVIMENTO) VALUES (16, 1, 2023, 7, 41, 'PROFESSOR', 1, 2, 0, 1, 3)")
+        End If
+        Executar("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, DTAADMISSAO, SECAO) VALUES (16, 1, 2023, 7, " & chapa & ", 1, 0, '2020-02-03', 3)",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, NOME, CPF) VALUES (16, 1, " & chapa & ", 'CARLOS MENDES', '11144477735')")
+        Dim f As New FrmLotacao
+        f.codigo = chapa
+        Dialogos.Capturar(Sub() f.Show())
+        Return f
+    End Function
+
+    Private Shared Sub Preencher(f As FrmLotacao, tipo As Integer, exercicio As String, lotacao As String)
+        X(f, "novoButton").PerformClick()
+        f.tipoCadastroComboBox.SelectedIndex = tipo
+        f.funcaoTextBox.Text = "41"
+        f.dataExercicioTextBox.Text = exercicio
+        f.dataLotacaoTextBox.Text = lotacao
+    End Sub
+
+    ''' <summary>Clicks the grid row whose ID is given, as a user's click does.</summary>
+    Private Shared Sub Clicar(f As FrmLotacao, id As Integer)
+        Dim vista = CType(X(f, "lotacaoGridView"), DevExpress.XtraGrid.Views.Grid.GridView)
+        Dim linhas = CType(f.lotacaoGridControl.DataSource, List(Of LotacaoHistorico))
+        vista.FocusedRowHandle = linhas.FindIndex(Function(l) l.ID = id)
+        Dim grade = f.lotacaoGridControl.Controls.OfType(Of DataGridView).First()
+        grade.GetType().GetMethod("OnCellMouseUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grade,
+            {New DataGridViewCellMouseEventArgs(0, vista.FocusedRowHandle, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))})
+    End Sub
+
+    <Fact>
+    Public Sub LotacaoNovaGravaComHistoricoAtivo()
+        Using f = Abrir(230)
+            Assert.Equal("CARLOS MENDES", f.nomeTextBox.Text)
+            Preencher(f, 0, "03/02/2020", "03/02/2020")
+            Assert.Equal("PROFESSOR", f.funcaoCargoDescricaoTextBox.Text)
+            Assert.Empty(Dialogos.Capturar(Sub() f.continuarButton.PerformClick()))
+            Assert.Equal({"Deseja criar um histórico de lotação 'ATIVO' para esta lotação?"}, Dialogos.Capturar(Sub() X(f, "salvarButton").PerformClick()))
+            Dim lista = CType(f.lotacaoGridControl.DataSource, List(Of LotacaoHistorico))
+            Assert.Equal({"2 - Histórico", "1 - Lotação"}, lista.Select(Function(l) l.TipoRegistro).OrderBy(Function(t) t).Reverse())
+            Assert.All(lista, Sub(l) Assert.Equal("41 - PROFESSOR", l.funcao))
+        End Using
+        Assert.Equal(2, Valor(Of Integer)("SELECT COUNT(*) FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 230 AND FUNCAO = 41 AND DTEXERCICIO = '2020-02-03' AND DTLOTACAO = '2020-02-03'"))
+        Assert.Equal(1, Valor(Of Integer)("SELECT SITUACAO FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 230 AND TPREGISTRO = 2"))
+    End Sub
+
+    <Fact>
+    Public Sub LotacaoAlteradaLevaOHistoricoEExcluida()
+        Executar("INSERT INTO LOTACAOAGP (CODEMP, CODFIRMA, CHAPA, FUNCAO, TPREGISTRO, DTEXERCICIO, DTLOTACAO, SITUACAO) VALUES (16, 1, 232, 41, 1, '2020-02-03', '2020-02-03', NULL), (16, 1, 232, 41, 2, '2020-02-03', '2020-02-03', 1)")
+        Dim id = Valor(Of Integer)("SELECT ID FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 232 AND TPREGISTRO = 1")
+        Using f = Abrir(232)
+            Clicar(f, id)
+            Assert.Equal(CStr(id), f.LBLID.Text)
+            X(f, "alterarButton").PerformClick()
+            f.dataLotacaoTextBox.Text = "10/02/2020"
+            Assert.Empty(Dialogos.Capturar(Sub() X(f, "salvarButton").PerformClick()))
+            Assert.Equal(2, Valor(Of Integer)("SELECT COUNT(*) FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 232 AND DTLOTACAO = '2020-02-10'"))
+            Clicar(f, id)
+            Assert.Equal({"Tem certeza que deseja excluir?"}, Dialogos.Capturar(Sub() X(f, "excluirButton").PerformClick()))
+            Assert.Single(CType(f.lotacaoGridControl.DataSource, List(Of LotacaoHistorico)))
+        End Using
+        Assert.Equal(0, Valor(Of Integer)("SELECT COUNT(*) FROM LOTACAOAGP WHERE ID = " & id))
+    End Sub
+
+    <Fact>
+    Public Sub LotacaoRecusaDuplicadaHistoricoSemLotacaoECamposVazios()
+        Executar("INSERT INTO LOTACAOAGP (CODEMP, CODFIRMA, CHAPA, FUNCAO, TPREGISTRO, DTEXERCICIO, DTLOTACAO) VALUES (16, 1, 231, 41, 1, '2020-02-03', '2020-02-03')")
+        Using f = Abrir(231)
+            Preencher(f, 0, "03/02/2020", "03/02/2020")
+            Assert.Equal({"Já existe lotação cadastrada com essa Chapa, Função/Cargo, Data de Exercício e Data de Lotação."}, Dialogos.Capturar(Sub() f.continuarButton.PerformClick()))
+            Preencher(f, 1, "03/02/2020", "04/02/2020")
+            Assert.StartsWith("Não foi encontrada lotação cadastrada", Dialogos.Capturar(Sub() f.continuarButton.PerformClick()).Single())
+            f.funcaoTextBox.Text = ""
+            Assert.Equal({"Campo Função/Cargo inválido."}, Dialogos.Capturar(Sub() X(f, "salvarButton").PerformClick()))
+        End Using
+        Assert.Equal(1, Valor(Of Integer)("SELECT COUNT(*) FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 231"))
+    End Sub
+
+End Class
