@@ -55,8 +55,9 @@ Partial Public Class FrmLotacao
 
         Obj.UnidadeLotacao = unidadeLotacaoTextBox.Text
 
+        ' The situation list has no blank first item: "01 - Ativo" is stored as 1, as Ler reads it.
         If situacaoComboBox.Text <> "" Then
-            Obj.Situacao = situacaoComboBox.SelectedIndex
+            Obj.Situacao = situacaoComboBox.SelectedIndex + 1
         Else
             Obj.Situacao = Nothing
         End If

@@ -58,7 +58,7 @@ Public Class LotacaoTests
             Assert.Empty(Dialogos.Capturar(Sub() f.continuarButton.PerformClick()))
             Assert.Equal({"Deseja criar um histórico de lotação 'ATIVO' para esta lotação?"}, Dialogos.Capturar(Sub() X(f, "salvarButton").PerformClick()))
             Dim lista = CType(f.lotacaoGridControl.DataSource, List(Of LotacaoHistorico))
-            Assert.Equal({"2 - Histórico", "1 - Lotação"}, lista.Select(Function(l) l.TipoRegistro).OrderBy(Function(t) t).Reverse())
+            Assert.Equal({"1 - Lotação", "2 - Histórico"}, lista.Select(Function(l) l.TipoRegistro).OrderBy(Function(t) t))
             Assert.All(lista, Sub(l) Assert.Equal("41 - PROFESSOR", l.funcao))
         End Using
         Assert.Equal(2, Valor(Of Integer)("SELECT COUNT(*) FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 230 AND FUNCAO = 41 AND DTEXERCICIO = '2020-02-03' AND DTLOTACAO = '2020-02-03'"))
@@ -66,8 +66,24 @@ Public Class LotacaoTests
     End Sub
 
     <Fact>
+    Public Sub HistoricoDeLotacaoGravaASituacaoEscolhida()
+        Executar("INSERT INTO LOTACAOAGP (CODEMP, CODFIRMA, CHAPA, FUNCAO, TPREGISTRO, DTEXERCICIO, DTLOTACAO) VALUES (16, 1, 233, 41, 1, '2020-02-03', '2020-02-03')")
+        Using f = Abrir(233)
+            Preencher(f, 1, "03/02/2020", "03/02/2020")
+            Assert.Empty(Dialogos.Capturar(Sub() f.continuarButton.PerformClick()))
+            f.situacaoComboBox.SelectedIndex = 9
+            f.dataHistoricoTextBox.Text = "01/06/2023"
+            Assert.Empty(Dialogos.Capturar(Sub() X(f, "salvarButton").PerformClick()))
+            X(f, "cancelarButton").PerformClick()
+            f.historicoRadioButton.Checked = True
+            Assert.Equal("10 - Licença sem vencimento", CType(f.lotacaoGridControl.DataSource, List(Of LotacaoHistorico)).Single().Situacao)
+        End Using
+        Assert.Equal(10, Valor(Of Integer)("SELECT SITUACAO FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 233 AND TPREGISTRO = 2 AND DTHISTORICO = '2023-06-01'"))
+    End Sub
+
+    <Fact>
     Public Sub LotacaoAlteradaLevaOHistoricoEExcluida()
-        Executar("INSERT INTO LOTACAOAGP (CODEMP, CODFIRMA, CHAPA, FUNCAO, TPREGISTRO, DTEXERCICIO, DTLOTACAO, SITUACAO) VALUES (16, 1, 232, 41, 1, '2020-02-03', '2020-02-03', NULL), (16, 1, 232, 41, 2, '2020-02-03', '2020-02-03', 1)")
+        Executar("INSERT INTO LOTACAOAGP (CODEMP, CODFIRMA, CHAPA, FUNCAO, TPREGISTRO, DTEXERCICIO, DTLOTACAO) VALUES (16, 1, 232, 41, 1, '2020-02-03', '2020-02-03'), (16, 1, 232, 41, 2, '2020-02-03', '2020-02-03')")
         Dim id = Valor(Of Integer)("SELECT ID FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 232 AND TPREGISTRO = 1")
         Using f = Abrir(232)
             Clicar(f, id)
@@ -84,9 +100,12 @@ Public Class LotacaoTests
     End Sub
 
     <Fact>
-    Public Sub LotacaoRecusaDuplicadaHistoricoSemLotacaoECamposVazios()
-        Executar("INSERT INTO LOTACAOAGP (CODEMP, CODFIRMA, CHAPA, FUNCAO, TPREGISTRO, DTEXERCICIO, DTLOTACAO) VALUES (16, 1, 231, 41, 1, '2020-02-03', '2020-02-03')")
+    Public Sub LotacaoRecusaXmlGeradoDuplicadaEIncompleta()
+        Executar("INSERT INTO LOTACAOAGP (CODEMP, CODFIRMA, CHAPA, FUNCAO, TPREGISTRO, DTEXERCICIO, DTLOTACAO) VALUES (16, 1, 231, 41, 1, '2020-02-03', '2020-02-03')",
+                 "INSERT INTO LOTACAOAGP (CODEMP, CODFIRMA, CHAPA, FUNCAO, TPREGISTRO, DTEXERCICIO, DTLOTACAO, DTHISTORICO, SITUACAO, DataAudesp) VALUES (16, 1, 231, 41, 2, '2020-02-03', '2020-02-03', '2020-02-03', 1, '2020-03-01')")
         Using f = Abrir(231)
+            Clicar(f, Valor(Of Integer)("SELECT ID FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 231 AND TPREGISTRO = 2"))
+            Assert.Equal({"XML do registro já foi gerado. Não é possível excluir."}, Dialogos.Capturar(Sub() X(f, "excluirButton").PerformClick()))
             Preencher(f, 0, "03/02/2020", "03/02/2020")
             Assert.Equal({"Já existe lotação cadastrada com essa Chapa, Função/Cargo, Data de Exercício e Data de Lotação."}, Dialogos.Capturar(Sub() f.continuarButton.PerformClick()))
             Preencher(f, 1, "03/02/2020", "04/02/2020")
@@ -94,7 +113,7 @@ Public Class LotacaoTests
             f.funcaoTextBox.Text = ""
             Assert.Equal({"Campo Função/Cargo inválido."}, Dialogos.Capturar(Sub() X(f, "salvarButton").PerformClick()))
         End Using
-        Assert.Equal(1, Valor(Of Integer)("SELECT COUNT(*) FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 231"))
+        Assert.Equal(2, Valor(Of Integer)("SELECT COUNT(*) FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 231"))
     End Sub
 
 End Class
