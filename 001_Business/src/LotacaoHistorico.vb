@@ -52,4 +52,20 @@ Public Class LotacaoHistorico
     Public Property DTEXERCICIO As Date?
     Public Property DTLOTACAO As Date?
     Public Property Valor As Decimal?
+    ' Dates read through the type map of LotacaoHistoricoBusiness: text is read in the program's culture.
+    Public WriteOnly Property DataExercicioTexto As Object
+        Set(valor As Object)
+            DataExercicio = CDate(valor)
+        End Set
+    End Property
+    Public WriteOnly Property DataLotacaoTexto As Object
+        Set(valor As Object)
+            DataLotacao = CDate(valor)
+        End Set
+    End Property
+    Public WriteOnly Property DataHistoricoTexto As Object
+        Set(valor As Object)
+            DataHistorico = CDate(valor)
+        End Set
+    End Property
 End Class

@@ -3,6 +3,12 @@ Imports System.Data.SqlClient
 Imports Business.[Shared]
 Public Class LotacaoHistoricoBusiness
     Inherits Connection
+    ' The lotação list brings its dates as dd/MM/yyyy text (CONVERT style 103), which this Dapper reads
+    ' with the invariant culture (month first); each column with a ...Texto setter goes through it.
+    Shared Sub New()
+        Const b = Reflection.BindingFlags.IgnoreCase Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance
+        SqlMapper.SetTypeMap(GetType(LotacaoHistorico), New CustomPropertyTypeMap(GetType(LotacaoHistorico), Function(t, coluna) If(t.GetProperty(coluna & "Texto", b), t.GetProperty(coluna, b))))
+    End Sub
     Public Function List(SQL As String) As List(Of LotacaoHistorico)
         Try
             Return banco.Query(Of LotacaoHistorico)("SELECT DISTINCT AP.CHAPA, A9.NOME FROM LOTACAOAGP AP INNER JOIN AFPAI09 A9 ON A9.CODEMP = AP.CODEMP AND A9.CODFIRMA = AP.CODFIRMA AND A9.CHAPA = AP.CHAPA WHERE AP.CODEMP = " & Empresa & " AND AP.CODFIRMA = " & Firma & " " & SQL & "").ToList
