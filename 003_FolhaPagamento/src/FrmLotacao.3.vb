@@ -109,7 +109,7 @@ Partial Public Class FrmLotacao
         concurso = New FuncionarioBusiness().VerificaConcurso(codigoTextBox.Text)
         If Not IsNothing(concurso) Then
             If Not IsNothing(concurso.Ano_Conc) And Not IsNothing(concurso.Num_Conc) And Not IsNothing(concurso.Classific_Conc) Then
-                If concurso.Ano_Conc <> "" And concurso.Num_Conc <> "" And concurso.Classific_Conc <> "" Then
+                If concurso.Ano_Conc <> 0 And concurso.Num_Conc <> 0 And concurso.Classific_Conc <> 0 Then
                     concursoList = New FuncionarioBusiness().VerificaConcursoList(codigoTextBox.Text, concurso.Ano_Conc, concurso.Num_Conc, concurso.Classific_Conc)
                     pode = ""
                     For Each objClasConc In concursoList
@@ -156,17 +156,17 @@ Partial Public Class FrmLotacao
             valor = valorTextBox.Text
             valor = Replace(valor, ".", "")
             valor = Replace(valor, ",", ".")
-            ret = New FuncionarioBusiness().UpdateString("UPDATE AFPAI07 set FuncaoComissao = " & Val(funcaoTextBox.Text) & ",DescricaoFComissao = '" & Replace(funcaoCargoDescricaoTextBox.Text, "'", "''") & "',FxSalFuncaoComissao = '" & Replace(faixaSalarialTextBox.Text, "'", "''") & "',SalarioFComissao = '" & Replace(valor, "'", "''") & "', Data_Comissionada = '" & Replace(Format(dataLotacaoTextBox.Text, "mm/dd/yyyy"), "'", "''") & "' where " & " CodEmp = " & Empresa & " and Codfirma = " & Firma & " and ano = " & Ano & " and mes = " & Mes & " and Chapa = " & Val(codigoTextBox.Text) & "")
+            ret = New FuncionarioBusiness().UpdateString("UPDATE AFPAI07 set FuncaoComissao = " & Val(funcaoTextBox.Text) & ",DescricaoFComissao = '" & Replace(funcaoCargoDescricaoTextBox.Text, "'", "''") & "',FxSalFuncaoComissao = '" & Replace(faixaSalarialTextBox.Text, "'", "''") & "',SalarioFComissao = '" & Replace(valor, "'", "''") & "', Data_Comissionada = '" & Replace(Format(CDate(dataLotacaoTextBox.Text), "MM/dd/yyyy"), "'", "''") & "' where " & " CodEmp = " & Empresa & " and Codfirma = " & Firma & " and ano = " & Ano & " and mes = " & Mes & " and Chapa = " & Val(codigoTextBox.Text) & "")
         ElseIf cargoFuncaoPrincipalCheckBox.CheckState = CheckState.Checked Then
             valor = 0
             valor = valorTextBox.Text
             valor = Replace(valor, ".", "")
             valor = Replace(valor, ",", ".")
-            ret = New FuncionarioBusiness().UpdateString("UPDATE AFPAI07 set CgFuncao = " & Val(funcaoTextBox.Text) & ",FuncDescr = '" & Replace(funcaoCargoDescricaoTextBox.Text, "'", "''") & "',FxSal = '" & Replace(faixaSalarialTextBox.Text, "'", "''") & "',Salario = '" & Replace(valor, "'", "''") & "', DataLotacao = '" & Replace(Format(dataLotacaoTextBox.Text, "mm/dd/yyyy"), "'", "''") & "' where " & " CodEmp = " & Empresa & " and Codfirma = " & Firma & " and ano = " & Ano & " and mes = " & Mes & " and Chapa = " & Val(codigoTextBox.Text) & "")
+            ret = New FuncionarioBusiness().UpdateString("UPDATE AFPAI07 set CgFuncao = " & Val(funcaoTextBox.Text) & ",FuncDescr = '" & Replace(funcaoCargoDescricaoTextBox.Text, "'", "''") & "',FxSal = '" & Replace(faixaSalarialTextBox.Text, "'", "''") & "',Salario = '" & Replace(valor, "'", "''") & "', DataLotacao = '" & Replace(Format(CDate(dataLotacaoTextBox.Text), "MM/dd/yyyy"), "'", "''") & "' where " & " CodEmp = " & Empresa & " and Codfirma = " & Firma & " and ano = " & Ano & " and mes = " & Mes & " and Chapa = " & Val(codigoTextBox.Text) & "")
         ElseIf FuncaoConfiancaAtualCheckBox.CheckState = CheckState.Checked Then
-            ret = New FuncionarioBusiness().UpdateString("UPDATE AFPAI07 set FuncaoConfianca = " & Val(funcaoTextBox.Text) & ", DtNomeacao = '" & Replace(Format(dataLotacaoTextBox.Text, "mm/dd/yyyy"), "'", "''") & "' where  CodEmp = " & Empresa & " and Codfirma = " & Firma & " and ano = " & Ano & " and mes = " & Mes & " and Chapa = " & Val(codigoTextBox.Text) & "")
+            ret = New FuncionarioBusiness().UpdateString("UPDATE AFPAI07 set FuncaoConfianca = " & Val(funcaoTextBox.Text) & ", DtNomeacao = '" & Replace(Format(CDate(dataLotacaoTextBox.Text), "MM/dd/yyyy"), "'", "''") & "' where  CodEmp = " & Empresa & " and Codfirma = " & Firma & " and ano = " & Ano & " and mes = " & Mes & " and Chapa = " & Val(codigoTextBox.Text) & "")
         ElseIf funcaoReadaptadaCheckBox.CheckState = CheckState.Checked Then
-            ret = New FuncionarioBusiness().UpdateString("UPDATE AFPAI07 set CodFunR = " & Val(funcaoTextBox.Text) & ", dtini = '" & Replace(Format(dataLotacaoTextBox.Text, "mm/dd/yyyy"), "'", "''") & "',descfunr = '" & Replace(funcaoCargoDescricaoTextBox.Text, "'", "''") & "' where  CodEmp = " & Empresa & " and Codfirma = " & Firma & " and ano = " & Ano & " and mes = " & Mes & " and Chapa = " & Val(codigoTextBox.Text) & "")
+            ret = New FuncionarioBusiness().UpdateString("UPDATE AFPAI07 set CodFunR = " & Val(funcaoTextBox.Text) & ", dtini = '" & Replace(Format(CDate(dataLotacaoTextBox.Text), "MM/dd/yyyy"), "'", "''") & "',descfunr = '" & Replace(funcaoCargoDescricaoTextBox.Text, "'", "''") & "' where  CodEmp = " & Empresa & " and Codfirma = " & Firma & " and ano = " & Ano & " and mes = " & Mes & " and Chapa = " & Val(codigoTextBox.Text) & "")
         End If
     End Sub
 

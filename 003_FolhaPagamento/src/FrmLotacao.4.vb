@@ -561,7 +561,7 @@ Partial Public Class FrmLotacao
                 + "FuncaoConfiancaAtual = null, " _
                 + "FUNCAOReadaptadaAtual = null " _
                 + "where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & Val(codigoTextBox.Text) _
-                & " and funcao = " & Val(funcaoTextBox.Text) & " and tpregistro = 1 and dtexercicio = '" & Replace(Format(dataExercicioTextBox.Text, "MM/dd/yyyy"), "'", "''") & "' and dtlotacao = '" & Replace(Format(dataLotacaoTextBox.Text, "MM/dd/yyyy"), "'", "''") & "'")
+                & " and funcao = " & Val(funcaoTextBox.Text) & " and tpregistro = 1 and dtexercicio = '" & Replace(Format(CDate(dataExercicioTextBox.Text), "MM/dd/yyyy"), "'", "''") & "' and dtlotacao = '" & Replace(Format(CDate(dataLotacaoTextBox.Text), "MM/dd/yyyy"), "'", "''") & "'")
 
         ' The AFPAI07 updates touch only the current year and month and run only for the flags
         ' that are 1. LOTACAO_OK is overwritten by each update, so it holds the result of the last

@@ -280,7 +280,7 @@ Partial Public Class FrmLotacao
                     ' Looks up the current-role flags of the matching cargo row (same chapa,
                     ' function and both dates). If no row matches, the r fields keep whatever
                     ' values they already held.
-                    Dim vLotacaoHistorico As LotacaoHistorico = New LotacaoHistoricoBusiness().GetLotacaoHistorico("select FuncaoAtual, FuncaoComissaoAtual, FuncaoConfiancaAtual,FUNCAOReadaptadaAtual from LOTACAOAGP where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & CInt(codigoTextBox.Text) & " and funcao = " & CInt(funcaoTextBox.Text) & " and tpregistro = 1 and dtexercicio = '" & Format(dataExercicioTextBox.Text, "MM/dd/yyyy") & "' and dtlotacao = '" & Format(dataLotacaoTextBox.Text, "MM/dd/yyyy") & "'")
+                    Dim vLotacaoHistorico As LotacaoHistorico = New LotacaoHistoricoBusiness().GetLotacaoHistorico("select FuncaoAtual, FuncaoComissaoAtual, FuncaoConfiancaAtual,FUNCAOReadaptadaAtual from LOTACAOAGP where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & CInt(codigoTextBox.Text) & " and funcao = " & CInt(funcaoTextBox.Text) & " and tpregistro = 1 and dtexercicio = '" & Format(CDate(dataExercicioTextBox.Text), "MM/dd/yyyy") & "' and dtlotacao = '" & Format(CDate(dataLotacaoTextBox.Text), "MM/dd/yyyy") & "'")
                     If vLotacaoHistorico IsNot Nothing Then
                         rFuncaoAtual = vLotacaoHistorico.FuncaoAtual
                         rFuncaoComissaoAtual = vLotacaoHistorico.FuncaoComissaoAtual

@@ -56,13 +56,16 @@ Public Class LotacaoTests
             Preencher(f, 0, "03/02/2020", "14/02/2020")
             Assert.Equal("PROFESSOR", f.funcaoCargoDescricaoTextBox.Text)
             Assert.Empty(Dialogos.Capturar(Sub() f.continuarButton.PerformClick()))
-            Assert.Equal({"Deseja criar um histórico de lotação 'ATIVO' para esta lotação?"}, Dialogos.Capturar(Sub() X(f, "salvarButton").PerformClick()))
+            f.cargoFuncaoPrincipalCheckBox.Checked = True
+            Assert.Equal({"Confirma cadastro como função atual?", "Deseja criar um histórico de lotação 'ATIVO' para esta lotação?"}, Dialogos.Capturar(Sub() X(f, "salvarButton").PerformClick()))
             Dim lista = CType(f.lotacaoGridControl.DataSource, List(Of LotacaoHistorico))
             Assert.Equal({"1 - Lotação", "2 - Histórico"}, lista.Select(Function(l) l.TipoRegistro).OrderBy(Function(t) t))
             Assert.All(lista, Sub(l) Assert.Equal(("41 - PROFESSOR", #2/3/2020#, #2/14/2020#), (l.funcao, l.DataExercicio.Value, l.DataLotacao.Value)))
         End Using
         Assert.Equal(2, Valor(Of Integer)("SELECT COUNT(*) FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 230 AND FUNCAO = 41 AND DTEXERCICIO = '2020-02-03' AND DTLOTACAO = '2020-02-14'"))
         Assert.Equal(1, Valor(Of Integer)("SELECT SITUACAO FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 230 AND TPREGISTRO = 2"))
+        Assert.Equal(1, Valor(Of Integer)("SELECT FUNCAOATUAL FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 230 AND TPREGISTRO = 1"))
+        Assert.Equal(1, Valor(Of Integer)("SELECT COUNT(*) FROM AFPAI07 WHERE CODEMP = 16 AND ANO = 2023 AND MES = 7 AND CHAPA = 230 AND CGFUNCAO = 41 AND DataLotacao = '2020-02-14'"))
     End Sub
 
     <Fact>
