@@ -42,14 +42,30 @@ Public Class LotacaoHistorico
     Public Property FuncaoConfiancaAtual As String
     Public Property FUNCAOReadaptadaAtual As String
     Public Property cnpjCess As String
-    Public Property respRemun As String
+    Public Property respRemun As Boolean
     Public Property matricCed As String
     Public Property dtAdmCed As Date?
-    Public Property indRemunCargo As String
+    Public Property indRemunCargo As Boolean
     Public Property DtExercicioAnt As Date?
     Public Property DtLotacaoAnt As Date?
     Public Property Codigo As Integer
     Public Property DTEXERCICIO As Date?
     Public Property DTLOTACAO As Date?
     Public Property Valor As Decimal?
+    ' Dates read through the type map of LotacaoHistoricoBusiness: text is read in the program's culture.
+    Public WriteOnly Property DataExercicioTexto As Object
+        Set(valor As Object)
+            DataExercicio = CDate(valor)
+        End Set
+    End Property
+    Public WriteOnly Property DataLotacaoTexto As Object
+        Set(valor As Object)
+            DataLotacao = CDate(valor)
+        End Set
+    End Property
+    Public WriteOnly Property DataHistoricoTexto As Object
+        Set(valor As Object)
+            DataHistorico = CDate(valor)
+        End Set
+    End Property
 End Class
