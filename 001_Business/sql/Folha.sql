@@ -309,7 +309,7 @@ CREATE TABLE AFPAI03 (
     BaseCargoEfetivo BIT NULL,
     Siope INT NULL,
     ProporcionalFeriasLicencaPremio BIT NULL,
-    SalarioMaternidade DECIMAL(18,2) NULL,
+    SalarioMaternidade VARCHAR(255) NULL,
     NatRubr VARCHAR(255) NULL,
     CodIncCP VARCHAR(255) NULL,
     CodIncIRRF VARCHAR(255) NULL,

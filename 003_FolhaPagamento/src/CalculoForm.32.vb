@@ -403,7 +403,7 @@ limpar:
                 TabPage1.Enabled = True
                 TabPage2.Parent = Nothing
                 TabPage3.Parent = Nothing
-                TabControl.SelectTab(TabControl.TabCount - 3)
+                TabControl.SelectTab(TabPage1)
                 obrigacoesPatronaisCheckBox.CheckState = CheckState.Unchecked
                 obrigacoesPatronaisCheckBox.Enabled = False
                 adiantamentoSalarialButton.Enabled = True

@@ -87,4 +87,115 @@ Public Class DialogosCalculoTests
         Assert.Contains("CARLA COMPARA", File.ReadAllText(relatorio))
     End Sub
 
+    ' Company 43, June 2026, as the launcher's CALCULO button sets it but in movement 1: the screen
+    ' offers the advance (type 11) only outside the monthly movement 99. The advance item (table 19,
+    ' no incidences) and the monthly calculation (movement 99) of ANA (3000 - 330) and BRUNO (2000 - 220).
+    Private Shared Sub PreparaAdiantamento()
+        Call New Utils().AlimentaShared(43, 1, 2026, 6, "BW", False, 1)
+        For Each t In {"AFPAI03", "AFPAI07", "AFPAI09", "AFPAI12", "AFTAI10", "MOVIMENTO"}
+            Executar("DELETE FROM " & t & " WHERE CODEMP = 43")
+        Next
+        Executar("INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, DESDET, CodTab, INCINSS, INCRPPS, INCFGTS, INCIRRF, REMUN, VARIAVEL, VariavelFerias, VariavelLP, SalarioMaternidade, TetoConstitucional) " &
+                 "VALUES (43, 1, 2026, 6, 42, 'ADIANTAMENTO', 'ADIANTAMENTO SALARIAL', 19, 'N', 'N', 'N', 'N', 'N', 'N', 'N', 'N', 'Não', 0)")
+        For Each f In {New With {.c = 1, .n = "ANA", .v = 3000, .d = 330}, New With {.c = 2, .n = "BRUNO", .v = 2000, .d = 220}}
+            Executar($"INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (43, 1, {f.c}, {f.c}, '{f.n}')",
+                     $"INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID) VALUES (43, 1, 2026, 6, {f.c}, {f.c}, 0)",
+                     $"INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES) VALUES (43, 1, 2026, 6, 99, {f.c}, {f.c}, 1, 30, {f.v}), (43, 1, 2026, 6, 99, {f.c}, {f.c}, 501, 11, {f.d})")
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Type 11 fills in the advance item 42; the advance button opens the advance: each active
+    ''' employee with the net pay of the monthly calculation; a click on ANA advances her whole net
+    ''' pay, a value typed for BRUNO advances that; confirming creates the movement and writes each
+    ''' advance as a calculation row and a monthly entry.
+    ''' </summary>
+    <Fact>
+    Public Sub AdiantamentoGravaOsValoresEscolhidos()
+        PreparaAdiantamento()
+        Dim liquidos As List(Of String) = Nothing
+        Dim textos As List(Of String)
+        Using f As New CalculoForm
+            f.Show()
+            f.tipoCalculoTextBox.Text = "11"
+            Assert.Equal("ADIANTAMENTO SALARIAL", f.itemAdiantamentoDescricaoTextBox.Text)
+            f.dataPagamentoTextBox.Text = "20/06/2026"
+            f.dataFechamentoTextBox.Text = "20/06/2026"
+            Dim relogio As New Windows.Forms.Timer With {.Interval = 50}
+            AddHandler relogio.Tick, Sub()
+                                         Dim a = Application.OpenForms.OfType(Of AdiantamentoForm)().FirstOrDefault()
+                                         If a Is Nothing OrElse Not a.Visible Then Exit Sub
+                                         relogio.Stop()
+                                         Dim v = a.adiantamentoGridView
+                                         liquidos = Enumerable.Range(0, v.RowCount).Select(Function(i) CStr(v.GetRowCellValue(i, "Liquido"))).ToList()
+                                         v.FocusedRowHandle = 0
+                                         v.GetType().GetMethod("RaiseRowCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(v, {New DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs(MouseButtons.Left, 1, 0, 0, 0, a.colAdianta)})
+                                         v.FocusedRowHandle = 1
+                                         v.SetRowCellValue(1, "ValorAdiantado", "800")
+                                         CType(Privado(a, "confirmaButton"), ToolStripButton).PerformClick()
+                                     End Sub
+            relogio.Start()
+            textos = Dialogos.Capturar(Sub() f.adiantamentoSalarialButton.PerformClick())
+        End Using
+        Assert.Equal({"2.670,00", "1.780,00"}, liquidos)
+        Assert.Equal("Foram feitos 2 adiantamentos no total de R$ 3470.", textos.Last())
+        Dim gravados = Dapper.SqlMapper.Query(Of Decimal)((New Connection).banco, "SELECT VALVENDES FROM AFPAI12 WHERE CODEMP = 43 AND MOVTO = 1 AND CODVENDES = 42 ORDER BY CHAPA")
+        Assert.Equal({2670D, 800D}, gravados)
+        Dim lancados = Dapper.SqlMapper.Query(Of Decimal)((New Connection).banco, "SELECT VALVENDES FROM AFTAI10 WHERE CODEMP = 43 AND MOVTO = 1 AND CODVENDES = 42 ORDER BY CHAPA")
+        Assert.Equal({2670D, 800D}, lancados)
+        Assert.Equal(2, Dapper.SqlMapper.Query(Of Integer)((New Connection).banco, "SELECT Trabalhadores FROM MOVIMENTO WHERE CODEMP = 43 AND MOVTO = 1 AND IdTipoCalculo = 11").Single())
+    End Sub
+
+    ''' <summary>
+    ''' The advance is refused in the monthly movement 99 (type 11 is not offered), for an item with
+    ''' an incidence, and before the monthly calculation.
+    ''' </summary>
+    <Fact>
+    Public Sub AdiantamentoRecusadoForaDasCondicoes()
+        PreparaAdiantamento()
+        Call New Utils().AlimentaShared(43, 1, 2026, 6, "BW", False, 99)
+        Using f As New CalculoForm
+            f.Show()
+            f.tipoCalculoTextBox.Text = "11"
+            Assert.Equal({"", "", False}, {f.tipoCalculoDescricaoTextBox.Text, f.itemAdiantamentoTextBox.Text, f.TabPage1.Enabled})
+        End Using
+        ' Movement 1 without the monthly calculation, then the advance item given an INSS incidence.
+        Call New Utils().AlimentaShared(43, 1, 2026, 6, "BW", False, 1)
+        Executar("DELETE FROM AFPAI12 WHERE CODEMP = 43 AND MOVTO = 99")
+        Dim textos = Dialogos.Capturar(Sub()
+                                           Using f As New CalculoForm
+                                               f.Show()
+                                               f.tipoCalculoTextBox.Text = "11"
+                                               f.adiantamentoSalarialButton.PerformClick()
+                                               Executar("UPDATE AFPAI03 SET INCINSS = 'S' WHERE CODEMP = 43 AND CODVENDES = 42")
+                                               GetType(CalculoForm).GetMethod("itemAdiantamentoTextBox_LostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f.itemAdiantamentoTextBox, EventArgs.Empty})
+                                           End Using
+                                       End Sub)
+        Assert.Equal("Para geração do Adiantamento Salarial é necessário que a Folha Mensal tenha sido calculada.", textos.First())
+        Assert.Contains(textos, Function(t) t.StartsWith("Para calcular corretamente o Adiantamento"))
+        Assert.Empty(Application.OpenForms.OfType(Of AdiantamentoForm)())
+    End Sub
+
+    ''' <summary>
+    ''' The advance's own rules: nothing confirmed with no employee chosen; the half-earnings mode
+    ''' offers half of each employee's earnings; a value above the net pay is warned of but kept.
+    ''' </summary>
+    <Fact>
+    Public Sub AdiantamentoMetadeDosVencimentosEAvisos()
+        PreparaAdiantamento()
+        Using a As New AdiantamentoForm("20/06/2026", "20/06/2026", "11", "42", "ADIANTAMENTO SALARIAL")
+            a.Show()
+            Dim confirma = CType(Privado(a, "confirmaButton"), ToolStripButton)
+            Assert.Equal("Não há funcionários selecionados para fazer adiantamento!", Dialogos.Capturar(Sub() confirma.PerformClick()).Last())
+            a.vencimentoRadioButton.PerformClick()
+            Dim v = a.adiantamentoGridView
+            Assert.Equal({"1.500,00", "1.000,00"}, {v.GetRowCellValue(0, "ValorAdiantado"), v.GetRowCellValue(1, "ValorAdiantado")})
+            v.FocusedRowHandle = 1
+            Dim aviso = Dialogos.Capturar(Sub() v.SetRowCellValue(1, "ValorAdiantado", "2500")).Single()
+            Assert.StartsWith("Valor do adiantamento do funcionário: 2 - BRUNO, é maior que o valor de líquido.", aviso)
+            Assert.Equal({"SIM", "2500,00"}, {v.GetRowCellValue(1, "Adianta"), v.GetRowCellValue(1, "ValorAdiantado")})
+        End Using
+        Assert.Empty(Dapper.SqlMapper.Query(Of Decimal)((New Connection).banco, "SELECT VALVENDES FROM AFPAI12 WHERE CODEMP = 43 AND MOVTO = 1"))
+    End Sub
+
 End Class
