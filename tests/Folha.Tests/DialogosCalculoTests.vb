@@ -30,13 +30,16 @@ Public Class DialogosCalculoTests
     End Function
 
     ' Employee 9301 of company 61: salary and INSS in June, July and August 2026 (a raise in August)
-    ' and 8,5 overtime hours in August only.
+    ' and 8,5 overtime hours in August only; 9302 admitted in August.
     Private Shared Sub PreparaTresMeses()
         Call New Utils().AlimentaShared(61, 1, 2026, 8, "BW", False, 99)
-        Executar("DELETE FROM AFPAI12 WHERE CODEMP = 61 AND CHAPA = 9301", "DELETE FROM AFPAI07 WHERE CODEMP = 61 AND CHAPA = 9301",
-                 "DELETE FROM AFPAI09 WHERE CODEMP = 61 AND CHAPA = 9301", "DELETE FROM AFPAI03 WHERE CODEMP = 61 AND CODVENDES IN (481, 482, 581)",
+        Executar("DELETE FROM AFPAI12 WHERE CODEMP = 61 AND CHAPA IN (9301, 9302)", "DELETE FROM AFPAI07 WHERE CODEMP = 61 AND CHAPA IN (9301, 9302)",
+                 "DELETE FROM AFPAI09 WHERE CODEMP = 61 AND CHAPA IN (9301, 9302)", "DELETE FROM AFPAI03 WHERE CODEMP = 61 AND CODVENDES IN (481, 482, 581)",
                  "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (61, 1, 9301, 1, 'CARLA COMPARA')",
-                 "INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES) VALUES (61, 1, 2026, 8, 99, 9301, 1, 482, 8.5, 200)")
+                 "INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES) VALUES (61, 1, 2026, 8, 99, 9301, 1, 482, 8.5, 200)",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (61, 1, 9302, 2, 'DIEGO NOVO')",
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID) VALUES (61, 1, 2026, 8, 9302, 2, 0)",
+                 "INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES) VALUES (61, 1, 2026, 8, 99, 9302, 2, 481, 15, 1500)")
         For Each m In {6, 7, 8}
             Executar($"INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID) VALUES (61, 1, 2026, {m}, 9301, 1, 0)",
                      $"INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES) VALUES (61, 1, 2026, {m}, 481, 'SALARIO'), (61, 1, 2026, {m}, 482, 'HORA EXTRA'), (61, 1, 2026, {m}, 581, 'INSS')",
@@ -85,6 +88,33 @@ Public Class DialogosCalculoTests
             CType(Privado(compara, "imprimirButton"), ToolStripButton).PerformClick()
         End Using
         Assert.Contains("CARLA COMPARA", File.ReadAllText(relatorio))
+    End Sub
+
+    ''' <summary>
+    ''' The comparison steps to the next employee with a calculation (only August for one admitted
+    ''' then), refuses a code with no calculation, and its print refuses an inverted range.
+    ''' </summary>
+    <Fact>
+    Public Sub ComparaMesesNavegaERecusa()
+        PreparaTresMeses()
+        Using compara As New ComparaMesesForm With {.TipoCalc = "M", .IdTipoCalculo = "10", .CodigoFuncionario = "9301", .Ano = 2026, .Mes = 8}
+            compara.Show()
+            CType(Privado(compara, "proximoButton"), ToolStripButton).PerformClick()
+            Assert.Equal("DIEGO NOVO", compara.descricaoTextBox.Text)
+            Dim linhas = CType(compara.comparaGridControl.DataSource, IEnumerable(Of ComparaMeses)).ToList()
+            Assert.Equal({Nothing, Nothing, "1500,00"}, {linhas(0).ValorAntePenultimo, linhas(0).ValorAnterior, linhas(0).ValorAtual})
+            Dim codigo = CType(Privado(compara, "codigoTextBox"), TextBox)
+            codigo.Text = "9399"
+            Assert.Equal("Cálculo de funcionário não encontrado!", Dialogos.Capturar(Sub() compara.BuscaNome()).Single())
+            Assert.Equal("", codigo.Text)
+            Assert.Null(compara.comparaGridControl.DataSource)
+        End Using
+        Using imprimir As New ImprimirComparaForm With {.Ano = 2026, .Mes = 8}
+            imprimir.Show()
+            imprimir.funcionarioInicialTextBox.Text = "9302"
+            imprimir.funcionarioFinalTextBox.Text = "9301"
+            Assert.Equal("Funcionário inicial maior que o final!", Dialogos.Capturar(Sub() imprimir.imprimirButton.PerformClick()).Single())
+        End Using
     End Sub
 
     ' Company 43, June 2026, as the launcher's CALCULO button sets it but in movement 1: the screen
@@ -177,8 +207,9 @@ Public Class DialogosCalculoTests
     End Sub
 
     ''' <summary>
-    ''' The advance's own rules: nothing confirmed with no employee chosen; the half-earnings mode
-    ''' offers half of each employee's earnings; a value above the net pay is warned of but kept.
+    ''' The advance's own rules: nothing confirmed with no employee chosen; the list sorted by net
+    ''' pay; the half-earnings mode offers half of each employee's earnings; a value above the net
+    ''' pay is warned of but kept.
     ''' </summary>
     <Fact>
     Public Sub AdiantamentoMetadeDosVencimentosEAvisos()
@@ -187,8 +218,11 @@ Public Class DialogosCalculoTests
             a.Show()
             Dim confirma = CType(Privado(a, "confirmaButton"), ToolStripButton)
             Assert.Equal("Não há funcionários selecionados para fazer adiantamento!", Dialogos.Capturar(Sub() confirma.PerformClick()).Last())
-            a.vencimentoRadioButton.PerformClick()
             Dim v = a.adiantamentoGridView
+            a.liquidosRadioButton.Checked = True
+            Assert.Equal("BRUNO", v.GetRowCellValue(0, "Nome"))
+            a.numericaRadioButton.Checked = True
+            a.vencimentoRadioButton.PerformClick()
             Assert.Equal({"1.500,00", "1.000,00"}, {v.GetRowCellValue(0, "ValorAdiantado"), v.GetRowCellValue(1, "ValorAdiantado")})
             v.FocusedRowHandle = 1
             Dim aviso = Dialogos.Capturar(Sub() v.SetRowCellValue(1, "ValorAdiantado", "2500")).Single()
