@@ -122,9 +122,10 @@ Public Class DialogosCalculoTests
     ' no incidences) and the monthly calculation (movement 99) of ANA (3000 - 330) and BRUNO (2000 - 220).
     Private Shared Sub PreparaAdiantamento()
         Call New Utils().AlimentaShared(43, 1, 2026, 6, "BW", False, 1)
-        For Each t In {"AFPAI03", "AFPAI07", "AFPAI09", "AFPAI12", "AFTAI10", "MOVIMENTO"}
-            Executar("DELETE FROM " & t & " WHERE CODEMP = 43")
+        For Each t In {"AFPAI03", "AFPAI07", "AFPAI12", "AFTAI10", "MOVIMENTO"}
+            Executar("DELETE FROM " & t & " WHERE CODEMP = 43 AND ANO = 2026 AND MES = 6")
         Next
+        Executar("DELETE FROM AFPAI09 WHERE CODEMP = 43 AND CHAPA IN (1, 2)")
         Executar("INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, DESDET, CodTab, INCINSS, INCRPPS, INCFGTS, INCIRRF, REMUN, VARIAVEL, VariavelFerias, VariavelLP, SalarioMaternidade, TetoConstitucional) " &
                  "VALUES (43, 1, 2026, 6, 42, 'ADIANTAMENTO', 'ADIANTAMENTO SALARIAL', 19, 'N', 'N', 'N', 'N', 'N', 'N', 'N', 'N', 'Não', 0)")
         For Each f In {New With {.c = 1, .n = "ANA", .v = 3000, .d = 330}, New With {.c = 2, .n = "BRUNO", .v = 2000, .d = 220}}
