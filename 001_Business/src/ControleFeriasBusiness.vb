@@ -67,7 +67,7 @@ Public Class ControleFeriasBusiness
 
     Public Function GetControleFerias(codigo As Integer) As List(Of ControleFerias)
         Try
-            Return Banco.Query(Of ControleFerias)("SELECT AquisitivoInicial, Aquisitivofinal, LimitePagamento, FaltasInjustificadas, Afastado, Gozo, Pecunia, Saldo, Prescrito, can_conv AS Convocacao FROM ControleFerias WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND CHAPA = @Codigo ORDER BY AquisitivoInicial DESC",
+            Return Banco.Query(Of ControleFerias)("SELECT CHAPA AS Codigo, AquisitivoInicial, Aquisitivofinal, LimitePagamento, FaltasInjustificadas, Afastado, Gozo, Pecunia, Saldo, Prescrito, can_conv AS Convocacao FROM ControleFerias WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND CHAPA = @Codigo ORDER BY AquisitivoInicial DESC",
                                                   New With {Empresa, Firma, codigo}).ToList
         Catch ex As Exception
             MsgBox("Erro ao carregar Controle de Férias!", vbCritical)

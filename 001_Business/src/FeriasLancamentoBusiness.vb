@@ -64,8 +64,9 @@ Public Class FeriasLancamentoBusiness
     ''' </summary>
     Public Function SumFeriasLancamento(ByVal quer As String) As FeriasLancamento
         Try
-            Dim obj = banco.Query(Of FeriasLancamento)(quer).FirstOrDefault()
-            Return obj
+            ' The sums come back without column names, so they are read by position.
+            Dim soma = CType(banco.Query(quer).First(), IDictionary(Of String, Object)).Values.ToList()
+            Return New FeriasLancamento With {.Gozo = If(soma(0), 0), .Pecunia = If(soma.ElementAtOrDefault(1), 0)}
         Catch ex As Exception
             MsgBox("Erro ao listar lançamentos de Férias!", MsgBoxStyle.Critical, "SumFeriasLancamento")
             Return Nothing
@@ -97,8 +98,8 @@ Public Class FeriasLancamentoBusiness
 
     Public Function VerificaSaldoGozoPecunia(ByVal quer As String) As FeriasLancamento
         Try
-            Dim obj = banco.Query(Of FeriasLancamento)(quer).FirstOrDefault()
-            Return obj
+            Dim soma = CType(banco.Query(quer).First(), IDictionary(Of String, Object)).Values.ToList()
+            Return New FeriasLancamento With {.Gozo = If(soma(0), 0), .Pecunia = If(soma(1), 0)}
         Catch ex As Exception
             MsgBox("Erro ao Somar!", MsgBoxStyle.Critical, Nothing)
             Return Nothing

@@ -9,8 +9,8 @@ Partial Public Class ControleFeriasForm
         Dim blnExcluiu As Boolean
 
         If MsgBox("Tem certeza que deseja excluir o lançamento selecionado?", vbQuestion + vbYesNo, "Exclusão de Lançamento") = vbYes Then
-            DataIni = Format(inicialAquisitivoTextBox.Text, "MM/dd/yyyy")
-            feriasLancamentoList = New FeriasLancamentoBusiness().FeriasLancamentoList("Select * from TbcontroleFeriasLancamento where  codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = " & codigoTextBox.Text & " and aquisitivoinicial = '" & DataIni & "' and Item = " & Item)
+            DataIni = CDate(inicialAquisitivoTextBox.Text)
+            feriasLancamentoList = New FeriasLancamentoBusiness().FeriasLancamentoList("Select * from TbcontroleFeriasLancamento where  codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = " & codigoTextBox.Text & " and aquisitivoinicial = '" & Format(DataIni, "MM/dd/yyyy") & "' and Item = " & Item)
             If feriasLancamentoList.Count = 0 Then
                 MsgBox("Selecione um registro para excluir.", vbInformation)
                 Exit Sub
@@ -26,9 +26,9 @@ Partial Public Class ControleFeriasForm
             Else : ano = Year(feriasLancamentoList(0).DataPagamento)
             End If
 
-            inicioGozoDate = Format(inicioGozoTextBox.Text, "MM/dd/yyyy")
-            blnExcluiu = New FeriasLancamentoBusiness().Delete("DELETE FROM TbControleFeriasLancamento where codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = " & codigoTextBox.Text & " and aquisitivoinicial = '" & DataIni & "' and Item = " & Item & " and gozoinicial = '" & inicioGozoDate & "'")
-            blnExcluiu = New TbControleFeriasBusiness().Delete("DELETE FROM Tb_ControleFerias_cc where codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = " & codigoTextBox.Text & " and aquisitivoinicial = '" & DataIni & "'")
+            inicioGozoDate = CDate(inicioGozoTextBox.Text)
+            blnExcluiu = New FeriasLancamentoBusiness().Delete("DELETE FROM TbControleFeriasLancamento where codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = " & codigoTextBox.Text & " and aquisitivoinicial = '" & Format(DataIni, "MM/dd/yyyy") & "' and Item = " & Item & " and gozoinicial = '" & Format(inicioGozoDate, "MM/dd/yyyy") & "'")
+            blnExcluiu = New TbControleFeriasBusiness().Delete("DELETE FROM Tb_ControleFerias_cc where codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = " & codigoTextBox.Text & " and aquisitivoinicial = '" & Format(DataIni, "MM/dd/yyyy") & "'")
             blnExcluiu = New LancamentoMensalBusiness().DeleteCF("DELETE FROM AFTAI10 WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND ANO = " & ano & " AND MES = " & mes & " AND CHAPA = " & codigoTextBox.Text & " AND MOVTO = " & Movimento & " AND (CODTAB = 29 OR CODTAB = 30 OR CODTAB = 31)")
 
             If Not blnExcluiu Then
@@ -123,7 +123,7 @@ Partial Public Class ControleFeriasForm
                     End If
                 End If
                 Deletou = New ControleFeriasBusiness().Delete("delete from ControleFerias where chapa = " & Me.codigoTextBox.Text & " and day(aquisitivoinicial) = " & Convert.ToDateTime(Me.inicialAquisitivoTextBox.Text).Day & " and month(aquisitivoinicial) = " & Month(CDate(Me.inicialAquisitivoTextBox.Text)) & " and year(aquisitivoinicial) = " & Year(CDate(Me.inicialAquisitivoTextBox.Text)) & " and day(aquisitivofinal) = " & Convert.ToDateTime(Me.finalAquisitivoTextBox.Text).Day & " and month(aquisitivofinal) = " & Month(CDate(Me.finalAquisitivoTextBox.Text)) & " and year(aquisitivofinal) = " & Year(CDate(Me.finalAquisitivoTextBox.Text)))
-                Deletou = New FeriasLancamentoBusiness().Delete("Delete from TbControleFeriasLancamento where codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = " & Me.codigoTextBox.Text & " and aquisitivoinicial = '" & Format(Me.inicialAquisitivoTextBox.Text, "MM/dd/yyyy") & "' and day(aquisitivofinal) = " & Convert.ToDateTime(Me.finalAquisitivoTextBox.Text).Day & " and month(aquisitivofinal) = " & Month(CDate(Me.finalAquisitivoTextBox.Text)) & " and year(aquisitivofinal) = " & Year(CDate(Me.finalAquisitivoTextBox.Text)))
+                Deletou = New FeriasLancamentoBusiness().Delete("Delete from TbControleFeriasLancamento where codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = " & Me.codigoTextBox.Text & " and aquisitivoinicial = '" & Format(CDate(Me.inicialAquisitivoTextBox.Text), "MM/dd/yyyy") & "' and day(aquisitivofinal) = " & Convert.ToDateTime(Me.finalAquisitivoTextBox.Text).Day & " and month(aquisitivofinal) = " & Month(CDate(Me.finalAquisitivoTextBox.Text)) & " and year(aquisitivofinal) = " & Year(CDate(Me.finalAquisitivoTextBox.Text)))
                 If Not Deletou Then
                     MsgBox("Erro ao Deletar!", vbCritical)
                     Exit Sub

@@ -28,7 +28,7 @@ Partial Public Class ControleFeriasForm
         If aquisitivoInicialPeriodoAquiTextBox.Text <> "" And aquisitivoFinalPeriodoAquiTextBox.Text <> "" Then
             Dim controleFeriasBusiness As New Business.ControleFeriasBusiness
             Dim ret As Boolean
-            ret = controleFeriasBusiness.Insert("INSERT INTO ControleFerias(CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, AquisitivoInicial, AquisitivoFinal,LimitePagamento,Saldo,FaltasInjustificadas,Afastado) VALUES (" & [Shared].Empresa & ", " & [Shared].Firma & ", " & [Shared].Ano & ", " & [Shared].Mes & ", " & CInt(Me.codigoTextBox.Text) & ", " & CInt(Me.digitoTextBox.Text) & ", '" & Replace(Format(Me.aquisitivoInicialPeriodoAquiTextBox.Text, "MM/dd/yyyy"), "'", "''") & "', '" & Replace(Format(Me.aquisitivoFinalPeriodoAquiTextBox.Text, "MM/dd/yyyy"), "'", "''") & "', '" & Replace(Format(Me.limitePagaPeriAquiTextBox.Text, "MM/dd/yyyy"), "'", "''") & "', " & 30 & "," & 0 & "," & 0 & ")")
+            ret = controleFeriasBusiness.Insert("INSERT INTO ControleFerias(CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, AquisitivoInicial, AquisitivoFinal,LimitePagamento,Saldo,FaltasInjustificadas,Afastado) VALUES (" & [Shared].Empresa & ", " & [Shared].Firma & ", " & [Shared].Ano & ", " & [Shared].Mes & ", " & CInt(Me.codigoTextBox.Text) & ", " & CInt(Me.digitoTextBox.Text) & ", '" & Replace(Format(CDate(Me.aquisitivoInicialPeriodoAquiTextBox.Text), "MM/dd/yyyy"), "'", "''") & "', '" & Replace(Format(CDate(Me.aquisitivoFinalPeriodoAquiTextBox.Text), "MM/dd/yyyy"), "'", "''") & "', '" & Replace(Format(CDate(Me.limitePagaPeriAquiTextBox.Text), "MM/dd/yyyy"), "'", "''") & "', " & 30 & "," & 0 & "," & 0 & ")")
             AtualizaADO()
             Me.Enabled = True
 

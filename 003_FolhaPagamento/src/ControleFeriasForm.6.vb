@@ -31,13 +31,13 @@ Partial Public Class ControleFeriasForm
         Dim vintegral As Object
 
         Dim cpgto As String = "01" & "/" & competenciaCalculoTextBox.Text
-        Dim dvalow As DateTime = inicialAquisitivoTextBox.Text
-        Dim dvalop As DateTime = finalAquisitivoTextBox.Text
-        Dim derfio As DateTime = inicioGozoTextBox.Text
-        Dim derftw As DateTime = finalGozoTextBox.Text
+        Dim dvalow As String = Format(CDate(inicialAquisitivoTextBox.Text), "MM/dd/yyyy")
+        Dim dvalop As String = Format(CDate(finalAquisitivoTextBox.Text), "MM/dd/yyyy")
+        Dim derfio As String = Format(CDate(inicioGozoTextBox.Text), "MM/dd/yyyy")
+        Dim derftw As String = Format(CDate(finalGozoTextBox.Text), "MM/dd/yyyy")
 
         Dim dpgto As String = Format(CDate(cpgto), "MM/dd/yyyy")
-        Dim ddtcom As Object = IIf(dataComunicacaoTextBox.Text = "", Nothing, Replace(Format(dataComunicacaoTextBox.Text, "MM/dd/yyyy"), "'", "''"))
+        Dim ddtcom As Object = If(dataComunicacaoTextBox.Text = "", Nothing, Replace(Format(CDate(dataComunicacaoTextBox.Text), "MM/dd/yyyy"), "'", "''"))
         Dim varmesp As String = Mid(dpgto, 1, 2)
         Dim varanop As Integer = Year(dpgto)
         Dim aferias As New FirmaBusiness
@@ -63,7 +63,7 @@ Partial Public Class ControleFeriasForm
                             MsgBox("Não foi encontrado o item com código de tabela (34 - 1/3 de Férias (Secundário)), se já existe o item criado apenas redefina o código de tabela para (34)!", MsgBoxStyle.Information)
                             Exit Sub
                         End If
-                        Dim tercoSecuandario = New FeriasLancamentoBusiness().GetFeriasLancamento1(codigo, dvalow, derfio)
+                        Dim tercoSecuandario = New FeriasLancamentoBusiness().GetFeriasLancamento1(codigo, CDate(inicialAquisitivoTextBox.Text), CDate(inicioGozoTextBox.Text))
 
                         If tercoSecuandario Is Nothing Then
 
@@ -553,7 +553,7 @@ foradoif:
 
         AtualizaSaldo()
 
-        LerLancamento(codigo, dvalow, dvalop)
+        LerLancamento(codigo, CDate(inicialAquisitivoTextBox.Text), CDate(finalAquisitivoTextBox.Text))
 
 
         If verificadoCheckBox.CheckState = CheckState.Checked Then

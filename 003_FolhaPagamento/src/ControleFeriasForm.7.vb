@@ -5,7 +5,7 @@ Partial Public Class ControleFeriasForm
     Public Function AtualizaSaldo()
 
         Try
-            DataIni = Format(inicialAquisitivoTextBox.Text, "MM/dd/yyyy")
+            DataIni = CDate(inicialAquisitivoTextBox.Text)
 
             Dim chapa As Long = Long.Parse(codigoTextBox.Text, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.InvariantCulture)
 
@@ -17,19 +17,19 @@ Partial Public Class ControleFeriasForm
             DataFim = Format(inicioGozoTextBox.Text, "MM/dd/yyyy")
 
             Dim ferLancamento As FeriasLancamento
-            ferLancamento = (New FeriasLancamentoBusiness()).VerificaSaldoGozoPecunia("select sum(Gozo) ,sum(Pecunia) from TbControleFeriaslancamento where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & chapa & " and aquisitivoinicial = '" & DataIni & "'")
+            ferLancamento = (New FeriasLancamentoBusiness()).VerificaSaldoGozoPecunia("select sum(Gozo) ,sum(Pecunia) from TbControleFeriaslancamento where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & chapa & " and aquisitivoinicial = '" & Format(DataIni, "MM/dd/yyyy") & "'")
 
             Dim contFerias As ControleFerias
-            contFerias = (New ControleFeriasBusiness()).VerificaContFerias("select FaltasInjustificadas, Afastado, Saldo, AquisitivoFinal from ControleFerias where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & chapa & " and aquisitivoinicial = '" & (DataIni) & "'")
+            contFerias = (New ControleFeriasBusiness()).VerificaContFerias("select FaltasInjustificadas, Afastado, Saldo, AquisitivoFinal from ControleFerias where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & chapa & " and aquisitivoinicial = '" & Format(DataIni, "MM/dd/yyyy") & "'")
 
             Dim TbControleFer As Business.TbControleFerias
-            TbControleFer = (New TbControleFeriasBusiness()).VerificaSaldoDias("select sum(dias) from tb_controleferias_cc where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & chapa & " and aquisitivoinicial = '" & DataIni & "'")
+            TbControleFer = (New TbControleFeriasBusiness()).VerificaSaldoDias("select sum(dias) from tb_controleferias_cc where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & chapa & " and aquisitivoinicial = '" & Format(DataIni, "MM/dd/yyyy") & "'")
 
             Dim faltaa As New AfastamentoBusiness
             Dim jsChapra As List(Of Business.Afastamento)
 
             Dim diasAfa As Integer = 0
-            jsChapra = faltaa.VerificaAuxilioControleFerias("SELECT Inicio,Retorno FROM afpai99 WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND CHAPA = " & codigo & " AND Ferias = 2 AND (CODMOT = 10 OR CODMOT = 20 OR CODMOT = 40) AND (( inicio < '" & (DataIni) & "' AND retorno > '" & Format(contFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( inicio BETWEEN '" & (DataIni) & "' AND '" & Format(contFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( retorno BETWEEN '" & (DataIni) & "' AND '" & Format(contFerias.Aquisitivofinal, "MM/dd/yyyy") & "' )) ORDER BY codigo")
+            jsChapra = faltaa.VerificaAuxilioControleFerias("SELECT Inicio,Retorno FROM afpai99 WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND CHAPA = " & codigo & " AND Ferias = 2 AND (CODMOT = 10 OR CODMOT = 20 OR CODMOT = 40) AND (( inicio < '" & Format(DataIni, "MM/dd/yyyy") & "' AND retorno > '" & Format(contFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( inicio BETWEEN '" & Format(DataIni, "MM/dd/yyyy") & "' AND '" & Format(contFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( retorno BETWEEN '" & Format(DataIni, "MM/dd/yyyy") & "' AND '" & Format(contFerias.Aquisitivofinal, "MM/dd/yyyy") & "' )) ORDER BY codigo")
             'define uma variável para receber o total de dias de afastamento
             diasAfa = 0
 
@@ -132,7 +132,7 @@ Partial Public Class ControleFeriasForm
             Dim blnSaldo As Boolean
             ' Uses the same company, firm, chapa and period-start keys as the reads, so only that
             ' period's row changes.
-            blnSaldo = (New ControleFeriasBusiness()).Update("update ControleFerias set Gozo =  " & novagozo & " ,Pecunia = " & novoPecunia & ",can_conv=" & cona & ", Saldo = " & novasaldo & " WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND CHAPA = " & chapa & " AND AQUISITIVOINICIAL = '" & DataIni & "'")
+            blnSaldo = (New ControleFeriasBusiness()).Update("update ControleFerias set Gozo =  " & novagozo & " ,Pecunia = " & novoPecunia & ",can_conv=" & cona & ", Saldo = " & novasaldo & " WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND CHAPA = " & chapa & " AND AQUISITIVOINICIAL = '" & Format(DataIni, "MM/dd/yyyy") & "'")
             If blnSaldo = False Then
                 MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
                 Exit Function

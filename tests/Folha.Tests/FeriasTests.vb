@@ -43,36 +43,51 @@ Public Class FeriasTests
         Executa("INSERT INTO ControleFerias (CODEMP, CODFIRMA, CHAPA, DIGITO, AquisitivoInicial, Aquisitivofinal, LimitePagamento, FaltasInjustificadas, Afastado, Gozo, Pecunia, Saldo) VALUES (45, 1, 1, 1, '2022-02-01', '2023-01-31', '2023-12-31', 0, 0, 0, 0, 30)")
     End Sub
 
-    Private Shared Function Botao(f As Form, nome As String) As ToolStripItem
-        Return CType(f.Controls.Find("botoesToolStrip", True)(0), ToolStrip).Items(nome)
+    Private Shared Function Botao(f As Form, nome As String, Optional barra As String = "botoesToolStrip") As ToolStripItem
+        Return CType(f.Controls.Find(barra, True)(0), ToolStrip).Items(nome)
     End Function
 
-    Private Shared Function Salva() As List(Of String)
+    Private Shared Function Periodos() As List(Of ControleFerias)
+        Return Dapper.SqlMapper.Query(Of ControleFerias)((New Connection).banco, "SELECT AquisitivoInicial, Gozo, Pecunia, Saldo FROM ControleFerias WHERE CODEMP = 45 AND CHAPA = 1 ORDER BY AquisitivoInicial").ToList()
+    End Function
+
+    ''' <summary>Opens the screen as the launcher does, runs the steps and closes it.</summary>
+    Private Shared Sub Abre(passos As Action(Of ControleFeriasForm))
         Dim f As New ControleFeriasForm
         Try
             f.Show()
             Assert.Equal("1", f.codigoTextBox.Text)
-            Dim textos = Dialogos.Capturar(Sub() Botao(f, "novoButton").PerformClick())
-            f.inicioGozoTextBox.Text = "01/03/2023"
-            f.finalGozoTextBox.Text = "30/03/2023"
-            f.gozoTextBox.Text = "30"
-            f.pecuniaTextBox.Text = "0"
-            f.competenciaCalculoTextBox.Text = "03/2023"
-            textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "salvarButton").PerformClick()))
-            Return textos
+            passos(f)
         Finally
             f.Close() : f.Dispose()
         End Try
+    End Sub
+
+    ''' <summary>A new entry of gozo days from 01/03/2023, paid in 03/2023.</summary>
+    Private Shared Function Salva(f As ControleFeriasForm, Optional gozo As Integer = 30) As List(Of String)
+        Dim textos = Dialogos.Capturar(Sub() Botao(f, "novoButton").PerformClick())
+        f.inicioGozoTextBox.Text = "01/03/2023"
+        f.finalGozoTextBox.Text = New Date(2023, 3, gozo).ToString("dd/MM/yyyy")
+        f.gozoTextBox.Text = gozo
+        f.pecuniaTextBox.Text = "0"
+        f.competenciaCalculoTextBox.Text = "03/2023"
+        f.tipoComboBox.SelectedIndex = 0
+        textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "salvarButton").PerformClick()))
+        Return textos
     End Function
 
     <Fact>
     Public Sub SalvaAsFeriasDoPeriodo()
         Prepara(1)
-        Dim textos = Salva()
+        Dim textos As List(Of String) = Nothing
+        Abre(Sub(f) textos = Salva(f))
         Assert.Empty(textos)
         Dim l = Lancamentos().Single()
         Assert.Equal(30, CInt(l.Gozo))
         Assert.Equal(7, l.Item)
+        ' Dates go out as MM/dd/yyyy: the entry keeps its period and start.
+        Assert.Equal(New Date(2022, 2, 1), l.aquisitivoInicial.Value)
+        Assert.Equal(New Date(2023, 3, 1), l.gozoInicial.Value)
         ' The 30 days go to the month's entries under the 1/3 item (table code 29).
         Dim horas = Dapper.SqlMapper.Query(Of Double)((New Connection).banco, "SELECT HVENDES FROM AFTAI10 WHERE CODEMP = 45 AND CHAPA = 1 AND CODVENDES = 7 AND CODTAB = 29 AND ANO = 2023 AND MES = 3").Single()
         Assert.Equal(30.0, horas)
@@ -81,8 +96,49 @@ Public Class FeriasTests
     <Fact>
     Public Sub RecusaSemLancamentoAutomatico()
         Prepara(0)
-        Dim textos = Salva()
+        Dim textos As List(Of String) = Nothing
+        Abre(Sub(f) textos = Salva(f))
         Assert.Contains(textos, Function(t) t.Contains("Lançamento de Férias Automático"))
         Assert.Empty(Lancamentos())
+    End Sub
+
+    ''' <summary>
+    ''' The period is picked in its grid; 20 days taken leave 10, and deleting the entry gives the
+    ''' 30 days back and removes its month entry.
+    ''' </summary>
+    <Fact>
+    Public Sub SaldoDoPeriodoAposSalvarEExcluir()
+        Prepara(1)
+        Abre(Sub(f)
+                 Dim g = f.controleGridControl.Controls.OfType(Of DataGridView)().First()
+                 Dim col = g.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Name = "colSaldo").Index
+                 g.CurrentCell = g(col, 0)
+                 GetType(DataGridView).GetMethod("OnCellMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New DataGridViewCellMouseEventArgs(col, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+                 Assert.Empty(Salva(f, 20))
+                 Dim p = Periodos().Single()
+                 Assert.Equal({20, 0, 10}, {p.Gozo, p.Pecunia, p.Saldo})
+                 Assert.Equal(1, f.lancamentoGridView.RowCount)
+                 Assert.Empty(Dialogos.Capturar(Sub() Botao(f, "excluirButton").PerformClick()).Skip(1))
+             End Sub)
+        Dim q = Periodos().Single()
+        Assert.Equal({0, 0, 30}, {q.Gozo, q.Pecunia, q.Saldo})
+        Assert.Empty(Lancamentos())
+        Assert.Equal(0, Dapper.SqlMapper.Query(Of Integer)((New Connection).banco, "SELECT COUNT(*) FROM AFTAI10 WHERE CODEMP = 45").Single())
+    End Sub
+
+    ''' <summary>Including an acquisition period adds it with 30 days and shows it first in the grid.</summary>
+    <Fact>
+    Public Sub IncluiPeriodoAquisitivo()
+        Prepara(1)
+        Abre(Sub(f)
+                 f.aquisitivoInicialPeriodoAquiTextBox.Text = "01/02/2023"
+                 f.aquisitivoFinalPeriodoAquiTextBox.Text = "31/01/2024"
+                 f.limitePagaPeriAquiTextBox.Text = "31/12/2024"
+                 Botao(f, "gravarPeriodoAquiButton", "ToolStrip4").PerformClick()
+                 Assert.Equal(New Date(2023, 2, 1), f.controleGridView.GetRowCellValue(0, "AquisitivoInicial"))
+             End Sub)
+        Dim p = Periodos()
+        Assert.Equal({New Date(2022, 2, 1), New Date(2023, 2, 1)}, p.Select(Function(x) x.AquisitivoInicial.Value))
+        Assert.Equal(30, p(1).Saldo)
     End Sub
 End Class
