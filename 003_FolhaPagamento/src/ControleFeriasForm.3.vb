@@ -61,7 +61,7 @@ Partial Public Class ControleFeriasForm
 
             controleList = New ControleFeriasBusiness().GetControleFerias(controle.Codigo)
 
-            If controleList IsNot Nothing Then
+            If controleList.Count > 0 Then
 
                 ' This uses element 0 in the order the list is returned, before the descending
                 ' sort below.

@@ -91,6 +91,7 @@ Partial Public Class ControleFeriasForm
 
                 Dim faltas As Boolean = True
                 ATUALIZA_FALTAS(benef.Codigo, faltas)
+                codigo = benef.Codigo
 
                 BuscaAquisitivo()
                 If msg = "S" Then
@@ -110,10 +111,10 @@ Partial Public Class ControleFeriasForm
                     End If
                     GoTo ProxFeriasColetivo
                 End If
-                Dim coletivoGozoInicial As String = Format(inicioGozoColetivoTextBox.Text, "MM/dd/yyyy")
-                Dim coletivoGozoFinal As String = Format(finalGozoColetivoTextBox.Text, "MM/dd/yyyy")
-                Dim coletivoPrevisaoPagamento = IIf(previsaoPagamentoTextBox.Text = "", "Null", Format(previsaoPagamentoTextBox.Text, "MM/dd/yyyy"))
-                Dim coletivoDataConcessaoComunicanda = IIf(dataComuColetivoTextBox.Text = "", "Null", Format(dataComuColetivoTextBox.Text, "MM/dd/yyyy"))
+                Dim coletivoGozoInicial As String = Format(CDate(inicioGozoColetivoTextBox.Text), "MM/dd/yyyy")
+                Dim coletivoGozoFinal As String = Format(CDate(finalGozoColetivoTextBox.Text), "MM/dd/yyyy")
+                Dim coletivoPrevisaoPagamento = IIf(previsaoPagamentoTextBox.Text = "", "Null", Format(CDate(previsaoPagamentoTextBox.Text), "MM/dd/yyyy"))
+                Dim coletivoDataConcessaoComunicanda = IIf(dataComuColetivoTextBox.Text = "", "Null", Format(CDate(dataComuColetivoTextBox.Text), "MM/dd/yyyy"))
 
                 sepColetivo = Mid(coletivoPrevisaoPagamento, 1, 2)
                 anoColetivo = Year(coletivoPrevisaoPagamento)
@@ -161,7 +162,7 @@ Partial Public Class ControleFeriasForm
                                 GoTo ProxFeriasColetivo
                             End If
                             If SaldoC > 0 Then
-                                If (New FeriasLancamentoBusiness).Insert("INSERT INTO TbControleFeriasLancamento(CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, Item, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS, AFASTADO, GozoInicial, GozoFinal, Gozo, Pecunia, DataPagamento, DataComunicacao, TipoConcessao, Integral,maquina,usuario,datahora,Portaria, coletivo) VALUES (" & [Shared].Empresa & ", " & [Shared].Firma & ", " & anoColetivo & ", " & sepColetivo & ", " & benef.Codigo & ", " & benef.DIGITO & ", " & ItemLanc & ", '" & aquisitivoInicial & "', '" & aquisitivoFinal & "', '" & TextoSql(Format(previsaoPagamentoTextBox.Text, "MM/dd/yyyy")) & "', " & 0 & ", " & 0 & ", '" & TextoSql(coletivoGozoInicial) & "', '" & Format(DateAdd("d", SaldoC - 1, inicioGozoColetivoTextBox.Text), "MM/dd/yyyy") & "', " & SaldoC & ", " & NumeroSql(pecuniaColetivoTextBox.Text) & ", '" & TextoSql(coletivoPrevisaoPagamento) & "', '" & TextoSql(coletivoDataConcessaoComunicanda) & "', '" & TextoSql(coletivoSEP(0)) & "','" & IIf(Integral, "", "Sim") & "','" & System.Environment.MachineName & "','" & [Shared].Usuario & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & TextoSql(portariaTextBox.Text) & "', 1)") = False Then
+                                If (New FeriasLancamentoBusiness).Insert("INSERT INTO TbControleFeriasLancamento(CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, Item, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS, AFASTADO, GozoInicial, GozoFinal, Gozo, Pecunia, DataPagamento, DataComunicacao, TipoConcessao, Integral,maquina,usuario,datahora,Portaria, coletivo) VALUES (" & [Shared].Empresa & ", " & [Shared].Firma & ", " & anoColetivo & ", " & sepColetivo & ", " & benef.Codigo & ", " & benef.DIGITO & ", " & ItemLanc & ", '" & aquisitivoInicial & "', '" & aquisitivoFinal & "', '" & TextoSql(Format(CDate(previsaoPagamentoTextBox.Text), "MM/dd/yyyy")) & "', " & 0 & ", " & 0 & ", '" & TextoSql(coletivoGozoInicial) & "', '" & Format(DateAdd("d", SaldoC - 1, inicioGozoColetivoTextBox.Text), "MM/dd/yyyy") & "', " & SaldoC & ", " & NumeroSql(pecuniaColetivoTextBox.Text) & ", '" & TextoSql(coletivoPrevisaoPagamento) & "', '" & TextoSql(coletivoDataConcessaoComunicanda) & "', '" & TextoSql(coletivoSEP(0)) & "','" & IIf(Integral, "", "Sim") & "','" & System.Environment.MachineName & "','" & [Shared].Usuario & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & TextoSql(portariaTextBox.Text) & "', 1)") = False Then
                                     MsgBox("Erro ao salvar!", vbCritical)
                                     Exit Sub
                                 Else
@@ -187,16 +188,16 @@ Partial Public Class ControleFeriasForm
                                 End If
                             End If
                         Else
-                            If (New FeriasLancamentoBusiness).Insert("INSERT INTO TbControleFeriasLancamento(CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, Item, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS, AFASTADO, GozoInicial, GozoFinal, Gozo, Pecunia, DataPagamento, DataComunicacao, TipoConcessao, Integral,maquina,usuario,datahora,Portaria, coletivo) VALUES (" & [Shared].Empresa & ", " & [Shared].Firma & ", " & anoColetivo & ", " & sepColetivo & ", " & benef.Codigo & ", " & benef.DIGITO & ", " & codTab & ", '" & aquisitivoInicial & "', '" & aquisitivoFinal & "', '" & TextoSql(Format(previsaoPagamentoTextBox.Text, "MM/dd/yyyy")) & "', " & 0 & ", " & 0 & ", '" & TextoSql(coletivoGozoInicial) & "', '" & TextoSql(coletivoGozoFinal) & "', " & NumeroSql(gozoColetivoTextBox.Text) & ", " & NumeroSql(pecuniaColetivoTextBox.Text) & ", '" & TextoSql(coletivoPrevisaoPagamento) & "', '" & TextoSql(coletivoDataConcessaoComunicanda) & "', '" & TextoSql(coletivoSEP(0)) & "','" & IIf(Integral = True And verificaGozo = 0, "", "Sim") & "','" & System.Environment.MachineName & "','" & [Shared].Usuario & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & TextoSql(portariaTextBox.Text) & "', 1)") = False Then
+                            If (New FeriasLancamentoBusiness).Insert("INSERT INTO TbControleFeriasLancamento(CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, Item, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS, AFASTADO, GozoInicial, GozoFinal, Gozo, Pecunia, DataPagamento, DataComunicacao, TipoConcessao, Integral,maquina,usuario,datahora,Portaria, coletivo) VALUES (" & [Shared].Empresa & ", " & [Shared].Firma & ", " & anoColetivo & ", " & sepColetivo & ", " & benef.Codigo & ", " & benef.DIGITO & ", " & ItemLanc & ", '" & aquisitivoInicial & "', '" & aquisitivoFinal & "', '" & TextoSql(Format(CDate(previsaoPagamentoTextBox.Text), "MM/dd/yyyy")) & "', " & 0 & ", " & 0 & ", '" & TextoSql(coletivoGozoInicial) & "', '" & TextoSql(coletivoGozoFinal) & "', " & NumeroSql(gozoColetivoTextBox.Text) & ", " & NumeroSql(pecuniaColetivoTextBox.Text) & ", '" & TextoSql(coletivoPrevisaoPagamento) & "', '" & TextoSql(coletivoDataConcessaoComunicanda) & "', '" & TextoSql(coletivoSEP(0)) & "','" & IIf(Integral = True And verificaGozo = 0, "", "Sim") & "','" & System.Environment.MachineName & "','" & [Shared].Usuario & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & TextoSql(portariaTextBox.Text) & "', 1)") = False Then
                                 MsgBox("Erro ao salvar!", vbCritical)
                                 Exit Sub
                             End If
 
                             If Integral = False Then
-                                Dim AFTAI10Lista As List(Of LancamentoMensal)
-                                AFTAI10Lista = New LancamentoMensalBusiness().LancamentoList("Select count(*) from AFTAI10 where Codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and ano= " & anoColetivo & " and mes = " & sepColetivo & " and chapa = " & benef.Codigo & " and codvendes = " & codTab & "")
+                                Dim AFTAI10Lista As Integer
+                                AFTAI10Lista = New ControleFeriasBusiness().ContarContFerias("Select count(*) from AFTAI10 where Codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and ano= " & anoColetivo & " and mes = " & sepColetivo & " and chapa = " & benef.Codigo & " and codvendes = " & codTab & "")
 
-                                If AFTAI10Lista.Count = 0 Then
+                                If AFTAI10Lista = 0 Then
                                     Dim data_comp2 As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
                                     If (New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, coletivo, Usuario, Maquina, Datahora) VALUES (" & [Shared].Empresa & ", " & [Shared].Firma & ", " & anoColetivo & ", " & sepColetivo & ", " & codTab & ", " & benef.Codigo & ", " & benef.DIGITO & ", " & IIf(pagarIntegralColetivoCheckBox.Checked = True, SaldoC, NumeroSql(gozoColetivoTextBox.Text)) & ", " & [Shared].Movimento & ", " & 29 & ", 1" & ",'" & [Shared].Usuario & "'" & ", '" & System.Environment.MachineName & "'" & ", '" & data_comp2 & "')")) = False Then
                                         MsgBox("Erro ao salvar!", vbCritical)
@@ -224,6 +225,9 @@ ProxFeriasColetivo:
             MsgBox("Lançamento de férias coletivo efetuado com sucesso!", vbInformation)
         Catch ex As Exception
 
+        Finally
+            ' The routines above read the employee from codigo; the screen's own one comes back.
+            codigo = Val(codigoTextBox.Text)
         End Try
     End Sub
 

@@ -33,7 +33,7 @@ Public Class FeriasTests
     End Function
 
     Private Shared Sub Prepara(automatica As Integer)
-        For Each t In {"AFPAI02", "AFPAI03", "AFPAI07", "AFPAI09", "AFPAI99", "ControleFerias", "TbControleFeriasLancamento", "AFTAI10"}
+        For Each t In {"AFPAI02", "AFPAI03", "AFPAI06", "AFPAI07", "AFPAI09", "AFPAI99", "ControleFerias", "TbControleFeriasLancamento", "AFTAI10"}
             Executa("DELETE FROM " & t & " WHERE CODEMP = 45")
         Next
         Executa("INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA, feriasaut) VALUES (45, 1, 2023, 3, 'PREFEITURA', " & automatica & ")")
@@ -126,10 +126,11 @@ Public Class FeriasTests
         Assert.Equal(0, Dapper.SqlMapper.Query(Of Integer)((New Connection).banco, "SELECT COUNT(*) FROM AFTAI10 WHERE CODEMP = 45").Single())
     End Sub
 
-    ''' <summary>Including an acquisition period adds it with 30 days and shows it first in the grid.</summary>
+    ''' <summary>The screen opens on an employee with no acquisition period yet, and one can be included with 30 days.</summary>
     <Fact>
     Public Sub IncluiPeriodoAquisitivo()
         Prepara(1)
+        Executa("DELETE FROM ControleFerias WHERE CODEMP = 45")
         Abre(Sub(f)
                  f.aquisitivoInicialPeriodoAquiTextBox.Text = "01/02/2023"
                  f.aquisitivoFinalPeriodoAquiTextBox.Text = "31/01/2024"
@@ -137,8 +138,43 @@ Public Class FeriasTests
                  Botao(f, "gravarPeriodoAquiButton", "ToolStrip4").PerformClick()
                  Assert.Equal(New Date(2023, 2, 1), f.controleGridView.GetRowCellValue(0, "AquisitivoInicial"))
              End Sub)
-        Dim p = Periodos()
-        Assert.Equal({New Date(2022, 2, 1), New Date(2023, 2, 1)}, p.Select(Function(x) x.AquisitivoInicial.Value))
-        Assert.Equal(30, p(1).Saldo)
+        Dim p = Periodos().Single()
+        Assert.Equal(New Date(2023, 2, 1), p.AquisitivoInicial.Value)
+        Assert.Equal(30, p.Saldo)
+    End Sub
+
+    ''' <summary>
+    ''' Collective vacation for the active employees: employee 2 has no acquisition period, so one is
+    ''' generated from his admission (01/02/2022); each takes 30 days of that period and gets the
+    ''' month's 1/3 item.
+    ''' </summary>
+    <Fact>
+    Public Sub FeriasColetivasGeramPeriodoELancam()
+        Prepara(1)
+        Executa("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, DTAADMISSAO, ATIVID, TipMovto) VALUES (45, 1, 2023, 3, 2, 2, '2022-02-01', 0, 1)")
+        Executa("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (45, 1, 2, 2, 'BRUNO FERIAS')")
+        Executa("UPDATE AFPAI07 SET CGFUNCAO = 3 WHERE CODEMP = 45")
+        Executa("INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, Periodicidade) VALUES (45, 1, 2023, 3, 3, 'AUXILIAR', 12)")
+        Executa("INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, DESDET, CodTab, LANC, Geral, Ativo) VALUES (45, 1, 2023, 3, 8, 'FALTA', 'FALTA', '27', 'H', 'D', 1)")
+        Dim textos As New List(Of String)
+        Abre(Sub(f)
+                 f.TabPrincipal.SelectedIndex = 1
+                 textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "novoButton").PerformClick()))
+                 f.inicioGozoColetivoTextBox.Text = "01/03/2023"
+                 f.finalGozoColetivoTextBox.Text = "30/03/2023"
+                 f.gozoColetivoTextBox.Text = "30"
+                 f.pecuniaColetivoTextBox.Text = "0"
+                 f.tipoColetivoComboBox.SelectedIndex = 0
+                 textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "salvarButton").PerformClick()))
+                 Assert.Equal("1", f.codigoTextBox.Text)
+             End Sub)
+        Assert.Equal({"Lançamento de férias coletivo efetuado com sucesso!"}, textos)
+        Dim c = New Connection().banco
+        Dim p = Dapper.SqlMapper.Query(Of ControleFerias)(c, "SELECT CHAPA AS Codigo, AquisitivoInicial, Aquisitivofinal, LimitePagamento, Gozo, Saldo FROM ControleFerias WHERE CODEMP = 45 ORDER BY CHAPA").ToList()
+        Assert.Equal({1, 2}, p.Select(Function(x) x.Codigo))
+        Assert.All(p, Sub(x) Assert.Equal({30, 0}, {x.Gozo, x.Saldo}))
+        Assert.Equal({New Date(2022, 2, 1), New Date(2023, 1, 31), New Date(2024, 1, 1)}, {p(1).AquisitivoInicial.Value, p(1).Aquisitivofinal.Value, p(1).LimitePagamento.Value})
+        Assert.Equal({1, 2}, Dapper.SqlMapper.Query(Of Integer)(c, "SELECT CHAPA FROM TbControleFeriasLancamento WHERE CODEMP = 45 AND Gozo = 30 ORDER BY CHAPA"))
+        Assert.Equal({1, 2}, Dapper.SqlMapper.Query(Of Integer)(c, "SELECT CHAPA FROM AFTAI10 WHERE CODEMP = 45 AND CODVENDES = 7 AND CODTAB = 29 AND HVENDES = 30 ORDER BY CHAPA"))
     End Sub
 End Class
