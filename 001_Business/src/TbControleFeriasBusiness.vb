@@ -2,13 +2,13 @@ Public Class TbControleFeriasBusiness
     Inherits Connection
 
     ''' <summary>
-    ''' Runs the caller's SQL text exactly as given and maps only the first row. Nothing means
-    ''' either no row or a failed query.
+    ''' Runs the caller's SQL text exactly as given and reads the first value of the first row as
+    ''' Dias: the sum comes back without a column name. Nothing means a failed query.
     ''' </summary>
     Public Function VerificaSaldoDias(ByVal sql As String) As TbControleFerias
         Try
-            Dim t = banco.Query(Of TbControleFerias)(sql).FirstOrDefault
-            Return t
+            Dim soma = CType(banco.Query(sql).First(), IDictionary(Of String, Object)).Values.First()
+            Return New TbControleFerias With {.Dias = If(soma, 0)}
         Catch ex As Exception
             MsgBox("Erro ao Somar!", vbCritical)
             Return Nothing

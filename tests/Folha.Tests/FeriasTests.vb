@@ -177,4 +177,30 @@ Public Class FeriasTests
         Assert.Equal({1, 2}, Dapper.SqlMapper.Query(Of Integer)(c, "SELECT CHAPA FROM TbControleFeriasLancamento WHERE CODEMP = 45 AND Gozo = 30 ORDER BY CHAPA"))
         Assert.Equal({1, 2}, Dapper.SqlMapper.Query(Of Integer)(c, "SELECT CHAPA FROM AFTAI10 WHERE CODEMP = 45 AND CODVENDES = 7 AND CODTAB = 29 AND HVENDES = 30 ORDER BY CHAPA"))
     End Sub
+
+    ''' <summary>
+    ''' A convocation on 21/03 cancels the last 10 of the 30 days taken: they go back to the period's
+    ''' balance, and deleting the convocation takes them out again.
+    ''' </summary>
+    <Fact>
+    Public Sub ConvocacaoDevolveDiasAoSaldo()
+        Prepara(1)
+        Abre(Sub(f) Salva(f))
+        Dim textos As New List(Of String)
+        Dim depois As ControleFerias = Nothing
+        Abre(Sub(f)
+                 f.dataCancelamentoTextBox.Text = "20/03/2023"
+                 f.dataConvocacaoTextBox.Text = "21/03/2023"
+                 f.tipoDocumentoComboBox.SelectedIndex = 0
+                 f.numeroDocumentoTextBox.Text = "12"
+                 f.dataDocumentoTextBox.Text = "20/03/2023"
+                 textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "gravarConvocacaoFeriasButton", "ToolStrip5").PerformClick()))
+                 depois = Periodos().Single()
+                 textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "excluirConvocacaoFeriasButton", "ToolStrip5").PerformClick()))
+             End Sub)
+        Assert.Equal({"Registro gravado com sucesso.", "Tem certeza que deseja excluir o registro?", "Registro excluído com sucesso."}, textos)
+        Assert.Equal({20, 10}, {depois.Gozo, depois.Saldo})
+        Dim p = Periodos().Single()
+        Assert.Equal({30, 0}, {p.Gozo, p.Saldo})
+    End Sub
 End Class
