@@ -76,7 +76,7 @@ Partial Public Class ControleFeriasForm
                             End If
                             Dim inserilancatipo As Boolean = New FeriasLancamentoBusiness().Insert("INSERT INTO TbControleFeriasLancamento" &
                                                                                         "(CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, Item, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS, AFASTADO, GozoInicial, GozoFinal, Gozo, Pecunia, DataPagamento, DataComunicacao, TipoConcessao, Integral,maquina,usuario,datahora,Portaria,Observacao)" &
-                                                                                        " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & dfrfew & ", '" & dvalow & "', '" & dvalop & "', '" & Replace(Format(limitePagamentoTextBox.Text, "MM/DD/YYYY"), "'", "''") & "', " & 0 & ", " & 0 & ", '" & derfio & "', '" & derftw & "', '" & Replace(gozoTextBox.Text, "'", "''") & "', '" & Replace(pecuniaTextBox.Text, "'", "''") & "', " & "'" & dpgto & "', '" & ddtcom & "', '" & Replace(cbo(0), "'", "''") & "','" & vintegral & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & Replace(portariaTextBox.Text, "'", "''") & "','" & Replace(observacaoTextBox.Text, "'", "''") & "')")
+                                                                                        " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & dfrfew & ", '" & dvalow & "', '" & dvalop & "', '" & Replace(Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy"), "'", "''") & "', " & 0 & ", " & 0 & ", '" & derfio & "', '" & derftw & "', '" & Replace(gozoTextBox.Text, "'", "''") & "', '" & Replace(pecuniaTextBox.Text, "'", "''") & "', " & "'" & dpgto & "', '" & ddtcom & "', '" & Replace(cbo(0), "'", "''") & "','" & vintegral & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & Replace(portariaTextBox.Text, "'", "''") & "','" & Replace(observacaoTextBox.Text, "'", "''") & "')")
 
                             If inserilancatipo = False Then
                                 MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
@@ -84,9 +84,9 @@ Partial Public Class ControleFeriasForm
                             End If
                         Else
 
-                            Dim derftwa As DateTime = Format(limitePagamentoTextBox.Text, "MM/dd/yyyy")
+                            Dim derftwa As DateTime = CDate(limitePagamentoTextBox.Text)
                             Dim cbo As String() = Split(tipoComboBox.Text, "-")
-                            Dim atualilanca As Boolean = New FeriasLancamentoBusiness().Update("Update TbControleFeriasLancamento set LimitePagamento = '" & Format(CDate(Format(limitePagamentoTextBox.Text, "MM/dd/yyyy")), "MM/dd/yyyy") & "', FALTASINJUSTIFICADAS = " & 0 & ", AFASTADO = " & 0 & ", GozoInicial = '" & derfio & "', GozoFinal = '" & derftw & "', Gozo = '" & Replace(gozoTextBox.Text, "'", "''") & "', Pecunia = '" & Replace(pecuniaTextBox.Text, "'", "''") & "'," _
+                            Dim atualilanca As Boolean = New FeriasLancamentoBusiness().Update("Update TbControleFeriasLancamento set LimitePagamento = '" & Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy") & "', FALTASINJUSTIFICADAS = " & 0 & ", AFASTADO = " & 0 & ", GozoInicial = '" & derfio & "', GozoFinal = '" & derftw & "', Gozo = '" & Replace(gozoTextBox.Text, "'", "''") & "', Pecunia = '" & Replace(pecuniaTextBox.Text, "'", "''") & "'," _
                                                                                              & " DataPagamento = '" & dpgto & "', DataComunicacao = '" & ddtcom & "', TipoConcessao = '" & Replace(cbo(0), "'", "''") & "',maquina='" & Environment.MachineName & "' ,usuario='" & Usuario & "',datahora='" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "', Portaria = '" & Replace(portariaTextBox.Text, "'", "''") & "', Observacao = '" & Replace(observacaoTextBox.Text, "'", "''") & "'" _
                                                                                              & " WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = '" & Replace(codigoTextBox.Text, "'", "''") & "' AND AQUISITIVOINICIAL = '" & dvalow & "' and Item = " & dfrfew & "")
 
@@ -172,7 +172,7 @@ Partial Public Class ControleFeriasForm
 
                     Dim inserilancatipo As Boolean = New FeriasLancamentoBusiness().Insert("INSERT INTO TbControleFeriasLancamento" &
                                                                                     "(CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, Item, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS, AFASTADO, GozoInicial, GozoFinal, Gozo, Pecunia, DataPagamento, DataComunicacao, TipoConcessao, Integral,maquina,usuario,datahora,Portaria,Observacao)" &
-                                                                                    " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & variab & ", '" & dvalow & "', '" & dvalop & "', '" & Replace(Format(limitePagamentoTextBox.Text, "MM/dd/yyyy"), "'", "''") & "', " & 0 & ", " & 0 & ", '" & derfio & "', '" & derftw & "', '" & Replace(gozoTextBox.Text, "'", "''") & "', '" & Replace(pecuniaTextBox.Text, "'", "''") & "', " & "'" & dpgto & "', '" & ddtcom & "', '" & Replace(cbo(0), "'", "''") & "','" & vintegral & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & Replace(portariaTextBox.Text, "'", "''") & "','" & Replace(observacaoTextBox.Text, "'", "''") & "')")
+                                                                                    " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & variab & ", '" & dvalow & "', '" & dvalop & "', '" & Replace(Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy"), "'", "''") & "', " & 0 & ", " & 0 & ", '" & derfio & "', '" & derftw & "', '" & Replace(gozoTextBox.Text, "'", "''") & "', '" & Replace(pecuniaTextBox.Text, "'", "''") & "', " & "'" & dpgto & "', '" & ddtcom & "', '" & Replace(cbo(0), "'", "''") & "','" & vintegral & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & Replace(portariaTextBox.Text, "'", "''") & "','" & Replace(observacaoTextBox.Text, "'", "''") & "')")
 
                     If inserilancatipo = False Then
                         MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
@@ -180,10 +180,10 @@ Partial Public Class ControleFeriasForm
                     End If
                 Else
 
-                    Dim derftwa As DateTime = Format(limitePagamentoTextBox.Text, "MM/dd/yyyy")
+                    Dim derftwa As DateTime = CDate(limitePagamentoTextBox.Text)
                     Dim cbo As String() = Split(tipoComboBox.Text, "-")
 
-                    Dim atualilanca As Boolean = New FeriasLancamentoBusiness().Update("Update TbControleFeriasLancamento set LimitePagamento = '" & CDate(Format(limitePagamentoTextBox.Text, "MM/dd/yyyy")) & "', FALTASINJUSTIFICADAS = " & 0 & ", AFASTADO = " & 0 & ", GozoInicial = '" & derfio & "', GozoFinal = '" & derftw & "', Gozo = '" & Replace(gozoTextBox.Text, "'", "''") & "', Pecunia = '" & Replace(pecuniaTextBox.Text, "'", "''") & "'," _
+                    Dim atualilanca As Boolean = New FeriasLancamentoBusiness().Update("Update TbControleFeriasLancamento set LimitePagamento = '" & Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy") & "', FALTASINJUSTIFICADAS = " & 0 & ", AFASTADO = " & 0 & ", GozoInicial = '" & derfio & "', GozoFinal = '" & derftw & "', Gozo = '" & Replace(gozoTextBox.Text, "'", "''") & "', Pecunia = '" & Replace(pecuniaTextBox.Text, "'", "''") & "'," _
                                                                                      & " DataPagamento = '" & dpgto & "', DataComunicacao = '" & ddtcom & "', TipoConcessao = '" & Replace(cbo(0), "'", "''") & "', maquina='" & Environment.MachineName & "' ,usuario='" & Usuario & "',datahora='" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "', Portaria = '" & Replace(portariaTextBox.Text, "'", "''") & "', Observacao = '" & Replace(observacaoTextBox.Text, "'", "''") & "'" _
                                                                                      & " WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = '" & Replace(codigoTextBox.Text, "'", "''") & "' AND AQUISITIVOINICIAL = '" & dvalow & "' and Item = " & variab & "")
 
@@ -225,10 +225,10 @@ Partial Public Class ControleFeriasForm
                 Exit Sub
             End If
         Else
-            Dim derftwa As DateTime = Format(limitePagamentoTextBox.Text, "MM/dd/yyyy")
+            Dim derftwa As DateTime = CDate(limitePagamentoTextBox.Text)
             Dim cbo As String() = Split(tipoComboBox.Text, "-")
 
-            Dim atualilanca As Boolean = New FeriasLancamentoBusiness().Update("Update TbControleFeriasLancamento set LimitePagamento = '" & Format(CDate(Format(limitePagamentoTextBox.Text, "MM/dd/yyyy")), "MM/dd/yyyy") & "', FALTASINJUSTIFICADAS = " & 0 & ", AFASTADO = " & 0 & ", GozoInicial = '" & derfio & "', GozoFinal = '" & derftw & "', Gozo = '" & Replace(gozoTextBox.Text, "'", "''") & "', Pecunia = '" & Replace(pecuniaTextBox.Text, "'", "''") & "'," _
+            Dim atualilanca As Boolean = New FeriasLancamentoBusiness().Update("Update TbControleFeriasLancamento set LimitePagamento = '" & Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy") & "', FALTASINJUSTIFICADAS = " & 0 & ", AFASTADO = " & 0 & ", GozoInicial = '" & derfio & "', GozoFinal = '" & derftw & "', Gozo = '" & Replace(gozoTextBox.Text, "'", "''") & "', Pecunia = '" & Replace(pecuniaTextBox.Text, "'", "''") & "'," _
                                                                              & " DataPagamento = '" & dpgto & "', DataComunicacao = '" & ddtcom & "', TipoConcessao = '" & Replace(cbo(0), "'", "''") & "',maquina='" & Environment.MachineName & "' ,usuario='" & Usuario & "',datahora='" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "', Portaria = '" & Replace(portariaTextBox.Text, "'", "''") & "', Observacao = '" & Replace(observacaoTextBox.Text, "'", "''") & "'" _
                                                                              & " WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = '" & Replace(codigoTextBox.Text, "'", "''") & "' AND AQUISITIVOINICIAL = '" & dvalow & "' and Item = " & variab & "")
 

@@ -203,4 +203,27 @@ Public Class FeriasTests
         Dim p = Periodos().Single()
         Assert.Equal({30, 0}, {p.Gozo, p.Saldo})
     End Sub
+
+    ''' <summary>
+    ''' Changing a saved 30-day entry to 20 days rewrites it and the month's 1/3 item, and leaves 10
+    ''' days in the period.
+    ''' </summary>
+    <Fact>
+    Public Sub AlteracaoDoLancamentoRecalculaSaldo()
+        Prepara(1)
+        Abre(Sub(f) Salva(f))
+        Dim textos As New List(Of String)
+        Abre(Sub(f)
+                 Assert.Equal("30", f.gozoTextBox.Text)
+                 textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "alterarButton").PerformClick()))
+                 f.finalGozoTextBox.Text = "20/03/2023"
+                 f.gozoTextBox.Text = "20"
+                 textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "salvarButton").PerformClick()))
+             End Sub)
+        Assert.Equal({"Já existe lançamento anterior. Total será de 20 dias de férias. Deseja continuar?"}, textos)
+        Assert.Equal(20, Lancamentos().Single().Gozo)
+        Dim p = Periodos().Single()
+        Assert.Equal({20, 10}, {p.Gozo, p.Saldo})
+        Assert.Equal(20.0, Dapper.SqlMapper.Query(Of Double)((New Connection).banco, "SELECT HVENDES FROM AFTAI10 WHERE CODEMP = 45 AND CODTAB = 29").Single())
+    End Sub
 End Class
