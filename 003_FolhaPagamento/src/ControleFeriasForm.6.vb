@@ -242,7 +242,7 @@ Partial Public Class ControleFeriasForm
         If apenasInformativoCheckBox.CheckState = CheckState.Checked Then
             GoTo foradoif
         End If
-        If Format(cpgto, "yyyymm") < CStr([Shared].Ano) & Format([Shared].Mes, "0#") Then
+        If Format(CDate(cpgto), "yyyyMM") < CStr([Shared].Ano) & Format([Shared].Mes, "0#") Then
             MsgBox("Competência Pagamento menor que a competência atual." & vbNewLine & "O lançamento automático não será efetuado.", MsgBoxStyle.Information)
             GoTo foradoif
         End If

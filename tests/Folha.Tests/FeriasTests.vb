@@ -63,14 +63,14 @@ Public Class FeriasTests
         End Try
     End Sub
 
-    ''' <summary>A new entry of gozo days from 01/03/2023, paid in 03/2023.</summary>
-    Private Shared Function Salva(f As ControleFeriasForm, Optional gozo As Integer = 30) As List(Of String)
+    ''' <summary>A new entry of gozo days from 01/03/2023, paid in the given month.</summary>
+    Private Shared Function Salva(f As ControleFeriasForm, Optional gozo As Integer = 30, Optional competencia As String = "03/2023") As List(Of String)
         Dim textos = Dialogos.Capturar(Sub() Botao(f, "novoButton").PerformClick())
         f.inicioGozoTextBox.Text = "01/03/2023"
         f.finalGozoTextBox.Text = New Date(2023, 3, gozo).ToString("dd/MM/yyyy")
         f.gozoTextBox.Text = gozo
         f.pecuniaTextBox.Text = "0"
-        f.competenciaCalculoTextBox.Text = "03/2023"
+        f.competenciaCalculoTextBox.Text = competencia
         f.tipoComboBox.SelectedIndex = 0
         textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "salvarButton").PerformClick()))
         Return textos
@@ -225,5 +225,17 @@ Public Class FeriasTests
         Dim p = Periodos().Single()
         Assert.Equal({20, 10}, {p.Gozo, p.Saldo})
         Assert.Equal(20.0, Dapper.SqlMapper.Query(Of Double)((New Connection).banco, "SELECT HVENDES FROM AFTAI10 WHERE CODEMP = 45 AND CODTAB = 29").Single())
+    End Sub
+
+    ''' <summary>Paid in a month before the current one, the entry is kept but no 1/3 item is entered.</summary>
+    <Fact>
+    Public Sub CompetenciaAnteriorNaoLancaItem()
+        Prepara(1)
+        Dim textos As List(Of String) = Nothing
+        Abre(Sub(f) textos = Salva(f, 30, "02/2023"))
+        Assert.Equal({"Competência Pagamento menor que a competência atual." & vbNewLine & "O lançamento automático não será efetuado."}, textos)
+        Assert.Equal(30, Lancamentos().Single().Gozo)
+        Assert.Equal(0, Periodos().Single().Saldo)
+        Assert.Equal(0, Dapper.SqlMapper.Query(Of Integer)((New Connection).banco, "SELECT COUNT(*) FROM AFTAI10 WHERE CODEMP = 45").Single())
     End Sub
 End Class
