@@ -30,11 +30,11 @@ Partial Public Class ControleFeriasForm
     Public Function VerificaSaldoC(ByVal dti As String, ByVal dtf As String, Chapa As Long)
         Try
 
-            DataIni = dti
+            DataIni = Date.ParseExact(dti, "MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture)
 
-            Dim FeriasLanc As FeriasLancamento = (New FeriasLancamentoBusiness).VerificaSaldoGozoPecunia("select sum(Gozo) ,sum(Pecunia) from TbControleFeriaslancamento where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & Chapa & " and aquisitivoinicial = '" & DataIni & "' and item <> " & ItemLanc & "")
-            Dim ObjControleFerias As ControleFerias = (New ControleFeriasBusiness).VerificaContFerias("select FaltasInjustificadas, Afastado, Saldo, AquisitivoFinal from ControleFerias where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & Chapa & " and aquisitivoinicial = '" & DataIni & "'")
-            Dim ListaAfastamentoControleFerias As List(Of Afastamento) = (New AfastamentoBusiness).VerificaAuxilioControleFerias("SELECT * FROM afpai99 WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND CHAPA = " & codigo & " AND Ferias = 2 AND ( CODMOT = 10 OR CODMOT = 20 OR CODMOT = 40 ) AND (( inicio < '" & DataIni & "' AND retorno > '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( inicio BETWEEN '" & DataIni & "' AND '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( retorno BETWEEN '" & DataIni & "' AND '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' )) ORDER BY codigo")
+            Dim FeriasLanc As FeriasLancamento = (New FeriasLancamentoBusiness).VerificaSaldoGozoPecunia("select sum(Gozo) ,sum(Pecunia) from TbControleFeriaslancamento where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & Chapa & " and aquisitivoinicial = '" & dti & "' and item <> " & ItemLanc & "")
+            Dim ObjControleFerias As ControleFerias = (New ControleFeriasBusiness).VerificaContFerias("select FaltasInjustificadas, Afastado, Saldo, AquisitivoFinal from ControleFerias where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & Chapa & " and aquisitivoinicial = '" & dti & "'")
+            Dim ListaAfastamentoControleFerias As List(Of Afastamento) = (New AfastamentoBusiness).VerificaAuxilioControleFerias("SELECT * FROM afpai99 WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND CHAPA = " & codigo & " AND Ferias = 2 AND ( CODMOT = 10 OR CODMOT = 20 OR CODMOT = 40 ) AND (( inicio < '" & dti & "' AND retorno > '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( inicio BETWEEN '" & dti & "' AND '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( retorno BETWEEN '" & dti & "' AND '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' )) ORDER BY codigo")
 
             Dim SomaDias As Integer = 0
             Dim DataFixaDeInicio As Date = Format(DataIni, "dd/MM/yyyy")
@@ -94,16 +94,16 @@ Partial Public Class ControleFeriasForm
 
     Public Function AtualizaSaldoC(Chapa As Integer, DIG As Integer, Optional AqIni As String = "")
         Try
-            DataIni = AqIni
+            DataIni = Date.ParseExact(AqIni, "MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture)
 
-            Dim FeriasLanc As FeriasLancamento = (New FeriasLancamentoBusiness).VerificaSaldoGozoPecunia("select sum(Gozo) ,sum(Pecunia) from TbControleFeriaslancamento where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & Chapa & " and aquisitivoinicial = '" & DataIni & "' and item <> " & ItemLanc & "")
-            Dim ObjControleFerias As ControleFerias = (New ControleFeriasBusiness).VerificaContFerias("select FaltasInjustificadas, Afastado, Saldo, AquisitivoFinal from ControleFerias where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & Chapa & " and aquisitivoinicial = '" & DataIni & "'")
+            Dim FeriasLanc As FeriasLancamento = (New FeriasLancamentoBusiness).VerificaSaldoGozoPecunia("select sum(Gozo) ,sum(Pecunia) from TbControleFeriaslancamento where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & Chapa & " and aquisitivoinicial = '" & AqIni & "' and item <> " & ItemLanc & "")
+            Dim ObjControleFerias As ControleFerias = (New ControleFeriasBusiness).VerificaContFerias("select FaltasInjustificadas, Afastado, Saldo, AquisitivoFinal from ControleFerias where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & Chapa & " and aquisitivoinicial = '" & AqIni & "'")
 
             If IsNothing(ObjControleFerias) Then
                 MsgBox("Não foi encontrado período para chapa " & codigo & ".")
                 Exit Function
             End If
-            Dim ListaAfastamentoControleFerias As List(Of Afastamento) = (New AfastamentoBusiness).VerificaAuxilioControleFerias("SELECT * FROM afpai99 WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND CHAPA = " & codigo & " AND Ferias = 2 AND (CODMOT = 10 OR CODMOT = 20 OR CODMOT = 40) AND (( inicio < '" & DataIni & "' AND retorno > '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( inicio BETWEEN '" & DataIni & "' AND '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( retorno BETWEEN '" & DataIni & "' AND '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' )) ORDER BY codigo")
+            Dim ListaAfastamentoControleFerias As List(Of Afastamento) = (New AfastamentoBusiness).VerificaAuxilioControleFerias("SELECT * FROM afpai99 WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND CHAPA = " & codigo & " AND Ferias = 2 AND (CODMOT = 10 OR CODMOT = 20 OR CODMOT = 40) AND (( inicio < '" & AqIni & "' AND retorno > '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( inicio BETWEEN '" & AqIni & "' AND '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( retorno BETWEEN '" & AqIni & "' AND '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' )) ORDER BY codigo")
 
             Dim SomaDias As Integer = 0
             Dim DataFixaDeInicio As Date = Format(DataIni, "dd/MM/yyyy")
@@ -158,7 +158,7 @@ Partial Public Class ControleFeriasForm
             Dim gozo = IIf(Not IsNothing(FeriasLanc.Gozo), FeriasLanc.Gozo, 0) + gozoColetivoTextBox.Text
             Dim pecunia = IIf(Not IsNothing(FeriasLanc.Pecunia), FeriasLanc.Pecunia, 0) + pecuniaColetivoTextBox.Text
 
-            Dim Att As Boolean = (New ControleFeriasBusiness).Update("update ControleFerias Set Gozo =  " & gozo & " , Pecunia = " & pecunia & ", Saldo = " & ObjSaldo & " WHERE CODEMP = " & [Shared].Empresa & " And CODFIRMA = " & [Shared].Firma & " And CHAPA = " & Chapa & " And AQUISITIVOINICIAL = '" & DataIni & "'")
+            Dim Att As Boolean = (New ControleFeriasBusiness).Update("update ControleFerias Set Gozo =  " & gozo & " , Pecunia = " & pecunia & ", Saldo = " & ObjSaldo & " WHERE CODEMP = " & [Shared].Empresa & " And CODFIRMA = " & [Shared].Firma & " And CHAPA = " & Chapa & " And AQUISITIVOINICIAL = '" & AqIni & "'")
             Exit Function
 
         Catch ex As Exception
@@ -168,12 +168,12 @@ Partial Public Class ControleFeriasForm
     Public Function VerificaSaldoN(ByVal dti As String, ByVal dtf As String, Chapa As Long)
         Try
 
-            DataIni = dti
+            DataIni = Date.ParseExact(dti, "MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture)
 
-            Dim FeriasLanc As FeriasLancamento = (New FeriasLancamentoBusiness).VerificaSaldoGozoPecunia("select sum(Gozo) ,sum(Pecunia) from TbControleFeriaslancamento where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & Chapa & " and aquisitivoinicial = '" & DataIni & "' and item <> " & ItemLanc & "")
-            Dim ObjControleFerias As ControleFerias = (New ControleFeriasBusiness).VerificaContFerias("select FaltasInjustificadas, Afastado, Saldo, AquisitivoFinal from ControleFerias where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & Chapa & " and aquisitivoinicial = '" & DataIni & "'")
+            Dim FeriasLanc As FeriasLancamento = (New FeriasLancamentoBusiness).VerificaSaldoGozoPecunia("select sum(Gozo) ,sum(Pecunia) from TbControleFeriaslancamento where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & Chapa & " and aquisitivoinicial = '" & dti & "' and item <> " & ItemLanc & "")
+            Dim ObjControleFerias As ControleFerias = (New ControleFeriasBusiness).VerificaContFerias("select FaltasInjustificadas, Afastado, Saldo, AquisitivoFinal from ControleFerias where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & Chapa & " and aquisitivoinicial = '" & dti & "'")
 
-            Dim ListaAfastamentoControleFerias As List(Of Afastamento) = (New AfastamentoBusiness).VerificaAuxilioControleFerias("SELECT * FROM afpai99 WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND CHAPA = " & codigo & " AND Ferias = 2 AND ( CODMOT = 10 OR CODMOT = 20 OR CODMOT = 40 ) AND (( inicio < '" & DataIni & "' AND retorno > '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( inicio BETWEEN '" & DataIni & "' AND '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( retorno BETWEEN '" & DataIni & "' AND '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' )) ORDER BY codigo")
+            Dim ListaAfastamentoControleFerias As List(Of Afastamento) = (New AfastamentoBusiness).VerificaAuxilioControleFerias("SELECT * FROM afpai99 WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND CHAPA = " & codigo & " AND Ferias = 2 AND ( CODMOT = 10 OR CODMOT = 20 OR CODMOT = 40 ) AND (( inicio < '" & dti & "' AND retorno > '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( inicio BETWEEN '" & dti & "' AND '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( retorno BETWEEN '" & dti & "' AND '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' )) ORDER BY codigo")
 
             Dim SomaDias As Integer = 0
             Dim DataFixaDeInicio As Date = Format(DataIni, "dd/MM/yyyy")

@@ -145,13 +145,13 @@ Public Class FeriasTests
 
     ''' <summary>
     ''' Collective vacation for the active employees: employee 2 has no acquisition period, so one is
-    ''' generated from his admission (01/02/2022); each takes 30 days of that period and gets the
+    ''' generated from his admission (15/02/2022); each takes 30 days of that period and gets the
     ''' month's 1/3 item.
     ''' </summary>
     <Fact>
     Public Sub FeriasColetivasGeramPeriodoELancam()
         Prepara(1)
-        Executa("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, DTAADMISSAO, ATIVID, TipMovto) VALUES (45, 1, 2023, 3, 2, 2, '2022-02-01', 0, 1)")
+        Executa("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, DTAADMISSAO, ATIVID, TipMovto) VALUES (45, 1, 2023, 3, 2, 2, '2022-02-15', 0, 1)")
         Executa("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (45, 1, 2, 2, 'BRUNO FERIAS')")
         Executa("UPDATE AFPAI07 SET CGFUNCAO = 3 WHERE CODEMP = 45")
         Executa("INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, Periodicidade) VALUES (45, 1, 2023, 3, 3, 'AUXILIAR', 12)")
@@ -173,7 +173,7 @@ Public Class FeriasTests
         Dim p = Dapper.SqlMapper.Query(Of ControleFerias)(c, "SELECT CHAPA AS Codigo, AquisitivoInicial, Aquisitivofinal, LimitePagamento, Gozo, Saldo FROM ControleFerias WHERE CODEMP = 45 ORDER BY CHAPA").ToList()
         Assert.Equal({1, 2}, p.Select(Function(x) x.Codigo))
         Assert.All(p, Sub(x) Assert.Equal({30, 0}, {x.Gozo, x.Saldo}))
-        Assert.Equal({New Date(2022, 2, 1), New Date(2023, 1, 31), New Date(2024, 1, 1)}, {p(1).AquisitivoInicial.Value, p(1).Aquisitivofinal.Value, p(1).LimitePagamento.Value})
+        Assert.Equal({New Date(2022, 2, 15), New Date(2023, 2, 14), New Date(2024, 1, 15)}, {p(1).AquisitivoInicial.Value, p(1).Aquisitivofinal.Value, p(1).LimitePagamento.Value})
         Assert.Equal({1, 2}, Dapper.SqlMapper.Query(Of Integer)(c, "SELECT CHAPA FROM TbControleFeriasLancamento WHERE CODEMP = 45 AND Gozo = 30 ORDER BY CHAPA"))
         Assert.Equal({1, 2}, Dapper.SqlMapper.Query(Of Integer)(c, "SELECT CHAPA FROM AFTAI10 WHERE CODEMP = 45 AND CODVENDES = 7 AND CODTAB = 29 AND HVENDES = 30 ORDER BY CHAPA"))
     End Sub
