@@ -24,23 +24,17 @@ Public Class FeriasTests
         Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
-    Private Shared Sub Executa(sql As String)
-        Dapper.SqlMapper.Execute((New Connection).banco, sql)
-    End Sub
-
     Private Shared Function Lancamentos() As List(Of FeriasLancamento)
         Return New FeriasLancamentoBusiness().FeriasLancamentoList("SELECT * FROM TbControleFeriasLancamento WHERE CODEMP = 45 AND CODFIRMA = 1 AND CHAPA = 1")
     End Function
 
     Private Shared Sub Prepara(automatica As Integer)
-        For Each t In {"AFPAI02", "AFPAI03", "AFPAI06", "AFPAI07", "AFPAI09", "AFPAI99", "ControleFerias", "TbControleFeriasLancamento", "AFTAI10"}
-            Executa("DELETE FROM " & t & " WHERE CODEMP = 45")
-        Next
-        Executa("INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA, feriasaut) VALUES (45, 1, 2023, 3, 'PREFEITURA', " & automatica & ")")
-        Executa("INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, DESDET, CodTab, LANC, Geral, Ativo) VALUES (45, 1, 2023, 3, 7, '1/3 FERIAS', '1/3 FERIAS', '29', 'H', 'V', 1)")
-        Executa("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, DTAADMISSAO, ATIVID, TipMovto) VALUES (45, 1, 2023, 3, 1, 1, '2022-02-01', 0, 1)")
-        Executa("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (45, 1, 1, 1, 'ANA FERIAS')")
-        Executa("INSERT INTO ControleFerias (CODEMP, CODFIRMA, CHAPA, DIGITO, AquisitivoInicial, Aquisitivofinal, LimitePagamento, FaltasInjustificadas, Afastado, Gozo, Pecunia, Saldo) VALUES (45, 1, 1, 1, '2022-02-01', '2023-01-31', '2023-12-31', 0, 0, 0, 0, 30)")
+        Executar({"AFPAI02", "AFPAI03", "AFPAI06", "AFPAI07", "AFPAI09", "AFPAI99", "ControleFerias", "TbControleFeriasLancamento", "AFTAI10"}.Select(Function(t) "DELETE FROM " & t & " WHERE CODEMP = 45").ToArray())
+        Executar("INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA, feriasaut) VALUES (45, 1, 2023, 3, 'PREFEITURA', " & automatica & ")")
+        Executar("INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, DESDET, CodTab, LANC, Geral, Ativo) VALUES (45, 1, 2023, 3, 7, '1/3 FERIAS', '1/3 FERIAS', '29', 'H', 'V', 1)")
+        Executar("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, DTAADMISSAO, ATIVID, TipMovto) VALUES (45, 1, 2023, 3, 1, 1, '2022-02-01', 0, 1)")
+        Executar("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (45, 1, 1, 1, 'ANA FERIAS')")
+        Executar("INSERT INTO ControleFerias (CODEMP, CODFIRMA, CHAPA, DIGITO, AquisitivoInicial, Aquisitivofinal, LimitePagamento, FaltasInjustificadas, Afastado, Gozo, Pecunia, Saldo) VALUES (45, 1, 1, 1, '2022-02-01', '2023-01-31', '2023-12-31', 0, 0, 0, 0, 30)")
     End Sub
 
     Private Shared Function Botao(f As Form, nome As String, Optional barra As String = "botoesToolStrip") As ToolStripItem
@@ -130,7 +124,7 @@ Public Class FeriasTests
     <Fact>
     Public Sub IncluiPeriodoAquisitivo()
         Prepara(1)
-        Executa("DELETE FROM ControleFerias WHERE CODEMP = 45")
+        Executar("DELETE FROM ControleFerias WHERE CODEMP = 45")
         Abre(Sub(f)
                  f.aquisitivoInicialPeriodoAquiTextBox.Text = "01/02/2023"
                  f.aquisitivoFinalPeriodoAquiTextBox.Text = "31/01/2024"
@@ -151,11 +145,11 @@ Public Class FeriasTests
     <Fact>
     Public Sub FeriasColetivasGeramPeriodoELancam()
         Prepara(1)
-        Executa("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, DTAADMISSAO, ATIVID, TipMovto) VALUES (45, 1, 2023, 3, 2, 2, '2022-02-15', 0, 1)")
-        Executa("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (45, 1, 2, 2, 'BRUNO FERIAS')")
-        Executa("UPDATE AFPAI07 SET CGFUNCAO = 3 WHERE CODEMP = 45")
-        Executa("INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, Periodicidade) VALUES (45, 1, 2023, 3, 3, 'AUXILIAR', 12)")
-        Executa("INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, DESDET, CodTab, LANC, Geral, Ativo) VALUES (45, 1, 2023, 3, 8, 'FALTA', 'FALTA', '27', 'H', 'D', 1)")
+        Executar("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, DTAADMISSAO, ATIVID, TipMovto) VALUES (45, 1, 2023, 3, 2, 2, '2022-02-15', 0, 1)",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (45, 1, 2, 2, 'BRUNO FERIAS')",
+                 "UPDATE AFPAI07 SET CGFUNCAO = 3 WHERE CODEMP = 45",
+                 "INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, Periodicidade) VALUES (45, 1, 2023, 3, 3, 'AUXILIAR', 12)",
+                 "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, DESDET, CodTab, LANC, Geral, Ativo) VALUES (45, 1, 2023, 3, 8, 'FALTA', 'FALTA', '27', 'H', 'D', 1)")
         Dim textos As New List(Of String)
         Abre(Sub(f)
                  f.TabPrincipal.SelectedIndex = 1
