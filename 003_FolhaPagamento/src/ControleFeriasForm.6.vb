@@ -31,13 +31,13 @@ Partial Public Class ControleFeriasForm
         Dim vintegral As Object
 
         Dim cpgto As String = "01" & "/" & competenciaCalculoTextBox.Text
-        Dim dvalow As DateTime = inicialAquisitivoTextBox.Text
-        Dim dvalop As DateTime = finalAquisitivoTextBox.Text
-        Dim derfio As DateTime = inicioGozoTextBox.Text
-        Dim derftw As DateTime = finalGozoTextBox.Text
+        Dim dvalow As String = Format(CDate(inicialAquisitivoTextBox.Text), "MM/dd/yyyy")
+        Dim dvalop As String = Format(CDate(finalAquisitivoTextBox.Text), "MM/dd/yyyy")
+        Dim derfio As String = Format(CDate(inicioGozoTextBox.Text), "MM/dd/yyyy")
+        Dim derftw As String = Format(CDate(finalGozoTextBox.Text), "MM/dd/yyyy")
 
         Dim dpgto As String = Format(CDate(cpgto), "MM/dd/yyyy")
-        Dim ddtcom As Object = IIf(dataComunicacaoTextBox.Text = "", Nothing, Replace(Format(dataComunicacaoTextBox.Text, "MM/dd/yyyy"), "'", "''"))
+        Dim ddtcom As Object = If(dataComunicacaoTextBox.Text = "", Nothing, Replace(Format(CDate(dataComunicacaoTextBox.Text), "MM/dd/yyyy"), "'", "''"))
         Dim varmesp As String = Mid(dpgto, 1, 2)
         Dim varanop As Integer = Year(dpgto)
         Dim aferias As New FirmaBusiness
@@ -63,7 +63,7 @@ Partial Public Class ControleFeriasForm
                             MsgBox("Não foi encontrado o item com código de tabela (34 - 1/3 de Férias (Secundário)), se já existe o item criado apenas redefina o código de tabela para (34)!", MsgBoxStyle.Information)
                             Exit Sub
                         End If
-                        Dim tercoSecuandario = New FeriasLancamentoBusiness().GetFeriasLancamento1(codigo, dvalow, derfio)
+                        Dim tercoSecuandario = New FeriasLancamentoBusiness().GetFeriasLancamento1(codigo, CDate(inicialAquisitivoTextBox.Text), CDate(inicioGozoTextBox.Text))
 
                         If tercoSecuandario Is Nothing Then
 
@@ -76,7 +76,7 @@ Partial Public Class ControleFeriasForm
                             End If
                             Dim inserilancatipo As Boolean = New FeriasLancamentoBusiness().Insert("INSERT INTO TbControleFeriasLancamento" &
                                                                                         "(CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, Item, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS, AFASTADO, GozoInicial, GozoFinal, Gozo, Pecunia, DataPagamento, DataComunicacao, TipoConcessao, Integral,maquina,usuario,datahora,Portaria,Observacao)" &
-                                                                                        " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & dfrfew & ", '" & dvalow & "', '" & dvalop & "', '" & Replace(Format(limitePagamentoTextBox.Text, "MM/DD/YYYY"), "'", "''") & "', " & 0 & ", " & 0 & ", '" & derfio & "', '" & derftw & "', '" & Replace(gozoTextBox.Text, "'", "''") & "', '" & Replace(pecuniaTextBox.Text, "'", "''") & "', " & "'" & dpgto & "', '" & ddtcom & "', '" & Replace(cbo(0), "'", "''") & "','" & vintegral & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & Replace(portariaTextBox.Text, "'", "''") & "','" & Replace(observacaoTextBox.Text, "'", "''") & "')")
+                                                                                        " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & dfrfew & ", '" & dvalow & "', '" & dvalop & "', '" & Replace(Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy"), "'", "''") & "', " & 0 & ", " & 0 & ", '" & derfio & "', '" & derftw & "', '" & Replace(gozoTextBox.Text, "'", "''") & "', '" & Replace(pecuniaTextBox.Text, "'", "''") & "', " & "'" & dpgto & "', '" & ddtcom & "', '" & Replace(cbo(0), "'", "''") & "','" & vintegral & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & Replace(portariaTextBox.Text, "'", "''") & "','" & Replace(observacaoTextBox.Text, "'", "''") & "')")
 
                             If inserilancatipo = False Then
                                 MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
@@ -84,9 +84,9 @@ Partial Public Class ControleFeriasForm
                             End If
                         Else
 
-                            Dim derftwa As DateTime = Format(limitePagamentoTextBox.Text, "MM/dd/yyyy")
+                            Dim derftwa As DateTime = CDate(limitePagamentoTextBox.Text)
                             Dim cbo As String() = Split(tipoComboBox.Text, "-")
-                            Dim atualilanca As Boolean = New FeriasLancamentoBusiness().Update("Update TbControleFeriasLancamento set LimitePagamento = '" & Format(CDate(Format(limitePagamentoTextBox.Text, "MM/dd/yyyy")), "MM/dd/yyyy") & "', FALTASINJUSTIFICADAS = " & 0 & ", AFASTADO = " & 0 & ", GozoInicial = '" & derfio & "', GozoFinal = '" & derftw & "', Gozo = '" & Replace(gozoTextBox.Text, "'", "''") & "', Pecunia = '" & Replace(pecuniaTextBox.Text, "'", "''") & "'," _
+                            Dim atualilanca As Boolean = New FeriasLancamentoBusiness().Update("Update TbControleFeriasLancamento set LimitePagamento = '" & Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy") & "', FALTASINJUSTIFICADAS = " & 0 & ", AFASTADO = " & 0 & ", GozoInicial = '" & derfio & "', GozoFinal = '" & derftw & "', Gozo = '" & Replace(gozoTextBox.Text, "'", "''") & "', Pecunia = '" & Replace(pecuniaTextBox.Text, "'", "''") & "'," _
                                                                                              & " DataPagamento = '" & dpgto & "', DataComunicacao = '" & ddtcom & "', TipoConcessao = '" & Replace(cbo(0), "'", "''") & "',maquina='" & Environment.MachineName & "' ,usuario='" & Usuario & "',datahora='" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "', Portaria = '" & Replace(portariaTextBox.Text, "'", "''") & "', Observacao = '" & Replace(observacaoTextBox.Text, "'", "''") & "'" _
                                                                                              & " WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = '" & Replace(codigoTextBox.Text, "'", "''") & "' AND AQUISITIVOINICIAL = '" & dvalow & "' and Item = " & dfrfew & "")
 
@@ -172,7 +172,7 @@ Partial Public Class ControleFeriasForm
 
                     Dim inserilancatipo As Boolean = New FeriasLancamentoBusiness().Insert("INSERT INTO TbControleFeriasLancamento" &
                                                                                     "(CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, Item, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS, AFASTADO, GozoInicial, GozoFinal, Gozo, Pecunia, DataPagamento, DataComunicacao, TipoConcessao, Integral,maquina,usuario,datahora,Portaria,Observacao)" &
-                                                                                    " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & variab & ", '" & dvalow & "', '" & dvalop & "', '" & Replace(Format(limitePagamentoTextBox.Text, "MM/dd/yyyy"), "'", "''") & "', " & 0 & ", " & 0 & ", '" & derfio & "', '" & derftw & "', '" & Replace(gozoTextBox.Text, "'", "''") & "', '" & Replace(pecuniaTextBox.Text, "'", "''") & "', " & "'" & dpgto & "', '" & ddtcom & "', '" & Replace(cbo(0), "'", "''") & "','" & vintegral & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & Replace(portariaTextBox.Text, "'", "''") & "','" & Replace(observacaoTextBox.Text, "'", "''") & "')")
+                                                                                    " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & variab & ", '" & dvalow & "', '" & dvalop & "', '" & Replace(Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy"), "'", "''") & "', " & 0 & ", " & 0 & ", '" & derfio & "', '" & derftw & "', '" & Replace(gozoTextBox.Text, "'", "''") & "', '" & Replace(pecuniaTextBox.Text, "'", "''") & "', " & "'" & dpgto & "', '" & ddtcom & "', '" & Replace(cbo(0), "'", "''") & "','" & vintegral & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & Replace(portariaTextBox.Text, "'", "''") & "','" & Replace(observacaoTextBox.Text, "'", "''") & "')")
 
                     If inserilancatipo = False Then
                         MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
@@ -180,10 +180,10 @@ Partial Public Class ControleFeriasForm
                     End If
                 Else
 
-                    Dim derftwa As DateTime = Format(limitePagamentoTextBox.Text, "MM/dd/yyyy")
+                    Dim derftwa As DateTime = CDate(limitePagamentoTextBox.Text)
                     Dim cbo As String() = Split(tipoComboBox.Text, "-")
 
-                    Dim atualilanca As Boolean = New FeriasLancamentoBusiness().Update("Update TbControleFeriasLancamento set LimitePagamento = '" & CDate(Format(limitePagamentoTextBox.Text, "MM/dd/yyyy")) & "', FALTASINJUSTIFICADAS = " & 0 & ", AFASTADO = " & 0 & ", GozoInicial = '" & derfio & "', GozoFinal = '" & derftw & "', Gozo = '" & Replace(gozoTextBox.Text, "'", "''") & "', Pecunia = '" & Replace(pecuniaTextBox.Text, "'", "''") & "'," _
+                    Dim atualilanca As Boolean = New FeriasLancamentoBusiness().Update("Update TbControleFeriasLancamento set LimitePagamento = '" & Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy") & "', FALTASINJUSTIFICADAS = " & 0 & ", AFASTADO = " & 0 & ", GozoInicial = '" & derfio & "', GozoFinal = '" & derftw & "', Gozo = '" & Replace(gozoTextBox.Text, "'", "''") & "', Pecunia = '" & Replace(pecuniaTextBox.Text, "'", "''") & "'," _
                                                                                      & " DataPagamento = '" & dpgto & "', DataComunicacao = '" & ddtcom & "', TipoConcessao = '" & Replace(cbo(0), "'", "''") & "', maquina='" & Environment.MachineName & "' ,usuario='" & Usuario & "',datahora='" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "', Portaria = '" & Replace(portariaTextBox.Text, "'", "''") & "', Observacao = '" & Replace(observacaoTextBox.Text, "'", "''") & "'" _
                                                                                      & " WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = '" & Replace(codigoTextBox.Text, "'", "''") & "' AND AQUISITIVOINICIAL = '" & dvalow & "' and Item = " & variab & "")
 
@@ -225,10 +225,10 @@ Partial Public Class ControleFeriasForm
                 Exit Sub
             End If
         Else
-            Dim derftwa As DateTime = Format(limitePagamentoTextBox.Text, "MM/dd/yyyy")
+            Dim derftwa As DateTime = CDate(limitePagamentoTextBox.Text)
             Dim cbo As String() = Split(tipoComboBox.Text, "-")
 
-            Dim atualilanca As Boolean = New FeriasLancamentoBusiness().Update("Update TbControleFeriasLancamento set LimitePagamento = '" & Format(CDate(Format(limitePagamentoTextBox.Text, "MM/dd/yyyy")), "MM/dd/yyyy") & "', FALTASINJUSTIFICADAS = " & 0 & ", AFASTADO = " & 0 & ", GozoInicial = '" & derfio & "', GozoFinal = '" & derftw & "', Gozo = '" & Replace(gozoTextBox.Text, "'", "''") & "', Pecunia = '" & Replace(pecuniaTextBox.Text, "'", "''") & "'," _
+            Dim atualilanca As Boolean = New FeriasLancamentoBusiness().Update("Update TbControleFeriasLancamento set LimitePagamento = '" & Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy") & "', FALTASINJUSTIFICADAS = " & 0 & ", AFASTADO = " & 0 & ", GozoInicial = '" & derfio & "', GozoFinal = '" & derftw & "', Gozo = '" & Replace(gozoTextBox.Text, "'", "''") & "', Pecunia = '" & Replace(pecuniaTextBox.Text, "'", "''") & "'," _
                                                                              & " DataPagamento = '" & dpgto & "', DataComunicacao = '" & ddtcom & "', TipoConcessao = '" & Replace(cbo(0), "'", "''") & "',maquina='" & Environment.MachineName & "' ,usuario='" & Usuario & "',datahora='" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "', Portaria = '" & Replace(portariaTextBox.Text, "'", "''") & "', Observacao = '" & Replace(observacaoTextBox.Text, "'", "''") & "'" _
                                                                              & " WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = '" & Replace(codigoTextBox.Text, "'", "''") & "' AND AQUISITIVOINICIAL = '" & dvalow & "' and Item = " & variab & "")
 
@@ -242,7 +242,7 @@ Partial Public Class ControleFeriasForm
         If apenasInformativoCheckBox.CheckState = CheckState.Checked Then
             GoTo foradoif
         End If
-        If Format(cpgto, "yyyymm") < CStr([Shared].Ano) & Format([Shared].Mes, "0#") Then
+        If Format(CDate(cpgto), "yyyyMM") < CStr([Shared].Ano) & Format([Shared].Mes, "0#") Then
             MsgBox("Competência Pagamento menor que a competência atual." & vbNewLine & "O lançamento automático não será efetuado.", MsgBoxStyle.Information)
             GoTo foradoif
         End If
@@ -553,7 +553,7 @@ foradoif:
 
         AtualizaSaldo()
 
-        LerLancamento(codigo, dvalow, dvalop)
+        LerLancamento(codigo, CDate(inicialAquisitivoTextBox.Text), CDate(finalAquisitivoTextBox.Text))
 
 
         If verificadoCheckBox.CheckState = CheckState.Checked Then

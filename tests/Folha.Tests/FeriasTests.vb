@@ -24,55 +24,64 @@ Public Class FeriasTests
         Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
-    Private Shared Sub Executa(sql As String)
-        Dapper.SqlMapper.Execute((New Connection).banco, sql)
-    End Sub
-
     Private Shared Function Lancamentos() As List(Of FeriasLancamento)
         Return New FeriasLancamentoBusiness().FeriasLancamentoList("SELECT * FROM TbControleFeriasLancamento WHERE CODEMP = 45 AND CODFIRMA = 1 AND CHAPA = 1")
     End Function
 
     Private Shared Sub Prepara(automatica As Integer)
-        For Each t In {"AFPAI02", "AFPAI03", "AFPAI07", "AFPAI09", "AFPAI99", "ControleFerias", "TbControleFeriasLancamento", "AFTAI10"}
-            Executa("DELETE FROM " & t & " WHERE CODEMP = 45")
-        Next
-        Executa("INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA, feriasaut) VALUES (45, 1, 2023, 3, 'PREFEITURA', " & automatica & ")")
-        Executa("INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, DESDET, CodTab, LANC, Geral, Ativo) VALUES (45, 1, 2023, 3, 7, '1/3 FERIAS', '1/3 FERIAS', '29', 'H', 'V', 1)")
-        Executa("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, DTAADMISSAO, ATIVID, TipMovto) VALUES (45, 1, 2023, 3, 1, 1, '2022-02-01', 0, 1)")
-        Executa("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (45, 1, 1, 1, 'ANA FERIAS')")
-        Executa("INSERT INTO ControleFerias (CODEMP, CODFIRMA, CHAPA, DIGITO, AquisitivoInicial, Aquisitivofinal, LimitePagamento, FaltasInjustificadas, Afastado, Gozo, Pecunia, Saldo) VALUES (45, 1, 1, 1, '2022-02-01', '2023-01-31', '2023-12-31', 0, 0, 0, 0, 30)")
+        Executar({"AFPAI02", "AFPAI03", "AFPAI06", "AFPAI07", "AFPAI09", "AFPAI99", "ControleFerias", "TbControleFeriasLancamento", "AFTAI10"}.Select(Function(t) "DELETE FROM " & t & " WHERE CODEMP = 45").ToArray())
+        Executar("INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA, feriasaut) VALUES (45, 1, 2023, 3, 'PREFEITURA', " & automatica & ")")
+        Executar("INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, DESDET, CodTab, LANC, Geral, Ativo) VALUES (45, 1, 2023, 3, 7, '1/3 FERIAS', '1/3 FERIAS', '29', 'H', 'V', 1)")
+        Executar("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, DTAADMISSAO, ATIVID, TipMovto) VALUES (45, 1, 2023, 3, 1, 1, '2022-02-01', 0, 1)")
+        Executar("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (45, 1, 1, 1, 'ANA FERIAS')")
+        Executar("INSERT INTO ControleFerias (CODEMP, CODFIRMA, CHAPA, DIGITO, AquisitivoInicial, Aquisitivofinal, LimitePagamento, FaltasInjustificadas, Afastado, Gozo, Pecunia, Saldo) VALUES (45, 1, 1, 1, '2022-02-01', '2023-01-31', '2023-12-31', 0, 0, 0, 0, 30)")
     End Sub
 
-    Private Shared Function Botao(f As Form, nome As String) As ToolStripItem
-        Return CType(f.Controls.Find("botoesToolStrip", True)(0), ToolStrip).Items(nome)
+    Private Shared Function Botao(f As Form, nome As String, Optional barra As String = "botoesToolStrip") As ToolStripItem
+        Return CType(f.Controls.Find(barra, True)(0), ToolStrip).Items(nome)
     End Function
 
-    Private Shared Function Salva() As List(Of String)
+    Private Shared Function Periodos() As List(Of ControleFerias)
+        Return Dapper.SqlMapper.Query(Of ControleFerias)((New Connection).banco, "SELECT AquisitivoInicial, Gozo, Pecunia, Saldo FROM ControleFerias WHERE CODEMP = 45 AND CHAPA = 1 ORDER BY AquisitivoInicial").ToList()
+    End Function
+
+    ''' <summary>Opens the screen as the launcher does, runs the steps and closes it.</summary>
+    Private Shared Sub Abre(passos As Action(Of ControleFeriasForm))
         Dim f As New ControleFeriasForm
         Try
             f.Show()
             Assert.Equal("1", f.codigoTextBox.Text)
-            Dim textos = Dialogos.Capturar(Sub() Botao(f, "novoButton").PerformClick())
-            f.inicioGozoTextBox.Text = "01/03/2023"
-            f.finalGozoTextBox.Text = "30/03/2023"
-            f.gozoTextBox.Text = "30"
-            f.pecuniaTextBox.Text = "0"
-            f.competenciaCalculoTextBox.Text = "03/2023"
-            textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "salvarButton").PerformClick()))
-            Return textos
+            passos(f)
         Finally
             f.Close() : f.Dispose()
         End Try
+    End Sub
+
+    ''' <summary>A new entry of gozo days from 01/03/2023, paid in the given month.</summary>
+    Private Shared Function Salva(f As ControleFeriasForm, Optional gozo As Integer = 30, Optional competencia As String = "03/2023") As List(Of String)
+        Dim textos = Dialogos.Capturar(Sub() Botao(f, "novoButton").PerformClick())
+        f.inicioGozoTextBox.Text = "01/03/2023"
+        f.finalGozoTextBox.Text = New Date(2023, 3, gozo).ToString("dd/MM/yyyy")
+        f.gozoTextBox.Text = gozo
+        f.pecuniaTextBox.Text = "0"
+        f.competenciaCalculoTextBox.Text = competencia
+        f.tipoComboBox.SelectedIndex = 0
+        textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "salvarButton").PerformClick()))
+        Return textos
     End Function
 
     <Fact>
     Public Sub SalvaAsFeriasDoPeriodo()
         Prepara(1)
-        Dim textos = Salva()
+        Dim textos As List(Of String) = Nothing
+        Abre(Sub(f) textos = Salva(f))
         Assert.Empty(textos)
         Dim l = Lancamentos().Single()
         Assert.Equal(30, CInt(l.Gozo))
         Assert.Equal(7, l.Item)
+        ' Dates go out as MM/dd/yyyy: the entry keeps its period and start.
+        Assert.Equal(New Date(2022, 2, 1), l.aquisitivoInicial.Value)
+        Assert.Equal(New Date(2023, 3, 1), l.gozoInicial.Value)
         ' The 30 days go to the month's entries under the 1/3 item (table code 29).
         Dim horas = Dapper.SqlMapper.Query(Of Double)((New Connection).banco, "SELECT HVENDES FROM AFTAI10 WHERE CODEMP = 45 AND CHAPA = 1 AND CODVENDES = 7 AND CODTAB = 29 AND ANO = 2023 AND MES = 3").Single()
         Assert.Equal(30.0, horas)
@@ -81,8 +90,146 @@ Public Class FeriasTests
     <Fact>
     Public Sub RecusaSemLancamentoAutomatico()
         Prepara(0)
-        Dim textos = Salva()
+        Dim textos As List(Of String) = Nothing
+        Abre(Sub(f) textos = Salva(f))
         Assert.Contains(textos, Function(t) t.Contains("Lançamento de Férias Automático"))
         Assert.Empty(Lancamentos())
+    End Sub
+
+    ''' <summary>
+    ''' The period is picked in its grid; 20 days taken leave 10, and deleting the entry gives the
+    ''' 30 days back and removes its month entry.
+    ''' </summary>
+    <Fact>
+    Public Sub SaldoDoPeriodoAposSalvarEExcluir()
+        Prepara(1)
+        Abre(Sub(f)
+                 Dim g = f.controleGridControl.Controls.OfType(Of DataGridView)().First()
+                 Dim col = g.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Name = "colSaldo").Index
+                 g.CurrentCell = g(col, 0)
+                 GetType(DataGridView).GetMethod("OnCellMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New DataGridViewCellMouseEventArgs(col, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+                 Assert.Empty(Salva(f, 20))
+                 Dim p = Periodos().Single()
+                 Assert.Equal({20, 0, 10}, {p.Gozo, p.Pecunia, p.Saldo})
+                 Assert.Equal(1, f.lancamentoGridView.RowCount)
+                 Assert.Empty(Dialogos.Capturar(Sub() Botao(f, "excluirButton").PerformClick()).Skip(1))
+             End Sub)
+        Dim q = Periodos().Single()
+        Assert.Equal({0, 0, 30}, {q.Gozo, q.Pecunia, q.Saldo})
+        Assert.Empty(Lancamentos())
+        Assert.Equal(0, Dapper.SqlMapper.Query(Of Integer)((New Connection).banco, "SELECT COUNT(*) FROM AFTAI10 WHERE CODEMP = 45").Single())
+    End Sub
+
+    ''' <summary>The screen opens on an employee with no acquisition period yet, and one can be included with 30 days.</summary>
+    <Fact>
+    Public Sub IncluiPeriodoAquisitivo()
+        Prepara(1)
+        Executar("DELETE FROM ControleFerias WHERE CODEMP = 45")
+        Abre(Sub(f)
+                 f.aquisitivoInicialPeriodoAquiTextBox.Text = "01/02/2023"
+                 f.aquisitivoFinalPeriodoAquiTextBox.Text = "31/01/2024"
+                 f.limitePagaPeriAquiTextBox.Text = "31/12/2024"
+                 Botao(f, "gravarPeriodoAquiButton", "ToolStrip4").PerformClick()
+                 Assert.Equal(New Date(2023, 2, 1), f.controleGridView.GetRowCellValue(0, "AquisitivoInicial"))
+             End Sub)
+        Dim p = Periodos().Single()
+        Assert.Equal(New Date(2023, 2, 1), p.AquisitivoInicial.Value)
+        Assert.Equal(30, p.Saldo)
+    End Sub
+
+    ''' <summary>
+    ''' Collective vacation for the active employees: employee 2 has no acquisition period, so one is
+    ''' generated from his admission (15/02/2022); each takes 30 days of that period and gets the
+    ''' month's 1/3 item.
+    ''' </summary>
+    <Fact>
+    Public Sub FeriasColetivasGeramPeriodoELancam()
+        Prepara(1)
+        Executar("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, DTAADMISSAO, ATIVID, TipMovto) VALUES (45, 1, 2023, 3, 2, 2, '2022-02-15', 0, 1)",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (45, 1, 2, 2, 'BRUNO FERIAS')",
+                 "UPDATE AFPAI07 SET CGFUNCAO = 3 WHERE CODEMP = 45",
+                 "INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, Periodicidade) VALUES (45, 1, 2023, 3, 3, 'AUXILIAR', 12)",
+                 "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, DESDET, CodTab, LANC, Geral, Ativo) VALUES (45, 1, 2023, 3, 8, 'FALTA', 'FALTA', '27', 'H', 'D', 1)")
+        Dim textos As New List(Of String)
+        Abre(Sub(f)
+                 f.TabPrincipal.SelectedIndex = 1
+                 textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "novoButton").PerformClick()))
+                 f.inicioGozoColetivoTextBox.Text = "01/03/2023"
+                 f.finalGozoColetivoTextBox.Text = "30/03/2023"
+                 f.gozoColetivoTextBox.Text = "30"
+                 f.pecuniaColetivoTextBox.Text = "0"
+                 f.tipoColetivoComboBox.SelectedIndex = 0
+                 textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "salvarButton").PerformClick()))
+                 Assert.Equal("1", f.codigoTextBox.Text)
+             End Sub)
+        Assert.Equal({"Lançamento de férias coletivo efetuado com sucesso!"}, textos)
+        Dim c = New Connection().banco
+        Dim p = Dapper.SqlMapper.Query(Of ControleFerias)(c, "SELECT CHAPA AS Codigo, AquisitivoInicial, Aquisitivofinal, LimitePagamento, Gozo, Saldo FROM ControleFerias WHERE CODEMP = 45 ORDER BY CHAPA").ToList()
+        Assert.Equal({1, 2}, p.Select(Function(x) x.Codigo))
+        Assert.All(p, Sub(x) Assert.Equal({30, 0}, {x.Gozo, x.Saldo}))
+        Assert.Equal({New Date(2022, 2, 15), New Date(2023, 2, 14), New Date(2024, 1, 15)}, {p(1).AquisitivoInicial.Value, p(1).Aquisitivofinal.Value, p(1).LimitePagamento.Value})
+        Assert.Equal({1, 2}, Dapper.SqlMapper.Query(Of Integer)(c, "SELECT CHAPA FROM TbControleFeriasLancamento WHERE CODEMP = 45 AND Gozo = 30 ORDER BY CHAPA"))
+        Assert.Equal({1, 2}, Dapper.SqlMapper.Query(Of Integer)(c, "SELECT CHAPA FROM AFTAI10 WHERE CODEMP = 45 AND CODVENDES = 7 AND CODTAB = 29 AND HVENDES = 30 ORDER BY CHAPA"))
+    End Sub
+
+    ''' <summary>
+    ''' A convocation on 21/03 cancels the last 10 of the 30 days taken: they go back to the period's
+    ''' balance, and deleting the convocation takes them out again.
+    ''' </summary>
+    <Fact>
+    Public Sub ConvocacaoDevolveDiasAoSaldo()
+        Prepara(1)
+        Abre(Sub(f) Salva(f))
+        Dim textos As New List(Of String)
+        Dim depois As ControleFerias = Nothing
+        Abre(Sub(f)
+                 f.dataCancelamentoTextBox.Text = "20/03/2023"
+                 f.dataConvocacaoTextBox.Text = "21/03/2023"
+                 f.tipoDocumentoComboBox.SelectedIndex = 0
+                 f.numeroDocumentoTextBox.Text = "12"
+                 f.dataDocumentoTextBox.Text = "20/03/2023"
+                 textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "gravarConvocacaoFeriasButton", "ToolStrip5").PerformClick()))
+                 depois = Periodos().Single()
+                 textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "excluirConvocacaoFeriasButton", "ToolStrip5").PerformClick()))
+             End Sub)
+        Assert.Equal({"Registro gravado com sucesso.", "Tem certeza que deseja excluir o registro?", "Registro excluído com sucesso."}, textos)
+        Assert.Equal({20, 10}, {depois.Gozo, depois.Saldo})
+        Dim p = Periodos().Single()
+        Assert.Equal({30, 0}, {p.Gozo, p.Saldo})
+    End Sub
+
+    ''' <summary>
+    ''' Changing a saved 30-day entry to 20 days rewrites it and the month's 1/3 item, and leaves 10
+    ''' days in the period.
+    ''' </summary>
+    <Fact>
+    Public Sub AlteracaoDoLancamentoRecalculaSaldo()
+        Prepara(1)
+        Abre(Sub(f) Salva(f))
+        Dim textos As New List(Of String)
+        Abre(Sub(f)
+                 Assert.Equal("30", f.gozoTextBox.Text)
+                 textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "alterarButton").PerformClick()))
+                 f.finalGozoTextBox.Text = "20/03/2023"
+                 f.gozoTextBox.Text = "20"
+                 textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "salvarButton").PerformClick()))
+             End Sub)
+        Assert.Equal({"Já existe lançamento anterior. Total será de 20 dias de férias. Deseja continuar?"}, textos)
+        Assert.Equal(20, Lancamentos().Single().Gozo)
+        Dim p = Periodos().Single()
+        Assert.Equal({20, 10}, {p.Gozo, p.Saldo})
+        Assert.Equal(20.0, Dapper.SqlMapper.Query(Of Double)((New Connection).banco, "SELECT HVENDES FROM AFTAI10 WHERE CODEMP = 45 AND CODTAB = 29").Single())
+    End Sub
+
+    ''' <summary>Paid in a month before the current one, the entry is kept but no 1/3 item is entered.</summary>
+    <Fact>
+    Public Sub CompetenciaAnteriorNaoLancaItem()
+        Prepara(1)
+        Dim textos As List(Of String) = Nothing
+        Abre(Sub(f) textos = Salva(f, 30, "02/2023"))
+        Assert.Equal({"Competência Pagamento menor que a competência atual." & vbNewLine & "O lançamento automático não será efetuado."}, textos)
+        Assert.Equal(30, Lancamentos().Single().Gozo)
+        Assert.Equal(0, Periodos().Single().Saldo)
+        Assert.Equal(0, Dapper.SqlMapper.Query(Of Integer)((New Connection).banco, "SELECT COUNT(*) FROM AFTAI10 WHERE CODEMP = 45").Single())
     End Sub
 End Class
