@@ -47,7 +47,7 @@ Partial Public Class ControleFeriasForm
     ''' Integer fields start at 0 until they are assigned. A check for "not loaded" can't tell 0
     ''' apart from a real value of 0.
     ''' </summary>
-    Private codigo As Integer
+    Friend codigo As Integer
     Private Digito As Integer
     ''' <summary>
     ''' AqIni, AqFim, DataPagamento, SaldoC, SaldoN, QtFaltas, QtAfastado and QtAuxilio are Object,

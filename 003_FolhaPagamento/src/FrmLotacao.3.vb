@@ -90,7 +90,7 @@ Partial Public Class FrmLotacao
 
         CadLotacao = 1
         If contFeriasAquisitivo = 0 Then
-            Dim contFerias As New ControleFeriasForm
+            Dim contFerias As New ControleFeriasForm With {.codigo = ChapaGlobal}
             contFerias.BuscaAquisitivo()
         End If
         If contAquisitivo = 0 Then

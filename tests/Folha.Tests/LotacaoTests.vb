@@ -52,6 +52,8 @@ Public Class LotacaoTests
     <Fact>
     Public Sub LotacaoNovaGravaComHistoricoAtivo()
         Using f = Abrir(230)
+            Executar("UPDATE AFPAI07 SET CGFUNCAO = 41 WHERE CODEMP = 16 AND CHAPA = 230",
+                     "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, CodTab) VALUES (16, 1, 2023, 7, 27, 'FALTA', '27')")
             Assert.Equal("CARLOS MENDES", f.nomeTextBox.Text)
             Preencher(f, 0, "03/02/2020", "14/02/2020")
             Assert.Equal("PROFESSOR", f.funcaoCargoDescricaoTextBox.Text)
@@ -66,6 +68,8 @@ Public Class LotacaoTests
         Assert.Equal(1, Valor(Of Integer)("SELECT SITUACAO FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 230 AND TPREGISTRO = 2"))
         Assert.Equal(1, Valor(Of Integer)("SELECT FUNCAOATUAL FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 230 AND TPREGISTRO = 1"))
         Assert.Equal(1, Valor(Of Integer)("SELECT COUNT(*) FROM AFPAI07 WHERE CODEMP = 16 AND ANO = 2023 AND MES = 7 AND CHAPA = 230 AND CGFUNCAO = 41 AND DataLotacao = '2020-02-14'"))
+        ' The principal function builds the employee's first vacation period from the admission.
+        Assert.Equal(#2/3/2020#, Valor(Of Date)("SELECT MIN(AQUISITIVOINICIAL) FROM CONTROLEFERIAS WHERE CODEMP = 16 AND CHAPA = 230"))
     End Sub
 
     <Fact>
