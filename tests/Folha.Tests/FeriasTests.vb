@@ -232,4 +232,25 @@ Public Class FeriasTests
         Assert.Equal(0, Periodos().Single().Saldo)
         Assert.Equal(0, Dapper.SqlMapper.Query(Of Integer)((New Connection).banco, "SELECT COUNT(*) FROM AFTAI10 WHERE CODEMP = 45").Single())
     End Sub
+
+    ''' <summary>The vacation and CTPS receipts open for the employee on screen (their print handlers are empty).</summary>
+    <Fact>
+    Public Sub RecibosAbremComOFuncionario()
+        Prepara(1)
+        Dim vistos As New List(Of String)
+        Dim relogio As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler relogio.Tick, Sub()
+                                     Dim d = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(x) x.Modal AndAlso x.Visible)
+                                     If d Is Nothing Then Return
+                                     vistos.Add(String.Join("|", {"funcionarioTextBox", "descricaoTextBox", "funcionarioInicialTextBox", "descricaoInicialTextBox"}.SelectMany(Function(n) d.Controls.Find(n, True)).Select(Function(c) c.Text)))
+                                     d.Close()
+                                 End Sub
+        relogio.Start()
+        Abre(Sub(f)
+                 f.ReciboFeriasButton.PerformClick()
+                 f.ReciboCTPSButton.PerformClick()
+             End Sub)
+        relogio.Dispose()
+        Assert.Equal({"1|ANA FERIAS", "1|ANA FERIAS"}, vistos)
+    End Sub
 End Class
