@@ -84,7 +84,7 @@ Public Class AtuarialTests
         End Using
         Dim linha = Function(arquivo As String) File.ReadAllLines(Path.Combine(pasta, arquivo))(1)
         Assert.StartsWith("2024;12;3550308;São Paulo;SP;1;;12.345.678/0001-95;PREFEITURA ATUARIAL;1;1;1;7;5;701;123.456.789-09;", linha("1.SERVIDORES.csv"))
-        Assert.Contains(";20/04/1975;1;;;25/08/2003;25/08/2003;PROFESSOR;;PROFESSOR;0,00;4500,75;0,00;0;;;;1;2;;2;30000,00;", linha("1.SERVIDORES.csv"))
+        Assert.Contains(";20/04/1975;1;;25/08/2003;25/08/2003;25/08/2003;PROFESSOR;;PROFESSOR;0,00;4500,75;0,00;0;;;;1;2;;2;30000,00;", linha("1.SERVIDORES.csv"))
         Assert.Contains(";702;111.222.333-96;;1;;22/01/1950;05/03/1990;05/03/1990;05/03/1990;3200,10;0,00;0,00;;2;0;", linha("2.APOSENTADOS.csv"))
         Assert.Contains(";703;222.333.444-05;;1;30/07/1948;14/06/2020;704;333.444.555-01;1;14/09/1955;1;15/06/2020;2100,00;2100,00;;0,00;0,00;;2;2;10;2;30000,00", linha("3.PENSIONISTAS.csv"))
         Assert.EndsWith(";701;123.456.789-09;;1;1;987.654.321-00;30/11/2010;2;1;6", linha("4.DEPENDENTES.csv"))
