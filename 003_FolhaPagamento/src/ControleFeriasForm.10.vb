@@ -83,7 +83,7 @@ Partial Public Class ControleFeriasForm
                 contaand = 1
             End If
 
-            Dim xx As ControleFerias = New ControleFeriasBusiness().VerificaContFerias("SELECT Year(AQUISITIVOFINAL) FROM CONTROLEFERIAS" & " WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND CHAPA = " & codigo & " ORDER BY AQUISITIVOFINAL DESC")
+            Dim xx As ControleFerias = New ControleFeriasBusiness().VerificaContFerias("SELECT AQUISITIVOFINAL FROM CONTROLEFERIAS" & " WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND CHAPA = " & codigo & " ORDER BY AQUISITIVOFINAL DESC")
 
             If Not xx Is Nothing Then
                 ' If the newest stored period ends in the current year, one more pass adds the
@@ -104,7 +104,7 @@ Partial Public Class ControleFeriasForm
                 If i > 1 Then
                     ' From the second pass on, the next start comes from the latest start stored
                     ' so far. So it depends on the previous pass having inserted its row.
-                    Dim DTF As ControleFerias = New ControleFeriasBusiness().VerificaContFerias("SELECT Max(AQUISITIVOINICIAL) FROM CONTROLEFERIAS" & " where CODEMP = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & codigo & " AND YEAR(AQUISITIVOINICIAL) <= " & [Shared].Ano & "")
+                    Dim DTF As ControleFerias = New ControleFeriasBusiness().VerificaContFerias("SELECT Max(AQUISITIVOINICIAL) AS AquisitivoInicial FROM CONTROLEFERIAS" & " where CODEMP = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & codigo & " AND YEAR(AQUISITIVOINICIAL) <= " & [Shared].Ano & "")
 
                     ' Mid reads the date's string form by position, so this only works when dates
                     ' print as dd/MM/yyyy: characters 1-2 are the day, 4-5 the month and 7-10 the

@@ -164,10 +164,12 @@ Public Class FeriasTests
              End Sub)
         Assert.Equal({"Lançamento de férias coletivo efetuado com sucesso!"}, textos)
         Dim c = New Connection().banco
-        Dim p = Dapper.SqlMapper.Query(Of ControleFerias)(c, "SELECT CHAPA AS Codigo, AquisitivoInicial, Aquisitivofinal, LimitePagamento, Gozo, Saldo FROM ControleFerias WHERE CODEMP = 45 ORDER BY CHAPA").ToList()
-        Assert.Equal({1, 2}, p.Select(Function(x) x.Codigo))
-        Assert.All(p, Sub(x) Assert.Equal({30, 0}, {x.Gozo, x.Saldo}))
-        Assert.Equal({New Date(2022, 2, 15), New Date(2023, 2, 14), New Date(2024, 1, 15)}, {p(1).AquisitivoInicial.Value, p(1).Aquisitivofinal.Value, p(1).LimitePagamento.Value})
+        Dim p = Dapper.SqlMapper.Query(Of ControleFerias)(c, "SELECT CHAPA AS Codigo, AquisitivoInicial, Aquisitivofinal, LimitePagamento, Gozo, Saldo FROM ControleFerias WHERE CODEMP = 45 ORDER BY CHAPA, AquisitivoInicial").ToList()
+        ' Each employee's periods run from the admission up to the current year's; the days come out of the first.
+        Assert.Equal({1, 1, 2, 2}, p.Select(Function(x) x.Codigo))
+        Assert.Equal({30, 0, 0, 30, 30, 0, 0, 30}, p.SelectMany(Function(x) {x.Gozo, x.Saldo}).Select(Function(v) CInt(v)))
+        Assert.Equal(New Date(2023, 2, 15), p(3).AquisitivoInicial.Value)
+        Assert.Equal({New Date(2022, 2, 15), New Date(2023, 2, 14), New Date(2024, 1, 15)}, {p(2).AquisitivoInicial.Value, p(2).Aquisitivofinal.Value, p(2).LimitePagamento.Value})
         Assert.Equal({1, 2}, Dapper.SqlMapper.Query(Of Integer)(c, "SELECT CHAPA FROM TbControleFeriasLancamento WHERE CODEMP = 45 AND Gozo = 30 ORDER BY CHAPA"))
         Assert.Equal({1, 2}, Dapper.SqlMapper.Query(Of Integer)(c, "SELECT CHAPA FROM AFTAI10 WHERE CODEMP = 45 AND CODVENDES = 7 AND CODTAB = 29 AND HVENDES = 30 ORDER BY CHAPA"))
     End Sub
