@@ -50,7 +50,7 @@ Public Class FeriasTests
         Dim f As New ControleFeriasForm
         Try
             f.Show()
-            Assert.Equal("1", f.codigoTextBox.Text)
+            Assert.Equal({"1", "1"}, {f.codigoTextBox.Text, f.digitoTextBox.Text})
             passos(f)
         Finally
             f.Close() : f.Dispose()
