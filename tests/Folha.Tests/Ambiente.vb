@@ -88,4 +88,17 @@ Public Module BancoTeste
             Next
         End Using
     End Sub
+
+    ''' <summary>Runs one statement with the parameters it names.</summary>
+    Public Sub Executa(sql As String, Optional parametros As Object = Nothing)
+        Dapper.SqlMapper.Execute((New Business.Connection).banco, sql, parametros)
+    End Sub
+
+    Public Function Valor(Of T)(sql As String) As T
+        Return Dapper.SqlMapper.ExecuteScalar(Of T)((New Business.Connection).banco, sql)
+    End Function
+
+    Public Function Valor(sql As String) As Object
+        Return Dapper.SqlMapper.ExecuteScalar((New Business.Connection).banco, sql)
+    End Function
 End Module

@@ -16,30 +16,6 @@ Public Class AtuarialTests
         BancoTeste.Executar({"AFPAI07", "AFPAI08", "AFPAI09", "AFPAI12", "TbAtuario"}.Select(Function(t) $"DELETE FROM {t} WHERE CODEMP = 38 AND CHAPA BETWEEN 701 AND 901").ToArray())
     End Sub
 
-    Private Shared Function Ctl(f As Object, nome As String) As Object
-        Const b = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
-        Dim t = f.GetType()
-        Dim p = t.GetProperty(nome, b)
-        Return If(p IsNot Nothing, p.GetValue(f), t.GetField(nome, b).GetValue(f))
-    End Function
-
-    Private Shared Function Clicar(f As Form, botao As String) As List(Of String)
-        ' Accepts the folder dialog the export opens; message boxes are answered by Capturar.
-        Dim relogio As New Timer With {.Interval = 50}
-        AddHandler relogio.Tick, Sub()
-                                     For Each j In Application.OpenForms.Cast(Of Form)().ToList()
-                                         If j IsNot f AndAlso j.Visible AndAlso j.Modal AndAlso j.AcceptButton IsNot Nothing AndAlso Not j.GetType().Name.Contains("MessageBox") Then j.AcceptButton.PerformClick()
-                                     Next
-                                 End Sub
-        relogio.Start()
-        Try
-            Return Dialogos.Capturar(Sub() Ctl(f, botao).PerformClick())
-        Finally
-            relogio.Stop()
-            relogio.Dispose()
-        End Try
-    End Function
-
     ''' <summary>Company, firm, function and ceiling rows every census query joins.</summary>
     Private Shared Sub Entidade(ano As Integer, mes As Integer)
         Call New Utils().AlimentaShared(38, 1, ano, mes, "BW", False, 99)
@@ -75,12 +51,12 @@ Public Class AtuarialTests
         Using f As New Atuarial2021Form
             Assert.Empty(Dialogos.Capturar(Sub() f.Show()))
             Assert.Empty(Clicar(f, "consultarButton"))
-            Assert.Equal("Informações prontas para serem exportadas", Ctl(f, "informacaoLabel").Text)
+            Assert.Equal("Informações prontas para serem exportadas", X(f, "informacaoLabel").Text)
             For Each grade In {"ativos", "aposentados", "pensionistas", "dependentes", "ativoFalecidos", "aposentadoFalecidos", "pensionistaFalecidos"}
-                Assert.Single(CType(Ctl(f, grade & "GridControl").DataSource, IEnumerable).Cast(Of Object)())
+                Assert.Single(CType(X(f, grade & "GridControl").DataSource, IEnumerable).Cast(Of Object)())
             Next
             f.FolderBrowserDialog1.SelectedPath = pasta
-            Assert.Equal({"Dados exportados com sucesso!"}, Clicar(f, "exportarButton"))
+            Assert.Equal({"Dados exportados com sucesso!"}, Aceitando(f, Sub() X(f, "exportarButton").PerformClick()))
         End Using
         Dim linha = Function(arquivo As String) File.ReadAllLines(Path.Combine(pasta, arquivo))(1)
         Assert.StartsWith("2024;12;3550308;São Paulo;SP;1;;12.345.678/0001-95;PREFEITURA ATUARIAL;1;1;1;7;5;701;123.456.789-09;", linha("1.SERVIDORES.csv"))
@@ -102,14 +78,14 @@ Public Class AtuarialTests
         Using f As New Atuarial2021Form
             Assert.Single(Dialogos.Capturar(Sub() f.Show()))
             Assert.Empty(Clicar(f, "consultarButton"))
-            Assert.Equal("Não foram encontrados registros para exportação", Ctl(f, "informacaoLabel").Text)
-            CType(Ctl(f, "gerarApenasMesAtualCheckBox"), CheckBox).Checked = False
+            Assert.Equal("Não foram encontrados registros para exportação", X(f, "informacaoLabel").Text)
+            CType(X(f, "gerarApenasMesAtualCheckBox"), CheckBox).Checked = False
             Assert.Empty(Clicar(f, "consultarButton"))
-            Assert.False(Ctl(f, "exportarButton").Enabled)
-            CType(Ctl(f, "naoGerarTrabalhadoresCheckBox"), CheckBox).Checked = True
+            Assert.False(X(f, "exportarButton").Enabled)
+            CType(X(f, "naoGerarTrabalhadoresCheckBox"), CheckBox).Checked = True
             Assert.Empty(Clicar(f, "consultarButton"))
-            Assert.True(Ctl(f, "exportarButton").Enabled)
-            Dim ativo = CType(Ctl(f, "ativosGridControl").DataSource, List(Of AtuarialAtivos)).Single()
+            Assert.True(X(f, "exportarButton").Enabled)
+            Dim ativo = CType(X(f, "ativosGridControl").DataSource, List(Of AtuarialAtivos)).Single()
             Assert.Equal({"801", "24/12/1981", "13/09/2010", "0,00"}, {ativo.Matricula, ativo.DataNascimento, ativo.DataIngressoEnte, ativo.RemuneracaoMensal})
         End Using
     End Sub

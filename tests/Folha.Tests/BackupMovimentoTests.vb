@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports System.IO
 Imports Business
 Imports FolhaPagamento
@@ -47,17 +46,11 @@ Public Class BackupMovimentoTests
             Dialogos.Capturar(Sub() f.encerrarButton.PerformClick())
             Assert.Equal("S", New MovimentoBusiness().VerificaEncerrado(2022, 5))
             ' The reopening asks its reason in MovimentoReaberturaForm.
-            Dim relogio As New Timer With {.Interval = 50}
-            AddHandler relogio.Tick, Sub()
-                                         For Each r In Application.OpenForms.OfType(Of MovimentoReaberturaForm).ToList()
-                                             relogio.Stop()
-                                             r.motivoTextBox.Text = "Correção de lançamento"
-                                             CType(GetType(MovimentoReaberturaForm).GetProperty("confirmarButton", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(r), ToolStripButton).PerformClick()
-                                         Next
-                                     End Sub
-            relogio.Start()
-            f.reabrirButton.PerformClick()
-            relogio.Dispose()
+            NoDialogo(Of MovimentoReaberturaForm)(Sub() f.reabrirButton.PerformClick(),
+                                                  Sub(r)
+                                                      r.motivoTextBox.Text = "Correção de lançamento"
+                                                      CType(X(r, "confirmarButton"), ToolStripButton).PerformClick()
+                                                  End Sub)
             Assert.Equal("N", New MovimentoBusiness().VerificaEncerrado(2022, 5))
             Dim linha = CType(f.movimentoGridView.GetFocusedRow(), Movimento)
             Assert.Equal(#05/25/2022#, linha.Fechamento.Value)

@@ -1,5 +1,4 @@
 Imports System.Globalization
-Imports System.Reflection
 Imports System.Threading
 Imports Business
 Imports FolhaPagamento
@@ -29,10 +28,6 @@ Public Class CalculoTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Thread.CurrentThread.CurrentCulture = culturaAnterior
-    End Sub
-
-    Private Shared Sub Executa(sql As String, Optional parametros As Object = Nothing)
-        Dapper.SqlMapper.Execute((New Connection).banco, sql, parametros)
     End Sub
 
     Private Shared P As Object = New With {.e = 43, .f = 1, .a = 2026, .m = 6}
@@ -94,7 +89,7 @@ Public Class CalculoTests
             f.dataPagamentoTextBox.Text = "30/06/2026"
             f.dataFechamentoTextBox.Text = "30/06/2026"
             f.obrigacoesPatronaisCheckBox.Checked = True
-            Dim botao = CType(GetType(CalculoForm).GetProperty("calcularButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), ToolStripButton)
+            Dim botao = CType(X(f, "calcularButton"), ToolStripButton)
             Dim textos = Dialogos.Capturar(Sub() botao.PerformClick())
             textos.Add(f.calculoTextBox.Text)
             Return textos
@@ -205,7 +200,7 @@ Public Class CalculoTests
             f.tipoCalculoTextBox.Text = "20"
             f.dataPagamentoTextBox.Text = "30/06/2026"
             f.dataFechamentoTextBox.Text = "30/06/2026"
-            Dim botao = CType(GetType(CalculoForm).GetProperty("calcularButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), ToolStripButton)
+            Dim botao = CType(X(f, "calcularButton"), ToolStripButton)
             Dialogos.Capturar(Sub() botao.PerformClick())
         End Using
         Dim d = (New CalculoBusiness).GetCalculo13(2, Nothing).ToDictionary(Function(x) x.Item)
@@ -244,7 +239,7 @@ Public Class CalculoTests
         Calcula()
         Using f As New ConsultaCalculoForm
             Dialogos.Capturar(Sub()
-                                  CType(GetType(ConsultaCalculoForm).GetProperty("codigoTextBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), TextBox).Text = "1"
+                                  CType(X(f, "codigoTextBox"), TextBox).Text = "1"
                                   f.ATUALIZA()
                               End Sub)
             Dim linhas = CType(f.consultaGridControl.DataSource, List(Of ConsultaCalculo))

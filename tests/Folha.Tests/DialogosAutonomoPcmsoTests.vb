@@ -9,35 +9,6 @@ Imports Xunit
 <Collection("Banco")>
 Public Class DialogosAutonomoPcmsoTests
 
-    Private Shared Function C(Of T As Control)(f As Form, nome As String) As T
-        Return CType(f.Controls.Find(nome, True)(0), T)
-    End Function
-
-    Private Shared Function Clicar(f As Form, botao As String) As List(Of String)
-        Return Dialogos.Capturar(Sub() C(Of ToolStrip)(f, "botoesToolStrip").Items(botao).PerformClick())
-    End Function
-
-    ''' <summary>Runs acao on the dialog of type T once the opener's action shows it, then closes it.</summary>
-    Private Shared Sub NoDialogo(Of T As Form)(abrir As Action, acao As Action(Of T))
-        Dim relogio As New Timer With {.Interval = 50}
-        AddHandler relogio.Tick, Sub()
-                                     Dim d = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible)
-                                     If d Is Nothing Then Return
-                                     relogio.Stop()
-                                     Try
-                                         acao(d)
-                                     Finally
-                                         d.Close()
-                                     End Try
-                                 End Sub
-        relogio.Start()
-        Try
-            abrir()
-        Finally
-            relogio.Dispose()
-        End Try
-    End Sub
-
     ''' <summary>Focuses a row of the dialog's grid and raises its cell click, as a mouse click on it does.</summary>
     Private Shared Sub ClicarLinha(d As Form, linha As Integer)
         Dim vista = CType(C(Of DevExpress.XtraGrid.GridControl)(d, "examesGridControl").MainView, DevExpress.XtraGrid.Views.Grid.GridView)

@@ -25,10 +25,6 @@ Public Class DialogosCalculoTests
         Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
-    Private Shared Function Privado(objeto As Object, nome As String) As Object
-        Return objeto.GetType().GetProperty(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(objeto)
-    End Function
-
     ' Employee 9301 of company 61: salary and INSS in June, July and August 2026 (a raise in August)
     ' and 8,5 overtime hours in August only; 9302 admitted in August.
     Private Shared Sub PreparaTresMeses()
@@ -60,8 +56,8 @@ Public Class DialogosCalculoTests
         File.Delete(relatorio)
         Using f As New ConsultaCalculoForm
             f.Show()
-            CType(Privado(f, "codigoTextBox"), TextBox).Text = "9301"
-            Assert.Empty(Dialogos.Capturar(Sub() CType(Privado(f, "comparaMesesButton"), ToolStripButton).PerformClick()))
+            CType(X(f, "codigoTextBox"), TextBox).Text = "9301"
+            Assert.Empty(Dialogos.Capturar(Sub() CType(X(f, "comparaMesesButton"), ToolStripButton).PerformClick()))
         End Using
         Using compara = Application.OpenForms.OfType(Of ComparaMesesForm)().Single()
             Assert.Equal("JUNHO/2026", compara.atualLabel.Text)
@@ -74,18 +70,12 @@ Public Class DialogosCalculoTests
             Assert.Equal({"2670,00", "3137,00"}, {linhas("Total Líquido").ValorAnterior, linhas("Total Líquido").ValorAtual})
             Assert.Equal(3, compara.comparaGridView.FormatRules.Count)
             ' The print screen is modal: it is driven once it is up.
-            Dim relogio As New Windows.Forms.Timer With {.Interval = 50}
-            AddHandler relogio.Tick, Sub()
-                                         Dim imprimir = Application.OpenForms.OfType(Of ImprimirComparaForm)().FirstOrDefault()
-                                         If imprimir Is Nothing OrElse Not imprimir.Visible Then Exit Sub
-                                         relogio.Stop()
-                                         imprimir.funcionarioInicialTextBox.Text = "9301"
-                                         imprimir.funcionarioFinalTextBox.Text = "9301"
-                                         imprimir.imprimirButton.PerformClick()
-                                         imprimir.Close()
-                                     End Sub
-            relogio.Start()
-            CType(Privado(compara, "imprimirButton"), ToolStripButton).PerformClick()
+            NoDialogo(Of ImprimirComparaForm)(Sub() CType(X(compara, "imprimirButton"), ToolStripButton).PerformClick(),
+                                              Sub(imprimir)
+                                                  imprimir.funcionarioInicialTextBox.Text = "9301"
+                                                  imprimir.funcionarioFinalTextBox.Text = "9301"
+                                                  imprimir.imprimirButton.PerformClick()
+                                              End Sub)
         End Using
         Assert.Contains("CARLA COMPARA", File.ReadAllText(relatorio))
     End Sub
@@ -99,11 +89,11 @@ Public Class DialogosCalculoTests
         PreparaTresMeses()
         Using compara As New ComparaMesesForm With {.TipoCalc = "M", .IdTipoCalculo = "10", .CodigoFuncionario = "9301", .Ano = 2026, .Mes = 8}
             compara.Show()
-            CType(Privado(compara, "proximoButton"), ToolStripButton).PerformClick()
+            CType(X(compara, "proximoButton"), ToolStripButton).PerformClick()
             Assert.Equal("DIEGO NOVO", compara.descricaoTextBox.Text)
             Dim linhas = CType(compara.comparaGridControl.DataSource, IEnumerable(Of ComparaMeses)).ToList()
             Assert.Equal({Nothing, Nothing, "1500,00"}, {linhas(0).ValorAntePenultimo, linhas(0).ValorAnterior, linhas(0).ValorAtual})
-            Dim codigo = CType(Privado(compara, "codigoTextBox"), TextBox)
+            Dim codigo = CType(X(compara, "codigoTextBox"), TextBox)
             codigo.Text = "9399"
             Assert.Equal("Cálculo de funcionário não encontrado!", Dialogos.Capturar(Sub() compara.BuscaNome()).Single())
             Assert.Equal("", codigo.Text)
@@ -152,21 +142,16 @@ Public Class DialogosCalculoTests
             Assert.Equal("ADIANTAMENTO SALARIAL", f.itemAdiantamentoDescricaoTextBox.Text)
             f.dataPagamentoTextBox.Text = "20/06/2026"
             f.dataFechamentoTextBox.Text = "20/06/2026"
-            Dim relogio As New Windows.Forms.Timer With {.Interval = 50}
-            AddHandler relogio.Tick, Sub()
-                                         Dim a = Application.OpenForms.OfType(Of AdiantamentoForm)().FirstOrDefault()
-                                         If a Is Nothing OrElse Not a.Visible Then Exit Sub
-                                         relogio.Stop()
-                                         Dim v = a.adiantamentoGridView
-                                         liquidos = Enumerable.Range(0, v.RowCount).Select(Function(i) CStr(v.GetRowCellValue(i, "Liquido"))).ToList()
-                                         v.FocusedRowHandle = 0
-                                         v.GetType().GetMethod("RaiseRowCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(v, {New DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs(MouseButtons.Left, 1, 0, 0, 0, a.colAdianta)})
-                                         v.FocusedRowHandle = 1
-                                         v.SetRowCellValue(1, "ValorAdiantado", "800")
-                                         CType(Privado(a, "confirmaButton"), ToolStripButton).PerformClick()
-                                     End Sub
-            relogio.Start()
-            textos = Dialogos.Capturar(Sub() f.adiantamentoSalarialButton.PerformClick())
+            textos = Dialogos.Capturar(Sub() NoDialogo(Of AdiantamentoForm)(Sub() f.adiantamentoSalarialButton.PerformClick(),
+                Sub(a)
+                    Dim v = a.adiantamentoGridView
+                    liquidos = Enumerable.Range(0, v.RowCount).Select(Function(i) CStr(v.GetRowCellValue(i, "Liquido"))).ToList()
+                    v.FocusedRowHandle = 0
+                    v.GetType().GetMethod("RaiseRowCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(v, {New DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs(MouseButtons.Left, 1, 0, 0, 0, a.colAdianta)})
+                    v.FocusedRowHandle = 1
+                    v.SetRowCellValue(1, "ValorAdiantado", "800")
+                    CType(X(a, "confirmaButton"), ToolStripButton).PerformClick()
+                End Sub))
         End Using
         Assert.Equal({"2.670,00", "1.780,00"}, liquidos)
         Assert.Equal("Foram feitos 2 adiantamentos no total de R$ 3470.", textos.Last())
@@ -217,7 +202,7 @@ Public Class DialogosCalculoTests
         PreparaAdiantamento()
         Using a As New AdiantamentoForm("20/06/2026", "20/06/2026", "11", "42", "ADIANTAMENTO SALARIAL")
             a.Show()
-            Dim confirma = CType(Privado(a, "confirmaButton"), ToolStripButton)
+            Dim confirma = CType(X(a, "confirmaButton"), ToolStripButton)
             Assert.Equal("Não há funcionários selecionados para fazer adiantamento!", Dialogos.Capturar(Sub() confirma.PerformClick()).Last())
             Dim v = a.adiantamentoGridView
             a.liquidosRadioButton.Checked = True

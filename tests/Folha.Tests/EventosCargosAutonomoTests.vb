@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports System.Globalization
 Imports System.Threading
 Imports Business
@@ -24,20 +23,6 @@ Public Class EventosCargosAutonomoTests
         Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
-    Private Shared Sub Contexto(empresa As Integer, ano As Integer, mes As Integer)
-        Dim u As New Utils
-        u.AlimentaShared(empresa, 1, ano, mes, "BW", False, 99)
-    End Sub
-
-
-    ''' <summary>A control of the form by name, private ones included.</summary>
-    Private Shared Function C(Of T As Control)(f As Form, nome As String) As T
-        Return CType(f.Controls.Find(nome, True)(0), T)
-    End Function
-
-    Private Shared Function Clicar(f As Form, barra As String, botao As String) As List(Of String)
-        Return Dialogos.Capturar(Sub() C(Of ToolStrip)(f, barra).Items(botao).PerformClick())
-    End Function
 
     Private Shared Sub Digitar(f As Form, ParamArray pares As String())
         For i = 0 To pares.Length - 1 Step 2
@@ -52,7 +37,7 @@ Public Class EventosCargosAutonomoTests
                  "INSERT INTO [FolhaAuxiliar].[dbo].CidadeIBGE (CIDADE, CodigoIBGECidade, Estado) VALUES ('Niterói', 3303302, 'RJ')")
         Using f As New CadastroAutonomoForm
             f.Show()
-            Clicar(f, "botoesToolStrip", "novoButton")
+            Clicar(f, "novoButton")
             Dim codigo As Integer = CInt(C(Of TextBox)(f, "codigoTextBox").Text)
             Digitar(f, "nomeTextBox", "Pedro Pintor", "dataNascimentoTextBox", "10051980", "dataInicioAtividadeTextBox", "01/07/2026",
                     "codigoPaisTextBox", "105", "CEPTextBox", "24000", "codigoCidadeEnderecoTextBox", "3303302",
@@ -65,9 +50,9 @@ Public Class EventosCargosAutonomoTests
             f.tipoInstrucaoComboBox.SelectedIndex = 6
             f.nacionalidadeComboBox.SelectedIndex = 0
             ' The CPF is required and must be a valid one.
-            Assert.Equal({"Campo CPF Obrigatório!"}, Clicar(f, "botoesToolStrip", "salvarButton"))
+            Assert.Equal({"Campo CPF Obrigatório!"}, Clicar(f, "salvarButton"))
             Digitar(f, "CPFTextBox", "52998224725")
-            Assert.Equal({"Registro salvo com sucesso!"}, Clicar(f, "botoesToolStrip", "salvarButton"))
+            Assert.Equal({"Registro salvo com sucesso!"}, Clicar(f, "salvarButton"))
             Dim salvo = (New CadastroAutonomoBusiness).GetAutonomo(codigo)
             Assert.Equal("Pedro Pintor", salvo.NOME)
             Assert.Equal(New Date(1980, 5, 10), salvo.DTNASC.Value)
@@ -80,9 +65,9 @@ Public Class EventosCargosAutonomoTests
             Assert.Equal("0588", salvo.CodigoReceitaDirf)
 
             ' Changed through Alterar and read back.
-            Clicar(f, "botoesToolStrip", "alterarButton")
+            Clicar(f, "alterarButton")
             Digitar(f, "nomeTextBox", "Pedro Pintor Silva")
-            Assert.Equal({"Registro salvo com sucesso!"}, Clicar(f, "botoesToolStrip", "salvarButton"))
+            Assert.Equal({"Registro salvo com sucesso!"}, Clicar(f, "salvarButton"))
             Assert.Equal("Pedro Pintor Silva", (New CadastroAutonomoBusiness).GetAutonomo(codigo).NOME)
         End Using
     End Sub
@@ -93,7 +78,7 @@ Public Class EventosCargosAutonomoTests
         Executar("INSERT INTO Secretaria (CODEMP, CODFIRMA, ANO, MES, SECRETARIA, DESCRICAO) VALUES (116, 1, 2025, 5, 3, 'Saúde')")
         Using f As New CadastroCargosFuncoesForm
             f.Show()
-            Clicar(f, "botoesToolStrip", "novoButton")
+            Clicar(f, "novoButton")
             Dim codigo As Integer = CInt(C(Of TextBox)(f, "codigoTextBox").Text)
             Digitar(f, "descricaoTextBox", "Enfermeiro", "faixaIniTextBox", "A1", "cboTextBox", "223505",
                     "ano1ProgFaixaTextBox", "3", "faixa1ProgFaixaTextBox", "A2", "ano2ProgHorTextBox", "5", "faixa2ProgHorTextBox", "H2",
@@ -102,9 +87,9 @@ Public Class EventosCargosAutonomoTests
             C(Of System.Windows.Forms.ComboBox)(f, "formaProvimentoComboBox").SelectedIndex = 1
             C(Of System.Windows.Forms.ComboBox)(f, "anuenioComboBox").SelectedIndex = 0
             ' The legal regime is required.
-            Assert.Equal({"Campo Regime Jurídico Obrigatório!"}, Clicar(f, "botoesToolStrip", "salvarButton"))
+            Assert.Equal({"Campo Regime Jurídico Obrigatório!"}, Clicar(f, "salvarButton"))
             C(Of RadioButton)(f, "estatutarioRadioButton").Checked = True
-            Assert.Equal({"Registro salvo com sucesso!"}, Clicar(f, "botoesToolStrip", "salvarButton"))
+            Assert.Equal({"Registro salvo com sucesso!"}, Clicar(f, "salvarButton"))
             Dim salvo = (New CargosFuncoesBusiness).GetCargosFuncoes(codigo)
             Assert.Equal("Enfermeiro", salvo.DESCRICAO)
             Assert.Equal("2", salvo.PROVIMENTO)
@@ -125,10 +110,10 @@ Public Class EventosCargosAutonomoTests
             ' A vacancy history entry without a legal act: the position's vacancies follow it.
             Dim tab = C(Of TabControl)(f, "TabPrincipal")
             tab.SelectedIndex = 2
-            Clicar(f, "historicoToolStrip", "novoHistoricoButton")
+            Clicar(f, "novoHistoricoButton", "historicoToolStrip")
             C(Of System.Windows.Forms.ComboBox)(f, "tipoAlteracaoComboBox").SelectedIndex = 0
             Digitar(f, "vagaAlteracaoTextBox", "12", "dataHistoricoTextBox", "02/05/2025")
-            Assert.Empty(Clicar(f, "historicoToolStrip", "salvarHistoricoButton"))
+            Assert.Empty(Clicar(f, "salvarHistoricoButton", "historicoToolStrip"))
             Assert.Equal(12, (New HistoricoVagasBusiness).ListHistorico(codigo).Single().Vagas)
             Assert.Equal("12", C(Of TextBox)(f, "vagasTextBox").Text)
         End Using
@@ -143,11 +128,11 @@ Public Class EventosCargosAutonomoTests
         Using f As New CadastroCargosFuncoesForm
             f.Show()
             f.Carregar((New CargosFuncoesBusiness).GetCargosFuncoes(900))
-            Assert.Equal({"Existem funcionários ativos cadastrados nesta função, exclusão não permitida!"}, Clicar(f, "botoesToolStrip", "excluirButton"))
+            Assert.Equal({"Existem funcionários ativos cadastrados nesta função, exclusão não permitida!"}, Clicar(f, "excluirButton"))
             Assert.NotNull((New CargosFuncoesBusiness).GetCargosFuncoes(900))
             ' A position nobody holds goes after the confirmation.
             f.Carregar((New CargosFuncoesBusiness).GetCargosFuncoes(901))
-            Clicar(f, "botoesToolStrip", "excluirButton")
+            Clicar(f, "excluirButton")
             Assert.Null((New CargosFuncoesBusiness).GetCargosFuncoes(901))
         End Using
     End Sub

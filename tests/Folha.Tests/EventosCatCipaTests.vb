@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports System.Globalization
 Imports System.Threading
 Imports Business
@@ -25,20 +24,6 @@ Public Class EventosCatCipaTests
         Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
-    Private Shared Sub Contexto(empresa As Integer, ano As Integer, mes As Integer)
-        Dim u As New Utils
-        u.AlimentaShared(empresa, 1, ano, mes, "BW", False, 99)
-    End Sub
-
-
-    ''' <summary>A control of the form by name, private ones included.</summary>
-    Private Shared Function C(Of T As Control)(f As Form, nome As String) As T
-        Return CType(f.Controls.Find(nome, True)(0), T)
-    End Function
-
-    Private Shared Function Clicar(f As Form, botao As String) As List(Of String)
-        Return Dialogos.Capturar(Sub() C(Of ToolStrip)(f, "botoesToolStrip").Items(botao).PerformClick())
-    End Function
 
     ''' <summary>The firm of the CAT's period, employee 8801 and the reference tables of the lookups.</summary>
     Private Shared Sub DadosCat()
@@ -242,18 +227,7 @@ Public Class EventosCatCipaTests
             f.Show()
             f.ativosGridControl.DataSource = New List(Of AtuarialAtivos) From {New AtuarialAtivos With {.Matricula = "7001", .NOME = "Ana Ativa"}}
             ' The save dialog is answered with its own file name, as a user pressing Salvar would.
-            Dim relogio As New System.Windows.Forms.Timer With {.Interval = 50}
-            AddHandler relogio.Tick, Sub()
-                                         For Each janela In Application.OpenForms.Cast(Of Form)().ToList()
-                                             If janela.Text = "Salvar arquivo excel" AndAlso janela.Visible AndAlso janela.AcceptButton IsNot Nothing Then janela.AcceptButton.PerformClick()
-                                         Next
-                                     End Sub
-            relogio.Start()
-            Try
-                Assert.Empty(Clicar(f, "exportarButton"))
-            Finally
-                relogio.Stop()
-            End Try
+            Assert.Empty(Aceitando(f, Sub() C(Of ToolStrip)(f, "botoesToolStrip").Items("exportarButton").PerformClick()))
             arquivo = f.SaveFileDialog1.FileName
         End Using
         Using planilha As New ClosedXML.Excel.XLWorkbook(arquivo)

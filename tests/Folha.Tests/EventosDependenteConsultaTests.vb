@@ -1,7 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Globalization
 Imports System.IO
-Imports System.Reflection
 Imports System.Threading
 Imports Business
 Imports FolhaPagamento
@@ -44,14 +43,6 @@ Public Class EventosDependenteConsultaTests
         If Dapper.SqlMapper.Query(Of Integer)((New Connection).banco, "SELECT COUNT(*) " & partes(0)).Single() = 0 Then Executar("INSERT" & partes(1))
     End Sub
 
-    Private Shared Function C(Of T As Control)(f As Form, nome As String) As T
-        Return CType(f.Controls.Find(nome, True)(0), T)
-    End Function
-
-    Private Shared Function Clicar(f As Form, barra As String, botao As String) As List(Of String)
-        Return Dialogos.Capturar(Sub() C(Of ToolStrip)(f, barra).Items(botao).PerformClick())
-    End Function
-
     Private Shared Sub Escolher(f As Form, ParamArray pares As Object())
         For i = 0 To pares.Length - 1 Step 2
             C(Of System.Windows.Forms.ComboBox)(f, CStr(pares(i))).SelectedIndex = CInt(pares(i + 1))
@@ -74,9 +65,9 @@ Public Class EventosDependenteConsultaTests
         Using f As New DependenteForm
             f.Show()
             ' Browsing goes over the employees with dependants.
-            Clicar(f, "botoesToolStrip", "ultimoButton")
+            Clicar(f, "ultimoButton")
             Assert.Equal("990102", f.funcionarioTextBox.Text)
-            Clicar(f, "botoesToolStrip", "anteriorButton")
+            Clicar(f, "anteriorButton")
             Assert.Equal("990101", f.funcionarioTextBox.Text)
             Assert.Equal("CARLOS TITULAR", f.descricaoFuncionarioTextBox.Text)
             Assert.Equal("ANA FILHA", f.nomeTextBox.Text)
@@ -84,9 +75,9 @@ Public Class EventosDependenteConsultaTests
             Assert.Equal("Filho(a) ou enteado(a)", f.descricaoDependenteTextBox.Text)
 
             ' A new dependant: the fields marked * are required, and the CPF is not the employee's.
-            Clicar(f, "botoesToolStrip", "novoButton")
+            Clicar(f, "novoButton")
             Assert.Equal("2", f.codigoTextBox.Text)
-            Assert.Equal({"Campo Nome obrigatório!"}, Clicar(f, "botoesToolStrip", "salvarButton"))
+            Assert.Equal({"Campo Nome obrigatório!"}, Clicar(f, "salvarButton"))
             f.nomeTextBox.Text = "PEDRO FILHO"
             f.dataNascimentoTextBox.Text = "01022018"
             Assert.Equal("01/02/2018", f.dataNascimentoTextBox.Text)
@@ -94,9 +85,9 @@ Public Class EventosDependenteConsultaTests
             Escolher(f, "sexoComboBox", 1, "deficienteFisicoComboBox", 1, "estudanteComboBox", 1, "trabalhaComboBox", 1, "salarioFamiliaComboBox", 0,
                      "impostoRendaComboBox", 2, "planoSaudeComboBox", 1, "incapacitadoParaTrabalhoComboBox", 1)
             f.cpfTextBox.Text = "52998224725"
-            Assert.Equal({"O CPF do dependente não pode ser o mesmo do funcionário!"}, Clicar(f, "botoesToolStrip", "salvarButton"))
+            Assert.Equal({"O CPF do dependente não pode ser o mesmo do funcionário!"}, Clicar(f, "salvarButton"))
             f.cpfTextBox.Text = "11144477735"
-            Assert.Equal({"Registro salvo com sucesso!"}, Clicar(f, "botoesToolStrip", "salvarButton"))
+            Assert.Equal({"Registro salvo com sucesso!"}, Clicar(f, "salvarButton"))
             Dim salvo = (New DependenteBusiness).List("990101").Single(Function(d) d.CODIGO = 2)
             Assert.Equal("PEDRO FILHO", salvo.Nome)
             Assert.Equal(New Date(2018, 2, 1), salvo.DataNascimento.Value)
@@ -105,26 +96,26 @@ Public Class EventosDependenteConsultaTests
             Assert.Equal(2, f.dependenteGridView.RowCount)
 
             ' Changed through Alterar, then deleted.
-            Clicar(f, "botoesToolStrip", "alterarButton")
+            Clicar(f, "alterarButton")
             f.nomeTextBox.Text = "PEDRO FILHO SILVA"
-            Assert.Equal({"Registro salvo com sucesso!"}, Clicar(f, "botoesToolStrip", "salvarButton"))
+            Assert.Equal({"Registro salvo com sucesso!"}, Clicar(f, "salvarButton"))
             Assert.Equal("PEDRO FILHO SILVA", (New DependenteBusiness).List("990101").Single(Function(d) d.CODIGO = 2).Nome)
 
             ' The report of the employee on screen lists his dependants.
             f.funcionarioTelaCheckBox.Checked = True
-            Clicar(f, "ToolStrip1", "imprimirRelatorioButton")
+            Clicar(f, "imprimirRelatorioButton", "ToolStrip1")
             Dim listagem = File.ReadAllText(Path.Combine(Ambiente.Dados, "relatorio_Dependente.txt"))
             Assert.Contains("PEDRO FILHO SILVA", listagem)
             Assert.DoesNotContain("EVA FILHA", listagem)
             ' Modelo2: the employee with his dependants.
             f.modelo2RadioButton.Checked = True
-            Clicar(f, "ToolStrip1", "imprimirRelatorioButton")
+            Clicar(f, "imprimirRelatorioButton", "ToolStrip1")
             listagem = File.ReadAllText(Path.Combine(Ambiente.Dados, "relatorio_DependenteFuncionario.txt"))
             Assert.Contains("Dados Funcionario (1 linhas)", listagem)
             Assert.Contains("CARLOS TITULAR", listagem)
             Assert.Contains("Dados Dependente (2 linhas)", listagem)
 
-            Assert.Equal({"Deseja excluir o dependente PEDRO FILHO SILVA?", "Registro excluído com sucesso!"}, Clicar(f, "botoesToolStrip", "excluirButton"))
+            Assert.Equal({"Deseja excluir o dependente PEDRO FILHO SILVA?", "Registro excluído com sucesso!"}, Clicar(f, "excluirButton"))
             Assert.Equal({1}, (New DependenteBusiness).List("990101").Select(Function(d) d.CODIGO))
         End Using
     End Sub
@@ -162,20 +153,20 @@ Public Class EventosDependenteConsultaTests
             Assert.Equal("2026", f.exercicioComboBox.Text)
             Assert.StartsWith("10 - ", f.tipoCalculoComboBox.Text)
 
-            Clicar(f, "botoesToolStrip", "ultimoButton")
+            Clicar(f, "ultimoButton")
             Assert.Equal("990202", Codigo(f))
             Dim linhas = CType(f.consultaGridControl.DataSource, List(Of ConsultaCalculo))
             Assert.Equal({"1 - SALARIO", "501 - INSS", "TOTAL"}, linhas.Select(Function(l) l.Descricao))
             Assert.Equal(FormatNumber(1850D, 2), linhas.Last().Liquido)
-            Clicar(f, "botoesToolStrip", "anteriorButton")
+            Clicar(f, "anteriorButton")
             Assert.Equal("990201", Codigo(f))
             Assert.Equal(FormatNumber(2730D, 2), CType(f.consultaGridControl.DataSource, List(Of ConsultaCalculo)).Last().Liquido)
 
             ' In alphabetical order the last one is the other employee.
-            Clicar(f, "botoesToolStrip", "alfabericaButton")
-            Clicar(f, "botoesToolStrip", "ultimoButton")
+            Clicar(f, "alfabericaButton")
+            Clicar(f, "ultimoButton")
             Assert.Equal("990201", Codigo(f))
-            Clicar(f, "botoesToolStrip", "anteriorButton")
+            Clicar(f, "anteriorButton")
             Assert.Equal("990202", Codigo(f))
         End Using
     End Sub

@@ -35,10 +35,6 @@ Public Class EventosEntidadeTests
         Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
-    Private Shared Function Clicar(f As Form, botao As String) As List(Of String)
-        Return Dialogos.Capturar(Sub() CType(f.Controls.Find("botoesToolStrip", True)(0), ToolStrip).Items(botao).PerformClick())
-    End Function
-
     <Fact>
     Public Sub EntidadeAlteraESalvaParametrosPlanoEGestores()
         Using f As New EntidadeForm

@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports System.Globalization
 Imports System.Threading
 Imports Business
@@ -23,14 +22,6 @@ Public Class EventosFirmaTests
         Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
-
-    Private Shared Function C(Of T As Control)(f As Form, nome As String) As T
-        Return CType(f.Controls.Find(nome, True)(0), T)
-    End Function
-
-    Private Shared Function Clicar(f As Form, botao As String) As List(Of String)
-        Return Dialogos.Capturar(Sub() C(Of ToolStrip)(f, "botoesToolStrip").Items(botao).PerformClick())
-    End Function
 
     ''' <summary>A firm of company <paramref name="empresa"/> for April 2026, with the codes its lookups read.</summary>
     Private Shared Sub Firma(empresa As Integer)

@@ -24,15 +24,6 @@ Public Class EventosItemTests
         Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
-    ''' <summary>A control of the form by name, private ones included.</summary>
-    Private Shared Function C(Of T As Control)(f As Form, nome As String) As T
-        Return CType(f.Controls.Find(nome, True)(0), T)
-    End Function
-
-    Private Shared Function Clicar(f As Form, barra As String, botao As String) As List(Of String)
-        Return Dialogos.Capturar(Sub() C(Of ToolStrip)(f, barra).Items(botao).PerformClick())
-    End Function
-
     Private Shared Function NovoVencimento(f As ItemForm) As List(Of String)
         Return Dialogos.Capturar(Sub() f.NovoVencimentoToolStripMenuItem.PerformClick())
     End Function
@@ -50,7 +41,7 @@ Public Class EventosItemTests
             f.lancamentoComboBox.Text = "Valores"
             C(Of TextBox)(f, "percentualTextBox").Text = "10,00"
             f.parametroBaseCalculoTextBox.Text = "Salario"
-            Assert.Equal({"Registro salvo com sucesso!"}, Clicar(f, "botoesToolStrip", "salvarButton"))
+            Assert.Equal({"Registro salvo com sucesso!"}, Clicar(f, "salvarButton"))
 
             Dim salvo = New ItemBusiness().GetItem(codigo)
             Assert.Equal("ADICIONAL DE TESTE", salvo.DESDET)
@@ -61,20 +52,20 @@ Public Class EventosItemTests
             Assert.Equal("salario", New ItemBaseCalculoBusiness().GetItemBaseCalculo(codigo).Parametro)
 
             ' The item enters its own calculation base and gets a sub-element.
-            Clicar(f, "baseCalculoToolStrip", "novoBaseButton")
+            Clicar(f, "novoBaseButton", "baseCalculoToolStrip")
             C(Of TextBox)(f, "itemTextBox").Text = codigo
             Assert.Equal("ADICIONAL DE TESTE", C(Of TextBox)(f, "descricaoItemTextBox").Text)
-            Assert.Empty(Clicar(f, "baseCalculoToolStrip", "salvarBaseButton"))
+            Assert.Empty(Clicar(f, "salvarBaseButton", "baseCalculoToolStrip"))
             Assert.Equal(1, New BaseCalculoreciBusiness().ListBaseCalculo(codigo).Count)
-            Clicar(f, "SubElementoToolStrip", "novoSubElementoButton")
+            Clicar(f, "novoSubElementoButton", "SubElementoToolStrip")
             C(Of TextBox)(f, "subelementoTextBox").Text = "1"
             f.tipoMovimentoComboBox.Text = "D"
-            Assert.Empty(Clicar(f, "SubElementoToolStrip", "salvarSubElementoButton"))
+            Assert.Empty(Clicar(f, "salvarSubElementoButton", "SubElementoToolStrip"))
             Assert.Equal("D", New ItemSubElementoBusiness().ListSubElemento(codigo).Single().TipMovto)
 
-            Clicar(f, "botoesToolStrip", "alterarButton")
+            Clicar(f, "alterarButton")
             f.descricaoTextBox.Text = "ADICIONAL ALTERADO"
-            Assert.Equal({"Registro salvo com sucesso!"}, Clicar(f, "botoesToolStrip", "salvarButton"))
+            Assert.Equal({"Registro salvo com sucesso!"}, Clicar(f, "salvarButton"))
             Assert.Equal("ADICIONAL ALTERADO", New ItemBusiness().GetItem(codigo).DESDET)
 
             ' Arquivos > Clonar Item copies it, with its base, under the next free code.
@@ -84,11 +75,11 @@ Public Class EventosItemTests
             Assert.NotEqual(codigo, clone)
             Assert.Equal("ADICIONAL ALTERADO", New ItemBusiness().GetItem(clone).DESDET)
             Assert.Equal(1, New BaseCalculoreciBusiness().ListBaseCalculo(clone).Count)
-            Clicar(f, "botoesToolStrip", "excluirButton")
+            Clicar(f, "excluirButton")
             Assert.Null(New ItemBusiness().GetItem(clone))
 
             f.codigoTextBox.Text = codigo
-            Dim mensagens = Clicar(f, "botoesToolStrip", "excluirButton")
+            Dim mensagens = Clicar(f, "excluirButton")
             Assert.StartsWith("Tem certeza que deseja excluir o item " & codigo, mensagens(0))
             Assert.Null(New ItemBusiness().GetItem(codigo))
         End Using
@@ -100,18 +91,18 @@ Public Class EventosItemTests
             f.Show()
             NovoVencimento(f)
             Dim codigo As Integer = CInt(f.codigoTextBox.Text)
-            Assert.Equal({"Campo Descrição Obrigatório!"}, Clicar(f, "botoesToolStrip", "salvarButton"))
+            Assert.Equal({"Campo Descrição Obrigatório!"}, Clicar(f, "salvarButton"))
             f.descricaoTextBox.Text = "PRIMEIRO"
-            Assert.Equal({"Registro salvo com sucesso!"}, Clicar(f, "botoesToolStrip", "salvarButton"))
+            Assert.Equal({"Registro salvo com sucesso!"}, Clicar(f, "salvarButton"))
             NovoVencimento(f)
             Assert.NotEqual(CStr(codigo), f.codigoTextBox.Text)
             f.codigoTextBox.Text = codigo
             f.descricaoTextBox.Text = "REPETIDO"
-            Assert.Equal({"Código já cadastrado!"}, Clicar(f, "botoesToolStrip", "salvarButton"))
+            Assert.Equal({"Código já cadastrado!"}, Clicar(f, "salvarButton"))
             Assert.Equal("PRIMEIRO", New ItemBusiness().GetItem(codigo).DESDET)
-            Clicar(f, "botoesToolStrip", "cancelarButton")
+            Clicar(f, "cancelarButton")
             ' The report of the period lists it.
-            Clicar(f, "botoesToolStrip", "imprimirButton")
+            Clicar(f, "imprimirButton")
             Assert.Empty(Dialogos.Capturar(Sub() f.cancelarRelatorioButton.Owner.Items("imprimirRelatorioButton").PerformClick()))
             Assert.True(f.Enabled)
             Dim listagem = IO.File.ReadAllText(IO.Path.Combine(Environment.GetEnvironmentVariable("FOLHA_REPORT_DIR"), "relatorio_Item.txt"))

@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports System.Globalization
 Imports System.IO
 Imports System.Threading
@@ -33,14 +32,6 @@ Public Class EventosReciboRelatoriosTests
         u.AlimentaShared(222, 1, 2024, 3, "BW", False, 99)
     End Sub
 
-
-    Private Shared Function C(Of T As Control)(f As Form, nome As String) As T
-        Return CType(f.Controls.Find(nome, True)(0), T)
-    End Function
-
-    Private Shared Function Clicar(f As Form, botao As String) As List(Of String)
-        Return Dialogos.Capturar(Sub() C(Of ToolStrip)(f, "botoesToolStrip").Items(botao).PerformClick())
-    End Function
 
     ''' <summary>Firm 222/1 in 03/2024, calculated and closed, with two employees and their vacation periods.</summary>
     Private Shared Sub Preparar()

@@ -24,16 +24,6 @@ Public Class EventosRescisaoEstagioTests
         Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
-    ''' <summary>The competence the launcher's button gives the screen (forms.md §1b).</summary>
-    Private Shared Sub Contexto(empresa As Integer, ano As Integer, mes As Integer)
-        Dim u As New Utils
-        u.AlimentaShared(empresa, 1, ano, mes, "BW", False, 99)
-    End Sub
-
-    Private Shared Sub Executa(sql As String, Optional parametros As Object = Nothing)
-        Dapper.SqlMapper.Execute((New Connection).banco, sql, parametros)
-    End Sub
-
     ''' <summary>A company's employee for one competence (AFPAI09 and AFPAI07).</summary>
     Private Shared Sub Funcionario(empresa As Integer, ano As Integer, mes As Integer, chapa As Integer, nome As String)
         For Each t In {"AFPAI09", "AFPAI07"}
@@ -42,14 +32,6 @@ Public Class EventosRescisaoEstagioTests
         Executa("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, DTNASC, SEXO) VALUES (@e, 1, @c, 1, @n, '1980-05-01', 'F')", New With {.e = empresa, .c = chapa, .n = nome})
         Executa("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, DTAADMISSAO) VALUES (@e, 1, @a, @m, @c, 1, 0, '2020-02-03')", New With {.e = empresa, .a = ano, .m = mes, .c = chapa})
     End Sub
-
-    Private Shared Function C(Of T As Control)(f As Form, nome As String) As T
-        Return CType(f.Controls.Find(nome, True)(0), T)
-    End Function
-
-    Private Shared Function Clicar(f As Form, barra As String, botao As String) As List(Of String)
-        Return Dialogos.Capturar(Sub() C(Of ToolStrip)(f, barra).Items(botao).PerformClick())
-    End Function
 
     <Fact>
     Public Sub RescisaoCalculadaPelaTelaERecusadaSemBase()
@@ -128,7 +110,7 @@ Public Class EventosRescisaoEstagioTests
         Using f As New EstagioProbatorioForm
             Dialogos.Capturar(Sub() f.Show())
             C(Of TabControl)(f, "tabEstagioProbatorio").SelectedIndex = 1
-            Clicar(f, "botoesToolStrip", "novoButton")
+            Clicar(f, "novoButton")
             C(Of TextBox)(f, "codigoFuncionarioTextBox").Text = "9505"
             Assert.Equal("CARLA", C(Of TextBox)(f, "descricaoFuncionarioTextBox").Text)
             Assert.Equal("03/02/2020", C(Of TextBox)(f, "admissaoTextBox").Text)
@@ -140,9 +122,9 @@ Public Class EventosRescisaoEstagioTests
             Assert.Equal("EXCELENTE", C(Of TextBox)(f, "conceitoTextBox").Text)
             C(Of System.Windows.Forms.ComboBox)(f, "promovidoComboBox").SelectedIndex = 0
             ' The kind of evaluation is required.
-            Assert.Equal({"Campo Tipo de Avaliação Obrigatório!"}, Clicar(f, "botoesToolStrip", "salvarButton"))
+            Assert.Equal({"Campo Tipo de Avaliação Obrigatório!"}, Clicar(f, "salvarButton"))
             C(Of System.Windows.Forms.ComboBox)(f, "tipoAvaliacaoComboBox").SelectedIndex = 1
-            Assert.Empty(Clicar(f, "botoesToolStrip", "salvarButton"))
+            Assert.Empty(Clicar(f, "salvarButton"))
             Dim salvo = (New EstagioProbatorioBusiness).GetEstagioProbatorio(9505)
             Assert.Equal("2", salvo.Tipo)
             Assert.Equal("Parcial Estágio Probatório", salvo.Descricao)
@@ -150,7 +132,7 @@ Public Class EventosRescisaoEstagioTests
             Assert.Equal("S", salvo.Promovido)
             Assert.Equal(New Date(2020, 8, 3), salvo.DataFinal.Value)
 
-            Clicar(f, "botoesToolStrip", "excluirButton")
+            Clicar(f, "excluirButton")
             Assert.Null((New EstagioProbatorioBusiness).GetEstagioProbatorio(9505))
         End Using
     End Sub
@@ -163,15 +145,15 @@ Public Class EventosRescisaoEstagioTests
         Executa("INSERT INTO Faltas (CODEMP, CODFIRMA, CHAPA, DIGITO, INICIO, RETORNO, DIAS, TIPOFALTA) VALUES (22, 1, 9507, 1, '2026-04-06', '2026-04-07', 2, 1)")
         Using f As New LancamentosFaltasForm
             Dialogos.Capturar(Sub() f.Show())
-            Clicar(f, "botoesToolStrip", "ultimoButton")
+            Clicar(f, "ultimoButton")
             Assert.Equal("9507", C(Of TextBox)(f, "codigoTextBox").Text)
             Assert.Equal("DANIEL", C(Of TextBox)(f, "nomeTextBox").Text)
             Assert.Equal("2", C(Of TextBox)(f, "diasTextBox").Text)
-            Clicar(f, "botoesToolStrip", "excluirButton")
+            Clicar(f, "excluirButton")
             Assert.Empty((New FaltasBusiness).GetFaltas(9507))
             ' Nothing left to delete.
             C(Of TextBox)(f, "codigoTextBox").Text = ""
-            Assert.Equal({"Selecione uma falta para excluir!"}, Clicar(f, "botoesToolStrip", "excluirButton"))
+            Assert.Equal({"Selecione uma falta para excluir!"}, Clicar(f, "excluirButton"))
         End Using
     End Sub
 
@@ -205,13 +187,13 @@ Public Class EventosRescisaoEstagioTests
             For i = 0 To f.tipoCalculoCheckedListBoxControl.Items.Count - 1
                 f.tipoCalculoCheckedListBoxControl.SetItemChecked(i, False)
             Next
-            Assert.Equal({"Selecione ao menos um tipo de cálculo!"}, Clicar(f, "botoesToolStrip", "imprimirButton"))
+            Assert.Equal({"Selecione ao menos um tipo de cálculo!"}, Clicar(f, "imprimirButton"))
             ' A type with no calculation in the competence prints nothing.
             f.tipoCalculoCheckedListBoxControl.Items.Add("10 - Mensal", CheckState.Checked)
             C(Of TextBox)(f, "percentualTextBox").Text = "100,00"
             C(Of TextBox)(f, "funcionarioInicialTextBox").Text = "1"
             C(Of TextBox)(f, "funcionarioFinalTextBox").Text = "99"
-            Assert.Equal({"Nenhum registro encontrado!"}, Clicar(f, "botoesToolStrip", "imprimirButton"))
+            Assert.Equal({"Nenhum registro encontrado!"}, Clicar(f, "imprimirButton"))
         End Using
     End Sub
 

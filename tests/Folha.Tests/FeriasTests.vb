@@ -240,19 +240,11 @@ Public Class FeriasTests
     Public Sub RecibosAbremComOFuncionario()
         Prepara(1)
         Dim vistos As New List(Of String)
-        Dim relogio As New Windows.Forms.Timer With {.Interval = 50}
-        AddHandler relogio.Tick, Sub()
-                                     Dim d = Application.OpenForms.OfType(Of Form)().FirstOrDefault(Function(x) x.Modal AndAlso x.Visible)
-                                     If d Is Nothing Then Return
-                                     vistos.Add(String.Join("|", {"funcionarioTextBox", "descricaoTextBox", "funcionarioInicialTextBox", "descricaoInicialTextBox"}.SelectMany(Function(n) d.Controls.Find(n, True)).Select(Function(c) c.Text)))
-                                     d.Close()
-                                 End Sub
-        relogio.Start()
+        Dim ver = Sub(d As Form) vistos.Add(String.Join("|", {"funcionarioTextBox", "descricaoTextBox", "funcionarioInicialTextBox", "descricaoInicialTextBox"}.SelectMany(Function(n) d.Controls.Find(n, True)).Select(Function(t) t.Text)))
         Abre(Sub(f)
-                 f.ReciboFeriasButton.PerformClick()
-                 f.ReciboCTPSButton.PerformClick()
+                 NoDialogo(Of ReciboFeriasForm)(Sub() f.ReciboFeriasButton.PerformClick(), ver)
+                 NoDialogo(Of RelCTPSForm)(Sub() f.ReciboCTPSButton.PerformClick(), ver)
              End Sub)
-        relogio.Dispose()
         Assert.Equal({"1|ANA FERIAS", "1|ANA FERIAS"}, vistos)
     End Sub
 End Class

@@ -23,19 +23,6 @@ Public Class FuncionarioTests
         Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
-    Private Shared Sub Contexto(empresa As Integer, ano As Integer, mes As Integer, Optional firma As Integer = 1)
-        Dim u As New Utils
-        u.AlimentaShared(empresa, firma, ano, mes, "BW", False, 99)
-    End Sub
-
-    Private Shared Function Clicar(botao As ToolStripButton) As List(Of String)
-        Return Dialogos.Capturar(Sub() botao.PerformClick())
-    End Function
-
-    Private Shared Sub Executa(sql As String, Optional parametros As Object = Nothing)
-        Dapper.SqlMapper.Execute((New Connection).banco, sql, parametros)
-    End Sub
-
     ''' <summary>An employee of the [Shared] period (AFPAI09 and AFPAI07), as the admission screens leave it.</summary>
     Private Shared Sub CriaFuncionario(chapa As Integer, nome As String, Optional cpf As String = "", Optional admissao As Date = #1/10/2015#, Optional demissao As Date? = Nothing)
         Dim p = New With {.e = [Shared].Empresa, .f = [Shared].Firma, .a = [Shared].Ano, .m = [Shared].Mes, .c = chapa, .n = nome, .cpf = cpf, .adm = admissao, .dem = demissao}

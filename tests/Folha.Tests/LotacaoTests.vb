@@ -6,17 +6,6 @@ Imports Xunit
 <Collection("Banco")>
 Public Class LotacaoTests
 
-    Private Shared Function X(f As Object, nome As String) As Object
-        Const b = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
-        Dim p = f.GetType().GetProperty(nome, b)
-        If p IsNot Nothing Then Return p.GetValue(f)
-        Return f.GetType().GetField(nome, b).GetValue(f)
-    End Function
-
-    Private Shared Function Valor(Of T)(sql As String) As T
-        Return Dapper.SqlMapper.ExecuteScalar(Of T)((New Connection).banco, sql)
-    End Function
-
     ''' <summary>The launcher's context (firm 16, 07/2023) with employee chapa, admitted 03/02/2020, and function 41.</summary>
     Private Shared Function Abrir(chapa As Integer) As FrmLotacao
         Call (New Utils).AlimentaShared(16, 1, 2023, 7, "BW", False, 99)

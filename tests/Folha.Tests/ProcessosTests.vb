@@ -23,19 +23,6 @@ Public Class ProcessosTests
         Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
-    Private Shared Sub Contexto(empresa As Integer, firma As Integer, ano As Integer, mes As Integer)
-        Dim u As New Utils
-        u.AlimentaShared(empresa, firma, ano, mes, "BW", False, 99)
-    End Sub
-
-    Private Shared Function Clicar(botao As Object) As List(Of String)
-        Return Dialogos.Capturar(Sub() botao.PerformClick())
-    End Function
-
-    Private Shared Sub Executa(sql As String, Optional parametros As Object = Nothing)
-        Dapper.SqlMapper.Execute((New Connection).banco, sql, parametros)
-    End Sub
-
     Private Shared Function Conta(sql As String, Optional parametros As Object = Nothing) As Integer
         Return Dapper.SqlMapper.Query(Of Integer)((New Connection).banco, sql, parametros).Single()
     End Function
@@ -55,7 +42,7 @@ Public Class ProcessosTests
 
     <Fact>
     Public Sub InformacaoEmpregadorGravaERecusaSemClassificacao()
-        Contexto(152, 1, 2024, 9)
+        Contexto(152, 2024, 9)
         Executa("DELETE FROM InformacaoEmpregador")
         Using f As New InformacaoEmpregadorForm
             f.Show()
@@ -85,7 +72,7 @@ Public Class ProcessosTests
 
     <Fact>
     Public Sub DesoneracaoMudaOIndicativoDoEmpregador()
-        Contexto(43, 1, 2021, 4)
+        Contexto(43, 2021, 4)
         Executa("DELETE FROM InformacaoEmpregador")
         Assert.True((New InformacaoEmpregadorBusiness).Insert(New InformacaoEmpregador With {.ClassificacaoTributaria = "85", .NaturezaJuridica = "1244", .CodigoMunicipio = "3550308", .Desoneracao = "0"}))
         Using f As New DesoneracaoForm
@@ -102,7 +89,7 @@ Public Class ProcessosTests
 
     <Fact>
     Public Sub FTPRegistraEListaOArquivoPublicado()
-        Contexto(44, 1, 2021, 1)
+        Contexto(44, 2021, 1)
         Dim arquivo = Path.Combine(Ambiente.Dados, "ftp" & Now.Ticks Mod 100000 & ".txt")
         File.WriteAllText(arquivo, "holerith")
         Using f As New FTPForm
@@ -122,7 +109,7 @@ Public Class ProcessosTests
 
     <Fact>
     Public Sub ComprovanteRendimentoLeADirfEPublicaNaWeb()
-        Contexto(87, 1, 2025, 12)
+        Contexto(87, 2025, 12)
         Dim arquivo = Path.Combine(Ambiente.Dados, "dirf.txt")
         File.WriteAllLines(arquivo, {"DIRF|2026|2025|N||", "RESPO|12345678909|MARIA RESPONSAVEL|11|33334444|", "DECPJ|46523015000135|PREFEITURA DE TESTE|2|",
                                     "IDREC|0561|", "BPFDEC|52998224725|JOSE BENEFICIARIO||", "RTRT|300000|300000||||||||||300000|300000|",
@@ -147,7 +134,7 @@ Public Class ProcessosTests
 
     <Fact>
     Public Sub IntegracaoConsigNetImportaOsDescontosDoRetorno()
-        Contexto(73, 2, 2026, 8)
+        Contexto(73, 2026, 8, 2)
         CriaFuncionario(4401, "Ana Consignada", "11144477735")
         Dim arquivo = Path.Combine(Ambiente.Dados, "consignet.txt")
         File.WriteAllLines(arquivo, {"01" & "000000004401" & "11144477735" & "0000000530" & "000000000150.75" & "003" & "012" & "000000000077"})
@@ -167,7 +154,7 @@ Public Class ProcessosTests
 
     <Fact>
     Public Sub TesteMostraOsDependentesDoFuncionario()
-        Contexto(43, 1, 2021, 4)
+        Contexto(43, 2021, 4)
         CriaFuncionario(3301, "Pedro Pai")
         Executa("INSERT INTO AFPAI08 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, Codigo, NOMDEP, DTNASC, SEXO, PARENTESCO) VALUES (43, 1, 2021, 4, 3301, 1, 1, 'Lia Filha', '2010-02-03', 'F', 'Filha')")
         Using f As New TesteForm
@@ -182,7 +169,7 @@ Public Class ProcessosTests
 
     <Fact>
     Public Sub ManutencaoGeralCopiaOItemQueFaltaNaCompetencia()
-        Contexto(16, 1, 2022, 3)
+        Contexto(16, 2022, 3)
         Executa("INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESDET, DESRES, LANC, Geral) VALUES (16, 1, 2022, 2, 777, 'ITEM DE TESTE', 'TESTE', 'V', 'F')")
         Using f As New ManutencaoGeralForm
             f.Show()
@@ -200,7 +187,7 @@ Public Class ProcessosTests
 
     <Fact>
     Public Sub HolerithSenhaWebLiberaOFuncionarioEscolhido()
-        Contexto(15, 1, 2022, 5)
+        Contexto(15, 2022, 5)
         CriaFuncionario(6501, "Rita Web", "39053344705")
         Executa("INSERT INTO TBwebsenha (CODEMP, CODFIRMA, CHAPA, DIGITO, CPF, Senha) VALUES (15, 1, 6501, 1, '39053344705', 'abc123')")
         Using f As New HolerithSenhaWebForm
@@ -217,7 +204,7 @@ Public Class ProcessosTests
 
     <Fact>
     Public Sub ImprimirComparaMostraADiferencaEntreOsMeses()
-        Contexto(61, 1, 2026, 8)
+        Contexto(61, 2026, 8)
         CriaFuncionario(8101, "Bruno Compara")
         CriaFuncionario(8101, "Bruno Compara", ano:=2026, mes:=7)
         CriaValor(8101, 1, 3000D, 2026, 8)
@@ -240,7 +227,7 @@ Public Class ProcessosTests
 
     <Fact>
     Public Sub RelacaoItemGravaONovoCodigoERecusaInexistente()
-        Contexto(95, 1, 2018, 12)
+        Contexto(95, 2018, 12)
         Executa("INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESDET) VALUES (95, 2, 2018, 12, 4101, 'ITEM FIRMA DOIS')")
         Executa("INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESDET) VALUES (95, 1, 2018, 12, 4201, 'ITEM FIRMA UM')")
         Using f As New RelacaoItemForm
@@ -257,7 +244,7 @@ Public Class ProcessosTests
 
     <Fact>
     Public Sub RelatorioItemAdicionalListaQuemRecebeOItem()
-        Contexto(162, 1, 2026, 8)
+        Contexto(162, 2026, 8)
         CriaFuncionario(9201, "Carla Quinquenio")
         CriaValor(9201, 35, 250D, 2026, 8)
         Using f As New RelatorioItemAdicionalTempoServicoForm
@@ -273,7 +260,7 @@ Public Class ProcessosTests
 
     <Fact>
     Public Sub RelatorioImprimeOsFuncionariosFiltrados()
-        Contexto(38, 1, 2025, 7)
+        Contexto(38, 2025, 7)
         CriaFuncionario(5101, "Sergio Relatado")
         CriaFuncionario(5102, "Tania Outra")
         ' The tables of the journey screens, which create them on first use.
@@ -293,7 +280,7 @@ Public Class ProcessosTests
 
     <Fact>
     Public Sub CalculoPeriodosPulaCompetenciaEncerradaERecusaSemFuncionario()
-        Contexto(96, 1, 2022, 7)
+        Contexto(96, 2022, 7)
         CriaFuncionario(7701, "Davi Periodo", ano:=2022, mes:=6)
         CriaFuncionario(7701, "Davi Periodo", ano:=2022, mes:=7)
         Executa("INSERT INTO MOVIMENTO (CODEMP, CODFIRMA, ANO, MES, ENCERRADO, MOVTO) VALUES (96, 1, 2022, 6, 'S', 99)")

@@ -10,19 +10,6 @@ Imports Xunit
 <Collection("Banco")>
 Public Class RegistrosGerais2Tests
 
-    Private Shared Function Clicar(botao As ToolStripButton) As List(Of String)
-        Return Dialogos.Capturar(Sub() botao.PerformClick())
-    End Function
-
-    Private Shared Sub Contexto(empresa As Integer, ano As Integer, mes As Integer)
-        Dim u As New Utils
-        u.AlimentaShared(empresa, 1, ano, mes, "BW", False, 99)
-    End Sub
-
-    Private Shared Sub Executa(sql As String, Optional parametros As Object = Nothing)
-        Dapper.SqlMapper.Execute((New Connection).banco, sql, parametros)
-    End Sub
-
     ''' <summary>An employee of the [Shared] period (AFPAI09 and AFPAI07) in section 7.</summary>
     Private Shared Sub CriaFuncionario(chapa As Integer, nome As String)
         Dim p = New With {.e = [Shared].Empresa, .f = [Shared].Firma, .a = [Shared].Ano, .m = [Shared].Mes, .c = chapa, .n = nome}

@@ -9,15 +9,6 @@ Imports Xunit
 <Collection("Banco")>
 Public Class RegistrosGeraisTests
 
-    Private Shared Function Clicar(botao As ToolStripButton) As List(Of String)
-        Return Dialogos.Capturar(Sub() botao.PerformClick())
-    End Function
-
-    Private Shared Sub Contexto(empresa As Integer, ano As Integer, mes As Integer)
-        Dim u As New Utils
-        u.AlimentaShared(empresa, 1, ano, mes, "BW", False, 99)
-    End Sub
-
     ''' <summary>Sections live in AFPAI35, which no screen of this group writes.</summary>
     Private Shared Sub CriaSecao(secao As Integer, descricao As String)
         Dapper.SqlMapper.Execute((New Connection).banco, "INSERT INTO AFPAI35 (CODEMP, CODFIRMA, ANO, MES, SECAO, DESCRICAO) VALUES (@e, @f, @a, @m, @s, @d)",

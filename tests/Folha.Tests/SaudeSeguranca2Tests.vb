@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports Business
 Imports FolhaPagamento
 Imports Xunit
@@ -10,11 +9,6 @@ Imports Xunit
 ''' </summary>
 <Collection("Banco")>
 Public Class SaudeSeguranca2Tests
-
-    Private Shared Sub Contexto(empresa As Integer, ano As Integer, mes As Integer)
-        Dim u As New Utils
-        u.AlimentaShared(empresa, 1, ano, mes, "BW", False, 99)
-    End Sub
 
 
     Private Shared Sub NovoFuncionario(empresa As Integer, ano As Integer, mes As Integer, chapa As Integer, nome As String)

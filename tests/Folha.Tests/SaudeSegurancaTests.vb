@@ -24,11 +24,6 @@ Public Class SaudeSegurancaTests
         Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
-    Private Shared Sub Contexto(empresa As Integer, ano As Integer, mes As Integer)
-        Dim u As New Utils
-        u.AlimentaShared(empresa, 1, ano, mes, "BW", False, 99)
-    End Sub
-
     Private Shared Function NovoProfissional(nome As String) As Integer
         Dim negocio As New ProfissionalSaudeBusiness
         Assert.True(negocio.Insert(New ProfissionalSaude With {.TIPO = "0", .NOME = nome, .CPF = "52998224725", .ORGAOCLASSE = "1", .UF = "SP", .NUMEROINSCRICAO = "123"}))

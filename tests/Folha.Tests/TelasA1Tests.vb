@@ -10,27 +10,6 @@ Imports Xunit
 <Collection("Banco")>
 Public Class TelasA1Tests
 
-    Private Shared Function Clicar(botao As Object) As List(Of String)
-        Return Dialogos.Capturar(Sub() botao.PerformClick())
-    End Function
-
-    ''' <summary>A control or toolstrip item of the screen by its field name (most are Private).</summary>
-    Private Shared Function Ctl(f As Object, nome As String) As Object
-        Dim t = f.GetType()
-        Const b = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
-        Dim p = t.GetProperty(nome, b)
-        Return If(p IsNot Nothing, p.GetValue(f), t.GetField(nome, b).GetValue(f))
-    End Function
-
-    Private Shared Sub Contexto(empresa As Integer, ano As Integer, mes As Integer, Optional firma As Integer = 1)
-        Dim u As New Utils
-        u.AlimentaShared(empresa, firma, ano, mes, "BW", False, 99)
-    End Sub
-
-    Private Shared Sub Executa(sql As String, Optional parametros As Object = Nothing)
-        Dapper.SqlMapper.Execute((New Connection).banco, sql, parametros)
-    End Sub
-
     Private Shared Sub ExecutaAuxiliar(sql As String, Optional parametros As Object = Nothing)
         Dapper.SqlMapper.Execute((New Connection).bancoAuxiliar, sql, parametros)
     End Sub
@@ -41,30 +20,30 @@ Public Class TelasA1Tests
         ExecutaAuxiliar("INSERT INTO Bancos (ID, NOME) VALUES (977, 'BANCO ITAU TESTE')")
         Using f As New AgenciaForm
             f.Show()
-            Ctl(f, "novoButton").PerformClick()
-            Dim codigo = Ctl(f, "codigoTextBox").Text
-            Ctl(f, "codigoBancoTextBox").Text = "999"
-            Assert.Equal({"Campo Banco invalido!"}, Clicar(Ctl(f, "salvarButton")))
-            Ctl(f, "codigoBancoTextBox").Text = "977"
-            Assert.Equal("BANCO ITAU TESTE", Ctl(f, "descricaoTextBox").Text)
-            Ctl(f, "agenciaTextBox").Text = "4321"
-            Ctl(f, "nomeAgenciaTextBox").Text = "AGENCIA PRACA"
-            Ctl(f, "ufComboBox").Text = "SP"
-            Ctl(f, "transmitirComboBox").SelectedIndex = 0
-            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            X(f, "novoButton").PerformClick()
+            Dim codigo = X(f, "codigoTextBox").Text
+            X(f, "codigoBancoTextBox").Text = "999"
+            Assert.Equal({"Campo Banco invalido!"}, Clicar(X(f, "salvarButton")))
+            X(f, "codigoBancoTextBox").Text = "977"
+            Assert.Equal("BANCO ITAU TESTE", X(f, "descricaoTextBox").Text)
+            X(f, "agenciaTextBox").Text = "4321"
+            X(f, "nomeAgenciaTextBox").Text = "AGENCIA PRACA"
+            X(f, "ufComboBox").Text = "SP"
+            X(f, "transmitirComboBox").SelectedIndex = 0
+            Assert.Empty(Clicar(X(f, "salvarButton")))
             Dim a = (New AgenciaBusiness).GetAgencia(CInt(codigo))
             Assert.Equal("AGENCIA PRACA", a.NomeAgencia)
             Assert.Equal("4321", a.Agencia)
             Assert.Equal("SP", a.UF)
             Assert.Equal("Sim", a.TransmitirDados)
 
-            Ctl(f, "novoButton").PerformClick()
-            Ctl(f, "codigoTextBox").Text = codigo
-            Ctl(f, "codigoBancoTextBox").Text = "977"
-            Ctl(f, "agenciaTextBox").Text = "1"
-            Ctl(f, "nomeAgenciaTextBox").Text = "OUTRA"
-            Ctl(f, "ufComboBox").Text = "RJ"
-            Assert.Equal({"Código já existente!"}, Clicar(Ctl(f, "salvarButton")))
+            X(f, "novoButton").PerformClick()
+            X(f, "codigoTextBox").Text = codigo
+            X(f, "codigoBancoTextBox").Text = "977"
+            X(f, "agenciaTextBox").Text = "1"
+            X(f, "nomeAgenciaTextBox").Text = "OUTRA"
+            X(f, "ufComboBox").Text = "RJ"
+            Assert.Equal({"Código já existente!"}, Clicar(X(f, "salvarButton")))
         End Using
     End Sub
 
@@ -73,23 +52,23 @@ Public Class TelasA1Tests
         Contexto(16, 2020, 11)
         Using f As New AmbienteTrabalhoForm
             f.Show()
-            Ctl(f, "novoButton").PerformClick()
-            Dim codigo = CInt(Ctl(f, "codigoTextBox").Text)
-            Ctl(f, "nomeTextBox").Text = "OFICINA"
-            Ctl(f, "descricaoDetalhadaTextBox").Text = "Oficina mecanica de terceiros"
-            Ctl(f, "estabTerceiro02RadioButton").Checked = True
-            Assert.Equal({"Quando o local do ambiente for '02' ou '03' é obrigatório preencher o campo CNPJ."}, Clicar(Ctl(f, "salvarButton")))
-            Ctl(f, "cnpjTextBox").Text = "11222333000100"
-            Assert.Equal({"CNPJ inválido."}, Clicar(Ctl(f, "salvarButton")))
-            Ctl(f, "cnpjTextBox").Text = "11222333000181"
-            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            X(f, "novoButton").PerformClick()
+            Dim codigo = CInt(X(f, "codigoTextBox").Text)
+            X(f, "nomeTextBox").Text = "OFICINA"
+            X(f, "descricaoDetalhadaTextBox").Text = "Oficina mecanica de terceiros"
+            X(f, "estabTerceiro02RadioButton").Checked = True
+            Assert.Equal({"Quando o local do ambiente for '02' ou '03' é obrigatório preencher o campo CNPJ."}, Clicar(X(f, "salvarButton")))
+            X(f, "cnpjTextBox").Text = "11222333000100"
+            Assert.Equal({"CNPJ inválido."}, Clicar(X(f, "salvarButton")))
+            X(f, "cnpjTextBox").Text = "11222333000181"
+            Assert.Empty(Clicar(X(f, "salvarButton")))
             Dim a = (New AmbienteTrabalhoBusiness).GetAmbiente(codigo)
             Assert.Equal("OFICINA", a.Descricao)
             Assert.Equal(2, a.LocalAmbiente)
             Assert.Equal("11222333000181", a.CNPJ)
 
-            Ctl(f, "ultimoButton").PerformClick()
-            Assert.Single(Clicar(Ctl(f, "excluirButton")))
+            X(f, "ultimoButton").PerformClick()
+            Assert.Single(Clicar(X(f, "excluirButton")))
             Assert.Null((New AmbienteTrabalhoBusiness).GetAmbiente(codigo))
         End Using
     End Sub
@@ -99,28 +78,28 @@ Public Class TelasA1Tests
         Contexto(115, 2023, 1)
         Using f As New AtosNormativosForm
             f.Show()
-            Ctl(f, "novoButton").PerformClick()
-            Ctl(f, "numeroTextBox").Text = "77"
-            Ctl(f, "anoTextBox").Text = "2023"
-            Ctl(f, "tipoComboBox").SelectedIndex = 5
-            Ctl(f, "descricaoTextBox").Text = "Reajuste dos servidores"
-            Ctl(f, "dataPublicacaoTextBox").Text = "10/01/2023"
-            Ctl(f, "dataVigenciaTextBox").Text = "31/02/2023"
-            Assert.Equal({"Data de Vigência invalido !"}, Clicar(Ctl(f, "salvarButton")))
-            Ctl(f, "dataVigenciaTextBox").Text = "01/02/2023"
-            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            X(f, "novoButton").PerformClick()
+            X(f, "numeroTextBox").Text = "77"
+            X(f, "anoTextBox").Text = "2023"
+            X(f, "tipoComboBox").SelectedIndex = 5
+            X(f, "descricaoTextBox").Text = "Reajuste dos servidores"
+            X(f, "dataPublicacaoTextBox").Text = "10/01/2023"
+            X(f, "dataVigenciaTextBox").Text = "31/02/2023"
+            Assert.Equal({"Data de Vigência invalido !"}, Clicar(X(f, "salvarButton")))
+            X(f, "dataVigenciaTextBox").Text = "01/02/2023"
+            Assert.Empty(Clicar(X(f, "salvarButton")))
             Dim a = (New AtoNormativoBusiness).GetLast()
             Assert.Equal("77", a.Numero)
             Assert.Equal("6", a.Tipo)
             Assert.Equal(#1/10/2023#, a.DataPublicacao.Value)
 
-            Ctl(f, "novoButton").PerformClick()
-            Ctl(f, "numeroTextBox").Text = "77"
-            Ctl(f, "anoTextBox").Text = "2023"
-            Ctl(f, "tipoComboBox").SelectedIndex = 5
-            Ctl(f, "descricaoTextBox").Text = "Outro"
-            Ctl(f, "dataVigenciaTextBox").Text = "01/03/2023"
-            Assert.Equal({"Já existe registro cadastrado com este Número, Ano ou Tipo."}, Clicar(Ctl(f, "salvarButton")))
+            X(f, "novoButton").PerformClick()
+            X(f, "numeroTextBox").Text = "77"
+            X(f, "anoTextBox").Text = "2023"
+            X(f, "tipoComboBox").SelectedIndex = 5
+            X(f, "descricaoTextBox").Text = "Outro"
+            X(f, "dataVigenciaTextBox").Text = "01/03/2023"
+            Assert.Equal({"Já existe registro cadastrado com este Número, Ano ou Tipo."}, Clicar(X(f, "salvarButton")))
         End Using
     End Sub
 
@@ -129,23 +108,23 @@ Public Class TelasA1Tests
         Contexto(95, 2018, 12)
         Using f As New CBOForm
             f.Show()
-            Ctl(f, "novoButton").PerformClick()
-            Ctl(f, "codigoTextBox").Text = "514320"
-            Ctl(f, "descricaoTextBox").Text = "Faxineiro"
-            Assert.Equal({"Campo Tipo obrigatório em branco!"}, Clicar(Ctl(f, "salvarButton")))
-            Ctl(f, "tipoComboBox").SelectedIndex = 0
-            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
-            Ctl(f, "alterarButton").PerformClick()
-            Ctl(f, "descricaoTextBox").Text = "Faxineiro predial"
-            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            X(f, "novoButton").PerformClick()
+            X(f, "codigoTextBox").Text = "514320"
+            X(f, "descricaoTextBox").Text = "Faxineiro"
+            Assert.Equal({"Campo Tipo obrigatório em branco!"}, Clicar(X(f, "salvarButton")))
+            X(f, "tipoComboBox").SelectedIndex = 0
+            Assert.Empty(Clicar(X(f, "salvarButton")))
+            X(f, "alterarButton").PerformClick()
+            X(f, "descricaoTextBox").Text = "Faxineiro predial"
+            Assert.Empty(Clicar(X(f, "salvarButton")))
             Dim c = (New CBOBusiness).GetCBO(514320)
             Assert.Equal("Faxineiro predial", c.Descricao)
 
-            Ctl(f, "novoButton").PerformClick()
-            Ctl(f, "codigoTextBox").Text = "514320"
-            Ctl(f, "descricaoTextBox").Text = "Outro"
-            Ctl(f, "tipoComboBox").SelectedIndex = 1
-            Assert.Equal({"Código Já existente!"}, Clicar(Ctl(f, "salvarButton")))
+            X(f, "novoButton").PerformClick()
+            X(f, "codigoTextBox").Text = "514320"
+            X(f, "descricaoTextBox").Text = "Outro"
+            X(f, "tipoComboBox").SelectedIndex = 1
+            Assert.Equal({"Código Já existente!"}, Clicar(X(f, "salvarButton")))
         End Using
     End Sub
 
@@ -155,25 +134,25 @@ Public Class TelasA1Tests
         Executa("INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO) VALUES (20, 1, 2021, 8, 12, 'MOTORISTA')")
         Using f As New CadastroCargoForm
             f.Show()
-            Ctl(f, "novoButton").PerformClick()
-            Ctl(f, "funcaoTextBox").Text = "12"
-            Assert.Equal("MOTORISTA", Ctl(f, "descricaoFuncaoTextBox").Text)
-            Ctl(f, "dataAvaliacaoTextBox").Text = "05/08/2021"
-            Ctl(f, "situacaoTextBox").Text = "Ativo"
-            Assert.Equal({"Campo Atribuições obrigatório em branco!"}, Clicar(Ctl(f, "salvarButton")))
-            Ctl(f, "atribuicoesTextBox").Text = "Conduzir veiculos da frota"
-            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            X(f, "novoButton").PerformClick()
+            X(f, "funcaoTextBox").Text = "12"
+            Assert.Equal("MOTORISTA", X(f, "descricaoFuncaoTextBox").Text)
+            X(f, "dataAvaliacaoTextBox").Text = "05/08/2021"
+            X(f, "situacaoTextBox").Text = "Ativo"
+            Assert.Equal({"Campo Atribuições obrigatório em branco!"}, Clicar(X(f, "salvarButton")))
+            X(f, "atribuicoesTextBox").Text = "Conduzir veiculos da frota"
+            Assert.Empty(Clicar(X(f, "salvarButton")))
             Dim c = (New CadastroCargoBusiness).GetLast()
             Assert.Equal(12, CInt(c.Funcao))
             Assert.Equal(#8/5/2021#, c.Data.Value)
             Assert.Equal("Conduzir veiculos da frota", c.Atribuicoes)
 
-            Ctl(f, "novoButton").PerformClick()
-            Ctl(f, "funcaoTextBox").Text = "12"
-            Ctl(f, "dataAvaliacaoTextBox").Text = "05/08/2021"
-            Ctl(f, "situacaoTextBox").Text = "Ativo"
-            Ctl(f, "atribuicoesTextBox").Text = "Conduzir veiculos da frota"
-            Assert.Equal({"Registro Já existente"}, Clicar(Ctl(f, "salvarButton")))
+            X(f, "novoButton").PerformClick()
+            X(f, "funcaoTextBox").Text = "12"
+            X(f, "dataAvaliacaoTextBox").Text = "05/08/2021"
+            X(f, "situacaoTextBox").Text = "Ativo"
+            X(f, "atribuicoesTextBox").Text = "Conduzir veiculos da frota"
+            Assert.Equal({"Registro Já existente"}, Clicar(X(f, "salvarButton")))
         End Using
     End Sub
 
@@ -182,22 +161,22 @@ Public Class TelasA1Tests
         Contexto(95, 2018, 12)
         Using f As New ContaEconomicaForm
             f.Show()
-            Ctl(f, "novoButton").PerformClick()
-            Ctl(f, "codigoTextBox").Text = "3190"
-            Ctl(f, "grauTextBox").Text = "2"
-            Ctl(f, "nomeTextBox").Text = "Pessoal civil"
-            Assert.Equal({"Campo Código deve conter 6 dígitos!"}, Clicar(Ctl(f, "salvarButton")))
-            Ctl(f, "codigoTextBox").Text = "319011"
-            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            X(f, "novoButton").PerformClick()
+            X(f, "codigoTextBox").Text = "3190"
+            X(f, "grauTextBox").Text = "2"
+            X(f, "nomeTextBox").Text = "Pessoal civil"
+            Assert.Equal({"Campo Código deve conter 6 dígitos!"}, Clicar(X(f, "salvarButton")))
+            X(f, "codigoTextBox").Text = "319011"
+            Assert.Empty(Clicar(X(f, "salvarButton")))
             Dim c = (New ContaEconomicaBusiness).GetContaEconomica(319011)
             Assert.Equal("Pessoal civil", c.Nome)
             Assert.Equal("2", c.Grau)
 
-            Ctl(f, "novoButton").PerformClick()
-            Ctl(f, "codigoTextBox").Text = "319011"
-            Ctl(f, "grauTextBox").Text = "1"
-            Ctl(f, "nomeTextBox").Text = "Outro"
-            Assert.Equal({"Código Já existente!"}, Clicar(Ctl(f, "salvarButton")))
+            X(f, "novoButton").PerformClick()
+            X(f, "codigoTextBox").Text = "319011"
+            X(f, "grauTextBox").Text = "1"
+            X(f, "nomeTextBox").Text = "Outro"
+            Assert.Equal({"Código Já existente!"}, Clicar(X(f, "salvarButton")))
         End Using
     End Sub
 
@@ -212,19 +191,19 @@ Public Class TelasA1Tests
         Dim conta = Dapper.SqlMapper.ExecuteScalar(Of Integer)((New Connection).banco, "SELECT MAX(ID) FROM ContasEntidade WHERE CODEMP = 17")
         Using f As New ConvenioForm
             f.Show()
-            Ctl(f, "novoButton").PerformClick()
-            Dim codigo = Ctl(f, "codigoTextBox").Text
-            Ctl(f, "codigoEntidadeTextBox").Text = "9999"
-            Assert.Equal({"Campo Código da Entidade invalido!"}, Clicar(Ctl(f, "salvarButton")))
-            Ctl(f, "codigoEntidadeTextBox").Text = CStr(conta)
-            Assert.Equal("BANCO CONVENIO", Ctl(f, "descricaoTextBox").Text)
-            Assert.Equal("0101", Ctl(f, "agenciaTextBox").Text)
-            Ctl(f, "codigoConvenioTextBox").Text = "A1B2"
-            Ctl(f, "nomeConvenioTextBox").Text = "CONVENIO FARMACIA"
-            Ctl(f, "cnpjConvenioTextBox").Text = "11222333000100"
-            Assert.Equal({"CNPJ Inválido!"}, Clicar(Ctl(f, "salvarButton")))
-            Ctl(f, "cnpjConvenioTextBox").Text = "11222333000181"
-            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            X(f, "novoButton").PerformClick()
+            Dim codigo = X(f, "codigoTextBox").Text
+            X(f, "codigoEntidadeTextBox").Text = "9999"
+            Assert.Equal({"Campo Código da Entidade invalido!"}, Clicar(X(f, "salvarButton")))
+            X(f, "codigoEntidadeTextBox").Text = CStr(conta)
+            Assert.Equal("BANCO CONVENIO", X(f, "descricaoTextBox").Text)
+            Assert.Equal("0101", X(f, "agenciaTextBox").Text)
+            X(f, "codigoConvenioTextBox").Text = "A1B2"
+            X(f, "nomeConvenioTextBox").Text = "CONVENIO FARMACIA"
+            X(f, "cnpjConvenioTextBox").Text = "11222333000100"
+            Assert.Equal({"CNPJ Inválido!"}, Clicar(X(f, "salvarButton")))
+            X(f, "cnpjConvenioTextBox").Text = "11222333000181"
+            Assert.Empty(Clicar(X(f, "salvarButton")))
             Dim c = (New ConvenioBusiness).GetLast()
             Assert.Equal("CONVENIO FARMACIA", c.NomeConvenio)
             Assert.Equal(CStr(conta), CStr(c.IdContasEntidade))
@@ -238,20 +217,20 @@ Public Class TelasA1Tests
         Executa("INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO) VALUES (16, 1, 2019, 9, 33, 'SOLDADOR')")
         Using f As New CadastroRiscoForm
             f.Show()
-            Ctl(f, "novoButton").PerformClick()
-            Dim codigo = CInt(Ctl(f, "CodigoTextBox").Text)
-            Ctl(f, "FuncaoRadioButton").PerformClick()
-            Ctl(f, "CodigoAtuacaoTextBox").Text = "34"
-            Ctl(f, "DescricaoTextBox").Text = "Fumos metalicos"
-            Ctl(f, "TipoComboBox").SelectedIndex = 0
-            Assert.Equal({"Código da Atuação é Obrigatório!"}, Clicar(Ctl(f, "salvarButton")))
-            Ctl(f, "CodigoAtuacaoTextBox").Text = "33"
-            Assert.Equal("SOLDADOR", Ctl(f, "AtuacaoDescricaoTextBox").Text)
-            Ctl(f, "FonteTextBox").Text = "Solda"
-            Assert.Equal({"Cadastro de Risco Realizado com SUCESSO!"}, Clicar(Ctl(f, "salvarButton")))
+            X(f, "novoButton").PerformClick()
+            Dim codigo = CInt(X(f, "CodigoTextBox").Text)
+            X(f, "FuncaoRadioButton").PerformClick()
+            X(f, "CodigoAtuacaoTextBox").Text = "34"
+            X(f, "DescricaoTextBox").Text = "Fumos metalicos"
+            X(f, "TipoComboBox").SelectedIndex = 0
+            Assert.Equal({"Código da Atuação é Obrigatório!"}, Clicar(X(f, "salvarButton")))
+            X(f, "CodigoAtuacaoTextBox").Text = "33"
+            Assert.Equal("SOLDADOR", X(f, "AtuacaoDescricaoTextBox").Text)
+            X(f, "FonteTextBox").Text = "Solda"
+            Assert.Equal({"Cadastro de Risco Realizado com SUCESSO!"}, Clicar(X(f, "salvarButton")))
             Dim r = (New CadastroRiscoBusiness).GetRisco(codigo)
             Assert.Equal(33, r.Cod_Atuacao)
-            Assert.Equal(Ctl(f, "FuncaoRadioButton").Text, r.Atuacao)
+            Assert.Equal(X(f, "FuncaoRadioButton").Text, r.Atuacao)
             Assert.Equal("Fumos metalicos", r.Descricao)
             Assert.Equal("Solda", r.Fonte)
         End Using
@@ -262,41 +241,19 @@ Public Class TelasA1Tests
         Contexto(39, 2018, 3)
         Using f As New CagedForm
             f.Show()
-            Ctl(f, "alterarButton").PerformClick()
-            Ctl(f, "porteEstabelecimentoComboBox").SelectedIndex = -1
-            Assert.Equal({"Campo porte do estabelecimento obrigatório em branco!"}, Clicar(Ctl(f, "salvarButton")))
-            Ctl(f, "porteEstabelecimentoComboBox").SelectedIndex = 1
-            Dim porte As String = Ctl(f, "porteEstabelecimentoComboBox").Text
-            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            X(f, "alterarButton").PerformClick()
+            X(f, "porteEstabelecimentoComboBox").SelectedIndex = -1
+            Assert.Equal({"Campo porte do estabelecimento obrigatório em branco!"}, Clicar(X(f, "salvarButton")))
+            X(f, "porteEstabelecimentoComboBox").SelectedIndex = 1
+            Dim porte As String = X(f, "porteEstabelecimentoComboBox").Text
+            Assert.Empty(Clicar(X(f, "salvarButton")))
             Assert.Equal(porte, (New CagedBusiness).GetLast().PorteEstabelecimento)
-            Ctl(f, "alterarButton").PerformClick()
-            Ctl(f, "porteEstabelecimentoComboBox").SelectedIndex = 0
-            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
-            Assert.Equal(Ctl(f, "porteEstabelecimentoComboBox").Text, (New CagedBusiness).GetLast().PorteEstabelecimento)
+            X(f, "alterarButton").PerformClick()
+            X(f, "porteEstabelecimentoComboBox").SelectedIndex = 0
+            Assert.Empty(Clicar(X(f, "salvarButton")))
+            Assert.Equal(X(f, "porteEstabelecimentoComboBox").Text, (New CagedBusiness).GetLast().PorteEstabelecimento)
         End Using
     End Sub
-
-    ''' <summary>Answers the dialogs the action opens: a file or folder dialog with OK (its AcceptButton), the Seleção with Salvar (what it ticks by default).</summary>
-    Private Shared Function Aceitando(f As Form, acao As Action) As List(Of String)
-        Dim relogio As New Timer With {.Interval = 50}
-        AddHandler relogio.Tick, Sub()
-                                     For Each janela In Application.OpenForms.Cast(Of Form)().ToList()
-                                         If janela Is f OrElse Not janela.Visible OrElse Not janela.Modal OrElse janela.GetType().Name.Contains("MessageBox") Then Continue For
-                                         If TypeOf janela Is SelecaoForm Then
-                                             If CType(janela, SelecaoForm).funcionarioList IsNot Nothing Then Ctl(janela, "salvarButton").PerformClick()
-                                         ElseIf janela.AcceptButton IsNot Nothing Then
-                                             janela.AcceptButton.PerformClick()
-                                         End If
-                                     Next
-                                 End Sub
-        relogio.Start()
-        Try
-            Return Dialogos.Capturar(acao)
-        Finally
-            relogio.Stop()
-            relogio.Dispose()
-        End Try
-    End Function
 
     <Fact>
     Public Sub ArquivoRetornoBancoLeRegistrosA()
@@ -308,11 +265,11 @@ Public Class TelasA1Tests
             f.Show()
             f.OpenFileDialog1.InitialDirectory = Ambiente.Dados
             f.OpenFileDialog1.FileName = arquivo
-            Assert.Empty(Aceitando(f, Sub() Ctl(f, "consultarButton").PerformClick()))
-            Dim lista = CType(Ctl(f, "retornoGridControl").DataSource, List(Of ArquivoRetornoBanco))
+            Assert.Empty(Aceitando(f, Sub() X(f, "consultarButton").PerformClick()))
+            Dim lista = CType(X(f, "retornoGridControl").DataSource, List(Of ArquivoRetornoBanco))
             Assert.Equal({"ANA PAGA", "ZECA PAGO"}, lista.Select(Function(x) x.Nome.Trim()))
             Assert.Equal({99.05D, 1234.56D}, lista.Select(Function(x) x.ValorPagamento))
-            Assert.True(Ctl(f, "imprimirButton").Enabled)
+            Assert.True(X(f, "imprimirButton").Enabled)
         End Using
     End Sub
 
@@ -355,11 +312,11 @@ Public Class TelasA1Tests
         Directory.CreateDirectory(pasta)
         Using f As New CSVForm
             f.Show()
-            Assert.False(Ctl(f, "gerarButton").Enabled)
-            Ctl(f, "consultarButton").PerformClick()
-            Assert.True(Ctl(f, "gerarButton").Enabled)
+            Assert.False(X(f, "gerarButton").Enabled)
+            X(f, "consultarButton").PerformClick()
+            Assert.True(X(f, "gerarButton").Enabled)
             f.FolderBrowserDialog1.SelectedPath = pasta
-            Assert.Equal({"Dados exportados com sucesso!"}, Aceitando(f, Sub() Ctl(f, "gerarButton").PerformClick()))
+            Assert.Equal({"Dados exportados com sucesso!"}, Aceitando(f, Sub() X(f, "gerarButton").PerformClick()))
         End Using
         Dim linhas = File.ReadAllLines(Path.Combine(pasta, "SANTOS" & Now.ToString("ddMMyyyy") & " .csv"))
         Assert.Equal("Coluna 1;Coluna 2;Coluna 3;Coluna 4;Coluna 5;Coluna 6;Coluna 7", linhas(0))
@@ -385,12 +342,12 @@ Public Class TelasA1Tests
         If File.Exists(relatorio) Then File.Delete(relatorio)
         Using f As New AberturaContaCSVForm
             f.Show()
-            Assert.False(Ctl(f, "GerarButton").Enabled)
-            Assert.Empty(Aceitando(f, Sub() Ctl(f, "SelecaoButton").PerformClick()))
-            Assert.True(Ctl(f, "GerarButton").Enabled)
+            Assert.False(X(f, "GerarButton").Enabled)
+            Assert.Empty(Aceitando(f, Sub() X(f, "SelecaoButton").PerformClick()))
+            Assert.True(X(f, "GerarButton").Enabled)
             f.FolderBrowserDialog1.SelectedPath = pasta
-            Assert.Empty(Aceitando(f, Sub() Ctl(f, "GerarButton").PerformClick()))
-            Assert.Equal("Arquivo Gerado com Inconsistências", Ctl(f, "informacaoLabel").Text)
+            Assert.Empty(Aceitando(f, Sub() X(f, "GerarButton").PerformClick()))
+            Assert.Equal("Arquivo Gerado com Inconsistências", X(f, "informacaoLabel").Text)
         End Using
         Dim linhas = File.ReadAllLines(Path.Combine(pasta, "GUARUJA" & Now.ToString("ddMMyyyy") & ".csv"))
         Assert.Equal(2, linhas.Length)
@@ -411,9 +368,9 @@ Public Class TelasA1Tests
         Contexto(38, 2024, 12)
         Using f As New Atuarial2021Form
             Assert.Empty(Dialogos.Capturar(Sub() f.Show()))
-            Assert.Empty(Clicar(Ctl(f, "consultarButton")))
-            Assert.Equal("Não foram encontrados registros para exportação", Ctl(f, "informacaoLabel").Text)
-            Assert.False(Ctl(f, "exportarButton").Enabled)
+            Assert.Empty(Clicar(X(f, "consultarButton")))
+            Assert.Equal("Não foram encontrados registros para exportação", X(f, "informacaoLabel").Text)
+            Assert.False(X(f, "exportarButton").Enabled)
         End Using
     End Sub
 
@@ -422,24 +379,24 @@ Public Class TelasA1Tests
         Contexto(16, 2019, 7)
         Using f As New AudespForm
             f.Show()
-            Ctl(f, "novoButton").PerformClick()
-            Ctl(f, "tipoEntidadeComboBox").SelectedIndex = 1
-            Ctl(f, "cadastroEntidadeAudespTextBox").Text = "12345"
-            Assert.Equal({"Campo codigo do municipio obrigatório em branco"}, Clicar(Ctl(f, "salvarButton")))
-            Ctl(f, "codigoMunicipioTextBox").Text = "6291"
-            Ctl(f, "nomeEntidadeTextBox").Text = "PREFEITURA AUDESP"
-            Ctl(f, "geraVerbaFirmaCheckBox").Checked = True
-            Ctl(f, "historicoLotacaoAtivoCheckBox").Checked = True
-            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            X(f, "novoButton").PerformClick()
+            X(f, "tipoEntidadeComboBox").SelectedIndex = 1
+            X(f, "cadastroEntidadeAudespTextBox").Text = "12345"
+            Assert.Equal({"Campo codigo do municipio obrigatório em branco"}, Clicar(X(f, "salvarButton")))
+            X(f, "codigoMunicipioTextBox").Text = "6291"
+            X(f, "nomeEntidadeTextBox").Text = "PREFEITURA AUDESP"
+            X(f, "geraVerbaFirmaCheckBox").Checked = True
+            X(f, "historicoLotacaoAtivoCheckBox").Checked = True
+            Assert.Empty(Clicar(X(f, "salvarButton")))
             Dim a = (New AudespBusiness).GetLast()
             Assert.Equal("2", a.TipoEntidade)
             Assert.Equal("12345", a.CadastroEntidade)
             Assert.Equal("6291", a.Codigo)
             Assert.Equal(1, CInt(a.GeraFirmaVerba))
             Assert.Equal(1, a.HistoricoLotacaoAtivo)
-            Ctl(f, "alterarButton").PerformClick()
-            Ctl(f, "cadastroEntidadeAudespTextBox").Text = "54321"
-            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            X(f, "alterarButton").PerformClick()
+            X(f, "cadastroEntidadeAudespTextBox").Text = "54321"
+            Assert.Empty(Clicar(X(f, "salvarButton")))
             Assert.Equal("54321", (New AudespBusiness).GetLast().CadastroEntidade)
             Assert.Single((New AudespBusiness).List())
         End Using
@@ -458,26 +415,26 @@ Public Class TelasA1Tests
         Dim medico = Dapper.SqlMapper.ExecuteScalar(Of Integer)((New Connection).banco, "SELECT MAX(ID) FROM PROFISSIONALSAUDE WHERE CODEMP = 15")
         Using f As New CATAtestadoMedicoForm
             f.Show()
-            Ctl(f, "novoButton").PerformClick()
-            Ctl(f, "CodigoTextBox").Text = "31"
-            Assert.Equal("Rui Acidentado", Ctl(f, "ServidorTextBox").Text)
-            Assert.Equal("Inicial", Ctl(f, "TipoCATTextBox").Text)
-            Ctl(f, "UnidadeAtendimentoTextBox").Text = "UPA Centro"
-            Ctl(f, "CodigoCNESTextBox").Text = "1234567"
-            Ctl(f, "DataAtendimentoTextBox").Text = "02/03/2022"
-            Ctl(f, "HoraAtendimentoTextBox").Text = "1015"
-            Ctl(f, "DuracaoTratamentoTextBox").Text = "5"
-            Ctl(f, "descLesaoTextBox").Text = "702000000"
-            Ctl(f, "DiagnosticoTextBox").Text = "Fratura"
-            Ctl(f, "CidTextBox").Text = "S620"
-            Ctl(f, "LocalTextBox").Text = "Santos"
-            Ctl(f, "DataTextBox").Text = "02/03/2022"
-            Ctl(f, "MedicoTextBox").Text = CStr(medico)
-            Assert.Equal("Dra. Lia", Ctl(f, "MedicoDescricaoTextBox").Text)
-            Assert.Equal({"Informe a Data de Recebimento (INSS)"}, Clicar(Ctl(f, "salvarButton")))
-            Ctl(f, "RecebidaTextBox").Text = "03/03/2022"
-            Ctl(f, "CodigoUnidadeTextBox").Text = "21"
-            Dim msgs = Clicar(Ctl(f, "salvarButton"))
+            X(f, "novoButton").PerformClick()
+            X(f, "CodigoTextBox").Text = "31"
+            Assert.Equal("Rui Acidentado", X(f, "ServidorTextBox").Text)
+            Assert.Equal("Inicial", X(f, "TipoCATTextBox").Text)
+            X(f, "UnidadeAtendimentoTextBox").Text = "UPA Centro"
+            X(f, "CodigoCNESTextBox").Text = "1234567"
+            X(f, "DataAtendimentoTextBox").Text = "02/03/2022"
+            X(f, "HoraAtendimentoTextBox").Text = "1015"
+            X(f, "DuracaoTratamentoTextBox").Text = "5"
+            X(f, "descLesaoTextBox").Text = "702000000"
+            X(f, "DiagnosticoTextBox").Text = "Fratura"
+            X(f, "CidTextBox").Text = "S620"
+            X(f, "LocalTextBox").Text = "Santos"
+            X(f, "DataTextBox").Text = "02/03/2022"
+            X(f, "MedicoTextBox").Text = CStr(medico)
+            Assert.Equal("Dra. Lia", X(f, "MedicoDescricaoTextBox").Text)
+            Assert.Equal({"Informe a Data de Recebimento (INSS)"}, Clicar(X(f, "salvarButton")))
+            X(f, "RecebidaTextBox").Text = "03/03/2022"
+            X(f, "CodigoUnidadeTextBox").Text = "21"
+            Dim msgs = Clicar(X(f, "salvarButton"))
             Assert.Equal("Salvo com SUCESSO!", msgs.Last())
             Assert.Equal(3, msgs.Count)
         End Using
@@ -504,36 +461,36 @@ Public Class TelasA1Tests
         Executa("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, ATIVID) VALUES (12, 1, 2024, 10, 90, 1, 4, 0)")
         Using f As New CadastroPensaoForm
             f.Show()
-            Ctl(f, "novoButton").PerformClick()
-            Dim codigo = Ctl(f, "codigoTextBox").Text
+            X(f, "novoButton").PerformClick()
+            Dim codigo = X(f, "codigoTextBox").Text
             Assert.NotEqual("", codigo)
-            Ctl(f, "nomeTextBox").Text = "Clara Pensionista"
-            Ctl(f, "dataNascimentoTextBox").Text = "10/10/2010"
-            Ctl(f, "CPFTextBox").Text = "12345678900"
-            Assert.Equal({"Campo CPF inválido!"}, Clicar(Ctl(f, "salvarButton")))
-            Ctl(f, "CPFTextBox").Text = "12345678909"
-            Ctl(f, "qualificacaoComboBox").SelectedIndex = 2
-            Ctl(f, "codigoSecaoTextBox").Text = "4"
-            Ctl(f, "codigoProvedorTextBox").Text = "90"
-            Assert.Equal("Jorge Provedor", Ctl(f, "descricaoProvedorTextBox").Text)
-            Ctl(f, "convenioTextBox").Text = CStr(convenio)
-            Assert.Equal("BANCO PENSAO", Ctl(f, "descricaoBancoTextBox").Text)
-            Assert.Empty(Clicar(Ctl(f, "salvarButton")))
+            X(f, "nomeTextBox").Text = "Clara Pensionista"
+            X(f, "dataNascimentoTextBox").Text = "10/10/2010"
+            X(f, "CPFTextBox").Text = "12345678900"
+            Assert.Equal({"Campo CPF inválido!"}, Clicar(X(f, "salvarButton")))
+            X(f, "CPFTextBox").Text = "12345678909"
+            X(f, "qualificacaoComboBox").SelectedIndex = 2
+            X(f, "codigoSecaoTextBox").Text = "4"
+            X(f, "codigoProvedorTextBox").Text = "90"
+            Assert.Equal("Jorge Provedor", X(f, "descricaoProvedorTextBox").Text)
+            X(f, "convenioTextBox").Text = CStr(convenio)
+            Assert.Equal("BANCO PENSAO", X(f, "descricaoBancoTextBox").Text)
+            Assert.Empty(Clicar(X(f, "salvarButton")))
             Dim nome = Dapper.SqlMapper.ExecuteScalar(Of String)((New Connection).banco, "SELECT NOME FROM AFPAI09 WHERE CODEMP = 12 AND CHAPA = @c", New With {.c = CInt(codigo)})
             Assert.Equal("Clara Pensionista", nome)
             Dim secao = Dapper.SqlMapper.ExecuteScalar(Of Integer)((New Connection).banco, "SELECT SECAO FROM AFPAI07 WHERE CODEMP = 12 AND ANO = 2024 AND MES = 10 AND CHAPA = @c", New With {.c = CInt(codigo)})
             Assert.Equal(4, secao)
 
-            Ctl(f, "novoButton").PerformClick()
-            Ctl(f, "codigoTextBox").Text = codigo
-            Ctl(f, "nomeTextBox").Text = "Outra"
-            Ctl(f, "dataNascimentoTextBox").Text = "10/10/2011"
-            Ctl(f, "CPFTextBox").Text = "12345678909"
-            Ctl(f, "qualificacaoComboBox").SelectedIndex = 2
-            Ctl(f, "codigoSecaoTextBox").Text = "4"
-            Ctl(f, "codigoProvedorTextBox").Text = "90"
-            Ctl(f, "convenioTextBox").Text = CStr(convenio)
-            Assert.Equal({"Código Já existente!"}, Clicar(Ctl(f, "salvarButton")))
+            X(f, "novoButton").PerformClick()
+            X(f, "codigoTextBox").Text = codigo
+            X(f, "nomeTextBox").Text = "Outra"
+            X(f, "dataNascimentoTextBox").Text = "10/10/2011"
+            X(f, "CPFTextBox").Text = "12345678909"
+            X(f, "qualificacaoComboBox").SelectedIndex = 2
+            X(f, "codigoSecaoTextBox").Text = "4"
+            X(f, "codigoProvedorTextBox").Text = "90"
+            X(f, "convenioTextBox").Text = CStr(convenio)
+            Assert.Equal({"Código Já existente!"}, Clicar(X(f, "salvarButton")))
         End Using
     End Sub
 

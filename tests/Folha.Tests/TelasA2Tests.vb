@@ -11,23 +11,6 @@ Imports Xunit
 <Collection("Banco")>
 Public Class TelasA2Tests
 
-    Private Shared Function Clicar(botao As ToolStripItem) As List(Of String)
-        Return Dialogos.Capturar(Sub() botao.PerformClick())
-    End Function
-
-    Private Shared Sub Contexto(empresa As Integer, ano As Integer, mes As Integer, Optional firma As Integer = 1)
-        Dim u As New Utils
-        u.AlimentaShared(empresa, firma, ano, mes, "BW", False, 99)
-    End Sub
-
-    ''' <summary>A control or field of a screen by name (the screens keep them Private).</summary>
-    Private Shared Function X(f As Object, nome As String) As Object
-        Const b = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
-        Dim p = f.GetType().GetProperty(nome, b)
-        If p IsNot Nothing Then Return p.GetValue(f)
-        Return f.GetType().GetField(nome, b).GetValue(f)
-    End Function
-
     Private Shared Sub Executar(sql As String, Optional p As Object = Nothing)
         Dapper.SqlMapper.Execute((New Connection).banco, sql, p)
     End Sub
@@ -263,8 +246,8 @@ Public Class TelasA2Tests
         Dim livro = excel.Workbooks.Add()
         Dim folha = CType(livro.ActiveSheet, Microsoft.Office.Interop.Excel.Worksheet)
         folha.Cells(1, 1).Value = "7"
-        For c = 2 To 21
-            folha.Cells(1, c).Value = 2000.5 + c
+        For coluna = 2 To 21
+            folha.Cells(1, coluna).Value = 2000.5 + coluna
         Next
         livro.SaveAs(arquivo)
         livro.Close()

@@ -10,22 +10,6 @@ Imports Xunit
 <Collection("Banco")>
 Public Class TelasA3Tests
 
-    Private Shared Sub Contexto(empresa As Integer, ano As Integer, mes As Integer, Optional firma As Integer = 1)
-        Dim u As New Utils
-        u.AlimentaShared(empresa, firma, ano, mes, "BW", False, 99)
-    End Sub
-
-    Private Shared Function X(f As Object, nome As String) As Object
-        Const b = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
-        Dim p = f.GetType().GetProperty(nome, b)
-        If p IsNot Nothing Then Return p.GetValue(f)
-        Return f.GetType().GetField(nome, b).GetValue(f)
-    End Function
-
-
-    Private Shared Function Valor(Of T)(sql As String) As T
-        Return Dapper.SqlMapper.ExecuteScalar(Of T)((New Connection).banco, sql)
-    End Function
 
     <Fact>
     Public Sub ManutencaoConvenioVinculaFuncionariosDaSecao()

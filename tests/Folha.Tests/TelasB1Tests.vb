@@ -25,30 +25,6 @@ Public Class TelasB1Tests
         Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
-    Private Shared Sub Contexto(empresa As Integer, firma As Integer, ano As Integer, mes As Integer)
-        Dim u As New Utils
-        u.AlimentaShared(empresa, firma, ano, mes, "BW", False, 99)
-    End Sub
-
-
-    Private Shared Function Valor(consulta As String) As Object
-        Using banco = (New Connection).banco
-            banco.Open()
-            Using cmd As New SqlCommand(consulta, banco)
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
-    Private Shared Function C(Of T As Control)(f As Form, nome As String) As T
-        Return CType(f.Controls.Find(nome, True)(0), T)
-    End Function
-
-    Private Shared Function Clicar(f As Form, botao As String) As List(Of String)
-        Dim achados = f.Controls.Find(botao, True)
-        If achados.Length > 0 Then Return Dialogos.Capturar(Sub() CObj(achados(0)).PerformClick())
-        Return Dialogos.Capturar(Sub() C(Of ToolStrip)(f, "botoesToolStrip").Items(botao).PerformClick())
-    End Function
 
     ''' <summary>Runs a print click with the working folder where the layout file stands.</summary>
     Private Shared Function Imprimir(f As Form, botao As String, layout As String) As List(Of String)
@@ -64,7 +40,7 @@ Public Class TelasB1Tests
 
     <Fact>
     Public Sub MovimentoCadastroIncluiEAltera()
-        Contexto(95, 1, 2018, 12)
+        Contexto(95, 2018, 12)
         Using f As New MovimentoCadastroForm
             f.Show()
             Clicar(f, "novoButton")
@@ -82,7 +58,7 @@ Public Class TelasB1Tests
 
     <Fact>
     Public Sub ProgressaoHorizontalSalvaERecusaFaixaRepetida()
-        Contexto(20, 1, 2024, 1)
+        Contexto(20, 2024, 1)
         Using f As New ProgressaoHorizontalForm
             f.Show()
             Clicar(f, "novoButton")
@@ -100,7 +76,7 @@ Public Class TelasB1Tests
 
     <Fact>
     Public Sub HolerithIndividualGravaMensagem()
-        Contexto(15, 1, 2022, 5)
+        Contexto(15, 2022, 5)
         Executar("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, CGFUNCAO, DTAADMISSAO, ATIVID) VALUES (15, 1, 2022, 5, 3301, 1, 1, 1, '2020-01-01', 0)",
                  "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (15, 1, 3301, 1, 'Ana Holerith')")
         Using f As New HolerithIndividualForm
@@ -116,7 +92,7 @@ Public Class TelasB1Tests
 
     <Fact>
     Public Sub LeiauteBancarioSalvaEReabre()
-        Contexto(24, 1, 2026, 5)
+        Contexto(24, 2026, 5)
         Using f As New LeiauteBancarioForm
             f.Show()
             C(Of TextBox)(f, "layoutArquivoTextBox").Text = "089"
@@ -134,7 +110,7 @@ Public Class TelasB1Tests
 
     <Fact>
     Public Sub LiberacaoSistemaRecusaChaveErrada()
-        Contexto(17, 1, 2019, 3)
+        Contexto(17, 2019, 3)
         Using f As New LiberacaoSistemaForm
             f.Show()
             Assert.Contains("Informe a nova senha!", Clicar(f, "salvarButton"))
@@ -149,7 +125,7 @@ Public Class TelasB1Tests
 
     <Fact>
     Public Sub NoticiasAbre()
-        Contexto(1, 1, 2024, 1)
+        Contexto(1, 2024, 1)
         Using f As New NoticiasForm
             f.Show()
             Assert.True(f.VerificaAbertura())
@@ -158,7 +134,7 @@ Public Class TelasB1Tests
 
     <Fact>
     Public Sub ManutencaoContabilCopiaSecoes()
-        Contexto(20, 1, 2021, 9)
+        Contexto(20, 2021, 9)
         Executar("INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA) VALUES (20, 1, 2021, 8, 'PREF')",
                  "INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA) VALUES (20, 1, 2021, 9, 'PREF')",
                  "INSERT INTO AFPAI35 (CODEMP, CODFIRMA, ANO, MES, SECAO, DESCRICAO, FICHA_FIXO) VALUES (20, 1, 2021, 8, 3, 'Saude', 77)",
@@ -180,7 +156,7 @@ Public Class TelasB1Tests
 
     <Fact>
     Public Sub RelatorioCNHImprimeFuncionarios()
-        Contexto(45, 1, 2023, 3)
+        Contexto(45, 2023, 3)
         Executar("INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA) VALUES (45, 1, 2023, 3, 'PREF CNH')",
                  "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, CGFUNCAO, DTAADMISSAO, ATIVID) VALUES (45, 1, 2023, 3, 501, 1, 1, 1, '2020-01-01', 0)",
                  "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, CNHNumero, CNHValidade, CNHCategoria) VALUES (45, 1, 501, 1, 'Joao Motorista', '9988', '2023-01-10', 'D')")
@@ -196,7 +172,7 @@ Public Class TelasB1Tests
 
     <Fact>
     Public Sub RaisSalvaDadosDoAno()
-        Contexto(22, 1, 2019, 3)
+        Contexto(22, 2019, 3)
         ' The responsible's table is created by its own register screen.
         Call New ResponsavelInformacoesEletronicaBusiness().CreateTableResponsavelInformacoesEletronica()
         Executar("INSERT INTO ResponsavelInformacoesEletronica (CODIGO, NomeResponsavel, CPF, Email) VALUES (7, 'Carla Resp', '12345678909', 'carla@pref.sp.gov.br')",
@@ -220,7 +196,7 @@ Public Class TelasB1Tests
 
     <Fact>
     Public Sub ManutencaoRestauraFolhaAuxiliar()
-        Contexto(16, 1, 2018, 7)
+        Contexto(16, 2018, 7)
         ' The backup the maintenance restores: the current FolhaAuxiliar plus a marker table, at
         ' the folder Folha.ini names (its Windows path is a file of the working folder here).
         Dim pasta = Path.Combine(Ambiente.Dados, "servidor")
@@ -273,7 +249,7 @@ Public Class TelasB1Tests
 
     <Fact>
     Public Sub RelFaltasAfastImprimeAfastamentos()
-        Contexto(96, 1, 2022, 5)
+        Contexto(96, 2022, 5)
         Executar("INSERT INTO AFPAI01 (CODEMP, ANO, MES) VALUES (96, 2022, 5)",
                  "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, CGFUNCAO, FUNCDESCR, DTAADMISSAO, ATIVID) VALUES (96, 1, 2022, 5, 601, 1, 1, 1, 'Gari', '2015-01-01', 0)",
                  "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (96, 1, 601, 1, 'Paulo Afastado')",
@@ -292,7 +268,7 @@ Public Class TelasB1Tests
 
     <Fact>
     Public Sub LogConsultaCalculos()
-        Contexto(96, 1, 2025, 6)
+        Contexto(96, 2025, 6)
         Executar("INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA) VALUES (96, 1, 2025, 6, 'PREF LOG')",
                  "INSERT INTO TbLog (CODEMP, CODFIRMA, Movimento, ANO, MES, DATA, Hora, CHAPA, DIGITO, NOME, TipoCalculo, CODVENDES, ItemDescricao, VALVENDES, Valor, USUARIO, NomeMaquina) VALUES (96, 1, 99, 2025, 6, '2025-06-20', '10:00:00', 701, 1, 'Lia Log', 'Mensal', 1, 'Salario', 1000, 900, 'BW', 'PC1')",
                  "INSERT INTO TbLog (CODEMP, CODFIRMA, Movimento, ANO, MES, DATA, Hora, CHAPA, DIGITO, NOME, TipoCalculo, CODVENDES, ItemDescricao, VALVENDES, Valor, USUARIO, NomeMaquina) VALUES (96, 1, 99, 2025, 6, '2025-06-21', '11:00:00', 701, 1, 'Lia Log', 'Mensal', 1, 'Salario', 1200, 1100, 'BW', 'PC1')")
@@ -313,7 +289,7 @@ Public Class TelasB1Tests
 
     <Fact>
     Public Sub ManutencaoLancamentosVariaveisCopiaParaOutroMovimento()
-        Contexto(100, 1, 2021, 12)
+        Contexto(100, 2021, 12)
         Executar("INSERT INTO MovimentoCadastro (CODEMP, CODFIRMA, ANO, MES, MOVIMENTO, DESCRICAO) VALUES (100, 1, 2021, 12, 99, 'Mensal')",
                  "INSERT INTO MovimentoCadastro (CODEMP, CODFIRMA, ANO, MES, MOVIMENTO, DESCRICAO) VALUES (100, 1, 2021, 12, 41, 'Complementar')",
                  "INSERT INTO AFTAI10 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES, MOVTO) VALUES (100, 1, 2021, 12, 901, 1, 5, 0, 150, 99)")
@@ -330,7 +306,7 @@ Public Class TelasB1Tests
 
     <Fact>
     Public Sub ManutencaoPelvivoPassaRegistrosParaNovaMatricula()
-        Contexto(96, 1, 2024, 1)
+        Contexto(96, 2024, 1)
         If CInt(Valor("SELECT COUNT(*) FROM TipoCalculo WHERE ID = 10")) = 0 Then Executar("INSERT INTO TipoCalculo (ID, DESCRICAO) VALUES (10, 'Folha Mensal')")
         Executar("INSERT INTO Movimento (CODEMP, CODFIRMA, ANO, MES, ENCERRADO, MOVTO, IDTipoCalculo) VALUES (96, 1, 2024, 1, 'N', 99, 10)",
                  "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, CGFUNCAO, DTAADMISSAO, DTDEMISSAO, ATIVID) VALUES (96, 1, 2024, 1, 801, 1, 1, 1, '2010-03-01', '2024-01-01', 1)",
@@ -350,7 +326,7 @@ Public Class TelasB1Tests
 
     <Fact>
     Public Sub IntegracaoSIAMCGeraDadosCadastrais()
-        Contexto(41, 1, 2025, 4)
+        Contexto(41, 2025, 4)
         Executar("INSERT INTO Movimento (CODEMP, CODFIRMA, ANO, MES, ENCERRADO, MOVTO, IDTipoCalculo) VALUES (41, 1, 2025, 4, 'N', 99, 10)",
                  "INSERT INTO TbAudesp (CODEMP, CODFIRMA, TipoEntidade) VALUES (41, 1, '2')",
                  "INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, PROVIMENTO) VALUES (41, 1, 2025, 4, 3, 'Motorista', 2)",
@@ -371,7 +347,7 @@ Public Class TelasB1Tests
 
     <Fact>
     Public Sub PrevidenciaComplementarGeraLeiaute()
-        Contexto(11, 1, 2026, 6)
+        Contexto(11, 2026, 6)
         ' The roster query takes the employee the Business class names (165).
         Executar("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, CGFUNCAO, DTAADMISSAO, ATIVID, TipoPrev) VALUES (11, 1, 2026, 6, 165, 1, 1, 1, '2018-04-01', 0, 1)",
                  "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, CPF, DTNASC, RG) VALUES (11, 1, 165, 1, 'Otto Previdente', '39053344705', '1979-09-09', '12.345.678-9')")
@@ -394,7 +370,7 @@ Public Class TelasB1Tests
 
     <Fact>
     Public Sub RPPSGeraLeiauteDoOrgao()
-        Contexto(16, 2, 2026, 8)
+        Contexto(16, 2026, 8, 2)
         Executar("INSERT INTO AFPAI01 (CODEMP, ANO, MES, NOMEMP, CNPJ) VALUES (16, 2026, 8, 'INSTITUTO PREV', '11222333000181')",
                  "INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA, CEP, ENDER, Numero, BAIRRO, Complemento, CodigoCidadeIBGE, DDD, DDDFONE, EMail) VALUES (16, 2, 2026, 8, 'INSTITUTO PREV', '13000000', 'Rua B', '5', 'Centro', 'Sala 1', '3509502', '19', '32320000', 'prev@inst.sp.gov.br')",
                  "INSERT INTO TbAudesp (CODEMP, CODFIRMA, TipoEntidade) VALUES (16, 2, '1')")

@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports System.Globalization
 Imports System.IO
 Imports System.Threading
@@ -25,31 +24,9 @@ Public Class TelasB2Tests
         Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
-    Private Shared Sub Contexto(empresa As Integer, ano As Integer, mes As Integer)
-        Dim u As New Utils
-        u.AlimentaShared(empresa, 1, ano, mes, "BW", False, 99)
-    End Sub
-
-
-    Private Shared Function Valor(comando As String) As Object
-        Using banco = (New Connection).banco
-            banco.Open()
-            Using cmd As New SqlCommand(comando, banco)
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
-    Private Shared Function C(Of T As Control)(f As Form, nome As String) As T
-        Return CType(f.Controls.Find(nome, True)(0), T)
-    End Function
 
     Private Shared Function T(f As Form, nome As String) As TextBox
         Return C(Of TextBox)(f, nome)
-    End Function
-
-    Private Shared Function Clicar(f As Form, botao As String, Optional toolStrip As String = "botoesToolStrip") As List(Of String)
-        Return Dialogos.Capturar(Sub() C(Of ToolStrip)(f, toolStrip).Items(botao).PerformClick())
     End Function
 
     ''' <summary>Clicks a print button with the report's layout file present in the working folder; returns the messages.</summary>
