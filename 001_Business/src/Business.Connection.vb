@@ -29,6 +29,25 @@ Public Class Connection
         End Get
     End Property
     Public conn As New MySqlConnection
+
+    ' Dapper hands a DECIMAL or MONEY column to a String property as invariant text ("1500.00"),
+    ' while the program reads and formats its amounts in its own culture ("1500,00").
+    Shared Sub New()
+        SqlMapper.AddTypeHandler(GetType(String), New TextoHandler)
+    End Sub
+
+    Private Class TextoHandler
+        Implements SqlMapper.ITypeHandler
+
+        Public Sub SetValue(parameter As IDbDataParameter, value As Object) Implements SqlMapper.ITypeHandler.SetValue
+            parameter.Value = value
+        End Sub
+
+        Public Function Parse(destinationType As Type, value As Object) As Object Implements SqlMapper.ITypeHandler.Parse
+            If TypeOf value Is Decimal OrElse TypeOf value Is Double OrElse TypeOf value Is Single Then Return CStr(value)
+            Return Convert.ChangeType(value, destinationType, Globalization.CultureInfo.InvariantCulture)
+        End Function
+    End Class
     Public Sub New()
         conn = New MySqlConnection("SERVER=" & GetSetting("Folha", "Padrao", "IPMySQL", "127.0.0.1") & ";DATABASE=folhaweb_ipselbetro;UID=root;PWD=<senha>;PORT=3306")
     End Sub
