@@ -564,6 +564,7 @@ Partial Class ItemForm
         Me.Label15.TabIndex = 18
         Me.Label15.Text = "Classificação"
         'naturezaComboBox
+        Me.naturezaComboBox.Items.AddRange(New Object() {"Vencimento", "Desconto"})
         Me.naturezaComboBox.Location = New System.Drawing.Point(564, 49)
         Me.naturezaComboBox.Name = "naturezaComboBox"
         Me.naturezaComboBox.Size = New System.Drawing.Size(170, 21)
@@ -947,11 +948,13 @@ Partial Class ItemForm
         Me.lancamentoGroupBox.TabIndex = 0
         Me.lancamentoGroupBox.Text = "Lançamento"
         'itemComboBox
+        Me.itemComboBox.Items.AddRange(New Object() {"Direto", "Variável"})
         Me.itemComboBox.Location = New System.Drawing.Point(62, 49)
         Me.itemComboBox.Name = "itemComboBox"
         Me.itemComboBox.Size = New System.Drawing.Size(170, 21)
         Me.itemComboBox.TabIndex = 3
         'lancamentoComboBox
+        Me.lancamentoComboBox.Items.AddRange(New Object() {"Fixo", "Horas", "Valores"})
         Me.lancamentoComboBox.Location = New System.Drawing.Point(80, 20)
         Me.lancamentoComboBox.Name = "lancamentoComboBox"
         Me.lancamentoComboBox.Size = New System.Drawing.Size(170, 21)
@@ -1194,11 +1197,13 @@ Partial Class ItemForm
         Me.anivVinculo01TextBox.Size = New System.Drawing.Size(40, 20)
         Me.anivVinculo01TextBox.TabIndex = 5
         'mesAniversarioComboBox
+        Me.mesAniversarioComboBox.Items.AddRange(New Object() {"01 - Mês Corrente", "02 - Mês Posterior"})
         Me.mesAniversarioComboBox.Location = New System.Drawing.Point(110, 49)
         Me.mesAniversarioComboBox.Name = "mesAniversarioComboBox"
         Me.mesAniversarioComboBox.Size = New System.Drawing.Size(170, 21)
         Me.mesAniversarioComboBox.TabIndex = 3
         'calculaComboBox
+        Me.calculaComboBox.Items.AddRange(New Object() {"Sim", "Não"})
         Me.calculaComboBox.Location = New System.Drawing.Point(62, 20)
         Me.calculaComboBox.Name = "calculaComboBox"
         Me.calculaComboBox.Size = New System.Drawing.Size(170, 21)
@@ -1261,6 +1266,7 @@ Partial Class ItemForm
         Me.GroupBox6.TabIndex = 3
         Me.GroupBox6.Text = "PIS/PASEP"
         'codIncPisPasepComboBox
+        Me.codIncPisPasepComboBox.Items.AddRange(New Object() {"Sim", "Não"})
         Me.codIncPisPasepComboBox.Location = New System.Drawing.Point(8, 20)
         Me.codIncPisPasepComboBox.Name = "codIncPisPasepComboBox"
         Me.codIncPisPasepComboBox.Size = New System.Drawing.Size(170, 21)
@@ -1313,16 +1319,19 @@ Partial Class ItemForm
         Me.licencaMaternidadeComboBox.Size = New System.Drawing.Size(170, 21)
         Me.licencaMaternidadeComboBox.TabIndex = 7
         'licencaPremioComboBox
+        Me.licencaPremioComboBox.Items.AddRange(New Object() {"V - Valores Médio", "H - Horas Média (Período Aquisitivo)", "M - Média 6 meses", "A - Atual/Proporcional", "1 - Horas Média (Últimos 12 meses)", "N - Não", "P - Atual/Proporcional (Período Aquisitivo)"})
         Me.licencaPremioComboBox.Location = New System.Drawing.Point(104, 107)
         Me.licencaPremioComboBox.Name = "licencaPremioComboBox"
         Me.licencaPremioComboBox.Size = New System.Drawing.Size(170, 21)
         Me.licencaPremioComboBox.TabIndex = 10
         'feriasComboBox
+        Me.feriasComboBox.Items.AddRange(New Object() {"V - Valores Médio (Período Aquisitivo)", "H - Horas Média (Período Aquisitivo)", "M - Média 6 meses", "A - Atual/Proporcional", "F - Horas Média * Faixa Salarial", "1 - Horas Média (Últimos 12 meses)", "N - Não", "P - Atual/Proporcional (Período Aquisitivo)"})
         Me.feriasComboBox.Location = New System.Drawing.Point(62, 20)
         Me.feriasComboBox.Name = "feriasComboBox"
         Me.feriasComboBox.Size = New System.Drawing.Size(170, 21)
         Me.feriasComboBox.TabIndex = 1
         'decimoTerceiroComboBox
+        Me.decimoTerceiroComboBox.Items.AddRange(New Object() {"H - Horas Média (Ano Corrente)", "V - Valores Médio", "C - Valor Seco", "U - Último Salário", "P - Proporcional", "A - Atual/Proporcional", "M - Maternidade", "B - Substituição", "S - Sim", "N - Não", "F - Horas Média * Faixa Salarial"})
         Me.decimoTerceiroComboBox.Location = New System.Drawing.Point(86, 49)
         Me.decimoTerceiroComboBox.Name = "decimoTerceiroComboBox"
         Me.decimoTerceiroComboBox.Size = New System.Drawing.Size(170, 21)
@@ -1415,6 +1424,7 @@ Partial Class ItemForm
         Me.rescisaoCheckBox.Text = "Rescisão"
         Me.rescisaoCheckBox.UseVisualStyleBackColor = True
         'tetoConstitucionalComboBox
+        Me.tetoConstitucionalComboBox.Items.AddRange(New Object() {"Sim", "Não"})
         Me.tetoConstitucionalComboBox.Location = New System.Drawing.Point(134, 136)
         Me.tetoConstitucionalComboBox.Name = "tetoConstitucionalComboBox"
         Me.tetoConstitucionalComboBox.Size = New System.Drawing.Size(170, 21)
@@ -1430,21 +1440,25 @@ Partial Class ItemForm
         Me.raisTextBox.Size = New System.Drawing.Size(90, 20)
         Me.raisTextBox.TabIndex = 11
         'irrfComboBox
+        Me.irrfComboBox.Items.AddRange(New Object() {"Sim", "Não"})
         Me.irrfComboBox.Location = New System.Drawing.Point(62, 107)
         Me.irrfComboBox.Name = "irrfComboBox"
         Me.irrfComboBox.Size = New System.Drawing.Size(170, 21)
         Me.irrfComboBox.TabIndex = 7
         'fgtsComboBox
+        Me.fgtsComboBox.Items.AddRange(New Object() {"Sim", "Não"})
         Me.fgtsComboBox.Location = New System.Drawing.Point(62, 78)
         Me.fgtsComboBox.Name = "fgtsComboBox"
         Me.fgtsComboBox.Size = New System.Drawing.Size(170, 21)
         Me.fgtsComboBox.TabIndex = 5
         'rppsComboBox
+        Me.rppsComboBox.Items.AddRange(New Object() {"Sim", "Não"})
         Me.rppsComboBox.Location = New System.Drawing.Point(62, 49)
         Me.rppsComboBox.Name = "rppsComboBox"
         Me.rppsComboBox.Size = New System.Drawing.Size(170, 21)
         Me.rppsComboBox.TabIndex = 3
         'inssComboBox
+        Me.inssComboBox.Items.AddRange(New Object() {"Sim", "Não"})
         Me.inssComboBox.Location = New System.Drawing.Point(62, 20)
         Me.inssComboBox.Name = "inssComboBox"
         Me.inssComboBox.Size = New System.Drawing.Size(170, 21)
@@ -1931,6 +1945,7 @@ Partial Class ItemForm
         Me.fornecedorTextBox.Size = New System.Drawing.Size(90, 20)
         Me.fornecedorTextBox.TabIndex = 8
         'lancamentoReceitaOrcamenComboBox
+        Me.lancamentoReceitaOrcamenComboBox.Items.AddRange(New Object() {"Sim", "Não"})
         Me.lancamentoReceitaOrcamenComboBox.Location = New System.Drawing.Point(80, 20)
         Me.lancamentoReceitaOrcamenComboBox.Name = "lancamentoReceitaOrcamenComboBox"
         Me.lancamentoReceitaOrcamenComboBox.Size = New System.Drawing.Size(170, 21)
@@ -1996,6 +2011,7 @@ Partial Class ItemForm
         Me.cancelarEmpenhoComboBox.Size = New System.Drawing.Size(170, 21)
         Me.cancelarEmpenhoComboBox.TabIndex = 3
         'empenhoComboBox
+        Me.empenhoComboBox.Items.AddRange(New Object() {"Sim", "Não"})
         Me.empenhoComboBox.Location = New System.Drawing.Point(62, 8)
         Me.empenhoComboBox.Name = "empenhoComboBox"
         Me.empenhoComboBox.Size = New System.Drawing.Size(170, 21)
@@ -2118,6 +2134,7 @@ Partial Class ItemForm
         Me.principalFrame6.Name = "principalFrame6"
         Me.principalFrame6.Size = New System.Drawing.Size(832, 632)
         'comprovanteRendimentoComboBox
+        Me.comprovanteRendimentoComboBox.Items.AddRange(New Object() {"0 - Não Informar", "1 - Rendimentos Tributáveis", "2 - Previdência Oficial", "3 - Previdência Privada", "4 - Pensão Alimentícia", "5 - Imposto Retido", "6 - Rendimentos Isentos", "7 - Diárias e Ajuda de Custo", "8 - Indenizações por Rescisão", "9 - Plano de Saúde"})
         Me.comprovanteRendimentoComboBox.Location = New System.Drawing.Point(176, 8)
         Me.comprovanteRendimentoComboBox.Name = "comprovanteRendimentoComboBox"
         Me.comprovanteRendimentoComboBox.Size = New System.Drawing.Size(170, 21)
