@@ -339,6 +339,7 @@ Partial Class EntidadeForm
         'novoButton
         Me.novoButton.Name = "novoButton"
         Me.novoButton.Text = "Novo"
+        Me.novoButton.Visible = False
         'alterarButton
         Me.alterarButton.Name = "alterarButton"
         Me.alterarButton.Text = "Alterar"
@@ -348,6 +349,7 @@ Partial Class EntidadeForm
         'excluirButton
         Me.excluirButton.Name = "excluirButton"
         Me.excluirButton.Text = "Excluir"
+        Me.excluirButton.Visible = False
         'cancelarButton
         Me.cancelarButton.Name = "cancelarButton"
         Me.cancelarButton.Text = "Cancelar"
@@ -356,18 +358,23 @@ Partial Class EntidadeForm
         'ultimoButton
         Me.ultimoButton.Name = "ultimoButton"
         Me.ultimoButton.Text = "Último"
+        Me.ultimoButton.Visible = False
         'proximoButton
         Me.proximoButton.Name = "proximoButton"
         Me.proximoButton.Text = "Próximo"
+        Me.proximoButton.Visible = False
         'anteriorButton
         Me.anteriorButton.Name = "anteriorButton"
         Me.anteriorButton.Text = "Anterior"
+        Me.anteriorButton.Visible = False
         'primeiroButton
         Me.primeiroButton.Name = "primeiroButton"
         Me.primeiroButton.Text = "Primeiro"
+        Me.primeiroButton.Visible = False
         'pesquisarButton
         Me.pesquisarButton.Name = "pesquisarButton"
         Me.pesquisarButton.Text = "Pesquisar"
+        Me.pesquisarButton.Visible = False
         'imprimirButton
         Me.imprimirButton.Name = "imprimirButton"
         Me.imprimirButton.Text = "Imprimir"
