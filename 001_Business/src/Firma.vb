@@ -123,7 +123,7 @@ Public Class Firma
     Public Property ANO As Integer
     Public Property MES As Integer
     Public Property NomeEmpresa As String
-    Public Property BRAZAO As String
+    Public Property BRAZAO As Byte()
     Public Property IdadeSalarioFamilia As String
     Public Property TIPO_PREV As String
     Public Property TamanhoFonte As Integer
