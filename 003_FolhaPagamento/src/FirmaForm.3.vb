@@ -315,8 +315,8 @@ Partial Public Class FirmaForm
                 faltaMesCorrenteCheckBox.Checked = False
             End If
             ' With no stored value the selection is cleared and both process boxes are disabled.
-            ' With a value present their Enabled state is not set here, so they keep whatever
-            ' state they already had. The stored number is used directly as an index and must lie
+            ' With a value present, selecting it enables the number box for option 1 only
+            ' (contratacao_SelectedIndexChanged). The stored number is used directly as an index and must lie
             ' within the combo's item range, or the assignment throws.
             If firma.ContApr Is Nothing Then
                 contratacaoAprendizComboBox.SelectedIndex = -1

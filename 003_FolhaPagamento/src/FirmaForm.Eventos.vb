@@ -64,6 +64,19 @@ Partial Public Class FirmaForm
         descricao.Text = If(codigo.Text = "", "", New FPASBusiness().GetNome(codigo.Text))
     End Sub
 
+    ''' <summary>The court process of the apprentice and PCD quotas: its register code shows the process number.</summary>
+    Private Sub numeroProcessoTextBox_TextChanged(sender As Object, e As EventArgs) Handles numeroProcessoTextBox.TextChanged, numeroProcessoDeficienciaTextBox.TextChanged
+        Dim codigo As TextBox = sender
+        Dim descricao As TextBox = If(codigo Is numeroProcessoTextBox, descricaoProcessoTextBox, descricaoProcessoDefienciaTextBox)
+        descricao.Text = If(codigo.Text = "", "", New ProcessoBusiness().GetNumeroProcesso(codigo.Text))
+    End Sub
+
+    ''' <summary>The process is asked only for option 1, dispensed by a court process.</summary>
+    Private Sub contratacao_SelectedIndexChanged(sender As Object, e As EventArgs) Handles contratacaoAprendizComboBox.SelectedIndexChanged, indicativoContratacaoDeficienciaComboBox.SelectedIndexChanged
+        numeroProcessoTextBox.Enabled = contratacaoAprendizComboBox.SelectedIndex = 1
+        numeroProcessoDeficienciaTextBox.Enabled = indicativoContratacaoDeficienciaComboBox.SelectedIndex = 1
+    End Sub
+
     ''' <summary>The adjusted RAT is the RAT rate times the FAP.</summary>
     Private Sub ratFap_TextChanged(sender As Object, e As EventArgs) Handles aliquotaRATTextBox.TextChanged, fapTextBox.TextChanged
         If IsNumeric(aliquotaRATTextBox.Text) And IsNumeric(fapTextBox.Text) Then
