@@ -12,6 +12,9 @@ Partial Public Class CadastroCargosFuncoesForm
         operacao = EnumHelper.OperacaoNet.Novo
         Trava(EnumHelper.Botoes.Editar)
         Utils.Limpar(principalPanel, Nothing)
+        ' Limpar leaves radio buttons alone: the regime and the kind of the position shown are cleared here.
+        cltRadioButton.Checked = False : estatutarioRadioButton.Checked = False
+        funcaoRadioButton.Checked = False : cargoRadioButton.Checked = False : beneficioPrevidenciarioRadioButton.Checked = False
         secretariaGridControl.DataSource = Nothing
         itemGridControl.DataSource = Nothing
         historicoGridControl.DataSource = Nothing
