@@ -75,12 +75,13 @@ Public Class TrabAmbTrabForm
 
     Private Sub codigoAmbienteTextBox_KeyDown(sender As Object, e As KeyEventArgs) Handles codigoAmbienteTextBox.KeyDown
         If e.KeyCode = Keys.Enter Then
-            ' Enter on an empty code opens the search. The chosen Codigo fills the box, which
-            ' fires TextChanged and loads the description.
+            ' Enter on an empty code opens the search. The search gives the Codigo; the box takes
+            ' that environment's ID, which fires TextChanged and loads the description.
             If codigoAmbienteTextBox.Text = "" Then
                 Dim form As New PesquisaAmbienteTrabalhoForm
                 Dim result As DialogResult = form.ShowDialog()
-                codigoAmbienteTextBox.Text = form.Codigo
+                Dim ambiente As AmbienteTrabalho = New AmbienteTrabalhoBusiness().GetAmbiente(Val(form.Codigo))
+                codigoAmbienteTextBox.Text = If(ambiente Is Nothing, "", CStr(ambiente.ID))
             End If
 
         End If
