@@ -34,7 +34,7 @@ Public Class ProfissionalSaudeForm
     Private Sub Carregar(ByVal registro As ProfissionalSaude)
         If registro IsNot Nothing Then
             codigoTextBox.Text = registro.ID
-            tipoComboBox.SelectedIndex = If(Val(registro.TIPO) < tipoComboBox.Items.Count, Val(registro.TIPO), -1)
+            tipoComboBox.SelectedIndex = If(Val(registro.TIPO) >= 1 And Val(registro.TIPO) <= tipoComboBox.Items.Count, Val(registro.TIPO) - 1, -1)
             nomeTextBox.Text = registro.NOME
             cpfTextBox.Text = registro.CPF
             nisTextBox.Text = registro.NIS
@@ -59,7 +59,7 @@ Public Class ProfissionalSaudeForm
     Private Function AlimentaObjeto() As ProfissionalSaude
         Dim registro As New ProfissionalSaude
         registro.ID = Val(codigoTextBox.Text)
-        registro.TIPO = tipoComboBox.SelectedIndex
+        registro.TIPO = tipoComboBox.SelectedIndex + 1
         registro.NOME = nomeTextBox.Text
         registro.CPF = cpfTextBox.Text
         registro.NIS = nisTextBox.Text
