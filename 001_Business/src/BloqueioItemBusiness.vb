@@ -13,7 +13,7 @@ Public Class BloqueioItemBusiness
     ''' </summary>
     Public Function Getlast() As BloqueioItem
         Try
-            Dim codigo As BloqueioItem = banco.Query(Of BloqueioItem)("SELECT CHAPA AS Codigo, DIGITO, CODVENDES AS Item, Quantidade, Parcelas FROM AFWAI77 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes ORDER BY CHAPA DESC", New With {[Shared].Empresa, [Shared].Firma, [Shared].Ano, [Shared].Mes}, transaction:=Nothing, buffered:=True).FirstOrDefault
+            Dim codigo As BloqueioItem = banco.Query(Of BloqueioItem)("SELECT CHAPA AS Codigo, DIGITO, CODVENDES AS Item, Quantidade, Parcelas AS Parcela FROM AFWAI77 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes ORDER BY CHAPA DESC", New With {[Shared].Empresa, [Shared].Firma, [Shared].Ano, [Shared].Mes}, transaction:=Nothing, buffered:=True).FirstOrDefault
             Return codigo
         Catch ex As Exception
             MsgBox("Erro ao carregar último registro!", 16)
@@ -23,7 +23,7 @@ Public Class BloqueioItemBusiness
 
     Public Function GetFirst() As BloqueioItem
         Try
-            Dim codigo As BloqueioItem = banco.Query(Of BloqueioItem)("SELECT CHAPA AS Codigo, DIGITO, CODVENDES AS Item, Quantidade, Parcelas FROM AFWAI77 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes ORDER BY CHAPA ASC", New With {[Shared].Empresa, [Shared].Firma, [Shared].Ano, [Shared].Mes}, transaction:=Nothing, buffered:=True).FirstOrDefault
+            Dim codigo As BloqueioItem = banco.Query(Of BloqueioItem)("SELECT CHAPA AS Codigo, DIGITO, CODVENDES AS Item, Quantidade, Parcelas AS Parcela FROM AFWAI77 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes ORDER BY CHAPA ASC", New With {[Shared].Empresa, [Shared].Firma, [Shared].Ano, [Shared].Mes}, transaction:=Nothing, buffered:=True).FirstOrDefault
             Return codigo
         Catch ex As Exception
             MsgBox("Erro ao carregar primeiro registro!", 16)
@@ -33,7 +33,7 @@ Public Class BloqueioItemBusiness
 
     Public Function GetNext(codigo As Integer) As BloqueioItem
         Try
-            Dim sql As BloqueioItem = banco.Query(Of BloqueioItem)("SELECT CHAPA AS Codigo, DIGITO, CODVENDES AS Item, Quantidade, Parcelas FROM AFWAI77 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes AND CHAPA > @Codigo ORDER BY CHAPA ASC", New With {[Shared].Empresa, [Shared].Firma, [Shared].Ano, [Shared].Mes, codigo}, transaction:=Nothing, buffered:=True).FirstOrDefault
+            Dim sql As BloqueioItem = banco.Query(Of BloqueioItem)("SELECT CHAPA AS Codigo, DIGITO, CODVENDES AS Item, Quantidade, Parcelas AS Parcela FROM AFWAI77 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes AND CHAPA > @Codigo ORDER BY CHAPA ASC", New With {[Shared].Empresa, [Shared].Firma, [Shared].Ano, [Shared].Mes, codigo}, transaction:=Nothing, buffered:=True).FirstOrDefault
             Return sql
         Catch ex As Exception
             MsgBox("Erro ao carregar próximo registro!", 16)
@@ -46,7 +46,7 @@ Public Class BloqueioItemBusiness
     ''' </summary>
     Public Function GetPrevious(codigo As Integer) As BloqueioItem
         Try
-            Dim sql As BloqueioItem = banco.Query(Of BloqueioItem)("SELECT CHAPA AS Codigo, DIGITO, CODVENDES AS Item, Quantidade, Parcelas FROM AFWAI77 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes AND CHAPA < @Codigo ORDER BY CHAPA DESC", New With {[Shared].Empresa, [Shared].Firma, [Shared].Ano, [Shared].Mes, codigo}, transaction:=Nothing, buffered:=True).FirstOrDefault
+            Dim sql As BloqueioItem = banco.Query(Of BloqueioItem)("SELECT CHAPA AS Codigo, DIGITO, CODVENDES AS Item, Quantidade, Parcelas AS Parcela FROM AFWAI77 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes AND CHAPA < @Codigo ORDER BY CHAPA DESC", New With {[Shared].Empresa, [Shared].Firma, [Shared].Ano, [Shared].Mes, codigo}, transaction:=Nothing, buffered:=True).FirstOrDefault
             Return sql
         Catch ex As Exception
             MsgBox("Erro ao carregar registro anterior!", 16)
@@ -60,7 +60,7 @@ Public Class BloqueioItemBusiness
     ''' </summary>
     Public Function GetFuncionario(codigo As Integer)
         Try
-            Dim result = banco.Query(Of BloqueioItem)("SELECT A77.CHAPA AS Codigo, A77.DIGITO, A77.CODVENDES AS Item, CONVERT (VARCHAR(10), A77.CODVENDES) + ' - ' + A3.DESDET AS DescricaoItem, A77.Quantidade, A77.Parcelas FROM AFWAI77 A77 INNER JOIN AFPAI03 A3 ON A3.CODEMP = A77.CODEMP AND A3.CODFIRMA = A77.CODFIRMA AND A3.ANO = A77.ANO AND A3.MES = A77.MES AND A3.CODVENDES = A77.CODVENDES WHERE A77.CODEMP = @Empresa AND A77.CODFIRMA = @Firma AND A77.ANO = @Ano AND A77.MES = @Mes AND A77.CHAPA = @Codigo ORDER BY A77.CHAPA ASC", New With {[Shared].Empresa, [Shared].Firma, [Shared].Ano, [Shared].Mes, codigo}, transaction:=Nothing, buffered:=True).ToList
+            Dim result = banco.Query(Of BloqueioItem)("SELECT A77.CHAPA AS Codigo, A77.DIGITO, A77.CODVENDES AS Item, CONVERT (VARCHAR(10), A77.CODVENDES) + ' - ' + A3.DESDET AS DescricaoItem, A77.Quantidade, A77.Parcelas AS Parcela FROM AFWAI77 A77 INNER JOIN AFPAI03 A3 ON A3.CODEMP = A77.CODEMP AND A3.CODFIRMA = A77.CODFIRMA AND A3.ANO = A77.ANO AND A3.MES = A77.MES AND A3.CODVENDES = A77.CODVENDES WHERE A77.CODEMP = @Empresa AND A77.CODFIRMA = @Firma AND A77.ANO = @Ano AND A77.MES = @Mes AND A77.CHAPA = @Codigo ORDER BY A77.CHAPA ASC", New With {[Shared].Empresa, [Shared].Firma, [Shared].Ano, [Shared].Mes, codigo}, transaction:=Nothing, buffered:=True).ToList
             Return result
         Catch ex As Exception
             MsgBox("Erro ao Listar Item de Bloqueio!", 16)
@@ -139,7 +139,7 @@ Public Class BloqueioItemBusiness
     ''' </summary>
     Public Function ListRelatorio() As List(Of BloqueioItem)
         Try
-            Dim result As List(Of BloqueioItem) = banco.Query(Of BloqueioItem)("SELECT A77.CHAPA AS Codigo, A9.NOME, A77.DIGITO, A77.CODVENDES AS Item, A3.DESDET, CONVERT (VARCHAR(10), A77.CODVENDES) + ' - ' + A3.DESDET AS DescricaoItem, A77.Quantidade, A77.Parcelas FROM AFWAI77 A77 INNER JOIN AFPAI09 A9 ON A77.CODEMP = A9.CODEMP AND A77.CODFIRMA = A9.CODFIRMA AND A77.CHAPA = A9.CHAPA INNER JOIN AFPAI03 A3 ON A3.CODEMP = A77.CODEMP AND A3.CODFIRMA = A77.CODFIRMA AND A3.ANO = A77.ANO AND A3.MES = A77.MES AND A3.CODVENDES = A77.CODVENDES WHERE A77.CODEMP = @Empresa AND A77.CODFIRMA = @Firma AND A77.ANO = @Ano AND A77.MES = @Mes", New With {[Shared].Empresa, [Shared].Firma, [Shared].Ano, [Shared].Mes}, transaction:=Nothing, buffered:=True).ToList
+            Dim result As List(Of BloqueioItem) = banco.Query(Of BloqueioItem)("SELECT A77.CHAPA AS Codigo, A9.NOME, A77.DIGITO, A77.CODVENDES AS Item, A3.DESDET, CONVERT (VARCHAR(10), A77.CODVENDES) + ' - ' + A3.DESDET AS DescricaoItem, A77.Quantidade, A77.Parcelas AS Parcela FROM AFWAI77 A77 INNER JOIN AFPAI09 A9 ON A77.CODEMP = A9.CODEMP AND A77.CODFIRMA = A9.CODFIRMA AND A77.CHAPA = A9.CHAPA INNER JOIN AFPAI03 A3 ON A3.CODEMP = A77.CODEMP AND A3.CODFIRMA = A77.CODFIRMA AND A3.ANO = A77.ANO AND A3.MES = A77.MES AND A3.CODVENDES = A77.CODVENDES WHERE A77.CODEMP = @Empresa AND A77.CODFIRMA = @Firma AND A77.ANO = @Ano AND A77.MES = @Mes", New With {[Shared].Empresa, [Shared].Firma, [Shared].Ano, [Shared].Mes}, transaction:=Nothing, buffered:=True).ToList
             Return result
         Catch ex As Exception
             Return Nothing
@@ -151,7 +151,7 @@ Public Class BloqueioItemBusiness
             ' Descriptions starting with a letter come first, then the rest, each group sorted by
             ' description and then employee. For example, "ADIANTAMENTO" sorts before "13
             ' SALARIO".
-            Dim result As List(Of BloqueioItem) = banco.Query(Of BloqueioItem)("SELECT A77.CHAPA AS Codigo, A9.NOME, A77.DIGITO, A77.CODVENDES AS Item, A3.DESDET, CONVERT (VARCHAR(10), A77.CODVENDES) + ' - ' + A3.DESDET AS DescricaoItem, A77.Quantidade, A77.Parcelas FROM AFWAI77 A77 INNER JOIN AFPAI09 A9 ON A77.CODEMP = A9.CODEMP AND A77.CODFIRMA = A9.CODFIRMA AND A77.CHAPA = A9.CHAPA INNER JOIN AFPAI03 A3 ON A3.CODEMP = A77.CODEMP AND A3.CODFIRMA = A77.CODFIRMA AND A3.ANO = A77.ANO AND A3.MES = A77.MES AND A3.CODVENDES = A77.CODVENDES WHERE A77.CODEMP = @Empresa AND A77.CODFIRMA = @Firma AND A77.ANO = @Ano AND A77.MES = @Mes ORDER BY ( CASE WHEN A3.DESDET LIKE '[a-z]%' THEN 0 ELSE 1 END ), DESDET, A77.CHAPA", New With {[Shared].Empresa, [Shared].Firma, [Shared].Ano, [Shared].Mes}, transaction:=Nothing, buffered:=True).ToList
+            Dim result As List(Of BloqueioItem) = banco.Query(Of BloqueioItem)("SELECT A77.CHAPA AS Codigo, A9.NOME, A77.DIGITO, A77.CODVENDES AS Item, A3.DESDET, CONVERT (VARCHAR(10), A77.CODVENDES) + ' - ' + A3.DESDET AS DescricaoItem, A77.Quantidade, A77.Parcelas AS Parcela FROM AFWAI77 A77 INNER JOIN AFPAI09 A9 ON A77.CODEMP = A9.CODEMP AND A77.CODFIRMA = A9.CODFIRMA AND A77.CHAPA = A9.CHAPA INNER JOIN AFPAI03 A3 ON A3.CODEMP = A77.CODEMP AND A3.CODFIRMA = A77.CODFIRMA AND A3.ANO = A77.ANO AND A3.MES = A77.MES AND A3.CODVENDES = A77.CODVENDES WHERE A77.CODEMP = @Empresa AND A77.CODFIRMA = @Firma AND A77.ANO = @Ano AND A77.MES = @Mes ORDER BY ( CASE WHEN A3.DESDET LIKE '[a-z]%' THEN 0 ELSE 1 END ), DESDET, A77.CHAPA", New With {[Shared].Empresa, [Shared].Firma, [Shared].Ano, [Shared].Mes}, transaction:=Nothing, buffered:=True).ToList
             Return result
         Catch ex As Exception
             Return Nothing
