@@ -1,16 +1,12 @@
 -- Folha.sql: schema of the main payroll database (the one named by the UltimoBanco setting,
 -- reached through Connection.banco). T-SQL in its plainest form: one CREATE TABLE per table
--- that the program reads or writes and does not create itself. Tables the program creates on
--- its own (VerificaTabela.../CreateTable..., SELECT ... INTO x_calcular) are left out.
+-- that the program reads or writes, also those a screen creates on opening (VerificaTabela...,
+-- CreateTable..., with the columns their ALTER TABLE adds), so that each screen works whatever
+-- was opened before; the program's own CREATE/ALTER then fail harmlessly inside their Try.
+-- Scratch tables the calculation makes itself with SELECT ... INTO and drops (x_calcular) stay out.
 -- Columns and types follow the program's SQL text and the model classes in 001_Business/src.
 -- The SQL Server stand-in (stubs/SqlServer) runs this file when it opens a new database;
 -- statements are separated by GO lines.
-
--- Exception: CONVENIO, HistoricoFaixa, InformacaoEmpregador, LeiauteCEF, PROFISSIONALSAUDE and
--- TrabalhadorReintegracao are created by the program too, but its CREATE TABLE lacks columns
--- that its own INSERT/UPDATE/SELECT use (LeiauteCEFBusiness says so: "Those columns must exist
--- before those methods run"), so they stand here whole; the program's CREATE/ALTER then fail
--- harmlessly inside their Try.
 
 CREATE TABLE AfastamentoCid (
     CODEMP INT NULL,
@@ -827,8 +823,8 @@ CREATE TABLE AFPAI09 (
     UF VARCHAR(255) NULL,
     CEP VARCHAR(255) NULL,
     EXT_CEP VARCHAR(255) NULL,
-    DDD INT NULL,
-    TELEFONE INT NULL,
+    DDD VARCHAR(255) NULL,
+    TELEFONE VARCHAR(255) NULL,
     DTNASC DATETIME NULL,
     CBO VARCHAR(255) NULL,
     PIS VARCHAR(255) NULL,
@@ -859,7 +855,7 @@ CREATE TABLE AFPAI09 (
     CNHNumero VARCHAR(255) NULL,
     CNHValidade DATETIME NULL,
     CNHCategoria VARCHAR(255) NULL,
-    celddd INT NULL,
+    celddd VARCHAR(255) NULL,
     celfone VARCHAR(255) NULL,
     email VARCHAR(255) NULL,
     MolestiaGrave BIT NULL,
@@ -1047,7 +1043,7 @@ CREATE TABLE AFPAI19 (
     CODFIRMA INT NULL,
     ANO INT NULL,
     MES INT NULL,
-    FAIXA INT NULL,
+    FAIXA VARCHAR(255) NULL,
     Valor DECIMAL(18,2) NULL,
     ANOS VARCHAR(255) NULL,
     PORC INT NULL,
@@ -1740,7 +1736,7 @@ CREATE TABLE CAT_ATESTADO (
     DuracaoTratamento INT NULL,
     Lesao VARCHAR(255) NULL,
     Diagnostico VARCHAR(255) NULL,
-    CID INT NULL,
+    CID VARCHAR(255) NULL,
     OBS VARCHAR(4000) NULL,
     LOCAL VARCHAR(255) NULL,
     DataLocal DATETIME NULL,
@@ -2016,8 +2012,8 @@ CREATE TABLE Faltas (
     TIPOFALTA INT NULL,
     Especificacao VARCHAR(255) NULL,
     IDProfissionalSaude INT NULL,
-    CID INT NULL,
-    NOMECID INT NULL,
+    CID VARCHAR(255) NULL,
+    NOMECID VARCHAR(255) NULL,
     CID1 VARCHAR(255) NULL,
     NomeCid1 VARCHAR(255) NULL,
     FERIAS INT NULL,
@@ -2212,6 +2208,7 @@ GO
 
 CREATE TABLE LeiauteBradesco (
     CODEMP INT NULL,
+    CODFIRMA INT NULL,
     LayoutArquivo NVARCHAR(3) NULL,
     LayoutLote NVARCHAR(3) NULL,
     Leiaute NVARCHAR(2) NULL,
@@ -3545,6 +3542,530 @@ CREATE TABLE PadraoTransparencia (
 )
 GO
 
+CREATE TABLE Laboratorios (
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    CNPJ NVARCHAR(14) NULL,
+    RazaoSocial NVARCHAR(255) NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL,
+    CODEMP INT NULL
+)
+GO
+
+CREATE TABLE CARREIRASPUBLICAS (
+    CODEMP INT NULL,
+    CODFIRMA INT NULL,
+    ID INT NULL,
+    DESCRICAO VARCHAR(100) NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL,
+    PRIMARY KEY (CODEMP, CODFIRMA, ID)
+)
+GO
+
+CREATE TABLE CARREIRASPUBLICASLEGISLACAO (
+    CODEMP INT NULL,
+    CODFIRMA INT NULL,
+    IDCARREIRAPUBLICA INT NULL,
+    IDAtosNormativo INT NULL,
+    SITUACAO VARCHAR(50) NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL,
+    PRIMARY KEY (CODEMP, CODFIRMA, IDCARREIRAPUBLICA, IDAtosNormativo)
+)
+GO
+
+CREATE TABLE AmbienteTrabalhoCondicoes (
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    CODEMP INT NULL,
+    CODFIRMA INT NULL,
+    IDAmbienteTrabalho INT NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
+CREATE TABLE AmbienteTrabalhoAtividades (
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    IDAmbienteTrabalho BIGINT NULL,
+    CodAtiv NVARCHAR(6) NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
+CREATE TABLE AmbienteTrabalhoEPI (
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    IDAmbienteTrabalho BIGINT NULL,
+    IDEPI INT NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
+CREATE TABLE AmbienteTrabalhoFatorRisco (
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    IDAmbienteTrabalho INT NULL,
+    IDFatorRisco INT NULL,
+    TpAval INT NULL,
+    IntConc NVARCHAR(10) NULL,
+    LimTol NVARCHAR(10) NULL,
+    UnMed INT NULL,
+    TecMedicao NVARCHAR(40) NULL,
+    Insalubridade NVARCHAR(1) NULL,
+    Periculosidade NVARCHAR(1) NULL,
+    AposentEsp NVARCHAR(1) NULL,
+    utilizEPC NVARCHAR(1) NULL,
+    eficEpc NVARCHAR(1) NULL,
+    utilizEPI NVARCHAR(1) NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
+CREATE TABLE ContasEntidade (
+    CODEMP INT NULL,
+    CODFIRMA INT NULL,
+    CODBANCO INT NULL,
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    OPERACAO NVARCHAR(3) NULL,
+    CONTA NVARCHAR(8) NULL,
+    ContaDV NVARCHAR(1) NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
+CREATE TABLE ExamesToxicologicos (
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    CODEMP INT NULL,
+    CODFIRMA INT NULL,
+    CHAPA BIGINT NULL,
+    DataExame DATETIME NULL,
+    CodigoExame NVARCHAR(11) NULL,
+    IDLaboratorio INT NULL,
+    IDProfissionalSaude INT NULL,
+    Recusou NVARCHAR(1) NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
+CREATE TABLE FourPrev (
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    MesInicial INT NULL,
+    AnoInicial INT NULL,
+    MesFinal INT NULL,
+    AnoFinal INT NULL,
+    Destino NVARCHAR(200) NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
+CREATE TABLE HORARIO (
+    CODEMP INT NULL,
+    CODFIRMA INT NULL,
+    ID INT NULL,
+    DESCRICAO NVARCHAR(100) NULL,
+    ENTRADA VARCHAR(5) NULL,
+    SAIDA VARCHAR(5) NULL,
+    DURACAO INT NULL,
+    INICIOIntervalo VARCHAR(5) NULL,
+    FIMIntervalo VARCHAR(5) NULL,
+    DURACAOIntervalo INT NULL,
+    FLEXIVEL BIT NULL,
+    TIPOINTERVALO INT NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL,
+    PRIMARY KEY (CODEMP, CODFIRMA, ID)
+)
+GO
+
+CREATE TABLE NaturezaJuridica (
+    CODIGO NVARCHAR(5) NULL,
+    DESCRICAO NVARCHAR(255) NULL,
+    GRUPO NVARCHAR(255) NULL
+)
+GO
+
+CREATE TABLE ClassificacaoTributaria (
+    CODIGO INT NULL,
+    DESCRICAO VARCHAR(255) NULL
+)
+GO
+
+CREATE TABLE RelacaoItem (
+    Codigo INT NULL,
+    NovoCodigo INT NULL,
+    PRIMARY KEY (Codigo)
+)
+GO
+
+CREATE TABLE JORNADAHORARIO (
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    CODEMP INT NULL,
+    CODFIRMA INT NULL,
+    IDJORNADA INT NULL,
+    DIA INT NULL,
+    DiaDescricao VARCHAR(50) NULL,
+    IDHORARIO INT NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
+CREATE TABLE JORNADA (
+    CODEMP INT NULL,
+    CODFIRMA INT NULL,
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    DESCRICAO VARCHAR(255) NULL,
+    TIPOJORNADA INT NULL,
+    TIPOJORNADADESCRICAO VARCHAR(100) NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL,
+    horNoturno BIT NULL
+)
+GO
+
+CREATE TABLE PCMSOExamesComplementares (
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    CODEMP INT NULL,
+    CODFIRMA INT NULL,
+    Trabalhador BIGINT NULL,
+    IDPCMSOExamesOcupacionais BIGINT NULL,
+    TipoExame NVARCHAR(1) NULL,
+    DataExame DATETIME NULL,
+    Procedimento NVARCHAR(4) NULL,
+    Observacao NVARCHAR(999) NULL,
+    Ordem NVARCHAR(1) NULL,
+    Resultado NVARCHAR(1) NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
+CREATE TABLE PCMSOExamesOcupacionais (
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    CODEMP INT NULL,
+    CODFIRMA INT NULL,
+    Trabalhador BIGINT NULL,
+    IDProfissionalSaude BIGINT NULL,
+    TipoExame NVARCHAR(1) NULL,
+    DataExame DATETIME NULL,
+    Resultado NVARCHAR(1) NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
+CREATE TABLE PROCESSO (
+    CODEMP INT NULL,
+    CODFIRMA INT NULL,
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    TipoProcesso INT NULL,
+    NumeroProcesso VARCHAR(21) NULL,
+    IndAutoria INT NULL,
+    IndMateria INT NULL,
+    Observacao VARCHAR(225) NULL,
+    UF VARCHAR(2) NULL,
+    CodigoMunicipio INT NULL,
+    IdVara INT NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
+CREATE TABLE ProcessoSuspensao (
+    CODEMP INT NULL,
+    CODFIRMA INT NULL,
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    IDProcesso INT NULL,
+    CodigoSuspensao VARCHAR(14) NULL,
+    IndSuspensao VARCHAR(2) NULL,
+    IndSuspensaoDescricao VARCHAR(150) NULL,
+    DataDecisao DATETIME NULL,
+    IndDeposito VARCHAR(1) NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
+CREATE TABLE RPPS (
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    MesInicial INT NULL,
+    AnoInicial INT NULL,
+    MesFinal INT NULL,
+    AnoFinal INT NULL,
+    Destino NVARCHAR(200) NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
+CREATE TABLE RespPCMSO (
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    CODEMP INT NULL,
+    CODFIRMA INT NULL,
+    IDProfissionalSaude INT NULL,
+    DataInicio DATETIME NULL,
+    DataTermino DATETIME NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
+CREATE TABLE RespRegAmb (
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    CODEMP INT NULL,
+    IDProfissionalSaude INT NULL,
+    DataInicio DATETIME NULL,
+    DataTermino DATETIME NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
+CREATE TABLE ResponsavelInformacoesEletronica (
+    Codigo INT NULL,
+    NomeResponsavel VARCHAR(255) NULL,
+    DataNascimento DATE NULL,
+    Tipo INT NULL,
+    NumeroDocumento VARCHAR(15) NULL,
+    CPF VARCHAR(11) NULL,
+    RG VARCHAR(15) NULL,
+    OrgaoEmissor VARCHAR(3) NULL,
+    Email VARCHAR(100) NULL,
+    DDDCelular INT NULL,
+    Celular INT NULL,
+    DDD INT NULL,
+    Telefone INT NULL,
+    DataInicio DATETIME NULL,
+    DataTermino DATETIME NULL,
+    CEP VARCHAR(8) NULL,
+    Logradouro VARCHAR(200) NULL,
+    Numero NVARCHAR(10) NULL,
+    Complemento VARCHAR(200) NULL,
+    Bairro VARCHAR(100) NULL,
+    Cidade NVARCHAR(50) NULL,
+    UF NVARCHAR(2) NULL
+)
+GO
+
+CREATE TABLE MonitoracaoBiologica (
+    IDServicoSaude INT NULL,
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    IDProfissionalSaude INT NULL,
+    DATAINICIO DATE NULL,
+    DATAFIM VARCHAR(23) NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
+CREATE TABLE RespTreinamentos (
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    CODEMP INT NULL,
+    CODFIRMA INT NULL,
+    Nome NVARCHAR(70) NULL,
+    CPF NVARCHAR(11) NULL,
+    Nacionalidade NVARCHAR(1) NULL,
+    Tipo NVARCHAR(1) NULL,
+    Formacao NVARCHAR(255) NULL,
+    CBO NVARCHAR(6) NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
+CREATE TABLE ServicoSaude (
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    NOME VARCHAR(255) NULL,
+    CNPJ VARCHAR(14) NULL,
+    CNES VARCHAR(7) NULL,
+    FORMACONTRATO VARCHAR(100) NULL,
+    EMAIL VARCHAR(60) NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL,
+    CODEMP INT NULL,
+    CODFIRMA INT NULL
+)
+GO
+
+CREATE TABLE TomadorObraMovimento (
+    IdTomador INT NULL,
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    Ano INT NULL,
+    Mes INT NULL,
+    Fatura MONEY NULL,
+    Retido MONEY NULL,
+    SalarioFamilia MONEY NULL,
+    DataServico DATETIME NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
+CREATE TABLE TomadorObra (
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    Tipo INT NULL,
+    Numero NVARCHAR(14) NULL,
+    NomeTomador NVARCHAR(255) NULL,
+    CodigoGPS BIGINT NULL,
+    Responsavel NVARCHAR(255) NULL,
+    CPF NVARCHAR(11) NULL,
+    NumeroProf NVARCHAR(20) NULL,
+    TipoProf NVARCHAR(20) NULL,
+    UfProf NVARCHAR(2) NULL,
+    DataEmissao DATETIME NULL,
+    Endereco NVARCHAR(255) NULL,
+    NumeroCasa NVARCHAR(10) NULL,
+    CEP NVARCHAR(8) NULL,
+    Complemento NVARCHAR(100) NULL,
+    Bairro NVARCHAR(100) NULL,
+    CodMun NVARCHAR(10) NULL,
+    email NVARCHAR(100) NULL,
+    dddCeluar INT NULL,
+    Celular NVARCHAR(9) NULL,
+    dddTelefone INT NULL,
+    Telefone NVARCHAR(8) NULL,
+    CNAEPrep NVARCHAR(50) NULL,
+    RAT MONEY NULL,
+    FAP MONEY NULL,
+    CAEPF INT NULL,
+    ControlePonto INT NULL,
+    ContrataAprendiz BIT NULL,
+    TipoContratacao INT NULL,
+    NProcesso NVARCHAR(50) NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
+CREATE TABLE TrabalhadorEstagio (
+    ID INT IDENTITY(1,1),
+    CODEMP INT NULL,
+    CODFIRMA INT NULL,
+    CHAPA INT NULL,
+    NaturezaEst NVARCHAR(1) NULL,
+    NivelEst NVARCHAR(1) NULL,
+    AreaAtu NVARCHAR(50) NULL,
+    NumeroApol NVARCHAR(30) NULL,
+    DataPrevTerm DATE NULL,
+    CNPJEns NVARCHAR(14) NULL,
+    RazaoEns NVARCHAR(100) NULL,
+    EnderecoEns NVARCHAR(100) NULL,
+    NumeroEns NVARCHAR(10) NULL,
+    BairroEns NVARCHAR(90) NULL,
+    CEPEns NVARCHAR(8) NULL,
+    CodMunEns BIGINT NULL,
+    UFEns NVARCHAR(2) NULL,
+    CNPJAg NVARCHAR(14) NULL,
+    RazaoAg NVARCHAR(100) NULL,
+    EnderecoAg NVARCHAR(100) NULL,
+    NumeroAg NVARCHAR(10) NULL,
+    BairroAg NVARCHAR(90) NULL,
+    CEPAg NVARCHAR(8) NULL,
+    CodMunAg BIGINT NULL,
+    UFAg NVARCHAR(2) NULL,
+    CPFSup NVARCHAR(11) NULL,
+    NomeSup NVARCHAR(70) NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL,
+    PRIMARY KEY (CODEMP, CODFIRMA, CHAPA)
+)
+GO
+
+CREATE TABLE Treinamentos (
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    CODEMP INT NULL,
+    CODFIRMA INT NULL,
+    Descricao NVARCHAR(255) NULL,
+    CodTre NVARCHAR(4) NULL,
+    Observacao NVARCHAR(999) NULL,
+    DataInicio DATETIME NULL,
+    DuracaoHoras NVARCHAR(6) NULL,
+    Modalidade NVARCHAR(1) NULL,
+    Tipo NVARCHAR(1) NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
+CREATE TABLE TreinamentosProfResp (
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    IDTreinamentos BIGINT NULL,
+    IDRespTreinamentos BIGINT NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
+CREATE TABLE TreinamentosTrabalhadores (
+    ID INT IDENTITY(1,1) PRIMARY KEY,
+    IDTreinamentos BIGINT NULL,
+    Trabalhador BIGINT NULL,
+    DELETADO BIT NULL,
+    MAQUINA VARCHAR(50) NULL,
+    USUARIO VARCHAR(50) NULL,
+    DATAHORA DATETIME NULL
+)
+GO
+
 -- Rows for lookup tables that the program reads and never writes.
 
 -- TipoCalculo: calculation types as the code uses them (ids 10-13 and 40 keep their values in
@@ -3585,4 +4106,112 @@ GO
 INSERT INTO Vinculo (Codigo, DESCRICAO) VALUES (30, 'Servidor regido pelo Regime Jurídico Único')
 GO
 INSERT INTO Vinculo (Codigo, DESCRICAO) VALUES (35, 'Servidor público não efetivo')
+GO
+
+-- NaturezaJuridica and ClassificacaoTributaria: the legal-nature codes and the tax classifications
+-- of the public eSocial tables, as InformacaoEmpregadorBusiness.InsertNatureza and
+-- InsertClassificacao load them (its screen fills them only when it creates the table itself).
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1015', N'Órgão Público do Poder Executivo Federal', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1023', N'Órgão Público do Poder Executivo Estadual ou do Distrito Federal ', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1031', N'Órgão Público do Poder Executivo Municipal', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1040', N'Órgão Público do Poder Legislativo Federal ', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1058', N'Órgão Público do Poder Legislativo Estadual ou do Distrito Federal ', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1066', N'Órgão Público do Poder Legislativo Municipal ', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1074', N'Órgão Público do Poder Judiciário Federal ', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1082', N'Órgão Público do Poder Judiciário Estadual ', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1104', N'Autarquia Federal ', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1112', N'Autarquia Estadual ou do Distrito Federal ', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1120', N'Autarquia Municipal', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1139', N'Fundação Pública de Direito Público Federal ', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1147', N'Fundação Pública de Direito Público Estadual ou do Distrito Federal ', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1155', N'Fundação Pública de Direito Público Municipal ', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1163', N'Órgão Público Autônomo Federal ', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1171', N'Órgão Público Autônomo Estadual ou do Distrito Federal ', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1180', N'Órgão Público Autônomo Municipal ', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1198', N'Comissão Polinacional ', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1201', N'Fundo Público ', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1210', N'Consórcio Público de Direito Público (Associação Pública)', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1228', N'Consórcio Público de Direito Privado', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1236', N'Estado ou Distrito Federal ', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1244', N'Município ', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1252', N'Fundação Pública de Direito Privado Federal ', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1260', N'Fundação Pública de Direito Privado Estadual ou do Distrito Federal', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'1279', N'Fundação Pública de Direito Privado Municipal ', N'1 -  Administração Pública ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2011', N'Empresa Pública ', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2038', N'Sociedade de Economia Mista ', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2046', N'Sociedade Anônima Aberta', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2054', N'Sociedade Anônima Fechada ', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2062', N'Sociedade Empresária Limitada', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2070', N'Sociedade Empresária em Nome Coletivo', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2089', N'Sociedade Empresária em Comandita Simples', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2097', N'Sociedade Empresária em Comandita por Ações ', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2127', N'Sociedade em Conta de Participação', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2135', N'Empresário (Individual) ', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2143', N'Cooperativa ', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2151', N'Consórcio de Sociedades', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2160', N'Grupo de Sociedades ', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2178', N'Estabelecimento, no Brasil, de Sociedade Estrangeira', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2194', N'Estabelecimento, no Brasil, de Empresa Binacional Argentino-Brasileira', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2216', N'Empresa Domiciliada no Exterior ', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2224', N'Clube/Fundo de Investimento ', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2232', N'Sociedade Simples Pura ', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2240', N'Sociedade Simples Limitada ', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2259', N'Sociedade Simples em Nome Coletivo ', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2267', N'Sociedade Simples em Comandita Simples', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2275', N'Empresa Binacional ', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2283', N'Consórcio de Empregadores', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2291', N'Consórcio Simples ', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2305', N'Empresa Individual de Responsabilidade Limitada (de Natureza Empresária)', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2313', N'Empresa Individual de Responsabilidade Limitada (de Natureza Simples) ', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2321', N'Sociedade Unipessoal de Advogados', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2330', N'Cooperativas de Consumo ', N'2 - Entidades Empresariais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3034', N'Serviço Notarial e Registral (Cartório', N'3 - Entidades sem Fins Lucrativos ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3069', N'Fundação Privada', N'3 - Entidades sem Fins Lucrativos ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3077', N'Serviço Social Autônom', N'3 - Entidades sem Fins Lucrativos ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3085', N'Condomínio Edilício ', N'3 - Entidades sem Fins Lucrativos ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3107', N'Comissão de Conciliação Prévia ', N'3 - Entidades sem Fins Lucrativos ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3115', N'Entidade de Mediação e Arbitragem ', N'3 - Entidades sem Fins Lucrativos ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3131', N'Entidade Sindical ', N'3 - Entidades sem Fins Lucrativos ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3204', N'Estabelecimento, no Brasil, de Fundação ou Associação Estrangeiras ', N'3 - Entidades sem Fins Lucrativos ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3212', N'Fundação ou Associação Domiciliada no Exterior ', N'3 - Entidades sem Fins Lucrativos ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3220', N'Organização Religiosa ', N'3 - Entidades sem Fins Lucrativos ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3239', N'Comunidade Indígena', N'3 - Entidades sem Fins Lucrativos ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3247', N'Fundo Privado ', N'3 - Entidades sem Fins Lucrativos ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3255', N'Órgão de Direção Nacional de Partido Político ', N'3 - Entidades sem Fins Lucrativos ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3263', N'Órgão de Direção Regional de Partido Político ', N'3 - Entidades sem Fins Lucrativos ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3271', N'Órgão de Direção Local de Partido Político', N'3 - Entidades sem Fins Lucrativos ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3280', N'Comitê Financeiro de Partido Político', N'3 - Entidades sem Fins Lucrativos ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3298', N'Frente Plebiscitária ou Referendária ', N'3 - Entidades sem Fins Lucrativos ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3306', N'Organização Social (OS) ', N'3 - Entidades sem Fins Lucrativos ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3310', N'Demais Condomínios', N'3 - Entidades sem Fins Lucrativos ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3999', N'Associação Privada ', N'3 - Entidades sem Fins Lucrativos ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'4014', N'Empresa Individual Imobiliária ', N'4 - Pessoas Físicas ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'4022', N'Segurado Especial', N'4 - Pessoas Físicas ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'4081', N'Contribuinte individual ', N'4 - Pessoas Físicas ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'4090', N'Candidato a Cargo Político Eletivo ', N'4 - Pessoas Físicas ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'4111', N'Leiloeiro', N'4 - Pessoas Físicas ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'4124', N'Produtor Rural (Pessoa Física)', N'4 - Pessoas Físicas ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'5010', N'Organização Internacional ', N'5 - Organizações Internacionais e Outras Instituições Extraterritoriais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'5029', N'Representação Diplomática Estrangeira ', N'5 - Organizações Internacionais e Outras Instituições Extraterritoriais ')
+INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'5037', N'Outras Instituições Extraterritoriais ', N'5 - Organizações Internacionais e Outras Instituições Extraterritoriais ')
+GO
+INSERT INTO ClassificacaoTributaria (CODIGO, DESCRICAO) VALUES (N'1', N'Empresa enquadrada no regime de tributação Simples Nacional com tributação previdenciária substituída')
+INSERT INTO ClassificacaoTributaria (CODIGO, DESCRICAO) VALUES (N'2', N'Empresa enquadrada no regime de tributação Simples Nacional com tributação previdenciária não substituída ')
+INSERT INTO ClassificacaoTributaria (CODIGO, DESCRICAO) VALUES (N'3', N'Empresa enquadrada no regime de tributação Simples Nacional com tributação previdenciária substituída e não substituída')
+INSERT INTO ClassificacaoTributaria (CODIGO, DESCRICAO) VALUES (N'4', N'MEI - Micro Empreendedor Individual ')
+INSERT INTO ClassificacaoTributaria (CODIGO, DESCRICAO) VALUES (N'6', N'Agroindústria ')
+INSERT INTO ClassificacaoTributaria (CODIGO, DESCRICAO) VALUES (N'7', N'Produtor Rural Pessoa Jurídica ')
+INSERT INTO ClassificacaoTributaria (CODIGO, DESCRICAO) VALUES (N'8', N'Consórcio Simplificado de Produtores Rurais')
+INSERT INTO ClassificacaoTributaria (CODIGO, DESCRICAO) VALUES (N'9', N'Órgão Gestor de Mão de Obra ')
+INSERT INTO ClassificacaoTributaria (CODIGO, DESCRICAO) VALUES (N'10', N'Entidade Sindical a que se refere a Lei 12.023/2009 ')
+INSERT INTO ClassificacaoTributaria (CODIGO, DESCRICAO) VALUES (N'11', N'Associação Desportiva que mantém Clube de Futebol Profissional')
+INSERT INTO ClassificacaoTributaria (CODIGO, DESCRICAO) VALUES (N'13', N'Banco, caixa econômica, sociedade de crédito, financiamento e investimento e demais empresas relacionadas no parágrafo 1º do art. 22 da Lei 8.212./91 ')
+INSERT INTO ClassificacaoTributaria (CODIGO, DESCRICAO) VALUES (N'14', N'Sindicatos em geral, exceto aquele classificado no código [10] ')
+INSERT INTO ClassificacaoTributaria (CODIGO, DESCRICAO) VALUES (N'21', N'Pessoa Física, exceto Segurado Especial ')
+INSERT INTO ClassificacaoTributaria (CODIGO, DESCRICAO) VALUES (N'22', N'Segurado Especial ')
+INSERT INTO ClassificacaoTributaria (CODIGO, DESCRICAO) VALUES (N'60', N'Missão Diplomática ou Repartição Consular de carreira estrangeira')
+INSERT INTO ClassificacaoTributaria (CODIGO, DESCRICAO) VALUES (N'70', N'Empresa de que trata o Decreto 5.436/2005 ')
+INSERT INTO ClassificacaoTributaria (CODIGO, DESCRICAO) VALUES (N'80', N'Entidade Beneficente de Assistência Social isenta de contribuições sociais ')
+INSERT INTO ClassificacaoTributaria (CODIGO, DESCRICAO) VALUES (N'85', N'Ente Federativo, Órgãos da União, Autarquias e Fundações Públicas ')
+INSERT INTO ClassificacaoTributaria (CODIGO, DESCRICAO) VALUES (N'99', N'Pessoas Jurídicas em Geral ')
 GO

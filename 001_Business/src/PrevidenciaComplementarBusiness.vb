@@ -105,7 +105,7 @@ Public Class PrevidenciaComplementarBusiness
                                                                                                           " AND A7.ANO = @Ano" +
                                                                                                           " AND A7.MES = @Mes" +
                                                                                                           " AND A7.ATIVID <> 1" +
-                                                                                                          " AND A9.CHAPA = 165" +
+                                                                                                          " AND A7.PrevidenciaComplementar = 1" +
                                                                                                           " ORDER BY A9.CHAPA DESC",
                                                                                                           New With {.Movimento = [Shared].Movimento, .Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Ano = [Shared].Ano, .Mes = [Shared].Mes},
                                                                                                           buffered:=True).ToList()
@@ -150,7 +150,7 @@ Public Class PrevidenciaComplementarBusiness
                                                                                                         " AND A12.MES = @Mes" +
                                                                                                         " AND A12.CODVENDES < 500" +
                                                                                                         " AND A12.MOVTO = @Movimento" +
-                                                                                                        " AND A12.CHAPA = 165" +
+                                                                                                        " AND A12.CHAPA IN (SELECT CHAPA FROM AFPAI07 WHERE CODEMP = A12.CODEMP AND CODFIRMA = A12.CODFIRMA AND ANO = A12.ANO AND MES = A12.MES AND PrevidenciaComplementar = 1)" +
                                                                                                         " GROUP BY A9.CHAPA," +
                                                                                                         " A9.CPF," +
                                                                                                         " A12.ANO," +
@@ -184,7 +184,7 @@ Public Class PrevidenciaComplementarBusiness
                                                                                                         " AND A12.MES = @Mes" +
                                                                                                         " AND A12.CODVENDES < 500" +
                                                                                                         " AND A12.MOVTO = @Movimento" +
-                                                                                                        " AND A12.CHAPA = 165" +
+                                                                                                        " AND A12.CHAPA IN (SELECT CHAPA FROM AFPAI07 WHERE CODEMP = A12.CODEMP AND CODFIRMA = A12.CODFIRMA AND ANO = A12.ANO AND MES = A12.MES AND PrevidenciaComplementar = 1)" +
                                                                                                         " GROUP BY A9.CHAPA," +
                                                                                                         " A9.CPF," +
                                                                                                         " A12.ANO," +

@@ -111,11 +111,12 @@ Public Module Engine
             Case "fix" : FixTable(c, st.A, st.B) : Return Nothing
             Case "clone" : Clone(c, st.A.Split("|"c), st.B.Split("|"c)) : Return Nothing
         End Select
+        Dim tipos = Somas(c, st.Somas)
         Using cmd = c.CreateCommand()
             cmd.CommandText = st.Sql
             Using r = cmd.ExecuteReader()
                 If st.Kind = "x" Then Return Nothing
-                If r.FieldCount > 0 Then Return New StmtResult With {.Rs = ReadRs(r, st.Sql)}
+                If r.FieldCount > 0 Then Return New StmtResult With {.Rs = ReadRs(r, st.Sql, tipos)}
                 Dim u = st.Sql.TrimStart().ToUpperInvariant()
                 Dim dml = u.StartsWith("INSERT") OrElse u.StartsWith("UPDATE") OrElse u.StartsWith("DELETE")
                 Return New StmtResult With {.Count = If(dml, Math.Max(0, r.RecordsAffected), 0), .HasCount = dml}
@@ -123,16 +124,43 @@ Public Module Engine
         End Using
     End Function
 
-    Private Function ReadRs(r As SqliteDataReader, sql As String) As ResultSet
+    ''' <summary>The declared type of the DECIMAL or MONEY column each aggregate item sums, else Nothing.</summary>
+    Private Function Somas(c As SqliteConnection, itens As List(Of String)) As String()
+        If itens Is Nothing OrElse itens.All(Function(x) x Is Nothing) Then Return Nothing
+        Dim res(itens.Count - 1) As String
+        For i = 0 To itens.Count - 1
+            If itens(i) Is Nothing Then Continue For
+            Dim p = itens(i).Split("|"c)
+            For Each t In p(0).Split(","c)
+                Dim nome = t.Replace("[", "").Replace("]", "").Split("."c)
+                Using cmd = c.CreateCommand()
+                    cmd.CommandText = "SELECT type FROM pragma_table_info(@t, @s) WHERE name = @c COLLATE NOCASE"
+                    cmd.Parameters.AddWithValue("@t", nome(nome.Length - 1))
+                    cmd.Parameters.AddWithValue("@s", If(nome.Length > 1, nome(0), "main"))
+                    cmd.Parameters.AddWithValue("@c", p(1))
+                    Dim tipo = Convert.ToString(cmd.ExecuteScalar()).ToUpperInvariant()
+                    If tipo = "" Then Continue For
+                    If Regex.IsMatch(tipo, "^(DECIMAL|NUMERIC|MONEY|SMALLMONEY)\b") Then res(i) = tipo
+                    Exit For
+                End Using
+            Next
+        Next
+        Return res
+    End Function
+
+    Private Function ReadRs(r As SqliteDataReader, sql As String, Optional somas As String() = Nothing) As ResultSet
         Dim rs As New ResultSet, n = r.FieldCount
         Dim decl(n - 1) As String
+        If somas IsNot Nothing AndAlso somas.Length <> n Then somas = Nothing
         For i = 0 To n - 1
-            decl(i) = If(r.GetDataTypeName(i), "").ToUpperInvariant()
+            decl(i) = If(somas IsNot Nothing AndAlso somas(i) IsNot Nothing, somas(i), If(r.GetDataTypeName(i), "").ToUpperInvariant())
             ' SQLite names a plain column by its schema spelling; SQL Server by the spelling written
             ' in the statement, which Dapper's dynamic rows depend on.
             Dim nome = r.GetName(i)
             Dim lista = Regex.Match(If(sql, ""), "^\s*SELECT\s+(?:DISTINCT\s+)?(?:TOP\s*\(?\s*\d+\s*\)?\s+)?\*\s+FROM\s", RegexOptions.IgnoreCase)
-            Dim escrito = If(lista.Success, Match.Empty, Regex.Match(If(sql, ""), "(?<![\w@])" & Regex.Escape(nome) & "(?![\w])", RegexOptions.IgnoreCase))
+            ' An alias (AS Sexo) names its column even where the same word stands before it (A9.SEXO).
+            Dim apelido = Regex.Match(If(sql, ""), "(?<![\w@])AS\s+\[?(" & Regex.Escape(nome) & ")\]?(?![\w(])(?!\s*\))", RegexOptions.IgnoreCase)
+            Dim escrito = If(lista.Success, Match.Empty, If(apelido.Success, apelido.Groups(1), Regex.Match(If(sql, ""), "(?<![\w@])" & Regex.Escape(nome) & "(?![\w])", RegexOptions.IgnoreCase)))
             rs.Cols.Add(New Col With {.Name = If(escrito.Success, escrito.Value, nome)})
         Next
         While r.Read()
@@ -354,7 +382,9 @@ Public Module Engine
         m = Regex.Match(sql, "^\s*BACKUP\s+DATABASE\s+" & Arg & "\s+TO\s+DISK\s*=\s*" & Arg, RegexOptions.IgnoreCase)
         If m.Success Then
             Dim db = Value(m.Groups(1).Value, prm), dest = LocalPath(Value(m.Groups(2).Value, prm))
-            If Not File.Exists(FilePath(db)) Then Throw New SqlErr(911, "Database '" & db & "' does not exist. Make sure that the name is entered correctly.")
+            ' A database comes into being here when first named, as at login: the program's own
+            ' database exists on a server before the program has opened it.
+            Open(db)
             Dim dir = Path.GetDirectoryName(dest)
             If dir <> "" Then Directory.CreateDirectory(dir)
             File.Copy(FilePath(db), dest, True)

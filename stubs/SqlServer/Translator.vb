@@ -30,9 +30,10 @@ Public Class Nd
     End Function
 End Class
 
-''' <summary>One SQLite statement to run; Kind: q (results/count), x (silent), clone (SELECT * INTO copy), fix (triggers of a table).</summary>
+''' <summary>One SQLite statement to run; Kind: q (results/count), x (silent), clone (SELECT * INTO copy), fix (triggers of a table).
+''' Somas: for each SELECT item, "tables|column" where it is SUM/MIN/MAX of one column, else Nothing.</summary>
 Public Class TStmt
-    Public Sql As String, Kind As String = "q", A As String, B As String
+    Public Sql As String, Kind As String = "q", A As String, B As String, Somas As List(Of String)
 End Class
 
 Public Module Translator
@@ -258,6 +259,7 @@ Public Module Translator
                 Continue While
             End If
             If x.K = "g"c OrElse x.K = "c"c Then x.Kids = Tr(x.Kids, db)
+            If x.K = "c"c Then CaseNumerico(x.Kids)
             res.Add(x) : i += 1
         End While
         ' TOP n -> LIMIT n
@@ -497,7 +499,66 @@ Public Module Translator
             Case "SET", "USE", "BEGIN", "COMMIT", "ROLLBACK", "PRINT", "DECLARE", "EXEC", "EXECUTE", "GO"
                 res.Add(Q("SELECT 1", "x")) : Return
         End Select
-        res.Add(Q(Emit(l)))
+        res.Add(New TStmt With {.Sql = Emit(l), .Somas = Somas(l)})
+    End Sub
+
+    ''' <summary>SQL Server gives SUM, MIN and MAX of a column that column's type (a DECIMAL sum keeps
+    ''' its scale): for each SELECT item, "tables|column" (the tables it may come from, comma
+    ''' separated) where the item is such an aggregate, in ISNULL or not, else Nothing.</summary>
+    Private Function Somas(l As List(Of Nd)) As List(Of String)
+        Dim fr = TopIndex(l, "FROM")
+        If l.Count = 0 OrElse l(0).Up() <> "SELECT" OrElse fr < 0 Then Return Nothing
+        Dim fim = l.Count
+        For Each w In {"WHERE", "GROUP", "ORDER", "HAVING", "UNION", "LIMIT"}
+            Dim k = TopIndex(l, w, fr)
+            If k > 0 AndAlso k < fim Then fim = k
+        Next
+        Dim fromL = l.GetRange(fr + 1, fim - fr - 1)
+        Dim res As New List(Of String)
+        For Each item In SplitArgs(l.GetRange(1, fr - 1))
+            res.Add(Nothing)
+            Dim e = item.Where(Function(z) z.Up() <> "DISTINCT").ToList()
+            If e.Count >= 2 AndAlso e(e.Count - 1).K = "i"c AndAlso e(e.Count - 2).Up() = "AS" Then
+                e.RemoveRange(e.Count - 2, 2)
+            ElseIf e.Count = 3 AndAlso e(2).K = "i"c AndAlso Not Kw.Contains(e(2).Up()) Then
+                e.RemoveAt(2)
+            End If
+            While e.Count = 2 AndAlso e(1).K = "g"c AndAlso (e(0).Up() = "IFNULL" OrElse e(0).Up() = "COALESCE")
+                e = SplitArgs(e(1).Kids)(0)
+            End While
+            If e.Count <> 2 OrElse e(1).K <> "g"c OrElse Not {"SUM", "MIN", "MAX"}.Contains(e(0).Up()) Then Continue For
+            Dim a = e(1).Kids
+            If a.Count <> 1 OrElse a(0).K <> "i"c OrElse a(0).LastPart() = "*" Then Continue For
+            Dim tabelas As New List(Of String)
+            If a(0).Parts.Count >= 2 Then
+                Dim t = FindTable(fromL, a(0).Parts(a(0).Parts.Count - 2))
+                If t IsNot Nothing Then tabelas.Add(t)
+            Else
+                For k = 0 To fromL.Count - 1
+                    If fromL(k).K = "i"c AndAlso (k = 0 OrElse fromL(k - 1).Up() = "JOIN" OrElse fromL(k - 1).K = ","c) Then tabelas.Add(Emit1(fromL(k)))
+                Next
+            End If
+            If tabelas.Count > 0 Then res(res.Count - 1) = String.Join(",", tabelas) & "|" & a(0).LastPart()
+        Next
+        Return res
+    End Function
+
+    ''' <summary>SQL Server types a CASE by the highest-precedence type among its results: with a
+    ''' number among them, a string result converts to a number too ('' gives 0).</summary>
+    Private Sub CaseNumerico(l As List(Of Nd))
+        Dim resultados As New List(Of Integer), numero = False
+        For k = 0 To l.Count - 2
+            Dim u = l(k).Up()
+            If (u = "THEN" OrElse u = "ELSE") AndAlso (k + 2 >= l.Count OrElse l(k + 2).Up() = "WHEN" OrElse l(k + 2).Up() = "ELSE") Then
+                resultados.Add(k + 1)
+                If l(k + 1).K = "n"c AndAlso Not l(k + 1).T.StartsWith("X") Then numero = True
+            End If
+        Next
+        If Not numero Then Return
+        For Each k In resultados
+            Dim d As Double, t = If(l(k).T, "").Trim()
+            If l(k).K = "s"c AndAlso (t = "" OrElse Double.TryParse(t, NumberStyles.Float, Inv, d)) Then l(k) = New Nd With {.K = "n"c, .T = If(t = "", "0", t)}
+        Next
     End Sub
 
     Private Function SetList(l As List(Of Nd), s As Integer, e As Integer) As List(Of KeyValuePair(Of String, String))

@@ -348,8 +348,8 @@ Public Class TelasB1Tests
     <Fact>
     Public Sub PrevidenciaComplementarGeraLeiaute()
         Contexto(11, 2026, 6)
-        ' The roster query takes the employee the Business class names (165).
-        Executar("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, CGFUNCAO, DTAADMISSAO, ATIVID, TipoPrev) VALUES (11, 1, 2026, 6, 165, 1, 1, 1, '2018-04-01', 0, 1)",
+        ' The roster takes the employees in complementary pension.
+        Executar("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, CGFUNCAO, DTAADMISSAO, ATIVID, TipoPrev, PrevidenciaComplementar) VALUES (11, 1, 2026, 6, 165, 1, 1, 1, '2018-04-01', 0, 1, 1)",
                  "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, CPF, DTNASC, RG) VALUES (11, 1, 165, 1, 'Otto Previdente', '39053344705', '1979-09-09', '12.345.678-9')")
         Assert.Single(New PrevidenciaComplementarBusiness().Pessoas())
         Dim destino = Path.Combine(Ambiente.Dados, "prevcomp")
