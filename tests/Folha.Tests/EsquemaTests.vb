@@ -76,6 +76,20 @@ Public Class EsquemaTests
     End Sub
 
     <Fact>
+    Public Sub FaixaSalarialGuardaCodigoDeLetraEAlgarismo()
+        Contexto(42, 2025, 1)
+        Executar("DELETE FROM AFPAI19 WHERE CODEMP = 42")
+        Using f As New FaixaSalarialForm
+            f.Show()
+            X(f, "novoButton").PerformClick()
+            X(f, "faixaTextBox").Text = "A1"
+            X(f, "valorTextBox").Text = "1500,00"
+            Assert.Empty(Clicar(X(f, "salvarButton")))
+        End Using
+        Assert.Equal("A1", (New FaixaSalarialBusiness).GetFaixaSalarial("A1").Codigo)
+    End Sub
+
+    <Fact>
     Public Sub BackupDiarioCopiaUmBancoAindaNaoAberto()
         Contexto(37, 2022, 6)
         Dim destino = Path.Combine(Ambiente.Dados, "servidor37")

@@ -443,6 +443,7 @@ Public Class TelasA1Tests
         Assert.Equal("UPA Centro", a.UnidadeAtendimento)
         Assert.Equal("Dra. Lia", a.Medico)
         Assert.Equal("Rui Acidentado", a.Servidor)
+        Assert.Equal("S620", a.Cid)
     End Sub
 
     <Fact>
