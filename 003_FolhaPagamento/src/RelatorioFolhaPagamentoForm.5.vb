@@ -140,7 +140,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
                             folhaPagamento.CGFUNCAO = i.CGFUNCAO
                             ' When MostrarSegunda is set, both the function code and its
                             ' description come from the commission function.
-                            If i.MostrarSegunda = True Then
+                            If i.MostrarSegunda IsNot Nothing AndAlso i.MostrarSegunda = True Then
                                 folhaPagamento.CGFUNCAO = i.FuncaoComissao
                                 folhaPagamento.FUNCDESCR = i.DescricaoFComissao
                             Else

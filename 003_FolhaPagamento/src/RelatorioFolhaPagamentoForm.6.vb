@@ -78,7 +78,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
                     
                         ' When MostrarSegunda is set, the commission role code and its description
                         ' replace the regular role.
-                        If (itemresult.MostrarSegunda = True) Then
+                        If (itemresult.MostrarSegunda IsNot Nothing AndAlso itemresult.MostrarSegunda = True) Then
                             folhaPagamento.CGFUNCAO = itemresult.FuncaoComissao
                             folhaPagamento.FUNCDESCR = itemresult.DescricaoFComissao
                         Else
@@ -225,7 +225,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
                         folhaPagamento.DDD = i.DDD
                         folhaPagamento.TELEFONE = i.Telefone
                         folhaPagamento.CGFUNCAO = i.CGFUNCAO
-                        If i.MostrarSegunda = True Then
+                        If i.MostrarSegunda IsNot Nothing AndAlso i.MostrarSegunda = True Then
                             folhaPagamento.CGFUNCAO = i.FuncaoComissao
                             folhaPagamento.FUNCDESCR = i.DescricaoFComissao
                         Else

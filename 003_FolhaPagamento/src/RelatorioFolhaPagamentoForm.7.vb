@@ -44,7 +44,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
                 ' later shown, by that role. This changes the rows in ContarTodos for every later
                 ' step, and only happens when a role selection exists.
                 For Each folha In ContarTodos
-                    If folha.MostrarSegunda Then
+                    If folha.MostrarSegunda IsNot Nothing AndAlso folha.MostrarSegunda Then
                         folha.CGFUNCAO = folha.FuncaoComissao
                         folha.DescricaoCargo = folha.DescricaoFComissao
                     End If
