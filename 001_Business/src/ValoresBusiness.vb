@@ -163,7 +163,7 @@ Public Class ValoresBusiness
 
     Public Function VerificaBaseValores(codigo As String, Ano As Integer, Mes As Integer)
         Try
-            Dim result = banco.Query(Of Valores)("SELECT BaseFGTS, FGTS, BASEPREV AS BasePrevidencia, VALOR_FUNC AS ValorFuncional, BASEPREVFUNC AS BasePrevidenciaFunc FROM VALORES WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes AND MOVTO = @Movimento AND CHAPA = @codigo AND Rescisao = 'Não'", New With {[Shared].Empresa, [Shared].Firma, .Ano = Ano, .Mes = Mes, [Shared].Movimento, .codigo = codigo}).FirstOrDefault()
+            Dim result = banco.Query(Of Valores)("SELECT BaseFGTS, FGTS, BASEPREV AS BasePrevidencia, VALOR_FUNC AS ValorFuncional, BASEPREVFUNC AS BasePrevidenciaFunc, BASEIR AS BaseIR FROM VALORES WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes AND MOVTO = @Movimento AND CHAPA = @codigo AND Rescisao = 'Não'", New With {[Shared].Empresa, [Shared].Firma, .Ano = Ano, .Mes = Mes, [Shared].Movimento, .codigo = codigo}).FirstOrDefault()
             Return result
         Catch ex As Exception
             Return Nothing
@@ -172,7 +172,7 @@ Public Class ValoresBusiness
 
     Public Function VerificaBaseValoresRescisao(codigo As String, Ano As Integer, Mes As Integer)
         Try
-            Dim result = banco.Query(Of Valores)("SELECT BaseFGTS, FGTS, BASEPREV AS BasePrevidencia, VALOR_FUNC AS ValorFuncional, BASEPREVFUNC AS BasePrevidenciaFunc FROM VALORES WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes AND MOVTO = @Movimento AND CHAPA = @codigo AND Rescisao = 'Sim'", New With {[Shared].Empresa, [Shared].Firma, .Ano = Ano, .Mes = Mes, [Shared].Movimento, .codigo = codigo}).FirstOrDefault()
+            Dim result = banco.Query(Of Valores)("SELECT BaseFGTS, FGTS, BASEPREV AS BasePrevidencia, VALOR_FUNC AS ValorFuncional, BASEPREVFUNC AS BasePrevidenciaFunc, BASEIR AS BaseIR FROM VALORES WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes AND MOVTO = @Movimento AND CHAPA = @codigo AND Rescisao = 'Sim'", New With {[Shared].Empresa, [Shared].Firma, .Ano = Ano, .Mes = Mes, [Shared].Movimento, .codigo = codigo}).FirstOrDefault()
             Return result
         Catch ex As Exception
             Return Nothing
@@ -181,7 +181,7 @@ Public Class ValoresBusiness
 
     Public Function VerificaBaseValores_13(codigo As String, Ano As Integer, Mes As Integer)
         Try
-            Dim result = banco.Query(Of Valores)("SELECT BaseFGTS, FGTS, BASEPREV AS BasePrevidencia, VALOR_FUNC AS ValorFuncional, BASEPREVFUNC AS BasePrevidenciaFunc FROM VALORES_13 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes AND MOVTO = @Movimento AND CHAPA = @codigo", New With {[Shared].Empresa, [Shared].Firma, .Ano = Ano, .Mes = Mes, [Shared].Movimento, .codigo = codigo}).FirstOrDefault()
+            Dim result = banco.Query(Of Valores)("SELECT BaseFGTS, FGTS, BASEPREV AS BasePrevidencia, VALOR_FUNC AS ValorFuncional, BASEPREVFUNC AS BasePrevidenciaFunc, BASEIR AS BaseIR FROM VALORES_13 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes AND MOVTO = @Movimento AND CHAPA = @codigo", New With {[Shared].Empresa, [Shared].Firma, .Ano = Ano, .Mes = Mes, [Shared].Movimento, .codigo = codigo}).FirstOrDefault()
             Return result
         Catch ex As Exception
             Return Nothing

@@ -13,16 +13,29 @@ Partial Public Class ConsultaCalculoForm
         Dim movto As Integer = CInt(Val(Split(Convert.ToString(movimentoComboBox.SelectedValue) & "-", "-")(0)))
         If movto = 0 Then movto = [Shared].Movimento
         Preenche(New CalculoBusiness().GetCalculoMensal(CInt(Val(codigoTextBox.Text)), Nothing, True, False, Ano, Mes, movto, Ano, Mes))
+        Bases(New ValoresBusiness().VerificaBaseValores(codigoTextBox.Text, Ano, Mes))
     End Sub
 
     ''' <summary>The employee's 13th-salary calculation of the current competence.</summary>
     Sub ATUALIZA_13()
         Preenche(New CalculoBusiness().GetCalculo13(CInt(Val(codigoTextBox.Text)), Nothing))
+        Bases(New ValoresBusiness().VerificaBaseValores_13(codigoTextBox.Text, Ano, Mes))
     End Sub
 
     ''' <summary>The employee's termination calculation of the current competence.</summary>
     Sub ATUALIZA_REC()
         Preenche(New CalculoBusiness().GetCalculoRescisorio(CInt(Val(codigoTextBox.Text)), Nothing))
+        Bases(New ValoresBusiness().VerificaBaseValoresRescisao(codigoTextBox.Text, Ano, Mes))
+    End Sub
+
+    ' The Bases panel from the employee's VALORES row of the calculation (zeros without one).
+    Private Sub Bases(ByVal valores As Valores)
+        If valores Is Nothing Then valores = New Valores
+        baseIRRFTextBox.Text = FormatNumber(If(valores.BaseIR, 0), 2)
+        baseFGTSTextBox.Text = FormatNumber(If(valores.BaseFGTS, 0), 2)
+        valorFGTSTextBox.Text = FormatNumber(If(valores.FGTS, 0), 2)
+        baseFuncionarioTextBox.Text = FormatNumber(If(valores.BasePrevidenciaFunc, 0), 2)
+        basePatronalTextBox.Text = FormatNumber(If(valores.BasePrevidencia, 0), 2)
     End Sub
 
     ' One line per item (earnings below 500 in Vencimento, discounts in Desconto) and a total line

@@ -26,6 +26,8 @@ Partial Public Class ReciboPagamentoForm
         Next
         If impressoraComboBox.Items.Count > 0 Then impressoraComboBox.SelectedIndex = 0
         numericaOrdemRadioButton.Checked = True
+        ' Opened for one employee (the consultation's Imprimir), both ends of the range are his.
+        funcionarioInicialTextBox.Text = CodigoFuncionario : funcionarioFinalTextBox.Text = CodigoFuncionario
     End Sub
 
     Private Sub tipoCalculoComboBox_SelectedIndexChanged(sender As Object, e As EventArgs) Handles tipoCalculoComboBox.SelectedIndexChanged
