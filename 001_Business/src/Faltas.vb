@@ -8,6 +8,9 @@ Public Class Faltas
     Public Property HoraRetorno As String
     Public Property Horas As String
     Public Property TIPOFALTA As String
+    ' The start and type the absence had when loaded, which Update finds it by.
+    Public Property InicioAnt As Date?
+    Public Property TipoFaltaAnt As Integer
     Public Property Especificacao As String
     Public Property IdProfissionalSaude As String
     Public Property CID As String

@@ -60,7 +60,11 @@ Partial Public Class LancamentosFaltasForm
         Dim contarInicio As Integer = New Business.FaltasBusiness().ContarInicio(Me.codigoTextBox.Text, Me.dataInicioTextBox.Text, Me.dataRetornoTextBox.Text)
         Dim contarRetorno As Integer = New Business.FaltasBusiness().ContarRetorno(Me.codigoTextBox.Text, Me.dataInicioTextBox.Text, Me.dataRetornoTextBox.Text)
 
+        ' An absence being changed is counted by both checks while its stored start or return
+        ' still falls in the new period; only the other absences count.
         If Me.operacao = OperacaoNet.Alteracao Then
+            If faltas.Inicio >= CDate(dataInicioTextBox.Text) And faltas.Inicio < CDate(dataRetornoTextBox.Text) Then contarInicio -= 1
+            If faltas.Retorno > CDate(dataInicioTextBox.Text) And faltas.Retorno <= CDate(dataRetornoTextBox.Text) Then contarRetorno -= 1
         ElseIf Me.operacao <> OperacaoNet.Alteracao And (contarInicio > 1 Or contarRetorno > 1) Then
         End If
         ' This branch shows the message and reloads the record whose start is inicioAnt, but it
@@ -426,6 +430,7 @@ Partial Public Class LancamentosFaltasForm
         f.DecimoTerceiro = posicao(salarioComboBox)
         f.Adicional = posicao(tempoServicoComboBox)
         f.Observacao = observacaoTextBox.Text
+        f.InicioAnt = inicioAnt : f.TipoFaltaAnt = tipoFaltaAnt
         Return f
     End Function
 
