@@ -5,7 +5,7 @@ Public Class Manad
     Public Property CNPJ As String
     Public Property Codempcei As String
     Public Property inscest As String
-    Public Property CodigoIBGECidade As Integer?
+    Public Property CodigoIBGECidade As String
     Public Property CodigoLotacao As String
     Public Property DescricaoLotacao As String
     Public Property IDTipoCalculo As Integer

@@ -278,8 +278,8 @@ Partial Public Class ManadForm
             trabalhadorList = New List(Of Business.Funcionario)
             For Each competencia In New ManadBusiness().BuscaTpCalc(AnoIni, MesIni, AnoFim, MesFim)
                 Dim lista As New List(Of Business.Funcionario)
-                If Not ApenasAutonoRadioButton.Checked Then lista.AddRange(If(New FuncionarioBusiness().GetFuncionarioManad(competencia.Codfirma, competencia.Ano, competencia.Mes), New List(Of Business.Funcionario)))
-                If Not ApenasFuncioRadioButton.Checked Then lista.AddRange(If(New FuncionarioBusiness().GetAutonomosManad(competencia.Codfirma, competencia.Ano, competencia.Mes), New List(Of Business.Funcionario)))
+                If Not ApenasAutonoRadioButton.Checked Then lista.AddRange(If(New FuncionarioBusiness().funcionariosManad(competencia.Ano), New List(Of Business.Funcionario)))
+                If Not ApenasFuncioRadioButton.Checked Then lista.AddRange(If(New FuncionarioBusiness().autonomosManad(competencia.Ano), New List(Of Business.Funcionario)))
                 For Each trabalhador In lista
                     If Not trabalhadorList.Any(Function(x) x.Codigo = trabalhador.Codigo) Then trabalhadorList.Add(trabalhador)
                 Next
