@@ -2,7 +2,7 @@ Imports Business
 
 ''' <summary>
 ''' Recalculates one employee's payroll for every period of a range, month by month, through the
-''' same calculation as the CALCULO screen (Utils.calcular). Closed periods and periods without
+''' same calculation as the CALCULO screen (CalculoForm.BtCalculoClick). Closed periods and periods without
 ''' the employee are skipped and logged.
 ''' </summary>
 Public Class CalculoPeriodosForm
@@ -59,12 +59,17 @@ Public Class CalculoPeriodosForm
             Dim lista = Periodos(funcionarioTextBox.Text, inicio.Value, fim.Value)
             calculoProgressBar.Maximum = Math.Max(lista.Count, 1)
             calculoProgressBar.Value = 0
-            ' Late bound: the calculation lives in the Utils piece that holds the CALCULO screen's
-            ' entry point.
-            Dim calculo As Object = New Utils
+            ' Each month is the session's period while the CALCULO screen calculates it (monthly
+            ' payroll, type 10, into that month's AFPAI12); the session's period comes back after.
+            Dim anoSessao As Integer = [Shared].Ano, mesSessao As Integer = [Shared].Mes
             For Each p In lista
                 Try
-                    calculo.calcular(p.Year, p.Month, CLng(funcionarioTextBox.Text))
+                    [Shared].Ano = p.Year : [Shared].Mes = p.Month
+                    Using calculo As New CalculoForm
+                        calculo.funcionarioTextBox.Text = funcionarioTextBox.Text
+                        calculo.tipoCalculoTextBox.Text = "10"
+                        calculo.BtCalculoClick()
+                    End Using
                     logListBox.Items.Add(Format(p, "MM/yyyy") & ": calculado")
                 Catch ex As Exception
                     logListBox.Items.Add(Format(p, "MM/yyyy") & ": erro no cálculo - " & ex.Message)
@@ -72,6 +77,7 @@ Public Class CalculoPeriodosForm
                 calculoProgressBar.Value += 1
                 Application.DoEvents()
             Next
+            [Shared].Ano = anoSessao : [Shared].Mes = mesSessao
             MsgBox("Cálculo dos períodos concluído!", MsgBoxStyle.Information)
         End If
     End Sub
