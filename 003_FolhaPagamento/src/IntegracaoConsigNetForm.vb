@@ -133,7 +133,7 @@ Public Class IntegracaoConsigNetForm
         For Each item In registros
             Dim proventos As Decimal = Val(Convert.ToString(negocio.VerificaVencimento(item.Matricula)).Replace(",", "."))
             Dim descontos As Decimal = Val(Convert.ToString(negocio.VerificaDesconto(item.Matricula)).Replace(",", "."))
-            linhas.Add(Convert.ToString(item.Unidade).PadLeft(2, "0"c) & item.Matricula.PadLeft(12, "0"c) & Texto(item.CPF, 11) & Texto(item.NOME, 120) &
+            linhas.Add((item.Unidade & "").PadLeft(2, "0"c) & item.Matricula.PadLeft(12, "0"c) & Texto(item.CPF, 11) & Texto(item.NOME, 120) &
                        Data(item.DataNascimento) & Data(item.DataAdmissao) & Data(item.DataDemissao) & Texto(item.Vinculo, 60) & Texto(item.SituacaoFuncional, 50) &
                        Numero(proventos, 15) & Numero(descontos, 15) & Numero(proventos - descontos, 15))
         Next
@@ -154,7 +154,7 @@ Public Class IntegracaoConsigNetForm
         For Each item In registros
             Dim descontado = negocio.VerificaDescontoCalculo(item.Matricula, item.CodigoEvento)
             Dim motivo As String = If(IsNumeric(descontado) AndAlso CDec(descontado) <> 0, "", "DESCONTO NAO EFETUADO")
-            linhas.Add(Convert.ToString(item.Unidade).PadLeft(2, "0"c) & item.Matricula.PadLeft(12, "0"c) & Texto(item.CPF, 11) & item.CodigoEvento.PadLeft(10, "0"c) &
+            linhas.Add((item.Unidade & "").PadLeft(2, "0"c) & item.Matricula.PadLeft(12, "0"c) & Texto(item.CPF, 11) & item.CodigoEvento.PadLeft(10, "0"c) &
                        Numero(descontado, 15) & "".PadLeft(12, "0"c) & Texto(motivo, 60))
         Next
         Dim arquivo As String = System.IO.Path.Combine(pasta, "LAYOUT_" & Ano & "F" & Mes.ToString.PadLeft(2, "0"c) & ".txt")
