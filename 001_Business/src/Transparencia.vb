@@ -84,7 +84,7 @@ Public Class Transparencia
 
     Public Property FxSalFuncaoComissao As String
 
-    Public Property CalculaComissionada As String
+    Public Property CalculaComissionada As Boolean
 
     Public Property Ano As Integer
 
