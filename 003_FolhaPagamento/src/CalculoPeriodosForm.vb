@@ -66,6 +66,7 @@ Public Class CalculoPeriodosForm
                 Try
                     [Shared].Ano = p.Year : [Shared].Mes = p.Month
                     Using calculo As New CalculoForm
+                        calculo.Show()
                         calculo.funcionarioTextBox.Text = funcionarioTextBox.Text
                         calculo.tipoCalculoTextBox.Text = "10"
                         calculo.BtCalculoClick()

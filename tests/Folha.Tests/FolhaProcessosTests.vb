@@ -78,6 +78,8 @@ Public Class FolhaProcessosTests
         End Using
         Assert.Equal(1500D, Valor(Of Decimal)("SELECT VALVENDES FROM AFPAI12 WHERE CODEMP = 30 AND ANO = 2026 AND MES = 5 AND CHAPA = 1 AND CODVENDES = 1"))
         Assert.Equal(1700D, Valor(Of Decimal)("SELECT VALVENDES FROM AFPAI12 WHERE CODEMP = 30 AND ANO = 2026 AND MES = 7 AND CHAPA = 1 AND CODVENDES = 1"))
+        ' With movement 99 the screen also records the employer values of each month.
+        Assert.Equal(2, Valor(Of Integer)("SELECT COUNT(*) FROM VALORES WHERE CODEMP = 30 AND ANO = 2026 AND MES IN (5, 7) AND CHAPA = 1"))
         Assert.Equal(6, [Shared].Mes)
         Assert.Equal(2026, [Shared].Ano)
     End Sub
@@ -202,6 +204,8 @@ Public Class FolhaProcessosTests
         Using f As New IntegracaoConsigNetForm
             f.Show()
             f.CarregarRetorno(retorno)
+            Assert.True(f.Importar())
+            ' Importing again changes the same rows.
             Assert.True(f.Importar())
             Calculado(32, 2026, 8, 4401, 530, 150.75D)
             arquivo = f.GerarDescontosEfetuados(Ambiente.Dados)
