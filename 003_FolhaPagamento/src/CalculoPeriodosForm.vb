@@ -2,8 +2,8 @@ Imports Business
 
 ''' <summary>
 ''' Recalculates one employee's payroll for every period of a range, month by month, through the
-''' same calculation as the CALCULO screen (CalculoForm.BtCalculoClick). Closed periods and periods without
-''' the employee are skipped and logged.
+''' same calculation as the CALCULO screen (CalculoForm.BtCalculoClick). Closed periods and
+''' periods without the employee are skipped and logged.
 ''' </summary>
 Public Class CalculoPeriodosForm
 
