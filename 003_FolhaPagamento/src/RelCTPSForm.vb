@@ -26,8 +26,41 @@ Public Class RelCTPSForm
     End Sub
 
 
+    ''' <summary>
+    ''' One receipt for each employee of the range, with his work card, dated as the screen says.
+    ''' </summary>
     Private Sub imprimirButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imprimirButton.Click
-
+        If Not IsNumeric(funcionarioInicialTextBox.Text) Or Not IsNumeric(funcionarioFinalTextBox.Text) Then
+            MsgBox("Campo Funcionário inválido!", MsgBoxStyle.Information)
+            funcionarioInicialTextBox.Focus()
+            Exit Sub
+        ElseIf Not IsDate(dataTextBox.Text) Then
+            MsgBox("Campo Data inválido!", MsgBoxStyle.Information)
+            dataTextBox.Focus()
+            Exit Sub
+        End If
+        Dim funcionarioList As List(Of RelatorioGeralFuncionario) = New RelatorioGeralFuncionarioBusiness().VerificaFuncionarioCTPS()
+        funcionarioList = funcionarioList.Where(Function(x) x.Codigo >= CInt(funcionarioInicialTextBox.Text) And x.Codigo <= CInt(funcionarioFinalTextBox.Text)).ToList()
+        If funcionarioList.Count = 0 Then
+            MsgBox("Não existem Registros com as opções selecionadas!", MsgBoxStyle.Information)
+            Exit Sub
+        End If
+        If Not IO.File.Exists("C:\SyveLio\Folha_Net\relatorios\relatorio_ReciboCTPS.mrt") Then
+            MsgBox("Arquivo do relatório não encontrado. Favor contatar o Suporte!", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
+        Dim report As New Stimulsoft.Report.StiReport
+        report.Load("C:\SyveLio\Folha_Net\relatorios\relatorio_ReciboCTPS.mrt")
+        If nomeRadioButton.Checked Then
+            report.RegData("Funcionario", funcionarioList.OrderBy(Function(x) x.NOME).ToList())
+        Else
+            report.RegData("Funcionario", funcionarioList.OrderBy(Function(x) x.Codigo).ToList())
+        End If
+        report.RegData("Firma", New FirmaBusiness().GetFirma())
+        report.Dictionary.Variables("data").Value = dataTextBox.Text
+        report.Dictionary.Variables("usuario").Value = [Shared].Usuario
+        report.Compile()
+        report.Show()
     End Sub
 
     Private Sub anoTextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dataTextBox.KeyPress
