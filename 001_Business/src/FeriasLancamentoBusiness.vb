@@ -244,4 +244,38 @@ Public Class FeriasLancamentoBusiness
         End Try
     End Function
 
+    ''' <summary>
+    ''' The entries paid on a date to the employees of a function in the current period: what the
+    ''' screen's mass change of the payment date works on.
+    ''' </summary>
+    Public Function ListPagamentoFuncao(ByVal funcao As Integer, ByVal pagamento As Date) As List(Of FeriasLancamento)
+        Try
+            Return banco.Query(Of FeriasLancamento)("SELECT L.CHAPA AS Codigo, L.Item, L.AquisitivoInicial, L.AquisitivoFinal, L.GozoInicial, L.GozoFinal, L.Gozo, L.Pecunia, L.DataPagamento " &
+                                                    "FROM TbControleFeriasLancamento L INNER JOIN AFPAI07 A7 ON A7.CODEMP = L.CODEMP AND A7.CODFIRMA = L.CODFIRMA AND A7.CHAPA = L.CHAPA " &
+                                                    "WHERE L.CODEMP = @Empresa AND L.CODFIRMA = @Firma AND A7.ANO = @Ano AND A7.MES = @Mes AND A7.CGFUNCAO = @Funcao AND L.DataPagamento = @Pagamento ORDER BY L.CHAPA",
+                                                    New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Ano = [Shared].Ano, .Mes = [Shared].Mes, .Funcao = funcao, .Pagamento = pagamento}).ToList()
+        Catch ex As Exception
+            MsgBox("Erro ao listar lançamentos de Férias!", MsgBoxStyle.Critical, "ListPagamentoFuncao")
+            Return Nothing
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Moves each entry's payment to the new date, and the employee's vacation items (tables 29, 30
+    ''' and 31) of the old payment month to the new month under the given payroll.
+    ''' </summary>
+    Public Function UpdatePagamento(ByVal lancamentos As List(Of FeriasLancamento), ByVal novaData As Date, ByVal movimento As Integer) As Boolean
+        Try
+            For Each lancamento In lancamentos
+                Dim parametros = New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Codigo = lancamento.Codigo, .Item = lancamento.Item, .AquisitivoInicial = lancamento.aquisitivoInicial,
+                                           .Ano = lancamento.datapagamento.Year, .Mes = lancamento.datapagamento.Month, .NovaData = novaData, .NovoAno = novaData.Year, .NovoMes = novaData.Month, .Movimento = movimento}
+                banco.Execute("UPDATE TbControleFeriasLancamento SET DataPagamento = @NovaData WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND CHAPA = @Codigo AND AquisitivoInicial = @AquisitivoInicial AND Item = @Item", parametros)
+                banco.Execute("UPDATE AFTAI10 SET ANO = @NovoAno, MES = @NovoMes, MOVTO = @Movimento WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND CHAPA = @Codigo AND ANO = @Ano AND MES = @Mes AND CODTAB IN (29, 30, 31)", parametros)
+            Next
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
 End Class

@@ -248,7 +248,18 @@ Partial Public Class ControleFeriasForm
     End Sub
 
     Private Sub consultaButton_Click(sender As Object, e As EventArgs) Handles consultaButton.Click
-
+        If Not IsNumeric(Me.codigoFuncaoTextBox.Text) Then
+            MsgBox("Campo Função obrigatório em branco!", MsgBoxStyle.Information)
+            Me.codigoFuncaoTextBox.Focus()
+            Exit Sub
+        ElseIf Not IsDate(Me.dataPagamentoTextBox.Text) Or Me.dataPagamentoTextBox.TextLength <> 10 Then
+            MsgBox("Data Pagamento Inválida!", MsgBoxStyle.Critical)
+            Me.dataPagamentoTextBox.Focus()
+            Exit Sub
+        End If
+        ' The entries listed are the ones the confirmation changes.
+        Me.GridControl1.DataSource = New FeriasLancamentoBusiness().ListPagamentoFuncao(CInt(Me.codigoFuncaoTextBox.Text), CDate(Me.dataPagamentoTextBox.Text))
+        Me.GridControl1.Refresh()
     End Sub
 
 #Region "Visualização Dados"

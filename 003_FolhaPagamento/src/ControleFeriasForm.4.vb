@@ -351,8 +351,35 @@ Partial Public Class ControleFeriasForm
 
     End Function
 
+    ''' <summary>
+    ''' The notice of the entry on screen: its days, communication date and ordinance, with the
+    ''' employee and the acquisition period it belongs to.
+    ''' </summary>
     Private Sub AvisoFeriasButton_Click(sender As Object, e As EventArgs) Handles AvisoFeriasButton.Click
-
+        If inicioGozoTextBox.Text = "" Then
+            MsgBox("Favor selecionar o lançamento que deseja imprimir!", MsgBoxStyle.Information)
+            Exit Sub
+        End If
+        Dim aviso As FeriasLancamento = New FeriasLancamentoBusiness().GetFeriasLancamento1(CInt(codigoTextBox.Text), CDate(inicialAquisitivoTextBox.Text), CDate(inicioGozoTextBox.Text))
+        If aviso Is Nothing Then
+            MsgBox("Favor selecionar o lançamento que deseja imprimir!", MsgBoxStyle.Information)
+            Exit Sub
+        End If
+        If Not File.Exists("C:\SyveLio\Folha_Net\relatorios\relatorio_AvisoFerias.mrt") Then
+            MsgBox("Arquivo do relatório não encontrado. Favor contatar o Suporte!", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
+        aviso.funcionario = CInt(codigoTextBox.Text)
+        aviso.aquisitivoInicial = CDate(inicialAquisitivoTextBox.Text)
+        aviso.aquisitivoFinal = CDate(finalAquisitivoTextBox.Text)
+        Dim avisoReport As New Stimulsoft.Report.StiReport
+        avisoReport.Load("C:\SyveLio\Folha_Net\relatorios\relatorio_AvisoFerias.mrt")
+        avisoReport.RegData("Ferias", New List(Of FeriasLancamento) From {aviso})
+        avisoReport.RegData("Firma", New FirmaBusiness().GetFirma)
+        avisoReport.Dictionary.Variables("nome").Value = nomeTextBox.Text
+        avisoReport.Dictionary.Variables("usuario").Value = [Shared].Usuario
+        avisoReport.Compile()
+        avisoReport.Show()
     End Sub
 
     ''' <summary>

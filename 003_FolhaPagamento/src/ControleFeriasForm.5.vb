@@ -58,7 +58,30 @@ Partial Public Class ControleFeriasForm
     End Sub
 
     Private Sub confirmarAlteracaoMassaButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles confirmarAlteracaoMassaButton.Click
+        Dim lancamentos As List(Of FeriasLancamento) = TryCast(GridControl1.DataSource, List(Of FeriasLancamento))
+        If lancamentos Is Nothing OrElse lancamentos.Count = 0 Then
+            MsgBox("Consulte os lançamentos que deseja alterar!", MsgBoxStyle.Information)
+            Me.codigoFuncaoTextBox.Focus()
+            Exit Sub
+        ElseIf Not IsDate(Me.novaDataTextBox.Text) Or Me.novaDataTextBox.TextLength <> 10 Then
+            MsgBox("Nova Data de Pagamento Inválida!", MsgBoxStyle.Critical)
+            Me.novaDataTextBox.Focus()
+            Exit Sub
+        ElseIf Not IsNumeric(Me.movimentoTextBox.Text) Then
+            MsgBox("Campo Movimento obrigatório em branco!", MsgBoxStyle.Information)
+            Me.movimentoTextBox.Focus()
+            Exit Sub
+        End If
 
+        If Not New FeriasLancamentoBusiness().UpdatePagamento(lancamentos, CDate(Me.novaDataTextBox.Text), CInt(Me.movimentoTextBox.Text)) Then
+            MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
+        GridControl1.DataSource = Nothing
+        MsgBox("Alteração efetuada com sucesso!", MsgBoxStyle.Information)
+        Me.Enabled = True
+        FlyoutPanel3.HideBeakForm()
+        botoesToolStrip.Focus()
     End Sub
 
     Private Sub cancelarAlteracaoMassaButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cancelarAlteracaoMassaButton.Click
