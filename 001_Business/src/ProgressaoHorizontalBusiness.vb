@@ -203,9 +203,8 @@ Public Class ProgressaoHorizontalBusiness
             parametros.Add("Firma", [Shared].Firma)
             parametros.Add("Ano", [Shared].Ano)
             parametros.Add("Mes", [Shared].Mes)
-            ' Removes the AFPAI19 rows for this band in the current period, with the band read
-            ' from the object's Codigo.
-            banco.Query("DELETE FROM AFPAI19 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes AND FAIXA = @CODIGO", parametros)
+            ' Removes this band of the current period, with the band read from the object's Codigo.
+            banco.Query("DELETE FROM ProgressaoHorizontal WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes AND FAIXA = @CODIGO", parametros)
             Return True
         Catch ex As Exception
             Return False

@@ -196,6 +196,18 @@ Public Class ProgressaoHorizontalForm
     End Function
 
     Private Sub excluirButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles excluirButton.Click
+
+        If MsgBox("Deseja realmente excluir esse registro?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
+
+        progressao = Me.AlimentaObjeto()
+        If Not New Business.ProgressaoHorizontalBusiness().Delete(progressao) Then
+            MsgBox("Erro ao excluir registro!", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
+
+        progressao = New Business.ProgressaoHorizontalBusiness().GetLast()
+        Me.Carregar(progressao)
+
     End Sub
 
     Private Sub cancelarButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cancelarButton.Click
