@@ -947,5 +947,15 @@ Public Class CATAtestadoMedicoForm
 
     Private Sub pesquisarButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pesquisarButton.Click
 
+        ' The CAT chosen loads its certificate; a CAT without one leaves the screen as it is.
+        Dim frm As New PesquisaCATForm
+        frm.ShowDialog()
+        If String.IsNullOrEmpty(frm.codigo) Then Exit Sub
+        Dim pesquisado As Business.CATAtestadoMedico = New Business.CATAtestadoMedicoBusiness().GetByCodigo(frm.codigo)
+        If Not pesquisado Is Nothing Then
+            Atestado = pesquisado
+            Carregar(Atestado)
+        End If
+
     End Sub
 End Class
