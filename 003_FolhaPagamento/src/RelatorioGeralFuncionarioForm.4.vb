@@ -377,6 +377,45 @@ Partial Public Class RelatorioGeralFuncionarioForm
                 ElseIf ordemEscolaridadeRadioButton.Checked Then
                     report.RegData("Funcionario", ContarTodos.OrderBy(Function(x) x.INSTRAIS).ToList())
                 End If
+            ElseIf TabPage1.Controls.OfType(Of RadioButton)().Any(Function(x) x.Checked) Then
+                ' The first tab's layouts, each named after its option: the register of the month (of
+                ' the year with Anual) as filtered above, the birthday month and the licence expiry
+                ' where those layouts ask; the dismissed and the list by function read their own query.
+                If Not anualFucaoCheckBox.Checked Then ordem &= " AND A7.MES = " & [Shared].Mes
+                If aniversariantesRadioButton.Checked And Not anualCheckBox.Checked And mesAniversarianteComboBox.SelectedIndex >= 0 Then ordem &= " AND MONTH(A9.DTNASC) = " & (mesAniversarianteComboBox.SelectedIndex + 1)
+                If CNHRadioButton.Checked And IsDate(dataInicialVencTextBox.Text) Then ordem &= " AND A9.CNHValidade >= '" & CDate(dataInicialVencTextBox.Text).ToString("yyyy/MM/dd") & "'"
+                If CNHRadioButton.Checked And IsDate(dataFinalVencTextBox.Text) Then ordem &= " AND A9.CNHValidade <= '" & CDate(dataFinalVencTextBox.Text).ToString("yyyy/MM/dd") & "'"
+                If desligadosRadioButton.Checked Then
+                    ContarTodos = New RelatorioGeralFuncionarioBusiness().VerificaTodosFuncionarioDesligado(Sql:=ordem & " AND A7.DTDEMISSAO IS NOT NULL")
+                ElseIf separadoFuncaoRadioButton.Checked Then
+                    ContarTodos = New RelatorioGeralFuncionarioBusiness().VerificaTodosFuncionarioCargoFuncao(Sql:=ordem)
+                Else
+                    ContarTodos = New RelatorioGeralFuncionarioBusiness().VerificaTodosFuncionario(Sql:=ordem)
+                End If
+                SelecaoSecoes()
+                SelecaoFuncionarios()
+                SelecaoFuncoes()
+
+                Dim opcao As String = TabPage1.Controls.OfType(Of RadioButton)().First(Function(x) x.Checked).Name.Replace("RadioButton", "")
+                Dim layout As String = "C:\SyveLio\Folha_Net\relatorios\relatorio_Geral" & UCase(opcao(0)) & opcao.Substring(1) & ".mrt"
+                If Not File.Exists(layout) Then
+                    Enabled = True
+                    Cursor = Cursors.Arrow
+                    Application.DoEvents()
+                    SplashScreenManager.CloseForm(False, True)
+                    Enabled = True
+                    MsgBox("Arquivo do relatório não encontrado. Favor contatar o Suporte!", MsgBoxStyle.Critical)
+                    Exit Sub
+                End If
+                report.Load(layout)
+                ' The rows go in the order chosen, by code where the choice is none of these.
+                Dim ordens As New Dictionary(Of RadioButton, Func(Of RelatorioGeralFuncionario, Object)) From {
+                    {nomeRadioButton, Function(x) x.NOME}, {secaoRadioButton, Function(x) x.SECAO}, {atividadeRadioButton, Function(x) x.ATIVID}, {tipoMovimentoRadioButton, Function(x) x.TIPMOVTO},
+                    {dataAdmissaoRadioButton, Function(x) x.DTAADMISSAO}, {codigoFuncaoRadioButton, Function(x) x.CGFUNCAO}, {descricaoFuncaoRadioButton, Function(x) x.FUNCAO}, {faixaSalarialRadioButton, Function(x) x.FXSAL},
+                    {valorSalarioRadioButton, Function(x) x.SALARIO}, {dataDemissaoRadioButton, Function(x) x.DTDEMISSAO}, {bancoPagamentoRadioButton, Function(x) x.BCOPAGTO}, {agenciaRadioButton, Function(x) x.AGENCIA},
+                    {vinculoRaisRadioButton, Function(x) x.VINCRAIS}, {CPFRadioButton, Function(x) x.CPF}, {RGRadioButton, Function(x) x.RG}, {PISRadioButton, Function(x) x.PIS}, {ordemEscolaridadeRadioButton, Function(x) x.INSTRAIS},
+                    {ordemCategoriaRadioButton, Function(x) x.CATEGORIA}, {rhControleRadioButton, Function(x) x.RHControle}, {localTrabalhoRadioButton, Function(x) x.LocalTrabalho}}
+                report.RegData("Funcionario", ContarTodos.OrderBy(If(ordens.FirstOrDefault(Function(o) o.Key.Checked).Value, Function(x) x.Codigo)).ToList())
             End If
 
             Application.DoEvents()
