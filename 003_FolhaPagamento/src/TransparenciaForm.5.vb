@@ -287,13 +287,14 @@ Partial Public Class TransparenciaForm
     End Function
 
     ''' <summary>
-    ''' Writes the transparency records to C:\Transparencia.csv (";"-separated, one line per record,
-    ''' in the order chosen on screen), replacing an earlier file, as the payroll report's CSV does.
+    ''' Writes the transparency records to C:\Transparencia&lt;Mes&gt;&lt;Ano&gt;.csv, the file the message
+    ''' names (";"-separated, one line per record, in the order chosen on screen), replacing an
+    ''' earlier file, as the payroll report's CSV does.
     ''' </summary>
     Public Sub GeraCSV(transparencia As List(Of Transparencia))
         Try
             Dim sb As New Text.StringBuilder
-            Dim csvfile As String = "C:\Transparencia.csv"
+            Dim csvfile As String = "C:\Transparencia" & [Shared].Mes & [Shared].Ano & ".csv"
             sb.AppendLine("Codigo;Nome;Empresa;Cargo;Provimento;FuncaoComissao;CargaHoraria;Situacao;DataAdmissao;Secao;TotalBruto;DescontosObrigatorios;DescontosFacultativos;AbatimentoRemuneratorio;Indenizacoes;TotalLiquido")
             Dim lista = If(alfabeticaRadioButton.Checked, transparencia.OrderBy(Function(x) x.NOME).ToList, transparencia.OrderBy(Function(x) x.Codigo).ToList)
             For Each i In lista
