@@ -1,12 +1,29 @@
 #!/usr/bin/env bash
 # The README's start command: starts the SQL Server stand-in and MariaDB on this machine,
 # points the Folha\Padrao settings at them and opens the launcher (under Xvfb when there is no
-# DISPLAY). Build first with: dotnet build FolhaPagamento.sln
+# DISPLAY) in its own folder, laid out as drive C. Build first with: dotnet build FolhaPagamento.sln
 set -u
 cd "$(dirname "$0")"
-export MONO_IOMAP=all LANG=pt_BR.UTF-8
+export MONO_IOMAP=drive LANG=pt_BR.UTF-8
 porta=${FOLHA_PORTA:-14330}
 dados=${FOLHA_DADOS:-$HOME/.folha/dados}
+pasta=${FOLHA_PASTA:-$HOME/.folha}
+# The program's fixed paths (C:\SIAMC\..., C:\Transparencia<mes><ano>.csv, its report layouts...)
+# have no drive here: each is a file of the folder it runs in, named as written. MONO_IOMAP=drive
+# turns backslashes into folders only in absolute paths (a folder chosen on screen + "\file");
+# before creating a C:\ file, FileStream checks its folder in that form (C:/SIAMC), so those
+# folders are made. The files of 003_FolhaPagamento/C go in under their C:\ names, and the GeraXML
+# stand-in also as C:/SyveLio/GeraXML/GeraXML.exe, the path Mono starts a shelled program by.
+unidade_c() {
+    local f
+    mkdir -p "$1/C:/SIAMC" "$1/C:/RPPS" "$1/C:/SyveLio/GeraXML"
+    (cd 003_FolhaPagamento/C && find . -type f) | while read -r f; do
+        f=${f#./}; cp -n "003_FolhaPagamento/C/$f" "$1/C:\\${f//\//\\}"
+    done
+    cp stubs/GeraXML/bin/Debug/GeraXML.exe "$1/C:/SyveLio/GeraXML/GeraXML.exe"
+    install -m 755 stubs/GeraXML/bin/Debug/GeraXML.exe "$1/C:\\SyveLio\\GeraXML\\GeraXML.exe"
+}
+unidade_c "$pasta"
 mkdir -p "$dados"
 mono stubs/SqlServer/bin/Debug/SqlServerStub.exe "$porta" "$dados" 001_Business/sql >"$dados/sqlserver.log" 2>&1 &
 stub=$!
@@ -22,5 +39,6 @@ antigos=$( [ -f "$r/values.xml" ] && awk -v k="$chaves" '$0 ~ k {pula = ($0 !~ /
   valor USUARIO sa; valor SENHA sa; valor IPMySQL 127.0.0.1; valor IPGestorPrev 127.0.0.1; echo "</values>"; } >"$r/values.xml.novo"
 mv "$r/values.xml.novo" "$r/values.xml"
 sleep 2
-cd 002_Debugger/src/bin/Debug
-if [ -n "${DISPLAY:-}" ]; then mono Debugger.exe; else xvfb-run -a mono Debugger.exe; fi
+exe=$PWD/002_Debugger/src/bin/Debug/Debugger.exe
+cd "$pasta"
+if [ -n "${DISPLAY:-}" ]; then mono "$exe"; else xvfb-run -a mono "$exe"; fi

@@ -1,12 +1,26 @@
 #!/usr/bin/env bash
 # The README's test command: builds the solution, runs the xunit tests under Mono (with Xvfb for
 # the screens) and ends with the line "N passed, N failed". The tests start the SQL Server
-# stand-in themselves; MariaDB is started here.
+# stand-in themselves; MariaDB and the folder the program runs in are made here.
 set -u
 cd "$(dirname "$0")/.."
-export MONO_IOMAP=all LANG=pt_BR.UTF-8
+export MONO_IOMAP=drive LANG=pt_BR.UTF-8
 dotnet build FolhaPagamento.sln -nologo -v q -clp:ErrorsOnly || { echo "0 passed, 1 failed"; exit 1; }
 [ -f 001_Business/sql/mariadb.sh ] && bash 001_Business/sql/mariadb.sh start
+# The folder the program runs in (the test fixture makes it the working folder), with what it
+# finds on drive C, laid out as start.sh does.
+unidade_c() {
+    local f
+    mkdir -p "$1/C:/SIAMC" "$1/C:/RPPS" "$1/C:/SyveLio/GeraXML"
+    (cd 003_FolhaPagamento/C && find . -type f) | while read -r f; do
+        f=${f#./}; cp -n "003_FolhaPagamento/C/$f" "$1/C:\\${f//\//\\}"
+    done
+    cp stubs/GeraXML/bin/Debug/GeraXML.exe "$1/C:/SyveLio/GeraXML/GeraXML.exe"
+    install -m 755 stubs/GeraXML/bin/Debug/GeraXML.exe "$1/C:\\SyveLio\\GeraXML\\GeraXML.exe"
+}
+export FOLHA_PASTA; FOLHA_PASTA=$(mktemp -d -t folha-pasta.XXXXXX)
+trap 'rm -rf "$FOLHA_PASTA"' EXIT
+unidade_c "$FOLHA_PASTA"
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"
 log=$(mktemp)
 rodar() {

@@ -55,6 +55,10 @@ Public Class Ambiente
         SaveSetting("Folha", "Padrao", "SENHA", "sa")
         Environment.SetEnvironmentVariable("FOLHA_REPORT_DIR", Dados)
         Environment.SetEnvironmentVariable("FOLHA_PRINTER_FILE", Path.Combine(Dados, "impressora.txt"))
+        ' The program runs in the folder tests/run.sh lays out as drive C (the runner starts in the
+        ' test assembly's folder): its C:\ paths name files there.
+        Dim pasta = Environment.GetEnvironmentVariable("FOLHA_PASTA")
+        If Not String.IsNullOrEmpty(pasta) Then Environment.CurrentDirectory = pasta
     End Sub
 
     Private Shared Function AcharRaiz() As String

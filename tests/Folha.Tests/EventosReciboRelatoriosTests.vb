@@ -99,17 +99,7 @@ Public Class EventosReciboRelatoriosTests
             C(Of TextBox)(f, "dataInicialAdmTextBox").Text = "01/13/2020"
             Assert.Contains("Campo Data de Admissão Inicial invalido!", Clicar(f, "imprimirButton"))
             C(Of TextBox)(f, "dataInicialAdmTextBox").Text = "01/01/2020"
-            Assert.Contains("Arquivo do relatório não encontrado. Favor contatar o Suporte!", Clicar(f, "imprimirButton"))
-            ' The layout is looked up by its Windows path, which here names a file of the working folder.
-            Dim layout = "C:\SyveLio\Folha_Net\relatorios\relatorio_GeralEfetivoComissao.mrt"
-            Process.Start(New ProcessStartInfo("touch", """" & layout & """") With {.WorkingDirectory = Ambiente.Dados, .UseShellExecute = False}).WaitForExit()
-            Dim pasta = Environment.CurrentDirectory
-            Try
-                Environment.CurrentDirectory = Ambiente.Dados
-                Assert.Empty(Clicar(f, "imprimirButton"))
-            Finally
-                Environment.CurrentDirectory = pasta
-            End Try
+            Assert.Empty(Clicar(f, "imprimirButton"))
             Dim relatorio = File.ReadAllText(Path.Combine(Ambiente.Dados, "relatorio_GeralEfetivoComissao.txt"))
             Assert.Contains("Maria Recibo", relatorio, StringComparison.OrdinalIgnoreCase)
         End Using
@@ -156,7 +146,10 @@ Public Class EventosReciboRelatoriosTests
             ' The screen offers to keep its choices as the default before it checks the range.
             Assert.Equal({"Deseja gravar esta marcação da tela como Padrão?", "Funcionário final deve ser maior que o funcionário inicial"}, Clicar(f, "gerarButton"))
             C(Of TextBox)(f, "funcionarioFinalTextBox").Text = "7002"
-            Assert.Equal({"Arquivo do relatório não encontrado. Favor contatar o Suporte!"}, Clicar(f, "gerarButton"))
+            ' The CSV is written under the name the message gives, in the folder the program runs in.
+            If File.Exists("C:\Transparencia32024.csv") Then File.Delete("C:\Transparencia32024.csv")
+            Assert.Contains("Arquivo C:\Transparencia32024.csv gerado com sucesso.", Clicar(f, "gerarButton"))
+            Assert.StartsWith("Codigo;Nome;", File.ReadAllText("C:\Transparencia32024.csv"))
         End Using
         Dim padrao = New TransparenciaBusiness().GetPadraoTransparencia()
         Assert.Equal("8", padrao.TipoRelatorio)

@@ -15,19 +15,11 @@ Public Class TelasA2Tests
         Dapper.SqlMapper.Execute((New Connection).banco, sql, p)
     End Sub
 
-    ''' <summary>Clicks a print button with its layout present in the working folder; returns what the report stand-in wrote.</summary>
+    ''' <summary>Clicks a print button; returns what the report stand-in wrote for the layout.</summary>
     Private Shared Function Imprimir(botao As ToolStripItem, layout As String) As String
-        Dim nome = "C:\SyveLio\Folha_Net\relatorios\" & layout & ".mrt"
-        Process.Start(New ProcessStartInfo("touch", """" & nome & """") With {.WorkingDirectory = Ambiente.Dados, .UseShellExecute = False}).WaitForExit()
         Dim saida = Path.Combine(Ambiente.Dados, layout & ".txt")
         If File.Exists(saida) Then File.Delete(saida)
-        Dim pasta = Environment.CurrentDirectory
-        Try
-            Environment.CurrentDirectory = Ambiente.Dados
-            Assert.Empty(Clicar(botao))
-        Finally
-            Environment.CurrentDirectory = pasta
-        End Try
+        Assert.Empty(Clicar(botao))
         Return File.ReadAllText(saida)
     End Function
 

@@ -26,18 +26,6 @@ Public Class TelasB1Tests
     End Sub
 
 
-    ''' <summary>Runs a print click with the working folder where the layout file stands.</summary>
-    Private Shared Function Imprimir(f As Form, botao As String, layout As String) As List(Of String)
-        Process.Start(New ProcessStartInfo("touch", """" & layout & """") With {.WorkingDirectory = Ambiente.Dados, .UseShellExecute = False}).WaitForExit()
-        Dim pasta = Environment.CurrentDirectory
-        Try
-            Environment.CurrentDirectory = Ambiente.Dados
-            Return Clicar(f, botao)
-        Finally
-            Environment.CurrentDirectory = pasta
-        End Try
-    End Function
-
     <Fact>
     Public Sub MovimentoCadastroIncluiEAltera()
         Contexto(95, 2018, 12)
@@ -163,7 +151,7 @@ Public Class TelasB1Tests
         Using f As New RelatorioCNHForm
             f.Show()
             C(Of TextBox)(f, "dataTextBox").Text = "31/01/2023"
-            Dim msgs = Imprimir(f, "imprimirButton", "C:\SyveLio\Folha_Net\relatorios\relatorio_CNH.mrt")
+            Dim msgs = Clicar(f, "imprimirButton")
             Assert.Empty(msgs)
         End Using
         Assert.Contains("Joao Motorista", File.ReadAllText(Path.Combine(Ambiente.Dados, "relatorio_CNH.txt")))
@@ -198,14 +186,10 @@ Public Class TelasB1Tests
     Public Sub ManutencaoRestauraFolhaAuxiliar()
         Contexto(16, 2018, 7)
         ' The backup the maintenance restores: the current FolhaAuxiliar plus a marker table, at
-        ' the folder Folha.ini names (its Windows path is a file of the working folder here).
+        ' the folder the host's Folha.ini names (a file of the folder the program runs in here).
         Dim pasta = Path.Combine(Ambiente.Dados, "servidor")
         Directory.CreateDirectory(Path.Combine(pasta, "FolhaAuxiliar"))
-        File.WriteAllText(Path.Combine(Ambiente.Dados, "folha.ini"), "[CaminhoBancoDados]" & vbCrLf & "1=" & pasta & vbCrLf)
-        Directory.CreateDirectory(Path.Combine(Ambiente.Dados, "C:", "SyveLio"))
-        ' File.Exists looks for the name as written, reading maps it to C:/SyveLio/.
-        File.Copy(Path.Combine(Ambiente.Dados, "folha.ini"), Path.Combine(Ambiente.Dados, "C:", "SyveLio", "Folha.ini"), True)
-        Process.Start(New ProcessStartInfo("cp", "folha.ini ""C:\SyveLio\Folha.ini""") With {.WorkingDirectory = Ambiente.Dados, .UseShellExecute = False}).WaitForExit()
+        File.WriteAllText("C:\SyveLio\Folha.ini", "[CaminhoBancoDados]" & vbCrLf & "1=" & pasta & vbCrLf)
         Dim bak = Path.Combine(pasta, "FolhaAuxiliar", "FolhaAuxiliar.bak")
         Using master As New SqlConnection("Server=" & Business.Shared.Servidor & ";Database=Master;User Id=" & Business.Shared.UsuarioBanco & ";Password=" & Business.Shared.SenhaBanco & ";")
             master.Open()
@@ -224,9 +208,7 @@ Public Class TelasB1Tests
                 cmd.Connection.Close()
             End Using
         End Using
-        Dim dir = Environment.CurrentDirectory
         Try
-            Environment.CurrentDirectory = Ambiente.Dados
             Assert.Equal(pasta, (New Utils).LeArquivoINI("C:\SyveLio\Folha.ini", "CaminhoBancoDados", "1", ""))
             Dim msgs = Dialogos.Capturar(Sub()
                                              Dim f As New ManutencaoForm
@@ -235,9 +217,7 @@ Public Class TelasB1Tests
                                          End Sub)
             Assert.Empty(msgs)
         Finally
-            Environment.CurrentDirectory = dir
-            Directory.Delete(Path.Combine(Ambiente.Dados, "C:"), True)
-            File.Delete(Path.Combine(Ambiente.Dados, "C:\SyveLio\Folha.ini"))
+            File.Delete("C:\SyveLio\Folha.ini")
         End Try
         Using aux = (New Connection).bancoAuxiliar
             aux.Open()
@@ -259,7 +239,7 @@ Public Class TelasB1Tests
         Using f As New FrmRelFaltasAfast
             f.Show()
             Assert.Equal("2022", C(Of System.Windows.Forms.ComboBox)(f, "exercicioComboBox").Text)
-            Dim msgs = Imprimir(f, "imprimirButton", "C:\SyveLio\Folha_Net\relatorios\relatorio_FaltasAfast.mrt")
+            Dim msgs = Clicar(f, "imprimirButton")
             Assert.Empty(msgs)
         End Using
         Dim relatorio = File.ReadAllText(Path.Combine(Ambiente.Dados, "relatorio_FaltasAfast.txt"))
@@ -280,7 +260,7 @@ Public Class TelasB1Tests
             Dim dados = CType(C(Of DevExpress.XtraGrid.GridControl)(f, "logGridControl").DataSource, IList)
             Assert.Equal(1, dados.Count)
             Assert.Equal("VALOR ALTERADO", CStr(CObj(dados(0)).Status))
-            Dim msgs = Imprimir(f, "imprimirButton", "C:\SyveLio\Folha_Net\relatorios\relatorio_Log.mrt")
+            Dim msgs = Clicar(f, "imprimirButton")
             Assert.Empty(msgs)
         End Using
         Assert.Contains("Lia Log", File.ReadAllText(Path.Combine(Ambiente.Dados, "relatorio_Log.txt")))

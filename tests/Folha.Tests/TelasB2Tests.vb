@@ -29,18 +29,11 @@ Public Class TelasB2Tests
         Return C(Of TextBox)(f, nome)
     End Function
 
-    ''' <summary>Clicks a print button with the report's layout file present in the working folder; returns the messages.</summary>
+    ''' <summary>Clicks a print button after removing what the report stand-in wrote for the layout before; returns the messages.</summary>
     Private Shared Function ComLayout(layout As String, acao As Action) As List(Of String)
-        Process.Start(New ProcessStartInfo("touch", """C:\SyveLio\Folha_Net\relatorios\" & layout & ".mrt""") With {.WorkingDirectory = Ambiente.Dados, .UseShellExecute = False}).WaitForExit()
         Dim arquivo = Path.Combine(Ambiente.Dados, layout & ".txt")
         If File.Exists(arquivo) Then File.Delete(arquivo)
-        Dim pasta = Environment.CurrentDirectory
-        Try
-            Environment.CurrentDirectory = Ambiente.Dados
-            Return Dialogos.Capturar(acao)
-        Finally
-            Environment.CurrentDirectory = pasta
-        End Try
+        Return Dialogos.Capturar(acao)
     End Function
 
     Private Shared Function Relatorio(layout As String) As String
