@@ -10,21 +10,6 @@ Imports Xunit
 <Collection("Banco")>
 Public Class BotoesTests
 
-    ''' <summary>
-    ''' Clicks a print with its layout in place. The layouts are still to ship with the program:
-    ''' until they do, the file is made here, where File.Exists looks for it (the working folder).
-    ''' </summary>
-    Private Shared Function Imprimir(clicar As Func(Of List(Of String)), layout As String) As List(Of String)
-        Process.Start(New ProcessStartInfo("touch", """C:\SyveLio\Folha_Net\relatorios\" & layout & ".mrt""") With {.WorkingDirectory = Ambiente.Dados, .UseShellExecute = False}).WaitForExit()
-        Dim pasta = Environment.CurrentDirectory
-        Try
-            Environment.CurrentDirectory = Ambiente.Dados
-            Return clicar()
-        Finally
-            Environment.CurrentDirectory = pasta
-        End Try
-    End Function
-
     Private Shared Function Relatorio(layout As String) As String
         Return File.ReadAllText(Path.Combine(Ambiente.Dados, layout & ".txt"))
     End Function
@@ -70,7 +55,7 @@ Public Class BotoesTests
             C(Of TextBox)(f, "mesTextBox").Text = "3"
             C(Of TextBox)(f, "anoTextBox").Text = "2023"
             C(Of CheckBox)(f, "somenteVerbaCheckBox").Checked = True
-            Assert.Empty(Imprimir(Function() Clicar(f, "imprimirButton", "ToolStrip4"), "relatorio_ReciboFerias"))
+            Assert.Empty(Clicar(f, "imprimirButton", "ToolStrip4"))
         End Using
         Dim texto = Relatorio("relatorio_ReciboFerias")
         Assert.Contains("RITA RECIBO", texto)
@@ -93,7 +78,7 @@ Public Class BotoesTests
             C(Of TextBox)(f, "funcionarioFinalTextBox").Text = "2"
             C(Of TextBox)(f, "dataTextBox").Text = "15/03/2023"
             C(Of RadioButton)(f, "nomeRadioButton").Checked = True
-            Assert.Empty(Imprimir(Function() Clicar(f, "imprimirButton", "ToolStrip4"), "relatorio_ReciboCTPS"))
+            Assert.Empty(Clicar(f, "imprimirButton", "ToolStrip4"))
         End Using
         Dim texto = Relatorio("relatorio_ReciboCTPS")
         Assert.Contains("Variável data = 15/03/2023", texto)
@@ -108,7 +93,7 @@ Public Class BotoesTests
         Lancamento(1, "2023-03-01")
         AbreFerias(Sub(f)
                        Assert.Equal("01/03/2023", CDate(f.inicioGozoTextBox.Text).ToString("dd/MM/yyyy"))
-                       Assert.Empty(Imprimir(Function() Clicar(f.AvisoFeriasButton), "relatorio_AvisoFerias"))
+                       Assert.Empty(Clicar(f.AvisoFeriasButton))
                    End Sub)
         Dim texto = Relatorio("relatorio_AvisoFerias")
         Assert.Contains("Variável nome = ANA AVISO", texto)
@@ -218,7 +203,7 @@ Public Class BotoesTests
             C(Of RadioButton)(f, "aniversariantesRadioButton").Checked = True
             C(Of System.Windows.Forms.ComboBox)(f, "mesAniversarianteComboBox").SelectedIndex = 2
             C(Of RadioButton)(f, "nomeRadioButton").Checked = True
-            Assert.Empty(Imprimir(Function() Clicar(f, "imprimirButton"), "relatorio_GeralAniversariantes"))
+            Assert.Empty(Clicar(f, "imprimirButton"))
         End Using
         Dim texto = Relatorio("relatorio_GeralAniversariantes")
         Assert.Contains("Dados Funcionario (2 linhas)", texto)

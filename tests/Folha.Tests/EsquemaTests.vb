@@ -94,13 +94,9 @@ Public Class EsquemaTests
         Contexto(37, 2022, 6)
         Dim destino = Path.Combine(Ambiente.Dados, "servidor37")
         Dim ini = "[CaminhoBancoDados]" & vbLf & "1=" & destino & vbLf
-        Directory.CreateDirectory(Path.Combine(Ambiente.Dados, "C:", "SyveLio"))
-        File.WriteAllText(Path.Combine(Ambiente.Dados, "C:", "SyveLio", "Folha.ini"), ini)
-        Process.Start(New ProcessStartInfo("sh", "-c ""cp C:/SyveLio/Folha.ini 'C:\SyveLio\Folha.ini'""") With {.WorkingDirectory = Ambiente.Dados, .UseShellExecute = False}).WaitForExit()
-        Dim pasta = Environment.CurrentDirectory
+        File.WriteAllText("C:\SyveLio\Folha.ini", ini)
         Dim msgs As List(Of String) = Nothing
         Try
-            Environment.CurrentDirectory = Ambiente.Dados
             EmBancoNovo("FolhaBackup37",
                 Sub()
                     Using f As New BackupDiarioForm
@@ -108,9 +104,7 @@ Public Class EsquemaTests
                     End Using
                 End Sub)
         Finally
-            Environment.CurrentDirectory = pasta
-            Directory.Delete(Path.Combine(Ambiente.Dados, "C:"), True)
-            File.Delete(Path.Combine(Ambiente.Dados, "C:\SyveLio\Folha.ini"))
+            File.Delete("C:\SyveLio\Folha.ini")
         End Try
         Assert.Empty(msgs)
         Assert.Single(Directory.GetFiles(destino, "FolhaBackup37*.bak", SearchOption.AllDirectories))

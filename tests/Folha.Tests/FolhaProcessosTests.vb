@@ -125,15 +125,8 @@ Public Class FolhaProcessosTests
         Contexto(32, 2026, 6)
         Using f As New RelatorioFolhaPagamentoForm
             f.Show()
-            Dim pasta = Environment.CurrentDirectory
-            Process.Start(New ProcessStartInfo("touch", """C:\SyveLio\Folha_Net\relatorios\relatorio_FolPagAlfNum.mrt""") With {.WorkingDirectory = Ambiente.Dados, .UseShellExecute = False}).WaitForExit()
             File.Delete(Path.Combine(Ambiente.Dados, "relatorio_FolPagAlfNum.txt"))
-            Try
-                Environment.CurrentDirectory = Ambiente.Dados
-                Clicar(f, "imprimirButton")
-            Finally
-                Environment.CurrentDirectory = pasta
-            End Try
+            Clicar(f, "imprimirButton")
         End Using
         Assert.Contains("CELIA FOLHA", File.ReadAllText(Path.Combine(Ambiente.Dados, "relatorio_FolPagAlfNum.txt")))
     End Sub
@@ -228,21 +221,14 @@ Public Class FolhaProcessosTests
         Next
         Movimento(33, 2026, 5, "S")
         Contexto(33, 2026, 5)
-        Directory.CreateDirectory(Path.Combine(Ambiente.Dados, "C:"))
         Dim lista As List(Of Transparencia) = Nothing
         Using f As New TransparenciaForm
             Dialogos.Capturar(Sub() f.Show())
             C(Of RadioButton)(f, "tipoRelatorio1RadioButton").Checked = True
-            Dim pasta = Environment.CurrentDirectory
-            Try
-                Environment.CurrentDirectory = Ambiente.Dados
-                Assert.Empty(Dialogos.Capturar(Sub() lista = f.Gera()))
-            Finally
-                Environment.CurrentDirectory = pasta
-            End Try
+            Assert.Empty(Dialogos.Capturar(Sub() lista = f.Gera()))
         End Using
         Assert.Equal({21, 22}, lista.Select(Function(t) t.Codigo).OrderBy(Function(c) c))
-        Dim csv = File.ReadAllLines(Path.Combine(Ambiente.Dados, "C:", "Transparencia.csv"))
+        Dim csv = File.ReadAllLines("C:\Transparencia52026.csv")
         Assert.Equal(3, csv.Length)
         Assert.StartsWith("21;SERVIDOR 21;", csv(1))
     End Sub

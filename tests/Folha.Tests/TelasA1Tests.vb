@@ -278,23 +278,15 @@ Public Class TelasA1Tests
         Contexto(96, 2022, 6)
         Executa("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (96, 1, 1, 1, 'Copia Segura')")
         Dim destino = Path.Combine(Ambiente.Dados, "servidor96")
-        ' The INI is read by its Windows path, which names a file of the working folder: under
-        ' MONO_IOMAP File.Exists looks for the name as written, while reading maps it to C:/SyveLio/.
-        Dim ini = "[CaminhoBancoDados]" & vbLf & "1=" & destino & vbLf
-        Directory.CreateDirectory(Path.Combine(Ambiente.Dados, "C:", "SyveLio"))
-        File.WriteAllText(Path.Combine(Ambiente.Dados, "C:", "SyveLio", "Folha.ini"), ini)
-        Process.Start(New ProcessStartInfo("sh", "-c ""cp C:/SyveLio/Folha.ini 'C:\SyveLio\Folha.ini'""") With {.WorkingDirectory = Ambiente.Dados, .UseShellExecute = False}).WaitForExit()
-        Dim pasta = Environment.CurrentDirectory
+        ' The INI is read by its Windows path, a file of the folder the program runs in.
+        File.WriteAllText("C:\SyveLio\Folha.ini", "[CaminhoBancoDados]" & vbLf & "1=" & destino & vbLf)
         Dim msgs As List(Of String)
         Try
-            Environment.CurrentDirectory = Ambiente.Dados
             Using f As New BackupDiarioForm
                 msgs = Dialogos.Capturar(Sub() f.Show())
             End Using
         Finally
-            Environment.CurrentDirectory = pasta
-            Directory.Delete(Path.Combine(Ambiente.Dados, "C:"), True)
-            File.Delete(Path.Combine(Ambiente.Dados, "C:\SyveLio\Folha.ini"))
+            File.Delete("C:\SyveLio\Folha.ini")
         End Try
         Assert.Empty(msgs)
         Dim copias = Directory.GetFiles(destino, "*.bak", SearchOption.AllDirectories)
