@@ -9,15 +9,7 @@ dotnet build FolhaPagamento.sln -nologo -v q -clp:ErrorsOnly || { echo "0 passed
 [ -f 001_Business/sql/mariadb.sh ] && bash 001_Business/sql/mariadb.sh start
 # The folder the program runs in (the test fixture makes it the working folder), with what it
 # finds on drive C, laid out as start.sh does.
-unidade_c() {
-    local f
-    mkdir -p "$1/C:/SIAMC" "$1/C:/RPPS" "$1/C:/SyveLio/GeraXML"
-    (cd 003_FolhaPagamento/C && find . -type f) | while read -r f; do
-        f=${f#./}; cp -n "003_FolhaPagamento/C/$f" "$1/C:\\${f//\//\\}"
-    done
-    cp stubs/GeraXML/bin/Debug/GeraXML.exe "$1/C:/SyveLio/GeraXML/GeraXML.exe"
-    install -m 755 stubs/GeraXML/bin/Debug/GeraXML.exe "$1/C:\\SyveLio\\GeraXML\\GeraXML.exe"
-}
+. 003_FolhaPagamento/unidade_c.sh
 export FOLHA_PASTA; FOLHA_PASTA=$(mktemp -d -t folha-pasta.XXXXXX)
 trap 'rm -rf "$FOLHA_PASTA"' EXIT
 unidade_c "$FOLHA_PASTA"
