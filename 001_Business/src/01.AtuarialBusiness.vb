@@ -259,7 +259,6 @@ Partial Public Class AtuarialBusiness
                 If i.DataIngressoEnte <> "" Then
                     i.DataIngressoEnte = Convert.ToDateTime(i.DataIngressoEnte, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
-                If i.TetoConstitucional <> "" Then i.TetoConstitucional = Convert.ToDecimal(i.TetoConstitucional, Globalization.CultureInfo.InvariantCulture)
                 If i.DataIngressoServicoPublico <> "" Then i.DataIngressoServicoPublico = Convert.ToDateTime(i.DataIngressoServicoPublico, Globalization.CultureInfo.InvariantCulture).ToShortDateString
 
 
@@ -480,7 +479,6 @@ Partial Public Class AtuarialBusiness
                 If i.InicioPensao <> "" Then
                     i.InicioPensao = Convert.ToDateTime(i.InicioPensao, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
-                If i.TetoConstitucional <> "" Then i.TetoConstitucional = Convert.ToDecimal(i.TetoConstitucional, Globalization.CultureInfo.InvariantCulture)
 
                 Dim f As Funcionario
 

@@ -101,7 +101,6 @@ Partial Public Class AtuarialBusiness
                 If servidor.DataIngressoEnte <> "" Then servidor.DataIngressoEnte = Convert.ToDateTime(servidor.DataIngressoEnte, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 If servidor.DataIngressoServicoPublico <> "" Then servidor.DataIngressoServicoPublico = Convert.ToDateTime(servidor.DataIngressoServicoPublico, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 If servidor.DataNascimentoConjuge <> "" Then servidor.DataNascimentoConjuge = Convert.ToDateTime(servidor.DataNascimentoConjuge, Globalization.CultureInfo.InvariantCulture).ToShortDateString
-                If servidor.TetoConstitucional <> "" Then servidor.TetoConstitucional = Convert.ToDecimal(servidor.TetoConstitucional, Globalization.CultureInfo.InvariantCulture)
                 If servidor.CondicaoConjuge Is Nothing Then servidor.CondicaoConjuge = 1
 
                 servidor.RemuneracaoMensal = New CalculoBusiness().RemuneracaoMensalAtuarial(servidor.Matricula)

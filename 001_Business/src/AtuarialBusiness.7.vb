@@ -348,7 +348,6 @@ Partial Public Class AtuarialBusiness
                 If item.DataNascimentoConjuge <> "" Then
                     item.DataNascimentoConjuge = Convert.ToDateTime(item.DataNascimentoConjuge, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
-                If item.TetoConstitucional <> "" Then item.TetoConstitucional = Convert.ToDecimal(item.TetoConstitucional, Globalization.CultureInfo.InvariantCulture)
                 If item.DataIngressoServicoPublico <> "" Then item.DataIngressoServicoPublico = Convert.ToDateTime(item.DataIngressoServicoPublico, Globalization.CultureInfo.InvariantCulture).ToShortDateString
 
                 ' Only Nothing gets the default 1; an empty string is kept as it is.
@@ -586,7 +585,6 @@ Partial Public Class AtuarialBusiness
                 If item.DataIngressoEnte <> "" Then
                     item.DataIngressoEnte = Convert.ToDateTime(item.DataIngressoEnte, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
-                If item.TetoConstitucional <> "" Then item.TetoConstitucional = Convert.ToDecimal(item.TetoConstitucional, Globalization.CultureInfo.InvariantCulture)
                 If item.DataIngressoServicoPublico <> "" Then item.DataIngressoServicoPublico = Convert.ToDateTime(item.DataIngressoServicoPublico, Globalization.CultureInfo.InvariantCulture).ToShortDateString
 
                 ' Calcula Valor Aposentadoria / 12

@@ -90,7 +90,6 @@ Partial Public Class AtuarialBusiness
                 ' the whole method then returns Nothing.
                 If registro.PensionistaNascimento <> "" Then registro.PensionistaNascimento = Convert.ToDateTime(registro.PensionistaNascimento, Globalization.CultureInfo.InvariantCulture).ToShortDateString()
                 If registro.InicioPensao <> "" Then registro.InicioPensao = Convert.ToDateTime(registro.InicioPensao, Globalization.CultureInfo.InvariantCulture).ToShortDateString()
-                If registro.TetoConstitucional <> "" Then registro.TetoConstitucional = Convert.ToDecimal(registro.TetoConstitucional, Globalization.CultureInfo.InvariantCulture)
 
                 Dim instituidor As Funcionario
                 ' When there is no founder registration, all founder fields stay unset.

@@ -2,18 +2,10 @@ Imports Dapper
 
 Public Class ComparaMesesBusiness : Inherits Connection
 
-    ''' <summary>
-    ''' Dapper writes the decimal hours and values into the model's text properties in the invariant
-    ''' culture ("30.00"); the screen splits and parses them in the current one ("30,00").
-    ''' </summary>
-    Private Shared Function Texto(valor As String) As String
-        Return FormatNumber(Val(valor), 2, TriState.True, TriState.False, TriState.False)
-    End Function
 
     Public Function VerificaMesAtual(ByVal codigo As Integer, Ano As Integer, Mes As Integer) As List(Of ComparaMeses)
         Try
             Dim retorno = banco.Query(Of ComparaMeses)("SELECT A12.CODVENDES AS Item, A3.DESRES AS Descricao, A12.HVENDES AS HorasAtual, A12.VALVENDES AS ValorAtual FROM AFPAI12 A12 INNER JOIN AFPAI03 A3 ON A3.CODEMP = A12.CODEMP AND A3.CODFIRMA = A12.CODFIRMA AND A3.ANO = A12.ANO AND A3.MES = A12.MES AND A3.CODVENDES = A12.CODVENDES WHERE A12.CODEMP = @Empresa AND A12.CODFIRMA = @Firma AND A12.ANO = @Ano AND A12.MES = @Mes AND A12.MOVTO = @Movimento AND A12.chapa = @Codigo ORDER BY A12.codvendes", New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Ano = Ano, .Mes = Mes, .Movimento = [Shared].Movimento, .codigo = codigo}).ToList()
-            For Each c In retorno : c.HorasAtual = Texto(c.HorasAtual) : c.ValorAtual = Texto(c.ValorAtual) : Next
             Return retorno
         Catch ex As Exception
             MsgBox("Erro ao listas o Mês Atual!", MsgBoxStyle.Critical)
@@ -24,7 +16,6 @@ Public Class ComparaMesesBusiness : Inherits Connection
     Public Function VerificaMesAnterior(ByVal codigo As Integer, ByVal MESant As Integer, Ano As Integer) As List(Of ComparaMeses)
         Try
             Dim retorno = banco.Query(Of ComparaMeses)("SELECT A12.CODVENDES AS Item, A3.DESRES AS Descricao, A12.HVENDES AS HorasAnterior, A12.VALVENDES AS ValorAnterior FROM AFPAI12 A12 INNER JOIN AFPAI03 A3 ON A3.CODEMP = A12.CODEMP AND A3.CODFIRMA = A12.CODFIRMA AND A3.ANO = A12.ANO AND A3.MES = A12.MES AND A3.CODVENDES = A12.CODVENDES WHERE A12.CODEMP = @Empresa AND A12.CODFIRMA = @Firma AND A12.ANO = @Ano AND A12.MES = @MESant AND A12.MOVTO = @Movimento AND A12.chapa = @Codigo ORDER BY A12.codvendes", New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Ano = Ano, .MESant = MESant, .Movimento = [Shared].Movimento, .codigo = codigo}).ToList()
-            For Each c In retorno : c.HorasAnterior = Texto(c.HorasAnterior) : c.ValorAnterior = Texto(c.ValorAnterior) : Next
             Return retorno
         Catch ex As Exception
             MsgBox("Erro ao listas o Mês Anterior!", MsgBoxStyle.Critical)
@@ -35,7 +26,6 @@ Public Class ComparaMesesBusiness : Inherits Connection
     Public Function VerificaMesAntepenultimo(ByVal codigo As Integer, ByVal MesAntAP As Integer, Ano As Integer) As List(Of ComparaMeses)
         Try
             Dim retorno = banco.Query(Of ComparaMeses)("SELECT A12.CODVENDES AS Item, A3.DESRES AS Descricao, A12.HVENDES AS HorasAntepenultimo, A12.VALVENDES AS ValorAntepenultimo FROM AFPAI12 A12 INNER JOIN AFPAI03 A3 ON A3.CODEMP = A12.CODEMP AND A3.CODFIRMA = A12.CODFIRMA AND A3.ANO = A12.ANO AND A3.MES = A12.MES AND A3.CODVENDES = A12.CODVENDES WHERE A12.CODEMP = @Empresa AND A12.CODFIRMA = @Firma AND A12.ANO = @Ano AND A12.MES = @MesAntAP AND A12.MOVTO = @Movimento AND A12.chapa = @Codigo ORDER BY A12.codvendes", New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Ano = Ano, .MesAntAP = MesAntAP, .Movimento = [Shared].Movimento, .codigo = codigo}).ToList()
-            For Each c In retorno : c.HorasAntePenultimo = Texto(c.HorasAntePenultimo) : c.ValorAntePenultimo = Texto(c.ValorAntePenultimo) : Next
             Return retorno
         Catch ex As Exception
             MsgBox("Erro ao listas o Mês Anterior!", MsgBoxStyle.Critical)

@@ -413,7 +413,7 @@ Partial Public Class FirmaForm
             ' FAP and the adjusted RAT show blank when missing and use four decimal places. The
             ' plain RAT rate above uses two.
             If firma.FAP Is Nothing = False Then
-                fapTextBox.Text = FormatDecimal(Val(firma.FAP), 4)
+                fapTextBox.Text = FormatDecimal(firma.FAP, 4)
             Else
                 fapTextBox.Text = ""
             End If
@@ -431,16 +431,16 @@ Partial Public Class FirmaForm
                 gerarObrigacoesPatronaisCheckBox.Checked = False
             End If
 
-            RPPSPorcentagemPatronalTextBox.Text = FormatNumber(Val(firma.RPPSPorcentagemPatronal), 2)
+            RPPSPorcentagemPatronalTextBox.Text = FormatNumber(firma.RPPSPorcentagemPatronal, 2)
 
             RPPSPatronalValorTextBox.Text = FormatNumber(firma.RPPSPatronalValor, 2)
 
             RPPStaxaAdministrativaTextBox.Text = FormatNumber(firma.RPPSTaxaAdministrativa, 2)
 
-            RPPSdeficitAtuarialTextBox.Text = FormatNumber(Val(firma.RPPSDeficitAtuarial), 2)
+            RPPSdeficitAtuarialTextBox.Text = FormatNumber(firma.RPPSDeficitAtuarial, 2)
 
             ' This value is shown with four decimal places, while the other RPPS amounts use two.
-            RPPSdeficitAtuarialValorTextBox.Text = FormatNumber(Val(firma.RPPSDeficitAtuarialValor), 4)
+            RPPSdeficitAtuarialValorTextBox.Text = FormatNumber(firma.RPPSDeficitAtuarialValor, 4)
 
             If firma.RPPSDeduzSalarioFamilia = "P" Then
                 RPPSDeduzSalarioFamiliaComboBox.Text = "Pessoal"
@@ -535,7 +535,7 @@ Partial Public Class FirmaForm
                 mesFechamentoComboBox.Text = firma.MesFechamento13
             End If
 
-            quinquenioTextBox.Text = FormatNumber(Val(firma.QuinquenioPercentual), 2)
+            quinquenioTextBox.Text = FormatNumber(firma.QuinquenioPercentual, 2)
 
             ' Here the checked value is -1, the integer form of a VB True. A stored 1 leaves this
             ' box unchecked, which is the opposite of the thirteenth-salary flags above.

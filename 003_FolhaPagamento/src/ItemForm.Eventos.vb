@@ -100,12 +100,12 @@ Partial Public Class ItemForm
             operadorComboBox.Text = formula.Operador
             divisorComboBox.Text = formula.Quantidade
             variavelTextBox.Text = formula.Variavel
-            percentualTextBox.Text = If(formula.Porcentagem = "", "", Utils.FormatDecimal(Val(formula.Porcentagem), 2))
+            percentualTextBox.Text = If(formula.Porcentagem = "", "", Utils.FormatDecimal(formula.Porcentagem, 2))
         End If
         Dim valores = New BaseValorFixosBusiness().VerificaBaseValorFixos(codigo)
         If valores IsNot Nothing Then
             FxSalRefTextBox.Text = valores.FxSalRef
-            valorReferenciaTextBox.Text = If(valores.VALOR = "", "", Utils.FormatDecimal(Val(valores.VALOR), 2))
+            valorReferenciaTextBox.Text = If(valores.VALOR = "", "", Utils.FormatDecimal(valores.VALOR, 2))
             baseTextBox.Text = valores.ReferenciaSal
             atualizarBaseAcorSalaMinCheckBox.Checked = valores.SalMin
         End If
@@ -463,7 +463,7 @@ Partial Public Class ItemForm
     Private Sub FxSalRefTextBox_TextChanged(sender As Object, e As EventArgs) Handles FxSalRefTextBox.TextChanged
         If FxSalRefTextBox.Text = "" OrElse Not FxSalRefTextBox.Focused Then Exit Sub
         Dim faixa = New FaixaSalarialBusiness().GetFaixaSalarialValor(FxSalRefTextBox.Text)
-        If faixa IsNot Nothing Then valorReferenciaTextBox.Text = Utils.FormatDecimal(Val(faixa.Valor), 2)
+        If faixa IsNot Nothing Then valorReferenciaTextBox.Text = Utils.FormatDecimal(faixa.Valor, 2)
     End Sub
 
     Private Sub FxSalRefTextBox_LostFocus(sender As Object, e As EventArgs) Handles FxSalRefTextBox.LostFocus

@@ -58,7 +58,7 @@ Partial Public Class LancamentosFixosForm
         descricaoItemTextBox.Text = (New ItemBusiness).GetDescricaoDetalhada(registro.Item)
         lancamentoComboBox.SelectedIndex = lancamentoComboBox.FindString(Trim(registro.Tipo) & " ")
         baseComboBox.SelectedIndex = baseComboBox.FindString(Trim(registro.Classe) & " ")
-        valorTextBox.Text = FormatNumber(Val(registro.Valor), 2)
+        valorTextBox.Text = FormatNumber(registro.Valor, 2)
         quantidadeComboBox.Text = If(registro.Quantidade Is Nothing, "", registro.Quantidade.ToString)
         parcelasComboBox.Text = If(registro.Parcelas Is Nothing, "", registro.Parcelas.ToString)
         dataInicioTextBox.Text = If(registro.DataInicio Is Nothing, "", registro.DataInicio.Value.ToString("dd/MM/yyyy"))

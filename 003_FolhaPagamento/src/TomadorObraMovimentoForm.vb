@@ -34,10 +34,9 @@ Public Class TomadorObraMovimentoForm
             anoTextBox.Text = registro.Ano
             mesTextBox.Text = registro.Mes
             dataServicoTextBox.Text = If(registro.DataServico.HasValue, registro.DataServico.Value.ToString("dd/MM/yyyy"), "")
-            ' Valores chegam com ponto decimal; Val lê o ponto e a tela mostra na cultura local.
-            faturaTextBox.Text = If(registro.Fatura = "", "", FormatNumber(Val(registro.Fatura), 2))
-            retidoTextBox.Text = If(registro.Retido = "", "", FormatNumber(Val(registro.Retido), 2))
-            salarioFamiliaTextBox.Text = If(registro.SalarioFamilia = "", "", FormatNumber(Val(registro.SalarioFamilia), 2))
+            faturaTextBox.Text = If(registro.Fatura = "", "", FormatNumber(registro.Fatura, 2))
+            retidoTextBox.Text = If(registro.Retido = "", "", FormatNumber(registro.Retido, 2))
+            salarioFamiliaTextBox.Text = If(registro.SalarioFamilia = "", "", FormatNumber(registro.SalarioFamilia, 2))
         End If
     End Sub
 

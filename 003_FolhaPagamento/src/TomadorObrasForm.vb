@@ -39,9 +39,8 @@ Public Class TomadorObrasForm
             nomeTomadorTextBox.Text = registro.NomeTomador
             codigoGPSTextBox.Text = registro.CodigoGPS
             cnaeTextBox.Text = registro.CNAEPrep
-            ' Valores monetários chegam com ponto decimal; Val lê o ponto e a tela mostra na cultura local.
-            ratTextBox.Text = If(registro.RAT = "", "", Val(registro.RAT))
-            fapTextBox.Text = If(registro.FAP = "", "", Val(registro.FAP))
+            ratTextBox.Text = If(registro.RAT = "", "", CDbl(registro.RAT))
+            fapTextBox.Text = If(registro.FAP = "", "", CDbl(registro.FAP))
             caepfComboBox.SelectedIndex = Indice(caepfComboBox, registro.CAEPF, 1)
             controlePontoComboBox.SelectedIndex = Indice(controlePontoComboBox, registro.ControlePonto, 0)
             ' O BIT pode chegar como "True"/"False".

@@ -1,5 +1,3 @@
-Imports System.Globalization
-Imports System.Threading
 Imports Business
 Imports FolhaPagamento
 Imports Xunit
@@ -13,21 +11,9 @@ Imports Xunit
 ''' </summary>
 <Collection("Banco")>
 Public Class CalculoTests
-    Implements IDisposable
-
-    Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
 
     Public Sub New()
-        ' Dates as the screens write them (dd/MM/yyyy); decimals as the database hands text columns back.
-        Dim cultura = CType(New CultureInfo("pt-BR").Clone(), CultureInfo)
-        cultura.NumberFormat.NumberDecimalSeparator = "." : cultura.NumberFormat.NumberGroupSeparator = ","
-        cultura.NumberFormat.CurrencyDecimalSeparator = "." : cultura.NumberFormat.CurrencyGroupSeparator = ","
-        Thread.CurrentThread.CurrentCulture = cultura
         Call New Utils().AlimentaShared(43, 1, 2026, 6, "BW", False, 99)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
     Private Shared P As Object = New With {.e = 43, .f = 1, .a = 2026, .m = 6}

@@ -1,6 +1,5 @@
 Imports System.Globalization
 Imports System.IO
-Imports System.Threading
 Imports Business
 Imports FolhaPagamento
 Imports Xunit
@@ -12,17 +11,6 @@ Imports Xunit
 ''' </summary>
 <Collection("Banco")>
 Public Class EventosRescisaoEstagioTests
-    Implements IDisposable
-
-    Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
-
-    Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Thread.CurrentThread.CurrentCulture = culturaAnterior
-    End Sub
 
     ''' <summary>A company's employee for one competence (AFPAI09 and AFPAI07).</summary>
     Private Shared Sub Funcionario(empresa As Integer, ano As Integer, mes As Integer, chapa As Integer, nome As String)
@@ -35,10 +23,6 @@ Public Class EventosRescisaoEstagioTests
 
     <Fact>
     Public Sub RescisaoCalculadaPelaTelaERecusadaSemBase()
-        ' Decimals as the calculation tests use them (the database hands text columns back with ".").
-        Dim cultura = CType(New CultureInfo("pt-BR").Clone(), CultureInfo)
-        cultura.NumberFormat.NumberDecimalSeparator = "." : cultura.NumberFormat.NumberGroupSeparator = ","
-        Thread.CurrentThread.CurrentCulture = cultura
         Contexto(16, 2023, 10)
         Dim P = New With {.e = 16, .f = 1, .a = 2023, .m = 10}
         For Each t In {"AFPAI01", "AFPAI02", "AFPAI03", "AFPAI06", "AFPAI19", "AFPAI07", "AFPAI20", "MOVIMENTO", "MarcacaoCalculoRescisorio", "TbRescisao"}
@@ -80,8 +64,8 @@ Public Class EventosRescisaoEstagioTests
             Dim calcular = Function() Dialogos.Capturar(Sub() C(Of ToolStrip)(f, "botoesToolStrip").Items("calcularButton").PerformClick())
             ' No base for the termination: refused.
             Assert.Contains("Defina o valor da base de cálculo para fins rescisórios!", calcular())
-            f.baseCalculoFinsRescTextBox.Text = "6000.00"
-            f.baseCalculo13TextBox.Text = "6000.00"
+            f.baseCalculoFinsRescTextBox.Text = "6000,00"
+            f.baseCalculo13TextBox.Text = "6000,00"
             Assert.Contains("Rescisão calculada com sucesso.", calcular())
 
             Dim r = (New CalculoBusiness).GetCalculoRescisorio(9502, Nothing).ToDictionary(Function(x) x.Item)

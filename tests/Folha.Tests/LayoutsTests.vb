@@ -60,7 +60,7 @@ Public Class LayoutsTests
             ' Deleting the entry on screen leaves the other one.
             Dim lista = negocio.GetFuncionario(501)
             Assert.Equal({40, 41}, lista.Select(Function(x) x.Item))
-            Assert.Equal(150.5, Val(lista(0).Valor))
+            Assert.Equal(150.5D, CDec(lista(0).Valor))
             Assert.Equal(#12/31/2025#, lista(0).DataFinal.Value)
             Assert.Equal("41", f.codvendesTextBox.Text)
             Dialogos.Capturar(Sub() f.excluirButton.PerformClick())

@@ -181,7 +181,7 @@ Public Class SaudeSeguranca2Tests
         End Using
         Dim salvo = (New TomadorObrasBusiness).List().Single(Function(x) x.Numero = "04252011000110")
         Assert.Equal("Construtora Um", salvo.NomeTomador)
-        Assert.Equal(0.5, Val(salvo.FAP))
+        Assert.Equal(0.5D, CDec(salvo.FAP))
     End Sub
 
     <Fact>
@@ -205,6 +205,6 @@ Public Class SaudeSeguranca2Tests
         Assert.Equal(idTomador, salvo.IdTomador.Value)
         Assert.Equal(2019, salvo.Ano)
         Assert.Equal(9, salvo.Mes)
-        Assert.Equal(1500.5, Val(salvo.Fatura))
+        Assert.Equal(1500.5D, CDec(salvo.Fatura))
     End Sub
 End Class
