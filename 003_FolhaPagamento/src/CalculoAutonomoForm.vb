@@ -483,9 +483,6 @@ Public Class CalculoAutonomoForm
             ' already used as a base. Example: ceiling 8000, other companies 6000, income 3000
             ' gives a total of 9000. That is 1000 over the ceiling, so the base becomes 2000.
             outrasEmpresas = New Business.CalculoAutonomoBusiness().SomaBaseInssOutrasEmpresa(codigo)
-            ' The ceiling comes as the decimal number's text ("8475.55", as the Entidade screen saves
-            ' it); the comparisons below would read that text in the current culture (847555).
-            empresa.SMTAB_04 = CDec(Val(empresa.SMTAB_04))
 
             If outrasEmpresas > 0 Then
                 ' When other companies already reached the ceiling, nothing is left to charge here

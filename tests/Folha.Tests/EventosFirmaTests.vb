@@ -68,6 +68,9 @@ Public Class EventosFirmaTests
             f.pescentucalFPASTextBox.Text = "5,800"
             f.RPPSdeficitAtuarialValorTextBox.Text = "2,5000"
             f.quinquenioTextBox.Text = "5,00"
+            ' The service-time bonus: 5,5 % from 5 years.
+            C(Of TextBox)(f, "ano1TextBox").Text = "5"
+            C(Of TextBox)(f, "porcentagem1TextBox").Text = "5,5"
             f.dataInicioContagemTextBox.Text = "15/03/2020"
             Assert.Empty(Clicar(f, "salvarButton"))
             Assert.Empty(Clicar(f, "imprimirButton"))
@@ -85,6 +88,7 @@ Public Class EventosFirmaTests
             Assert.Equal({"0,5000", "20,00", "14,00", "3,50", "2,5000", "1,50", "5,800", "5,00", "15/03/2020", "12"},
                          {f.fapTextBox.Text, f.INSSPorcentagemPatronalTextBox.Text, f.RPPSPorcentagemPatronalTextBox.Text, f.RPPSdeficitAtuarialTextBox.Text,
                           f.RPPSdeficitAtuarialValorTextBox.Text, f.RPPStaxaAdministrativaTextBox.Text, f.pescentucalFPASTextBox.Text, f.quinquenioTextBox.Text, f.dataInicioContagemTextBox.Text, f.mesFechamentoComboBox.SelectedValue})
+            Assert.Equal({"5", "5,5"}, {C(Of TextBox)(f, "ano1TextBox").Text, C(Of TextBox)(f, "porcentagem1TextBox").Text})
         End Using
         Assert.Contains("PREFEITURA MUNICIPAL DE VALINHOS", IO.File.ReadAllText(IO.Path.Combine(Ambiente.Dados, "relatorio_Firma.txt")))
     End Sub

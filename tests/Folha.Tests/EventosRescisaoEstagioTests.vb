@@ -69,6 +69,8 @@ Public Class EventosRescisaoEstagioTests
             Assert.Contains("Rescisão calculada com sucesso.", calcular())
 
             Dim r = (New CalculoBusiness).GetCalculoRescisorio(9502, Nothing).ToDictionary(Function(x) x.Item)
+            ' The salary balance: 19 days of the band of 6.000,00, as the calculation tests count it.
+            Assert.Equal(19D, r(1).Horas) : Assert.Equal(3800D, r(1).Valor)
             ' Ten months of the 13th: 10/12 of the base.
             Assert.Equal(5000D, r(10).Valor)
             Assert.True(r(11).Valor > 0)

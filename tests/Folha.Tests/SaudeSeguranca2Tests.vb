@@ -200,6 +200,9 @@ Public Class SaudeSeguranca2Tests
             f.faturaTextBox.Text = "1500,50"
             f.retidoTextBox.Text = "165"
             Assert.Empty(Dialogos.Capturar(Sub() f.salvarButton.PerformClick()))
+            ' The report lists the month's amounts with their two decimals.
+            Assert.Empty(Dialogos.Capturar(Sub() f.imprimirButton.PerformClick()))
+            Assert.Contains("| 1500,50 | 165,00 |", IO.File.ReadAllText(IO.Path.Combine(Ambiente.Dados, "relatorio_TomadorObraMovimento.txt")))
         End Using
         Dim salvo = (New TomadorObraMovimentoBusiness).GetLast()
         Assert.Equal(idTomador, salvo.IdTomador.Value)

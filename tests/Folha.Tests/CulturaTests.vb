@@ -1,0 +1,78 @@
+Imports System.IO
+Imports Business
+Imports FolhaPagamento
+Imports Xunit
+
+''' <summary>
+''' Amounts and hours with decimals, read from the database in the program's own culture (pt-BR,
+''' decimal comma), as the payslip and the IRRF report print them (company 25, 05/2026).
+''' </summary>
+<Collection("Banco")>
+Public Class CulturaTests
+
+    Private Shared Sub Preparar()
+        For Each t In {"AFPAI01", "AFPAI02", "Movimento", "AFPAI35", "AFPAI06", "AFPAI07", "AFPAI03", "AFPAI12"}
+            Executa("DELETE FROM " & t & " WHERE CODEMP = 25")
+        Next
+        Executa("DELETE FROM AFPAI09 WHERE CODEMP = 25")
+        Executar("INSERT INTO AFPAI01 (CODEMP, ANO, MES, HOLERITH, Recibo, Assinatura, FaixaSalarial, QtdQuinquenio, TamanhoFonte, DEDIRDEP) VALUES (25, 2026, 5, 0, '1', 'Sim', '0', 0, 7, 189.59)",
+                 "INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA, CGC, ENDER, Numero, BAIRRO, CIDADE, UF, CEP, TIPO_PREV) VALUES (25, 1, 2026, 5, 'PREFEITURA CULTURA', '11222333000181', 'Rua A', '10', 'Centro', 'Campinas', 'SP', '13000000', 'R')",
+                 "INSERT INTO Movimento (CODEMP, CODFIRMA, ANO, MES, ENCERRADO, MOVTO, IDTipoCalculo) VALUES (25, 1, 2026, 5, 'S', 99, 10)",
+                 "INSERT INTO AFPAI35 (CODEMP, CODFIRMA, ANO, MES, SECAO, DESCRICAO) VALUES (25, 1, 2026, 5, 1, 'Educação')",
+                 "INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, PROVIMENTO) VALUES (25, 1, 2026, 5, 5, 'Professor', 2)",
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, CGFUNCAO, FUNCDESCR, DTAADMISSAO, ATIVID, VINCRAIS, MostrarSegunda, fxsal_fc_calc) VALUES (25, 1, 2026, 5, 2501, 1, 1, 5, 'Professor', '2020-02-01', 0, 30, 0, 0)",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, CPF, DTNASC, PensaoJudicial, HolerithWeb) VALUES (25, 1, 2501, 1, 'Lia Cultura', '12345678909', '1980-05-04', 'N', 0)",
+                 "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, CodTab, INCIRRF, ocultohollerith) VALUES (25, 1, 2026, 5, 1, 'Salario Base', '01', 'S', 0)",
+                 "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, CodTab, INCIRRF, ocultohollerith) VALUES (25, 1, 2026, 5, 2, 'Hora Extra', '02', 'S', 0)",
+                 "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, CodTab, INCIRRF, ocultohollerith) VALUES (25, 1, 2026, 5, 510, 'IRRF', '13', 'N', 0)",
+                 "INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES) VALUES (25, 1, 2026, 5, 99, 2501, 1, 1, 30, 4500.75)",
+                 "INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES) VALUES (25, 1, 2026, 5, 99, 2501, 1, 2, 8.5, 255.10)",
+                 "INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES) VALUES (25, 1, 2026, 5, 99, 2501, 1, 510, 27.5, 750.50)")
+        Call New Utils().AlimentaShared(25, 1, 2026, 5, "BW", False, 99)
+    End Sub
+
+    <Fact>
+    Public Sub ReciboImprimeValoresEHorasComDecimais()
+        Preparar()
+        Dim arquivo = Path.Combine(Ambiente.Dados, "impressora.txt")
+        If File.Exists(arquivo) Then File.Delete(arquivo)
+        Using f As New ReciboPagamentoForm With {.Ano = 2026, .Mes = 5}
+            f.Show()
+            C(Of RadioButton)(f, "holerithRadioButton").Checked = True
+            C(Of TextBox)(f, "funcionarioInicialTextBox").Text = "2501"
+            C(Of TextBox)(f, "funcionarioFinalTextBox").Text = "2501"
+            Assert.Contains("Holerites impressos com sucesso.", Clicar(f, "imprimirButton"))
+        End Using
+        Dim impresso = File.ReadAllText(arquivo)
+        ' Each item with its hours (the fraction to one decimal) and value, then the totals and the net pay.
+        Assert.Matches("Salario Base +30 +4500,75", impresso)
+        Assert.Matches("Hora Extra +8,5 +255,10", impresso)
+        Assert.Matches("IRRF +27,5 +750,50", impresso)
+        Assert.Matches("4755,85 +750,50", impresso)
+        Assert.Contains("4005,35", impresso)
+    End Sub
+
+    <Fact>
+    Public Sub RelatorioIRRFSomaRendimentoEImpostoDoMes()
+        Preparar()
+        Using f As New RelatorioIRRFForm
+            f.Show()
+            Dim tipos = f.tipoCalculoCheckedListBoxControl
+            For i = 0 To tipos.Items.Count - 1
+                tipos.SetItemChecked(i, True)
+            Next
+            Dim layout = "C:\SyveLio\Folha_Net\relatorios\relatorio_FichaIRRF.mrt"
+            Process.Start(New ProcessStartInfo("touch", """" & layout & """") With {.WorkingDirectory = Ambiente.Dados, .UseShellExecute = False}).WaitForExit()
+            Dim pasta = Environment.CurrentDirectory
+            Try
+                Environment.CurrentDirectory = Ambiente.Dados
+                Dialogos.Capturar(Sub() C(Of ToolStrip)(f, "botoesToolStrip").Items("imprimirButton").PerformClick())
+            Finally
+                Environment.CurrentDirectory = pasta
+            End Try
+        End Using
+        Dim texto = File.ReadAllText(Path.Combine(Ambiente.Dados, "relatorio_FichaIRRF.txt"))
+        ' The taxable income is salary plus overtime; the tax is the IRRF item.
+        Assert.Contains("| Lia Cultura | 12345678909 | 2026 | 5 | Folha Mensal | Maio | 0,00 | 750,5 | 4755,85", texto)
+    End Sub
+End Class
