@@ -62,6 +62,7 @@ Public Class EventosFirmaTests
             f.DataComplementarTextBox.Text = "01042026"
             Assert.Equal("01/04/2026", f.DataComplementarTextBox.Text)
             f.mesFechamentoComboBox.SelectedValue = "12"
+            f.INSSPorcentagemPatronalTextBox.Text = "20,5"
             f.RPPSPorcentagemPatronalTextBox.Text = "14,00"
             f.RPPSdeficitAtuarialTextBox.Text = "3,50"
             f.RPPStaxaAdministrativaTextBox.Text = "1,50"
@@ -80,12 +81,12 @@ Public Class EventosFirmaTests
         Assert.True(salvo.AliquotaRAT.Value = 3D)
         Assert.True(salvo.RATAjustado = 1.5D)
         Assert.Equal(12, salvo.MesFechamento13.Value)
-        Assert.True(salvo.INSSPorcentagemPatronal.Value = 20D, salvo.INSSPorcentagemPatronal.ToString)
+        Assert.True(salvo.INSSPorcentagemPatronal.Value = 20.5D, salvo.INSSPorcentagemPatronal.ToString)
         Assert.Equal(New Date(2026, 4, 1), salvo.DataComplementar.Value)
         ' Opened again, the screen shows what was saved.
         Using f As New FirmaForm
             f.Show()
-            Assert.Equal({"0,5000", "20,00", "14,00", "3,50", "2,5000", "1,50", "5,800", "5,00", "15/03/2020", "12"},
+            Assert.Equal({"0,5000", "20,50", "14,00", "3,50", "2,5000", "1,50", "5,800", "5,00", "15/03/2020", "12"},
                          {f.fapTextBox.Text, f.INSSPorcentagemPatronalTextBox.Text, f.RPPSPorcentagemPatronalTextBox.Text, f.RPPSdeficitAtuarialTextBox.Text,
                           f.RPPSdeficitAtuarialValorTextBox.Text, f.RPPStaxaAdministrativaTextBox.Text, f.pescentucalFPASTextBox.Text, f.quinquenioTextBox.Text, f.dataInicioContagemTextBox.Text, f.mesFechamentoComboBox.SelectedValue})
             Assert.Equal({"5", "5,5"}, {C(Of TextBox)(f, "ano1TextBox").Text, C(Of TextBox)(f, "porcentagem1TextBox").Text})
