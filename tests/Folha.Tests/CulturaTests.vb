@@ -5,7 +5,8 @@ Imports Xunit
 
 ''' <summary>
 ''' Amounts and hours with decimals, read from the database in the program's own culture (pt-BR,
-''' decimal comma), as the payslip and the IRRF report print them (company 25, 05/2026).
+''' decimal comma), as the payslip and the IRRF report print them (company 25, 05/2026) and the
+''' salary band screen shows and saves them again (company 26).
 ''' </summary>
 <Collection("Banco")>
 Public Class CulturaTests
@@ -74,5 +75,21 @@ Public Class CulturaTests
         Dim texto = File.ReadAllText(Path.Combine(Ambiente.Dados, "relatorio_FichaIRRF.txt"))
         ' The taxable income is salary plus overtime; the tax is the IRRF item.
         Assert.Contains("| Lia Cultura | 12345678909 | 2026 | 5 | Folha Mensal | Maio | 0,00 | 750,5 | 4755,85", texto)
+    End Sub
+
+    <Fact>
+    Public Sub FaixaSalarialAbertaESalvaGuardaValorEPorcentagem()
+        Executa("DELETE FROM AFPAI19 WHERE CODEMP = 26")
+        Executa("INSERT INTO AFPAI19 (CODEMP, CODFIRMA, ANO, MES, FAIXA, Valor, ANOS, PORC, FaixaAtiva) VALUES (26, 1, 2026, 5, 10, 1500.00, '5', 2.5, '1')")
+        Call New Utils().AlimentaShared(26, 1, 2026, 5, "BW", False, 99)
+        Using f As New FaixaSalarialForm
+            f.Show()
+            Assert.Equal({"10", "1.500,00", "2,50"}, {X(f, "faixaTextBox").Text, X(f, "valorTextBox").Text, X(f, "porcentagemTextBox").Text})
+            ' Saved again unchanged, the band keeps its amount and percentage.
+            Assert.Empty(Clicar(f, "alterarButton"))
+            Assert.Empty(Clicar(f, "salvarButton"))
+        End Using
+        Assert.Equal(1500D, Valor(Of Decimal)("SELECT Valor FROM AFPAI19 WHERE CODEMP = 26"))
+        Assert.Equal(2.5D, Valor(Of Decimal)("SELECT PORC FROM AFPAI19 WHERE CODEMP = 26"))
     End Sub
 End Class
