@@ -181,7 +181,7 @@ Public Class SaudeSeguranca2Tests
         End Using
         Dim salvo = (New TomadorObrasBusiness).List().Single(Function(x) x.Numero = "04252011000110")
         Assert.Equal("Construtora Um", salvo.NomeTomador)
-        Assert.Equal(0.5, Val(salvo.FAP))
+        Assert.Equal(0.5D, CDec(salvo.FAP))
     End Sub
 
     <Fact>
@@ -200,11 +200,14 @@ Public Class SaudeSeguranca2Tests
             f.faturaTextBox.Text = "1500,50"
             f.retidoTextBox.Text = "165"
             Assert.Empty(Dialogos.Capturar(Sub() f.salvarButton.PerformClick()))
+            ' The report lists the month's amounts with their two decimals.
+            Assert.Empty(Dialogos.Capturar(Sub() f.imprimirButton.PerformClick()))
+            Assert.Contains("| 1500,50 | 165,00 |", IO.File.ReadAllText(IO.Path.Combine(Ambiente.Dados, "relatorio_TomadorObraMovimento.txt")))
         End Using
         Dim salvo = (New TomadorObraMovimentoBusiness).GetLast()
         Assert.Equal(idTomador, salvo.IdTomador.Value)
         Assert.Equal(2019, salvo.Ano)
         Assert.Equal(9, salvo.Mes)
-        Assert.Equal(1500.5, Val(salvo.Fatura))
+        Assert.Equal(1500.5D, CDec(salvo.Fatura))
     End Sub
 End Class
