@@ -108,9 +108,9 @@ Public Class CBOForm
         Dim objeto As New Business.CBO
         objeto.Codigo = Me.codigoTextBox.Text
         objeto.Descricao = Me.descricaoTextBox.Text
-        ' Tipo is saved as the list position (0 Ocupação, 1 Sinônimo, 2 Família), so reordering
-        ' the combo items changes the meaning of stored values.
-        objeto.Tipo = Me.tipoComboBox.SelectedIndex
+        ' Tipo is saved as the item's text (Ocupação, Sinônimo, Família), which Carregar selects
+        ' again.
+        objeto.Tipo = Me.tipoComboBox.Text
 
         Return objeto
 
