@@ -102,13 +102,12 @@ Public Class CadastroExameBusiness
 #Region "Listar Registros"
 
     ''' <summary>
-    ''' Tipo is not selected, so grid rows keep its default value. There is no ORDER BY, so the
-    ''' row order is up to the database.
+    ''' There is no ORDER BY, so the row order is up to the database.
     ''' </summary>
     Public Function List() As List(Of CadastroExame)
 
         Try
-            Return banco.Query(Of CadastroExame)("SELECT Exame as Codigo, Descricao as Nome, Motivo FROM Exame").ToList
+            Return banco.Query(Of CadastroExame)("SELECT Exame as Codigo, Descricao as Nome, Tipo, Motivo FROM Exame").ToList
 
         Catch ex As Exception
 
