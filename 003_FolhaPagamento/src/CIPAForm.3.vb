@@ -193,7 +193,7 @@ Partial Public Class CIPAForm
     End Sub
 
     Private Sub acaoIncluirButton_Click(sender As System.Object, e As System.EventArgs) Handles acaoIncluirButton.Click
-        If String.IsNullOrEmpty(codigoAcaoTextBox.Text.Trim) Or String.IsNullOrEmpty(acaoDescricaoTextBox.Text.Trim) Then
+        If String.IsNullOrEmpty(acaoDescricaoTextBox.Text.Trim) Then
             MsgBox("Campo Descrição Obrigatório!")
             acaoDescricaoTextBox.Focus()
             Exit Sub
