@@ -198,14 +198,14 @@ Public Class ConvocacaoExameBusiness
     End Function
 
     ''' <summary>
-    ''' Counts rows with the same chapa, exame and data so the caller can detect a repeated call-up
-    ''' before saving. codigo is not compared. Returns 0 on failure as well.
+    ''' Counts other rows (another codigo) with the same chapa, exame and data so the caller can
+    ''' detect a repeated call-up before saving. Returns 0 on failure as well.
     ''' </summary>
     Public Function VerificaRegistro(ByVal obj As ConvocacaoExame) As Integer
 
         Try
-            Dim query As String = "SELECT COUNT(*) FROM convocacao_exame WHERE Chapa = @chapa AND exame = @exame AND [DATA] = @data "
-            Dim conta As Integer = banco.Query(Of Integer)(query, New With {obj.Chapa, obj.Exame, obj.Data}).FirstOrDefault
+            Dim query As String = "SELECT COUNT(*) FROM convocacao_exame WHERE Chapa = @chapa AND exame = @exame AND [DATA] = @data AND codigo <> @codigo "
+            Dim conta As Integer = banco.Query(Of Integer)(query, New With {obj.Chapa, obj.Exame, obj.Data, obj.Codigo}).FirstOrDefault
             Return conta
 
         Catch ex As Exception
