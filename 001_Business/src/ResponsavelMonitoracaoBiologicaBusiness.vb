@@ -205,10 +205,9 @@ Public Class ResponsavelMonitoracaoBiologicaBusiness
 #Region " List Grid"
     Public Function ListResponsavel() As List(Of ResponsavelMonitoracaoBiologica)
         Try
-            ' No filter is applied to MT.DELETADO here, so soft-deleted assignments are listed
-            ' too. The LEFT JOIN leaves SS.DELETADO NULL when no service matches, so rows without
-            ' a service are also kept.
-            Dim resp = banco.Query(Of ResponsavelMonitoracaoBiologica)("SELECT MT.ID, MT.IDServicoSaude, SS.NOME AS NomeServicoSaude, MT.IDProfissionalSaude, PF.NOME AS NomeProfissionalSaude, MT.DATAINICIO, MT.DATAFIM FROM MonitoracaoBiologica MT LEFT JOIN ServicoSaude SS ON MT.IDServicoSaude = SS.ID LEFT JOIN PROFISSIONALSAUDE PF ON MT.IDProfissionalSaude = PF.ID WHERE SS.DELETADO IS NULL").ToList
+            ' Soft-deleted assignments are left out. The LEFT JOINs keep assignments whose service
+            ' or professional has no row.
+            Dim resp = banco.Query(Of ResponsavelMonitoracaoBiologica)("SELECT MT.ID, MT.IDServicoSaude, SS.NOME AS NomeServicoSaude, MT.IDProfissionalSaude, PF.NOME AS NomeProfissionalSaude, MT.DATAINICIO, MT.DATAFIM FROM MonitoracaoBiologica MT LEFT JOIN ServicoSaude SS ON MT.IDServicoSaude = SS.ID LEFT JOIN PROFISSIONALSAUDE PF ON MT.IDProfissionalSaude = PF.ID WHERE MT.DELETADO IS NULL").ToList
             Return resp
         Catch ex As Exception
             Return Nothing
