@@ -44,6 +44,11 @@ Public Class LeiauteBancarioForm
             ' their items exactly. Any other value leaves the combo unchanged.
             entidadeComboBox.Text = leiauteBancario.RazaoEntidade
             trabalhadoresComboBox.Text = leiauteBancario.RazaoTrabalhador
+            If (leiauteBancario.Leiaute = "01") Then
+                leiauteBradescoComboBox.Text = "01 - DCPS "
+            ElseIf (leiauteBancario.Leiaute = "02") Then
+                leiauteBradescoComboBox.Text = "02 - CNAB 240 Posições"
+            End If
 
             Dim bll As New LeiauteBancarioCEFBusiness
             Dim lei As LeiauteBancarioCEF = bll.GetLast
@@ -60,6 +65,9 @@ Public Class LeiauteBancarioForm
             ' Converts each stored two-digit code back into the matching combo item text. A code
             ' not in the list leaves the combo as it was. These strings must stay identical to the
             ' designer items, or nothing gets selected.
+            If (leiauteCEF.Leiaute = "01") Then
+                leiauteCaixaComboBox.Text = "01 - Febraban  240 - Siacc"
+            End If
             If (leiauteCEF.TipoCompromisso = "01") Then
                 tipoComboBox.Text = "01 - Pagamento a Fornecedor"
             ElseIf (leiauteCEF.TipoCompromisso = "02") Then
