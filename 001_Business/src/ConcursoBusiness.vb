@@ -67,12 +67,12 @@ Public Class ConcursoBusiness
 
 
     ''' <summary>
-    ''' Here "last" means the row with the highest ANO, not the highest ID. It can therefore differ
-    ''' from the end that GetNext reaches. Rows with the same ANO come back in no defined order.
+    ''' Here "last" means the row with the highest ANO and, within that year, the highest ID. It can
+    ''' therefore differ from the end that GetNext reaches.
     ''' </summary>
     Public Function GetLast() As Concurso
         Try
-            Dim Concurso As Concurso = banco.Query(Of Concurso)("SELECT ID, ANO, NUMERO, DESCRICAO, TIPO, DATA, HOMOLOGADO, VALIDADE, QTDE_PROVAS, OBSERVACAO, PRESIDENTE, LEI, LeiProrrogado, ProrrogadoData, IDAtosNormativo, IDAtosNormativoProrrogado, CodigoResponsavelHomologacao, VagasEspeciaisAfro, VagasEspeciaisDef, CodigoFatorArredondamento, DataPublicacaoEdital, MeioPublicacaoEdital, PermiteAtribPontoTitulo, DataPublicacaoListaClassificacao, DataAtoHomologacaoConcurso, DataValidadeInicial, DataPublicacaoHomologacao FROM CONCURSO WHERE CODEMP = @EMPRESA AND CODFIRMA = @FIRMA ORDER BY ANO DESC", New With {.empresa = Empresa, .firma = Firma}).FirstOrDefault
+            Dim Concurso As Concurso = banco.Query(Of Concurso)("SELECT ID, ANO, NUMERO, DESCRICAO, TIPO, DATA, HOMOLOGADO, VALIDADE, QTDE_PROVAS, OBSERVACAO, PRESIDENTE, LEI, LeiProrrogado, ProrrogadoData, IDAtosNormativo, IDAtosNormativoProrrogado, CodigoResponsavelHomologacao, VagasEspeciaisAfro, VagasEspeciaisDef, CodigoFatorArredondamento, DataPublicacaoEdital, MeioPublicacaoEdital, PermiteAtribPontoTitulo, DataPublicacaoListaClassificacao, DataAtoHomologacaoConcurso, DataValidadeInicial, DataPublicacaoHomologacao FROM CONCURSO WHERE CODEMP = @EMPRESA AND CODFIRMA = @FIRMA ORDER BY ANO DESC, ID DESC", New With {.empresa = Empresa, .firma = Firma}).FirstOrDefault
             Return Concurso
         Catch ex As Exception
             MsgBox("Erro ao carregar último registro!", MsgBoxStyle.Information)
