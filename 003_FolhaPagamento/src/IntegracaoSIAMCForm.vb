@@ -312,6 +312,9 @@ Public Class IntegracaoSIAMCForm
                     If integracaoIList.Count > 0 Then
                         GerarDadosCadastrais()
                     End If
+                    If integracaoFList.Count > 0 Then
+                        GerarDescontoEfetuado()
+                    End If
 
                     integracao.Convenio = ConvenioTextBox.Text
                     integracao.DigitoConvenio = DigitoConvenioTextBox.Text
@@ -1027,11 +1030,11 @@ Public Class IntegracaoSIAMCForm
                 integracao.ValorMargem = integracao.ValorProventosBase - integracao.ValorDescontoBase
                 integracao.ValorMargem = FormatNumber(integracao.ValorMargem, 2)
                 integracaoGrid.ValorMargem = FormatNumber(integracao.ValorProventosBase - integracao.ValorDescontoBase, 2)
-                ' The margin is 30% of earnings minus deductions: 2.000,00 − 500,00 = 1.500,00,
-                ' giving 450,00. FormatNumber adds group separators, and IntegracaoLayout_I strips
-                ' them again.
-                integracao.ValorMargem = FormatNumber(integracao.ValorMargem * 30 / 100, 2)
-                integracaoGrid.ValorMargem = FormatNumber(integracaoGrid.ValorMargem * 30 / 100, 2)
+                ' The margin is the typed % Margem of earnings minus deductions: with 30, 2.000,00 −
+                ' 500,00 = 1.500,00 gives 450,00. FormatNumber adds group separators, and
+                ' IntegracaoLayout_I strips them again.
+                integracao.ValorMargem = FormatNumber(integracao.ValorMargem * MargemTextBox.Text / 100, 2)
+                integracaoGrid.ValorMargem = FormatNumber(integracaoGrid.ValorMargem * MargemTextBox.Text / 100, 2)
 
                 integracaoIList.Add(integracao)
                 integracao = New Business.IntegracaoSIAMC()
