@@ -32,6 +32,8 @@ Partial Public Class SelecaoForm
                     Me.especialidadeNaoSelecionadosList = (From x In especialidadeSelecionadaListadd
                                                            Where x.Selecionado = False
                                                            Select x.Especialidade).ToList
+                    ' As with items, no unchecked specialty leaves the field as Nothing.
+                    If Me.especialidadeNaoSelecionadosList.Count = 0 Then Me.especialidadeNaoSelecionadosList = Nothing
                 End If
             Catch ex As Exception
                 ' The first failing insert ends the loop, and the message is shown once.
