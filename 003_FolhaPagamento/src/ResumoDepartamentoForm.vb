@@ -948,19 +948,21 @@ Public Class ResumoDepartamentoForm
                             ' The same three-way split by calculation family picks the matching
                             ' Liquidos query for earnings and deductions.
                             If item.IDTipoCalculo = 10 Or item.IDTipoCalculo = 11 Or item.IDTipoCalculo = 12 Or item.IDTipoCalculo = 40 Then
-                                Dim tbVencimento As Decimal = New LiquidosBusiness().VencimentoMensal(itemconsulta.Codigo, itemconsulta.Ano, item.Movto, item.IDTipoCalculo)
-                                Dim tbDesconto As Decimal = New LiquidosBusiness().DescontoMensal(itemconsulta.Codigo, itemconsulta.Ano, item.Movto, item.IDTipoCalculo)
+                                resumo.Vencimento = New LiquidosBusiness().VencimentoMensal(itemconsulta.Codigo, itemconsulta.Ano, item.Movto, item.IDTipoCalculo)
+                                resumo.Desconto = New LiquidosBusiness().DescontoMensal(itemconsulta.Codigo, itemconsulta.Ano, item.Movto, item.IDTipoCalculo)
                             End If
 
                             If item.IDTipoCalculo = 20 Or item.IDTipoCalculo = 21 Or item.IDTipoCalculo = 22 Then
-                                Dim tbVencimento As Decimal = New LiquidosBusiness().Vencimento13(itemconsulta.Codigo, itemconsulta.Ano, item.Movto, item.IDTipoCalculo)
-                                Dim tbDesconto As Decimal = New LiquidosBusiness().Desconto13(itemconsulta.Codigo, itemconsulta.Ano, item.Movto, item.IDTipoCalculo)
+                                resumo.Vencimento = New LiquidosBusiness().Vencimento13(itemconsulta.Codigo, itemconsulta.Ano, item.Movto, item.IDTipoCalculo)
+                                resumo.Desconto = New LiquidosBusiness().Desconto13(itemconsulta.Codigo, itemconsulta.Ano, item.Movto, item.IDTipoCalculo)
                             End If
 
                             If item.IDTipoCalculo = 30 Or item.IDTipoCalculo = 31 Then
-                                Dim tbVencimento As Decimal = New LiquidosBusiness().VencimentoRescisao(itemconsulta.Codigo, itemconsulta.Ano, item.Movto, item.IDTipoCalculo)
-                                Dim tbDesconto As Decimal = New LiquidosBusiness().DescontoRescisao(itemconsulta.Codigo, itemconsulta.Ano, item.Movto, item.IDTipoCalculo)
+                                resumo.Vencimento = New LiquidosBusiness().VencimentoRescisao(itemconsulta.Codigo, itemconsulta.Ano, item.Movto, item.IDTipoCalculo)
+                                resumo.Desconto = New LiquidosBusiness().DescontoRescisao(itemconsulta.Codigo, itemconsulta.Ano, item.Movto, item.IDTipoCalculo)
                             End If
+                            resumo.Total = resumo.Vencimento - resumo.Desconto
+                            resumo.Valor = resumo.Total
 
                             Application.DoEvents()
 
