@@ -3952,22 +3952,6 @@ CREATE TABLE ServicoSaude (
 )
 GO
 
-CREATE TABLE TomadorObraMovimento (
-    IdTomador INT NULL,
-    ID INT IDENTITY(1,1) PRIMARY KEY,
-    Ano INT NULL,
-    Mes INT NULL,
-    Fatura MONEY NULL,
-    Retido MONEY NULL,
-    SalarioFamilia MONEY NULL,
-    DataServico DATETIME NULL,
-    DELETADO BIT NULL,
-    MAQUINA VARCHAR(50) NULL,
-    USUARIO VARCHAR(50) NULL,
-    DATAHORA DATETIME NULL
-)
-GO
-
 CREATE TABLE TomadorObra (
     ID INT IDENTITY(1,1) PRIMARY KEY,
     Tipo INT NULL,

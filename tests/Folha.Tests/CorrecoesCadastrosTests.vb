@@ -25,17 +25,6 @@ Public Class CorrecoesCadastrosTests
         Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
-    ''' <summary>Runs an action with the working folder in the test data folder, where the program's relative and C:\ paths land.</summary>
-    Private Shared Function NaPastaDados(acao As Action) As List(Of String)
-        Dim pasta = Environment.CurrentDirectory
-        Try
-            Environment.CurrentDirectory = Ambiente.Dados
-            Return Capturar(acao)
-        Finally
-            Environment.CurrentDirectory = pasta
-        End Try
-    End Function
-
     ''' <summary>The named columns of the report row that contains texto, from the stand-in's listing.</summary>
     Private Shared Function Linha(relatorio As String, texto As String) As Dictionary(Of String, String)
         Dim linhas = File.ReadAllLines(Path.Combine(Ambiente.Dados, relatorio & ".txt"))
@@ -81,7 +70,7 @@ Public Class CorrecoesCadastrosTests
         Executar("INSERT INTO Exame (Exame, DESCRICAO, Tipo, Motivo) VALUES (6301, 'Espirometria', 2, 'Poeira')")
         Using f As New CadastroExameForm
             f.Show()
-            Assert.Empty(NaPastaDados(Sub() f.imprimirButton.PerformClick()))
+            Assert.Empty(Capturar(Sub() f.imprimirButton.PerformClick()))
         End Using
         Dim exame = Linha("relatorio_Exame", "Espirometria")
         Assert.Equal("2", exame("Tipo"))
@@ -232,13 +221,7 @@ Public Class CorrecoesCadastrosTests
                  "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES) VALUES (65, 1, 2025, 5, 530, 'Consignado')",
                  "INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES) VALUES (65, 1, 2025, 5, 99, 6501, 1, 530, 0, 150.75)",
                  "INSERT INTO AFWAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, CODVENDES, MOVTO) VALUES (65, 1, 2025, 5, 6501, 530, 99)")
-        Dim nome = "LAYOUT_2025F05.txt"
-        ' FileStream maps C:\SIAMC\x to <cwd>/C:/SIAMC/x, a folder the export's CreateDirectory (which
-        ' takes the name as written) does not make: made here until the program's C:\ folders resolve.
-        Directory.CreateDirectory(Path.Combine(Ambiente.Dados, "C:", "SIAMC"))
-        For Each antigo In Directory.GetFiles(Ambiente.Dados, "*" & nome, SearchOption.AllDirectories)
-            File.Delete(antigo)
-        Next
+        File.Delete("C:\SIAMC\LAYOUT_2025F05.txt")
         Using f As New IntegracaoSIAMCForm
             f.Show()
             Assert.Empty(Capturar(Sub() f.GerarDescontosEfetuadosButton.PerformClick()))
@@ -247,12 +230,12 @@ Public Class CorrecoesCadastrosTests
             X(f, "DigitoConvenioTextBox").Text = "4"
             X(f, "VersaoTextBox").Text = "001"
             Try
-                NaPastaDados(Sub() X(f, "exportarButton").PerformClick())
+                Capturar(Sub() X(f, "exportarButton").PerformClick())
             Catch ex As FileNotFoundException
                 ' The export ends by showing its folder in Windows Explorer, which this machine lacks.
             End Try
         End Using
-        Assert.NotEmpty(Directory.GetFiles(Ambiente.Dados, "*" & nome, SearchOption.AllDirectories))
+        Assert.Contains(File.ReadAllLines("C:\SIAMC\LAYOUT_2025F05.txt"), Function(l) l.Contains("52998224725"))
     End Sub
 
     ' ----- INSS/RPPS (FPPE96) -----

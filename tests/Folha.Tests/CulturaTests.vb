@@ -62,15 +62,7 @@ Public Class CulturaTests
             For i = 0 To tipos.Items.Count - 1
                 tipos.SetItemChecked(i, True)
             Next
-            Dim layout = "C:\SyveLio\Folha_Net\relatorios\relatorio_FichaIRRF.mrt"
-            Process.Start(New ProcessStartInfo("touch", """" & layout & """") With {.WorkingDirectory = Ambiente.Dados, .UseShellExecute = False}).WaitForExit()
-            Dim pasta = Environment.CurrentDirectory
-            Try
-                Environment.CurrentDirectory = Ambiente.Dados
-                Dialogos.Capturar(Sub() C(Of ToolStrip)(f, "botoesToolStrip").Items("imprimirButton").PerformClick())
-            Finally
-                Environment.CurrentDirectory = pasta
-            End Try
+            Dialogos.Capturar(Sub() C(Of ToolStrip)(f, "botoesToolStrip").Items("imprimirButton").PerformClick())
         End Using
         Dim texto = File.ReadAllText(Path.Combine(Ambiente.Dados, "relatorio_FichaIRRF.txt"))
         ' The taxable income is salary plus overtime; the tax is the IRRF item.
