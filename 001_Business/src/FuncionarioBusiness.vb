@@ -1269,7 +1269,7 @@ Public Class FuncionarioBusiness
                           "AUTONOMO, NomeMae, TipoInscricao, Numero, Complemento, RGOrgao, RGDtExp, " + _
                           "NTitulo, ZTitulo, STitulo, CNHNumero, CNHValidade, CNHCategoria, " + _
                           "celddd, celfone, email,molestiagrave,HolerithWeb,PensaoJudicial,BloquearDVD,maquina, usuario,datahora,ano_conc,num_conc,classific_conc,NomePai,SuperiorCompleto,PaisNascimento, Naturalidade,RegOrgaoClasse,OrgaoEmissorClasse,DtExpedicaoClasse,DtValidadeClasse,OrgaoCNH, DtExpedicaoCNH,Reservista,ObsDeficiencia,Rural,CursoConcluido,DtICursoConcluido,DtFCursoConcluido, Qualificacao,Especificar,portariaNomeacao" + _
-                          " from afpai09 where codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = " & codigo & "")
+                          " from afpai09 where codemp = " & Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & codigo & "")
             Return True
         Catch ex As Exception
             Return False
@@ -1311,7 +1311,7 @@ Public Class FuncionarioBusiness
                                    "RequereuSeguro,Secretaria,SubmetidoHorario,DispensadoDePonto,Aposentado, Regime,Cid,IniCurso,FimCurso,CursoEstagiario," +
                                    "Instituicao,OrgaoCedido,CargoCedido,Entidade,Municipio,fxsal_fc_calc,dt_progressao,DtNomeacao,LT,LTComissao,LTConfianca,TETOCONSTITUCIONAL," +
                                    "PROCESSO,CargoOrigem,AudespPensao,NaoGeraAposentado,DtFimComissao" +
-                                   " from afpai07 where codemp=" & Empresa & " and codfirma=" & Firma & " and ano=" & Ano & " and mes=" & Mes & " and chapa=" & codigo & "")
+                                   " from afpai07 where codemp=" & Empresa & " and codfirma=" & [Shared].Firma & " and ano=" & Ano & " and mes=" & Mes & " and chapa=" & codigo & "")
             Return True
         Catch ex As Exception
             Return False
