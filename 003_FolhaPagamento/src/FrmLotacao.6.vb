@@ -417,8 +417,8 @@ Partial Public Class FrmLotacao
             Else
 
                 Dim Resultado2 As Boolean = New LotacaoHistoricoBusiness().UPDATE(Lotacao)
-                ' The history row is rewritten only for cargo records, and only when either date
-                ' differs from the one loaded (DtExercicioAnt, DtLotacaoAnt).
+                ' The history rows take the new dates only for cargo records, and only when either
+                ' date differs from the one loaded (DtExercicioAnt, DtLotacaoAnt).
                 If tipoCadastroComboBox.SelectedIndex + 1 = 1 Then 'cargo
                     If DtExercicioAnt <> CDate(dataExercicioTextBox.Text) Or DtLotacaoAnt <> CDate(dataLotacaoTextBox.Text) Then
                         Resultado2 = New LotacaoHistoricoBusiness().UPDATELotacaoHistórico(Lotacao)
