@@ -126,7 +126,7 @@ Public Class ProgressaoHorizontalBusiness
 
     Public Function VerificaFaixaAFPAI07(ByVal faixa As String) As Integer
         Try
-            Return banco.Query(Of Integer)("SELECT COUNT(*) FROM AFPAI07 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes AND FAIXA = @faixa",
+            Return banco.Query(Of Integer)("SELECT COUNT(*) FROM AFPAI07 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes AND FXSAL = @faixa",
                                           New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Ano = [Shared].Ano, .Mes = [Shared].Mes, .Faixa = faixa}).SingleOrDefault
         Catch ex As Exception
             MsgBox("Erro ao verificar Faixa Salarial!", MsgBoxStyle.Critical)
