@@ -50,7 +50,7 @@ Partial Public Class EstagioProbatorioForm
                         codigoFuncionarioFinalTextBox.Focus()
                         Exit Sub
                     Else
-                        If codigoFuncionarioFinalTextBox.Text < codigoFuncionarioInicialTextBox.Text Then
+                        If Val(codigoFuncionarioFinalTextBox.Text) < Val(codigoFuncionarioInicialTextBox.Text) Then
                             MsgBox("Intervalo Inválido. Funcionario final não pode ser menor que funcionário inicial.", MsgBoxStyle.Information)
                             codigoFuncionarioFinalTextBox.Focus()
                             Exit Sub

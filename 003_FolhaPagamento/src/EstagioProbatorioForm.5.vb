@@ -79,24 +79,26 @@ Partial Public Class EstagioProbatorioForm
                 ' exact text.
                 funcionario.ProximaFaixaSalarial = "S/P"
                 temPromocao = (New FuncaoBusiness()).EstagioProbatorioVerificaFuncao(AnoRef, MesRef, funcionario.CodigoFuncao)
-                For ContaFaixas = 1 To 70
-                    If ContaFaixas < 70 Then
-                        If funcionario.FaixaSalarial & ContaFaixas = funcionario.FaixaSalarial Then
-                            If Not funcionario.FaixaSalarial & (ContaFaixas + 1) Then
-                                If funcionario.FaixaSalarial & (ContaFaixas + 1) <> "" Then
-                                    funcionario.ProximaFaixaSalarial = funcionario.FaixaSalarial & ContaFaixas + 1
+                For Each faixas As IDictionary(Of String, Object) In temPromocao
+                    For ContaFaixas = 1 To 70
+                        If ContaFaixas < 70 Then
+                            If faixas("Faixa" & ContaFaixas) = funcionario.FaixaSalarial Then
+                                If Not IsNothing(faixas("Faixa" & (ContaFaixas + 1))) Then
+                                    If faixas("Faixa" & (ContaFaixas + 1)) <> "" Then
+                                        funcionario.ProximaFaixaSalarial = faixas("Faixa" & (ContaFaixas + 1))
+                                    End If
                                 End If
+                                Exit For
                             End If
-                            Exit For
                         End If
-                    End If
+                    Next
                 Next
 
                 ' A band value is looked up only when a next band was found.
                 If funcionario.ProximaFaixaSalarial <> "S/P" Then
                     Dim Novo As String = (New FaixaSalarialBusiness()).VerificaValorEstagioProbatorio(AnoRef, MesRef, funcionario.ProximaFaixaSalarial)
                     If Novo > 0 Then
-                        funcionario.ProximaFaixaSalarial = Novo
+                        funcionario.ProximoSalario = Novo
                     End If
                 End If
 prox:
@@ -188,7 +190,7 @@ prox:
         novaProgressao.FaixaAnterior = funcionarioGridView.GetFocusedRowCellValue("FaixaSalarial")
         novaProgressao.FaixaAtual = funcionarioGridView.GetFocusedRowCellValue("ProximaFaixaSalarial")
         novaProgressao.SalarioAnterior = funcionarioGridView.GetFocusedRowCellValue("Salario")
-        novaProgressao.SalarioAtual = funcionarioGridView.GetFocusedRowCellValue("ProximoSalario")
+        novaProgressao.SalarioAtual = CDec(funcionarioGridView.GetFocusedRowCellValue("ProximoSalario"))
         novaProgressao.DataRegistro = Now.ToString("yyyy/MM/dd HH:mm:ss")
         novaProgressao.Motivo = "Avaliação"
 
@@ -277,7 +279,7 @@ prox:
                     End If
 
                     historicoFaixa = AlimentaHistoricoFaixa()
-                    resposta = (New HistoricoFaixaBusiness).Insert(historicoFaixa)
+                    resposta = (New HistoricoFaixaBusiness).InsertEstagio(historicoFaixa)
                     If Not resposta Then
                         MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
                         Exit Sub
