@@ -41,7 +41,7 @@ Public Class LogForm
         AlimentaExercicio()
 
         anoInicialComboBox.SelectedValue = Business.Shared.Ano.ToString
-        mesComboBox.SelectedIndex = CInt(Business.Shared.Mes) - 1
+        mesComboBox.SelectedIndex = mesComboBox.FindString(Format(CInt(Business.Shared.Mes), "00"))
 
         Dim view As New DevExpress.XtraGrid.Views.Grid.GridView(logGridControl)
         view.Name = "detalheView"
