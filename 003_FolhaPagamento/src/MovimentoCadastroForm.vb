@@ -30,6 +30,7 @@ Public Class MovimentoCadastroForm
         If movimento IsNot Nothing Then
             movimentoTextBox.Text = movimento.Movimento
             descricaoTextBox.Text = movimento.Descricao
+            tipoMovimentoComboBox.SelectedIndex = tipoMovimentoComboBox.FindStringExact(movimento.Tipo & "")
         End If
     End Sub
 
@@ -131,6 +132,7 @@ Public Class MovimentoCadastroForm
         Dim movimento As New MovimentoCadastro
         movimento.Movimento = movimentoTextBox.Text
         movimento.Descricao = descricaoTextBox.Text
+        movimento.Tipo = tipoMovimentoComboBox.Text
 
         Return movimento
 
