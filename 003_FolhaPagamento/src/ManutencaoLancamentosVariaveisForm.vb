@@ -48,9 +48,8 @@ Public Class ManutencaoLancamentosVariaveisForm
             Dim itemLista As String
 
             For Each itemLista In lista
-                ' The id is the first two characters of the display text, so "12 - Mensal" gives
-                ' "12" and a three-digit code such as "123 - X" also gives "12".
-                dt.Rows.Add(Mid(itemLista, 1, 2), itemLista)
+                ' The id is the code before " - " in the display text, so "105 - X" gives "105".
+                dt.Rows.Add(Split(itemLista, " - ")(0), itemLista)
             Next
 
             Dim ds As New DataSet()
@@ -67,8 +66,8 @@ Public Class ManutencaoLancamentosVariaveisForm
     End Sub
     Private Sub manutencaoButton_Click(sender As Object, e As EventArgs) Handles manutencaoButton.Click
 
-        ' SelectedValue is that two-character id, converted to Integer on assignment.
-        Movimento = Mid(Me.movimentoComboBox.SelectedValue, 1, 2)
+        ' SelectedValue is that code, converted to Integer on assignment.
+        Movimento = Me.movimentoComboBox.SelectedValue
 
         Dim objBusiness As LancamentosVariaveisBusiness = New LancamentosVariaveisBusiness()
 
