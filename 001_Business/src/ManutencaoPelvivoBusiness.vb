@@ -212,7 +212,7 @@ Public Class ManutencaoPelvivoBusiness
                                                                                "AND A7.DTDEMISSAO = '2024-01-01 00:00:00.000' " &
                                                                                "AND A7.ANO = 2024 " &
                                                                                "AND A7.MES = 1 " &
-                                                                               "AND (A9.PensaoJudicial IS NULL) OR A9.PensaoJudicial <> 'S' ORDER BY A7.CHAPA").ToList
+                                                                               "AND (A9.PensaoJudicial IS NULL OR A9.PensaoJudicial <> 'S') ORDER BY A7.CHAPA").ToList
             Return lista
         Catch ex As Exception
             Return Nothing
@@ -348,7 +348,7 @@ Public Class ManutencaoPelvivoBusiness
                                                                                "AND A7.ANO = " & [Shared].Ano & " " &
                                                                                "AND A7.MES = " & [Shared].Mes & " " &
                                                                                "AND A7.CHAPA = @Codigo " &
-                                                                               "AND (A9.PensaoJudicial IS NULL) OR A9.PensaoJudicial <> 'S'", New With {.Codigo = Codigo}).ToList
+                                                                               "AND (A9.PensaoJudicial IS NULL OR A9.PensaoJudicial <> 'S')", New With {.Codigo = Codigo}).ToList
             Return lista
         Catch ex As Exception
             Return Nothing
