@@ -13,18 +13,6 @@ Imports Xunit
 ''' </summary>
 <Collection("Banco")>
 Public Class CorrecoesCadastrosTests
-    Implements IDisposable
-
-    Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
-
-    Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Thread.CurrentThread.CurrentCulture = culturaAnterior
-    End Sub
-
     ''' <summary>The named columns of the report row that contains texto, from the stand-in's listing.</summary>
     Private Shared Function Linha(relatorio As String, texto As String) As Dictionary(Of String, String)
         Dim linhas = File.ReadAllLines(Path.Combine(Ambiente.Dados, relatorio & ".txt"))

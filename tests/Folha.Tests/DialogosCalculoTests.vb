@@ -13,18 +13,6 @@ Imports Xunit
 ''' </summary>
 <Collection("Banco")>
 Public Class DialogosCalculoTests
-    Implements IDisposable
-
-    Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
-
-    Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Thread.CurrentThread.CurrentCulture = culturaAnterior
-    End Sub
-
     ' Employee 9301 of company 61: salary and INSS in June, July and August 2026 (a raise in August)
     ' and 8,5 overtime hours in August only; 9302 admitted in August.
     Private Shared Sub PreparaTresMeses()

@@ -12,18 +12,6 @@ Imports Xunit
 ''' </summary>
 <Collection("Banco")>
 Public Class EsquemaTests
-    Implements IDisposable
-
-    Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
-
-    Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Thread.CurrentThread.CurrentCulture = culturaAnterior
-    End Sub
-
     ''' <summary>Runs acao with the program's database set to a name never opened before.</summary>
     Private Shared Sub EmBancoNovo(nome As String, acao As Action)
         Dim anterior = [Shared].Banco

@@ -11,18 +11,6 @@ Imports Xunit
 ''' </summary>
 <Collection("Banco")>
 Public Class EventosCargosAutonomoTests
-    Implements IDisposable
-
-    Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
-
-    Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Thread.CurrentThread.CurrentCulture = culturaAnterior
-    End Sub
-
 
     Private Shared Sub Digitar(f As Form, ParamArray pares As String())
         For i = 0 To pares.Length - 1 Step 2

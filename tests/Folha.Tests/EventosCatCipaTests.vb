@@ -11,19 +11,7 @@ Imports Xunit
 ''' </summary>
 <Collection("Banco")>
 Public Class EventosCatCipaTests
-    Implements IDisposable
-
-    Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
     Private Shared tabelasCat As Boolean
-
-    Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Thread.CurrentThread.CurrentCulture = culturaAnterior
-    End Sub
-
 
     ''' <summary>The firm of the CAT's period, employee 8801 and the reference tables of the lookups.</summary>
     Private Shared Sub DadosCat()

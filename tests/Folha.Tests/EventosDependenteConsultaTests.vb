@@ -13,18 +13,6 @@ Imports Xunit
 ''' </summary>
 <Collection("Banco")>
 Public Class EventosDependenteConsultaTests
-    Implements IDisposable
-
-    Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
-
-    Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Thread.CurrentThread.CurrentCulture = culturaAnterior
-    End Sub
-
     Private Shared Sub Executar(ParamArray comandos As String())
         Using banco = (New Connection).banco
             banco.Open()

@@ -11,12 +11,7 @@ Imports Xunit
 ''' </summary>
 <Collection("Banco")>
 Public Class EventosEntidadeTests
-    Implements IDisposable
-
-    Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
-
     Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
         Call New Utils().AlimentaShared(61, 1, 2026, 8, "BW", False, 99)
         Using banco = (New Connection).banco
             banco.Open()
@@ -29,10 +24,6 @@ Public Class EventosEntidadeTests
                 End Using
             Next
         End Using
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
     <Fact>

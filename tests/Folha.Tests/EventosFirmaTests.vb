@@ -10,18 +10,6 @@ Imports Xunit
 ''' </summary>
 <Collection("Banco")>
 Public Class EventosFirmaTests
-    Implements IDisposable
-
-    Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
-
-    Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Thread.CurrentThread.CurrentCulture = culturaAnterior
-    End Sub
-
 
     ''' <summary>A firm of company <paramref name="empresa"/> for April 2026, with the codes its lookups read.</summary>
     Private Shared Sub Firma(empresa As Integer)

@@ -10,18 +10,9 @@ Imports Xunit
 ''' </summary>
 <Collection("Banco")>
 Public Class EventosItemTests
-    Implements IDisposable
-
-    Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
-
     Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
         Dim u As New Utils
         u.AlimentaShared(22, 1, 2025, 12, "BW", False, 99)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
     Private Shared Function NovoVencimento(f As ItemForm) As List(Of String)

@@ -12,26 +12,17 @@ Imports Xunit
 ''' </summary>
 <Collection("Banco")>
 Public Class EventosReciboRelatoriosTests
-    Implements IDisposable
-
-    Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
     Private Shared dados As Boolean
 
     Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
         Contexto()
         Preparar()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
     Private Shared Sub Contexto()
         Dim u As New Utils
         u.AlimentaShared(222, 1, 2024, 3, "BW", False, 99)
     End Sub
-
 
     ''' <summary>Firm 222/1 in 03/2024, calculated and closed, with two employees and their vacation periods.</summary>
     Private Shared Sub Preparar()

@@ -11,17 +11,8 @@ Imports Xunit
 ''' </summary>
 <Collection("Banco")>
 Public Class FeriasTests
-    Implements IDisposable
-
-    Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
-
     Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
         Dim u As New Utils : u.AlimentaShared(45, 1, 2023, 3, "BW", False, 99)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Thread.CurrentThread.CurrentCulture = culturaAnterior
     End Sub
 
     Private Shared Function Lancamentos() As List(Of FeriasLancamento)

@@ -10,19 +10,7 @@ Imports Xunit
 ''' </summary>
 <Collection("Banco")>
 Public Class FuncionarioTests
-    Implements IDisposable
-
     ' The screens read and write dates as dd/MM/yyyy.
-    Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
-
-    Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Thread.CurrentThread.CurrentCulture = culturaAnterior
-    End Sub
-
     ''' <summary>An employee of the [Shared] period (AFPAI09 and AFPAI07), as the admission screens leave it.</summary>
     Private Shared Sub CriaFuncionario(chapa As Integer, nome As String, Optional cpf As String = "", Optional admissao As Date = #1/10/2015#, Optional demissao As Date? = Nothing)
         Dim p = New With {.e = [Shared].Empresa, .f = [Shared].Firma, .a = [Shared].Ano, .m = [Shared].Mes, .c = chapa, .n = nome, .cpf = cpf, .adm = admissao, .dem = demissao}

@@ -11,19 +11,7 @@ Imports Xunit
 ''' </summary>
 <Collection("Banco")>
 Public Class LayoutsTests
-    Implements IDisposable
-
     ' The screens read and write dates as dd/MM/yyyy.
-    Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
-
-    Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Thread.CurrentThread.CurrentCulture = culturaAnterior
-    End Sub
-
 
     <Fact>
     Public Sub LancamentosFixosGravaListaEExclui()

@@ -11,18 +11,6 @@ Imports Xunit
 ''' </summary>
 <Collection("Banco")>
 Public Class ProcessosTests
-    Implements IDisposable
-
-    Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
-
-    Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Thread.CurrentThread.CurrentCulture = culturaAnterior
-    End Sub
-
     Private Shared Function Conta(sql As String, Optional parametros As Object = Nothing) As Integer
         Return Dapper.SqlMapper.Query(Of Integer)((New Connection).banco, sql, parametros).Single()
     End Function

@@ -11,19 +11,7 @@ Imports Xunit
 ''' </summary>
 <Collection("Banco")>
 Public Class SaudeSegurancaTests
-    Implements IDisposable
-
     ' The screens read and write dates as dd/MM/yyyy, as on the machines they were made for.
-    Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
-
-    Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Thread.CurrentThread.CurrentCulture = culturaAnterior
-    End Sub
-
     Private Shared Function NovoProfissional(nome As String) As Integer
         Dim negocio As New ProfissionalSaudeBusiness
         Assert.True(negocio.Insert(New ProfissionalSaude With {.TIPO = "0", .NOME = nome, .CPF = "52998224725", .ORGAOCLASSE = "1", .UF = "SP", .NUMEROINSCRICAO = "123"}))

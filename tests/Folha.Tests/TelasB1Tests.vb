@@ -13,18 +13,6 @@ Imports Xunit
 ''' </summary>
 <Collection("Banco")>
 Public Class TelasB1Tests
-    Implements IDisposable
-
-    Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
-
-    Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Thread.CurrentThread.CurrentCulture = culturaAnterior
-    End Sub
-
 
     <Fact>
     Public Sub MovimentoCadastroIncluiEAltera()
@@ -157,7 +145,6 @@ Public Class TelasB1Tests
         Assert.Contains("Joao Motorista", File.ReadAllText(Path.Combine(Ambiente.Dados, "relatorio_CNH.txt")))
     End Sub
 
-
     <Fact>
     Public Sub RaisSalvaDadosDoAno()
         Contexto(22, 2019, 3)
@@ -266,7 +253,6 @@ Public Class TelasB1Tests
         Assert.Contains("Lia Log", File.ReadAllText(Path.Combine(Ambiente.Dados, "relatorio_Log.txt")))
     End Sub
 
-
     <Fact>
     Public Sub ManutencaoLancamentosVariaveisCopiaParaOutroMovimento()
         Contexto(100, 2021, 12)
@@ -303,7 +289,6 @@ Public Class TelasB1Tests
         Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM AFPAI99 WHERE CODEMP = 96 AND CHAPA = 801")))
     End Sub
 
-
     <Fact>
     Public Sub IntegracaoSIAMCGeraDadosCadastrais()
         Contexto(41, 2025, 4)
@@ -323,7 +308,6 @@ Public Class TelasB1Tests
             Assert.Equal("Vera Consignada", CStr(CObj(linhas(0)).Nome))
         End Using
     End Sub
-
 
     <Fact>
     Public Sub PrevidenciaComplementarGeraLeiaute()
@@ -346,7 +330,6 @@ Public Class TelasB1Tests
         Dim arquivo = Directory.GetFiles(Ambiente.Dados, "*Leiautes-*", SearchOption.AllDirectories).Single()
         Assert.Contains("39053344705", File.ReadAllText(arquivo))
     End Sub
-
 
     <Fact>
     Public Sub RPPSGeraLeiauteDoOrgao()

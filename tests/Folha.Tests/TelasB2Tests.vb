@@ -12,18 +12,6 @@ Imports Xunit
 ''' </summary>
 <Collection("Banco")>
 Public Class TelasB2Tests
-    Implements IDisposable
-
-    Private ReadOnly culturaAnterior As CultureInfo = Thread.CurrentThread.CurrentCulture
-
-    Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Thread.CurrentThread.CurrentCulture = culturaAnterior
-    End Sub
-
 
     Private Shared Function T(f As Form, nome As String) As TextBox
         Return C(Of TextBox)(f, nome)
