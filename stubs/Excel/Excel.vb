@@ -94,6 +94,10 @@ Namespace Microsoft.Office.Interop.Excel
                           Optional CreateBackup As Object = Nothing, Optional AccessMode As XlSaveAsAccessMode = XlSaveAsAccessMode.xlNoChange,
                           Optional ConflictResolution As Object = Nothing, Optional AddToMru As Object = Nothing,
                           Optional TextCodepage As Object = Nothing, Optional TextVisualLayout As Object = Nothing, Optional Local As Object = Nothing)
+            ' Mono (MONO_IOMAP=drive) creates C:\x\y.xlsx only where the folder also stands as C:/x,
+            ' which the program's own CreateDirectory("C:\x") does not make.
+            Dim pasta = Path.GetDirectoryName(CStr(Filename).Replace("\"c, "/"c))
+            If pasta <> "" Then Directory.CreateDirectory(pasta)
             Using fs As New FileStream(CStr(Filename), FileMode.Create)
                 Book.SaveAs(fs)
             End Using

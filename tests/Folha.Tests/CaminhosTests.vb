@@ -78,4 +78,34 @@ Public Class CaminhosTests
         Assert.EndsWith("GeraXML 2023 8 99 1", File.ReadAllLines(pedido).Last())
     End Sub
 
+    ''' <summary>A progression applied to an earlier month writes its check spreadsheet in the folder it names for the run.</summary>
+    <Fact>
+    Public Sub EstagioProbatorioRetroativoGravaAPlanilhaNaPastaDaGeracao()
+        Contexto(50, 2023, 7)
+        For Each t In {"AFPAI06", "AFPAI07", "AFPAI09", "AFPAI19", "Avaliacao", "PROGRESSAO", "HistoricoFaixa"}
+            Executa("DELETE FROM " & t & " WHERE CODEMP = 50")
+        Next
+        Executar("INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, PROVIMENTO, Faixa1, Faixa2) VALUES (50, 1, 2023, 6, 42, 'AGENTE', 3, '21', '22')",
+                 "INSERT INTO AFPAI19 (CODEMP, CODFIRMA, ANO, MES, FAIXA, Valor) VALUES (50, 1, 2023, 6, 21, 1000), (50, 1, 2023, 6, 22, 1200)",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (50, 1, 60, 1, 'DIEGO RETROATIVO')",
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, DTAADMISSAO, CGFUNCAO, FXSAL) VALUES (50, 1, 2023, 6, 60, 1, 0, '2020-06-01', 42, '21')",
+                 "INSERT INTO Avaliacao (CODEMP, CODFIRMA, CHAPA, DIGITO, Seq, Tipo, dtini, DTFIM, Promovido) VALUES (50, 1, 60, 1, 1, 1, '2022-06-01', '2023-05-31', 'S')")
+        Dim planilha = "C:\syvelio\Avaliação\geração 2023-07 retroativo 2023-06\60-DIEGO RETROATIVO.xlsx"
+        If File.Exists(planilha) Then File.Delete(planilha)
+        Using f As New EstagioProbatorioForm
+            Dialogos.Capturar(Sub() f.Show())
+            C(Of TabControl)(f, "tabEstagioProbatorio").SelectedTab = CType(X(f, "TabProgressao"), TabPage)
+            C(Of TextBox)(f, "dataTextBox").Text = "01/06/2023"
+            C(Of TextBox)(f, "mesProgressaoTextBox").Text = "6"
+            C(Of TextBox)(f, "anoProgressaoTextBox").Text = "2023"
+            Assert.Empty(Clicar(f, "buscaFuncionariosButton"))
+            CType(X(f, "funcionarioGridView"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
+            Dim tabela = C(Of DevExpress.XtraGrid.GridControl)(f, "funcionarioGridControl").Controls.OfType(Of DataGridView).First()
+            tabela.GetType().GetMethod("OnCellMouseUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(tabela,
+                {New DataGridViewCellMouseEventArgs(0, 0, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))})
+            Assert.Contains(Clicar(f, "aplicaProgressaoButton"), Function(m) m.EndsWith(planilha & "."))
+        End Using
+        Assert.True(File.Exists(planilha))
+    End Sub
+
 End Class
