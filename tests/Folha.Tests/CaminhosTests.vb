@@ -99,10 +99,7 @@ Public Class CaminhosTests
             C(Of TextBox)(f, "mesProgressaoTextBox").Text = "6"
             C(Of TextBox)(f, "anoProgressaoTextBox").Text = "2023"
             Assert.Empty(Clicar(f, "buscaFuncionariosButton"))
-            CType(X(f, "funcionarioGridView"), DevExpress.XtraGrid.Views.Grid.GridView).FocusedRowHandle = 0
-            Dim tabela = C(Of DevExpress.XtraGrid.GridControl)(f, "funcionarioGridControl").Controls.OfType(Of DataGridView).First()
-            tabela.GetType().GetMethod("OnCellMouseUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(tabela,
-                {New DataGridViewCellMouseEventArgs(0, 0, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))})
+            ClicarLinha(C(Of DevExpress.XtraGrid.GridControl)(f, "funcionarioGridControl"), CType(X(f, "funcionarioGridView"), DevExpress.XtraGrid.Views.Grid.GridView), 0)
             Assert.Contains(Clicar(f, "aplicaProgressaoButton"), Function(m) m.EndsWith(planilha & "."))
         End Using
         Assert.True(File.Exists(planilha))

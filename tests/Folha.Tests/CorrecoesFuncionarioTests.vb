@@ -16,14 +16,6 @@ Public Class CorrecoesFuncionarioTests
         Next
     End Sub
 
-    ''' <summary>Clicks the grid row at linha, as a user's click does.</summary>
-    Private Shared Sub ClicarLinha(grade As DevExpress.XtraGrid.GridControl, vista As DevExpress.XtraGrid.Views.Grid.GridView, linha As Integer)
-        vista.FocusedRowHandle = linha
-        Dim tabela = grade.Controls.OfType(Of DataGridView).First()
-        tabela.GetType().GetMethod("OnCellMouseUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(tabela,
-            {New DataGridViewCellMouseEventArgs(0, linha, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))})
-    End Sub
-
 #Region "Clonar Funcionário"
 
     <Fact>

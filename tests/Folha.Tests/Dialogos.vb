@@ -62,6 +62,14 @@ Public Module Telas
         Return Clicar(C(Of ToolStrip)(f, barra).Items(botao))
     End Function
 
+    ''' <summary>Clicks the grid row at linha, as a user's click does.</summary>
+    Public Sub ClicarLinha(grade As DevExpress.XtraGrid.GridControl, vista As DevExpress.XtraGrid.Views.Grid.GridView, linha As Integer)
+        vista.FocusedRowHandle = linha
+        Dim tabela = grade.Controls.OfType(Of DataGridView).First()
+        tabela.GetType().GetMethod("OnCellMouseUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(tabela,
+            {New DataGridViewCellMouseEventArgs(0, linha, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))})
+    End Sub
+
     ''' <summary>Runs acao on the dialog of type T once the opener's action shows it, then closes it.</summary>
     Public Sub NoDialogo(Of T As Form)(abrir As Action, acao As Action(Of T))
         Dim relogio As New Timer With {.Interval = 50}

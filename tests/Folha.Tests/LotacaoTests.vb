@@ -32,10 +32,7 @@ Public Class LotacaoTests
     Private Shared Sub Clicar(f As FrmLotacao, id As Integer)
         Dim vista = CType(X(f, "lotacaoGridView"), DevExpress.XtraGrid.Views.Grid.GridView)
         Dim linhas = CType(f.lotacaoGridControl.DataSource, List(Of LotacaoHistorico))
-        vista.FocusedRowHandle = linhas.FindIndex(Function(l) l.ID = id)
-        Dim grade = f.lotacaoGridControl.Controls.OfType(Of DataGridView).First()
-        grade.GetType().GetMethod("OnCellMouseUp", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grade,
-            {New DataGridViewCellMouseEventArgs(0, vista.FocusedRowHandle, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))})
+        ClicarLinha(f.lotacaoGridControl, vista, linhas.FindIndex(Function(l) l.ID = id))
     End Sub
 
     <Fact>
