@@ -1,7 +1,5 @@
-Imports System.Globalization
 Imports System.IO
 Imports System.Text.RegularExpressions
-Imports System.Threading
 Imports Business
 Imports FolhaPagamento
 Imports Xunit

@@ -1,7 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Globalization
 Imports System.IO
-Imports System.Threading
 Imports Business
 Imports FolhaPagamento
 Imports Xunit

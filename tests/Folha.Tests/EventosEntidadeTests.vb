@@ -1,6 +1,4 @@
 Imports System.Data.SqlClient
-Imports System.Globalization
-Imports System.Threading
 Imports Business
 Imports FolhaPagamento
 Imports Xunit

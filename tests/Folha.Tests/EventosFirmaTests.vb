@@ -1,5 +1,3 @@
-Imports System.Globalization
-Imports System.Threading
 Imports Business
 Imports FolhaPagamento
 Imports Xunit

@@ -1,7 +1,5 @@
 Imports System.Data.SqlClient
-Imports System.Globalization
 Imports System.IO
-Imports System.Threading
 Imports Business
 Imports FolhaPagamento
 Imports Xunit
