@@ -474,6 +474,8 @@ Partial Public Class ControleFeriasForm
             ElseIf alfabeticaRadioButton.Checked Then
                 relacaoREport.RegData("FolPagResumida", controleList.OrderBy(Function(x) x.Nome).ToList)
             End If
+            relacaoREport.Compile()
+            relacaoREport.Show()
         End If
     End Sub
 
