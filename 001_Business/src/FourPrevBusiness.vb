@@ -154,7 +154,7 @@ Public Class FourPrevBusiness
                     "A7.FUNCDESCR, " &
                     "A7.DtaAdmissao AS DataAdmissao, " &
                     "CASE " &
-                    "A9.SEXO WHEN 'MASCULINO' THEN 1 WHEN 'FEMININO' THEN 2 " &
+                    "A9.SEXO WHEN 'M' THEN 1 WHEN 'F' THEN 2 " &
                     "END AS Sexo, " &
                     "CASE " &
                     "A9.ESTCIVIL WHEN 'S' THEN 1 WHEN 'C' THEN 2 WHEN 'V' THEN 4 WHEN 'D' THEN 6 WHEN 'I' THEN 5 WHEN 'M' THEN 3 WHEN 'E' THEN 6 " &

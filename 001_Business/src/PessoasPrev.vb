@@ -10,7 +10,7 @@ Public Class PessoasPrev
     Public Property DataAdmissao As Date?
     Public Property Sexo As String
     Public Property EstadoCivil As String
-    Public Property Escolaridade As Integer?
+    Public Property Escolaridade As String
     Public Property CPF As String
     Public Property NumeroRG As String
     Public Property OrgaoExpRG As String

@@ -184,112 +184,111 @@ Public Class FourPrevForm
                     Dim dados As Object = New Business.FourPrevBusiness().VerificaPessoasPrev(p.Codigo)
                     ' A person is invalid (Status 0) when VerificaPessoasPrev returns nothing,
                     ' when the result lacks name, sex, marital status or CPF, or when it has no
-                    ' birth date. Only invalid people get their data copied here, because that
-                    ' copy is what the report of invalid records shows. Valid people carry only
-                    ' the status fields.
+                    ' birth date. Everyone gets their data copied here: the invalid people for the
+                    ' report of invalid records, the valid ones for servidores.txt.
+                    xx.Nome = p.Nome
+                    xx.Endereco = p.Endereco
+                    xx.Bairro = p.Bairro
+                    xx.Cidade = p.Cidade
+                    xx.UF = p.UF
+                    xx.CEP = p.CEP
+                    ' The phone is written as "(DDD)number". With an empty DDD this still
+                    ' gives "()" followed by the number.
+                    xx.Telefone = "(" & p.DDDTelefone & ")" & p.Telefone
+                    xx.Sexo = p.Sexo
+                    xx.NumeroRG = p.NumeroRG
+                    xx.OrgaoExpRG = p.OrgaoExpRG
+                    xx.DataExpedicaoRG = p.DataExpedicaoRG
+                    ' Short CPFs are padded with leading zeros to 11 digits. For example,
+                    ' "1234567890" becomes "01234567890". Longer values are kept as they are.
+                    If p.CPF.Length < 11 Then
+                        xx.CPF = p.CPF.PadLeft(11, "0")
+                    Else
+                        xx.CPF = p.CPF
+                    End If
+                    xx.CPF = Utils.FormataCPF(xx.CPF)
+                    xx.DataNascimento = p.DataNascimento
+                    xx.NumTituloEleitoral = p.NumTituloEleitoral
+                    xx.ZonaEleitoral = p.ZonaEleitoral
+                    xx.SecaoTituloEleitoral = p.SecaoTituloEleitoral
+                    xx.NumeroCTPS = p.NumeroCTPS
+                    xx.SerieCTPS = p.SerieCTPS
+                    xx.DataEmissaoCTPS = p.DataEmissaoCTPS
+                    xx.DataDeposseCargoEfetivo = p.DataAdmissao
+                    ' A TipoInscricao of "1" puts the number in PIS, and "2" puts the same
+                    ' number in NIT below. Any other value leaves both empty.
+                    If p.TipoInscricao = "1" Then
+                        xx.PIS = p.PIS
+                    End If
+                    xx.SetorDepartamento = New Business.SecaoBusiness().GetSingle(p.Secao)
+                    ' DataAdmissao must have a value here, because .Value on an empty Nullable
+                    ' throws.
+                    xx.PortariaDePosseNoCargo = p.DataAdmissao.Value
+                    xx.EstadoCivil = p.EstadoCivil
+                    xx.TipoEntidade = audesp.TipoEntidade
+                    xx.TipoMovimento = p.TipoMovimento
+                    xx.Cargo = p.FUNCDESCR
+                    xx.Codigo = p.Codigo
+                    xx.NomePai = p.NomePai
+                    xx.NomeMae = p.NomeMae
+                    xx.Celular = "(" & p.DDDCelular & ")" & p.Celular
+                    xx.DataConcursoPublico = p.DataAdmissao
+                    xx.PortariaDataDePosseNoCargo = p.DataAdmissao
+                    xx.NumeroRegNascimento = p.NumeroRegNascimento
+                    xx.LivroRegNascimento = p.LivroRegNascimento
+                    xx.FolhaRegNascimento = p.FolhaRegNascimento
+                    xx.Naturalidade = p.Naturalidade
+                    xx.Nacionalidade = p.Nacionalidade
+
+
+                    ' Only these TIPMOVTO codes fill the retirement fields. Code 7 gets
+                    ' AposentadoriaRegra 2 and the rest get 0.
+                    If p.TIPMOVTO = 7 Or p.TIPMOVTO = 9 Or p.TIPMOVTO = 17 Or p.TIPMOVTO = 18 Or p.TIPMOVTO = 19 _
+                    Or p.TIPMOVTO = 21 Or p.TIPMOVTO = 23 Or p.TIPMOVTO = 24 Then
+                        xx.AposentadoriaData = p.DataAdmissao
+                        xx.AposentadoriaPortaria = 0
+                        xx.AposentadoriaValorBeneficioInicial = ""
+                        xx.ApontadoriaValorBeneficioAtual = ""
+                        If p.TIPMOVTO = 7 Then
+                            xx.AposentadoriaRegra = 2
+                        ElseIf p.TIPMOVTO = 9 Then
+                            xx.AposentadoriaRegra = 0
+                        ElseIf p.TIPMOVTO = 17 Then
+                            xx.AposentadoriaRegra = 0
+                        ElseIf p.TIPMOVTO = 18 Then
+                            xx.AposentadoriaRegra = 0
+                        ElseIf p.TIPMOVTO = 19 Then
+                            xx.AposentadoriaRegra = 0
+                        ElseIf p.TIPMOVTO = 21 Then
+                            xx.AposentadoriaRegra = 0
+                        ElseIf p.TIPMOVTO = 23 Then
+                            xx.AposentadoriaRegra = 0
+                        ElseIf p.TIPMOVTO = 24 Then
+                            xx.AposentadoriaRegra = 0
+                        End If
+                    End If
+                    ' Only TIPMOVTO 6 fills the pension fields.
+                    If p.TIPMOVTO = 6 Then
+                        xx.PensaoDataInicio = p.DataAdmissao
+                        xx.PensaoPortaria = ""
+                        xx.PensaoValorBeneficioInicial = ""
+                        xx.PensaoValorBeneficioAtual = ""
+                    End If
+                    xx.Numero = p.Numero
+                    xx.Complemento = p.Complemento
+                    xx.AposentadoriaPortariaData = p.DataAdmissao
+                    If p.TipoInscricao = "2" Then
+                        xx.NIT = p.PIS
+                    End If
+                    xx.Email = p.Email
+                    xx.Escolaridade = p.Escolaridade
+                    xx.PensaoPortariaData = p.DataAdmissao
+                    xx.DataExoneracao = Nothing
+                    xx.AbonoPermanenciaData = Nothing
+                    xx.AposentadoriaNumeroProcesso = ""
+                    xx.AposentadoriaNumeroArquivo = ""
+
                     If Not (dados IsNot Nothing AndAlso dados.NOME <> "" AndAlso dados.Sexo IsNot Nothing AndAlso dados.EstadoCivil IsNot Nothing AndAlso dados.CPF <> "") OrElse dados.DataNascimento Is Nothing Then
-                        xx.Nome = p.Nome
-                        xx.Endereco = p.Endereco
-                        xx.Bairro = p.Bairro
-                        xx.Cidade = p.Cidade
-                        xx.UF = p.UF
-                        xx.CEP = p.CEP
-                        ' The phone is written as "(DDD)number". With an empty DDD this still
-                        ' gives "()" followed by the number.
-                        xx.Telefone = "(" & p.DDDTelefone & ")" & p.Telefone
-                        xx.Sexo = p.Sexo
-                        xx.NumeroRG = p.NumeroRG
-                        xx.OrgaoExpRG = p.OrgaoExpRG
-                        xx.DataExpedicaoRG = p.DataExpedicaoRG
-                        ' Short CPFs are padded with leading zeros to 11 digits. For example,
-                        ' "1234567890" becomes "01234567890". Longer values are kept as they are.
-                        If p.CPF.Length < 11 Then
-                            xx.CPF = p.CPF.PadLeft(11, "0")
-                        Else
-                            xx.CPF = p.CPF
-                        End If
-                        xx.CPF = Utils.FormataCPF(xx.CPF)
-                        xx.DataNascimento = p.DataNascimento
-                        xx.NumTituloEleitoral = p.NumTituloEleitoral
-                        xx.ZonaEleitoral = p.ZonaEleitoral
-                        xx.SecaoTituloEleitoral = p.SecaoTituloEleitoral
-                        xx.NumeroCTPS = p.NumeroCTPS
-                        xx.SerieCTPS = p.SerieCTPS
-                        xx.DataEmissaoCTPS = p.DataEmissaoCTPS
-                        xx.DataDeposseCargoEfetivo = p.DataAdmissao
-                        ' A TipoInscricao of "1" puts the number in PIS, and "2" puts the same
-                        ' number in NIT below. Any other value leaves both empty.
-                        If p.TipoInscricao = "1" Then
-                            xx.PIS = p.PIS
-                        End If
-                        xx.SetorDepartamento = New Business.SecaoBusiness().GetSingle(p.Secao)
-                        ' DataAdmissao must have a value here, because .Value on an empty Nullable
-                        ' throws.
-                        xx.PortariaDePosseNoCargo = p.DataAdmissao.Value
-                        xx.EstadoCivil = p.EstadoCivil
-                        xx.TipoEntidade = audesp.TipoEntidade
-                        xx.TipoMovimento = p.TipoMovimento
-                        xx.Cargo = p.FUNCDESCR
-                        xx.Codigo = p.Codigo
-                        xx.NomePai = p.NomePai
-                        xx.NomeMae = p.NomeMae
-                        xx.Celular = "(" & p.DDDCelular & ")" & p.Celular
-                        xx.DataConcursoPublico = p.DataAdmissao
-                        xx.PortariaDataDePosseNoCargo = p.DataAdmissao
-                        xx.NumeroRegNascimento = p.NumeroRegNascimento
-                        xx.LivroRegNascimento = p.LivroRegNascimento
-                        xx.FolhaRegNascimento = p.FolhaRegNascimento
-                        xx.Naturalidade = p.Naturalidade
-                        xx.Nacionalidade = p.Nacionalidade
-
-
-                        ' Only these TIPMOVTO codes fill the retirement fields. Code 7 gets
-                        ' AposentadoriaRegra 2 and the rest get 0.
-                        If p.TIPMOVTO = 7 Or p.TIPMOVTO = 9 Or p.TIPMOVTO = 17 Or p.TIPMOVTO = 18 Or p.TIPMOVTO = 19 _
-                        Or p.TIPMOVTO = 21 Or p.TIPMOVTO = 23 Or p.TIPMOVTO = 24 Then
-                            xx.AposentadoriaData = p.DataAdmissao
-                            xx.AposentadoriaPortaria = 0
-                            xx.AposentadoriaValorBeneficioInicial = ""
-                            xx.ApontadoriaValorBeneficioAtual = ""
-                            If p.TIPMOVTO = 7 Then
-                                xx.AposentadoriaRegra = 2
-                            ElseIf p.TIPMOVTO = 9 Then
-                                xx.AposentadoriaRegra = 0
-                            ElseIf p.TIPMOVTO = 17 Then
-                                xx.AposentadoriaRegra = 0
-                            ElseIf p.TIPMOVTO = 18 Then
-                                xx.AposentadoriaRegra = 0
-                            ElseIf p.TIPMOVTO = 19 Then
-                                xx.AposentadoriaRegra = 0
-                            ElseIf p.TIPMOVTO = 21 Then
-                                xx.AposentadoriaRegra = 0
-                            ElseIf p.TIPMOVTO = 23 Then
-                                xx.AposentadoriaRegra = 0
-                            ElseIf p.TIPMOVTO = 24 Then
-                                xx.AposentadoriaRegra = 0
-                            End If
-                        End If
-                        ' Only TIPMOVTO 6 fills the pension fields.
-                        If p.TIPMOVTO = 6 Then
-                            xx.PensaoDataInicio = p.DataAdmissao
-                            xx.PensaoPortaria = ""
-                            xx.PensaoValorBeneficioInicial = ""
-                            xx.PensaoValorBeneficioAtual = ""
-                        End If
-                        xx.Numero = p.Numero
-                        xx.Complemento = p.Complemento
-                        xx.AposentadoriaPortariaData = p.DataAdmissao
-                        If p.TipoInscricao = "2" Then
-                            xx.NIT = p.PIS
-                        End If
-                        xx.Email = p.Email
-                        xx.Escolaridade = p.Escolaridade
-                        xx.PensaoPortariaData = p.DataAdmissao
-                        xx.DataExoneracao = Nothing
-                        xx.AbonoPermanenciaData = Nothing
-                        xx.AposentadoriaNumeroProcesso = ""
-                        xx.AposentadoriaNumeroArquivo = ""
-
                         xx.Status = 0
                         xx.StatusDescricao = EnumHelper.Status.Invalido.ToString
                         PessoasPrevList.Add(xx)
@@ -366,8 +365,8 @@ Public Class FourPrevForm
         End If
         'FIM pessoas
 
+        ContribuicoesPrevList.Clear()
         If contribuicoesCheckBox.Checked = True Then
-            ContribuicoesPrevList.Clear()
             Dim contribuicoes As New List(Of Business.ContribuicoesPrev)
 
             Dim mesInicio As Integer = mesInicioTextBox.Text
@@ -734,14 +733,11 @@ Public Class FourPrevForm
                 End If
 
             End If
-            ' This runs even when the run list was empty, so an empty contributions file is still
-            ' created.
-            gerado = GeraContribuicoes()
         End If
         'FIM contribuições
 
+        ComposicaoContribuicoesPrevList.Clear()
         If ComposicaoContribuicoesCheckBox.Checked = True Then
-            ComposicaoContribuicoesPrevList.Clear()
             Dim base As New List(Of Business.ComposicaoContribuicoesPrev)
 
             Dim mesInicio As Integer = mesInicioTextBox.Text
@@ -1117,6 +1113,11 @@ Public Class FourPrevForm
             End If
         End If
         'FIM composição contribuições
+        ' Both lists of this run are built by now, and mmaaaa.txt holds them both. It is written
+        ' even when they are empty.
+        If contribuicoesCheckBox.Checked = True Or ComposicaoContribuicoesCheckBox.Checked = True Then
+            gerado = GeraContribuicoes()
+        End If
 
         ProgressBarControl1.EditValue = 0
 

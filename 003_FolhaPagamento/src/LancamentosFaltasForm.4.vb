@@ -91,6 +91,7 @@ Partial Public Class LancamentosFaltasForm
                 Me.faltas = Me.faltasList.First
 
                 Me.Carregar(Me.faltas)
+                Me.operacao = OperacaoNet.Nenhum
                 Me.funcionarioButton.Enabled = True
                 Me.principalFrame2.Enabled = False
                 Me.Trava(EnumHelper.Botoes.Inicio)

@@ -49,28 +49,35 @@ Public Class TelasA3Tests
     End Sub
 
     <Fact>
-    Public Sub FourPrevGeraArquivoDeContribuicoes()
+    Public Sub FourPrevGeraOsTresLayoutsDoMesmoMovimento()
         Contexto(233, 2023, 5, 2)
-        Executar("INSERT INTO Movimento (CODEMP, CODFIRMA, ANO, MES, MOVTO, IDTipoCalculo, ENCERRADO) VALUES (233, 2, 2023, 5, 99, 10, 'N')",
+        Executar("INSERT INTO Movimento (CODEMP, CODFIRMA, ANO, MES, MOVTO, IDTipoCalculo, ENCERRADO) VALUES (233, 2, 2023, 5, 99, 10, 'S')",
                  "INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, CGC) VALUES (233, 2, 2023, 5, '11222333000181')",
-                 "INSERT INTO TbAudesp (CODEMP, CODFIRMA, TipoEntidade) VALUES (233, 2, '1')",
-                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, TIPOPREV, CGFUNCAO, TIPMOVTO, DTAADMISSAO) VALUES (233, 2, 2023, 5, 701, 1, 0, 2, 41, 1, '2010-03-01')",
-                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, NOME, CPF, DTNASC) VALUES (233, 2, 701, 'MARIA PREV', '11144477735', '1980-06-15')",
-                 "INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, VALVENDES) VALUES (233, 2, 2023, 5, 99, 701, 1, 1, 2500.50)",
-                 "INSERT INTO VALORES (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, BasePrev, Valor_Patro, VALOR_FUNC, valor_TXADM, TaxaAtuarial, BasePrevFunc) VALUES (233, 2, 2023, 5, 99, 701, 2500.50, 500, 275, 10, 5, 2500.50)")
+                 "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES) VALUES (233, 2, 2023, 5, 1, 'SALARIO'), (233, 2, 2023, 5, 2, 'QUINQUENIO')",
+                 "INSERT INTO TbAudesp (CODEMP, CODFIRMA, TipoEntidade) VALUES (233, 2, '1')")
+        For Each p In {New With {.Chapa = 701, .Nome = "MARIA PREV", .Sexo = "F", .Cpf = "11144477735"}, New With {.Chapa = 702, .Nome = "JOSE PREV", .Sexo = "M", .Cpf = "39053344705"}, New With {.Chapa = 703, .Nome = "ANA PREV", .Sexo = "F", .Cpf = "52998224725"}}
+            Executa("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, TIPOPREV, CGFUNCAO, TIPMOVTO, DTAADMISSAO) VALUES (233, 2, 2023, 5, @Chapa, 1, 0, 2, 41, 1, '2010-03-01')", p)
+            Executa("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, NOME, SEXO, ESTCIVIL, CPF, DTNASC) VALUES (233, 2, @Chapa, @Nome, @Sexo, 'S', @Cpf, '1980-06-15')", p)
+            Executa("INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, VALVENDES) VALUES (233, 2, 2023, 5, 99, @Chapa, 1, 1, 2400.50), (233, 2, 2023, 5, 99, @Chapa, 1, 2, 100)", p)
+            Executa("INSERT INTO VALORES (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, BasePrev, Valor_Patro, VALOR_FUNC, valor_TXADM, TaxaAtuarial, BasePrevFunc) VALUES (233, 2, 2023, 5, 99, @Chapa, 2500.50, 500, 275, 10, 5, 2500.50)", p)
+        Next
         Dim pasta = Path.Combine(Ambiente.Dados, "fourprev")
         Directory.CreateDirectory(pasta)
         Using f As New FourPrevForm
             Dialogos.Capturar(Sub() f.Show())
-            X(f, "pessoasCheckBox").Checked = False
-            X(f, "ComposicaoContribuicoesCheckBox").Checked = False
-            X(f, "contribuicoesCheckBox").Checked = True
+            For Each caixa In {"pessoasCheckBox", "contribuicoesCheckBox", "ComposicaoContribuicoesCheckBox"}
+                X(f, caixa).Checked = True
+            Next
             X(f, "destinoTextBox").Text = pasta
-            Assert.Contains("Arquivos Gerados com Sucesso!", Dialogos.Capturar(Sub() X(f, "gerarButton").PerformClick()))
+            Assert.Equal({"Arquivos Gerados com Sucesso!"}, Dialogos.Capturar(Sub() X(f, "gerarButton").PerformClick()).ToArray())
         End Using
-        Dim linha = File.ReadAllLines(Path.Combine(pasta, "mmaaaa.txt")).Single()
-        Assert.StartsWith("contribuicao;11222333000181;11144477735;15/06/1980;701;1;2023;5;1;10;", linha)
-        Assert.EndsWith(";2500,50;2500,50;500,00;10,00;5,00;2500,50;275,00;", linha)
+        Dim servidores = File.ReadAllLines(Path.Combine(pasta, "servidores.txt"))
+        Assert.Equal({";ANA PREV;2;1;", ";JOSE PREV;1;1;", ";MARIA PREV;2;1;"}, servidores.Select(Function(l) String.Join(";", l.Split(";"c).Take(4)) & ";").ToArray())
+        Dim linhas = File.ReadAllLines(Path.Combine(pasta, "mmaaaa.txt"))
+        Assert.Equal(3, linhas.TakeWhile(Function(l) l.StartsWith("contribuicao;")).Count())
+        Assert.Contains(linhas.Take(3), Function(l) l.StartsWith("contribuicao;11222333000181;11144477735;15/06/1980;701;1;2023;5;1;10;"))
+        Assert.Equal(6, linhas.Skip(3).Count(Function(l) l.StartsWith("composicaocontribuicao;11222333000181;")))
+        Assert.Equal(9, linhas.Length)
     End Sub
 
     <Fact>
