@@ -182,10 +182,8 @@ Public Class FourPrevForm
                 For Each p As Business.PessoasPrev In pessoas
                     Dim xx As New Business.PessoasPrev
                     Dim dados As Object = New Business.FourPrevBusiness().VerificaPessoasPrev(p.Codigo)
-                    ' A person is invalid (Status 0) when VerificaPessoasPrev returns nothing,
-                    ' when the result lacks name, sex, marital status or CPF, or when it has no
-                    ' birth date. Everyone gets their data copied here: the invalid people for the
-                    ' report of invalid records, the valid ones for servidores.txt.
+                    ' Everyone gets their data copied here: the invalid people for the report of
+                    ' invalid records, the valid ones for servidores.txt.
                     xx.Nome = p.Nome
                     xx.Endereco = p.Endereco
                     xx.Bairro = p.Bairro
@@ -288,6 +286,9 @@ Public Class FourPrevForm
                     xx.AposentadoriaNumeroProcesso = ""
                     xx.AposentadoriaNumeroArquivo = ""
 
+                    ' A person is invalid (Status 0) when VerificaPessoasPrev returns nothing,
+                    ' when the result lacks name, sex, marital status or CPF, or when it has no
+                    ' birth date.
                     If Not (dados IsNot Nothing AndAlso dados.NOME <> "" AndAlso dados.Sexo IsNot Nothing AndAlso dados.EstadoCivil IsNot Nothing AndAlso dados.CPF <> "") OrElse dados.DataNascimento Is Nothing Then
                         xx.Status = 0
                         xx.StatusDescricao = EnumHelper.Status.Invalido.ToString
