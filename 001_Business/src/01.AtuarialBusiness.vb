@@ -116,7 +116,7 @@ Partial Public Class AtuarialBusiness
                 "THEN " &
                     "7 " &
                 "ELSE " &
-                    "'' " &
+                    "NULL " &
                 "END AS TipoBeneficio, " &
                 "A7.CHAPA AS Matricula, " &
                 "A9.CPF, " &
@@ -319,7 +319,7 @@ Partial Public Class AtuarialBusiness
             Return list
         Catch ex As Exception
             ' Callers must handle Nothing, because no partial list is returned.
-            MsgBox(ex)
+            MsgBox(ex.Message)
             Return Nothing
         End Try
     End Function
@@ -328,7 +328,7 @@ Partial Public Class AtuarialBusiness
     ''' <summary>
     ''' Loads the pensioner records, which are movement types 6 and 10. Unlike the retiree query,
     ''' there is no VINCRAIS filter. sqlMes is inserted the same way as for retirees. Any exception
-    ''' returns Nothing without showing a message.
+    ''' is shown and returns Nothing.
     ''' </summary>
     Public Function GetPensionistas21(progressBar As DevExpress.XtraEditors.ProgressBarControl, sqlMes As String) As List(Of AtuarialPensionista)
         Try
@@ -557,6 +557,7 @@ Partial Public Class AtuarialBusiness
 
             Return list
         Catch ex As Exception
+            MsgBox(ex.Message)
             Return Nothing
         End Try
     End Function
@@ -668,6 +669,7 @@ Partial Public Class AtuarialBusiness
             ' Rows are returned exactly as the query mapped them.
             Return list
         Catch ex As Exception
+            MsgBox(ex.Message)
             Return Nothing
         End Try
     End Function
