@@ -25,9 +25,9 @@ Public Class AfastamentoBusiness
             With Me
 
                 ' Only a leave whose inicio..retorno range holds the month's last day matches, and
-                ' a null retorno never satisfies BETWEEN. With no ORDER BY, the row FirstOrDefault
+                ' a null retorno counts as still open. With no ORDER BY, the row FirstOrDefault
                 ' keeps is not fixed when several overlap.
-                Dim funcionarioAtual = (From a In banco.Query(Of Afastamento)("select a99.codemp as Empresa, a99.codfirma as Firma, a99.codigo, chapa as funcionario, digito as funcionarioDigito, inicio, retorno, SAL13, a99.Tipo, exclusao, CODMOT as CodigoMotivo, mot.Tipo as MotivoTipo, a99.Ferias, a99.ats as AdicionalTempoServico from afpai99 a99 left join motivoafast mot on a99.codmot = mot.codigo where a99.codemp = @empresa and a99.codfirma = @firma and a99.chapa = @funcionario and @ultimoDiaMes between a99.inicio and a99.retorno", New With {.empresa = [Shared].Empresa, .firma = [Shared].Firma, .funcionario = funcionario, .ultimoDiaMes = ultimoDiaMes})).FirstOrDefault()
+                Dim funcionarioAtual = (From a In banco.Query(Of Afastamento)("select a99.codemp as Empresa, a99.codfirma as Firma, a99.codigo, chapa as funcionario, digito as funcionarioDigito, inicio, retorno, SAL13, a99.Tipo, exclusao, CODMOT as CodigoMotivo, mot.Tipo as MotivoTipo, a99.Ferias, a99.ats as AdicionalTempoServico from afpai99 a99 left join motivoafast mot on a99.codmot = mot.codigo where a99.codemp = @empresa and a99.codfirma = @firma and a99.chapa = @funcionario and a99.inicio <= @ultimoDiaMes and (a99.retorno is null or @ultimoDiaMes <= a99.retorno)", New With {.empresa = [Shared].Empresa, .firma = [Shared].Firma, .funcionario = funcionario, .ultimoDiaMes = ultimoDiaMes})).FirstOrDefault()
 
                 Return funcionarioAtual
             End With
