@@ -117,15 +117,15 @@ Public Class AmbienteTrabalhoBusiness
     End Function
 
     ''' <summary>
-    ''' Returns the highest undeleted Codigo, or Nothing when there are none. Deleted codes still
-    ''' count in VeficaCodigo. If codes 1 to 5 exist and 5 is deleted, this returns 4, yet 5 is
-    ''' reported as taken.
+    ''' Returns the highest Codigo, deleted rows included, or Nothing when there are none. Deleted
+    ''' codes still count in VeficaCodigo. If codes 1 to 5 exist and 5 is deleted, this returns 5,
+    ''' matching what is reported as taken.
     ''' </summary>
     Public Function GeraCodigo() As Integer?
         Try
             With Me
 
-                Dim retorno = (From a In banco.Query(Of Integer?)("SELECT MAX(Codigo) FROM AmbienteTrabalho WHERE DELETADO IS NULL")).SingleOrDefault()
+                Dim retorno = (From a In banco.Query(Of Integer?)("SELECT MAX(Codigo) FROM AmbienteTrabalho")).SingleOrDefault()
 
                 Return retorno
             End With
@@ -143,9 +143,9 @@ Public Class AmbienteTrabalhoBusiness
         Try
             With Me
 
-                ' Stored as text in local time. The "/" in the pattern becomes the current
-                ' culture's date separator.
-                Dim time As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+                ' Sent as ISO 8601 text in local time, which the server reads the same under any
+                ' date format.
+                Dim time As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
                 Dim parametros As New DynamicParameters(ambiente)
                 parametros.Add("Usuario", [Shared].Usuario)
@@ -167,7 +167,7 @@ Public Class AmbienteTrabalhoBusiness
     Public Function Update(ambiente As AmbienteTrabalho) As Boolean
         Try
             With Me
-                Dim time As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+                Dim time As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
                 Dim parametros As New DynamicParameters(ambiente)
                 parametros.Add("Usuario", [Shared].Usuario)
