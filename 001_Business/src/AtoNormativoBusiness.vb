@@ -327,9 +327,9 @@ Public Class AtoNormativoBusiness
 #Region "Delete"
     Public Function Delete(ByVal atoNormativo As AtoNormativo) As Boolean
         Try
-            ' Unlike Update, this matches on number, year and type rather than ID, so every row
-            ' sharing that combination in the company and firm is removed.
-            banco.Execute("DELETE FROM AtosNormativo WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND Numero = @numero AND ANO = @ANO AND TIPO = @TIPO", atoNormativo)
+            ' Like Update, this matches on ID within the company and firm, along with number, year
+            ' and type, so only that one row is removed.
+            banco.Execute("DELETE FROM AtosNormativo WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND Numero = @numero AND ANO = @ANO AND TIPO = @TIPO AND ID = @ID", atoNormativo)
             Delete = True
         Catch ex As Exception
             Delete = False
