@@ -59,7 +59,7 @@ Partial Public Class AtuarialBusiness
                                 & "CASE WHEN ( T.Previdencia = 1 OR T.Previdencia = 2 OR T.Previdencia = 3 ) THEN 1 ELSE 2 END AS Previdencia2, " _
                                 & "CASE WHEN T.Previdencia IS NULL THEN 0 WHEN T.Previdencia IN (1, 2) THEN DATEDIFF(dd, T.DTINI, T.DTFIM) ELSE 0 END AS TempoContribuicaoAntRGPS, " _
                                 & "CASE WHEN T.Previdencia IS NULL THEN 0 WHEN T.Previdencia = 3 THEN DATEDIFF(dd, T.DTINI, T.DTFIM) ELSE 0 END AS TempoContribuicaoAntRPPS1, " _
-                                & "T.CNPJ AS CNPJEnteFederativoRPPS1, " _
+                                & "T.CNPJ AS CNPJEnteFederativoRPPS1, T.DTINI, T.DTFIM, " _
                                 & "CASE a7.inss WHEN 4 THEN 1 ELSE 2 END AS AbonoPermanencia, " _
                                 & "'' AS InicioAbonoPermanencia, " _
                                 & "2 AS PrevidenciaComplementar, " _
@@ -143,7 +143,7 @@ Partial Public Class AtuarialBusiness
                     item.DataNascimentoConjuge = Convert.ToDateTime(item.DataNascimentoConjuge).ToShortDateString()
                 End If
                 ' CondicaoConjuge defaults to 1 when nothing was loaded.
-                If item.CondicaoConjuge Is Nothing Then
+                If item.CondicaoConjuge Is Nothing OrElse item.CondicaoConjuge = "" Then
                     item.CondicaoConjuge = 1
                 End If
 
@@ -291,7 +291,7 @@ Partial Public Class AtuarialBusiness
             Next
             GetSeguradosAtivos20 = Lista
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
             Return Nothing
         End Try
 
