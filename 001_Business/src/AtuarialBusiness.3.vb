@@ -22,7 +22,7 @@ Partial Public Class AtuarialBusiness
                 "CASE A.TipoEntidade WHEN 3 THEN 2 ELSE 1 END AS Tipo, " & _
                 "4 AS PopulacaoCobertaA, " & _
                 "CASE A6.TipoCargo WHEN 2 THEN 2 ELSE 7 END AS EspecificacaoTipoCargoB, " & _
-                "CASE A7.TIPMOVTO WHEN 9 THEN 6 WHEN 17 THEN 4 WHEN 18 THEN 2 WHEN 19 THEN 1 WHEN 21 THEN 3 WHEN 23 THEN 5 WHEN 24 THEN 7 ELSE '' END AS TipoBeneficio, " & _
+                "CASE A7.TIPMOVTO WHEN 9 THEN 6 WHEN 17 THEN 4 WHEN 18 THEN 2 WHEN 19 THEN 1 WHEN 21 THEN 3 WHEN 23 THEN 5 WHEN 24 THEN 7 ELSE NULL END AS TipoBeneficio, " & _
                 "A7.CHAPA AS Matricula, " & _
                 "A9.CPF, " & _
                 "A9.PIS AS PISPASEP, " & _
@@ -167,9 +167,8 @@ Partial Public Class AtuarialBusiness
                     If aposentado.DataNascimentoDependenteD1 = "" Then
 
 
-                        ' If a dependent has no birth date, .Value throws. The Catch then ends the
-                        ' whole run and returns Nothing for every member.
-                        aposentado.DataNascimentoDependenteD1 = dependente.DataNascimento.Value
+                        ' If a dependent has no birth date, the slot gets an empty date.
+                        aposentado.DataNascimentoDependenteD1 = If(dependente.DataNascimento.HasValue, CStr(dependente.DataNascimento.Value), "")
                         aposentado.CondicaoDependenteD1 = IIf(dependente.Deficiente = "S", 2, 1)
 
                         ' Order matters: the disabled check for types 3 and 4 runs before the
@@ -208,7 +207,7 @@ Partial Public Class AtuarialBusiness
                     ElseIf aposentado.DataNascimentoDependenteD2 = "" Then
 
 
-                        aposentado.DataNascimentoDependenteD2 = dependente.DataNascimento.Value
+                        aposentado.DataNascimentoDependenteD2 = If(dependente.DataNascimento.HasValue, CStr(dependente.DataNascimento.Value), "")
                         aposentado.CondicaoDependenteD2 = IIf(dependente.Deficiente = "S", 2, 1)
 
                         If dependente.TipoDependente = 1 Or dependente.TipoDependente = 2 Then
@@ -244,7 +243,7 @@ Partial Public Class AtuarialBusiness
                     ElseIf aposentado.DataNascimentoDependenteD3 = "" Then
 
 
-                        aposentado.DataNascimentoDependenteD3 = dependente.DataNascimento.Value
+                        aposentado.DataNascimentoDependenteD3 = If(dependente.DataNascimento.HasValue, CStr(dependente.DataNascimento.Value), "")
                         aposentado.CondicaoDependenteD3 = IIf(dependente.Deficiente = "S", 2, 1)
 
                         If dependente.TipoDependente = 1 Or dependente.TipoDependente = 2 Then
@@ -279,7 +278,7 @@ Partial Public Class AtuarialBusiness
 
                     ElseIf aposentado.DataNascimentoDependenteD4 = "" Then
 
-                        aposentado.DataNascimentoDependenteD4 = dependente.DataNascimento.Value
+                        aposentado.DataNascimentoDependenteD4 = If(dependente.DataNascimento.HasValue, CStr(dependente.DataNascimento.Value), "")
                         aposentado.CondicaoDependenteD4 = IIf(dependente.Deficiente = "S", 2, 1)
 
                         If dependente.TipoDependente = 1 Or dependente.TipoDependente = 2 Then
@@ -332,7 +331,7 @@ Partial Public Class AtuarialBusiness
         Catch ex As Exception
             ' Any failure shows the exception and returns Nothing instead of a partial list, so
             ' callers must check for Nothing.
-            MsgBox(ex)
+            MsgBox(ex.Message)
             Return Nothing
         End Try
     End Function
@@ -516,8 +515,9 @@ Partial Public Class AtuarialBusiness
             Return result
 
         Catch ex As Exception
-            ' Unlike GetAposentados20, a failure here shows no message. The caller only gets
+            ' Like GetAposentados20, a failure here shows the exception and the caller gets
             ' Nothing.
+            MsgBox(ex.Message)
             Return Nothing
         End Try
     End Function
