@@ -63,7 +63,7 @@ Partial Public Class AtuarialBusiness
                                                 " THEN DATEDIFF(dd, T.DTINI, T.DTFIM) ELSE 0 END AS TempoContribuicaoAntRGPS," & _
                                                 " CASE WHEN T.Previdencia IS NULL THEN 0 WHEN T.Previdencia = 3" & _
                                                 " THEN DATEDIFF(dd, T.DTINI, T.DTFIM) ELSE 0 END AS TempoContribuicaoAntRPPS," & _
-                                                " T.CNPJ AS CNPJEnteFederativoRPPS," & _
+                                                " T.CNPJ AS CNPJEnteFederativoRPPS, T.DTINI, T.DTFIM," & _
                                                 " CASE a7.inss WHEN 4 THEN 1 ELSE 2 END AS AbonoPermanencia," & _
                                                 " '' AS InicioAbonoPermanencia, 2 AS PrevidenciaComplementar," & _
                                                 " A1.TetoConstitucional, TA.nomeConj AS NomeConjuge," & _
@@ -149,8 +149,8 @@ Partial Public Class AtuarialBusiness
                 If dic.DataSituacaoAtual <> "" Then dic.DataSituacaoAtual = Convert.ToDateTime(dic.DataSituacaoAtual).ToShortDateString
                 If dic.DataIngressoEnte <> "" Then dic.DataIngressoEnte = Convert.ToDateTime(dic.DataIngressoEnte).ToShortDateString
                 If dic.DataNascimentoConjuge <> "" Then dic.DataNascimentoConjuge = Convert.ToDateTime(dic.DataNascimentoConjuge).ToShortDateString
-                ' A spouse condition that comes back as Nothing defaults to 1.
-                If dic.CondicaoConjuge Is Nothing Then dic.CondicaoConjuge = 1
+                ' A spouse condition that comes back empty or as Nothing defaults to 1.
+                If dic.CondicaoConjuge Is Nothing OrElse dic.CondicaoConjuge = "" Then dic.CondicaoConjuge = 1
 
                 dic.RemuneracaoMensal = New CalculoBusiness().RemuneracaoMensalAtuarial(dic.Matricula)
                 ' A result of "-1" is written as "0,00", with a comma decimal, so the report never
@@ -168,13 +168,12 @@ Partial Public Class AtuarialBusiness
                 ' NumeroDependentes counts every dependent, but only the first four fill the D1 to
                 ' D4 slots, so the count can exceed 4. A slot is free while its date is "" or
                 ' Nothing, because VB string comparison treats Nothing as equal to "". A dependent
-                ' with no birth date makes .Value throw, which ends the whole method through the
-                ' Catch.
+                ' with no birth date leaves its slot's date empty.
                 Dim dependentes = New DependenteBusiness().List(dic.Matricula, 0)
                 dic.NumeroDependentes = dependentes.Count
                 For Each depend As Dependente In dependentes
                     If dic.DataNascimentoDependenteD1 = "" Then
-                        dic.DataNascimentoDependenteD1 = depend.DataNascimento.Value
+                        dic.DataNascimentoDependenteD1 = If(depend.DataNascimento.HasValue, CStr(depend.DataNascimento.Value), "")
                         dic.CondicaoDependenteD1 = IIf(depend.Deficiente = "S", 2, 1)
 
                         ' With the deficiency flag at "S", type 3 or 4 maps to 3. Type 4 without
@@ -197,8 +196,8 @@ Partial Public Class AtuarialBusiness
                         End If
 
                     ElseIf dic.DataNascimentoDependenteD2 = "" Then
-                        dic.DataNascimentoDependenteD2 = depend.DataNascimento.Value
-                        dic.CondicaoDependenteD2 = IIf(depend.Deficiente = "N", 2, 1)
+                        dic.DataNascimentoDependenteD2 = If(depend.DataNascimento.HasValue, CStr(depend.DataNascimento.Value), "")
+                        dic.CondicaoDependenteD2 = IIf(depend.Deficiente = "S", 2, 1)
                         If depend.TipoDependente = 1 Or depend.TipoDependente = 2 Then
                             dic.TipoDependenciaD2 = 1
                         ElseIf (depend.TipoDependente = 3 Or depend.TipoDependente = 4) And depend.Deficiente = "S" Then
@@ -216,8 +215,8 @@ Partial Public Class AtuarialBusiness
                         End If
 
                     ElseIf dic.DataNascimentoDependenteD3 = "" Then
-                        dic.DataNascimentoDependenteD3 = depend.DataNascimento.Value
-                        dic.CondicaoDependenteD3 = IIf(depend.Deficiente = "N", 2, 1)
+                        dic.DataNascimentoDependenteD3 = If(depend.DataNascimento.HasValue, CStr(depend.DataNascimento.Value), "")
+                        dic.CondicaoDependenteD3 = IIf(depend.Deficiente = "S", 2, 1)
                         If depend.TipoDependente = 1 Or depend.TipoDependente = 2 Then
                             dic.TipoDependenciaD3 = 1
                         ElseIf (depend.TipoDependente = 3 Or depend.TipoDependente = 4) And depend.Deficiente = "S" Then
@@ -235,8 +234,8 @@ Partial Public Class AtuarialBusiness
                         End If
 
                     ElseIf dic.DataNascimentoDependenteD4 = "" Then
-                        dic.DataNascimentoDependenteD4 = depend.DataNascimento.Value
-                        dic.CondicaoDependenteD4 = IIf(depend.Deficiente = "N", 2, 1)
+                        dic.DataNascimentoDependenteD4 = If(depend.DataNascimento.HasValue, CStr(depend.DataNascimento.Value), "")
+                        dic.CondicaoDependenteD4 = IIf(depend.Deficiente = "S", 2, 1)
                         If depend.TipoDependente = 1 Or depend.TipoDependente = 2 Then
                             dic.TipoDependenciaD4 = 1
                         ElseIf (depend.TipoDependente = 3 Or depend.TipoDependente = 4) And depend.Deficiente = "S" Then
@@ -277,7 +276,7 @@ Partial Public Class AtuarialBusiness
         Catch ex As Exception
             ' Any failure, in the query or in any single record, discards all results. The bar
             ' stays where it stopped and the caller receives Nothing.
-            MsgBox(ex)
+            MsgBox(ex.Message)
             Return Nothing
         End Try
 
