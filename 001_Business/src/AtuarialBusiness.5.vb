@@ -29,7 +29,7 @@ Partial Public Class AtuarialBusiness
                                            " CASE A.TipoEntidade WHEN 3 THEN 2 ELSE 1 END AS Tipo," & ' Tipo de Servidor 1- Administracao Direta, 2 - Autarquias
                                            " 4 AS PopulacaoCobertaA," & ' Tag Fixa de Populacao Coberta
                                            " CASE A6.TipoCargo WHEN 2 THEN 2 ELSE 7 END AS EspecificacaoTipoCargoB," & ' Especificacao do cargo
-                                           " CASE A7.TIPMOVTO WHEN 9 THEN 6 WHEN 17 THEN 4 WHEN 18 THEN 2 WHEN 19 THEN 1 WHEN 21 THEN 3 WHEN 23 THEN 5 WHEN 24 THEN 7 ELSE '' END AS TipoBeneficio," &
+                                           " CASE A7.TIPMOVTO WHEN 9 THEN 6 WHEN 17 THEN 4 WHEN 18 THEN 2 WHEN 19 THEN 1 WHEN 21 THEN 3 WHEN 23 THEN 5 WHEN 24 THEN 7 ELSE NULL END AS TipoBeneficio," &
                                            " A7.CHAPA AS Matricula," & ' Matricula do Servidor a Informar neste movimento
                                            " A9.CPF," & ' CPF do Servidor
                                            " A9.PIS AS PISPASEP," & ' PIS do Servidor
@@ -263,7 +263,7 @@ Partial Public Class AtuarialBusiness
         Catch ex As Exception
             ' On any failure the error is shown and the caller receives Nothing instead of a list,
             ' so the caller must check for Nothing.
-            MsgBox(ex)
+            MsgBox(ex.Message)
             Return Nothing
         End Try
 
@@ -447,7 +447,9 @@ Partial Public Class AtuarialBusiness
             Return resultado
 
         Catch ex As Exception
-            ' Any failure returns Nothing without a message, so the caller must check for Nothing.
+            ' On any failure the error is shown and the caller receives Nothing instead of a list,
+            ' so the caller must check for Nothing.
+            MsgBox(ex.Message)
             Return Nothing
         End Try
 
@@ -484,6 +486,7 @@ Partial Public Class AtuarialBusiness
             Return resultado
 
         Catch ex As Exception
+            MsgBox(ex.Message)
             Return Nothing
         End Try
 
