@@ -92,7 +92,7 @@ Public Class AuxilioDoencaBusiness
     End Function
 
     ''' <summary>
-    ''' A null year falls back to [Shared].Ano. The month filter still uses the current Mes.
+    ''' A null year falls back to [Shared].Ano. No month filter is applied, so every month of that year is returned.
     ''' </summary>
     Public Function GetCalcularAnual(funcionario As Integer, Optional item As Integer? = Nothing, Optional Ano As Integer? = Nothing) As List(Of AuxilioDoenca)
 
@@ -100,9 +100,9 @@ Public Class AuxilioDoencaBusiness
             If Ano Is Nothing Then Ano = [Shared].Ano
 
             If item Is Nothing Then
-                Return banco.Query(Of AuxilioDoenca)("select Ano, Mes, codvendes as Item, valvendes as Valor, hvendes as Horas, movto as Movimento from tbAuxilioDoenca_calcular where Codemp = @Empresa and codfirma = @Firma and ano = @Ano and mes = @Mes and movto = @Movimento and chapa = @Funcionario", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes, .Movimento = Movimento, .Funcionario = funcionario}).ToList
+                Return banco.Query(Of AuxilioDoenca)("select Ano, Mes, codvendes as Item, valvendes as Valor, hvendes as Horas, movto as Movimento from tbAuxilioDoenca_calcular where Codemp = @Empresa and codfirma = @Firma and ano = @Ano and movto = @Movimento and chapa = @Funcionario", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes, .Movimento = Movimento, .Funcionario = funcionario}).ToList
             Else
-                Return banco.Query(Of AuxilioDoenca)("select Ano, Mes, codvendes as Item, valvendes as Valor, hvendes as Horas, movto as Movimento from tbAuxilioDoenca_calcular where Codemp = @Empresa and codfirma = @Firma and ano = @Ano and mes = @Mes and movto = @Movimento and chapa = @Funcionario and codvendes = @Item", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes, .Movimento = Movimento, .Funcionario = funcionario, .Item = item}).ToList
+                Return banco.Query(Of AuxilioDoenca)("select Ano, Mes, codvendes as Item, valvendes as Valor, hvendes as Horas, movto as Movimento from tbAuxilioDoenca_calcular where Codemp = @Empresa and codfirma = @Firma and ano = @Ano and movto = @Movimento and chapa = @Funcionario and codvendes = @Item", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes, .Movimento = Movimento, .Funcionario = funcionario, .Item = item}).ToList
             End If
 
         Catch ex As Exception
