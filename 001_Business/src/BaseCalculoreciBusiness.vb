@@ -55,7 +55,7 @@ Public Class BaseCalculoreciBusiness
             Dim result As BaseCalculo
             ' FirstOrDefault returns Nothing when the item has no base row, and only the first row
             ' when there are several.
-            result = banco.Query(Of BaseCalculo)("SELECT A50.ITEM, A3.DESRES " &
+            result = banco.Query(Of BaseCalculo)("SELECT A50.ITEM AS ItemBase, A3.DESRES AS DescricaoItem " &
                                                  "FROM AFPAI50 A50 " &
                                                  "INNER JOIN AFPAI03 A3 ON A3.CODEMP = A50.CODEMP AND A3.CODFIRMA = A50.CODFIRMA AND A3.ANO = A50.ANO AND A3.MES = A50.MES AND A3.CODVENDES = A50.ITEM " &
                                                  "WHERE A50.CODEMP = @Empresa AND A50.CODFIRMA = @Firma AND A50.ANO = @Ano AND A50.MES = @Mes AND A50.CODVENDES = @Item",
