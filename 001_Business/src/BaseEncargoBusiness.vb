@@ -160,7 +160,7 @@ Public Class BaseEncargoBusiness : Inherits Connection
         Try
             ' Counts rows in the current year and month with this badge and digit. A count above
             ' zero means the pair is already there.
-            Dim item As Integer = banco.Query(Of Integer)("SELECT COUNT (*) FROM BaseEncargos WHERE chapa = @chapa AND digito = @digito AND mes = @mes AND ano = @ano", New With {Key .ano = [Shared].Ano, Key .mes = [Shared].Mes, Key .chapa = chapa, Key .digito = digito}).FirstOrDefault
+            Dim item As Integer = banco.Query(Of Integer)("SELECT COUNT (*) FROM BaseEncargos WHERE CODEMP = @EMPRESA AND CODFIRMA = @FIRMA AND chapa = @chapa AND digito = @digito AND mes = @mes AND ano = @ano", New With {Key .empresa = [Shared].Empresa, Key .firma = [Shared].Firma, Key .ano = [Shared].Ano, Key .mes = [Shared].Mes, Key .chapa = chapa, Key .digito = digito}).FirstOrDefault
             Return item
         Catch ex As Exception
             ' On failure this returns 10 instead of a count, which callers see as non-zero.
