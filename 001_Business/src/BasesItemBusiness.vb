@@ -219,10 +219,9 @@ Public Class BasesItemBusiness
     ''' </summary>
     Public Function InserirBasesItem(idmovimento As Integer, chapa As Integer, ItemCodigo As Integer, Itembase As Integer, Horas As Decimal, Valor As Decimal) As Boolean
         Try
-            ' DataHora is built from the local clock as text. In a custom format string, "/" and
-            ' ":" become the current culture's date and time separators, so the stored text
-            ' follows the machine's regional settings.
-            Dim DataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' DataHora is built from the local clock as text. The invariant culture keeps "/" and
+            ' ":" as written, so the stored text does not follow the machine's regional settings.
+            Dim DataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
             ' Year and month come from the inherited members, not from parameters. The anonymous
             ' type's member names must match the @ names in the SQL.
             Dim therapis = banco.Execute("INSERT INTO BasesItem ( Codemp, Codfirma, Ano, Mes, Chapa, IdMovimento, CodVendes, BaseItem, BaseHoras, BaseValor, Maquina, Usuario, Datahora ) " & _
