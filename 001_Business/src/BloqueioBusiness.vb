@@ -18,8 +18,8 @@ Public Class BloqueioBusiness
     End Function
 
     ''' <summary>
-    ''' A result of 0 means the item is not blocked for the function. An error also returns 0,
-    ''' because Nothing becomes 0 as an Integer.
+    ''' A result of 0 means the item is not blocked for the function. An error returns 1,
+    ''' so the item is treated as blocked.
     ''' </summary>
     Public Function VerificaBloqueioFuncao(item As Integer, funcao As Integer) As Integer
         Try
@@ -27,7 +27,7 @@ Public Class BloqueioBusiness
             Return bloqueio
         Catch ex As Exception
             MsgBox("Erro ao verificar bloqueio do item na função!", 16)
-            Return Nothing
+            Return 1
         End Try
     End Function
 End Class
