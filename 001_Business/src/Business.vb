@@ -34,6 +34,7 @@ Public Class FeriadoBusiness
             Dim lista As List(Of Feriado) = banco.Query(Of Feriado)(sql, New With {.empresa = Empresa, .firma = Firma}).ToList
             Return lista
         Catch ex As Exception
+            MsgBox("Erro ao Listar o registro!", MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
@@ -47,7 +48,7 @@ Public Class FeriadoBusiness
     End Function
     Public Function Update(ByVal feriado As Feriado) As Boolean
         Try
-            banco.Execute("UPDATE FERIADO SET DESCRICAO = @DESCRICAO WHERE DATAFERIADO = @DATAFERIADO", feriado)
+            banco.Execute("UPDATE FERIADO SET DESCRICAO = @DESCRICAO WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND DATAFERIADO = @DATAFERIADO", feriado)
             Return True
         Catch ex As Exception
             Return False
@@ -55,7 +56,7 @@ Public Class FeriadoBusiness
     End Function
     Public Function Delete(ByVal feriado As Feriado) As Boolean
         Try
-            banco.Execute("DELETE FROM FERIADO WHERE DATAFERIADO = @DATAFERIADO", feriado)
+            banco.Execute("DELETE FROM FERIADO WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND DATAFERIADO = @DATAFERIADO", feriado)
             Return True
         Catch ex As Exception
             Return False
