@@ -16,6 +16,7 @@ Public Class CATAgentesCausadoresBusiness
 
             Return listaCAT
         Catch ex As Exception
+            MsgBox("Erro ao Listar o registro!", vbInformation)
             Return Nothing
         End Try
     End Function
@@ -57,7 +58,7 @@ Public Class CATAgentesCausadoresBusiness
     Public Function Insert(ByVal dados As CATAgentesCausadores) As Boolean
         Try
             ' The stamp here has no time part, unlike the career legislation stamps.
-            Dim datahora = Now.ToString("yyyy-MM-dd")
+            Dim datahora = Now.ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(dados)
             parametros.Add("MaquinaAtual", System.Environment.MachineName)
             parametros.Add("UsuarioAtual", [Shared].Usuario)
@@ -78,7 +79,7 @@ Public Class CATAgentesCausadoresBusiness
     ''' </summary>
     Public Function Update(ByVal dados As CATAgentesCausadores) As Boolean
         Try
-            Dim datahora = Now.ToString("yyyy-MM-dd")
+            Dim datahora = Now.ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(dados)
             parametros.Add("MaquinaAtual", System.Environment.MachineName)
             parametros.Add("UsuarioAtual", [Shared].Usuario)
@@ -94,7 +95,7 @@ Public Class CATAgentesCausadoresBusiness
 
     Public Function Delete(ByVal dados As CATAgentesCausadores) As Boolean
         Try
-            Dim datahora = Now.ToString("yyyy-MM-dd")
+            Dim datahora = Now.ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(dados)
             parametros.Add("MaquinaAtual", System.Environment.MachineName)
             parametros.Add("UsuarioAtual", [Shared].Usuario)
