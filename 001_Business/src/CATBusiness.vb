@@ -144,7 +144,11 @@ Public Class CATBusiness
     Function List() As List(Of CAT)
         Try
             Dim lista As List(Of CAT) = banco.Query(Of CAT)("SELECT C.Codigo, CONVERT (VARCHAR(10), C.Acidentado) + ' - ' + A9.NOME AS Acidentado FROM CAT C " &
-                                                           "INNER JOIN AFPAI09 A9 ON C.Acidentado = A9.CHAPA AND C.CODEMP = A9.CODEMP AND C.CodFirma = A9.CODFIRMA").ToList
+                                                           "INNER JOIN AFPAI09 A9 ON C.Acidentado = A9.CHAPA AND C.CODEMP = A9.CODEMP AND C.CodFirma = A9.CODFIRMA " &
+                                                           "WHERE C.CODEMP = @Empresa " &
+                                                           "AND C.CODFIRMA = @Firma",
+                                                           New With {Key .Empresa = [Shared].Empresa,
+                                                                     Key .Firma = [Shared].Firma}).ToList
             Return lista
         Catch ex As Exception
             Return Nothing
@@ -293,7 +297,8 @@ Public Class CATBusiness
 
     ''' <summary>
     ''' CODEMP and CodFirma are overwritten with the current session values. The target row is
-    ''' picked by registros.Codigo, which itself is never changed. A failure returns False without a
+    ''' picked by registros.Codigo within the current company and firm, and Codigo itself is never
+    ''' changed. A failure returns False without a
     ''' message.
     ''' </summary>
     Function Update(registros As CAT) As Boolean
@@ -349,7 +354,9 @@ Public Class CATBusiness
                           "DescLogradouro = @DescLogradouro, " &
                           "NFLograd = @NFLograd, " &
                           "CodPostal = @CodPostal " &
-                          "WHERE Codigo = @Codigo", registros)
+                          "WHERE Codigo = @Codigo " &
+                          "AND CODEMP = '" & [Shared].Empresa & "' " &
+                          "AND CodFirma = '" & [Shared].Firma & "'", registros)
             Return True
         Catch ex As Exception
             Return False
@@ -362,7 +369,9 @@ Public Class CATBusiness
     ''' </summary>
     Function Delete(codigo As CAT)
         Try
-            banco.Execute("DELETE FROM CAT WHERE codigo = @Codigo", codigo)
+            banco.Execute("DELETE FROM CAT WHERE codigo = @Codigo " &
+                          "AND CODEMP = '" & [Shared].Empresa & "' " &
+                          "AND CodFirma = '" & [Shared].Firma & "'", codigo)
             Return True
         Catch ex As Exception
             Return False
