@@ -44,7 +44,7 @@ Public Class CBOBusiness
         Try
             ' SingleOrDefault throws when more than one row matches, and the catch then returns
             ' "", the same as a failure.
-            Dim descricao As String = banco.Query(Of String)("SELECT DESCRICAO FROM [FolhaAuxiliar].[dbo].CBO WHERE CODIGO = @CODIGO AND (TIPO = 'Ocupação' OR TIPO = 'Familia') ", New With {.CODIGO = codigo}).SingleOrDefault()
+            Dim descricao As String = banco.Query(Of String)("SELECT DESCRICAO FROM [FolhaAuxiliar].[dbo].CBO WHERE CODIGO = @CODIGO AND (TIPO = 'Ocupação' OR TIPO = 'Família') ", New With {.CODIGO = codigo}).SingleOrDefault()
             Return descricao
 
         Catch ex As Exception
