@@ -93,7 +93,7 @@ Public Class CIPAAcaoBusiness
 
         Try
 
-            Dim sql As String = "SELECT CIPA_Acoes.CODIGO as Codigo, CIPA_Acoes.DESCRICAO as Descricao, CIPA_Acoes.Tipo as Tipo, CIPA_Acoes.DATA_PREVISTA as DataPrevista, CIPA_Acoes.OBSERVACOES as Observacoes, CIPA_Acoes.DATA_REALIZACAO as DataRealizacao, CIPA_Acoes.CONCLUSAO_RESUMIDA as ConclusaoResumida FROM CIPA_Acoes where CIPA_Acoes.CODEMP = @CodEmp and CIPA_Acoes .CODFIRMA = @CodFirma and CIPA_Acoes.CIPA = @Cipa"
+            Dim sql As String = "SELECT CIPA_Acoes.CODIGO as Codigo, CIPA_Acoes.DESCRICAO as Descricao, CIPA_Acoes.Tipo as Tipo, CIPA_Acoes.DATA_PREVISTA as DataPrevista, CIPA_Acoes.OBSERVACOES as Observacoes, CIPA_Acoes.DATA_REALIZACAO as DataRealizacao, CIPA_Acoes.CONCLUSAO_RESUMIDA as ConclusaoResumida, CIPA_Acoes.DOCUMENTO as Documento FROM CIPA_Acoes where CIPA_Acoes.CODEMP = @CodEmp and CIPA_Acoes .CODFIRMA = @CodFirma and CIPA_Acoes.CIPA = @Cipa"
 
             Dim Resultado = banco.Query(Of CIPAAcao)(sql, New With {.codemp = [Shared].Empresa, .codFirma = [Shared].Firma, .cipa = IDCipa}).ToList
             Return Resultado
