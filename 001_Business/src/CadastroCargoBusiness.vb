@@ -3,8 +3,7 @@ Imports Dapper
 Public Class CadastroCargoBusiness
     Inherits Connection
     ''' <summary>
-    ''' On error this returns Nothing without showing a message, so a failure looks the same as an
-    ''' empty table.
+    ''' On error this shows a message and returns Nothing.
     ''' </summary>
     Public Function GetLast() As CadastroCargo
         Try
@@ -14,7 +13,7 @@ Public Class CadastroCargoBusiness
                 .codFirma = Business.Shared.Firma}).FirstOrDefault
             Return cadastroCargo
         Catch ex As Exception
-            
+            MsgBox("Erro ao carregar o ultimo registro!", vbCritical)
             Return Nothing
         Finally
 
@@ -138,7 +137,7 @@ Public Class CadastroCargoBusiness
         Try
             ' The inner join drops any cargo row that has no AFPAI06 description for the current
             ' Shared.Ano and Shared.Mes. DescricaoFuncao is filled through the column alias.
-            Dim sql = "SELECT CADCARGO.*, AFPAI06.DESCRICAO as DescricaoFuncao FROM CADCARGO INNER JOIN AFPAI06 ON CADCARGO.CODEMP = AFPAI06.CODEMP AND CADCARGO.CODFIRMA = AFPAI06.CODFIRMA AND CADCARGO.FUNCAO = AFPAI06.CODFUN AND AFPAI06.ANO = @ANO AND AFPAI06.MES = @MES order by ID asc"
+            Dim sql = "SELECT CADCARGO.*, AFPAI06.DESCRICAO as DescricaoFuncao FROM CADCARGO INNER JOIN AFPAI06 ON CADCARGO.CODEMP = AFPAI06.CODEMP AND CADCARGO.CODFIRMA = AFPAI06.CODFIRMA AND CADCARGO.FUNCAO = AFPAI06.CODFUN AND AFPAI06.ANO = @ANO AND AFPAI06.MES = @MES WHERE CADCARGO.CODEMP = @CODEMP AND CADCARGO.CODFIRMA = @CODFIRMA order by ID asc"
             Dim pesquisa = banco.Query(Of CadastroCargo)(sql, New With {
                                 .CODEMP = Business.Shared.Empresa,
                                 .CodFirma = Business.Shared.Firma,
