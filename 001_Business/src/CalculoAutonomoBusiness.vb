@@ -161,7 +161,7 @@ Public Class CalculoAutonomoBusiness
 
     Public Function Update(ByVal autonomo As Model.CalculoAutonomo) As Boolean
         Try
-            banco.Execute("UPDATE AFPAI07A SET CHAPA = @Codigo, DIGITO = DIGITO, NOME = @NOME, DATA = @DATA, CATEGORIA = @CATEGORIA, CodCateg = @CodCateg, OCORRENCIA = @OCORRENCIA, RENDIMENTO = @RENDIMENTO, INSS = @INSS, INSSP = @INSSP, LIQUIDO = @LIQUIDO, DESCRICAO = @DESCRICAO, IRRF = @IRRF, iss = @iss WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND ANO = " & [Shared].Ano & " AND MES = " & [Shared].Mes & " AND CHAPA = @Codigo", autonomo)
+            banco.Execute("UPDATE AFPAI07A SET CHAPA = @Codigo, DIGITO = @DIGITO, NOME = @NOME, DATA = @DATA, CATEGORIA = @CATEGORIA, CodCateg = @CodCateg, OCORRENCIA = @OCORRENCIA, RENDIMENTO = @RENDIMENTO, INSS = @INSS, INSSP = @INSSP, LIQUIDO = @LIQUIDO, DESCRICAO = @DESCRICAO, IRRF = @IRRF, iss = @iss WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND ANO = " & [Shared].Ano & " AND MES = " & [Shared].Mes & " AND CHAPA = @Codigo", autonomo)
             Return True
         Catch ex As Exception
             Return False
@@ -170,10 +170,15 @@ Public Class CalculoAutonomoBusiness
 
     Public Function GravaCalculoAutonomo(ByVal codigo As Integer, ByVal rendimentoTextBox As String, ByVal funcionalTextBox As String, ByVal IRRFTextBox As String, ByVal ISSTextBox As String) As Boolean
 
+        Dim fechada As Boolean = False
+        Dim transacao As IDbTransaction = Nothing
         Try
-            Dim existecalculoaut As List(Of Object) = banco.Query("Select * from CalculoAutonomo where Codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and ano = " & [Shared].Ano & " and mes = " & [Shared].Mes & " and CodAut = " & codigo & "").ToList()
+            fechada = banco.State = ConnectionState.Closed
+            If fechada Then banco.Open()
+            transacao = banco.BeginTransaction()
+            Dim existecalculoaut As List(Of Object) = banco.Query("Select * from CalculoAutonomo where Codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and ano = " & [Shared].Ano & " and mes = " & [Shared].Mes & " and CodAut = " & codigo & "", Nothing, transacao).ToList()
             If existecalculoaut.Count > 0 Then
-                banco.Execute("DELETE FROM CalculoAutonomo WHERE Codemp = " & [Shared].Empresa & " AND Codfirma = " & [Shared].Firma & " and ano = " & [Shared].Ano & " and mes = " & [Shared].Mes & " and CodAut = @Codigo", New With {.Codigo = codigo})
+                banco.Execute("DELETE FROM CalculoAutonomo WHERE Codemp = " & [Shared].Empresa & " AND Codfirma = " & [Shared].Firma & " and ano = " & [Shared].Ano & " and mes = " & [Shared].Mes & " and CodAut = @Codigo", New With {.Codigo = codigo}, transacao)
             End If
 
             ' Definição das variáveis
@@ -181,24 +186,29 @@ Public Class CalculoAutonomoBusiness
             Dim valor As String = Replace(rendimentoTextBox, ".", "")
             valor = Replace(valor, ",", ".")
             Dim deposito As Integer = 0
-            banco.Execute("INSERT INTO CALCULOAUTONOMO (CODEMP,CODFIRMA,ANO,MES,CODAUT,CODVENDES,HORAS,VALOR,MAQUINA,USUARIO,DATAHORA) VALUES (" & [Shared].Empresa & "," & [Shared].Firma & "," & [Shared].Ano & "," & [Shared].Mes & "," & codigo & ",2000,'" & deposito & "',@Valor,@Maquina,@Usuario,'" & datahora & "')", New With {.Valor = valor, .Maquina = Environment.MachineName, .Usuario = [Shared].Usuario})
+            banco.Execute("INSERT INTO CALCULOAUTONOMO (CODEMP,CODFIRMA,ANO,MES,CODAUT,CODVENDES,HORAS,VALOR,MAQUINA,USUARIO,DATAHORA) VALUES (" & [Shared].Empresa & "," & [Shared].Firma & "," & [Shared].Ano & "," & [Shared].Mes & "," & codigo & ",2000,'" & deposito & "',@Valor,@Maquina,@Usuario,'" & datahora & "')", New With {.Valor = valor, .Maquina = Environment.MachineName, .Usuario = [Shared].Usuario}, transacao)
 
             valor = Replace(funcionalTextBox, ".", "")
             valor = Replace(valor, ",", ".")
-            banco.Execute("INSERT INTO CALCULOAUTONOMO (CODEMP,CODFIRMA,ANO,MES,CODAUT,CODVENDES,HORAS,VALOR,MAQUINA,USUARIO,DATAHORA) VALUES (" & [Shared].Empresa & "," & [Shared].Firma & "," & [Shared].Ano & "," & [Shared].Mes & "," & codigo & ",2001,'" & deposito & "',@Valor,@Maquina,@Usuario,'" & datahora & "')", New With {.Valor = valor, .Maquina = Environment.MachineName, .Usuario = [Shared].Usuario})
+            banco.Execute("INSERT INTO CALCULOAUTONOMO (CODEMP,CODFIRMA,ANO,MES,CODAUT,CODVENDES,HORAS,VALOR,MAQUINA,USUARIO,DATAHORA) VALUES (" & [Shared].Empresa & "," & [Shared].Firma & "," & [Shared].Ano & "," & [Shared].Mes & "," & codigo & ",2001,'" & deposito & "',@Valor,@Maquina,@Usuario,'" & datahora & "')", New With {.Valor = valor, .Maquina = Environment.MachineName, .Usuario = [Shared].Usuario}, transacao)
 
             valor = Replace(IRRFTextBox, ".", "")
             valor = Replace(valor, ",", ".")
-            banco.Execute("INSERT INTO CALCULOAUTONOMO (CODEMP,CODFIRMA,ANO,MES,CODAUT,CODVENDES,HORAS,VALOR,MAQUINA,USUARIO,DATAHORA) VALUES (" & [Shared].Empresa & "," & [Shared].Firma & "," & [Shared].Ano & "," & [Shared].Mes & "," & codigo & ",2002,'" & deposito & "',@Valor,@Maquina,@Usuario,'" & datahora & "')", New With {.Valor = valor, .Maquina = Environment.MachineName, .Usuario = [Shared].Usuario})
+            banco.Execute("INSERT INTO CALCULOAUTONOMO (CODEMP,CODFIRMA,ANO,MES,CODAUT,CODVENDES,HORAS,VALOR,MAQUINA,USUARIO,DATAHORA) VALUES (" & [Shared].Empresa & "," & [Shared].Firma & "," & [Shared].Ano & "," & [Shared].Mes & "," & codigo & ",2002,'" & deposito & "',@Valor,@Maquina,@Usuario,'" & datahora & "')", New With {.Valor = valor, .Maquina = Environment.MachineName, .Usuario = [Shared].Usuario}, transacao)
 
             valor = Replace(ISSTextBox, ".", "")
             valor = Replace(valor, ",", ".")
-            banco.Execute("INSERT INTO CALCULOAUTONOMO (CODEMP,CODFIRMA,ANO,MES,CODAUT,CODVENDES,HORAS,VALOR,MAQUINA,USUARIO,DATAHORA) VALUES (" & [Shared].Empresa & "," & [Shared].Firma & "," & [Shared].Ano & "," & [Shared].Mes & "," & codigo & ",2003,'" & deposito & "',@Valor,@Maquina,@Usuario,'" & datahora & "')", New With {.Valor = valor, .Maquina = Environment.MachineName, .Usuario = [Shared].Usuario})
+            banco.Execute("INSERT INTO CALCULOAUTONOMO (CODEMP,CODFIRMA,ANO,MES,CODAUT,CODVENDES,HORAS,VALOR,MAQUINA,USUARIO,DATAHORA) VALUES (" & [Shared].Empresa & "," & [Shared].Firma & "," & [Shared].Ano & "," & [Shared].Mes & "," & codigo & ",2003,'" & deposito & "',@Valor,@Maquina,@Usuario,'" & datahora & "')", New With {.Valor = valor, .Maquina = Environment.MachineName, .Usuario = [Shared].Usuario}, transacao)
 
+            transacao.Commit()
             Return True
 
         Catch ex As Exception
+            If transacao IsNot Nothing Then transacao.Rollback()
             Return False
+        Finally
+            If transacao IsNot Nothing Then transacao.Dispose()
+            If fechada AndAlso banco.State <> ConnectionState.Closed Then banco.Close()
         End Try
 
     End Function
@@ -234,7 +244,7 @@ Public Class CalculoAutonomoBusiness
     Public Function VerificaAutonomoAno(ByVal ano As Integer, ByVal Sql As String) As List(Of CalculoAutonomo)
         Dim Funcionarios As List(Of CalculoAutonomo)
         Try
-            Funcionarios = banco.Query(Of CalculoAutonomo)("SELECT A7.CHAPA AS Codigo, A7.NOME, ISNULL(SUM(A7.RENDIMENTO), 0) AS RENDIMENTO, ISNULL(SUM(A7.INSS), 0) AS INSS, ISNULL(SUM(A7.INSSP), 0) AS INSSP, ISNULL(SUM(A7.IRRF), 0) AS IRRF, ISNULL(SUM(A7.LIQUIDO), 0) AS LIQUIDO, ISNULL(SUM(A7.ISS), 0) AS ISS, A9.CodSecretaria, A9.Secretaria FROM AFPAI07A A7 LEFT JOIN Afpai09A A9 ON A9.CODEMP = A7.CODEMP AND A9.CODFIRMA = A7.CODFIRMA AND A9.CHAPA = A7.CHAPA WHERE A7.CODEMP = " & [Shared].Empresa & " AND A7.CODFIRMA = " & [Shared].Firma & " AND A7.ANO = " & ano & " GROUP BY A7.CHAPA, A7.NOME, A7.RENDIMENTO, A7.INSS, A7.INSSP, A7.IRRF, A7.LIQUIDO, A7.ISS, A9.CodSecretaria, A9.Secretaria" & Sql).ToList()
+            Funcionarios = banco.Query(Of CalculoAutonomo)("SELECT A7.CHAPA AS Codigo, A7.NOME, ISNULL(SUM(A7.RENDIMENTO), 0) AS RENDIMENTO, ISNULL(SUM(A7.INSS), 0) AS INSS, ISNULL(SUM(A7.INSSP), 0) AS INSSP, ISNULL(SUM(A7.IRRF), 0) AS IRRF, ISNULL(SUM(A7.LIQUIDO), 0) AS LIQUIDO, ISNULL(SUM(A7.ISS), 0) AS ISS, A9.CodSecretaria, A9.Secretaria FROM AFPAI07A A7 LEFT JOIN Afpai09A A9 ON A9.CODEMP = A7.CODEMP AND A9.CODFIRMA = A7.CODFIRMA AND A9.CHAPA = A7.CHAPA WHERE A7.CODEMP = " & [Shared].Empresa & " AND A7.CODFIRMA = " & [Shared].Firma & " AND A7.ANO = " & ano & Sql & " GROUP BY A7.CHAPA, A7.NOME, A9.CodSecretaria, A9.Secretaria").ToList()
             Return Funcionarios
         Catch ex As Exception
             Return Nothing
