@@ -124,6 +124,7 @@ Partial Public Class CalculoBusiness
             Dim resultado As Decimal = banco.Query(Of Decimal)("Select SUM (ValVendes) FROM AFPAI03 A3 INNER JOIN AFPAI12 A12 On A12.Codemp = A3.Codemp And A12.Codfirma = A3.Codfirma And A12.Ano = A3.ANo And A12.Mes = A3.mes And A12.Codvendes = A3.Codvendes WHERE A3.Codemp = @Empresa And A3.Codfirma = @Firma And A3.Ano = @Ano And A3.mes = @Mes And " & CAMPO & " = 'S' AND A3.Codvendes < 500 AND A12.Movto = @Movimento AND A12.Chapa = @Codigo AND A3.CodTab <> '04'", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes, .Movimento = Movimento, .Codigo = codigo}).SingleOrDefault()
             Return resultado
         Catch ex As Exception
+            MsgBox("Erro ao verificar Calculo!", MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
