@@ -26,7 +26,7 @@ Partial Public Class CalculoBusiness
     End Function
 
     ''' <summary>
-    ''' A missing row or an error both give False.
+    ''' A missing row gives False. A database error is passed on to the caller.
     ''' </summary>
     Public Function Lei191de2022F(codigo As Integer) As Boolean
         Try
@@ -38,7 +38,7 @@ Partial Public Class CalculoBusiness
             Return f
 
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
@@ -194,7 +194,7 @@ Partial Public Class CalculoBusiness
     Public Function VerificaMaiorValor(ByVal codigo As Integer, ByVal Item As Integer, ByVal AnoMes As String) As Calculo
         Try
             Dim Valor As Calculo = banco.Query(Of Calculo)(
-                "SELECT MAX(VALVENDES) AS Valor FROM AFPAI12 WHERE CODEMP = " & Empresa & " and codfirma = " & Firma & " and ano & mes >= @AnoMes and chapa = " & codigo & " and codvendes = " & Item & "",
+                "SELECT MAX(VALVENDES) AS Valor FROM AFPAI12 WHERE CODEMP = " & Empresa & " and codfirma = " & Firma & " and CAST(ANO AS VARCHAR) + replicate('0', 2 - LEN(CAST(MES AS VARCHAR))) + CAST(MES AS VARCHAR) >= @AnoMes and chapa = " & codigo & " and codvendes = " & Item & "",
                 New With {.AnoMes = AnoMes}).FirstOrDefault
             Return Valor
         Catch
