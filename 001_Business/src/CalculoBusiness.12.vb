@@ -52,7 +52,7 @@ Partial Public Class CalculoBusiness
 
         Catch ex As Exception
 
-            ' Unlike the CodTab lookups, this failure shows a message. It still returns Nothing
+            ' Like the CodTab lookups, this failure shows a message. It still returns Nothing
             ' rather than an empty list, so callers must check for Nothing.
             MsgBox("Erro ao verificar Item de Vencimentos!", vbCritical)
             Return Nothing
@@ -87,8 +87,9 @@ Partial Public Class CalculoBusiness
 
         Catch ex As Exception
 
-            ' Errors are swallowed silently. A failed query and a missing item both reach the
-            ' caller as Nothing.
+            ' A failed query shows a message and, like a missing item, reaches the caller as
+            ' Nothing.
+            MsgBox("Erro ao verificar Item de Vencimentos!", vbCritical)
             Return Nothing
 
         End Try
@@ -119,6 +120,7 @@ Partial Public Class CalculoBusiness
 
         Catch ex As Exception
 
+            MsgBox("Erro ao verificar Item de Vencimentos!", vbCritical)
             Return Nothing
 
         End Try
@@ -147,6 +149,7 @@ Partial Public Class CalculoBusiness
 
         Catch ex As Exception
 
+            MsgBox("Erro ao verificar Item de Vencimentos!", vbCritical)
             Return Nothing
 
         End Try
@@ -175,6 +178,7 @@ Partial Public Class CalculoBusiness
 
         Catch ex As Exception
 
+            MsgBox("Erro ao verificar Item de Vencimentos!", vbCritical)
             Return Nothing
 
         End Try
@@ -206,6 +210,7 @@ Partial Public Class CalculoBusiness
 
         Catch ex As Exception
 
+            MsgBox("Erro ao verificar Item de Vencimentos!", vbCritical)
             Return Nothing
 
         End Try
@@ -234,6 +239,7 @@ Partial Public Class CalculoBusiness
 
         Catch ex As Exception
 
+            MsgBox("Erro ao verificar Item de Vencimentos!", vbCritical)
             Return Nothing
 
         End Try
@@ -318,6 +324,7 @@ Partial Public Class CalculoBusiness
 
         Catch ex As Exception
 
+            MsgBox("Erro ao carregar dados do funcionário para o recibo.", vbCritical)
             Return Nothing
 
         End Try
