@@ -209,13 +209,13 @@ Partial Public Class CalculoBusiness
                 ' Worked example: with session Mes = 3 this gives MesIni = 9 and AnoIni = the
                 ' previous year. The query then adds September to December of the previous year
                 ' plus January and February of the session year.
-                Mes = 12 - [Shared].Mes
+                Mes = [Shared].Mes + 6
                 Ano = [Shared].Ano - 1
             End If
             ' Ano and Mes bind the session period, while AnoIni and MesIni bind the start computed
             ' above. The names must match the placeholders in the SQL text.
-            Media = banco.Query(Of Decimal)("select sum(valvendes) from AFPAI12_calcular where Codemp = @Empresa and codfirma = @Firma and ((ano = @Ano and mes < @Mes) or " &
-                                            "(ano = @AnoIni and mes > = @MesIni)) and movto = @Movimento and chapa = @Funcionario and codvendes = @Item",
+            Media = banco.Query(Of Decimal)("select sum(valvendes) from AFPAI12_calcular where Codemp = @Empresa and codfirma = @Firma and ((ano = @Ano and mes < @Mes and (@AnoIni < @Ano or mes > = @MesIni)) or " &
+                                            "(ano = @AnoIni and @AnoIni < @Ano and mes > = @MesIni)) and movto = @Movimento and chapa = @Funcionario and codvendes = @Item",
                                                    New With {.Empresa = [Shared].Empresa,
                                                              .Firma = [Shared].Firma,
                                                              .Ano = [Shared].Ano,
@@ -310,7 +310,7 @@ Partial Public Class CalculoBusiness
             Else
                 lista = banco.Query(Of Calculo)("select chapa as Funcionario, codvendes as Item, hvendes as Horas, valvendes as Valor, Mes, " &
                                                 "movto as Movimento from AFPAI12 where Codemp = @Empresa and codfirma = @Firma and ano = @Ano and movto = @Movimento " &
-                                                "and chapa = @Funcionario and codvendes = @Item",
+                                                "and (@Funcionario is null or chapa = @Funcionario) and codvendes = @Item",
                                                    New With {.Empresa = [Shared].Empresa,
                                                              .Firma = [Shared].Firma,
                                                              .Ano = [Shared].Ano,
