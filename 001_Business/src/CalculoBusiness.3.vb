@@ -35,8 +35,8 @@ Partial Public Class CalculoBusiness
 #Region "13º Mensal"
     ''' <summary>
     ''' Only company, firm, employee and year are filtered, so this reads every month and every
-    ''' movement of the class's Ano for one employee. A failure returns Nothing without any
-    ''' message, unlike the other methods here.
+    ''' movement of the class's Ano for one employee. A failure shows a message and returns
+    ''' Nothing, like the other methods here.
     ''' </summary>
     Public Function BuscaAdiantamento13(codigo As Integer) As List(Of Calculo)
         Try
@@ -45,7 +45,7 @@ Partial Public Class CalculoBusiness
             Dim listaPA13 As List(Of Calculo) = banco.Query(Of Calculo)("SELECT chapa as Funcionario, codvendes as Item, valvendes as Valor, hvendes as Horas, movto as Movimento, CodTab AS CodigoTabela FROM AFPAI16 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND CHAPA = @Codigo AND ANO = @Ano", New With {Key .Empresa = Empresa, Key .Firma = Firma, Key .Codigo = codigo, Key .Ano = Ano}).ToList()
             Return listaPA13
         Catch ex As Exception
-
+            MsgBox("Erro ao buscar adiantamentos na rotina de 13º do funcionário: " & codigo & "!", MsgBoxStyle.Critical, "BuscaAdiantamento13")
 
             Return Nothing
         End Try
@@ -58,7 +58,7 @@ Partial Public Class CalculoBusiness
             Dim listAF12 As List(Of Calculo) = banco.Query(Of Calculo)("SELECT CHAPA AS Funcionario, ANO, MES, CODVENDES AS Item, HVENDES AS Horas, VALVENDES AS Valor, CodTab AS CodigoTabela, MOVTO AS Movimento FROM AFPAI12 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND CHAPA = @Codigo AND ANO = @Ano AND MOVTO = @Movimento AND codvendes = @Item", New With {Key .Empresa = Empresa, Key .Firma = Firma, Key .Codigo = codigo, Key .Ano = Ano, Key .Movimento = Movimento, Key .Item = item}).ToList()
             Return listAF12
         Catch ex As Exception
-
+            MsgBox("Erro ao carregar calculo mensal do funcionário: " & codigo & "!", MsgBoxStyle.Critical, "BuscaMensal12")
             Return Nothing
         End Try
     End Function
