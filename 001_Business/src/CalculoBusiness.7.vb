@@ -229,8 +229,8 @@ Partial Public Class CalculoBusiness
     Public Function InsertRescisao(funcionario As Funcionario, item As Item, horas? As Decimal, valor As Decimal, Optional fxirrf? As Decimal = Nothing) As Boolean
         Try
             ' When fxirrf is omitted, the fxirrf column is left out of the insert, while hvendes
-            ' and codtab are still written. horas may be Nothing here.
-            If fxirrf Is Nothing Then
+            ' and codtab are still written. horas is given in this branch.
+            If fxirrf Is Nothing And horas IsNot Nothing Then
                 Return banco.Execute("insert into AFPAI20 (codemp,codfirma,ano,mes,movto,chapa,digito,codvendes,hvendes,valvendes,codtab) VALUES (@Empresa,@Firma,@Ano,@Mes,@Movimento,@Funcionario,@Digito,@Item,@Horas,@Valor,@CodigoTabela)",
                                 New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano,
                                 .Mes = Mes, .Movimento = Movimento,
