@@ -9,8 +9,8 @@ Partial Public Class CalculoBusiness
     ''' <summary>
     ''' Clears one employee's calculation for the current company, branch, year, month and run.
     ''' Statements run one at a time with no transaction here, so an error leaves earlier deletes in
-    ''' place. The error is only shown in a message box, and no Return is reached, so callers always
-    ''' receive False.
+    ''' place. The error is only shown in a message box and callers then receive False. When every
+    ''' statement succeeds, callers receive True.
     ''' </summary>
     Public Function DeletaCalculo(codigo As Integer, manterCalculoMes As Integer, IdMovimento As Integer) As Boolean
         Try
@@ -65,6 +65,8 @@ Partial Public Class CalculoBusiness
             banco.Execute("Delete from BasesItem where codemp = " & Empresa & " and codfirma = " & Firma & " and ano = " & Ano & " and mes = " & Mes & " and IdMovimento = " & IdMovimento & " and chapa = " & codigo & "")
             banco.Execute("Delete from BasesItemIR where codemp = " & Empresa & " and codfirma = " & Firma & " and ano = " & Ano & " and mes = " & Mes & " and IdMovimento = " & IdMovimento & " and chapa = " & codigo & "")
             banco.Execute("Delete from Bases where codemp = " & Empresa & " and codfirma = " & Firma & " and ano = " & Ano & " and mes = " & Mes & " and IdMovimento = " & IdMovimento & " and chapa = " & codigo & "")
+
+            Return True
 
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
