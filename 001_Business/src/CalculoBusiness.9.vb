@@ -59,8 +59,8 @@ Partial Public Class CalculoBusiness
         Try
             Dim XAno As String
             Dim XMes As String
-            XAno = Format(Ano, " 0# ")
-            XMes = Format(Mes, " 0# ")
+            XAno = Format(Ano, "0#")
+            XMes = Format(Mes, "0#")
             ' Lists each item code below 500 once (GROUP BY), across all matching months. An
             ' AFPAI12 row counts only when AFPAI12_CALCULAR has a row for the same company, firm,
             ' employee, year and month. The SQL period key is the year followed by a two-digit
@@ -74,7 +74,7 @@ Partial Public Class CalculoBusiness
                                                                                                        " A12.MES = A12C.MES" & _
                                                   " WHERE A12.CODEMP = @Empresa AND A12.CODFIRMA = @Firma AND A12.CHAPA = @codigo AND A12.CODVENDES < 500" & _
                                                     " AND ( RTRIM(A12.ano) + REPLICATE('0', 2 - LEN(A12.MES)) + RTrim(A12.MES)) >=  '" & XAno & XMes & "'" & _
-                                                    " AND ( RTRIM(A12.ano) + REPLICATE('0', 2 - LEN(A12.MES)) + RTrim(A12.MES)) <>  " & [Shared].Ano & [Shared].Mes & _
+                                                    " AND ( RTRIM(A12.ano) + REPLICATE('0', 2 - LEN(A12.MES)) + RTrim(A12.MES)) <>  '" & [Shared].Ano & Format([Shared].Mes, "0#") & "'" & _
                                                     " GROUP BY A12.CODVENDES", New With {.empresa = Empresa, .firma = Firma, .codigo = codigo}).ToList
 
             Return query
