@@ -35,7 +35,7 @@ Partial Public Class CalculoBusiness
 
     Public Function RemuneracaoAFPAI12(codigo As String, SQL As String, AnoProg As String, MesProg As String) As Decimal
         Try
-            Dim valor As Decimal = banco.Query(Of Decimal)("SELECT SUM (VALVENDES) FROM AFPAI12 A12 INNER JOIN AFPAI03 A3 ON A3.CODEMP = A12.CODEMP AND A3.CODFIRMA = A12.CODFIRMA AND A3.CODVENDES = A12.CODVENDES WHERE A12.CODEMP = @Empresa AND A12.CODFIRMA = @Firma AND A12.MOVTO = @Movimento AND A12.CHAPA = @Codigo AND A12.CODVENDES < 500 AND A12.ANO >= @AnoProg AND A12.MES >= @MesProg AND A12.MES < @Mes AND A3.ANO = @Ano AND A3.MES = @Mes " & SQL & "", New With {.empresa = [Shared].Empresa, .firma = [Shared].Firma, .movimento = [Shared].Movimento, .ano = [Shared].Ano, .mes = [Shared].Mes, .AnoProg = AnoProg, .mesProg = MesProg, .codigo = codigo}).SingleOrDefault
+            Dim valor As Decimal = banco.Query(Of Decimal)("SELECT SUM (VALVENDES) FROM AFPAI12 A12 INNER JOIN AFPAI03 A3 ON A3.CODEMP = A12.CODEMP AND A3.CODFIRMA = A12.CODFIRMA AND A3.CODVENDES = A12.CODVENDES WHERE A12.CODEMP = @Empresa AND A12.CODFIRMA = @Firma AND A12.MOVTO = @Movimento AND A12.CHAPA = @Codigo AND A12.CODVENDES < 500 AND (A12.ANO * 100 + A12.MES) >= (@AnoProg * 100 + @MesProg) AND (A12.ANO * 100 + A12.MES) < (@Ano * 100 + @Mes) AND A3.ANO = @Ano AND A3.MES = @Mes " & SQL & "", New With {.empresa = [Shared].Empresa, .firma = [Shared].Firma, .movimento = [Shared].Movimento, .ano = [Shared].Ano, .mes = [Shared].Mes, .AnoProg = AnoProg, .mesProg = MesProg, .codigo = codigo}).SingleOrDefault
             Return valor
         Catch ex As Exception
             Return -1
@@ -62,7 +62,7 @@ Partial Public Class CalculoBusiness
 
     Public Function RemuneracaoAFPAI12Calcular(codigo As String, SQL As String, AnoProg As String, MesProg As String) As Decimal
         Try
-            Dim valor As Decimal = banco.Query(Of Decimal)("SELECT SUM (VALVENDES) FROM AFPAI12_CALCULAR A12C INNER JOIN AFPAI03 A3 ON A3.CODEMP = A12C.CODEMP AND A3.CODFIRMA = A12C.CODFIRMA AND A3.ANO = A12C.ANO AND A3.MES = A12C.MES AND A3.CODVENDES = A12C.CODVENDES WHERE A12C.CODEMP = @Empresa AND A12C.CODFIRMA = @Firma AND A12C.MOVTO = @Movimento AND A12C.CHAPA = @Codigo AND A12C.codvendes < 500 AND A12C.ano >= @AnoProg AND A12C.mes >= @MesProg AND A12C.MES < @Mes AND A3.ANO = @Ano AND A3.MES = @Mes " & SQL & "", New With {.empresa = [Shared].Empresa, .firma = [Shared].Firma, .movimento = [Shared].Movimento, .ano = [Shared].Ano, .mes = [Shared].Mes, .AnoProg = AnoProg, .mesProg = MesProg, .codigo = codigo}).FirstOrDefault
+            Dim valor As Decimal = banco.Query(Of Decimal)("SELECT SUM (VALVENDES) FROM AFPAI12_CALCULAR A12C INNER JOIN AFPAI03 A3 ON A3.CODEMP = A12C.CODEMP AND A3.CODFIRMA = A12C.CODFIRMA AND A3.ANO = A12C.ANO AND A3.MES = A12C.MES AND A3.CODVENDES = A12C.CODVENDES WHERE A12C.CODEMP = @Empresa AND A12C.CODFIRMA = @Firma AND A12C.MOVTO = @Movimento AND A12C.CHAPA = @Codigo AND A12C.codvendes < 500 AND (A12C.ano * 100 + A12C.mes) >= (@AnoProg * 100 + @MesProg) AND (A12C.ano * 100 + A12C.MES) < (@Ano * 100 + @Mes) AND A3.ANO = @Ano AND A3.MES = @Mes " & SQL & "", New With {.empresa = [Shared].Empresa, .firma = [Shared].Firma, .movimento = [Shared].Movimento, .ano = [Shared].Ano, .mes = [Shared].Mes, .AnoProg = AnoProg, .mesProg = MesProg, .codigo = codigo}).FirstOrDefault
             Return valor
         Catch ex As Exception
             Return -1
@@ -82,7 +82,7 @@ Partial Public Class CalculoBusiness
     Public Function ValorContribuicao(funcionario As String) As Decimal
         Try
             Dim mes As Integer = banco.Query(Of Integer)("SELECT Max(a12.Mes) FROM afpai12 a12 WHERE a12.codemp = @empresa AND a12.codfirma = @firma AND a12.ano = @ano AND (a12.codtab = '14' or a12.codtab = '11') and a12.chapa = @funcionario", New With {.empresa = [Shared].Empresa, .firma = [Shared].Firma, .ano = [Shared].Ano, .funcionario = funcionario}).FirstOrDefault
-            Dim valor As Decimal = banco.Query(Of Decimal)("SELECT valvendes FROM afpai12 a12 WHERE a12.codemp = @empresa AND a12.codfirma = @firma AND a12.ano = @ano AND a12.mes = @mes AND (a12.codtab = '14' or a12.codtab = '11') and a12.chapa = @funcionario", New With {.empresa = [Shared].Empresa, .firma = [Shared].Firma, .ano = [Shared].Ano, .mes = mes, .funcionario = funcionario}).FirstOrDefault
+            Dim valor As Decimal = banco.Query(Of Decimal)("SELECT ISNULL(Sum(valvendes), 0) FROM afpai12 a12 WHERE a12.codemp = @empresa AND a12.codfirma = @firma AND a12.ano = @ano AND a12.mes = @mes AND (a12.codtab = '14' or a12.codtab = '11') and a12.chapa = @funcionario", New With {.empresa = [Shared].Empresa, .firma = [Shared].Firma, .ano = [Shared].Ano, .mes = mes, .funcionario = funcionario}).FirstOrDefault
             Return valor
         Catch ex As Exception
             Return -1
