@@ -72,6 +72,7 @@ Public Class CargosFuncoesBusiness
         Try
             Return banco.Query(Of String)("SELECT DESCRICAO FROM AFPAI06 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes AND CODFUN = @Codigo", New With {Empresa, Firma, Ano, Mes, codigo}).SingleOrDefault
         Catch ex As Exception
+            MsgBox("Erro ao carregar descrição da função!", MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
@@ -116,6 +117,7 @@ Public Class CargosFuncoesBusiness
                                                AND A7.TIPMOVTO        <> 7
                                                AND ((YEAR(A7.DTAADMISSAO) < @Ano) OR ( YEAR (A7.DTAADMISSAO) = @Ano AND MONTH (A7.DTAADMISSAO) <= @Mes ))", New With {Empresa, Firma, Ano, Mes}).SingleOrDefault
         Catch ex As Exception
+            MsgBox("Erro ao buscar vagas providas!", MsgBoxStyle.Critical)
             Return 0
         End Try
     End Function
