@@ -243,9 +243,8 @@ Public Class CarreirasPublicasBusiness : Inherits Connection
         Try
             Dim result As List(Of CarreirasPublicasLegislacao)
 
-            ' Filters by ID only, so rows from any company or branch, deleted ones included, are
-            ' returned.
-            result = banco.Query(Of CarreirasPublicasLegislacao)("SELECT ID as codigo,descricao from CARREIRASPUBLICAS WHERE ID = @Codigo ", carreirasPublicas).ToList()
+            ' Filters by ID within the current company and branch, skipping deleted rows.
+            result = banco.Query(Of CarreirasPublicasLegislacao)("SELECT ID as codigo,descricao from CARREIRASPUBLICAS WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND DELETADO IS NULL AND ID = @Codigo ", carreirasPublicas).ToList()
 
             Return result
         Catch ex As Exception
