@@ -23,8 +23,7 @@ Partial Public Class CarreirasPublicasLegialacaoBusiness
     ''' <summary>
     ''' CODEMP and CODFIRMA come from the [Shared] session values, not from the entity. DELETADO is
     ''' left null, which is how every listing and check recognises an active link. Re-linking a pair
-    ''' that was soft deleted still hits the primary key, so the insert throws, shows the message
-    ''' and returns False.
+    ''' that was soft deleted reactivates its existing row instead of inserting a new one.
     ''' </summary>
     Public Function InsertLegislacao(carreirasPublicasLegislacao As CarreirasPublicasLegislacao) As Boolean
         Try
@@ -37,7 +36,10 @@ Partial Public Class CarreirasPublicasLegialacaoBusiness
             parametros.Add("MaquinaAtual", System.Environment.MachineName)
             parametros.Add("UsuarioAtual", [Shared].Usuario)
 
-            banco.Execute("INSERT INTO CARREIRASPUBLICASLEGISLACAO (CODEMP, CODFIRMA,IDCARREIRAPUBLICA, IDAtosNormativo,Situacao ,MAQUINA, USUARIO, DATAHORA) VALUES ( " & [Shared].Empresa & ", " & [Shared].Firma & ",@IDCARREIRAPUBLICA,@IDAtosNormativo, @Situacao, @MaquinaAtual, @UsuarioAtual,'" & datahora & "' )", parametros)
+            Dim reativados = banco.Execute("UPDATE CARREIRASPUBLICASLEGISLACAO SET DELETADO = NULL, Situacao = @Situacao, USUARIO = @UsuarioAtual, MAQUINA = @MaquinaAtual, DATAHORA = '" & datahora & "' WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND IDCARREIRAPUBLICA = @IDCARREIRAPUBLICA AND IDAtosNormativo = @IDAtosNormativo AND DELETADO IS NOT NULL", parametros)
+            If reativados = 0 Then
+                banco.Execute("INSERT INTO CARREIRASPUBLICASLEGISLACAO (CODEMP, CODFIRMA,IDCARREIRAPUBLICA, IDAtosNormativo,Situacao ,MAQUINA, USUARIO, DATAHORA) VALUES ( " & [Shared].Empresa & ", " & [Shared].Firma & ",@IDCARREIRAPUBLICA,@IDAtosNormativo, @Situacao, @MaquinaAtual, @UsuarioAtual,'" & datahora & "' )", parametros)
+            End If
 
             Return True
         Catch ex As Exception
@@ -197,9 +199,9 @@ Partial Public Class CarreirasPublicasLegialacaoBusiness
                                  " ELSE '' END AS Tipo," & _
                                  " A.Numero, A.Ano, A.DataPublicacao AS Data, A.DataVigencia, CPL.SITUACAO" & _
                                  " FROM CARREIRASPUBLICAS CP" & _
-                                 " LEFT JOIN CARREIRASPUBLICASLEGISLACAO CPL ON CP.CODEMP = CPL.CODEMP AND CP.CODFIRMA = CPL.CODFIRMA AND CP.ID = CPL.IDCARREIRAPUBLICA" & _
+                                 " LEFT JOIN CARREIRASPUBLICASLEGISLACAO CPL ON CP.CODEMP = CPL.CODEMP AND CP.CODFIRMA = CPL.CODFIRMA AND CP.ID = CPL.IDCARREIRAPUBLICA AND CPL.DELETADO IS NULL" & _
                                  " LEFT JOIN AtosNormativo A ON A.CODEMP = CPL.CODEMP AND A.CODFIRMA = CPL.CODFIRMA AND A.ID = CPL.IDAtosNormativo" & _
-                                 " WHERE CP.codemp = @EMPRESA AND CP.codfirma = @FIRMA AND CP.DELETADO IS NULL AND CPL.DELETADO IS NULL" & _
+                                 " WHERE CP.codemp = @EMPRESA AND CP.codfirma = @FIRMA AND CP.DELETADO IS NULL" & _
                                  " ORDER BY CP.ID, A.ID", New With {.empresa = [Shared].Empresa, .firma = [Shared].Firma}).ToList
 
             Return carreiras
