@@ -31,6 +31,8 @@ Public Class ComprovanteRendimentoBusiness
             Return True
         Catch ex As Exception
             Return False
+        Finally
+            If [Shared].MySQL IsNot Nothing Then [Shared].MySQL.Close()
         End Try
     End Function
 
