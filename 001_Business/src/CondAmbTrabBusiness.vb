@@ -165,7 +165,7 @@ Public Class CondAmbTrabBusiness
     Public Function Insert(ByVal condicoes As CondAmbTrab) As Boolean
         Try
             ' The timestamp comes from the client clock and is sent as a string literal.
-            Dim datahora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim datahora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' Exposes the properties of condicoes as parameters, including @IDAmbienteTrabalho;
             ' the two log values are added on top.
             Dim parametros As New DynamicParameters(condicoes)
@@ -197,7 +197,7 @@ Public Class CondAmbTrabBusiness
     ''' </summary>
     Public Function Update(ByVal condicoes As CondAmbTrab) As Boolean
         Try
-            Dim datahora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim datahora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(condicoes)
             parametros.Add("UsuarioLog", [Shared].Usuario)
             parametros.Add("MaquinaLog", Environment.MachineName)
@@ -232,8 +232,8 @@ Public Class CondAmbTrabBusiness
     ''' </summary>
     Public Function VerificaRegistro(ByVal IDAmbienteTrabalho As String)
         Try
-            Dim retorno As Integer = banco.Query(Of Integer)("SELECT COUNT (*) FROM AmbienteTrabalhoCondicoes WHERE IDAmbienteTrabalho = @IDAmbienteTrabalho AND DELETADO IS NULL",
-                                                      New With {.IDAmbienteTrabalho = IDAmbienteTrabalho}).FirstOrDefault
+            Dim retorno As Integer = banco.Query(Of Integer)("SELECT COUNT (*) FROM AmbienteTrabalhoCondicoes WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND IDAmbienteTrabalho = @IDAmbienteTrabalho AND DELETADO IS NULL",
+                                                      New With {.empresa = [Shared].Empresa, .firma = [Shared].Firma, .IDAmbienteTrabalho = IDAmbienteTrabalho}).FirstOrDefault
             Return retorno
         Catch ex As Exception
             Return False
