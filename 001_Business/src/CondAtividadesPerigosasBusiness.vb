@@ -131,7 +131,7 @@ Public Class CondAtividadesPerigosasBusiness
     Public Function Insert(ByVal atividades As CondAtividadesPerigosas) As Boolean
         Try
             ' The timestamp comes from the client clock and is sent as a literal.
-            Dim datahora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim datahora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(atividades)
             parametros.Add("UsuarioLog", [Shared].Usuario)
             parametros.Add("MaquinaLog", Environment.MachineName)
