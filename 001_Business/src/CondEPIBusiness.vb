@@ -122,10 +122,11 @@ Public Class CondEPIBusiness
     ''' </summary>
     Public Function Insert(ByVal condEPI As CondEPI) As Boolean
         Try
-            Dim datahora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim datahora As DateTime = Now
             Dim parametros As New DynamicParameters(condEPI)
             parametros.Add("UsuarioLog", [Shared].Usuario)
             parametros.Add("MaquinaLog", Environment.MachineName)
+            parametros.Add("DataHoraLog", datahora)
             banco.Execute("INSERT INTO AmbienteTrabalhoEPI ( " &
                           "IDAmbienteTrabalho, " &
                           "IDEPI, " &
@@ -137,7 +138,7 @@ Public Class CondEPIBusiness
                           "@IDEPI, " &
                           "@UsuarioLog, " &
                           "@MaquinaLog, " &
-                          "'" & datahora & "' )", parametros)
+                          "@DataHoraLog )", parametros)
             Return True
         Catch ex As Exception
             Return False
