@@ -69,7 +69,7 @@ Public Class CondFatorRiscoBusiness
 
     Function Insert(fatorRisco As CondFatorRisco) As Boolean
         Try
-            Dim datahora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim datahora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' The record's properties become parameters, and the log values are added under
             ' separate names.
             Dim parametros As New DynamicParameters(fatorRisco)
@@ -89,7 +89,7 @@ Public Class CondFatorRiscoBusiness
 
     Function Update(fatorRisco As CondFatorRisco) As Boolean
         Try
-            Dim datahora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim datahora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(fatorRisco)
             parametros.Add("UsuarioLog", [Shared].Usuario & "")
             parametros.Add("MaquinaLog", Environment.MachineName)
@@ -119,12 +119,12 @@ Public Class CondFatorRiscoBusiness
 
     Function VerificaCondFatorRisco(ByVal codigo As String)
         Try
-            ' This returns the count of active rows, or False on failure, which reads as 0 when
-            ' converted to a number.
+            ' This returns the count of active rows; a failure of the query is passed on to the
+            ' caller.
             Dim dados As Integer = banco.Query(Of Integer)("SELECT COUNT (IDAmbienteTrabalho) FROM AmbienteTrabalhoFatorRisco WHERE IDAmbienteTrabalho = @Codigo AND DELETADO IS NULL", New With {.Codigo = codigo}).FirstOrDefault
             Return dados
         Catch ex As Exception
-            Return False
+            Throw
         End Try
     End Function
 #End Region
