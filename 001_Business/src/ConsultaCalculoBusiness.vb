@@ -45,8 +45,9 @@ Public Class ConsultaCalculoBusiness
             Return funcionario
 
         Catch ex As Exception
-            ' Unlike the browse methods, a failure here shows no message. The caller only gets
+            ' As in the browse methods, a failure here shows a message. The caller then gets
             ' Nothing and must check for it before using the list.
+            MsgBox("Erro ao carregar lista de funcionários!", MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
