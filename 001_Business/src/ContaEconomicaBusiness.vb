@@ -60,6 +60,7 @@ Public Class ContaEconomicaBusiness
             Dim contas = banco.Query(Of ContaEconomica)("SELECT COD AS CODIGO,GRAU,NOME FROM CADDESP WHERE GRAU = 4 ORDER BY COD").ToList
             Return contas
         Catch ex As Exception
+            MsgBox("Erro ao carregar a lista de contas!", MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
@@ -72,6 +73,7 @@ Public Class ContaEconomicaBusiness
             Dim contas = banco.Query(Of ContaEconomica)("SELECT COD AS CODIGO,GRAU,NOME FROM CADDESP").ToList
             Return contas
         Catch ex As Exception
+            MsgBox("Erro ao carregar a lista de contas!", MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
