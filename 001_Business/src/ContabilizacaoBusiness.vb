@@ -16,9 +16,12 @@ Public Class ContabilizacaoBusiness
                                              mesDestino As String,
                                              anoOrigem As String,
                                              mesOrigem As String) As Boolean
-        ' No transaction is opened here. If the second statement fails, False is returned after
-        ' the first statement's changes have already run.
+        ' Both statements run in one transaction. If the second statement fails, False is returned
+        ' and the first statement's changes are rolled back.
+        Dim conexaoFechada As Boolean = banco.State = ConnectionState.Closed
         Try
+            If conexaoFechada Then banco.Open()
+            Using transacao = banco.BeginTransaction()
 
             ' Copies the AFPAI36 revenue and expense sheet fields, element, code and check digit.
             banco.Execute("UPDATE d
@@ -51,7 +54,7 @@ Public Class ContabilizacaoBusiness
                                .firma = Firma,
                                .anoOrigem = anoOrigem,
                                .mesOrigem = mesOrigem
-                           })
+                           }, transacao)
 
 
             ' Same pairing for AFPAI03, but only BREMUN, RECEITA and CancelaEmpenho are copied.
@@ -78,11 +81,16 @@ Public Class ContabilizacaoBusiness
                                .firma = Firma,
                                .anoOrigem = anoOrigem,
                                .mesOrigem = mesOrigem
-                           })
+                           }, transacao)
+
+                transacao.Commit()
+            End Using
 
             Return True
         Catch ex As Exception
             Return False
+        Finally
+            If conexaoFechada Then banco.Close()
         End Try
     End Function
 
