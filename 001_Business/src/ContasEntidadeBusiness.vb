@@ -82,9 +82,9 @@ Public Class ContasEntidadeBusiness : Inherits Connection
 
     Public Function Insert(entidade As ContasEntidade) As Boolean
         Try
-            ' The timestamp comes from this machine's clock, formatted as yyyy/MM/dd HH:mm:ss, and
+            ' The timestamp comes from this machine's clock, formatted as yyyyMMdd HH:mm:ss, and
             ' is written as a literal rather than a server time.
-            Dim Data As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim Data As String = Now.ToString("yyyyMMdd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
             ' The entity's properties supply @CODBANCO, @OPERACAO, @CONTA, @ContaDV and, in
             ' Update, @ID. The audit values are added under their own names.
             Dim parametros As New DynamicParameters(entidade)
@@ -109,7 +109,7 @@ Public Class ContasEntidadeBusiness : Inherits Connection
 
     Public Function Update(entidade As ContasEntidade) As Boolean
         Try
-            Dim Data As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim Data As String = Now.ToString("yyyyMMdd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(entidade)
             parametros.Add("USUARIOREGISTRO", Usuario)
             parametros.Add("MAQUINAREGISTRO", System.Environment.MachineName)
