@@ -269,6 +269,7 @@ Public Class ControleFeriasBusiness
             Return Banco.Query(Of ControleFerias)("Select AquisitivoInicial, AquisitivoFinal, LimitePagamento FROM ControleFerias WHERE CODEMP = @Empresa AND CODFIRMA = @Firma  AND CHAPA = @Codigo AND year(AQUISITIVOINICIAL) > '" & Year(AqIni) & "'",
                                                   New With {Empresa, Firma, codigo}).ToList
         Catch ex As Exception
+            MsgBox("Erro ao Listar Controle de Férias!", vbCritical)
             Return Nothing
         End Try
     End Function
@@ -301,6 +302,7 @@ Public Class ControleFeriasBusiness
         Try
             Return Banco.Query(Of Integer)("SELECT COUNT (*) FROM CONTROLEFERIAS WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = " & codigo & " AND AQUISITIVOINICIAL <= '" & Dt.ToString("MM/dd/yyyy") & "' AND AQUISITIVOFINAL >= '" & Dt.ToString("MM/dd/yyyy") & "' AND ( prescrito IS NULL OR prescrito = 0 )").SingleOrDefault
         Catch ex As Exception
+            MsgBox("Erro ao contar Controle de Férias!", vbCritical)
             Return 0
         End Try
     End Function
@@ -308,6 +310,7 @@ Public Class ControleFeriasBusiness
         Try
             Return Banco.Query(Of Integer)("SELECT COUNT (*) FROM ControleFerias WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = " & codigo & " AND Aquisitivofinal <= '" & Dt.ToString("MM/dd/yyyy") & "' AND Saldo <> 0 AND ( Prescrito IS NULL OR Prescrito = 0 )").SingleOrDefault
         Catch ex As Exception
+            MsgBox("Erro ao contar Controle de Férias!", vbCritical)
             Return 0
         End Try
     End Function
