@@ -43,7 +43,7 @@ Public Class DepartamentoBusiness
 
     Public Function GetLast() As Departamento
         Try
-            Dim departamento = (From q In banco.Query(Of Departamento)("SELECT Secao,Departamento,Descricao FROM DEPARTAMENTO WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @ANO AND MES = @MES ORDER BY SECAO DESC", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes})).FirstOrDefault
+            Dim departamento = (From q In banco.Query(Of Departamento)("SELECT Secao,Departamento,Descricao FROM DEPARTAMENTO WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @ANO AND MES = @MES ORDER BY DEPARTAMENTO DESC, SECAO DESC", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes})).FirstOrDefault
 
             Return departamento
         Catch ex As Exception
@@ -54,7 +54,7 @@ Public Class DepartamentoBusiness
 
     Public Function GetFirst() As Departamento
         Try
-            Dim departamento = (From q In banco.Query(Of Departamento)("SELECT Secao,Departamento,Descricao FROM DEPARTAMENTO WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @ANO AND MES = @MES ORDER BY SECAO ASC", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes})).FirstOrDefault
+            Dim departamento = (From q In banco.Query(Of Departamento)("SELECT Secao,Departamento,Descricao FROM DEPARTAMENTO WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @ANO AND MES = @MES ORDER BY DEPARTAMENTO ASC, SECAO ASC", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes})).FirstOrDefault
 
             Return departamento
         Catch ex As Exception
@@ -65,7 +65,7 @@ Public Class DepartamentoBusiness
 
     Public Function GetPrevious(codigo As String) As Departamento
         Try
-            Dim departamento = (From q In banco.Query(Of Departamento)("SELECT Secao,Departamento,Descricao FROM DEPARTAMENTO WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @ANO AND MES = @MES AND DEPARTAMENTO < @CODIGO ORDER BY SECAO DESC", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes, .CODIGO = codigo})).FirstOrDefault
+            Dim departamento = (From q In banco.Query(Of Departamento)("SELECT Secao,Departamento,Descricao FROM DEPARTAMENTO WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @ANO AND MES = @MES AND DEPARTAMENTO < @CODIGO ORDER BY DEPARTAMENTO DESC, SECAO DESC", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes, .CODIGO = codigo})).FirstOrDefault
 
             Return departamento
         Catch ex As Exception
@@ -76,7 +76,7 @@ Public Class DepartamentoBusiness
 
     Public Function GetNext(codigo As String) As Departamento
         Try
-            Dim departamento = (From q In banco.Query(Of Departamento)("SELECT Secao,Departamento,Descricao FROM DEPARTAMENTO WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @ANO AND MES = @MES AND DEPARTAMENTO > @CODIGO ORDER BY SECAO ASC", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes, .CODIGO = codigo})).FirstOrDefault
+            Dim departamento = (From q In banco.Query(Of Departamento)("SELECT Secao,Departamento,Descricao FROM DEPARTAMENTO WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @ANO AND MES = @MES AND DEPARTAMENTO > @CODIGO ORDER BY DEPARTAMENTO ASC, SECAO ASC", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes, .CODIGO = codigo})).FirstOrDefault
 
             Return departamento
         Catch ex As Exception
