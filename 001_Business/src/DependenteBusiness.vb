@@ -179,7 +179,7 @@ Public Class DependenteBusiness
 
     Public Function VerificaCodigo(codigo As Integer) As Integer
         Try
-            Dim Dependente As Integer = banco.Query(Of Integer)("SELECT COUNT(*) FROM AFPAI08 WHERE CODIGO = @CODIGO", New With {.CODIGO = codigo}).SingleOrDefault
+            Dim Dependente As Integer = banco.Query(Of Integer)("SELECT COUNT(*) FROM AFPAI08 WHERE CODEMP = @EMPRESA AND CODFIRMA = @FIRMA AND ANO = @ANO AND MES = @MES AND CODIGO = @CODIGO", New With {.EMPRESA = Empresa, .FIRMA = Firma, .ANO = Ano, .MES = Mes, .CODIGO = codigo}).SingleOrDefault
             Return (Dependente)
         Catch ex As Exception
             MsgBox("Erro ao verificar Código!", vbCritical)
@@ -218,9 +218,9 @@ Public Class DependenteBusiness
 
     Public Function VerificarCpfFuncionarioDependente(dependente As Dependente) As Integer
         Try
-            Dim sqlQuery As String = "SELECT CPF FROM AFPAI09 where CHAPA = @chapa"
+            Dim sqlQuery As String = "SELECT CPF FROM AFPAI09 where CODEMP = @Empresa AND CODFIRMA = @Firma AND CHAPA = @chapa"
 
-            Dim cpf As String = banco.Query(Of String)(sqlQuery, New With {.chapa = dependente.Chapa}).SingleOrDefault
+            Dim cpf As String = banco.Query(Of String)(sqlQuery, New With {Empresa, Firma, .chapa = dependente.Chapa}).SingleOrDefault
             If cpf = dependente.CPF Then
                 Return (1)
             Else
