@@ -12,6 +12,7 @@ Public Class ESocialCategoriaBusiness
             Const sql As String = "SELECT CODIGO, DESCRICAO FROM [FolhaAuxiliar].[dbo].Tabela1 "
             Return bancoAuxiliar.Query(Of ESocialCategoria)(sql).ToList
         Catch ex As Exception
+            MsgBox("Erro ao carregar Lista!" & vbCrLf & ex.Message, 16)
             Return Nothing
         End Try
     End Function
@@ -25,6 +26,7 @@ Public Class ESocialCategoriaBusiness
             Const sql As String = "SELECT CODIGO, DESCRICAO FROM [FolhaAuxiliar].[dbo].Tabela1 WHERE codigo IN ( 201, 202, 304, 305, 308, 311, 313, 401, 410, 501, 701, 711, 712, 721, 722, 723, 731, 734, 738, 741, 751, 761, 771, 781, 901, 902, 903, 904 )"
             Return bancoAuxiliar.Query(Of ESocialCategoria)(sql).ToList
         Catch ex As Exception
+            MsgBox("Erro ao carregar Lista!" & vbCrLf & ex.Message, 16)
             Return Nothing
         End Try
     End Function
