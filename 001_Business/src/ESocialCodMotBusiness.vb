@@ -18,7 +18,8 @@ Public Class ESocialCodMotBusiness
 
         Catch ex As Exception
 
-            Return Nothing
+            MsgBox("Erro ao carregar Lista!" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
+            Return New List(Of ESocialCodMot)
         End Try
 
     End Function
