@@ -40,6 +40,7 @@ Public Class ElementoDespesaBusiness
 
 
         Catch ex As Exception
+            MsgBox("Erro ao carregar a lista de Elementos de Despesa!", vbInformation)
             ' On error this returns Nothing, not an empty list, so callers must check for Nothing
             ' before iterating.
             Return Nothing
