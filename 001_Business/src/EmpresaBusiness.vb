@@ -43,7 +43,7 @@ Public Class EmpresaBusiness
     Public Function Update(razaoSocial As String) As Boolean
 
         Try
-            banco.Execute("UPDATE AFPAI01 SET NOMEMP = @RAZAOSOCIAL, TetoConstitucional = @TetoConstitucional WHERE CODEMP = @EMPRESA AND ANO = @ANO AND MES = @MES",
+            banco.Execute("UPDATE AFPAI01 SET NOMEMP = @RAZAOSOCIAL WHERE CODEMP = @EMPRESA AND ANO = @ANO AND MES = @MES",
                         New With {Key .empresa = [Shared].Empresa, Key .ano = [Shared].Ano, Key .mes = [Shared].Mes, Key .razaoSocial = razaoSocial})
             Return True
 
