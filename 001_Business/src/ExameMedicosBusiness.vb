@@ -21,6 +21,7 @@ Public Class ExameMedicosBusiness
             Return retorno
 
         Catch ex As Exception
+            MsgBox("Erro ao carregar os exames médicos!" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
