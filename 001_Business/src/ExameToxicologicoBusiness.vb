@@ -54,7 +54,7 @@ Public Class ExameToxicologicoBusiness
         Try
 
             ' On error this returns 1, so callers treat a failed check like an existing record.
-            Return banco.Query(Of Integer)("SELECT COUNT(*) FROM ExamesToxicologicos WHERE DELETADO IS NULL AND CHAPA = @Codigo", New With {.Codigo = codigo}).SingleOrDefault
+            Return banco.Query(Of Integer)("SELECT COUNT(*) FROM ExamesToxicologicos WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND DELETADO IS NULL AND CHAPA = @Codigo", New With {.Empresa = Empresa, .Firma = Firma, .Codigo = codigo}).SingleOrDefault
 
         Catch ex As Exception
             MsgBox("Erro ao verificar CNPJ!", MsgBoxStyle.Critical)
@@ -67,9 +67,9 @@ Public Class ExameToxicologicoBusiness
 
         Try
 
-            ' This is local machine time sent as text. The "/" in the format is the current
-            ' culture's date separator.
-            Dim dataRole As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' This is local machine time sent as ISO 8601 text, read the same under any date
+            ' format.
+            Dim dataRole As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim parametros = New With {.Codigo = exame.Codigo, .DataExame = exame.DataExame, .CodigoExame = exame.CodigoExame,
                                        .IDLaboratorio = exame.IDLaboratorio, .IDProfissionalSaude = exame.IDProfissionalSaude, .Recusou = exame.Recusou,
@@ -92,7 +92,7 @@ Public Class ExameToxicologicoBusiness
 
         Try
 
-            Dim dataRole As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataRole As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim parametros = New With {.Codigo = exame.Codigo, .DataExame = exame.DataExame, .CodigoExame = exame.CodigoExame,
                                        .IDLaboratorio = exame.IDLaboratorio, .IDProfissionalSaude = exame.IDProfissionalSaude, .Recusou = exame.Recusou,
