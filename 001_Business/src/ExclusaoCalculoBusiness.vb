@@ -65,7 +65,7 @@ Public Class ExclusaoCalculoBusiness
 
 
             If Dissidio = 1 Then
-                banco.Execute("delete from aftai10 where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and ano=  " & [Shared].Ano & " and mes = " & [Shared].Mes & " and (codvendes = 200 or codvendes = 690 or codvendes = 201 or codvendes = 691)")
+                banco.Execute("delete from aftai10 where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and ano=  " & [Shared].Ano & " and mes = " & [Shared].Mes & " and (codvendes = 200 or codvendes = 690 or codvendes = 201 or codvendes = 691) " & Sql & "")
             End If
             Return ResultadoContadorAFPAI12
         Catch ex As Exception
@@ -190,7 +190,8 @@ Public Class ExclusaoCalculoBusiness
 
             Return Quantidade
         Catch ex As Exception
-            Return 0
+            MsgBox("Erro ao atualizar Trabalhadores!", MsgBoxStyle.Critical, "ExclusaoCalculoForm")
+            Return -1
         End Try
     End Function
 
@@ -209,7 +210,8 @@ Public Class ExclusaoCalculoBusiness
 
             Return Quantidade
         Catch ex As Exception
-            Return 0
+            MsgBox("Erro ao atualizar Trabalhadores!", MsgBoxStyle.Critical, "ExclusaoCalculoForm")
+            Return -1
         End Try
     End Function
 
