@@ -109,7 +109,7 @@ Public Class FaixaSalarialBusiness
 
     Public Function ListRelatorio(sql As String) As List(Of FaixaSalarial)
         Try
-            Dim faixaSalarial = (From A In banco.Query(Of FaixaSalarial)("SELECT FAIXA AS CODIGO, VALOR, ANOS, PORC AS Porcentagem, REPLACE( REPLACE(OBSERVACAO, CHAR(13), ''), CHAR (10), '' ) AS OBSERVACAO, REFERENCIALEI, NIVEL, PADRAO, CLASSE, ANO1, ANO2, MESES, FaixaAtiva, CASE FaixaAtiva WHEN 0 THEN 'Não' WHEN 1 THEN 'Sim' END AS DescricaoFaixaAtiva, Referencia, SalarioMinimo FROM AFPAI19 WHERE CODEMP = @EMPRESA AND CODFIRMA = @FIRMA AND ANO = @ANO AND MES = @MES " & sql & " ORDER BY CAST ( CASE WHEN PATINDEX('%[0-9]%', FAIXA) > 0 THEN SUBSTRING ( FAIXA, 1, PATINDEX('%[^0-9]%', FAIXA + 'X') - 1 ) ELSE FAIXA END AS NVARCHAR ), CASE WHEN PATINDEX('%[A-Za-z]%', FAIXA) > 0 THEN SUBSTRING ( FAIXA, PATINDEX('%[A-Za-z]%', FAIXA), LEN(FAIXA)) ELSE '' END", New With {
+            Dim faixaSalarial = (From A In banco.Query(Of FaixaSalarial)("SELECT FAIXA AS CODIGO, VALOR, ANOS, PORC AS Porcentagem, REPLACE( REPLACE(OBSERVACAO, CHAR(13), ''), CHAR (10), '' ) AS OBSERVACAO, REFERENCIALEI, NIVEL, PADRAO, CLASSE, ANO1, ANO2, MESES, FaixaAtiva, CASE FaixaAtiva WHEN 0 THEN 'Não' WHEN 1 THEN 'Sim' END AS DescricaoFaixaAtiva, Referencia, SalarioMinimo FROM AFPAI19 WHERE CODEMP = @EMPRESA AND CODFIRMA = @FIRMA AND ANO = @ANO AND MES = @MES " & sql & " ORDER BY CAST ( CASE WHEN PATINDEX('%[0-9]%', FAIXA) > 0 THEN SUBSTRING ( FAIXA, 1, PATINDEX('%[^0-9]%', FAIXA + 'X') - 1 ) ELSE '' END AS BIGINT ), CASE WHEN PATINDEX('%[A-Za-z]%', FAIXA) > 0 THEN SUBSTRING ( FAIXA, PATINDEX('%[A-Za-z]%', FAIXA), LEN(FAIXA)) ELSE '' END", New With {
                                                                                 Key .EMPRESA = Empresa,
                                                                                 Key .FIRMA = Firma,
                                                                                 Key .ANO = Ano,
@@ -233,7 +233,9 @@ Public Class FaixaSalarialBusiness
 
     Public Function VerificaCodigo(codigo As String) As Integer
         Try
-            Dim query = (From A In banco.Query(Of Integer)("SELECT COUNT(*) FROM AFPAI19 WHERE ANO = @ANO AND MES = @MES AND FAIXA = @CODIGO", New With {
+            Dim query = (From A In banco.Query(Of Integer)("SELECT COUNT(*) FROM AFPAI19 WHERE CODEMP = @EMPRESA AND CODFIRMA = @FIRMA AND ANO = @ANO AND MES = @MES AND FAIXA = @CODIGO", New With {
+                                                           Key .Empresa = Empresa,
+                                                           Key .Firma = Firma,
                                                            Key .Ano = Ano,
                                                            Key .mes = Mes,
                                                            Key .codigo = codigo
