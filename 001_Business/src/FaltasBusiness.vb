@@ -6,7 +6,7 @@ Public Class FaltasBusiness
 
     Public Function List(codigoFuncionario As Integer) As List(Of Faltas)
         Try
-            Return banco.Query(Of Faltas)("select dias from Faltas where CodEmp = @Empresa and ano = @Ano and mes = @Mes and chapa = @Funcionario", New With {.Empresa = [Shared].Empresa, .Ano = [Shared].Ano, .Mes = [Shared].Mes, .Funcionario = codigoFuncionario}).ToList
+            Return banco.Query(Of Faltas)("select dias from Faltas where CodEmp = @Empresa and CodFirma = @Firma and ano = @Ano and mes = @Mes and chapa = @Funcionario", New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Ano = [Shared].Ano, .Mes = [Shared].Mes, .Funcionario = codigoFuncionario}).ToList
         Catch ex As Exception
             MsgBox("Erro ao listar faltas!", MsgBoxStyle.Exclamation, "List")
             Return Nothing
@@ -151,8 +151,8 @@ New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Codigo = codigo
     Public Function VerificaDescontaHoras(codigo As Integer, Tipo As Integer) As List(Of Faltas)
         Try
             Dim ant As List(Of Faltas) = banco.Query(Of Faltas)(
-  "Select INICIO, RETORNO, Horas from Faltas where ((year(INICIO) = @Ano and month(INICIO) = @Mes) OR (YEAR(RETORNO) = @Ano AND MONTH(RETORNO) = @Mes)) AND CHAPA = @Codigo and (Tipofalta = @Tipo)",
-New With {.Ano = [Shared].Ano, .Mes = [Shared].Mes, .Codigo = codigo, .Tipo = Tipo}).ToList
+  "Select INICIO, RETORNO, Horas from Faltas where CODEMP = @Empresa AND CODFIRMA = @Firma AND ((year(INICIO) = @Ano and month(INICIO) = @Mes) OR (YEAR(RETORNO) = @Ano AND MONTH(RETORNO) = @Mes)) AND CHAPA = @Codigo and (Tipofalta = @Tipo)",
+New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Ano = [Shared].Ano, .Mes = [Shared].Mes, .Codigo = codigo, .Tipo = Tipo}).ToList
 
             Return ant
         Catch ex As Exception
@@ -164,7 +164,7 @@ New With {.Ano = [Shared].Ano, .Mes = [Shared].Mes, .Codigo = codigo, .Tipo = Ti
                                                 DataRetorno As String) As List(Of Faltas)
         Try
             Dim ant As List(Of Faltas) = banco.Query(Of Faltas)(
-  "Select INICIO, RETORNO, Horas from Faltas where ((year(INICIO) = " & Year(DataInicio) & " and month(INICIO) = " & Month(DataInicio) & ") OR (YEAR(RETORNO) = " & Year(DataRetorno) & " AND MONTH(RETORNO) = " & Month(DataRetorno) & ")) AND CHAPA = " & codigo & " and (Tipofalta = " & Tipo & ")").ToList
+  "Select INICIO, RETORNO, Horas from Faltas where CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND ((year(INICIO) = " & Year(DataInicio) & " and month(INICIO) = " & Month(DataInicio) & ") OR (YEAR(RETORNO) = " & Year(DataRetorno) & " AND MONTH(RETORNO) = " & Month(DataRetorno) & ")) AND CHAPA = " & codigo & " and (Tipofalta = " & Tipo & ")").ToList
 
             Return ant
         Catch ex As Exception
