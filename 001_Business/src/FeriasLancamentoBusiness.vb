@@ -154,7 +154,7 @@ Public Class FeriasLancamentoBusiness
     Public Function VerificaLancamento(ByVal codigo As Integer, ByVal AqIni As Date) As List(Of FeriasLancamento)
         Try
             Dim AquisitivoInicial As String = AqIni.ToString(("MM/dd/yyyy"))
-            Dim obj = banco.Query(Of FeriasLancamento)("SELECT FaltasInjustificadas, Afastado, GozoInicial, GozoFinal, Gozo, Pecunia, DataPagamento, CONVERT ( CHAR (2), MONTH (DataPagamento)) + '/' + CONVERT ( CHAR (4), YEAR (DataPagamento)) AS DescricaoDataPagamento, DataComunicacao, TipoConcessao, " & _
+            Dim obj = banco.Query(Of FeriasLancamento)("SELECT FaltasInjustificadas, Afastado, GozoInicial, GozoFinal, Gozo, Pecunia, DataPagamento, CONVERT ( VARCHAR (2), MONTH (DataPagamento)) + '/' + CONVERT ( CHAR (4), YEAR (DataPagamento)) AS DescricaoDataPagamento, DataComunicacao, TipoConcessao, " & _
                                                        "CASE TipoConcessao WHEN 1 THEN '1 - Férias Gozadas' WHEN 2 THEN '2 - Férias Vendidas' WHEN 3 THEN '3 - Férias Gozadas e Vendidas' ELSE '' END AS DescricaoTipoConcessao " & _
                                                        "FROM TbControleFeriasLancamento WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND CHAPA = @Codigo AND AquisitivoInicial = @AquisitivoInicial ORDER BY GozoInicial", _
                                                        New With {.empresa = [Shared].Empresa, .firma = [Shared].Firma, .codigo = codigo, .AquisitivoInicial = AquisitivoInicial}).ToList()
