@@ -26,7 +26,8 @@ Public Class FichaFinanceiraBusiness
             Dim VerificarMovimento As List(Of Object) = banco.Query("SELECT DISTINCT IDTipoCalculo, Movto FROM Movimento WHERE CodEmp = @Empresa AND CodFirma = @Firma AND ANO >= " & AnIni & " AND ANO <= " & AnFim & " and (" & IdTipoCalculo & ") " & SqlMov & " ", New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma}).ToList
             Return VerificarMovimento
         Catch ex As Exception
-            Return False
+            MsgBox("Erro ao verificar Movimento!", MsgBoxStyle.Critical)
+            Return Nothing
         End Try
     End Function
 
@@ -35,6 +36,7 @@ Public Class FichaFinanceiraBusiness
             Dim Funcionario As List(Of FichaFinanceira) = banco.Query(Of FichaFinanceira)("SELECT DISTINCT A9.CHAPA AS Codigo, A9.DIGITO, A9.NOME, A9.PIS, A9.CPF, A9.RG, A9.NROPROF, A9.SERIEPROF, A9.DTNASC AS DataNascimento, A12.ANO, A12.MOVTO AS Movimento, M.IDTipoCalculo, A7.CGFUNCAO FROM AFPAI12 A12 INNER JOIN AFPAI07 A7 ON A7.CODEMP = A12.CODEMP AND A7.CODFIRMA = A12.CODFIRMA AND A7.ANO = A12.ANO AND A7.MES = A12.MES AND A7.CHAPA = A12.CHAPA INNER JOIN AFPAI09 A9 ON A9.CODEMP = A7.CODEMP AND A9.CODFIRMA = A7.CODFIRMA AND A9.CHAPA = A7.CHAPA INNER JOIN Movimento M ON M.CodEmp = A12.CODEMP AND M.CodFirma = A12.CODFIRMA AND M.Ano = A12.ANO AND M.Mes = A12.MES AND M.Movto = A12.MOVTO AND M.IDTipoCalculo = " & IDTipoCalculo & " WHERE A12.CODEMP = @Empresa AND A12.CODFIRMA = @Firma AND " & sqlano & " AND A12.MOVTO = " & Movimento & " " & Sql & " " & SqlAf & " ORDER BY A9.CHAPA, A12.ANO ", New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma}).ToList()
             Return Funcionario
         Catch ex As Exception
+            MsgBox("Erro ao verificar registro dos Funcionários!", MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
@@ -53,6 +55,7 @@ Public Class FichaFinanceiraBusiness
             Dim Funcionario As List(Of FichaFinanceira) = banco.Query(Of FichaFinanceira)("SELECT DISTINCT A9.CHAPA AS Codigo, A9.DIGITO, A9.NOME, A9.PIS, A9.CPF, A9.RG, A9.NROPROF, A9.SERIEPROF, A9.DTNASC AS DataNascimento, A16.ANO, A16.MOVTO AS Movimento, M.IDTipoCalculo, A7.CGFUNCAO FROM AFPAI16 A16 INNER JOIN AFPAI07 A7 ON A7.CODEMP = A16.CODEMP AND A7.CODFIRMA = A16.CODFIRMA AND A7.ANO = A16.ANO AND A7.MES = A16.MES AND A7.CHAPA = A16.CHAPA INNER JOIN AFPAI09 A9 ON A9.CODEMP = A7.CODEMP AND A9.CODFIRMA = A7.CODFIRMA AND A9.CHAPA = A7.CHAPA INNER JOIN Movimento M ON M.CodEmp = A16.CODEMP AND M.CodFirma = A16.CODFIRMA AND M.Ano = A16.ANO AND M.Mes = A16.MES AND M.Movto = A16.MOVTO AND M.IDTipoCalculo = " & IDTipoCalculo & " WHERE A16.CODEMP = @Empresa AND A16.CODFIRMA = @Firma AND " & sqlano & " AND A16.MOVTO = " & Movimento & " " & Sql & " ORDER BY A9.CHAPA, A16.ANO ", New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma}).ToList()
             Return Funcionario
         Catch ex As Exception
+            MsgBox("Erro ao verificar registro dos Funcionários!", MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
@@ -62,6 +65,7 @@ Public Class FichaFinanceiraBusiness
             Dim Funcionario As List(Of FichaFinanceira) = banco.Query(Of FichaFinanceira)("SELECT DISTINCT A9.CHAPA AS Codigo, A9.DIGITO, A9.NOME, A9.PIS, A9.CPF, A9.RG, A9.NROPROF, A9.SERIEPROF, A9.DTNASC AS DataNascimento, A20.ANO, A20.MOVTO AS Movimento, M.IDTipoCalculo, A7.CGFUNCAO FROM AFPAI20 A20 INNER JOIN AFPAI07 A7 ON A7.CODEMP = A20.CODEMP AND A7.CODFIRMA = A20.CODFIRMA AND A7.ANO = A20.ANO AND A7.MES = A20.MES AND A7.CHAPA = A20.CHAPA INNER JOIN AFPAI09 A9 ON A9.CODEMP = A7.CODEMP AND A9.CODFIRMA = A7.CODFIRMA AND A9.CHAPA = A7.CHAPA INNER JOIN Movimento M ON M.CodEmp = A20.CODEMP AND M.CodFirma = A20.CODFIRMA AND M.Ano = A20.ANO AND M.Mes = A20.MES AND M.Movto = A20.MOVTO AND M.IDTipoCalculo = " & IDTipoCalculo & " WHERE A20.CODEMP = @Empresa AND A20.CODFIRMA = @Firma AND " & sqlano & " AND A20.MOVTO = " & Movimento & " " & Sql & " ORDER BY A9.CHAPA, A20.ANO ", New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma}).ToList()
             Return Funcionario
         Catch ex As Exception
+            MsgBox("Erro ao verificar registro dos Funcionários!", MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
@@ -393,18 +397,18 @@ Public Class FichaFinanceiraBusiness
         Try
             Dim Encerrado As FichaFinanceira = banco.Query(Of FichaFinanceira)("SELECT DISTINCT
                                         M.IDTIPOCALCULO,
-                                        (SELECT CASE MJan.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MJan WHERE M.CODEMP = MJan.CODEMP AND M.CODFIRMA = MJan.CODFIRMA AND M.ANO = MJan.ANO AND M.IDTIPOCALCULO = MJan.IDTIPOCALCULO AND MJan.MES = 1) AS StatusJan,
-                                        (SELECT CASE MFev.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MFev WHERE M.CODEMP = MFev.CODEMP AND M.CODFIRMA = MFev.CODFIRMA AND M.ANO = MFev.ANO AND M.IDTIPOCALCULO = MFev.IDTIPOCALCULO AND MFev.MES = 2) AS StatusFev,
-                                        (SELECT CASE MMar.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MMar WHERE M.CODEMP = MMar.CODEMP AND M.CODFIRMA = MMar.CODFIRMA AND M.ANO = MMar.ANO AND M.IDTIPOCALCULO = MMar.IDTIPOCALCULO AND MMar.MES = 3) AS StatusMar,
-                                        (SELECT CASE MAbr.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MAbr WHERE M.CODEMP = MAbr.CODEMP AND M.CODFIRMA = MAbr.CODFIRMA AND M.ANO = MAbr.ANO AND M.IDTIPOCALCULO = MAbr.IDTIPOCALCULO AND MAbr.MES = 4) AS StatusAbr,
-                                        (SELECT CASE MMai.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MMai WHERE M.CODEMP = MMai.CODEMP AND M.CODFIRMA = MMai.CODFIRMA AND M.ANO = MMai.ANO AND M.IDTIPOCALCULO = MMai.IDTIPOCALCULO AND MMai.MES = 5) AS StatusMai,
-                                        (SELECT CASE MJun.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MJun WHERE M.CODEMP = MJun.CODEMP AND M.CODFIRMA = MJun.CODFIRMA AND M.ANO = MJun.ANO AND M.IDTIPOCALCULO = MJun.IDTIPOCALCULO AND MJun.MES = 6) AS StatusJun,
-                                        (SELECT CASE MJul.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MJul WHERE M.CODEMP = MJul.CODEMP AND M.CODFIRMA = MJul.CODFIRMA AND M.ANO = MJul.ANO AND M.IDTIPOCALCULO = MJul.IDTIPOCALCULO AND MJul.MES = 7) AS StatusJul,
-                                        (SELECT CASE MAgo.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MAgo WHERE M.CODEMP = MAgo.CODEMP AND M.CODFIRMA = MAgo.CODFIRMA AND M.ANO = MAgo.ANO AND M.IDTIPOCALCULO = MAgo.IDTIPOCALCULO AND MAgo.MES = 8) AS StatusAgo,
-                                        (SELECT CASE MSet.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MSet WHERE M.CODEMP = MSet.CODEMP AND M.CODFIRMA = MSet.CODFIRMA AND M.ANO = MSet.ANO AND M.IDTIPOCALCULO = MSet.IDTIPOCALCULO AND MSet.MES = 9) AS StatusSet,
-                                        (SELECT CASE MOut.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MOut WHERE M.CODEMP = MOut.CODEMP AND M.CODFIRMA = MOut.CODFIRMA AND M.ANO = MOut.ANO AND M.IDTIPOCALCULO = MOut.IDTIPOCALCULO AND MOut.MES = 10) AS StatusOut,
-                                        (SELECT CASE MNov.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MNov WHERE M.CODEMP = MNov.CODEMP AND M.CODFIRMA = MNov.CODFIRMA AND M.ANO = MNov.ANO AND M.IDTIPOCALCULO = MNov.IDTIPOCALCULO AND MNov.MES = 11) AS StatusNov,
-                                        (SELECT CASE MDez.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MDez WHERE M.CODEMP = MDez.CODEMP AND M.CODFIRMA = MDez.CODFIRMA AND M.ANO = MDez.ANO AND M.IDTIPOCALCULO = MDez.IDTIPOCALCULO AND MDez.MES = 12) AS StatusDez
+                                        (SELECT CASE MJan.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MJan WHERE M.CODEMP = MJan.CODEMP AND M.CODFIRMA = MJan.CODFIRMA AND M.ANO = MJan.ANO AND M.IDTIPOCALCULO = MJan.IDTIPOCALCULO AND M.MOVTO = MJan.MOVTO AND MJan.MES = 1) AS StatusJan,
+                                        (SELECT CASE MFev.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MFev WHERE M.CODEMP = MFev.CODEMP AND M.CODFIRMA = MFev.CODFIRMA AND M.ANO = MFev.ANO AND M.IDTIPOCALCULO = MFev.IDTIPOCALCULO AND M.MOVTO = MFev.MOVTO AND MFev.MES = 2) AS StatusFev,
+                                        (SELECT CASE MMar.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MMar WHERE M.CODEMP = MMar.CODEMP AND M.CODFIRMA = MMar.CODFIRMA AND M.ANO = MMar.ANO AND M.IDTIPOCALCULO = MMar.IDTIPOCALCULO AND M.MOVTO = MMar.MOVTO AND MMar.MES = 3) AS StatusMar,
+                                        (SELECT CASE MAbr.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MAbr WHERE M.CODEMP = MAbr.CODEMP AND M.CODFIRMA = MAbr.CODFIRMA AND M.ANO = MAbr.ANO AND M.IDTIPOCALCULO = MAbr.IDTIPOCALCULO AND M.MOVTO = MAbr.MOVTO AND MAbr.MES = 4) AS StatusAbr,
+                                        (SELECT CASE MMai.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MMai WHERE M.CODEMP = MMai.CODEMP AND M.CODFIRMA = MMai.CODFIRMA AND M.ANO = MMai.ANO AND M.IDTIPOCALCULO = MMai.IDTIPOCALCULO AND M.MOVTO = MMai.MOVTO AND MMai.MES = 5) AS StatusMai,
+                                        (SELECT CASE MJun.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MJun WHERE M.CODEMP = MJun.CODEMP AND M.CODFIRMA = MJun.CODFIRMA AND M.ANO = MJun.ANO AND M.IDTIPOCALCULO = MJun.IDTIPOCALCULO AND M.MOVTO = MJun.MOVTO AND MJun.MES = 6) AS StatusJun,
+                                        (SELECT CASE MJul.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MJul WHERE M.CODEMP = MJul.CODEMP AND M.CODFIRMA = MJul.CODFIRMA AND M.ANO = MJul.ANO AND M.IDTIPOCALCULO = MJul.IDTIPOCALCULO AND M.MOVTO = MJul.MOVTO AND MJul.MES = 7) AS StatusJul,
+                                        (SELECT CASE MAgo.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MAgo WHERE M.CODEMP = MAgo.CODEMP AND M.CODFIRMA = MAgo.CODFIRMA AND M.ANO = MAgo.ANO AND M.IDTIPOCALCULO = MAgo.IDTIPOCALCULO AND M.MOVTO = MAgo.MOVTO AND MAgo.MES = 8) AS StatusAgo,
+                                        (SELECT CASE MSet.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MSet WHERE M.CODEMP = MSet.CODEMP AND M.CODFIRMA = MSet.CODFIRMA AND M.ANO = MSet.ANO AND M.IDTIPOCALCULO = MSet.IDTIPOCALCULO AND M.MOVTO = MSet.MOVTO AND MSet.MES = 9) AS StatusSet,
+                                        (SELECT CASE MOut.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MOut WHERE M.CODEMP = MOut.CODEMP AND M.CODFIRMA = MOut.CODFIRMA AND M.ANO = MOut.ANO AND M.IDTIPOCALCULO = MOut.IDTIPOCALCULO AND M.MOVTO = MOut.MOVTO AND MOut.MES = 10) AS StatusOut,
+                                        (SELECT CASE MNov.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MNov WHERE M.CODEMP = MNov.CODEMP AND M.CODFIRMA = MNov.CODFIRMA AND M.ANO = MNov.ANO AND M.IDTIPOCALCULO = MNov.IDTIPOCALCULO AND M.MOVTO = MNov.MOVTO AND MNov.MES = 11) AS StatusNov,
+                                        (SELECT CASE MDez.ENCERRADO WHEN 'N' THEN 'ABERTO' WHEN 'S' THEN 'ENCERRADO' ELSE 'S/Inf.' END FROM MOVIMENTO MDez WHERE M.CODEMP = MDez.CODEMP AND M.CODFIRMA = MDez.CODFIRMA AND M.ANO = MDez.ANO AND M.IDTIPOCALCULO = MDez.IDTIPOCALCULO AND M.MOVTO = MDez.MOVTO AND MDez.MES = 12) AS StatusDez
                                         FROM
                                         	MOVIMENTO M
                                         WHERE
@@ -728,7 +732,7 @@ Public Class FichaFinanceiraBusiness
 
     Public Function CountAfast(ByVal codigo As Integer, ByVal MotivoAfast As Integer) As Integer
         Try
-            Dim CountAfastado As Integer = banco.Query(Of Integer)("SELECT COUNT (*) FROM AFPAI99 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND CHAPA = @codigo AND CODMOT = @MotivoAfast AND (( MONTH (INICIO) <= @Mes OR YEAR (INICIO) <= @Ano ) AND (( MONTH (retorno) >= @Mes AND YEAR (retorno) >= @Ano ) OR ( MONTH (retorno) <= @Mes AND YEAR (retorno) > @Ano )))", New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Ano = [Shared].Ano, .Mes = [Shared].Mes, .codigo = codigo, .MotivoAfast = MotivoAfast}).SingleOrDefault()
+            Dim CountAfastado As Integer = banco.Query(Of Integer)("SELECT COUNT (*) FROM AFPAI99 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND CHAPA = @codigo AND CODMOT = @MotivoAfast AND (( YEAR (INICIO) * 100 + MONTH (INICIO) <= @Ano * 100 + @Mes ) AND ( YEAR (retorno) * 100 + MONTH (retorno) >= @Ano * 100 + @Mes ))", New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Ano = [Shared].Ano, .Mes = [Shared].Mes, .codigo = codigo, .MotivoAfast = MotivoAfast}).SingleOrDefault()
             Return CountAfastado
         Catch ex As Exception
             MsgBox("Erro ao verificar registro do Funcionário Afastado!", MsgBoxStyle.Critical)
