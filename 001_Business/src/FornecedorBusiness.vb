@@ -67,8 +67,10 @@ Public Class FornecedorBusiness
 
         Catch ex As Exception
 
-            ' This returns Nothing on failure, with no message, which differs from an empty list.
-            Return Nothing
+            ' On failure this shows a message and returns an empty list.
+            MsgBox("Erro ao carregar lista de fornecedores!", MsgBoxStyle.Critical)
+
+            Return New List(Of Fornecedor)
 
         End Try
     End Function
