@@ -85,7 +85,7 @@ Public Class FourPrevBusiness
         Try
             ' The timestamp comes from the client clock and is sent as text for the server to
             ' convert.
-            Dim Data As String = DateAndTime.Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim Data As String = DateAndTime.Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' The FourPrev properties supply @MesInicial through @Destino. The machine, user and
             ' time are added under separate names.
             Dim Parametros As New DynamicParameters(Prev)
@@ -104,7 +104,7 @@ Public Class FourPrevBusiness
 
     Public Function Update(Prev As FourPrev) As Boolean
         Try
-            Dim Data As String = DateAndTime.Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim Data As String = DateAndTime.Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim Parametros As New DynamicParameters(Prev)
             Parametros.Add("MaquinaAtual", Environment.MachineName)
             Parametros.Add("UsuarioAtual", [Shared].Usuario)
@@ -766,7 +766,6 @@ Public Class FourPrevBusiness
                 "AND A8.CODFIRMA = @Firma " &
                 "AND A7.TIPOPREV = 2 " &
                 "AND A8.CHAPA = @CodigoSegurado " &
-                "AND A8.Codigo = @CodigoDependente " &
                 "AND CONVERT ( DATETIME, " &
                     "CONVERT (VARCHAR(4), A7.ANO) + '-' + CONVERT (VARCHAR(4), A7.MES) + '-01' ) " &
                     "BETWEEN @DataInicial AND @DataFinal " &
