@@ -9,10 +9,11 @@ Public Class FuncaoBusiness
 
     Public Function GetSingle(ByVal codigo As String) As String
         Try
-            ' SingleOrDefault throws when several rows match, and the catch turns that into ""; no
-            ' match returns Nothing, not "".
+            ' SingleOrDefault throws when several rows match, and the catch shows a message and
+            ' returns ""; no match returns Nothing, not "".
             Return banco.Query(Of String)("SELECT DESCRICAO FROM AFPAI06 WHERE CODEMP = @EMPRESA AND CODFIRMA = @FIRMA AND  ANO = @ANO AND MES = @MES AND CODFUN = @FUNCAO", New With {Empresa, Firma, Ano, Mes, .Funcao = codigo}).SingleOrDefault()
         Catch ex As Exception
+            MsgBox("Erro ao carregar descrição da função!", MsgBoxStyle.Critical)
             Return ""
         End Try
     End Function
@@ -24,6 +25,7 @@ Public Class FuncaoBusiness
         Try
             Return banco.Query(Of String)("SELECT DESCRICAO FROM AFPAI06 WHERE CODEMP = @EMPRESA AND CODFIRMA = @FIRMA AND  ANO = @ANO AND MES = @MES AND CODFUN = @FUNCAO", New With {Empresa, Firma, ano, mes, .Funcao = codigo}).SingleOrDefault()
         Catch ex As Exception
+            MsgBox("Erro ao carregar descrição da função!", MsgBoxStyle.Critical)
             Return ""
         End Try
     End Function
@@ -34,16 +36,18 @@ Public Class FuncaoBusiness
             ' Nothing.
             Return banco.Query(Of Funcao)("SELECT DESCRICAO, TipoCadastro FROM AFPAI06 WHERE CODEMP = @EMPRESA AND CODFIRMA = @FIRMA AND  ANO = @ANO AND MES = @MES AND CODFUN = @FUNCAO AND FUNCAOATIVA = 1", New With {Empresa, Firma, Ano, Mes, funcao}).FirstOrDefault()
         Catch ex As Exception
+            MsgBox("Erro ao carregar a função!", MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
 
     Public Function GetBuscaCBO(ByVal codigo As String) As String
         Try
-            ' Same empty and duplicate behaviour as GetSingle: several matching rows give "" and
-            ' no match gives Nothing.
+            ' Same empty and duplicate behaviour as GetSingle: several matching rows show a
+            ' message and give "", and no match gives Nothing.
             Return banco.Query(Of String)("SELECT CBO FROM AFPAI06 WHERE CODEMP = @EMPRESA AND CODFIRMA = @FIRMA AND  ANO = @ANO AND MES = @MES AND CODFUN = @FUNCAO", New With {Empresa, Firma, Ano, Mes, .Funcao = codigo}).SingleOrDefault()
         Catch ex As Exception
+            MsgBox("Erro ao carregar o CBO da função!", MsgBoxStyle.Critical)
             Return ""
         End Try
     End Function
@@ -70,6 +74,7 @@ Public Class FuncaoBusiness
             Faixa1, Faixa2, Faixa3, Faixa4, Faixa5, Faixa6, 
             Ano1, Ano2, Ano3, Ano4, Ano5, Ano6, Patronal FROM AFPAI06 WHERE CODEMP = @EMPRESA AND CODFIRMA = @FIRMA AND  ANO = @ANO AND MES = @MES AND CODFUN = @FUNCAO", New With {Empresa, Firma, Ano, Mes, .Funcao = codigo}).FirstOrDefault()
         Catch ex As Exception
+            MsgBox("Erro ao carregar a função!", MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
@@ -94,8 +99,9 @@ Public Class FuncaoBusiness
                 FROM AFPAI06 WHERE CODEMP = @EMPRESA AND CODFIRMA = @FIRMA AND ANO = @ANO AND MES = @MES ORDER BY CODFUN", New With {Empresa, Firma, Ano, Mes}).ToList()
             End If
         Catch ex As Exception
-            ' A failure returns Nothing, while no matching rows give an empty list, so callers
-            ' must check for both.
+            ' A failure shows a message and returns Nothing, while no matching rows give an empty
+            ' list.
+            MsgBox("Erro ao listar as funções!", MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
@@ -120,6 +126,7 @@ Public Class FuncaoBusiness
                 FROM AFPAI06 WHERE CODEMP = @EMPRESA AND CODFIRMA = @FIRMA AND ANO = @ANO AND MES = @MES ORDER BY CODFUN", New With {Empresa, Firma, Ano, Mes}).ToList()
             End If
         Catch ex As Exception
+            MsgBox("Erro ao listar as funções!", MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
@@ -137,6 +144,7 @@ Public Class FuncaoBusiness
             PHFX1, PHFX2, PHFX3, PHFX4, PHFX5, PHFX6, PHFX7, PHFX8, PHFX9, PHFX10
             FROM AFPAI06 WHERE CODEMP = @EMPRESA AND CODFIRMA = @FIRMA AND ANO = @ANO AND MES = @MES ORDER BY CODFUN", New With {Empresa, Firma, ano, mes}).ToList()
         Catch ex As Exception
+            MsgBox("Erro ao listar as funções!", MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
@@ -153,6 +161,7 @@ Public Class FuncaoBusiness
                 Return banco.Query(Of Funcao)("SELECT L.FUNCAO AS CODIGO, A6.DESCRICAO, L.DTEXERCICIO, L.DTLOTACAO FROM LOTACAOAGP L INNER JOIN AFPAI06 A6 ON a6.CODEMP = L.CODEMP AND A6.CODFIRMA = L.CODFIRMA AND A6.CODFUN = L.FUNCAO WHERE L.CODEMP = @Empresa AND L.CODFIRMA = @Firma AND A6.ANO = @Ano AND A6.MES = @Mes AND L.CHAPA = @Codigo AND L.TPREGISTRO = 1", New With {Empresa, Firma, Ano, Mes, codigo}).ToList()
             End If
         Catch ex As Exception
+            MsgBox("Erro ao listar as lotações!", MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
@@ -175,6 +184,7 @@ Public Class FuncaoBusiness
             Return banco.Query(Of Integer)("SELECT COUNT (VAGAS) FROM AFPAI06 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes AND CODFUN = @Funcao", New With {Empresa, Firma, .Ano = exercicio, Mes, Funcao}).SingleOrDefault()
         Catch ex As Exception
 
+            MsgBox("Erro ao verificar as vagas da função!", MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
