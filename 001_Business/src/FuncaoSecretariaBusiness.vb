@@ -46,7 +46,7 @@ Public Class FuncaoSecretariaBusiness
 
     Public Function VerificaSomaVagas(codigo As String) As Decimal
         Try
-            Dim valor = banco.Query(Of Decimal)("SELECT SUM (Vagas) FROM FuncaoSecretaria " &
+            Dim valor = banco.Query(Of Decimal)("SELECT ISNULL(SUM (Vagas), 0) FROM FuncaoSecretaria " &
                                                 "WHERE codemp = @Empresa AND codfirma = @Firma AND CodFun = @Codigo",
                                                 New With {
                                                     .Empresa = Empresa,
@@ -56,8 +56,8 @@ Public Class FuncaoSecretariaBusiness
 
             Return valor
         Catch ex As Exception
-            ' Nothing becomes 0 for a Decimal, so a failure reads the same as a zero total.
-            Return Nothing
+            ' A failure is passed on to the caller so it is never read as a zero total.
+            Throw
         End Try
     End Function
 
