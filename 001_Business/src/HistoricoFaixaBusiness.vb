@@ -15,9 +15,9 @@ Public Class HistoricoFaixaBusiness
 
             Dim _returnSql As HistoricoFaixa
             ' Sorting descending and taking FirstOrDefault yields the row with the highest
-            ' RHControle, or Nothing when the table is empty. The aliases let Dapper fill the
-            ' Codigo and Descricao properties by name.
-            _returnSql = banco.Query(Of HistoricoFaixa)("Select RHControle as Codigo, Nome as Descricao, Responsavel from RHControle order by rhcontrole desc").FirstOrDefault
+            ' Id, or Nothing when the table is empty. The aliases let Dapper fill the
+            ' Codigo and DataFim properties by name.
+            _returnSql = banco.Query(Of HistoricoFaixa)("Select Id, Chapa as Codigo, FaixaSalarial, Valor, DataIni, CONVERT(varchar, DataFim, 103) AS DataFim, Historico from HistoricoFaixa order by Id desc").FirstOrDefault
             Return _returnSql
 
         Catch ex As Exception
@@ -106,7 +106,7 @@ Public Class HistoricoFaixaBusiness
                           "@FaixaSalarial, " & _
                           "@Valor, " & _
                           "@DataIni, " & _
-                          "@DataFim )", historico)
+                          "CONVERT(datetime, NULLIF(@DataFim, ''), 103) )", historico)
 
             Return True
         Catch ex As Exception
@@ -118,7 +118,7 @@ Public Class HistoricoFaixaBusiness
         Try
             ' Matches on Id alone and leaves Maquina, Usuario and DataHora as they were
             ' written at insert.
-            banco.Execute("Update HistoricoFaixa Set Historico = @Historico, FaixaSalarial = @FaixaSalarial, Valor = @Valor, DataIni = @DataIni, DataFim = @DataFim Where Id = @ID", historico)
+            banco.Execute("Update HistoricoFaixa Set Historico = @Historico, FaixaSalarial = @FaixaSalarial, Valor = @Valor, DataIni = @DataIni, DataFim = CONVERT(datetime, NULLIF(@DataFim, ''), 103) Where Id = @ID", historico)
 
             Return True
         Catch ex As Exception
