@@ -102,7 +102,7 @@ Public Class HolerithBusiness
         Try
             Return banco.Query(Of Integer)("SELECT COUNT(*) FROM AFPAI11 TB WHERE TB.CODEMP = " & Empresa & " AND TB.CODFIRMA = " & Firma & " AND TB.ANO = " & Ano & " AND TB.MES = " & Mes & "").SingleOrDefault()
         Catch ex As Exception
-            Return 0
+            Throw
         End Try
     End Function
 
@@ -110,6 +110,7 @@ Public Class HolerithBusiness
         Try
             Return banco.Query(Of Integer)("Select count(*) FROM TBwebsenha TB  Where TB.codemp = " & Empresa & " and TB.Codfirma = " & Firma & " " & Sql & "").SingleOrDefault()
         Catch ex As Exception
+            MsgBox("Erro ao contar os logins!" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return 0
         End Try
     End Function
