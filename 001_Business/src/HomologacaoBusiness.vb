@@ -16,7 +16,8 @@ Public Class HomologacaoBusiness
         Try
             Return banco.Query(Of Model.Homologacao)("SELECT HOMOLOGACAO FROM TBRESCISAOHOMOLOGACAO").ToList()
         Catch ex As Exception
-            Return Nothing
+            MsgBox("Erro ao Carregar registros!", MsgBoxStyle.Information)
+            Return New List(Of Model.Homologacao)
         End Try
     End Function
 
