@@ -182,7 +182,7 @@ Public Class HorarioBusiness
     Public Function GetSingle(codigo As String) As String
         Try
             Dim nome As String
-            nome = banco.Query(Of String)("SELECT DESCRICAO FROM HORARIO where ID = @codigo", New With {.codigo = codigo}).FirstOrDefault
+            nome = banco.Query(Of String)("SELECT DESCRICAO FROM HORARIO where codemp = @empresa and codfirma = @firma AND ID = @codigo", New With {.empresa = [Shared].Empresa, .firma = [Shared].Firma, .codigo = codigo}).FirstOrDefault
             Return nome
         Catch ex As System.Exception
             Return ""
