@@ -34,9 +34,9 @@ Public Class INSSEmpresasBusiness
             Return retorno
 
         Catch ex As Exception
-            ' On failure this returns Nothing after showing the message.
-            MsgBox("Erro ao carregar INSS de outras empresas!", MsgBoxStyle.Critical, "Get")
-            Return Nothing
+            ' On failure this returns an empty list after showing the message.
+            MsgBox("Erro ao carregar INSS de outras empresas!" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Get")
+            Return New List(Of INSSEmpresas)
         End Try
     End Function
 
