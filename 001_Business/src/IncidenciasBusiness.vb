@@ -25,7 +25,7 @@ Public Class IncidenciasBusiness
     Public Function GetNome(codigo As String)
         Try
             Dim nome As String
-            nome = banco.Query(Of String)("SELECT Codigo, Descricao FROM Incidencias WHERE Codigo = @Codigo", New With {.codigo = codigo}).FirstOrDefault
+            nome = banco.Query(Of String)("SELECT Descricao FROM Incidencias WHERE Codigo = @Codigo", New With {.codigo = codigo}).FirstOrDefault
             Return nome
         Catch ex As Exception
             MsgBox("Erro ao carregar Descrição!", MsgBoxStyle.Critical)
