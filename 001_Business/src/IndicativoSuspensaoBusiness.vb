@@ -67,7 +67,9 @@ Public Class IndicativoSuspensaoBusiness
     ''' </summary>
     Public Function GetText(ByVal id As Integer) As String
 
-        Return lista.Where(Function(x) x.Codigo = id).SingleOrDefault.Descricao
+        Dim item = lista.Where(Function(x) x.Codigo = id).SingleOrDefault
+        If item Is Nothing Then Return Nothing
+        Return item.Descricao
 
     End Function
 
