@@ -310,9 +310,9 @@ Public Class InformacaoEmpregadorBusiness
                            INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2313', N'Empresa Individual de Responsabilidade Limitada (de Natureza Simples) ', N'2 - Entidades Empresariais ');
                            INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2321', N'Sociedade Unipessoal de Advogados', N'2 - Entidades Empresariais ');
                            INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'2330', N'Cooperativas de Consumo ', N'2 - Entidades Empresariais ');
-                           INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3034', N'Serviço Notarial e Registral (Cartório', N'3 - Entidades sem Fins Lucrativos ');
+                           INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3034', N'Serviço Notarial e Registral (Cartório)', N'3 - Entidades sem Fins Lucrativos ');
                            INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3069', N'Fundação Privada', N'3 - Entidades sem Fins Lucrativos ');
-                           INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3077', N'Serviço Social Autônom', N'3 - Entidades sem Fins Lucrativos ');
+                           INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3077', N'Serviço Social Autônomo', N'3 - Entidades sem Fins Lucrativos ');
                            INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3085', N'Condomínio Edilício ', N'3 - Entidades sem Fins Lucrativos ');
                            INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3107', N'Comissão de Conciliação Prévia ', N'3 - Entidades sem Fins Lucrativos ');
                            INSERT INTO NaturezaJuridica (CODIGO, DESCRICAO, GRUPO) VALUES (N'3115', N'Entidade de Mediação e Arbitragem ', N'3 - Entidades sem Fins Lucrativos ');
