@@ -6,10 +6,8 @@ Public Class IntegracaoConsigNetBusiness
 
     Public Function Insert(integracao As IntegracaoConsigNet) As Boolean
         Try
-            ' In a custom format "/" and ":" take the current culture's date and time separators,
-            ' so the stored text follows the machine's regional settings. It is local time, not
-            ' UTC.
-            Dim DataHora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' ISO 8601 text, read the same under any date format. It is local time, not UTC.
+            Dim DataHora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' If both parts are strings, "3" and "12" give "3/12". VB concatenation reads a
             ' Nothing part as empty, so a missing part gives "3/" or "/12", never Nothing.
             Dim ReferenciaItem As String = integracao.ParcelaAtual + "/" + integracao.ParcelaTotal
@@ -29,8 +27,9 @@ Public Class IntegracaoConsigNetBusiness
 
             Return True
         Catch ex As Exception
-            ' Any failure, including a duplicate row, comes back only as False. The exception is
-            ' dropped.
+            ' Any failure, including a duplicate row, comes back as False after a message that
+            ' shows the cause.
+            MsgBox("Erro ao inserir Item!" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return False
         End Try
     End Function
@@ -40,7 +39,7 @@ Public Class IntegracaoConsigNetBusiness
     ''' </summary>
     Public Function InsertConsigNet(integracao As IntegracaoConsigNet) As Boolean
         Try
-            Dim DataHora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim DataHora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim parametros As New DynamicParameters(integracao)
             parametros.Add("UsuarioSistema", If(Usuario, ""))
@@ -54,7 +53,7 @@ Public Class IntegracaoConsigNetBusiness
     End Function
     Public Function UpDateConsigNet(integracao As IntegracaoConsigNet) As Boolean
         Try
-            Dim DataHora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim DataHora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim parametros As New DynamicParameters(integracao)
             parametros.Add("UsuarioSistema", If(Usuario, ""))
@@ -70,7 +69,7 @@ Public Class IntegracaoConsigNetBusiness
     End Function
     Public Function Update(integracao As IntegracaoConsigNet) As Boolean
         Try
-            Dim DataHora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim DataHora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim ReferenciaItem As String = integracao.ParcelaAtual + "/" + integracao.ParcelaTotal
 
             Dim parametros As New DynamicParameters(integracao)
@@ -231,10 +230,11 @@ Public Class IntegracaoConsigNetBusiness
         Try
             ' Sums every item below 500 in movement 99 whether or not MargemCons is set. The
             ' function is declared Decimal, so the catch returns 0.
-            Dim margem As Decimal = banco.Query(Of Decimal)("Select sum(valvendes) from afpai12 where codemp = @Empresa and codfirma = @Firma and ano = @Ano and mes = @Mes and chapa = @codigo and movto = 99 and codvendes < 500", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes, .Codigo = codigo}).SingleOrDefault
+            Dim margem As Decimal = banco.Query(Of Decimal)("Select coalesce(sum(valvendes), 0) from afpai12 where codemp = @Empresa and codfirma = @Firma and ano = @Ano and mes = @Mes and chapa = @codigo and movto = 99 and codvendes < 500", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes, .Codigo = codigo}).SingleOrDefault
 
             Return margem
         Catch ex As Exception
+            MsgBox("Erro ao verificar margem!" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
@@ -311,10 +311,10 @@ Public Class IntegracaoConsigNetBusiness
         'PEGA O OS CODVENDES (ABATIMENTO E DESCONTO) PARA O TOTAL DE DESCONTO PARA CONSIGNAR
         Try
             ' SingleOrDefault throws when more than one row matches. The AFWAI07 join has no MOVTO
-            ' filter, so entries for the same item under two movements end in the catch and give
-            ' Nothing. With no match the result is 0. Only items that also have an AFWAI07 entry
+            ' filter, so DISTINCT folds entries for the same item under two movements into one
+            ' row. With no match the result is 0. Only items that also have an AFWAI07 entry
             ' for this employee and month are returned.
-            Dim descontoCalculo As Decimal = banco.Query(Of Decimal)("SELECT A12.VALVENDES FROM AFPAI12 A12 " _
+            Dim descontoCalculo As Decimal = banco.Query(Of Decimal)("SELECT DISTINCT A12.VALVENDES FROM AFPAI12 A12 " _
                                                         & "INNER JOIN AFWAI07 A7 ON A7.CODEMP = A12.CODEMP AND A7.CODFIRMA = A12.CODFIRMA AND A7.ANO = A12.ANO AND A7.MES = A12.MES AND A7.CODVENDES = A12.CODVENDES AND A7.CHAPA = A12.CHAPA " _
                                                         & "INNER JOIN AFPAI03 A3 ON A3.CODEMP = A12.CODEMP AND A3.CODFIRMA = A12.CODFIRMA AND A3.ANO = A12.ANO AND A3.MES = A12.MES AND A3.CODVENDES = A12.CODVENDES " _
                                                         & "WHERE A12.CODEMP = " & Empresa & " " _
