@@ -6,7 +6,7 @@ Public Class IntegracaoSIAMCBusiness
 
     Public Function Insert(integracao As IntegracaoSIAMC) As Boolean
         Try
-            Dim agora = Now().ToString("yyyy/MM/dd HH:mm:ss")
+            Dim agora = Now().ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim referenciaItem As String = integracao.ParcelaAtual & "/" & integracao.ParcelaTotal
             Dim parametros As New DynamicParameters(integracao)
             parametros.Add("MaquinaAtual", Environment.MachineName)
@@ -23,7 +23,7 @@ Public Class IntegracaoSIAMCBusiness
 
     Public Function InsertConsigNet(integracao As IntegracaoSIAMC) As Boolean
         Try
-            Dim agora = Now().ToString("yyyy/MM/dd HH:mm:ss")
+            Dim agora = Now().ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(integracao)
             parametros.Add("MaquinaAtual", Environment.MachineName)
             parametros.Add("UsuarioAtual", [Shared].Usuario)
@@ -38,7 +38,7 @@ Public Class IntegracaoSIAMCBusiness
 
     Public Function UpDateConsigNet(integracao As IntegracaoSIAMC) As Boolean
         Try
-            Dim agora = Now().ToString("yyyy/MM/dd HH:mm:ss")
+            Dim agora = Now().ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(integracao)
             parametros.Add("MaquinaAtual", Environment.MachineName)
             parametros.Add("UsuarioAtual", [Shared].Usuario)
@@ -58,7 +58,7 @@ Public Class IntegracaoSIAMCBusiness
 
     Public Function Update(integracao As IntegracaoSIAMC) As Boolean
         Try
-            Dim agora = Now().ToString("yyyy/MM/dd HH:mm:ss")
+            Dim agora = Now().ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim referenciaItem As String = integracao.ParcelaAtual & "/" & integracao.ParcelaTotal
             Dim parametros As New DynamicParameters(integracao)
             parametros.Add("MaquinaAtual", Environment.MachineName)
@@ -194,7 +194,7 @@ Public Class IntegracaoSIAMCBusiness
     Public Function VerificaMargem(codigo As String) As Decimal
         Try
             Dim valorMargem As Decimal
-            valorMargem = banco.Query(Of Decimal)("Select sum(valvendes) " &
+            valorMargem = banco.Query(Of Decimal)("Select coalesce(sum(valvendes), 0) " &
                                                    "from afpai12 " &
                                                    "where codemp = @Empresa " &
                                                    "and codfirma = @Firma " &
@@ -204,7 +204,7 @@ Public Class IntegracaoSIAMCBusiness
                                                    "and movto = 99 and codvendes < 500", New With {.empresa = [Shared].Empresa, .firma = [Shared].Firma, .ano = [Shared].Ano, .mes = [Shared].Mes, .codigo = codigo}, Nothing, True).SingleOrDefault()
             Return valorMargem
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
@@ -258,7 +258,7 @@ Public Class IntegracaoSIAMCBusiness
     Public Function VerificaDescontoCalculo(codigo As String, item As String)
         Try
 
-            Dim Soma As Decimal = banco.Query(Of Decimal)("SELECT A12.VALVENDES FROM AFPAI12 A12 " &
+            Dim Soma As Decimal = banco.Query(Of Decimal)("SELECT DISTINCT A12.VALVENDES FROM AFPAI12 A12 " &
                                                        "INNER JOIN AFWAI07 A7 ON A7.CODEMP = A12.CODEMP AND A7.CODFIRMA = A12.CODFIRMA " &
                                                        "AND A7.ANO = A12.ANO AND A7.MES = A12.MES AND A7.CODVENDES = A12.CODVENDES " &
                                                        "AND A7.CHAPA = A12.CHAPA " &
