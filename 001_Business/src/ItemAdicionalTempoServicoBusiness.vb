@@ -18,6 +18,7 @@ Public Class ItemAdicionalTempoServicoBusiness
             Return listaFuncionarios
 
         Catch ex As Exception
+            MsgBox("Erro ao listar os funcionários!", MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
