@@ -3,14 +3,14 @@ Imports Dapper
 Public Class ItemBloqueadoFuncaoBusiness
     Inherits Connection
     ''' <summary>
-    ''' CodFuncao is aliased to Funcao for the mapped object. On error a message box is shown and
+    ''' CodFuncao is mapped by its own column name to the object. On error a message box is shown and
     ''' Nothing is returned, so callers must check for Nothing.
     ''' </summary>
     Public Function List(codigoFuncao As Integer) As List(Of ItemBloqueadoFuncao)
 
         Try
 
-            Return banco.Query(Of ItemBloqueadoFuncao)("Select CodFuncao as Funcao, Item from ItemBloqueadoFuncao where codemp = @Empresa and codfirma = @Firma and ano = @Ano and mes = @Mes and CodFuncao = @Funcao", New With {.empresa = [Shared].Empresa, .firma = [Shared].Firma, .ano = [Shared].Ano, .mes = [Shared].Mes, .Funcao = codigoFuncao})
+            Return banco.Query(Of ItemBloqueadoFuncao)("Select CodFuncao, Item from ItemBloqueadoFuncao where codemp = @Empresa and codfirma = @Firma and ano = @Ano and mes = @Mes and CodFuncao = @Funcao", New With {.empresa = [Shared].Empresa, .firma = [Shared].Firma, .ano = [Shared].Ano, .mes = [Shared].Mes, .Funcao = codigoFuncao})
 
         Catch ex As Exception
             MsgBox("Erro ao listar itens bloqueados na função!", MsgBoxStyle.Critical, "List")
