@@ -199,20 +199,19 @@ Partial Public Class ItemBusiness
             Return result
         Catch ex As Exception
             MsgBox("Erro ao verificar registro!", MsgBoxStyle.Critical)
-            ' Because the return type is String, the error result 1 reaches callers as "1", the
-            ' same as an item whose code is 1.
-            Return 1
+            ' An error returns Nothing, so callers do not go on with a code that was never read.
+            Return Nothing
         End Try
     End Function
     Public Function contarItemClonar() As Integer
         Try
             ' There is no ano or mes filter, so the count spans every period of the company and
-            ' firm. The error result 1 looks the same as a count of one.
+            ' firm. An error returns -1, which no real count can be.
             Dim result As Integer = banco.Query(Of Integer?)("SELECT COUNT(*) FROM AFPAI03 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND CODTAB = '97'", New With {[Shared].Empresa, [Shared].Firma}).SingleOrDefault
             Return result
         Catch ex As Exception
             MsgBox("Erro ao verificar registro!", MsgBoxStyle.Critical)
-            Return 1
+            Return -1
         End Try
     End Function
     Public Function VerificaItemCalculo()
