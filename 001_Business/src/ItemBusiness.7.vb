@@ -15,9 +15,9 @@ Partial Public Class ItemBusiness
             Dim total As Int32 = (banco.Query(Of Int32)("SELECT COUNT(*) FROM VALORES_13 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes}).FirstOrDefault())
             Return total
         Catch ex As Exception
-            ' Every exception is swallowed and reported as 0, so callers cannot tell a failed
-            ' query from a period with nothing calculated.
-            Return 0
+            ' A failed query is passed on to the caller, so it is not mistaken for a period with
+            ' nothing calculated.
+            Throw
         End Try
     End Function
     ''' <summary>
@@ -32,7 +32,7 @@ Partial Public Class ItemBusiness
             Dim total As Int32 = (banco.Query(Of Int32)("SELECT COUNT(*) FROM VALORES_13 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes}).FirstOrDefault())
             Return total
         Catch ex As Exception
-            Return 0
+            Throw
         End Try
     End Function
 
@@ -45,9 +45,9 @@ Partial Public Class ItemBusiness
             Dim total As Int32 = (banco.Query(Of Int32)("SELECT DISTINCT IDTipoCalculo FROM VALORES V INNER JOIN Movimento M ON V.CODEMP = M.CodEmp AND V.CODFIRMA = M.CODFIRMA AND V.ANO = M.Ano AND V.MES = M.MES AND V.MOVTO = M.MOVTO WHERE V.CODEMP = @Empresa AND V.CODFIRMA = @Firma AND V.ANO = @Ano AND V.MES = @Mes AND V.BASEFGTS > 0", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes}).FirstOrDefault())
             Return total
         Catch ex As Exception
-            ' A 0 here covers three cases: no row with BASEFGTS above zero, a failed query, or no
+            ' A failed query is passed on. A 0 covers only no row with BASEFGTS above zero or no
             ' matching Movimento row.
-            Return 0
+            Throw
         End Try
     End Function
     ''' <summary>
@@ -59,7 +59,7 @@ Partial Public Class ItemBusiness
             Dim total As Int32 = (banco.Query(Of Int32)("SELECT DISTINCT IDTipoCalculo FROM VALORES V INNER JOIN Movimento M ON V.CODEMP = M.CodEmp AND V.CODFIRMA = M.CODFIRMA AND V.ANO = M.Ano AND V.MES = M.MES AND V.MOVTO = M.MOVTO WHERE V.CODEMP = @Empresa AND V.CODFIRMA = @Firma AND V.ANO = @Ano AND V.MES = @Mes AND V.BASEFGTS > 0", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes}).FirstOrDefault())
             Return total
         Catch ex As Exception
-            Return 0
+            Throw
         End Try
     End Function
 
@@ -92,9 +92,9 @@ Partial Public Class ItemBusiness
             Dim total As Int32 = (banco.Query(Of Int32)("SELECT DISTINCT M.IDTipoCalculo FROM BasesItemIR B INNER JOIN Movimento M ON M.CodEmp = B.CodEmp AND M.CodFirma = B.Codfirma AND M.Ano = B.Ano AND M.MES = B.Mes AND M.ID = B.IdMovimento WHERE B.CODEMP = @Empresa AND B.CODFIRMA = @Firma AND B.Ano = @Ano AND B.MES = @Mes AND B.Desconto65 > '0' AND M.IDTipoCalculo IN (10, 11, 12)", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes}).FirstOrDefault())
             Return total
         Catch ex As Exception
-            ' The caller gets 0 both when no movement carries this deduction and when the query
-            ' fails.
-            Return 0
+            ' The caller gets 0 only when no movement carries this deduction. A failed query is
+            ' passed on.
+            Throw
         End Try
     End Function
     Public Function VerificaIdTipoCalculoAposentadoManutencao(Ano As Int32, Mes As Int32) As Int32
@@ -102,7 +102,7 @@ Partial Public Class ItemBusiness
             Dim total As Int32 = (banco.Query(Of Int32)("SELECT DISTINCT M.IDTipoCalculo FROM BasesItemIR B INNER JOIN Movimento M ON M.CodEmp = B.CodEmp AND M.CodFirma = B.Codfirma AND M.Ano = B.Ano AND M.MES = B.Mes AND M.ID = B.IdMovimento WHERE B.CODEMP = @Empresa AND B.CODFIRMA = @Firma AND B.Ano = @Ano AND B.MES = @Mes AND B.Desconto65 > '0' AND M.IDTipoCalculo IN (10, 11, 12)", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes}).FirstOrDefault())
             Return total
         Catch ex As Exception
-            Return 0
+            Throw
         End Try
     End Function
 
@@ -189,8 +189,8 @@ Partial Public Class ItemBusiness
     'FUNÇÃO VERIFICA SE É DESCONTO SIMPLIFICADO 13 SALARIO
     Public Function VerificaIdTipoCalculoDescontoSimp13() As Int32
         Try
-            ' This is the DescontoSimp filter restricted to types 20, 21 and 22. As with every
-            ' query here, 0 means no match or a failure.
+            ' This is the DescontoSimp filter restricted to types 20, 21 and 22. Here, 0 means
+            ' no match or a failure.
             Dim total As Int32 = (banco.Query(Of Int32)("SELECT DISTINCT M.IDTipoCalculo FROM BasesItemIR B INNER JOIN Movimento M ON M.CodEmp = B.CodEmp AND M.CodFirma = B.Codfirma AND M.Ano = B.Ano AND M.MES = B.Mes AND M.ID = B.IdMovimento WHERE B.CODEMP = @Empresa AND B.CODFIRMA = @Firma AND B.Ano = @Ano AND B.MES = @Mes AND B.DescontoSimp > '0' AND M.IDTipoCalculo IN (20, 21, 22)", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes}).FirstOrDefault())
             Return total
         Catch ex As Exception
