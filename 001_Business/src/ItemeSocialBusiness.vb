@@ -45,7 +45,7 @@ Public Class ItemeSocialBusiness : Inherits Connection
                 & "I.CodVendes, " _
                 & "I.CodRubr, " _
                 & "I.NatRubr, " _
-                & "CONVERT (VARCHAR(10), I.NatRubr) + ' - ' + T3.Nome AS NatRubr, " _
+                & "CONVERT (VARCHAR(10), I.NatRubr) + ' - ' + T3.Nome AS NaturezaRubricaDescricao, " _
                 & "I.CodIncCP, " _
                 & "I.CodIncIRRF, " _
                 & "I.CodIncFGTS, " _
@@ -53,7 +53,7 @@ Public Class ItemeSocialBusiness : Inherits Connection
                 & "I.codIncPisPasep " _
                 & "FROM ItemeSocial I INNER JOIN " _
                 & "TipoCalculo TP ON TP.ID = I.IDTipoCalculo " _
-                & "INNER JOIN [FolhaAuxiliar].[dbo].TABELA03 T3 ON T3.CODIGO = I.NatRubr WHERE I.CODEMP = @Empresa AND I.CODFIRMA = @Firma AND ANO = @ANO AND MES = @MES AND I.ID = @id AND I.DELETADO IS NULL ORDER BY I.ID ",
+                & "LEFT JOIN [FolhaAuxiliar].[dbo].TABELA03 T3 ON T3.CODIGO = I.NatRubr WHERE I.CODEMP = @Empresa AND I.CODFIRMA = @Firma AND ANO = @ANO AND MES = @MES AND I.ID = @id AND I.DELETADO IS NULL ORDER BY I.ID ",
                New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Ano = [Shared].Ano, .Mes = [Shared].Mes, .id = id}).ToList()
 
             Return lista
@@ -244,7 +244,7 @@ Public Class ItemeSocialBusiness : Inherits Connection
     Public Function DeleteUpdate(itemeSocial As ItemeSocial) As Boolean
         Try
 
-            Dim datahora As String = Now.ToString("yyyy/MM/dd HH: mm : ss")
+            Dim datahora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
 
             Dim parametros = New DynamicParameters(itemeSocial)
             parametros.Add("UsuarioAlteracao", [Shared].Usuario)
