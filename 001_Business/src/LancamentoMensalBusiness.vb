@@ -213,7 +213,7 @@ Public Class LancamentoMensalBusiness
 
             Return True
         Catch ex As Exception
-
+            MsgBox("Erro ao atualizar lançamento: " & ex.Message, MsgBoxStyle.Critical, "UpdateFaltas")
             Return False
         End Try
     End Function
