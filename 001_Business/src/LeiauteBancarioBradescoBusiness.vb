@@ -13,7 +13,7 @@ Public Class LeiauteBancarioBradescoBusiness
 
         Try
 
-            Dim Codigo = banco.Query(Of Integer)("SELECT COUNT(*) FROM LeiauteBradesco where codemp = @Empresa and codfirma = @Firma", New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma}).FirstOrDefault()
+            Dim Codigo = banco.Query(Of Integer)("SELECT COUNT(*) FROM LeiauteBradesco where codemp = @Empresa", New With {.Empresa = [Shared].Empresa}).FirstOrDefault()
 
             Return True
 
@@ -97,9 +97,8 @@ Public Class LeiauteBancarioBradescoBusiness
 
         Try
 
-            ' The "/" in this format is replaced by the current culture's date separator, and
-            ' DATAHORA receives the value as text.
-            Dim data = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' DATAHORA receives the value as ISO 8601 text, read the same under any date format.
+            Dim data = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim parametros As New DynamicParameters(leiauteBancario)
             ' The company always comes from [Shared].Empresa, never from the passed object. The
@@ -121,7 +120,7 @@ Public Class LeiauteBancarioBradescoBusiness
     Public Function Update(leiauteBancario As LeiauteBancarioBradesco) As Boolean
 
         Try
-            Dim data = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim parametros As New DynamicParameters(leiauteBancario)
             parametros.Add("Empresa", [Shared].Empresa)
