@@ -57,7 +57,7 @@ Public Class LiquidosBusiness
                                                 " ORDER BY A12.CHAPA", New With {.empresa = Empresa, .firma = Firma, .ano = Ano, .mes = Mes, .Movimento = Movimento}).ToList
             Return list
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
     Public Function VerificaTodosFuncionario_13(Sql As String, Movimento As String, IDTipoCalculo As Integer)
@@ -116,7 +116,7 @@ Public Class LiquidosBusiness
                                                " ORDER BY A16.CHAPA ", New With {.empresa = Empresa, .firma = Firma, .ano = Ano, .mes = Mes, .Movimento = Movimento}).ToList
             Return list
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
     Public Function VerificaTodosFuncionario_REC(Sql As String, Movimento As String, IDTipoCalculo As Integer)
@@ -175,7 +175,7 @@ Public Class LiquidosBusiness
                                                " ORDER BY A20.CHAPA ", New With {.empresa = Empresa, .firma = Firma, .ano = Ano, .mes = Mes, .Movimento = Movimento}).ToList
             Return list
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
     Public Function VerificaFuncionario(Codigo As String, Movimento As String, IDTipoCalculo As Integer) As List(Of Liquidos)
@@ -241,7 +241,7 @@ Public Class LiquidosBusiness
                                                                                             }).ToList()
             Return list
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
     Public Function VerificaFuncionario_13(Codigo As String, Movimento As String, IDTipoCalculo As Integer) As List(Of Liquidos)
@@ -307,7 +307,7 @@ Public Class LiquidosBusiness
                                                                                 }).ToList()
             Return list
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
     Public Function VerificaFuncionario_REC(Codigo As String, Movimento As String, IDTipoCalculo As Integer) As List(Of Liquidos)
@@ -373,12 +373,12 @@ Public Class LiquidosBusiness
                                                                                 }).ToList()
             Return list
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
     Public Function VencimentoMensal(codigo As String, Ano As Integer, Movimento As Integer, IDTipoCalculo As Integer) As Decimal
         Try
-            Dim valor = banco.Query(Of Decimal)("SELECT SUM (A12.VALVENDES) AS Vencimento " +
+            Dim valor = banco.Query(Of Decimal)("SELECT ISNULL(SUM (A12.VALVENDES), 0) AS Vencimento " +
                                                             "FROM AFPAI12 A12 " +
                                                             "INNER JOIN Movimento M ON " +
                                                                 "M.CodEmp = A12.CODEMP AND " +
@@ -403,12 +403,12 @@ Public Class LiquidosBusiness
                                                           }).SingleOrDefault
             Return valor
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
     Public Function DescontoMensal(codigo As String, Ano As Integer, Movimento As Integer, IDTipoCalculo As Integer) As Decimal
         Try
-            Dim vencimentoMensal = banco.Query(Of Decimal)("SELECT SUM (A12.VALVENDES) AS Vencimento " +
+            Dim vencimentoMensal = banco.Query(Of Decimal)("SELECT ISNULL(SUM (A12.VALVENDES), 0) AS Vencimento " +
                                                             "FROM AFPAI12 A12 " +
                                                             "INNER JOIN Movimento M ON " +
                                                                 "M.CodEmp = A12.CODEMP AND " +
@@ -433,13 +433,13 @@ Public Class LiquidosBusiness
                                                           }).SingleOrDefault
             Return vencimentoMensal
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
     Public Function Vencimento13(codigo As String, Ano As Integer, Movimento As Integer, IDTipoCalculo As Integer) As Decimal
         Try
-            Dim vencimentoMensal = banco.Query(Of Decimal)("SELECT SUM (A16.VALVENDES) AS Vencimento " +
+            Dim vencimentoMensal = banco.Query(Of Decimal)("SELECT ISNULL(SUM (A16.VALVENDES), 0) AS Vencimento " +
                                                             "FROM AFPAI16 A16 " +
                                                             "INNER JOIN Movimento M ON " +
                                                                 "M.CodEmp = A16.CODEMP AND " +
@@ -464,12 +464,12 @@ Public Class LiquidosBusiness
                                                           }).SingleOrDefault
             Return vencimentoMensal
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
     Public Function Desconto13(codigo As String, Ano As Integer, Movimento As Integer, IDTipoCalculo As Integer) As Decimal
         Try
-            Dim vencimentoMensal = banco.Query(Of Decimal)("SELECT SUM (A16.VALVENDES) AS Vencimento " +
+            Dim vencimentoMensal = banco.Query(Of Decimal)("SELECT ISNULL(SUM (A16.VALVENDES), 0) AS Vencimento " +
                                                             "FROM AFPAI16 A16 " +
                                                             "INNER JOIN Movimento M ON " +
                                                                 "M.CodEmp = A16.CODEMP AND " +
@@ -494,12 +494,12 @@ Public Class LiquidosBusiness
                                                           }).SingleOrDefault
             Return vencimentoMensal
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
     Public Function VencimentoRescisao(codigo As String, Ano As Integer, Movimento As Integer, IDTipoCalculo As Integer) As Decimal
         Try
-            Dim vencimentoMensal = banco.Query(Of Decimal)("SELECT SUM (A20.VALVENDES) AS Vencimento " +
+            Dim vencimentoMensal = banco.Query(Of Decimal)("SELECT ISNULL(SUM (A20.VALVENDES), 0) AS Vencimento " +
                                                             "FROM AFPAI20 A20 " +
                                                             "INNER JOIN Movimento M ON " +
                                                                 "M.CodEmp = A20.CODEMP AND " +
@@ -524,13 +524,13 @@ Public Class LiquidosBusiness
                                                           }).SingleOrDefault
             Return vencimentoMensal
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
     Public Function DescontoRescisao(codigo As String, Ano As Integer, Movimento As Integer, IDTipoCalculo As Integer) As Decimal
         Try
-            Dim vencimentoMensal = banco.Query(Of Decimal)("SELECT SUM (A20.VALVENDES) AS Vencimento " +
+            Dim vencimentoMensal = banco.Query(Of Decimal)("SELECT ISNULL(SUM (A20.VALVENDES), 0) AS Vencimento " +
                                                             "FROM AFPAI20 A20 " +
                                                             "INNER JOIN Movimento M ON " +
                                                                 "M.CodEmp = A20.CODEMP AND " +
@@ -555,7 +555,7 @@ Public Class LiquidosBusiness
                                                           }).SingleOrDefault
             Return vencimentoMensal
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
