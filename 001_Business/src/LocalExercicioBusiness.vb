@@ -6,6 +6,7 @@ Public Class LocalExercicioBusiness
             Dim descricao = banco.Query(Of String)("SELECT Descricao FROM LocalExercicio where CodigoINEP = @codigo", New With {.codigo = codigo}).FirstOrDefault
             Return descricao
         Catch ex As Exception
+            MsgBox("Erro ao carregar descrição!", MsgBoxStyle.Critical)
             Return ""
         End Try
     End Function
