@@ -20,9 +20,9 @@ Public Class LogBusiness
             Dim ItemDesc As String = ""
 
             Dim listaCalculo As New List(Of Calculo)
-            ' A non-numeric Horas throws and ends in the error message. Fractions round to even,
-            ' e.g. "6.5" becomes 6 and "7.5" becomes 8.
-            Horas = CInt(Horas)
+            ' A non-numeric Horas throws and ends in the error message. Empty text is logged as 0
+            ' and fractions are kept, e.g. "6,5" stays 6,5.
+            Dim HorasValor As Decimal = If(String.IsNullOrWhiteSpace(Horas), 0D, CDec(Horas))
 
             ' The "calcular" screen never logs, so this exits before any lookup or query.
             If gbtela = "calcular" Then
@@ -110,7 +110,7 @@ Public Class LogBusiness
                 ' The Valor column receives the net value, while the item's own value goes to
                 ' Valvendes. Hora is a short time string with no seconds, so entries made in the
                 ' same minute tie when sorted later.
-                Return banco.Execute("Insert Into TbLog (Tipo, Descricao, CodEmp, CodFirma, Movimento, Ano, Mes, Valor, Data, Hora, Chapa, Digito, Nome, NomeMaquina, Usuario, TipoCalculo, CodVendes, ItemDescricao, Hvendes, Valvendes) values (@Tipo, @Descricao, @Empresa, @Firma, @Movimento, @Ano, @Mes, @ValorLiquido, @DataAtual, @HoraAtual, @Chapa, @Digito, @Nome, @NomeMaquina, @Usuario, @TipoCalculo, @CodVendes, @ItemDescricao, @Hvendes, @Valor)", New With {.Empresa = Empresa, .Firma = Firma, .Movimento = Movimento, .Ano = Ano, .Mes = Mes, .CodVendes = Item, .Hvendes = Horas, .ValorLiquido = ValorLiq, .DataAtual = Today.Date, .HoraAtual = Now.ToShortTimeString, .Valor = Valor, .Tipo = Tipo, .Descricao = TipoCalculo, .Chapa = If(Codigo, ""), .Digito = If(Digito, ""), .Nome = If(Nome, ""), .NomeMaquina = Environment.MachineName, .Usuario = If(Usuario, ""), .TipoCalculo = tipoDesc, .ItemDescricao = If(ItemDesc, "")}) <> 0
+                Return banco.Execute("Insert Into TbLog (Tipo, Descricao, CodEmp, CodFirma, Movimento, Ano, Mes, Valor, Data, Hora, Chapa, Digito, Nome, NomeMaquina, Usuario, TipoCalculo, CodVendes, ItemDescricao, Hvendes, Valvendes) values (@Tipo, @Descricao, @Empresa, @Firma, @Movimento, @Ano, @Mes, @ValorLiquido, @DataAtual, @HoraAtual, @Chapa, @Digito, @Nome, @NomeMaquina, @Usuario, @TipoCalculo, @CodVendes, @ItemDescricao, @Hvendes, @Valor)", New With {.Empresa = Empresa, .Firma = Firma, .Movimento = Movimento, .Ano = Ano, .Mes = Mes, .CodVendes = Item, .Hvendes = HorasValor, .ValorLiquido = ValorLiq, .DataAtual = Today.Date, .HoraAtual = Now.ToShortTimeString, .Valor = Valor, .Tipo = Tipo, .Descricao = TipoCalculo, .Chapa = If(Codigo, ""), .Digito = If(Digito, ""), .Nome = If(Nome, ""), .NomeMaquina = Environment.MachineName, .Usuario = If(Usuario, ""), .TipoCalculo = tipoDesc, .ItemDescricao = If(ItemDesc, "")}) <> 0
             End If
 
         Catch ex As Exception
@@ -239,7 +239,7 @@ WITH DadosOrdenados AS (
         NomeMaquina,
         LAG(Valvendes) OVER (PARTITION BY Chapa, CodVendes ORDER BY CONVERT(DATE, Data), CONVERT(TIME, Hora)) AS ValorAnterior
     FROM TbLog
-    WHERE Movimento = @Movimento " & sqlAno & sqlMes & sqlTipocalculo & sqlFunc & "
+    WHERE CodEmp = @Empresa AND CodFirma = @Firma AND Movimento = @Movimento " & sqlAno & sqlMes & sqlTipocalculo & sqlFunc & "
 )
 SELECT 
     Codigo,
@@ -258,7 +258,7 @@ SELECT
     END AS Status
 FROM DadosOrdenados
 ORDER BY Data, Hora, item;
-", New With {.Movimento = Movimento, .Ano = anoInicial, .Mes = mes, .TipoCalculo = tipoCalculo, .Chapa = funcionario}).ToList
+", New With {.Empresa = Empresa, .Firma = Firma, .Movimento = Movimento, .Ano = anoInicial, .Mes = mes, .TipoCalculo = tipoCalculo, .Chapa = funcionario}).ToList
             Return Valores
 
         Catch ex As Exception
