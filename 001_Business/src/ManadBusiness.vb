@@ -47,7 +47,7 @@ Public Class ManadBusiness
 
             ' Tabela is pasted into the SQL text, so it must name a table with the AFPAI12 columns
             ' (CODVENDES, VALVENDES, CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA).
-            Dim Sql As String = "SELECT A12.Codvendes AS codigo, A12.valvendes AS valor, A3.INCINSS AS IncideINSS, A3.INCIRRF AS IncideIRRF, A3.incrpps AS IncideRPPS, A3.incfgts AS IncideFGTS, A3.CODTAB AS CodigoTabela FROM " & Tabela & " A12 INNER JOIN AFPAI03 A3 ON A3.CODVENDES = A12.CODVENDES AND A3.CODFIRMA = A12.CODFIRMA AND A3.ANO = A12.ANO AND A3.MES = A12.MES WHERE A12.CODEMP = @Empresa AND A12.CODFIRMA = @Firma AND A12.ANO = @Ano AND A12.MES = @Mes AND A12.MOVTO = @Movimento AND A12.CHAPA = @Chapa"
+            Dim Sql As String = "SELECT A12.Codvendes AS codigo, A12.valvendes AS valor, A3.INCINSS AS IncideINSS, A3.INCIRRF AS IncideIRRF, A3.incrpps AS IncideRPPS, A3.incfgts AS IncideFGTS, A3.CODTAB AS CodigoTabela FROM " & Tabela & " A12 INNER JOIN AFPAI03 A3 ON A3.CODEMP = A12.CODEMP AND A3.CODVENDES = A12.CODVENDES AND A3.CODFIRMA = A12.CODFIRMA AND A3.ANO = A12.ANO AND A3.MES = A12.MES WHERE A12.CODEMP = @Empresa AND A12.CODFIRMA = @Firma AND A12.ANO = @Ano AND A12.MES = @Mes AND A12.MOVTO = @Movimento AND A12.CHAPA = @Chapa"
 
             ' Anonymous members named by inference (Empresa, Ano, Mes) take their names from the
             ' source, and those names must stay in line with @Empresa, @Ano and @Mes.
@@ -104,9 +104,9 @@ Public Class ManadBusiness
     Function DataCriacaoItem(Item As Integer) As Item
         Try
             Dim I As Item
-            ' Each minimum is taken on its own, so the pair need not be a stored period. For
-            ' example, rows 2019/11 and 2020/03 give Ano 2019 and Mes 3.
-            Dim Sql As String = "SELECT MIN (MES) AS Mes, MIN (ANO) AS Ano FROM AFPAI03 WHERE CODEMP = @Empresa AND CODVENDES = @Item"
+            ' The month minimum is taken within the earliest year, so the pair is the first stored
+            ' period. For example, rows 2019/11 and 2020/03 give Ano 2019 and Mes 11.
+            Dim Sql As String = "SELECT MIN (MES) AS Mes, MIN (ANO) AS Ano FROM AFPAI03 WHERE CODEMP = @Empresa AND CODVENDES = @Item AND ANO = (SELECT MIN (ANO) FROM AFPAI03 WHERE CODEMP = @Empresa AND CODVENDES = @Item)"
             I = banco.Query(Of Item)(Sql, New With {[Shared].Empresa, Item}).FirstOrDefault
             Return I
         Catch ex As Exception
@@ -117,10 +117,10 @@ Public Class ManadBusiness
     Function DescricaoItem(ano As Integer, mes As Integer, Item As Integer) As String
         Try
             Dim D As String
-            ' Only the year is filtered and there is no ORDER BY, so if the item exists in several
-            ' months, any one of their descriptions may be returned.
-            Dim Sql As String = "SELECT Desdet AS CodigoDescricao FROM AFPAI03 WHERE CODEMP = @Empresa AND ANO = @Ano AND CODVENDES = @Item"
-            D = banco.Query(Of String)(Sql, New With {[Shared].Empresa, .Ano = ano, Item}).FirstOrDefault
+            ' The year and the month are filtered, so the description of the requested month is
+            ' returned.
+            Dim Sql As String = "SELECT Desdet AS CodigoDescricao FROM AFPAI03 WHERE CODEMP = @Empresa AND ANO = @Ano AND MES = @Mes AND CODVENDES = @Item"
+            D = banco.Query(Of String)(Sql, New With {[Shared].Empresa, .Ano = ano, .Mes = mes, Item}).FirstOrDefault
             Return D
         Catch ex As Exception
             MsgBox("Erro ao pegar datas de criacao dos itens", MsgBoxStyle.Critical, "DataCriacaoItem")
@@ -131,9 +131,9 @@ Public Class ManadBusiness
     Function DataAutonomo(autonomo As Integer) As Item
         Try
             Dim I As Item
-            ' As in DataCriacaoItem, the year and month minimums are taken independently of each
-            ' other.
-            Dim Sql As String = "SELECT MIN (Ano) AS Ano, MIN (MES) AS Mes FROM AFPAI07A WHERE CODEMP = @Empresa AND CHAPA = @chapa"
+            ' As in DataCriacaoItem, the month minimum is taken within the earliest
+            ' year.
+            Dim Sql As String = "SELECT MIN (Ano) AS Ano, MIN (MES) AS Mes FROM AFPAI07A WHERE CODEMP = @Empresa AND CHAPA = @chapa AND Ano = (SELECT MIN (Ano) FROM AFPAI07A WHERE CODEMP = @Empresa AND CHAPA = @chapa)"
             I = banco.Query(Of Item)(Sql, New With {[Shared].Empresa, .chapa = autonomo}).FirstOrDefault
             Return I
         Catch ex As Exception
@@ -220,6 +220,7 @@ Public Class ManadBusiness
         Try
             Dim F As Item
 
+            ' The IRRF flag goes into IncideINSS: ManadForm's IRRF base for K250 reads it there.
             Dim Sql As String = "SELECT INCIRRF AS IncideINSS, CODTAB AS CodigoTabela FROM AFPAI03 WHERE CODEMP = @EMPRESA AND CODFIRMA = @FIRMA AND ANO = @ANO AND MES = @MES AND codvendes = @Codigoitem"
             F = banco.Query(Of Item)(Sql, New With {.empresa = [Shared].Empresa, .firma = codfirma, .ano = Ano, .mes = Mes, .codigoItem = Codigoitem}).FirstOrDefault
             Return F
