@@ -117,17 +117,21 @@ Public Class ManutencaoBusiness
             ' FILELISTONLY returns. The path is escaped twice, once for this literal and once by
             ' REPLACE for the EXEC string. If the backup has more than one data or log file, the
             ' SET subqueries fail and Nothing is returned.
-            Dim obj = master.Query("DECLARE @Table TABLE (LogicalName varchar(128),[PhysicalName] varchar(128), [Type] varchar, [FileGroupName] varchar(128), [Size] varchar(128), 
+            Dim obj = master.Query("DECLARE @Table TABLE (LogicalName varchar(128),[PhysicalName] nvarchar(260), [Type] varchar, [FileGroupName] varchar(128), [Size] varchar(128), 
             [MaxSize] varchar(128), [FileId]varchar(128), [CreateLSN]varchar(128), [DropLSN]varchar(128), [UniqueId]varchar(128), [ReadOnlyLSN]varchar(128), [ReadWriteLSN]varchar(128), 
-            [BackupSizeInBytes]varchar(128), [SourceBlockSize]varchar(128), [FileGroupId]varchar(128), [LogGroupGUID]varchar(128), [DifferentialBaseLSN]varchar(128), [DifferentialBaseGUID]varchar(128), [IsReadOnly]varchar(128), [IsPresent]varchar(128), [TDEThumbprint]varchar(128)
+            [BackupSizeInBytes]varchar(128), [SourceBlockSize]varchar(128), [FileGroupId]varchar(128), [LogGroupGUID]varchar(128), [DifferentialBaseLSN]varchar(128), [DifferentialBaseGUID]varchar(128), [IsReadOnly]varchar(128), [IsPresent]varchar(128), [TDEThumbprint]varchar(128), [SnapshotUrl]nvarchar(360)
             )
             DECLARE @Path varchar(1000)='" & EscapeLiteral(caminhoServidor & "\" & nomeArquivo) & "'
             DECLARE @LogicalNameData varchar(128),@LogicalNameLog varchar(128)
+            IF CAST(PARSENAME(CONVERT(varchar(32), SERVERPROPERTY('ProductVersion')), 4) AS int) >= 13
             INSERT INTO @table
             EXEC('
             RESTORE FILELISTONLY 
                FROM DISK=''' +REPLACE(@Path, '''', '''''')+ '''
                ')
+            ELSE
+            INSERT INTO @table (LogicalName, PhysicalName, Type, FileGroupName, Size, MaxSize, FileId, CreateLSN, DropLSN, UniqueId, ReadOnlyLSN, ReadWriteLSN, BackupSizeInBytes, SourceBlockSize, FileGroupId, LogGroupGUID, DifferentialBaseLSN, DifferentialBaseGUID, IsReadOnly, IsPresent, TDEThumbprint)
+            EXEC('RESTORE FILELISTONLY FROM DISK=''' +REPLACE(@Path, '''', '''''')+ '''')
 
                SET @LogicalNameData=(SELECT LogicalName FROM @Table WHERE Type='D')
                SET @LogicalNameLog=(SELECT LogicalName FROM @Table WHERE Type='L')
