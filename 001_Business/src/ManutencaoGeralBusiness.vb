@@ -450,7 +450,7 @@ Public Class ManutencaoGeralBusiness
                           & " a3.MargemCons = b3.MargemCons, a3.MargemComp = b3.MargemComp, a3.Atuarial = b3.Atuarial," _
                           & " a3.RecalcularBP = b3.RecalcularBP, a3.Recalcular = b3.Recalcular, a3.Siope = b3.Siope, a3.SalarioBase = b3.SalarioBase," _
                           & " a3.ProporcionalFeriasLicencaPremio = b3.ProporcionalFeriasLicencaPremio, a3.INCINSS = b3.INCINSS, a3.INCrpps = b3.INCrpps," _
-                          & " a3.INCFGTS = b3.INCFGTS, a3.INCIRRF = b3.INCIRRF, a3.TetoConstitucional = b3.TetoConstitucional," _
+                          & " a3.INCFGTS = b3.INCFGTS, a3.INCIRRF = b3.INCIRRF, a3.TetoConstitucional = b3.TetoConstitucional, a3.DataAudesp = b3.DataAudesp," _
                           & " a3.REMUN = b3.REMUN, a3.Rescisao = b3.Rescisao, a3.codIncSIND = b3.codIncSIND, a3.VARIAVEL = b3.VARIAVEL," _
                           & " a3.VariavelFerias = b3.VariavelFerias, a3.VariavelLP = b3.VariavelLP, a3.SalarioMaternidade = b3.SalarioMaternidade," _
                           & " a3.CALC_AFASTADO = b3.CALC_AFASTADO, a3.Proporcional = b3.Proporcional, a3.BaseSalarioMinimo = b3.BaseSalarioMinimo," _
