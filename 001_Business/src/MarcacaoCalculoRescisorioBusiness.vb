@@ -9,15 +9,15 @@ Public Class MarcacaoCalculoRescisorioBusiness
 
     ''' <summary>
     ''' Columns are aliased to property names so Dapper can map them; C1 and B4 keep their column
-    ''' names. Returns Nothing both when no row matches and when the query fails, and shows no
-    ''' message.
+    ''' names. Returns Nothing when no row matches and shows no message; when the query fails the
+    ''' exception is passed on to the caller.
     ''' </summary>
     Public Function GetMarcacao(codigo As Integer) As MarcacaoCalculoRescisorio
         Try
             Dim retorno = banco.Query(Of MarcacaoCalculoRescisorio)("SELECT Chapa AS Codigo, C1, C2 AS SalarioProporcional, C3 AS FeriasProporcionais, C4 AS SobreFeriasProp, C5 AS FeriasVencidas, C6 AS SobreFeriasVencidas, C7 AS licencaPremio, C8 AS Ferias13sobreAvisoPrevio, C9 AS AvisoPrevioIndeEmpre, C10 AS FeriasVencidasDobro, C11 AS SobreFeriasVencidasDobro, C12 AS SalarioAvisoPrevioIndenizado, B1 AS BaseCalculoFinsResc, B2 AS BaseCalculoFeriasProp, B3 AS BaseCalculo13, B4, B5 AS BaseCalculada, B6 AS RemMesAntAfast, base_lp AS BaseCalculoLicPre, T AS TermoDeRescisao, O1 AS DataAvisoPrevio, O2 AS ManterCalculoMes, O3 AS Media13, O4 AS RescisaoProfessorEventual FROM MarcacaoCalculoRescisorio WHERE CodEmp = @Empresa AND CodFirma = @Firma AND Ano = @Ano AND Mes = @Mes AND Chapa = @Codigo", New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Ano = [Shared].Ano, .Mes = [Shared].Mes, .Codigo = codigo}).FirstOrDefault
             Return retorno
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
