@@ -17,6 +17,7 @@ Public Class MovimentoBusiness
                                      New With {.Empresa = Empresa, .Firma = Firma, .Ano = ano, .Mes = mes, .Movimento = [Shared].Movimento}).FirstOrDefault
             Return encerrado
         Catch ex As Exception
+            MsgBox("Erro ao verificar encerramento da competência!" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
@@ -35,8 +36,8 @@ Public Class MovimentoBusiness
             Dim Movimento As List(Of Movimento) = banco.Query(Of Movimento)("SELECT E.ID,E.ENCERRADO, E.ANO, E.MES, E.MOVTO AS MOVIMENTO, M.DESCRICAO, E.Fechamento, E.Pagamento, E.Trabalhadores,E.Natureza, E.GerouEmpenho AS Empenho " & _
                                        "FROM Movimento E " & _
                                        "LEFT JOIN MovimentoCadastro M ON E.CODEMP = M.CODEMP AND E.CODFIRMA = M.CODFIRMA AND E.ANO = M.ANO AND E.MES = M.MES AND E.MOVTO = M.MOVIMENTO " & _
-                                       "WHERE E.ANO = @Ano AND E.MES = @Mes",
-                                        New With {.Ano = Ano, .Mes = [Shared].Mes}).ToList()
+                                       "WHERE E.CODEMP = @Empresa AND E.CODFIRMA = @Firma AND E.ANO = @Ano AND E.MES = @Mes",
+                                        New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = [Shared].Mes}).ToList()
             Return Movimento
         Catch ex As Exception
             Return Nothing
@@ -48,8 +49,8 @@ Public Class MovimentoBusiness
             Dim Movimento As List(Of Movimento) = banco.Query(Of Movimento)("SELECT E.ID,E.ENCERRADO, E.ANO, E.MES, E.MOVTO AS MOVIMENTO, M.DESCRICAO, E.Fechamento, E.Pagamento, E.Trabalhadores,E.Natureza, E.GerouEmpenho AS Empenho " & _
                                        "FROM Movimento E " & _
                                        "LEFT JOIN MovimentoCadastro M ON E.CODEMP = M.CODEMP AND E.CODFIRMA = M.CODFIRMA AND E.ANO = M.ANO AND E.MES = M.MES AND E.MOVTO = M.MOVIMENTO " & _
-                                       "WHERE E.ANO = " & ano & mes & "",
-                                        New With {.Ano = ano}).ToList()
+                                       "WHERE E.CODEMP = @Empresa AND E.CODFIRMA = @Firma AND E.ANO = " & ano & mes & "",
+                                        New With {.Empresa = Empresa, .Firma = Firma, .Ano = ano}).ToList()
             Return Movimento
         Catch ex As Exception
             Return Nothing
@@ -63,9 +64,9 @@ Public Class MovimentoBusiness
                                          "FROM Movimento E " & _
                                          "LEFT JOIN MovimentoCadastro M ON E.CODEMP = M.CODEMP AND E.CODFIRMA = M.CODFIRMA AND E.ANO = M.ANO AND E.MES = M.MES AND E.MOVTO = M.MOVIMENTO " & _
                                          "INNER JOIN TipoCalculo T ON T.ID = E.IdTipoCalculo " & _
-                                         "WHERE E.CODFIRMA = @Firma AND E.ANO = " & ano & mes & tipoCalculo & "" & _
+                                         "WHERE E.CODEMP = @Empresa AND E.CODFIRMA = @Firma AND E.ANO = " & ano & mes & tipoCalculo & "" & _
                                          "order by ano,mes,MOVTO DESC,IdTipoCalculo",
-                                        New With {.Firma = Firma, .Ano = ano}).ToList()
+                                        New With {.Empresa = Empresa, .Firma = Firma, .Ano = ano}).ToList()
             Return Movimentos
         Catch ex As Exception
             Return Nothing
@@ -226,10 +227,17 @@ Public Class MovimentoBusiness
             parametros.Add("Usuario", Usuario)
             parametros.Add("Maquina", System.Environment.MachineName)
             parametros.Add("DataHora", data)
+            parametros.Add("Empresa", Empresa)
+            parametros.Add("Firma", Firma)
+            parametros.Add("AnoMovimento", Ano)
+            parametros.Add("MesMovimento", [Shared].Mes)
+            parametros.Add("Movto", [Shared].Movimento)
             banco.Execute("INSERT INTO Movimento ( " & _
+                                        "CODEMP, CODFIRMA, ANO, MES, MOVTO, " & _
                                         "PAGAMENTO, FECHAMENTO, NATUREZA, " & _
                                         "USUARIO, MAQUINA, DATAHORA " & _
                                         ") VALUES ( " & _
+                                        "@Empresa, @Firma, @AnoMovimento, @MesMovimento, @Movto, " & _
                                         "@PAGAMENTO, @FECHAMENTO, @NATUREZA, " & _
                                         "@Usuario, @Maquina, @DataHora " & _
                                         ")", parametros)
@@ -605,7 +613,7 @@ Public Class MovimentoBusiness
                                                  New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = [Shared].Mes, .Movimento = [Shared].Movimento}).FirstOrDefault
             Return Movimento
         Catch ex As Exception
-            Return 0
+            Throw
         End Try
     End Function
 
