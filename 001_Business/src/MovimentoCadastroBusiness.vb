@@ -134,12 +134,12 @@ Public Class MovimentoCadastroBusiness
     End Function
 
     ''' <summary>
-    ''' The count filters on year, month and number only, not on company or firm. On error it
+    ''' The count filters on company, firm, year, month and number. On error it
     ''' returns 1 after a message, the same result as one existing record.
     ''' </summary>
     Public Function VerificaMovimento(movimento As Integer)
         Try
-            Dim retorno As Integer = banco.Query(Of Integer)("SELECT COUNT(*) FROM MovimentoCadastro WHERE ANO = @ANO AND MES = @MES AND MOVIMENTO = @MOVIMENTO ", New With {.ANO = [Shared].Ano, .MES = [Shared].Mes, .MOVIMENTO = movimento}).SingleOrDefault
+            Dim retorno As Integer = banco.Query(Of Integer)("SELECT COUNT(*) FROM MovimentoCadastro WHERE CODEMP = @EMPRESA AND CODFIRMA = @FIRMA AND ANO = @ANO AND MES = @MES AND MOVIMENTO = @MOVIMENTO ", New With {.EMPRESA = [Shared].Empresa, .FIRMA = [Shared].Firma, .ANO = [Shared].Ano, .MES = [Shared].Mes, .MOVIMENTO = movimento}).SingleOrDefault
             Return retorno
         Catch ex As Exception
             MsgBox("Erro ao verificar Movimento!", MsgBoxStyle.Critical)
