@@ -70,9 +70,9 @@ Public Class MovimentoReaberturaBusiness
             parametros.Add("UsuarioReabertura", Usuario)
             parametros.Add("MaquinaReabertura", Environment.MachineName)
             parametros.Add("DataHoraReabertura", DATAHORA)
-            ' The match is on IDMovimento alone, so every reopening row of that period gets the
-            ' same motive, date and stamp.
-            banco.Execute("Update MovimentoReabertura SET Motivo = @Motivo, Data = @Data, USUARIO = @UsuarioReabertura, MAQUINA = @MaquinaReabertura, DATAHORA = @DataHoraReabertura WHERE IDMovimento = @IDMovimento", parametros)
+            ' The match is on the row's Id within its period, so only that reopening gets the
+            ' new motive, date and stamp.
+            banco.Execute("Update MovimentoReabertura SET Motivo = @Motivo, Data = @Data, USUARIO = @UsuarioReabertura, MAQUINA = @MaquinaReabertura, DATAHORA = @DataHoraReabertura WHERE Id = @Id AND IDMovimento = @IDMovimento", parametros)
             Return True
 
         Catch ex As Exception
@@ -84,7 +84,7 @@ Public Class MovimentoReaberturaBusiness
     Public Function ListMovimentoReabertura() As List(Of MovimentoReabertura)
         Try
 
-            Dim listMovimentos As List(Of MovimentoReabertura) = banco.Query(Of MovimentoReabertura)("SELECT Data,Motivo,Usuario,Maquina,DataHora FROM MovimentoReabertura WHERE DATA BETWEEN '2021-01-01' AND '2021-04-30' ORDER BY Data").ToList
+            Dim listMovimentos As List(Of MovimentoReabertura) = banco.Query(Of MovimentoReabertura)("SELECT Data,Motivo,Usuario,Maquina,DataHora FROM MovimentoReabertura ORDER BY Data").ToList
             Return listMovimentos
 
         Catch ex As Exception
