@@ -78,6 +78,7 @@ Public Class PCMSOExamesComplementaresBusiness
                                                                   "C.DataExame, " &
                                                                   "C.Procedimento, " &
                                                                   "CONVERT (VARCHAR(10), C.Procedimento) + ' - ' + T.Descricao AS ProcedimentoDescricao, " &
+                                                                  "C.Observacao, " &
                                                                   "C.Ordem, " &
                                                                   "CASE WHEN C.Ordem = 1 THEN '1 - inicial' WHEN C.Ordem = 2 THEN '2 - Seguencial' END AS OrdemDescricao, " &
                                                                   "C.DataExame, " &
@@ -97,7 +98,7 @@ Public Class PCMSOExamesComplementaresBusiness
     Public Function Insert(exames As PCMSOExamesComplementares) As Boolean
         Try
             ' The audit time comes from the client clock, not the database server.
-            Dim Agora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim Agora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' The entity's properties supply @Codigo, @TipoExame and the other entity fields. User
             ' and machine are added under separate names.
             Dim Parametros As New DynamicParameters(exames)
@@ -147,7 +148,7 @@ Public Class PCMSOExamesComplementaresBusiness
     ''' </summary>
     Public Function Update(exames As PCMSOExamesComplementares) As Boolean
         Try
-            Dim Agora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim Agora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim Parametros As New DynamicParameters(exames)
             Parametros.Add("UsuarioAtual", Usuario)
             Parametros.Add("MaquinaAtual", Environment.MachineName)
