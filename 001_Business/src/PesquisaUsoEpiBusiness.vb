@@ -323,7 +323,7 @@ Public Class PesquisaUsoEpiBusiness
 
             cQuery = "Select max(Codigo) From MovimentoEPI"
 
-            valor = banco.Query(Of Integer)(cQuery, Nothing).SingleOrDefault()
+            valor = banco.Query(Of Integer?)(cQuery, Nothing).SingleOrDefault().GetValueOrDefault()
 
 
             Return valor
@@ -393,7 +393,7 @@ Public Class PesquisaUsoEpiBusiness
             cQuery = "Select sum(Valor) from MovimentoEPI where TipoMovimento = 1 and CodigoEPI = " _
                     & " @Codigoepi"
 
-            valor = banco.Query(Of Decimal)(cQuery, New With {.codigoEpi = codigoEpi}).SingleOrDefault()
+            valor = banco.Query(Of Decimal?)(cQuery, New With {.codigoEpi = codigoEpi}).SingleOrDefault().GetValueOrDefault()
 
 
             Return valor
@@ -417,7 +417,7 @@ Public Class PesquisaUsoEpiBusiness
                     & " @Codigoepi"
 
 
-            valor = banco.Query(Of Decimal)(cQuery, New With {.codigoEpi = codigoEpi}).SingleOrDefault()
+            valor = banco.Query(Of Decimal?)(cQuery, New With {.codigoEpi = codigoEpi}).SingleOrDefault().GetValueOrDefault()
 
 
             Return valor
