@@ -271,16 +271,16 @@ Public Class ProcessoBusiness
     End Function
 
     ''' <summary>
-    ''' The LEFT JOIN keeps processes that have no suspension, because their PS.DELETADO is NULL
-    ''' too. A process with several live suspensions appears once per suspension. P.DELETADO is not
+    ''' The LEFT JOIN keeps processes that have no live suspension, because PS.DELETADO is tested in
+    ''' the join. A process with several live suspensions appears once per suspension. P.DELETADO is not
     ''' tested, so soft-deleted processes are listed as well. MySQL sorts NULL PS.ID first, so
     ''' processes without a suspension lead the list.
     ''' </summary>
     Public Function ListRelatorio() As List(Of ProcessoEProcessoSuspencao)
         Try
             Dim result As List(Of ProcessoEProcessoSuspencao) = banco.Query(Of ProcessoEProcessoSuspencao)("SELECT P.ID, P.TipoProcesso, P.NumeroProcesso, P.IndAutoria, P.IndMateria, P.Observacao, P.UF, P.CodigoMunicipio, P.IdVara, PS.CodigoSuspensao, PS.IndSuspensao, PS.DataDecisao, PS.IndDeposito FROM " &
-                                                                            "PROCESSO P LEFT JOIN ProcessoSuspensao PS ON PS.CODEMP = P.CODEMP AND PS.CODFIRMA = P.CODFIRMA AND PS.IDProcesso = P.ID " &
-                                                                            "WHERE P.CODEMP = @Empresa AND P.CODFIRMA = @Firma AND PS.DELETADO IS NULL ORDER BY PS.ID",
+                                                                            "PROCESSO P LEFT JOIN ProcessoSuspensao PS ON PS.CODEMP = P.CODEMP AND PS.CODFIRMA = P.CODFIRMA AND PS.IDProcesso = P.ID AND PS.DELETADO IS NULL " &
+                                                                            "WHERE P.CODEMP = @Empresa AND P.CODFIRMA = @Firma ORDER BY PS.ID",
                                                                             New With {Key .empresa = [Shared].Empresa, Key .firma = [Shared].Firma}).ToList()
             Return result
         Catch ex As Exception
