@@ -59,8 +59,8 @@ Public Class ProcessoSuspensaoBusiness
 
     Public Function verificaID(id As Integer) As ProcessoSuspensao
         Try
-            Dim consulta As ProcessoSuspensao = banco.Query(Of ProcessoSuspensao)("SELECT ID,IDProcesso, IndSuspensao,IndSuspensaoDescricao, CodigoSuspensao, DataDecisao, IndDeposito FROM ProcessoSuspensao where CODEMP = @EMPRESA AND CODFIRMA = @FIRMA AND DELETADO IS NULL ",
-            New With {.EMPRESA = Empresa, .FIRMA = Firma}).SingleOrDefault
+            Dim consulta As ProcessoSuspensao = banco.Query(Of ProcessoSuspensao)("SELECT ID,IDProcesso, IndSuspensao,IndSuspensaoDescricao, CodigoSuspensao, DataDecisao, IndDeposito FROM ProcessoSuspensao where CODEMP = @EMPRESA AND CODFIRMA = @FIRMA AND ID = @ID AND DELETADO IS NULL ",
+            New With {.EMPRESA = Empresa, .FIRMA = Firma, .ID = id}).SingleOrDefault
 
             Return consulta
         Catch ex As Exception
