@@ -66,6 +66,7 @@ Public Class ProfissionalSaudeBusiness
             New With {.EMPRESA = Empresa, .FIRMA = Firma}).FirstOrDefault
             Return consulta
         Catch ex As Exception
+            MsgBox("Erro ao carregar o último registro!", MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
@@ -130,7 +131,7 @@ Public Class ProfissionalSaudeBusiness
     ''' </summary>
     Public Function Insert(profissional As ProfissionalSaude) As Boolean
         Try
-            Dim datahora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim datahora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             banco.Execute("INSERT INTO PROFISSIONALSAUDE ( CODEMP, CODFIRMA, TIPO, NOME, CPF, NIS, ORGAOCLASSE, UF, NUMEROINSCRICAO, Usuario, Maquina, DataHora ) VALUES ( " & Empresa & ", " & Firma & " ,@TIPO, @NOME, @CPF, @NIS, @ORGAOCLASSE, @UF, @NUMEROINSCRICAO, @USUARIO, @MAQUINA, @DATAHORA )",
             New With {profissional.TIPO, profissional.NOME, profissional.CPF, profissional.NIS, profissional.ORGAOCLASSE, profissional.UF, profissional.NUMEROINSCRICAO, .USUARIO = Usuario, .MAQUINA = System.Environment.MachineName, .DATAHORA = datahora})
             Return True
@@ -145,7 +146,7 @@ Public Class ProfissionalSaudeBusiness
     ''' </summary>
     Public Function Update(profissional As ProfissionalSaude) As Boolean
         Try
-            Dim datahora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim datahora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             banco.Execute("UPDATE PROFISSIONALSAUDE SET TIPO = @TIPO, NOME = @NOME, CPF = @CPF, NIS = @NIS, ORGAOCLASSE = @ORGAOCLASSE, UF = @UF, NUMEROINSCRICAO = @NUMEROINSCRICAO, Usuario = @USUARIO, Maquina = @MAQUINA, Datahora = @DATAHORA WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND ID = @ID",
             New With {profissional.TIPO, profissional.NOME, profissional.CPF, profissional.NIS, profissional.ORGAOCLASSE, profissional.UF, profissional.NUMEROINSCRICAO, .USUARIO = Usuario, .MAQUINA = System.Environment.MachineName, .DATAHORA = datahora, profissional.ID})
             Return True
