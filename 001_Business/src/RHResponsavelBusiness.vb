@@ -84,6 +84,7 @@ Public Class RHResponsavelBusiness
             Dim RHRESP = banco.Query(Of RHResponsavel)("SELECT RHResp as Codigo, Nome as Descricao,Responsavel from RHResp").ToList()
             Return RHRESP
         Catch ex As Exception
+            MsgBox("Erro ao carregar a lista de responsáveis!", MsgBoxStyle.Critical, "List")
             Return Nothing
         End Try
     End Function
