@@ -9,11 +9,12 @@ Public Class RaisCodMotBusiness
     ''' <returns>Lista de Registros Rais Cod Mot</returns>
     Public Function List() As List(Of RaisCodMot)
         Try
-            ' Reads through bancoAuxiliar with no company or firm filter, and returns Nothing on
-            ' failure instead of an empty list.
+            ' Reads through bancoAuxiliar with no company or firm filter. On failure it shows the
+            ' error and returns an empty list.
             Return bancoAuxiliar.Query(Of RaisCodMot)("SELECT CODIGO, DESCRICAO FROM RAISCODMOT ").ToList()
         Catch ex As Exception
-            Return Nothing
+            MsgBox("Erro ao carregar Lista!" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
+            Return New List(Of RaisCodMot)
         End Try
     End Function
 
