@@ -27,7 +27,7 @@ Public Class RegimePrevidenciarioBusiness
       Return objList
 
     Catch ex As Exception
-      Return Nothing
+      Throw
     End Try
   End Function
   'FIM DO VerificaFuncionario
