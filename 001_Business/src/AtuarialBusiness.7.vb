@@ -169,7 +169,7 @@ Partial Public Class AtuarialBusiness
                                                 "       END AS TempoContribuicaoAntRPPSMunicipal, " & _
                                                  "'' AS TempoContribuicaoAntRPPSEstadual, " & _
                                                  "'' AS TempoContribuicaoAntRPPSFederal, " & _
-                                                 "T.CNPJ AS CNPJEnteFederativoRPPS, " & _
+                                                 "T.CNPJ AS CNPJEnteFederativoRPPS, T.DTINI, T.DTFIM, " & _
                                                  "CASE a7.inss " & _
                                                     "WHEN 4 " & _
                                                     "   THEN 1 " & _
@@ -351,7 +351,7 @@ Partial Public Class AtuarialBusiness
                 If item.DataIngressoServicoPublico <> "" Then item.DataIngressoServicoPublico = Convert.ToDateTime(item.DataIngressoServicoPublico, Globalization.CultureInfo.InvariantCulture).ToShortDateString
 
                 ' Only Nothing gets the default 1; an empty string is kept as it is.
-                If item.CondicaoConjuge Is Nothing Then
+                If item.CondicaoConjuge Is Nothing OrElse item.CondicaoConjuge = "" Then
                     item.CondicaoConjuge = 1
                 End If
 
@@ -402,7 +402,7 @@ Partial Public Class AtuarialBusiness
             Return result
 
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
             ' Callers must test for Nothing, which is distinct from the empty list returned when
             ' no row matches.
             Return Nothing
@@ -412,9 +412,8 @@ Partial Public Class AtuarialBusiness
     Public Function GetAposentadosFalecidos21(ByVal progressBar As ProgressBarControl, ByVal sqlMes As String) As List(Of AtuarialAposentadosFalecidos)
         Try
             ' TbAudesp is a LEFT JOIN here, unlike the active report, so rows without it are kept
-            ' and get Poder 1 and Tipo 1 from the ELSE branches. TipoBeneficio mixes numbers with
-            ' an ELSE '' branch, and SQL Server converts '' to integer 0, so TIPMOVTO 7 and 10
-            ' come out as 0. In both reports Sexo is 2 for anything but 'F', NULL included.
+            ' and get Poder 1 and Tipo 1 from the ELSE branches. TipoBeneficio has an ELSE NULL
+            ' branch, so TIPMOVTO 7 and 10 come out empty. In both reports Sexo is 2 for anything but 'F', NULL included.
             ' EstadoCivil maps both 'D' and 'I' to 5 and gives NULL for any other letter.
             ' ComposicaoMassa2 is 2 for TpPlanRP 0 or 2, 1 for 1, 3 for 3, and NULL otherwise.
             Dim result As List(Of AtuarialAposentadosFalecidos) = _
@@ -474,7 +473,7 @@ Partial Public Class AtuarialBusiness
                                 "                           THEN 5 " & _
                                 "                           WHEN 24 " & _
                                 "                               THEN 7 " & _
-                                "   ELSE '' " & _
+                                "   ELSE NULL " & _
                                 "   END AS TipoBeneficio, " & _
                                 "A7.CHAPA AS Matricula, " & _
                                 "A9.CPF, " & _
@@ -623,7 +622,7 @@ Partial Public Class AtuarialBusiness
             Return result
 
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
             ' Nothing here means the report failed; an empty list means no retiree matched.
             Return Nothing
         End Try

@@ -33,7 +33,7 @@ Partial Public Class AtuarialBusiness
                            & "END AS estadoCivil, CONVERT (DATE, a9.dtnasc, 103) AS dataNascimento, 1 AS situacaoFuncional, '' AS tipoVinculo, CONVERT (DATE, a7.dtaadmissao, 103) AS dataIngressoEnte, " _
                            & "a6.descricao AS NomeCarreira, a6.descricao AS NomeCargo, T.Previdencia, CASE WHEN ( T.Previdencia = 1 OR T.Previdencia = 2 OR T.Previdencia = 3 ) THEN 1 ELSE 2 END AS Previdencia2, " _
                            & "CASE WHEN T.Previdencia IS NULL THEN 0 WHEN T.Previdencia IN (1, 2) THEN DATEDIFF(dd, T.DTINI, T.DTFIM) ELSE 0 END AS TempoContribuicaoAntRGPS, " _
-                           & "CASE WHEN T.Previdencia IS NULL THEN 0 WHEN T.Previdencia = 3 THEN DATEDIFF(dd, T.DTINI, T.DTFIM) ELSE 0 END AS TempoContribuicaoAntRPPS, CASE a7.inss WHEN 4 THEN 1 ELSE 2 " _
+                           & "CASE WHEN T.Previdencia IS NULL THEN 0 WHEN T.Previdencia = 3 THEN DATEDIFF(dd, T.DTINI, T.DTFIM) ELSE 0 END AS TempoContribuicaoAntRPPS, T.DTINI, T.DTFIM, CASE a7.inss WHEN 4 THEN 1 ELSE 2 " _
                            & "END AS AbonoPermanencia, '' AS InicioAbonoPermanencia, AT .nomeConj AS NomeConjuge, AT .dtnasconj AS DataNascimentoConjuge, '' AS CondicaoConjuge " _
                            & "FROM afpai07 a7 LEFT JOIN afpai09 a9 ON a7.codemp = a9.codemp AND a7.codfirma = a9.codfirma AND a7.chapa = a9.chapa LEFT JOIN " _
                            & "afpai02 a2 ON a7.codemp = a2.codemp AND a7.codfirma = a2.codfirma AND a7.ano = a2.ano AND a7.mes = a2.mes LEFT JOIN afpai06 a6 ON a7.codemp = a6.codemp " _
@@ -92,7 +92,7 @@ Partial Public Class AtuarialBusiness
                 If Not item.DataNascimentoConjuge = "" Then item.DataNascimentoConjuge = Convert.ToDateTime(item.DataNascimentoConjuge).ToShortDateString
                 ' Default condition 1 is set before the dependent loop, so a spouse dependent can
                 ' still overwrite it.
-                If item.CondicaoConjuge Is Nothing Then item.CondicaoConjuge = 1
+                If item.CondicaoConjuge Is Nothing OrElse item.CondicaoConjuge = "" Then item.CondicaoConjuge = 1
                 'obtendo remuneração e base de calculo
 
                 item.RemuneracaoMensal = New CalculoBusiness().RemuneracaoMensalAtuarial(item.Matricula)
@@ -119,7 +119,7 @@ Partial Public Class AtuarialBusiness
                         ' Dependents without a birth date make .Value throw, and the Catch then
                         ' discards the whole list. With more than one spouse entry, the last one
                         ' read wins.
-                        item.DataNascimentoConjuge = dependente.DataNascimento.Value
+                        item.DataNascimentoConjuge = If(dependente.DataNascimento.HasValue, CStr(dependente.DataNascimento.Value), "")
 
                         ' IIf returns Object: 2 when Deficiente is "S", 1 for any other value,
                         ' including Nothing.
@@ -131,19 +131,19 @@ Partial Public Class AtuarialBusiness
                         ' equality treats Nothing as "".
                         If item.DataNascimentoDependenteD1 = "" Then
 
-                            item.DataNascimentoDependenteD1 = dependente.DataNascimento.Value
+                            item.DataNascimentoDependenteD1 = If(dependente.DataNascimento.HasValue, CStr(dependente.DataNascimento.Value), "")
 
                             item.CondicaoDependenteD1 = IIf(dependente.Deficiente = "S", 2, 1)
 
                         Else
 
                             If item.DataNascimentoDependenteD2 = "" Then
-                                item.DataNascimentoDependenteD2 = dependente.DataNascimento.Value
+                                item.DataNascimentoDependenteD2 = If(dependente.DataNascimento.HasValue, CStr(dependente.DataNascimento.Value), "")
                                 item.CondicaoDependenteD2 = IIf(dependente.Deficiente = "S", 2, 1)
                             Else
 
                                 If item.DataNascimentoDependenteD3 = "" Then
-                                    item.DataNascimentoDependenteD3 = dependente.DataNascimento.Value
+                                    item.DataNascimentoDependenteD3 = If(dependente.DataNascimento.HasValue, CStr(dependente.DataNascimento.Value), "")
                                     item.CondicaoDependenteD3 = IIf(dependente.Deficiente = "S", 2, 1)
 
                                 Else
@@ -176,7 +176,7 @@ Partial Public Class AtuarialBusiness
 
             ' Callers get Nothing, not an empty list, after any failure, including one on a single
             ' row.
-            MsgBox(ex)
+            MsgBox(ex.Message)
             Return Nothing
 
         End Try
@@ -224,7 +224,7 @@ Partial Public Class AtuarialBusiness
                 aposentado.ValorMensalCompensacao = "0,00"
                 ' Default condition 1 is set before the dependent loop, so a spouse dependent can
                 ' still overwrite it.
-                If aposentado.CondicaoConjuge Is Nothing Then aposentado.CondicaoConjuge = 1
+                If aposentado.CondicaoConjuge Is Nothing OrElse aposentado.CondicaoConjuge = "" Then aposentado.CondicaoConjuge = 1
 
                 dependenteLista = (New DependenteBusiness).List(aposentado.Matricula, 0)
                 aposentado.NumeroDependentes = dependenteLista.Count
@@ -233,27 +233,27 @@ Partial Public Class AtuarialBusiness
 
                     If dependente.TipoDependente = TipoDependente.Conjuge Then
 
-                        aposentado.DataNascimentoConjuge = dependente.DataNascimento.Value
+                        aposentado.DataNascimentoConjuge = If(dependente.DataNascimento.HasValue, CStr(dependente.DataNascimento.Value), "")
                         aposentado.CondicaoConjuge = IIf(dependente.Deficiente = "S", 2, 1)
 
                     Else
 
                         If aposentado.DataNascimentoDependenteD1 = "" Then
 
-                            aposentado.DataNascimentoDependenteD1 = dependente.DataNascimento.Value
+                            aposentado.DataNascimentoDependenteD1 = If(dependente.DataNascimento.HasValue, CStr(dependente.DataNascimento.Value), "")
                             aposentado.CondicaoDependenteD1 = IIf(dependente.Deficiente = "S", 2, 1)
 
                         Else
 
                             If aposentado.DataNascimentoDependenteD2 = "" Then
 
-                                aposentado.DataNascimentoDependenteD2 = dependente.DataNascimento.Value
+                                aposentado.DataNascimentoDependenteD2 = If(dependente.DataNascimento.HasValue, CStr(dependente.DataNascimento.Value), "")
                                 aposentado.CondicaoDependenteD2 = IIf(dependente.Deficiente = "S", 2, 1)
 
                             Else
 
                                 If aposentado.DataNascimentoDependenteD3 = "" Then
-                                    aposentado.DataNascimentoDependenteD3 = dependente.DataNascimento.Value
+                                    aposentado.DataNascimentoDependenteD3 = If(dependente.DataNascimento.HasValue, CStr(dependente.DataNascimento.Value), "")
                                     aposentado.CondicaoDependenteD3 = IIf(dependente.Deficiente = "S", 2, 1)
 
                                 Else
@@ -277,7 +277,7 @@ Partial Public Class AtuarialBusiness
             Return lista
 
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
             Return Nothing
         End Try
 
