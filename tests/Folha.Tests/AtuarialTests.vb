@@ -14,6 +14,7 @@ Public Class AtuarialTests
     ''' <summary>Company 38 at 12/2024 is also where TelasA1Tests expects no census rows.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         BancoTeste.Executar({"AFPAI07", "AFPAI08", "AFPAI09", "AFPAI12", "TbAtuario"}.Select(Function(t) $"DELETE FROM {t} WHERE CODEMP = 38 AND CHAPA BETWEEN 701 AND 901").ToArray())
+        BancoTeste.Executar({"AFPAI01", "AFPAI07", "AFPAI08", "AFPAI09"}.Select(Function(t) $"DELETE FROM {t} WHERE CODEMP = 310").ToArray())
     End Sub
 
     ''' <summary>Company, firm, function and ceiling rows every census query joins.</summary>
@@ -102,5 +103,24 @@ Public Class AtuarialTests
             Assert.StartsWith("Registros alterados com sucesso.", msgs(1))
         End Using
         Assert.Equal(0, (New FuncionarioBusiness).VerificaDtNasConj())
+    End Sub
+
+    ''' <summary>
+    ''' Company 310: a retiree of 2024 (TIPMOVTO 9) whose only dependent has no birth date. The
+    ''' retiree's own dates stay empty, since this query hands them back as invariant text.
+    ''' </summary>
+    <Fact>
+    Public Sub Aposentados2020ComDependenteSemNascimento()
+        Dispose()
+        Call New Utils().AlimentaShared(310, 1, 2024, 12, "BW", False, 99)
+        BancoTeste.Executar(
+            "INSERT INTO AFPAI01 (CODEMP, ANO, MES, TetoConstitucional) VALUES (310, 2024, 12, 30000)",
+            "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, CPF, SEXO) VALUES (310, 1, 31001, 1, 'Bia Aposentada', '11122233396', 'F')",
+            "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, TIPMOVTO, TIPOPREV, VINCRAIS, CGFUNCAO) VALUES (310, 1, 2024, 12, 31001, 1, 0, 9, 2, 30, 5)",
+            "INSERT INTO AFPAI08 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, CODIGO, NOMDEP, TipoDependente, SEXO, DEPDEFFIS) VALUES (310, 1, 2024, 12, 31001, 1, 1, 'Filho Sem Data', 3, 'M', 'N')")
+        Dim lista As List(Of AtuarialAposentados) = Nothing
+        Assert.Empty(Dialogos.Capturar(Sub() lista = New AtuarialBusiness().GetAposentados20(New DevExpress.XtraEditors.ProgressBarControl)))
+        Dim aposentado = Assert.Single(lista)
+        Assert.Equal({"31001", "6", "1", ""}, {aposentado.Matricula, aposentado.TipoBeneficio, aposentado.NumeroDependentes, aposentado.DataNascimentoDependenteD1})
     End Sub
 End Class

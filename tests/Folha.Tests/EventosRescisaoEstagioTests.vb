@@ -192,4 +192,18 @@ Public Class EventosRescisaoEstagioTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub FichaFinanceiraAfastadoSoDesdeOInicioDoAfastamento()
+        Executa("DELETE FROM AFPAI99 WHERE CODEMP = 311")
+        Executa("INSERT INTO AFPAI99 (CODEMP, CODFIRMA, CHAPA, CODMOT, INICIO, retorno) VALUES (311, 1, 31101, 5, '2025-06-01', '2025-08-31')")
+        Try
+            Contexto(311, 2025, 3)
+            Assert.Equal(0, New FichaFinanceiraBusiness().CountAfast(31101, 5))
+            Contexto(311, 2025, 7)
+            Assert.Equal(1, New FichaFinanceiraBusiness().CountAfast(31101, 5))
+        Finally
+            Executa("DELETE FROM AFPAI99 WHERE CODEMP = 311")
+        End Try
+    End Sub
+
 End Class
