@@ -259,4 +259,30 @@ Public Class EventosCatCipaTests
         End Using
     End Sub
 
+    ''' <summary>CAT codes are counted per company and firm, so two companies each have a CAT 1.</summary>
+    <Fact>
+    Public Sub CatAlteraEExcluiSoADaEmpresaAtual()
+        Executar("INSERT INTO CAT (CODEMP, CODFIRMA, Codigo, Acidentado, Responsavel) VALUES (340, 1, 1, 8801, 'Chefe 340')",
+                 "INSERT INTO CAT (CODEMP, CODFIRMA, Codigo, Acidentado, Responsavel) VALUES (341, 1, 1, 8801, 'Chefe 341')")
+        Contexto(340, 2024, 5)
+        Assert.True((New CATBusiness).Update(New CAT With {.Codigo = 1, .Acidentado = "8801", .Responsavel = "Diretor"}))
+        Assert.Equal("Diretor", Valor(Of String)("SELECT Responsavel FROM CAT WHERE CODEMP = 340 AND CODFIRMA = 1 AND Codigo = 1"))
+        Assert.Equal("Chefe 341", Valor(Of String)("SELECT Responsavel FROM CAT WHERE CODEMP = 341 AND CODFIRMA = 1 AND Codigo = 1"))
+        Assert.True((New CATBusiness).Delete(New CAT With {.Codigo = 1}))
+        Assert.Equal(0, Valor(Of Integer)("SELECT COUNT(*) FROM CAT WHERE CODEMP = 340"))
+        Assert.Equal(1, Valor(Of Integer)("SELECT COUNT(*) FROM CAT WHERE CODEMP = 341"))
+    End Sub
+
+    ''' <summary>The screen saves a committee's actions by deleting them and inserting the grid's list, which List filled.</summary>
+    <Fact>
+    Public Sub CipaAcoesRegravadasMantemODocumento()
+        Executa("INSERT INTO CIPA_Acoes (CODEMP, CODFIRMA, cipa, Codigo, DESCRICAO, DOCUMENTO) VALUES (342, 1, 1, 1, 'Extintores', @Doc)",
+                New With {.Doc = New Byte() {37, 80, 68, 70}})
+        Contexto(342, 2024, 5)
+        Dim acoes = (New CIPAAcaoBusiness).List(1)
+        Assert.True((New CIPAAcaoBusiness).DeleteList(1))
+        Assert.True((New CIPAAcaoBusiness).InsertList(acoes, 1))
+        Assert.Equal(New Byte() {37, 80, 68, 70}, Valor(Of Byte())("SELECT DOCUMENTO FROM CIPA_Acoes WHERE CODEMP = 342 AND cipa = 1"))
+    End Sub
+
 End Class
