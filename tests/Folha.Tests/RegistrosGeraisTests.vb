@@ -155,6 +155,32 @@ Public Class RegistrosGeraisTests
     End Sub
 
     <Fact>
+    Public Sub CarreirasPublicasReincluiAtoRemovido()
+        Contexto(320, 2019, 5)
+        Using f As New CarreirasPublicasForm
+            f.Show()
+            f.novoButton.PerformClick()
+            f.descricaoTextBox.Text = "Saúde"
+            Assert.Empty(Clicar(f.salvarButton))
+            Dim codigo = CInt(f.codigoTextBox.Text)
+            Assert.True((New AtoNormativoBusiness).Insert(New AtoNormativo With {.Tipo = "6", .Numero = "77", .Ano = "2019", .Descricao = "Plano da saúde", .DataVigencia = #5/2/2019#}))
+            Dim ato = (New AtoNormativoBusiness).GetLast.ID
+            f.alterarButton.PerformClick()
+            f.atoTextBox.Text = ato
+            f.situacaoComboBox.SelectedIndex = 0
+            Assert.Empty(Dialogos.Capturar(Sub() f.incluirAtoButton.PerformClick()))
+            Assert.Single(Dialogos.Capturar(Sub() f.removerAtoButton.PerformClick()))
+            Assert.Empty((New CarreirasPublicasLegialacaoBusiness).List(codigo))
+
+            ' The act removed by mistake is linked again.
+            f.atoTextBox.Text = ato
+            f.situacaoComboBox.SelectedIndex = 0
+            Assert.Empty(Dialogos.Capturar(Sub() f.incluirAtoButton.PerformClick()))
+            Assert.Equal("1 - Criação", Assert.Single((New CarreirasPublicasLegialacaoBusiness).List(codigo)).Situacao)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub JornadaTrabalhoGravaComCodigoDoBanco()
         Contexto(96, 2021, 12)
         Using f As New JornadaTrabalhoForm

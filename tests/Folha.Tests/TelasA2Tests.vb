@@ -297,6 +297,30 @@ Public Class TelasA2Tests
     End Sub
 
     <Fact>
+    Public Sub HistoricoFaixaGuardaDataFinalDigitada()
+        Contexto(321, 2021, 10)
+        Executar("INSERT INTO AFPAI19 (CODEMP, CODFIRMA, ANO, MES, FAIXA, VALOR, FAIXAATIVA) VALUES (321, 1, 2021, 10, '04A', 2100, 1)")
+        Using f As New FrmHistoricoFaixa
+            f.codigo = "231" : f.nome = "ANA PAULA"
+            f.Show()
+            X(f, "novoButton").PerformClick()
+            X(f, "faixaTextBox").Text = "04A"
+            X(f, "dataInicialTextBox").Text = "01/03/2021"
+            X(f, "dataFinalTextBox").Text = "05/04/2021"
+            X(f, "historicoTextBox").Text = "Enquadramento"
+            Assert.Empty(Clicar(X(f, "salvarButton")))
+            Assert.Equal("05/04/2021", (New HistoricoFaixaBusiness).GetHistoricoFaixa("231").Single().DataFim)
+
+            ' The end date is corrected on the same record.
+            ClicarLinha(C(Of DevExpress.XtraGrid.GridControl)(f, "faixaGridControl"), CType(X(f, "faixaGridView"), DevExpress.XtraGrid.Views.Grid.GridView), 0)
+            X(f, "alterarButton").PerformClick()
+            X(f, "dataFinalTextBox").Text = "07/06/2021"
+            Assert.Empty(Clicar(X(f, "salvarButton")))
+            Assert.Equal("07/06/2021", (New HistoricoFaixaBusiness).GetHistoricoFaixa("231").Single().DataFim)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub RelAbonadaImprimeComTitulo()
         Contexto(20, 2023, 8)
         Using f As New FrmRelAbonada
