@@ -235,4 +235,45 @@ Public Class CalculoTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The average of a termination item marked "M": the six months before the competence in
+    ''' AFPAI12_calcular (made by the program's gera_tab), from September and from January.
+    ''' </summary>
+    <Fact>
+    Public Sub MediaSomaOsSeisMesesAnteriores()
+        Call New Utils().AlimentaShared(300, 1, 2026, 9, "BW", False, 99)
+        Call New CalculoBusiness().gera_tab("2026", "9")
+        For Each ano In {2025, 2026}
+            For mes = 1 To 12
+                Executa("INSERT INTO AFPAI12_calcular (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, CODVENDES, VALVENDES) VALUES (300, 1, @a, @m, 99, 1, 7, @v)", New With {.a = ano, .m = mes, .v = If(ano = 2025, 1000, 10) * mes})
+            Next
+        Next
+        Dim media As Decimal?
+        ' March to August of 2026.
+        Assert.Empty(Dialogos.Capturar(Sub() media = (New CalculoBusiness).GetCalculoMensalCalcularMedia(1, 7)))
+        Assert.Equal(330D, media.Value)
+        ' From January: July to December of 2025.
+        Call New Utils().AlimentaShared(300, 1, 2026, 1, "BW", False, 99)
+        Assert.Empty(Dialogos.Capturar(Sub() media = (New CalculoBusiness).GetCalculoMensalCalcularMedia(1, 7)))
+        Assert.Equal(57000D, media.Value)
+    End Sub
+
+    ''' <summary>
+    ''' The old band's pay for Estágio Probatório's back pay: the months from the progression
+    ''' (11/2025) up to the one before the competence (02/2026), across the turn of the year.
+    ''' </summary>
+    <Fact>
+    Public Sub RemuneracaoDaProgressaoAtravessaOAno()
+        Call New Utils().AlimentaShared(301, 1, 2026, 2, "BW", False, 99)
+        For Each t In {"AFPAI03", "AFPAI12"}
+            Executa("DELETE FROM " & t & " WHERE CODEMP = 301")
+        Next
+        Executa("INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, CodTab, incrpps) VALUES (301, 1, 2026, 2, 1, 'SALARIO', '01', 'N')")
+        For Each r In {New With {.a = 2025, .m = 10, .v = 100}, New With {.a = 2025, .m = 11, .v = 200}, New With {.a = 2025, .m = 12, .v = 300},
+                       New With {.a = 2026, .m = 1, .v = 400}, New With {.a = 2026, .m = 2, .v = 800}}
+            Executa("INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, CODVENDES, VALVENDES, CodTab) VALUES (301, 1, @a, @m, 99, 1, 1, @v, '01')", r)
+        Next
+        Assert.Equal(900D, (New CalculoBusiness).RemuneracaoAFPAI12("1", " AND A3.incrpps = 'N'", "2025", "11"))
+    End Sub
+
 End Class

@@ -443,4 +443,20 @@ Public Class TelasB2Tests
         Assert.Contains("Rui Enfermeiro", texto)
         Assert.Contains("Sol Enfermeira", texto)
     End Sub
+
+    ''' <summary>
+    ''' The yearly summary of RelatorioFolhaAutonomoForm (no month) for a range of workers: one line
+    ''' a worker with the totals of his months.
+    ''' </summary>
+    <Fact>
+    Public Sub AutonomosDoAnoSomamOsMeses()
+        Contexto(302, 2023, 3)
+        Executar("DELETE FROM AFPAI07A WHERE CODEMP = 302", "DELETE FROM AFPAI09A WHERE CODEMP = 302",
+                 "INSERT INTO AFPAI09A (CODEMP, CODFIRMA, CHAPA, NOME) VALUES (302, 1, 8, 'Kai Pintor')",
+                 "INSERT INTO AFPAI07A (CODEMP, CODFIRMA, ANO, MES, CHAPA, NOME, RENDIMENTO, INSS, INSSP, IRRF, LIQUIDO, ISS) VALUES (302, 1, 2023, 2, 8, 'Kai Pintor', 1000, 110, 200, 0, 890, 50)",
+                 "INSERT INTO AFPAI07A (CODEMP, CODFIRMA, ANO, MES, CHAPA, NOME, RENDIMENTO, INSS, INSSP, IRRF, LIQUIDO, ISS) VALUES (302, 1, 2023, 3, 8, 'Kai Pintor', 1500, 165, 300, 0, 1335, 75)")
+        Dim linhas = (New CalculoAutonomoBusiness).VerificaAutonomoAno(2023, " AND (A7.Chapa >= 8 AND A7.Chapa <= 8)")
+        Assert.Equal(2500D, linhas.Single().RENDIMENTO.Value)
+        Assert.Equal(2225D, linhas.Single().LIQUIDO.Value)
+    End Sub
 End Class
