@@ -32,7 +32,12 @@ Partial Public Class CalculoRescisaoForm
         avisoTextBox.Text = String.Join(vbCrLf, avisos)
 
         ' The choices saved at the last calculation, else the base kept for the competence.
-        Dim salva = (New MarcacaoCalculoRescisorioBusiness).GetMarcacao(CInt(codigoTextBox.Text))
+        Dim salva As MarcacaoCalculoRescisorio = Nothing
+        Try
+            salva = (New MarcacaoCalculoRescisorioBusiness).GetMarcacao(CInt(codigoTextBox.Text))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+        End Try
         If salva IsNot Nothing Then
             marcacao = salva
             Dim marca = Sub(c As CheckBox, v As Integer?) c.Checked = (v.GetValueOrDefault = 1)
