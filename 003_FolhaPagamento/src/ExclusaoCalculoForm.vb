@@ -271,12 +271,12 @@ Public Class ExclusaoCalculoForm
         If Not calculos Is Nothing Then
             If calculos.Count > 0 Then
                 ' Answering No excludes every listed employee from the bulk delete. For example,
-                ' calculos {123, 456} gives " and afpai07.Chapa <> 123 and afpai07.Chapa <> 456".
+                ' calculos {123, 456} gives " and Chapa <> 123 and Chapa <> 456".
                 If MsgBox("Deseja excluir cálculo dos funcionários que sofreram alteração de cálculo? As alterações serão perdidas.", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.No Then
                     Dim p
                     For Each p In calculos
                         Dim CodFun = p
-                        Sql = Sql & " and afpai07.Chapa <> " & CodFun & ""
+                        Sql = Sql & " and Chapa <> " & CodFun & ""
                     Next
                     Bloqueado = Sql
                 End If
