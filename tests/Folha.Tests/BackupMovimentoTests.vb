@@ -58,6 +58,21 @@ Public Class BackupMovimentoTests
         End Using
     End Sub
 
+    ''' <summary>A new movement saved on the screen is stored under the current company, firm, year, month and movement.</summary>
+    <Fact>
+    Public Sub MovimentoNovoGravaNaCompetencia()
+        Call New Utils().AlimentaShared(332, 1, 2023, 2, "BW", False, 1)
+        Using f As New MovimentoForm
+            f.Show()
+            f.novoButton.PerformClick()
+            f.fechamentoTextBox.Text = "20/02/2023"
+            f.pagamentoTextBox.Text = "25/02/2023"
+            Dialogos.Capturar(Sub() f.salvarButton.PerformClick())
+        End Using
+        Dim gravados = Dapper.SqlMapper.Query(Of Date)((New Connection).banco, "SELECT Fechamento FROM Movimento WHERE CODEMP = 332 AND CODFIRMA = 1 AND ANO = 2023 AND MES = 2 AND MOVTO = 1")
+        Assert.Equal({#02/20/2023#}, gravados)
+    End Sub
+
     <Fact>
     Public Sub GestorPrevListaOsServidoresDaCompetencia()
         Call New Utils().AlimentaShared(2, 2, 2024, 3, "BW", False, 99)

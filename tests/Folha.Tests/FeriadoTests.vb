@@ -15,4 +15,18 @@ Public Class FeriadoTests
         Assert.Equal("F11", negocio.GetPrevious(#12/25/2018#).Descricao)
         Assert.Equal(#11/15/2018#, negocio.GetNext(#01/01/2018#).DataFeriado)
     End Sub
+
+    ''' <summary>Deleting a holiday removes it for the current company only: another company's holiday on that date stays.</summary>
+    <Fact>
+    Public Sub FeriadoExcluidoSoNaEmpresa()
+        For Each empresa In {330, 331}
+            [Shared].Empresa = empresa : [Shared].Firma = 1
+            Assert.True((New FeriadoBusiness).Insert(New Feriado With {.DataFeriado = #09/07/2019#, .Descricao = "Independência"}))
+        Next
+        [Shared].Empresa = 330
+        Assert.True((New FeriadoBusiness).Delete(New Feriado With {.DataFeriado = #09/07/2019#}))
+        Assert.Null((New FeriadoBusiness).GetFeriado(#09/07/2019#))
+        [Shared].Empresa = 331
+        Assert.Equal("Independência", (New FeriadoBusiness).GetFeriado(#09/07/2019#).Descricao)
+    End Sub
 End Class
