@@ -56,7 +56,7 @@ Public Class CATPartesCorpoBusiness
     Public Function Insert(dados As CATPartesCorpo) As Boolean
         Try
             ' The stamp holds only the day, with no time part, despite the DataHora name.
-            Dim DataHora As String = Now.ToString("yyyy-MM-dd")
+            Dim DataHora As String = Now.ToString("yyyyMMdd")
 
             Dim parametros As New DynamicParameters(dados)
             parametros.Add("Maquina", System.Environment.MachineName)
@@ -76,7 +76,7 @@ Public Class CATPartesCorpoBusiness
 
     Public Function Update(dados As CATPartesCorpo) As Boolean
         Try
-            Dim DataHora As String = Now.ToString("yyyy-MM-dd")
+            Dim DataHora As String = Now.ToString("yyyyMMdd")
 
             Dim parametros As New DynamicParameters(dados)
             parametros.Add("Maquina", System.Environment.MachineName)
@@ -95,7 +95,7 @@ Public Class CATPartesCorpoBusiness
 
     Public Function Delete(dados As CATPartesCorpo) As Boolean
         Try
-            Dim DataHora As String = Now.ToString("yyyy-MM-dd")
+            Dim DataHora As String = Now.ToString("yyyyMMdd")
 
             Dim parametros As New DynamicParameters(dados)
             parametros.Add("Maquina", System.Environment.MachineName)

@@ -42,7 +42,7 @@ Public Class CadastroLaboratorioBusiness
 
     Public Function Insert(Laboratorio As CadastroLaboratorio) As Boolean
         Try
-            Dim data As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(Laboratorio)
             parametros.Add("UsuarioLogado", Usuario)
             ' Each insert records the logged user, this machine's name and the time.
@@ -54,7 +54,7 @@ Public Class CadastroLaboratorioBusiness
     End Function
     Public Function Update(Laboratorio As CadastroLaboratorio) As Boolean
         Try
-            Dim data As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(Laboratorio)
             parametros.Add("UsuarioLogado", Usuario)
             ' Laboratorio must carry ID; each edit overwrites the audit columns with the current

@@ -100,9 +100,8 @@ Public Class ConvenioBusiness
 
     Public Function Insert(convenio As Convenio) As Boolean
         Try
-            ' The "/" in a custom format is replaced by the current culture's date separator, so
-            ' the stored text depends on the machine's culture.
-            Dim data As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' Sent as ISO 8601 text, which the server reads the same under any date format.
+            Dim data As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' Convenio's properties become parameters; a null user is stored as an empty string.
             Dim parametros As New DynamicParameters(convenio)
             parametros.Add("UsuarioLogado", If([Shared].Usuario, ""))
@@ -117,7 +116,7 @@ Public Class ConvenioBusiness
 
     Public Function Update(convenio As Convenio) As Boolean
         Try
-            Dim data As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(convenio)
             parametros.Add("UsuarioLogado", If([Shared].Usuario, ""))
             ' The row is picked by convenio.ID and has no DELETADO filter, so a soft-deleted row

@@ -63,9 +63,8 @@ Partial Public Class ItemBusiness
 
     Public Function Insert(item As Item) As Boolean
         Try
-            ' In a .NET custom format "/" becomes the current culture's date separator, so the
-            ' stored text follows the machine's culture.
-            Dim dataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' Sent as ISO 8601 text, which the server reads the same under any date format.
+            Dim dataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' Company, firm, year and month come from this object's state, not from the item. The
             ' item's Codigo is stored as CODVENDES.
             banco.Execute("INSERT INTO AFPAI03 ( " &
@@ -95,7 +94,7 @@ Partial Public Class ItemBusiness
 
     Public Function Update(item As Item) As Boolean
         Try
-            Dim dataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' The row is found by company, firm, year, month and code. Usuario, Maquina and
             ' DataHora are overwritten on every update. The result is True even when no row
             ' matches.

@@ -18,13 +18,14 @@ Public Class ItemProcessoBusiness : Inherits Connection
 
     Public Function Insert(item As ItemProcesso) As Boolean
         Try
-            Dim Hora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim Hora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' Takes the item's properties as parameters and adds the audit values under their own
             ' names.
             Dim parametros As New DynamicParameters(item)
             parametros.Add("Usuario", [Shared].Usuario)
             parametros.Add("Maquina", Environment.MachineName)
-            ' The time is sent as text from the local clock, formatted yyyy/MM/dd HH:mm:ss.
+            ' The time is sent as ISO 8601 text from the local clock, read the same under any
+            ' date format.
             parametros.Add("DataHora", Hora)
             banco.Execute("INSERT INTO ItemProcesso ( CODEMP, CODFIRMA, IDAFPAI03, INCIDENCIA, IDPROCESSO, EXTDECISAO, " _
                           & "USUARIO, MAQUINA, DATAHORA ) VALUES ( " & [Shared].Empresa & ", " & [Shared].Firma & ", @IDAFPAI03, @INCIDENCIA, @IDPROCESSO, @EXTDECISAO, " _
@@ -37,7 +38,7 @@ Public Class ItemProcessoBusiness : Inherits Connection
 
     Public Function DeleteUpdate(Id As Integer) As Boolean
         Try
-            Dim Hora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim Hora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' This is a soft delete: the row stays, and Deletado = 1 hides it from GetItem. The
             ' user, machine and time of the change are recorded.
             banco.Execute("UPDATE ItemProcesso SET Deletado = 1, Usuario = @Usuario, Maquina = @Maquina, " _

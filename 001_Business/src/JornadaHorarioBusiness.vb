@@ -53,9 +53,8 @@ Public Class JornadaHorarioBusiness
     Public Function Insert(jornadaHorario As JornadaHorario) As Boolean
         Try
             Dim DataAtual As String
-            ' In a custom format string, "/" is replaced by the current culture's date separator,
-            ' so the stored text follows the machine's regional settings.
-            DataAtual = DateAndTime.Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' ISO 8601 text, which the server reads the same under any date format.
+            DataAtual = DateAndTime.Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(jornadaHorario)
             ' USUARIO is NOT NULL, so a missing logged-in user is stored as an empty string rather
             ' than failing the insert.
@@ -85,7 +84,7 @@ Public Class JornadaHorarioBusiness
     Public Function Update(jornadaHorario As JornadaHorario) As Boolean
         Try
             Dim DataAtual As String
-            DataAtual = DateAndTime.Now.ToString("yyyy/MM/dd HH:mm:ss")
+            DataAtual = DateAndTime.Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(jornadaHorario)
             parametros.Add("UsuarioLogado", If(Usuario, ""))
             banco.Execute("UPDATE JORNADAHORARIO SET " &

@@ -196,7 +196,7 @@ Public Class JornadaTrabalhoBusiness
     Public Function Insert(jornadaTrabalho As JornadaTrabalho) As Boolean
         Try
             Dim DataAtual As String
-            DataAtual = DateAndTime.Now.ToString("yyyy/MM/dd HH:mm:ss")
+            DataAtual = DateAndTime.Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(jornadaTrabalho)
             parametros.Add("UsuarioLogado", If(Usuario, ""))
             banco.Execute("INSERT INTO JORNADA" &
@@ -217,7 +217,7 @@ Public Class JornadaTrabalhoBusiness
     Public Function Update(jornadaTrabalho As JornadaTrabalho) As Boolean
         Try
             Dim DataAtual As String
-            DataAtual = DateAndTime.Now.ToString("yyyy/MM/dd HH:mm:ss")
+            DataAtual = DateAndTime.Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(jornadaTrabalho)
             parametros.Add("UsuarioLogado", If(Usuario, ""))
             banco.Execute("UPDATE JORNADA SET DESCRICAO = @DESCRICAO," &

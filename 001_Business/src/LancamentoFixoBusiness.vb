@@ -225,9 +225,9 @@ Public Class LancamentoFixoBusiness
 
         Try
 
-            ' In a .NET custom format, "/" is the current culture's date separator, so the text
-            ' written into DataHora follows the culture. HH is the 24-hour clock on local time.
-            Dim DataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' DataHora gets ISO 8601 text, read the same under any date format. HH is the 24-hour
+            ' clock on local time.
+            Dim DataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             ' DynamicParameters exposes the properties of lancamento as the @ parameters, so its
             ' property names must match them (Codigo, Item, DataFinal, Observacao and so on).
@@ -252,7 +252,7 @@ Public Class LancamentoFixoBusiness
 
         Try
 
-            Dim DataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim DataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim parametros As New DynamicParameters(lancamento)
             parametros.Add("UsuarioLogado", [Shared].Usuario)

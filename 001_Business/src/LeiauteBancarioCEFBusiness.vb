@@ -60,8 +60,8 @@ Public Class LeiauteBancarioCEFBusiness
 
         Try
 
-            ' Stored as text, and the "/" follows the current culture's date separator.
-            Dim data = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' Sent as ISO 8601 text, read the same under any date format.
+            Dim data = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim parametros As New DynamicParameters(leiauteBancario)
             parametros.Add("Empresa", [Shared].Empresa)
@@ -81,7 +81,7 @@ Public Class LeiauteBancarioCEFBusiness
     Public Function Update(leiauteBancario As LeiauteBancarioCEF) As Boolean
 
         Try
-            Dim data = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim parametros As New DynamicParameters(leiauteBancario)
             parametros.Add("Empresa", [Shared].Empresa)

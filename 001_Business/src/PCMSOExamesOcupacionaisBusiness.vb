@@ -253,10 +253,9 @@ Public Class PCMSOExamesOcupacionaisBusiness
     ''' </summary>
     Public Function Insert(exames As PCMSOExamesOcupacionais) As Boolean
         Try
-            ' The audit time comes from the client clock in 24-hour form. The "/" in the
-            ' format is the current culture's date separator, so the literal follows the
-            ' machine's culture.
-            Dim datahora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' The audit time comes from the client clock in 24-hour form, as ISO 8601 text
+            ' that the server reads the same under any date format.
+            Dim datahora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim sql = "INSERT INTO PCMSOExamesOcupacionais ( " & _
                       "CODEMP, " & _
                       "CODFIRMA, " & _
@@ -301,7 +300,7 @@ Public Class PCMSOExamesOcupacionaisBusiness
     ''' </summary>
     Public Function Update(exames As PCMSOExamesOcupacionais) As Boolean
         Try
-            Dim datahora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim datahora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' Every listed column is overwritten, so a property left as Nothing in exames
             ' writes NULL.
             Dim sql = "UPDATE PCMSOExamesOcupacionais SET " & _

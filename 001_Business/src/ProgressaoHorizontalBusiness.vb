@@ -151,9 +151,8 @@ Public Class ProgressaoHorizontalBusiness
 
     Public Function Insert(ByVal progressao As ProgressaoHorizontal) As Boolean
         Try
-            ' In a custom format, "/" and ":" are replaced by the current culture's separators, so
-            ' the stored text follows the machine's regional settings.
-            Dim datahora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' ISO 8601 text, which the server reads the same under any date format.
+            Dim datahora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(progressao)
             parametros.Add("Empresa", [Shared].Empresa)
             parametros.Add("Firma", [Shared].Firma)
@@ -175,7 +174,7 @@ Public Class ProgressaoHorizontalBusiness
 
     Public Function Update(ByVal progressao As ProgressaoHorizontal) As Boolean
         Try
-            Dim datahora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim datahora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(progressao)
             parametros.Add("Empresa", [Shared].Empresa)
             parametros.Add("Firma", [Shared].Firma)

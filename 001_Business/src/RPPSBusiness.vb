@@ -64,11 +64,9 @@ Public Class RPPSBusiness
 
     Public Function Insert(ByVal RPPS As RPPS) As Boolean
         Try
-            ' In a custom format string, "/" and ":" are the current culture's date and time
-            ' separators. The text of this literal therefore follows the machine's culture, and
-            ' the DATAHORA column must accept it. The time comes from the client clock, not the
-            ' server.
-            Dim dataHora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' ISO 8601 text, which DATAHORA reads the same under any date format. The time comes
+            ' from the client clock, not the server.
+            Dim dataHora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' Properties of RPPS become parameters. Machine name and user come from the running
             ' session, not from the object.
             Dim parametros As New DynamicParameters(RPPS)
@@ -84,7 +82,7 @@ Public Class RPPSBusiness
 
     Public Function Update(ByVal RPPS As RPPS) As Boolean
         Try
-            Dim dataHora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataHora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(RPPS)
             parametros.Add("USUARIO", Usuario)
             parametros.Add("MAQUINA", Environment.MachineName)

@@ -64,7 +64,7 @@ Public Class RespPCMSOBusiness
 
         Try
 
-            Dim sData As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim sData As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim parametros As New DynamicParameters(responsavel)
             parametros.Add("Usuario", Usuario)
@@ -82,7 +82,7 @@ Public Class RespPCMSOBusiness
 
         Try
 
-            Dim sData As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim sData As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim parametros As New DynamicParameters(responsavel)
             parametros.Add("Usuario", Usuario)

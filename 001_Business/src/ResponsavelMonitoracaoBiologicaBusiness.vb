@@ -121,8 +121,8 @@ Public Class ResponsavelMonitoracaoBiologicaBusiness
     Public Function Insert(ByVal responsavelMonitoracaoBiologica As ResponsavelMonitoracaoBiologica) As Boolean
         Try
 
-            ' The audit timestamp is sent as text in year/month/day order with a 24-hour clock.
-            Dim agora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' The audit timestamp is sent as ISO 8601 text, read the same under any date format.
+            Dim agora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             ' The record's own properties supply @IDServicoSaude, @IDProfissionalSaude,
             ' @DATAINICIO and @DATAFIM. The added values fill the audit columns.
@@ -141,7 +141,7 @@ Public Class ResponsavelMonitoracaoBiologicaBusiness
     Public Function Update(ByVal responsavelMonitoracaoBiologica As ResponsavelMonitoracaoBiologica) As Boolean
         Try
 
-            Dim agora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim agora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim parametros As New DynamicParameters(responsavelMonitoracaoBiologica)
             parametros.Add("Usuario", [Shared].Usuario)

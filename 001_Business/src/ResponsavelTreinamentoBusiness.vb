@@ -182,9 +182,9 @@ Public Class ResponsavelTreinamentoBusiness
 
         Try
 
-            ' The time comes from the workstation clock. In a custom format, "/" is the current
-            ' culture's date separator.
-            Dim sData As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' The time comes from the workstation clock, as ISO 8601 text read the same under
+            ' any date format.
+            Dim sData As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             ' Properties of responsavel bind as @Nome, @CPF and so on. Usuario is added because
             ' the entity does not carry it.
@@ -205,7 +205,7 @@ Public Class ResponsavelTreinamentoBusiness
 
         Try
 
-            Dim sData As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim sData As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim parametros As New DynamicParameters(responsavel)
             parametros.Add("Usuario", Usuario)

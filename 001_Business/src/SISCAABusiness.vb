@@ -96,7 +96,7 @@ Public Class SISCAABusiness
 
         Try
 
-            Dim registro As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim registro As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' The SISCAA properties supply the insert parameters; ID is not in the column list, so
             ' the identity column assigns it.
             Dim parametros As New DynamicParameters(siscaa)
@@ -120,7 +120,7 @@ Public Class SISCAABusiness
 
         Try
 
-            Dim registro As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim registro As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim parametros As New DynamicParameters(siscaa)
             parametros.Add("Usuario", [Shared].Usuario & "")

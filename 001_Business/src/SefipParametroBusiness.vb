@@ -33,7 +33,7 @@ Public Class SefipParametroBusiness
         Try
             ' Fixed text format, so the stored value does not follow the machine's regional date
             ' settings.
-            Dim DataHoraAtual As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim DataHoraAtual As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(sefip)
             parametros.Add("usuarioatual", [Shared].Usuario)
             banco.Execute("INSERT INTO sefip_param ( reajuste, reajuste_rpps, reajuste_fgts, usuario, maquina, datahora ) VALUES ( @reajuste, @reajuste_rpps, @reajuste_fgts, @usuarioatual, '" & Environment.MachineName & "', '" & DataHoraAtual & "' )", parametros)
@@ -45,7 +45,7 @@ Public Class SefipParametroBusiness
 
     Public Function Update(ByVal sefip As SefipParametros) As Boolean
         Try
-            Dim DataHoraAtual As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim DataHoraAtual As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(sefip)
             parametros.Add("usuarioatual", [Shared].Usuario)
             ' There is no WHERE clause, so every row in sefip_param receives these values.

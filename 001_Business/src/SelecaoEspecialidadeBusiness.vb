@@ -28,9 +28,8 @@ Public Class SelecaoEspecialidadeBusiness
 
     Public Function Insert(especialidade As Especialidade, gbtela As String) As Boolean
         Try
-            ' The "/" in the format is replaced by the current culture's date separator, so
-            ' the stored text depends on regional settings. HH is 24-hour.
-            Dim D As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' ISO 8601 text, read the same under any date format. HH is 24-hour.
+            Dim D As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             ' The specialty code is taken from bpc. No check for an existing row is made.
             Dim basero = banco.Execute("Insert Into TbSelecaoEspecialidade (codemp, codfirma, ano, mes, movto, formulario, Especialidade, maquina, usuario, datahora) values (@Empresa, @Firma, @Ano, @Mes, @Movimento, @Formulario, @CodigoEspecialidade, @Maquina, @Usuario, @DataHora)",

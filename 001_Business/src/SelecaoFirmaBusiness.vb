@@ -18,7 +18,7 @@ Public Class SelecaoFirmaBusiness
 
     Public Function Insert(ByVal firma As Firma, ByVal gbtela As String) As Boolean
         Try
-            Dim DataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim DataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim x = Dapper.SqlMapper.Execute(banco, "Insert Into TbSelecaoFirma (codemp, codfirma, ano, mes, movto, formulario, maquina, usuario, datahora) " &
                                             "values (@Empresa, @Firma, @Ano, @Mes, @Movimento, @Formulario, @Maquina, @Usuario, @DataHora)",
                                              New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Ano = [Shared].Ano, .Mes = [Shared].Mes, .Movimento = [Shared].Movimento, .Formulario = gbtela,

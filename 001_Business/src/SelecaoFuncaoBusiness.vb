@@ -26,9 +26,8 @@ Public Class SelecaoFuncaoBusiness
 
     Public Function Insert(funcao As Funcao, gbtela As String) As Boolean
         Try
-            ' The culture's date separator replaces "/", so the stored text depends on
-            ' regional settings.
-            Dim D As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' ISO 8601 text, read the same under any date format.
+            Dim D As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             ' No lookup for an existing row precedes the insert.
             Dim basero = banco.Execute("Insert Into TbSelecaoFuncao (codemp, codfirma, ano, mes, movto, formulario, Funcao, maquina, usuario, datahora) values (@Empresa, @Firma, @Ano, @Mes, @Movimento, @Formulario, @Codigo, @Maquina, @Usuario, @DataHora)",

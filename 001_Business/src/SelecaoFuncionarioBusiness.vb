@@ -54,9 +54,8 @@ Public Class SelecaoFuncionarioBusiness
 
     Public Function Insert(funcionario As Funcionario, gbtela As String) As Boolean
         Try
-            ' "/" follows the culture's date separator, so the text varies with regional
-            ' settings.
-            Dim D As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' ISO 8601 text, read the same under any date format.
+            Dim D As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             ' The line break inside the literal becomes part of the SQL text and is read as
             ' whitespace.

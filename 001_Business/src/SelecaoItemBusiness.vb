@@ -35,8 +35,8 @@ Public Class SelecaoItemBusiness
 
     Public Function Insert(item As Item, gbtela As String) As Boolean
         Try
-            ' "/" is replaced by the current culture's date separator, and HH is 24-hour.
-            Dim D As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' ISO 8601 text, read the same under any date format; HH is 24-hour.
+            Dim D As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             ' No duplicate check is made before writing.
             Dim basero = banco.Execute("Insert into TbSelecaoItem (codemp,codfirma,ano,mes,movto,formulario,item,maquina,usuario,datahora) values (@Empresa, @Firma, @Ano, @Mes, @Movimento, @Formulario, @CodigoItem,  @Maquina, @Usuario, @DataHora)",

@@ -26,9 +26,8 @@ Public Class SelecaoLocalTrabalhoBusiness
 
     Public Function Insert(localTrabalho As LocalTrabalho, gbtela As String) As Boolean
         Try
-            ' The "/" follows the culture's date separator, so the stored text depends on
-            ' regional settings.
-            Dim D As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' ISO 8601 text, read the same under any date format.
+            Dim D As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             ' A repeated call with the same code inserts another row unless the table rejects
             ' it.

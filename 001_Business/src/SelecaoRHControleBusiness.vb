@@ -25,9 +25,8 @@ Public Class SelecaoRHControleBusiness
 
     Public Function Insert(rhControle As RHControle, gbtela As String) As Boolean
         Try
-            ' The culture's date separator replaces "/", so the text varies with regional
-            ' settings. HH is 24-hour.
-            Dim D As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' ISO 8601 text, read the same under any date format. HH is 24-hour.
+            Dim D As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             ' No check for an existing row precedes the insert.
             Dim basero = banco.Execute("Insert Into TbSelecaoRHControle (codemp,codfirma,ano,mes,movto,formulario,RHControle,maquina,usuario,datahora) values (@Empresa, @Firma, @Ano, @Mes, @Movimento, @Formulario, @CodigoRHControle, @Maquina, @Usuario, @DataHora)",

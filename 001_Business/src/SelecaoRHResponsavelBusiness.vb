@@ -24,9 +24,8 @@ Public Class SelecaoRHResponsavelBusiness
 
     Public Function Insert(rhResponsavel As RHResponsavel, gbtela As String) As Boolean
         Try
-            ' The "/" in this format is the current culture's date separator, so the stored text
-            ' follows the machine's settings.
-            Dim dataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' ISO 8601 text, read the same under any date format.
+            Dim dataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim success As Integer = banco.Execute("Insert Into TbSelecaoRHResponsavel (codemp,codfirma,ano,mes,movto,formulario,RHResponsavel,maquina,usuario,datahora) values (@Empresa, @Firma, @Ano, @Mes, @Movimento, @Formulario, @CodigoRHResponsavel, @Maquina, @Usuario, @DataHora)",
                     New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes, .Movimento = Movimento, .Formulario = gbtela, .CodigoRHResponsavel = rhResponsavel.Codigo,
                               .Maquina = Environment.MachineName, .Usuario = Usuario, .DataHora = dataHora})

@@ -26,9 +26,8 @@ Public Class SelecaoSecaoBusiness
 
     Public Function Insert(secao As Secao, gbtela As String) As Boolean
         Try
-            ' The "/" here becomes the culture's date separator, so the text varies with regional
-            ' settings.
-            Dim dataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' ISO 8601 text, read the same under any date format.
+            Dim dataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim success As Integer = banco.Execute("insert into tbselecaosecao (codemp,codfirma,ano,mes,movto,formulario,secao,maquina,usuario,datahora) 
                 values (@Empresa, @Firma, @Ano, @Mes, @Movimento, @Formulario, @CodigoSecao, @Maquina, @Usuario, @DataHora)",
                                           New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes, .Movimento = Movimento, .Formulario = gbtela, .CodigoSecao = secao.Codigo,

@@ -14,7 +14,7 @@ Public Class SelecaoVinculoBusiness
 
     Public Function Insert(vinculo As Vinculo, ByVal gbtela As String) As Boolean
         Try
-            Dim DtHr As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim DtHr As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim result As Integer = banco.Execute("INSERT INTO TbSelecaoVinculo ( codemp, codfirma, ano, mes, movto, formulario, vinculo, maquina, usuario, datahora ) VALUES ( @Empresa, @Firma, @Ano, @Mes, @Movimento, @Formulario, @Codigo, @Maquina, @Usuario, @DataHora )", New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Ano = [Shared].Ano, .Mes = [Shared].Mes, .Movimento = [Shared].Movimento, .Formulario = gbtela, .codigo = vinculo.Codigo, .Maquina = Environment.MachineName, .Usuario = [Shared].Usuario, .DataHora = DtHr})
             Return (result <> 0)

@@ -98,7 +98,7 @@ Public Class ServicoSaudeBusiness
 
     Public Function Insert(servicoSaude As ServicoSaude) As Boolean
         Try
-            Dim dataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' @NOME through @EMAIL and @ID come from the model's properties. ID is not inserted,
             ' so the database assigns it.
             Dim parametros As New DynamicParameters(servicoSaude)
@@ -117,7 +117,7 @@ Public Class ServicoSaudeBusiness
     ''' </summary>
     Public Function Update(servicoSaude As ServicoSaude) As Boolean
         Try
-            Dim dataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(servicoSaude)
             parametros.Add("ParamUsuario", Usuario)
             parametros.Add("ParamMaquina", Environment.MachineName)

@@ -149,7 +149,7 @@ Public Class TempoAnteriorBusiness
 
     Public Function Insert(tempo As TempoAnterior) As Boolean
         Try
-            Dim agora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim agora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             banco.Execute("INSERT INTO TempoAnterior" &
                                     " (CODEMP, CODFIRMA, CHAPA, MATRICULA, ANO, MES, DTINI, DTFIM, SEXTAPARTE, QUINQUENIO, OBS, MAQUINA, USUARIO, DATAHORA, PREVIDENCIA, DIA, FaixaSalarial, Cnpj)" &
                                     " VALUES (" & [Shared].Empresa & ", " & [Shared].Firma & ", @Codigo, @MATRICULA, @ANO, @MES, @Inicio, @Fim, @SextaParte, @Quinquenio, @Observacao, '" & Environment.MachineName & "', '" & Replace([Shared].Usuario, "'", "''") & "', '" & agora & "', @Previdencia, @DIA, @FaixaSalarial, @Cnpj)", tempo)
@@ -160,7 +160,7 @@ Public Class TempoAnteriorBusiness
     End Function
     Public Function Update(tempo As TempoAnterior) As Boolean
         Try
-            Dim agora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim agora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             banco.Execute("Update TempoAnterior set" &
                                   " CODEMP = " & [Shared].Empresa & "," &
                                   " CODFIRMA = " & [Shared].Firma & "," &

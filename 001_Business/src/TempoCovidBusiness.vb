@@ -36,7 +36,7 @@ Public Class TempoCovidBusiness
     Public Function Inserir(dados As TempoCovid) As Boolean
         Try
             ' The audit timestamp is passed as formatted text, not as a DateTime.
-            Dim hoje = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim hoje = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' The properties of dados become @Chapa, @Lei191, @DataIni and @DataFim. The names
             ' ending in Atual keep the session values apart from them.
             Dim parametros As New DynamicParameters(dados)
@@ -59,7 +59,7 @@ Public Class TempoCovidBusiness
     ''' </summary>
     Public Function Alterar(dados As TempoCovid) As Boolean
         Try
-            Dim hoje = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim hoje = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(dados)
             parametros.Add("EmpresaAtual", [Shared].Empresa)
             parametros.Add("FirmaAtual", [Shared].Firma)

@@ -185,7 +185,7 @@ Public Class TomadorObraMovimentoBusiness
     ''' </summary>
     Public Function Insert(TomadorObras As TomadorObraMovimento) As Boolean
         Try
-            Dim Agora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim Agora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim Parametros As New DynamicParameters(TomadorObras)
             Parametros.Add("MaquinaAtual", Environment.MachineName)
             Parametros.Add("UsuarioAtual", Usuario)
@@ -224,7 +224,7 @@ Public Class TomadorObraMovimentoBusiness
     ''' </summary>
     Public Function Update(TomadorObras As TomadorObraMovimento) As Boolean
         Try
-            Dim Agora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim Agora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim Parametros As New DynamicParameters(TomadorObras)
             Parametros.Add("MaquinaAtual", Environment.MachineName)
             Parametros.Add("UsuarioAtual", Usuario)
@@ -252,7 +252,7 @@ Public Class TomadorObraMovimentoBusiness
     ''' </summary>
     Public Function Delete(TomadorObras As TomadorObraMovimento) As Boolean
         Try
-            Dim Agora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim Agora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim Parametros As New DynamicParameters(TomadorObras)
             Parametros.Add("MaquinaAtual", Environment.MachineName)
             Parametros.Add("UsuarioAtual", Usuario)

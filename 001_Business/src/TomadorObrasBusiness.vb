@@ -315,7 +315,7 @@ Public Class TomadorObrasBusiness : Inherits Connection
         Try
             ' The audit timestamp is built in the client's local time and goes into the SQL as
             ' text. It does not come from the database server clock.
-            Dim dataAtual = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataAtual = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             'Query SQL para executar no banco
             Dim SQL = "INSERT INTO TomadorObra ( " &
                         "Tipo, Numero, NomeTomador, CodigoGPS, Responsavel, CPF, NumeroProf, TipoProf, UfProf, DataEmissao, Endereco, NumeroCasa, " &
@@ -349,7 +349,7 @@ Public Class TomadorObrasBusiness : Inherits Connection
     Public Function Update(ByVal TomadorObras As TomadorObras) As Boolean
         Try
             ' Same audit timestamp format as Insert, so DATAHORA reflects the last change.
-            Dim dataAtual = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataAtual = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             'Query SQL para executar no banco
             Dim SQL = "UPDATE TomadorObra SET " &
                         "Tipo = @Tipo, Numero = @Numero, NomeTomador = @NomeTomador, CodigoGPS = @CodigoGPS, Responsavel = @Responsavel, CPF = @CPF, " &
@@ -381,7 +381,7 @@ Public Class TomadorObrasBusiness : Inherits Connection
         Try
             ' Soft delete: the row stays in the table and the audit columns record who deleted it
             ' and when.
-            Dim dataAtual = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataAtual = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             'Query SQL para executar no banco
             Dim SQL = "UPDATE TomadorObra SET Deletado = 1, MAQUINA = '" & Environment.MachineName & "', USUARIO = '" & Replace([Shared].Usuario, "'", "''") & "', DATAHORA = '" & dataAtual & "' WHERE Id = @ID"
             ' Only the ID property of the object is used. A missing ID matches no rows and still

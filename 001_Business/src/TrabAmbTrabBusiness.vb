@@ -66,7 +66,7 @@ Public Class TrabAmbTrabBusiness
 
     Public Function Insert(trabalhador As TrabAmbTrab) As Boolean
         Try
-            Dim datahora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim datahora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' Parameters come from the object's properties; USUARIO is added because it is not one
             ' of them.
             Dim parametros As New DynamicParameters(trabalhador)
@@ -83,7 +83,7 @@ Public Class TrabAmbTrabBusiness
 
     Public Function Update(trabalhador As TrabAmbTrab) As Boolean
         Try
-            Dim datahora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim datahora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(trabalhador)
             parametros.Add("USUARIO", Usuario)
             banco.Execute(

@@ -132,9 +132,8 @@ Public Class TrabalhadorAdmissaoBusiness
 
 	Public Function Insert(ByVal trabalhador As TrabalhadorAdmissao) As Boolean
 		Try
-			' In this format string the / is replaced by the current culture's date separator, not
-			' written as a literal slash.
-			Dim dataAtual As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+			' ISO 8601 text, which the server reads the same under any date format.
+			Dim dataAtual As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 			' The @ names bind to properties of trabalhador. Company, branch, machine, user and
 			' time come from the session. Doubling apostrophes keeps a user name that contains one
 			' inside a single SQL literal.
@@ -148,7 +147,7 @@ Public Class TrabalhadorAdmissaoBusiness
 
 	Public Function Update(ByVal trabalhador As TrabalhadorAdmissao) As Boolean
 		Try
-			Dim dataAtual As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+			Dim dataAtual As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 			' CODEMP, CODFIRMA and CHAPA are only matched, never changed. The affected-row count
 			' is ignored, so a missing row still returns True.
 			banco.Execute("UPDATE TrabalhadorAdmissao SET IndicativoAdmissao = @IndicativoAdmissao, IdProcesso = @IdProcesso, IdAtosNormativo = @IdAtosNormativo, IdConcurso = @IdConcurso, ClassificacaoConcurso = @ClassificacaoConcurso, DataNomeacao = @DataNomeacao, DataPosse = @DataPosse, DataExercicio = @DataExercicio, DataPrazoDeterminado = @DataPrazoDeterminado, HipoteseLegal = @HipoteseLegal, DescricaoFato = @DescricaoFato, TipoInclusao = @TipoInclusao, Maquina = '" & System.Environment.MachineName & "', Usuario = '" & Replace([Shared].Usuario, "'", "''") & "', DataHora = '" & dataAtual & "', TpAdmissao = @TpAdmissao, NatAtividade = @NatAtividade, TpRegJorn = @TpRegJorn, TpPlanRP = @TpPlanRP, TipoContrato = @TipoContrato, TrabalhoParcial = @TrabalhoParcial, Teletrabalho = @Teletrabalho, TrabalhoIntermitente = @TrabalhoIntermitente, TempoParcial = @TempoParcial, ClausulaAssecuratoria = @ClausulaAssecuratoria, houveEntregaDeclaracaoBens = @houveEntregaDeclaracaoBens, admissaoTemporariaSemProcessoSeletivo = @admissaoTemporariaSemProcessoSeletivo, CodigoTipoGrupoEspecial = @CodigoTipoGrupoEspecial, codigoTipoConvocacao = @codigoTipoConvocacao where CODEMP = " & [Shared].Empresa & " and CODFIRMA = " & [Shared].Firma & " and CHAPA = @Codigo", trabalhador)

@@ -44,7 +44,7 @@ Public Class TrabalhadorBeneficioPrevBusiness
 
 	Public Function Insert(ByVal trabalhador As TrabalhadorBeneficioPrevidenciario) As Boolean
 		Try
-			Dim dataAtual As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+			Dim dataAtual As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 			' DELETADO is written as Null, which counts as live for the list queries.
 			banco.Execute("Insert Into TrabalhadorBeneficioPrevidenciario (CODEMP, CODFIRMA, CHAPA, TIPOBENEFICIO, NUMEROBENEFICIO, NomePensionista, DataNascimento, QualificacaoPensionista, TipoDocumentoPessoal, NumeroDocumentoPessoal, MAQUINA, USUARIO, DATAHORA, IDAFPAI99, DELETADO, CESSACAOBENEFICIO, TipoPensaoMorte, DataObitoInstituidor, MatriculaOrigem, CnpjOrigem, Paridade,PensaoJudicial) values (" & [Shared].Empresa & ", " & [Shared].Firma & ", @Codigo, @TIPOBENEFICIO, @NUMEROBENEFICIO, @NomePensionista, @DataNascimento, @QualificacaoPensionista, @TipoDocumentoPessoal, @NumeroDocumentoPessoal, '" & System.Environment.MachineName & "', '" & Replace([Shared].Usuario, "'", "''") & "', '" & dataAtual & "', @IDAFPAI99, Null, @CESSACAOBENEFICIO, @TipoPensaoMorte, @DataObitoInstituidor, @MatriculaOrigem, @CnpjOrigem, @Paridade, @PensaoJudicial)", trabalhador)
 			Return True
@@ -55,7 +55,7 @@ Public Class TrabalhadorBeneficioPrevBusiness
 
 	Public Function Update(ByVal trabalhador As TrabalhadorBeneficioPrevidenciario) As Boolean
 		Try
-			Dim dataAtual As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+			Dim dataAtual As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 			' The row is matched by ID alone, and its CHAPA, CODEMP and CODFIRMA are left as
 			' stored. Setting DELETADO to Null means saving a soft-deleted record restores it.
 			banco.Execute("UPDATE TrabalhadorBeneficioPrevidenciario SET TipoBeneficio = @TipoBeneficio, NumeroBeneficio = @NumeroBeneficio, NomePensionista = @NomePensionista, DataNascimento = @DataNascimento, QualificacaoPensionista = @QualificacaoPensionista, TipoDocumentoPessoal = @TipoDocumentoPessoal, NumeroDocumentoPessoal = @NumeroDocumentoPessoal, Maquina = '" & System.Environment.MachineName & "', usuario = '" & Replace([Shared].Usuario, "'", "''") & "', DataHora = '" & dataAtual & "', IDAFPAI99 = @IDAFPAI99, DELETADO = Null, CessacaoBeneficio = @CessacaoBeneficio, TipoPensaoMorte = @TipoPensaoMorte, DataObitoInstituidor = @DataObitoInstituidor, MatriculaOrigem = @MatriculaOrigem, CnpjOrigem = @CnpjOrigem, Paridade = @Paridade, PensaoJudicial = @PensaoJudicial WHERE ID = @ID", trabalhador)

@@ -65,8 +65,8 @@ Public Class TrabalhadorEstagioBusiness
     ''' </summary>
     Public Function Insert(ByVal trabalhador As TrabalhadorEstagio) As Boolean
         Try
-            ' "/" in a .NET format string becomes the current culture's date separator.
-            Dim dataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' ISO 8601 text, read the same under any date format.
+            Dim dataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(trabalhador)
             parametros.Add("Usuario", Usuario)
             banco.Execute("INSERT INTO TrabalhadorEstagio ( CODEMP, CODFIRMA, CHAPA, NaturezaEst, NivelEst, AreaAtu, NumeroApol, DataPrevTerm, CNPJEns, RazaoEns, EnderecoEns, NumeroEns, BairroEns, CEPEns, CodMunEns, UFEns, CNPJAg, RazaoAg, EnderecoAg, NumeroAg, BairroAg, CEPAg, CodMunAg, UFAg, CPFSup, NomeSup, MAQUINA, USUARIO, DATAHORA ) " & _
@@ -83,7 +83,7 @@ Public Class TrabalhadorEstagioBusiness
     ''' </summary>
     Public Function Update(ByVal trabalhador As TrabalhadorEstagio) As Boolean
         Try
-            Dim dataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(trabalhador)
             parametros.Add("Usuario", Usuario)
             banco.Execute("UPDATE TrabalhadorEstagio SET NaturezaEst = @NaturezaEst, NivelEst = @NivelEst, AreaAtu = @AreaAtu, NumeroApol = @NumeroApol, DataPrevTerm = @DataPrevTerm, CNPJEns = @CNPJEns, RazaoEns = @RazaoEns, EnderecoEns = @EnderecoEns, NumeroEns = @NumeroEns, BairroEns = @BairroEns, CEPEns = @CEPEns, CodMunEns = @CodMunEns, UFEns = @UFEns, CNPJAg = @CNPJAg, RazaoAg = @RazaoAg, EnderecoAg = @EnderecoAg, NumeroAg = @NumeroAg, BairroAg = @BairroAg, CEPAg = @CEPAg, CodMunAg = @CodMunAg, UFAg = @UFAg, CPFSup = @CPFSup, NomeSup = @NomeSup, Usuario = @Usuario, Maquina = '" & Environment.MachineName & "', Datahora = '" & dataHora & "' " & _

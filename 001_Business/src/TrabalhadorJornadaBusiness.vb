@@ -59,7 +59,7 @@ Public Class TrabalhadorJornadaBusiness
     End Function
     Public Function Insert(ByVal trabalhadorJornada As TrabalhadorJornada) As Boolean
         Try
-            Dim dataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(trabalhadorJornada)
             parametros.Add("Usuario", Usuario)
             banco.Execute("INSERT INTO TRABALHADORJORNADA ( CODEMP, CODFIRMA, ANO, MES, CHAPA, IDJORNADA, CARTAOPONTO, HORARIOTRABALHO, MAQUINA, USUARIO, DATAHORA ) " & _
@@ -75,7 +75,7 @@ Public Class TrabalhadorJornadaBusiness
     ''' </summary>
     Function Update(ByVal trabalhadorJornada As TrabalhadorJornada) As Boolean
         Try
-            Dim dataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(trabalhadorJornada)
             parametros.Add("Usuario", Usuario)
             banco.Execute("UPDATE TRABALHADORJORNADA " & _

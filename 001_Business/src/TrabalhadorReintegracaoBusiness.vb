@@ -62,7 +62,7 @@ Public Class TrabalhadorReintegracaoBusiness
     ''' </summary>
     Public Function Insert(ByVal trabalhador As TrabalhadorReintegracao) As Boolean
         Try
-            Dim dataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(trabalhador)
             parametros.Add("Usuario", Usuario)
             banco.Execute("INSERT INTO TrabalhadorReintegracao ( CODEMP, CODFIRMA, Trabalhador, TpReint, NrProcJud, NrLeiAnistia, IndPagtoJuizo, MAQUINA, USUARIO, DATAHORA, DataReintegracao ) " & _
@@ -79,7 +79,7 @@ Public Class TrabalhadorReintegracaoBusiness
     ''' </summary>
     Public Function Update(ByVal trabalhador As TrabalhadorReintegracao) As Boolean
         Try
-            Dim dataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(trabalhador)
             parametros.Add("Usuario", Usuario)
             banco.Execute("UPDATE TrabalhadorReintegracao SET TpReint = @TpReint, NrProcJud = @NrProcJud, NrLeiAnistia = @NrLeiAnistia, IndPagtoJuizo = @IndPagtoJuizo, Usuario = @Usuario, Maquina = '" & Environment.MachineName & "', Datahora = '" & dataHora & "', DataReintegracao = @DataReintegracao " & _

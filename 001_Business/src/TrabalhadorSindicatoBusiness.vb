@@ -24,12 +24,12 @@ Public Class TrabalhadorSindicatoBusiness
         End Try
     End Function
     ''' <summary>
-    ''' Soft-deleted rows count, and the date is compared as text without its time part. On
+    ''' Soft-deleted rows count, and the date is compared without its time part. On
     ''' failure it returns 0, so the membership reads as absent.
     ''' </summary>
     Function VerificaTrabalhador(codigo As Integer, sindicato As Integer, dataFiliacao As DateTime) As Integer
         Try
-            Dim filiacao = dataFiliacao.ToString("yyyy/MM/dd")
+            Dim filiacao = dataFiliacao.ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture)
             Return banco.Query(Of Integer)("Select count(*) from TrabalhadorSindicato " & _
                                            "where codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = " & codigo & " and idcadsindicato = " & sindicato & " and DataFiliacao = '" & filiacao & "'").SingleOrDefault
         Catch ex As Exception
@@ -42,7 +42,7 @@ Public Class TrabalhadorSindicatoBusiness
     ''' </summary>
     Public Function Insert(ByVal trabalhador As TrabalhadorSindicato) As Boolean
         Try
-            Dim dataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(trabalhador)
             parametros.Add("Usuario", Usuario)
             banco.Execute("INSERT INTO TrabalhadorSindicato ( CODEMP, CODFIRMA, CHAPA, IDCADSINDICATO, DATAFILIACAO, DATADESFILIACAO, DELETADO, MAQUINA, USUARIO, DATAHORA ) " & _
@@ -58,7 +58,7 @@ Public Class TrabalhadorSindicatoBusiness
     ''' </summary>
     Public Function Update(ByVal trabalhador As TrabalhadorSindicato) As Boolean
         Try
-            Dim dataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(trabalhador)
             parametros.Add("Usuario", Usuario)
             banco.Execute("UPDATE TrabalhadorSindicato " & _
@@ -83,7 +83,7 @@ Public Class TrabalhadorSindicatoBusiness
     ''' </summary>
     Public Function Delete(ByVal Codigo As Integer, ByVal Sindicato As Integer, ByVal dataFiliacao As DateTime) As Boolean
         Try
-            Dim filiacao = dataFiliacao.ToString("yyyy/MM/dd")
+            Dim filiacao = dataFiliacao.ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture)
             banco.Execute("UPDATE TrabalhadorSindicato SET DELETADO = -1 where codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = " & Codigo & " and idcadsindicato = " & Sindicato & " and DataFiliacao = '" & filiacao & "'")
             Return True
         Catch ex As Exception

@@ -159,7 +159,7 @@ Public Class TreinamentosBusiness
     Public Function Insert(treinamentos As Treinamentos) As Boolean
 
         Try
-            Dim dataAtualizacao As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataAtualizacao As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(treinamentos)
             parametros.Add("UsuarioLog", [Shared].Usuario)
             parametros.Add("MaquinaLog", Environment.MachineName)
@@ -180,7 +180,7 @@ Public Class TreinamentosBusiness
     ''' </summary>
     Public Function Update(treinamentos As Treinamentos) As Boolean
         Try
-            Dim dataAtualizacao As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataAtualizacao As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(treinamentos)
             parametros.Add("UsuarioLog", [Shared].Usuario)
             parametros.Add("MaquinaLog", Environment.MachineName)

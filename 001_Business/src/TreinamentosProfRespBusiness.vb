@@ -108,7 +108,7 @@ Public Class TreinamentosProfRespBusiness
     ''' </summary>
     Public Function Insert(profissional As TreinamentosProfResp) As Boolean
         Try
-            Dim dataAtualizacao As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataAtualizacao As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(profissional)
             parametros.Add("UsuarioLog", [Shared].Usuario)
             parametros.Add("MaquinaLog", Environment.MachineName)

@@ -108,7 +108,7 @@ Public Class TreinamentosTrabalhadoresBusiness
     ''' </summary>
     Public Function Insert(trabalhadores As TreinamentosTrabalhadores) As Boolean
         Try
-            Dim dataAtualizacao As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataAtualizacao As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(trabalhadores)
             parametros.Add("UsuarioLog", [Shared].Usuario)
             parametros.Add("MaquinaLog", Environment.MachineName)
