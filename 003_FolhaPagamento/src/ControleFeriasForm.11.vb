@@ -93,9 +93,9 @@ Partial Public Class ControleFeriasForm
             Reg = New ControleFeriasVerificacaoBusiness().VerificaControleFeriasVerificacao(codigo)
 
             If Reg > 0 Then
-                Res = New ControleFeriasVerificacaoBusiness().UpdateCF("update ControleFeriasVerificacao set Verificado =  " & verificadoCheckBox.CheckState & " , DataVerificacao = '" & dataVerificadoTextBox.Text & "', maquina='" & System.Environment.MachineName & "' ,usuario='" & Usuario & "',datahora='" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "' WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = " & codigoTextBox.Text)
+                Res = New ControleFeriasVerificacaoBusiness().UpdateCF("update ControleFeriasVerificacao set Verificado =  " & verificadoCheckBox.CheckState & " , DataVerificacao = '" & dataVerificadoTextBox.Text & "', maquina='" & System.Environment.MachineName & "' ,usuario='" & Usuario & "',datahora='" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = " & codigoTextBox.Text)
             Else
-                Res = New ControleFeriasVerificacaoBusiness().InsertCF("INSERT INTO ControleFeriasVerificacao (CODEMP, CODFIRMA, CHAPA, DIGITO, Verificado, DataVerificacao,maquina,usuario,datahora) VALUES (" & Empresa & ", " & Firma & ", " & codigo & ", " & digitoTextBox.Text & "," & verificadoCheckBox.CheckState & ", '" & dataVerificadoTextBox.Text & "','" & System.Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "')")
+                Res = New ControleFeriasVerificacaoBusiness().InsertCF("INSERT INTO ControleFeriasVerificacao (CODEMP, CODFIRMA, CHAPA, DIGITO, Verificado, DataVerificacao,maquina,usuario,datahora) VALUES (" & Empresa & ", " & Firma & ", " & codigo & ", " & digitoTextBox.Text & "," & verificadoCheckBox.CheckState & ", '" & dataVerificadoTextBox.Text & "','" & System.Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "')")
 
             End If
 

@@ -156,14 +156,14 @@ Partial Public Class ControleFeriasForm
         ' edited text, so the row is found by its old period even when the dates change. Numbers
         ' were already converted by NumeroSql. Prescrito is concatenated as the numeric value of
         ' its CheckState.
-        retorno = New ControleFeriasBusiness().Update("update ControleFerias SET AquisitivoInicial = '" & CDate(aquisitivoInicialPerTextBox.Text).ToString("MM/dd/yyyy") & "', AquisitivoFinal = '" & CDate(aquisitivoFinalPerTextBox.Text).ToString("MM/dd/yyyy") & "', LimitePagamento = '" & CDate(limitePagamentoPerTextBox.Text).ToString("MM/dd/yyyy") & "', FaltasInjustificadas = " & faltas & ", Afastado = " & afastado & ", Gozo = " & gozo & ", Pecunia = " & pecunia & ", Saldo = " & saldo & ", Prescrito = " & prescritoCheckBox.CheckState & " , alt = -1, Maquina = '" & Environment.MachineName & "', Usuario = '" & Usuario & "', DataHora = '" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "', Observacao = '" & observacaoPeriodoTextBox.Text.Replace("'", "''") & "' WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = " & codigo & " AND AQUISITIVOINICIAL = '" & CDate(AqIni).ToString("MM/dd/yyyy") & "' and aquisitivofinal = '" & CDate(AqFim).ToString("MM/dd/yyyy") & "'")
+        retorno = New ControleFeriasBusiness().Update("update ControleFerias SET AquisitivoInicial = '" & CDate(aquisitivoInicialPerTextBox.Text).ToString("MM/dd/yyyy") & "', AquisitivoFinal = '" & CDate(aquisitivoFinalPerTextBox.Text).ToString("MM/dd/yyyy") & "', LimitePagamento = '" & CDate(limitePagamentoPerTextBox.Text).ToString("MM/dd/yyyy") & "', FaltasInjustificadas = " & faltas & ", Afastado = " & afastado & ", Gozo = " & gozo & ", Pecunia = " & pecunia & ", Saldo = " & saldo & ", Prescrito = " & prescritoCheckBox.CheckState & " , alt = -1, Maquina = '" & Environment.MachineName & "', Usuario = '" & Usuario & "', DataHora = '" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', Observacao = '" & observacaoPeriodoTextBox.Text.Replace("'", "''") & "' WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = " & codigo & " AND AQUISITIVOINICIAL = '" & CDate(AqIni).ToString("MM/dd/yyyy") & "' and aquisitivofinal = '" & CDate(AqFim).ToString("MM/dd/yyyy") & "'")
         ' Each update runs on its own. A failure exits before the grid is refreshed.
         If retorno = False Then
             MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
             Exit Sub
         End If
 
-        retorno = New FeriasLancamentoBusiness().Update("update TbControleFeriasLancamento SET AquisitivoInicial = '" & CDate(aquisitivoInicialPerTextBox.Text).ToString("MM/dd/yyyy") & "', Aquisitivofinal='" & CDate(aquisitivoFinalPerTextBox.Text).ToString("MM/dd/yyyy") & "',limitepagamento='" & CDate(limitePagamentoPerTextBox.Text).ToString("MM/dd/yyyy") & "', Maquina = '" & Environment.MachineName & "', Usuario = '" & Usuario & "', DataHora = '" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "' WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = " & codigo & " AND AQUISITIVOINICIAL = '" & CDate(AqIni).ToString("MM/dd/yyyy") & "' and AquisitivoFinal = '" & CDate(AqFim).ToString("MM/dd/yyyy") & "'")
+        retorno = New FeriasLancamentoBusiness().Update("update TbControleFeriasLancamento SET AquisitivoInicial = '" & CDate(aquisitivoInicialPerTextBox.Text).ToString("MM/dd/yyyy") & "', Aquisitivofinal='" & CDate(aquisitivoFinalPerTextBox.Text).ToString("MM/dd/yyyy") & "',limitepagamento='" & CDate(limitePagamentoPerTextBox.Text).ToString("MM/dd/yyyy") & "', Maquina = '" & Environment.MachineName & "', Usuario = '" & Usuario & "', DataHora = '" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = " & codigo & " AND AQUISITIVOINICIAL = '" & CDate(AqIni).ToString("MM/dd/yyyy") & "' and AquisitivoFinal = '" & CDate(AqFim).ToString("MM/dd/yyyy") & "'")
         If retorno = False Then
             MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
             Exit Sub
@@ -171,7 +171,7 @@ Partial Public Class ControleFeriasForm
 
         ' This table is matched only on the start date, so only AquisitivoInicial is rewritten
         ' here.
-        retorno = New TbControleFeriasBusiness().Update("update tb_controleferias_cc SET AquisitivoInicial = '" & CDate(aquisitivoInicialPerTextBox.Text).ToString("MM/dd/yyyy") & "', Maquina = '" & Environment.MachineName & "', Usuario = '" & Usuario & "', DataHora = '" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "' WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = " & codigo & " AND AQUISITIVOINICIAL = '" & CDate(AqIni).ToString("MM/dd/yyyy") & "'")
+        retorno = New TbControleFeriasBusiness().Update("update tb_controleferias_cc SET AquisitivoInicial = '" & CDate(aquisitivoInicialPerTextBox.Text).ToString("MM/dd/yyyy") & "', Maquina = '" & Environment.MachineName & "', Usuario = '" & Usuario & "', DataHora = '" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = " & codigo & " AND AQUISITIVOINICIAL = '" & CDate(AqIni).ToString("MM/dd/yyyy") & "'")
         If retorno = False Then
             MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
             Exit Sub
@@ -198,21 +198,21 @@ Partial Public Class ControleFeriasForm
 
                     ' The row is matched on dataInicio, the period's start date as loaded before
                     ' this loop changed it.
-                    retorno = New ControleFeriasBusiness().Update("UPDATE ControleFerias SET AquisitivoInicial = '" & dataInicioPeriodo.ToString("MM/dd/yyyy") & "', Aquisitivofinal = '" & dataFimPeriodo.ToString("MM/dd/yyyy") & "', LimitePagamento = '" & dataPagamento.ToString("MM/dd/yyyy") & "', alt = -1, Maquina = '" & Environment.MachineName & "', Usuario = '" & Usuario & "', DataHora = '" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "' WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = " & codigo & " AND AquisitivoInicial = '" & dataInicio.Value.ToString("MM/dd/yyyy") & "'")
+                    retorno = New ControleFeriasBusiness().Update("UPDATE ControleFerias SET AquisitivoInicial = '" & dataInicioPeriodo.ToString("MM/dd/yyyy") & "', Aquisitivofinal = '" & dataFimPeriodo.ToString("MM/dd/yyyy") & "', LimitePagamento = '" & dataPagamento.ToString("MM/dd/yyyy") & "', alt = -1, Maquina = '" & Environment.MachineName & "', Usuario = '" & Usuario & "', DataHora = '" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = " & codigo & " AND AquisitivoInicial = '" & dataInicio.Value.ToString("MM/dd/yyyy") & "'")
                     If retorno = False Then
                         MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
                         Exit Sub
                     End If
 
 
-                    retorno = New FeriasLancamentoBusiness().Update("UPDATE TbControleFeriasLancamento SET AquisitivoInicial = '" & dataInicioPeriodo.ToString("MM/dd/yyyy") & "', Aquisitivofinal = '" & dataFimPeriodo.ToString("MM/dd/yyyy") & "', Maquina = '" & Environment.MachineName & "', Usuario = '" & Usuario & "', DataHora = '" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "' WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = " & codigo & " AND AquisitivoInicial = '" & dataInicio.Value.ToString("MM/dd/yyyy") & "'")
+                    retorno = New FeriasLancamentoBusiness().Update("UPDATE TbControleFeriasLancamento SET AquisitivoInicial = '" & dataInicioPeriodo.ToString("MM/dd/yyyy") & "', Aquisitivofinal = '" & dataFimPeriodo.ToString("MM/dd/yyyy") & "', Maquina = '" & Environment.MachineName & "', Usuario = '" & Usuario & "', DataHora = '" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = " & codigo & " AND AquisitivoInicial = '" & dataInicio.Value.ToString("MM/dd/yyyy") & "'")
                     If retorno = False Then
                         MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
                         Exit Sub
                     End If
 
 
-                    retorno = New TbControleFeriasBusiness().Update("UPDATE tb_controleferias_cc SET AquisitivoInicial = '" & dataInicioPeriodo.ToString("MM/dd/yyyy") & "', Maquina = '" & Environment.MachineName & "', Usuario = '" & Usuario & "', DataHora = '" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "' WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND chapa = " & codigo & " AND aquisitivoinicial = '" & dataInicio.Value.ToString("MM/dd/yyyy") & "'")
+                    retorno = New TbControleFeriasBusiness().Update("UPDATE tb_controleferias_cc SET AquisitivoInicial = '" & dataInicioPeriodo.ToString("MM/dd/yyyy") & "', Maquina = '" & Environment.MachineName & "', Usuario = '" & Usuario & "', DataHora = '" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND chapa = " & codigo & " AND aquisitivoinicial = '" & dataInicio.Value.ToString("MM/dd/yyyy") & "'")
                     If retorno = False Then
                         MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
                         Exit Sub

@@ -76,7 +76,7 @@ Partial Public Class ControleFeriasForm
                             End If
                             Dim inserilancatipo As Boolean = New FeriasLancamentoBusiness().Insert("INSERT INTO TbControleFeriasLancamento" &
                                                                                         "(CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, Item, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS, AFASTADO, GozoInicial, GozoFinal, Gozo, Pecunia, DataPagamento, DataComunicacao, TipoConcessao, Integral,maquina,usuario,datahora,Portaria,Observacao)" &
-                                                                                        " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & dfrfew & ", '" & dvalow & "', '" & dvalop & "', '" & Replace(Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy"), "'", "''") & "', " & 0 & ", " & 0 & ", '" & derfio & "', '" & derftw & "', '" & Replace(gozoTextBox.Text, "'", "''") & "', '" & Replace(pecuniaTextBox.Text, "'", "''") & "', " & "'" & dpgto & "', '" & ddtcom & "', '" & Replace(cbo(0), "'", "''") & "','" & vintegral & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & Replace(portariaTextBox.Text, "'", "''") & "','" & Replace(observacaoTextBox.Text, "'", "''") & "')")
+                                                                                        " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & dfrfew & ", '" & dvalow & "', '" & dvalop & "', '" & Replace(Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy"), "'", "''") & "', " & 0 & ", " & 0 & ", '" & derfio & "', '" & derftw & "', '" & Replace(gozoTextBox.Text, "'", "''") & "', '" & Replace(pecuniaTextBox.Text, "'", "''") & "', " & "'" & dpgto & "', '" & ddtcom & "', '" & Replace(cbo(0), "'", "''") & "','" & vintegral & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "','" & Replace(portariaTextBox.Text, "'", "''") & "','" & Replace(observacaoTextBox.Text, "'", "''") & "')")
 
                             If inserilancatipo = False Then
                                 MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
@@ -87,7 +87,7 @@ Partial Public Class ControleFeriasForm
                             Dim derftwa As DateTime = CDate(limitePagamentoTextBox.Text)
                             Dim cbo As String() = Split(tipoComboBox.Text, "-")
                             Dim atualilanca As Boolean = New FeriasLancamentoBusiness().Update("Update TbControleFeriasLancamento set LimitePagamento = '" & Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy") & "', FALTASINJUSTIFICADAS = " & 0 & ", AFASTADO = " & 0 & ", GozoInicial = '" & derfio & "', GozoFinal = '" & derftw & "', Gozo = '" & Replace(gozoTextBox.Text, "'", "''") & "', Pecunia = '" & Replace(pecuniaTextBox.Text, "'", "''") & "'," _
-                                                                                             & " DataPagamento = '" & dpgto & "', DataComunicacao = '" & ddtcom & "', TipoConcessao = '" & Replace(cbo(0), "'", "''") & "',maquina='" & Environment.MachineName & "' ,usuario='" & Usuario & "',datahora='" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "', Portaria = '" & Replace(portariaTextBox.Text, "'", "''") & "', Observacao = '" & Replace(observacaoTextBox.Text, "'", "''") & "'" _
+                                                                                             & " DataPagamento = '" & dpgto & "', DataComunicacao = '" & ddtcom & "', TipoConcessao = '" & Replace(cbo(0), "'", "''") & "',maquina='" & Environment.MachineName & "' ,usuario='" & Usuario & "',datahora='" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', Portaria = '" & Replace(portariaTextBox.Text, "'", "''") & "', Observacao = '" & Replace(observacaoTextBox.Text, "'", "''") & "'" _
                                                                                              & " WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = '" & Replace(codigoTextBox.Text, "'", "''") & "' AND AQUISITIVOINICIAL = '" & dvalow & "' and Item = " & dfrfew & "")
 
                             If atualilanca = False Then
@@ -121,7 +121,7 @@ Partial Public Class ControleFeriasForm
                         tmgos = CType(gozoTextBox.Text, Integer)
                         If Not tmgos = 0 Then
 
-                            Dim cod As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+                            Dim cod As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
                             Dim mmail As Boolean = New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora)" &
                                                                                            "VALUES(" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & Item & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(tmgos, ",", ".") & ", " & Movimento & ", " & 34 & "," & "'" & Usuario & "', " & "'" & Environment.MachineName & "', " & "'" & cod & "')")
@@ -172,7 +172,7 @@ Partial Public Class ControleFeriasForm
 
                     Dim inserilancatipo As Boolean = New FeriasLancamentoBusiness().Insert("INSERT INTO TbControleFeriasLancamento" &
                                                                                     "(CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, Item, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS, AFASTADO, GozoInicial, GozoFinal, Gozo, Pecunia, DataPagamento, DataComunicacao, TipoConcessao, Integral,maquina,usuario,datahora,Portaria,Observacao)" &
-                                                                                    " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & variab & ", '" & dvalow & "', '" & dvalop & "', '" & Replace(Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy"), "'", "''") & "', " & 0 & ", " & 0 & ", '" & derfio & "', '" & derftw & "', '" & Replace(gozoTextBox.Text, "'", "''") & "', '" & Replace(pecuniaTextBox.Text, "'", "''") & "', " & "'" & dpgto & "', '" & ddtcom & "', '" & Replace(cbo(0), "'", "''") & "','" & vintegral & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & Replace(portariaTextBox.Text, "'", "''") & "','" & Replace(observacaoTextBox.Text, "'", "''") & "')")
+                                                                                    " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & variab & ", '" & dvalow & "', '" & dvalop & "', '" & Replace(Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy"), "'", "''") & "', " & 0 & ", " & 0 & ", '" & derfio & "', '" & derftw & "', '" & Replace(gozoTextBox.Text, "'", "''") & "', '" & Replace(pecuniaTextBox.Text, "'", "''") & "', " & "'" & dpgto & "', '" & ddtcom & "', '" & Replace(cbo(0), "'", "''") & "','" & vintegral & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "','" & Replace(portariaTextBox.Text, "'", "''") & "','" & Replace(observacaoTextBox.Text, "'", "''") & "')")
 
                     If inserilancatipo = False Then
                         MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
@@ -184,7 +184,7 @@ Partial Public Class ControleFeriasForm
                     Dim cbo As String() = Split(tipoComboBox.Text, "-")
 
                     Dim atualilanca As Boolean = New FeriasLancamentoBusiness().Update("Update TbControleFeriasLancamento set LimitePagamento = '" & Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy") & "', FALTASINJUSTIFICADAS = " & 0 & ", AFASTADO = " & 0 & ", GozoInicial = '" & derfio & "', GozoFinal = '" & derftw & "', Gozo = '" & Replace(gozoTextBox.Text, "'", "''") & "', Pecunia = '" & Replace(pecuniaTextBox.Text, "'", "''") & "'," _
-                                                                                     & " DataPagamento = '" & dpgto & "', DataComunicacao = '" & ddtcom & "', TipoConcessao = '" & Replace(cbo(0), "'", "''") & "', maquina='" & Environment.MachineName & "' ,usuario='" & Usuario & "',datahora='" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "', Portaria = '" & Replace(portariaTextBox.Text, "'", "''") & "', Observacao = '" & Replace(observacaoTextBox.Text, "'", "''") & "'" _
+                                                                                     & " DataPagamento = '" & dpgto & "', DataComunicacao = '" & ddtcom & "', TipoConcessao = '" & Replace(cbo(0), "'", "''") & "', maquina='" & Environment.MachineName & "' ,usuario='" & Usuario & "',datahora='" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', Portaria = '" & Replace(portariaTextBox.Text, "'", "''") & "', Observacao = '" & Replace(observacaoTextBox.Text, "'", "''") & "'" _
                                                                                      & " WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = '" & Replace(codigoTextBox.Text, "'", "''") & "' AND AQUISITIVOINICIAL = '" & dvalow & "' and Item = " & variab & "")
 
                     If atualilanca = False Then
@@ -218,7 +218,7 @@ Partial Public Class ControleFeriasForm
 
             Dim inserilancatipo As Boolean = New FeriasLancamentoBusiness().Insert("INSERT INTO TbControleFeriasLancamento" &
                                                                                         "(CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, Item, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS, AFASTADO, GozoInicial, GozoFinal, Gozo, Pecunia, DataPagamento, DataComunicacao, TipoConcessao, Integral,maquina,usuario,datahora,Portaria,Observacao)" &
-                                                                                        " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & variab & ", '" & dvalow & "', '" & dvalop & "', '" & Replace(Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy"), "'", "''") & "', " & 0 & ", " & 0 & ", '" & derfio & "', '" & derftw & "', '" & Replace(gozoTextBox.Text, "'", "''") & "', '" & Replace(pecuniaTextBox.Text, "'", "''") & "', " & "'" & dpgto & "', '" & ddtcom & "', '" & Replace(cbo(0), "'", "''") & "','" & vintegral & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "','" & Replace(portariaTextBox.Text, "'", "''") & "','" & Replace(observacaoTextBox.Text, "'", "''") & "')")
+                                                                                        " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & variab & ", '" & dvalow & "', '" & dvalop & "', '" & Replace(Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy"), "'", "''") & "', " & 0 & ", " & 0 & ", '" & derfio & "', '" & derftw & "', '" & Replace(gozoTextBox.Text, "'", "''") & "', '" & Replace(pecuniaTextBox.Text, "'", "''") & "', " & "'" & dpgto & "', '" & ddtcom & "', '" & Replace(cbo(0), "'", "''") & "','" & vintegral & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "','" & Replace(portariaTextBox.Text, "'", "''") & "','" & Replace(observacaoTextBox.Text, "'", "''") & "')")
 
             If inserilancatipo = False Then
                 MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
@@ -229,7 +229,7 @@ Partial Public Class ControleFeriasForm
             Dim cbo As String() = Split(tipoComboBox.Text, "-")
 
             Dim atualilanca As Boolean = New FeriasLancamentoBusiness().Update("Update TbControleFeriasLancamento set LimitePagamento = '" & Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy") & "', FALTASINJUSTIFICADAS = " & 0 & ", AFASTADO = " & 0 & ", GozoInicial = '" & derfio & "', GozoFinal = '" & derftw & "', Gozo = '" & Replace(gozoTextBox.Text, "'", "''") & "', Pecunia = '" & Replace(pecuniaTextBox.Text, "'", "''") & "'," _
-                                                                             & " DataPagamento = '" & dpgto & "', DataComunicacao = '" & ddtcom & "', TipoConcessao = '" & Replace(cbo(0), "'", "''") & "',maquina='" & Environment.MachineName & "' ,usuario='" & Usuario & "',datahora='" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "', Portaria = '" & Replace(portariaTextBox.Text, "'", "''") & "', Observacao = '" & Replace(observacaoTextBox.Text, "'", "''") & "'" _
+                                                                             & " DataPagamento = '" & dpgto & "', DataComunicacao = '" & ddtcom & "', TipoConcessao = '" & Replace(cbo(0), "'", "''") & "',maquina='" & Environment.MachineName & "' ,usuario='" & Usuario & "',datahora='" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', Portaria = '" & Replace(portariaTextBox.Text, "'", "''") & "', Observacao = '" & Replace(observacaoTextBox.Text, "'", "''") & "'" _
                                                                              & " WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = '" & Replace(codigoTextBox.Text, "'", "''") & "' AND AQUISITIVOINICIAL = '" & dvalow & "' and Item = " & variab & "")
 
             If atualilanca = False Then
@@ -306,7 +306,7 @@ Partial Public Class ControleFeriasForm
 
             If Not tmgos = 0 Then
 
-                Dim cod As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+                Dim cod As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
                 Dim mmail As Boolean = New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora) VALUES (" & Empresa & ", " &
                                              Firma & ", " & varanop & ", " & varmesp & ", " & Item & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(tmgos, ",", ".") & ", " & Movimento & ", " & 29 & ",'" & Usuario &
@@ -355,7 +355,7 @@ Partial Public Class ControleFeriasForm
                     End If
 
                 End If
-                Dim cod As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+                Dim cod As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
                 Dim inclhist As Boolean
                 inclhist = New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora) VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & Item & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(tmgos, ",", ".") & ", " & Movimento & ", " & 29 & ",'" & Usuario & "', '" & Environment.MachineName & "', '" & cod & "')")
                 If inclhist = False Then
@@ -436,7 +436,7 @@ PECUNIA:
                 End If
                 If Not tmgos = 0 Then
 
-                    Dim cod As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+                    Dim cod As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
                     Dim mmail As Boolean = New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora)" _
                                                                                    & " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & Item & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(tmgos, ",", ".") & ", " & Movimento & ", " & 30 & ",'" & Usuario & "', '" & Environment.MachineName & "', '" & cod & "')")
@@ -451,7 +451,7 @@ PECUNIA:
                 tmgos = CType(pecuniaTextBox.Text, Integer)
                 If Not tmgos = 0 Then
 
-                    Dim ssssss As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+                    Dim ssssss As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
                     Dim mmail As Boolean = New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora) VALUES (" & Empresa & ", " &
                                                                         Firma & ", " & varanop & ", " & varmesp & ", " & Item & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(tmgos, ",", ".") & ", " & Movimento & ", " & 30 & "," &
                                                                         "'" & Usuario & "', " & "'" & Environment.MachineName & "', " & "'" & ssssss & "')")
@@ -519,7 +519,7 @@ CPECUNIA:
 
                 If Not tmgos = 0 Then
 
-                    Dim cod As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+                    Dim cod As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
                     Dim mmail As Boolean = New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora) VALUES (" & Empresa &
                                       ", " & Firma & ", " & varanop & ", " & varmesp & ", " & Item & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(tmgos, ",", ".") & ", " & Movimento & ", " & 31 & "," &
@@ -535,7 +535,7 @@ CPECUNIA:
                 tmgos = CType(pecuniaTextBox.Text, Integer)
                 If Not tmgos = 0 Then
 
-                    Dim ssssss As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+                    Dim ssssss As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
                     Dim mmail As Boolean = New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora) VALUES (" & Empresa & ", " &
                            Firma & ", " & varanop & ", " & varmesp & ", " & Item & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(tmgos, ",", ".") & ", " & Movimento & ", " & 31 & "," &
                            "'" & Usuario & "', " & "'" & Environment.MachineName & "', " & "'" & ssssss & "')")
@@ -562,10 +562,10 @@ foradoif:
             Dim conf As Boolean
             varaa = New ControleFeriasVerificacaoBusiness().VerificaControleFeriasVerificacao(codigo)
             If varaa > 0 Then
-                conf = New ControleFeriasVerificacaoBusiness().UpdateCF("update ControleFeriasVerificacao set Verificado =  " & verificadoCheckBox.CheckState & " , DataVerificacao = '" & Replace(dataVerificadoTextBox.Text, "'", "''") & "', maquina='" & Environment.MachineName & "' ,usuario='" & Usuario & "',datahora='" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "' WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = '" & Replace(codigoTextBox.Text, "'", "''") & "'")
+                conf = New ControleFeriasVerificacaoBusiness().UpdateCF("update ControleFeriasVerificacao set Verificado =  " & verificadoCheckBox.CheckState & " , DataVerificacao = '" & Replace(dataVerificadoTextBox.Text, "'", "''") & "', maquina='" & Environment.MachineName & "' ,usuario='" & Usuario & "',datahora='" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = '" & Replace(codigoTextBox.Text, "'", "''") & "'")
 
             Else
-                conf = New ControleFeriasVerificacaoBusiness().InsertCF("INSERT INTO ControleFeriasVerificacao (CODEMP, CODFIRMA, CHAPA, DIGITO, Verificado, DataVerificacao,maquina,usuario,datahora) VALUES (" & Empresa & ", " & Firma & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "'," & verificadoCheckBox.CheckState & ", '" & Replace(dataVerificadoTextBox.Text, "'", "''") & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy/MM/dd HH:mm:ss") & "')")
+                conf = New ControleFeriasVerificacaoBusiness().InsertCF("INSERT INTO ControleFeriasVerificacao (CODEMP, CODFIRMA, CHAPA, DIGITO, Verificado, DataVerificacao,maquina,usuario,datahora) VALUES (" & Empresa & ", " & Firma & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "'," & verificadoCheckBox.CheckState & ", '" & Replace(dataVerificadoTextBox.Text, "'", "''") & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "')")
 
             End If
 

@@ -261,9 +261,10 @@ Partial Public Class EstagioProbatorioForm
 
                                                 ' CDate reads dia and dti day first under the
                                                 ' current culture. Both are then passed on as
-                                                ' yyyy/MM/dd text.
-                                                Dim epi = CDate(dia).ToString("yyyy/MM/dd HH:mm:ss")
-                                                Dim efp = CDate(dti).ToString("yyyy/MM/dd HH:mm:ss")
+                                                ' ISO 8601 text, read the same under any date
+                                                ' format.
+                                                Dim epi = CDate(dia).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+                                                Dim efp = CDate(dti).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
 
                                                 ' Argument order is the later date first, then the

@@ -208,8 +208,8 @@ Partial Public Class EstagioProbatorioForm
                         ' calls in that order.
                         Dim dataf As String = "01" & "/" & mesf & "/" & Year(CDate(dataaux)) - 1
 
-                        Dim teste1 As String = CDate(data01).ToString("yyyy/MM/dd HH:mm:ss")
-                        Dim teste2 As String = CDate(dataf).ToString("yyyy/MM/dd HH:mm:ss")
+                        Dim teste1 As String = CDate(data01).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+                        Dim teste2 As String = CDate(dataf).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
                         Dim QtdAusencias As Object = New Business.EstagioProbatorioBusiness().VerificaHoras(web.Codigo, teste1, teste2)
 

@@ -47,8 +47,8 @@ Public Class MovimentoReaberturaForm
     End Sub
 
     Function AlimentaObjeto() As MovimentoReabertura
-        ' In a custom format "/" is replaced by the current culture's date separator.
-        Dim data As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+        ' ISO 8601 text, which the server reads the same under any date format.
+        Dim data As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
         Dim objEntidade As MovimentoReabertura = New MovimentoReabertura
         With objEntidade
             .IDMovimento = codigo
