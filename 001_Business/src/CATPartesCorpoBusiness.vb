@@ -16,7 +16,9 @@ Public Class CATPartesCorpoBusiness
             Return result
 
         Catch ex As Exception
-            ' Returns Nothing rather than an empty list on failure, so callers must check for it.
+            ' Shows a message and returns Nothing rather than an empty list, so callers must
+            ' check for it.
+            MsgBox("Erro ao Listar o registro!", vbInformation)
             Return Nothing
         End Try
 
@@ -56,7 +58,7 @@ Public Class CATPartesCorpoBusiness
     Public Function Insert(dados As CATPartesCorpo) As Boolean
         Try
             ' The stamp holds only the day, with no time part, despite the DataHora name.
-            Dim DataHora As String = Now.ToString("yyyyMMdd")
+            Dim DataHora As String = Now.ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim parametros As New DynamicParameters(dados)
             parametros.Add("Maquina", System.Environment.MachineName)
@@ -76,7 +78,7 @@ Public Class CATPartesCorpoBusiness
 
     Public Function Update(dados As CATPartesCorpo) As Boolean
         Try
-            Dim DataHora As String = Now.ToString("yyyyMMdd")
+            Dim DataHora As String = Now.ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim parametros As New DynamicParameters(dados)
             parametros.Add("Maquina", System.Environment.MachineName)
@@ -95,7 +97,7 @@ Public Class CATPartesCorpoBusiness
 
     Public Function Delete(dados As CATPartesCorpo) As Boolean
         Try
-            Dim DataHora As String = Now.ToString("yyyyMMdd")
+            Dim DataHora As String = Now.ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim parametros As New DynamicParameters(dados)
             parametros.Add("Maquina", System.Environment.MachineName)
