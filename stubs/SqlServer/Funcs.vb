@@ -8,13 +8,13 @@ Public Module Funcs
     Private ReadOnly Inv As CultureInfo = CultureInfo.InvariantCulture
     Private ReadOnly YFirst As New Regex("^(\d{4})[-/.](\d{1,2})[-/.](\d{1,2})(?:[ T]+(\d{1,2}):(\d{1,2})(?::(\d{1,2})(?:[.,](\d+))?)?\s*([AaPp][Mm])?)?$")
     Private ReadOnly YLast As New Regex("^(\d{1,2})[-/.](\d{1,2})[-/.](\d{4}|\d{2})(?:[ T]+(\d{1,2}):(\d{1,2})(?::(\d{1,2})(?:[.,](\d+))?)?\s*([AaPp][Mm])?)?$")
-    Private ReadOnly Compact As New Regex("^(\d{4})(\d{2})(\d{2})$")
+    Private ReadOnly Compact As New Regex("^(\d{4})(\d{2})(\d{2})(?:[ T]+(\d{1,2}):(\d{1,2})(?::(\d{1,2})(?:[.,](\d+))?)?)?$")
 
     Public Function Canon(d As Date) As String
         Return d.ToString("yyyy-MM-dd HH:mm:ss", Inv)
     End Function
 
-    ''' <summary>Reads a date the way a us_english login does ('MM/dd/yyyy', ISO, 'yyyy/MM/dd'); dmy for style 103.</summary>
+    ''' <summary>Reads a date the way a us_english login does ('MM/dd/yyyy', ISO, 'yyyy/MM/dd', 'yyyyMMdd'); dmy for style 103.</summary>
     Public Function ParseDate(s As String, Optional dmy As Boolean = False) As Date?
         s = s.Trim()
         If s.Length < 6 OrElse s.Length > 40 Then Return Nothing
@@ -323,7 +323,7 @@ Public Module Funcs
         a = a.TrimEnd(" "c) : b = b.TrimEnd(" "c)
         Dim c = String.Compare(a, b, StringComparison.OrdinalIgnoreCase)
         If c = 0 Then Return 0
-        If DateLike(a) AndAlso DateLike(b) AndAlso Not (a.Length = 19 AndAlso b.Length = 19 AndAlso a(4) = "-"c AndAlso b(4) = "-"c) Then
+        If DateLike(a) AndAlso DateLike(b) AndAlso Not (a.Length = 19 AndAlso b.Length = 19 AndAlso a(4) = "-"c AndAlso b(4) = "-"c AndAlso a(10) = b(10)) Then
             Dim x = ParseDate(a), y = ParseDate(b)
             If x IsNot Nothing AndAlso y IsNot Nothing Then Return x.Value.CompareTo(y.Value)
         End If
