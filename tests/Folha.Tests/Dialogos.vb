@@ -70,11 +70,11 @@ Public Module Telas
             {New DataGridViewCellMouseEventArgs(0, linha, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))})
     End Sub
 
-    ''' <summary>Runs acao on the dialog of type T once the opener's action shows it, then closes it.</summary>
+    ''' <summary>Runs acao on the dialog of type T once the opener's action shows it and it is enabled (done loading), then closes it.</summary>
     Public Sub NoDialogo(Of T As Form)(abrir As Action, acao As Action(Of T))
         Dim relogio As New Timer With {.Interval = 50}
         AddHandler relogio.Tick, Sub()
-                                     Dim d = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(j) j.Visible)
+                                     Dim d = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(j) j.Visible AndAlso j.Enabled)
                                      If d Is Nothing Then Return
                                      relogio.Stop()
                                      Try
