@@ -120,9 +120,9 @@ Public Class AdvertenciasBusiness : Inherits Connection
 
     Public Function UpdateData(ByVal dataInicial As Date, ByVal CODIGO As Integer, ByVal ID As Integer) As Boolean
         Try
-            ' In this format, / and : are the culture's date and time separators, so the text
-            ' depends on the current culture.
-            Dim Data As String = dataInicial.ToString("yyyy/MM/dd HH:mm:ss")
+            ' The date is sent as ISO 8601 text, which the server reads the same under any date
+            ' format.
+            Dim Data As String = dataInicial.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Me.banco.Execute("Update TBAdvertencias SET DataFinal = '" + Data + "' WHERE CODEMP = " + CStr(Empresa) + " AND CODFIRMA = " + CStr(Firma) + " AND CHAPA = " + CStr(CODIGO) + " AND COD = " + CStr(ID) & "")
             UpdateData = True
         Catch ex As Exception

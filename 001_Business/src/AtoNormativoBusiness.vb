@@ -289,7 +289,7 @@ Public Class AtoNormativoBusiness
         Try
             ' The same timestamp string is written as DATAHORA along with the machine name and
             ' user, recording who made the change and when.
-            Dim dt As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dt As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' All properties of the record become parameters, and Usuario is added. The insert
             ' lists no ID and no Audesp.
             Dim parametros As New DynamicParameters(atoNormativo)
@@ -308,7 +308,7 @@ Public Class AtoNormativoBusiness
 #Region "Update"
     Public Function Update(ByVal atoNormativo As AtoNormativo) As Boolean
         Try
-            Dim dt As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dt As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(atoNormativo)
             parametros.Add("Usuario", [Shared].Usuario)
             ' The row is found by ID within the company and firm, so Numero, Ano and Tipo can all

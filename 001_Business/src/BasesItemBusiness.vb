@@ -219,9 +219,9 @@ Public Class BasesItemBusiness
     ''' </summary>
     Public Function InserirBasesItem(idmovimento As Integer, chapa As Integer, ItemCodigo As Integer, Itembase As Integer, Horas As Decimal, Valor As Decimal) As Boolean
         Try
-            ' DataHora is built from the local clock as text. The invariant culture keeps "/" and
-            ' ":" as written, so the stored text does not follow the machine's regional settings.
-            Dim DataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
+            ' DataHora is built from the local clock as ISO 8601 text, which the server reads the
+            ' same under any date format and which does not follow the machine's regional settings.
+            Dim DataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
             ' Year and month come from the inherited members, not from parameters. The anonymous
             ' type's member names must match the @ names in the SQL.
             Dim therapis = banco.Execute("INSERT INTO BasesItem ( Codemp, Codfirma, Ano, Mes, Chapa, IdMovimento, CodVendes, BaseItem, BaseHoras, BaseValor, Maquina, Usuario, Datahora ) " & _
@@ -239,7 +239,7 @@ Public Class BasesItemBusiness
     ''' </summary>
     Public Function InserirBasesItemIR(idmovimento As Integer, chapa As Integer, ItemCodigo As Integer, BaseValorIR As Decimal, FXIRRF As Decimal, deducao As Decimal, desconto65 As Decimal, prev As Decimal, qtd As Integer, DedDep As Decimal, Total As Decimal, descontoSimp As Decimal, DeducaoLei15270 As Decimal, Optional MolestiaGrave As Decimal? = 0) As Boolean
         Try
-            Dim DataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim DataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' MolestiaGrave defaults to 0. If a caller passes Nothing explicitly, a null is sent
             ' to the column instead of zero.
             Dim therapis = banco.Execute("INSERT INTO " & _
@@ -305,7 +305,7 @@ Public Class BasesItemBusiness
     ''' </summary>
     Public Function InserirManutencaoBasesItemIR(idmovimento As Integer, chapa As Integer, ItemCodigo As Integer, BaseValorIR As Decimal, FXIRRF As Decimal, deducao As Decimal, desconto65 As Decimal, prev As Decimal, qtd As Integer, DedDep As Decimal, Total As Decimal, descontoSimp As Decimal, DeducaoLei15270 As Decimal, MolestiaGrave As Decimal, Ano As Integer, Mes As Integer) As Boolean
         Try
-            Dim DataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim DataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim therapis = banco.Execute("INSERT INTO " & _
                                              "BasesItemIr " & _
                                              "( " & _

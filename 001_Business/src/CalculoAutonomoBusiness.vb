@@ -182,7 +182,7 @@ Public Class CalculoAutonomoBusiness
             End If
 
             ' Definição das variáveis
-            Dim datahora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim datahora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim valor As String = Replace(rendimentoTextBox, ".", "")
             valor = Replace(valor, ",", ".")
             Dim deposito As Integer = 0

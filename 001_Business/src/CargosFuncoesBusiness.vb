@@ -123,7 +123,7 @@ Public Class CargosFuncoesBusiness
     End Function
     Public Function Insert(ByVal cargo As CargosFuncoes) As Boolean
         Try
-            Dim dataAtual As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataAtual As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(cargo)
             parametros.Add("Maquina", My.Computer.Name)
             parametros.Add("Usuario", Usuario)
@@ -151,7 +151,7 @@ Public Class CargosFuncoesBusiness
     End Function
     Public Function Update(ByVal cargo As CargosFuncoes) As Boolean
         Try
-            Dim dataAtual As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataAtual As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(cargo)
             parametros.Add("Maquina", My.Computer.Name)
             parametros.Add("Usuario", Usuario)

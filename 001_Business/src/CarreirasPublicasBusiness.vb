@@ -64,9 +64,8 @@ Public Class CarreirasPublicasBusiness : Inherits Connection
 
     Function Insert(carreirasPublicas As CarreirasPublicas) As Boolean
         Try
-            ' In .NET custom formats, "/" and ":" become the current culture's date and time
-            ' separators.
-            Dim Dia As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' The stamp is ISO 8601 text, read the same by the server under any date format.
+            Dim Dia As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim sql As String
             Dim parametros As New DynamicParameters(carreirasPublicas)
 
@@ -91,7 +90,7 @@ Public Class CarreirasPublicasBusiness : Inherits Connection
 
         Try
             ' The update re-stamps user, machine and time. A soft delete does not.
-            Dim Dia As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim Dia As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim sql As String
             Dim parametros As New DynamicParameters(carreirasPublicas)
 

@@ -28,7 +28,7 @@ Partial Public Class CarreirasPublicasLegialacaoBusiness
     Public Function InsertLegislacao(carreirasPublicasLegislacao As CarreirasPublicasLegislacao) As Boolean
         Try
 
-            Dim datahora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim datahora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             ' The entity's properties supply @IDCARREIRAPUBLICA, @IDAtosNormativo and @Situacao.
             ' The audit values are added alongside them under separate names.
@@ -56,7 +56,7 @@ Partial Public Class CarreirasPublicasLegialacaoBusiness
     Public Function UpdateLegislacao(carreirasPublicasLegislacao As CarreirasPublicasLegislacao) As Boolean
         Try
 
-            Dim datahora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim datahora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(carreirasPublicasLegislacao)
             parametros.Add("MaquinaAtual", System.Environment.MachineName)
             parametros.Add("UsuarioAtual", [Shared].Usuario)

@@ -164,8 +164,8 @@ Public Class ControleFeriasBusiness
 
     Public Function FaltasInjustificadasEspecifico(AquisitivoInicial As Date, AquisitivoFinal As Date, codigo As Integer) As ControleFerias
         Try
-            Dim data As String = AquisitivoInicial.ToString("yyyy/MM/dd HH:mm:ss")
-            Dim data2 As String = AquisitivoFinal.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data As String = AquisitivoInicial.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+            Dim data2 As String = AquisitivoFinal.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Return Banco.Query(Of ControleFerias)("SELECT FaltasInjustificadas FROM ControleFerias WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND CHAPA = @Codigo AND AquisitivoInicial = '" & data & "' AND AquisitivoFinal = '" & data2 & "'",
                                                   New With {Empresa, Firma, codigo}).FirstOrDefault
         Catch ex As Exception
@@ -221,7 +221,7 @@ Public Class ControleFeriasBusiness
     Public Function UpdateGozoPecunia(Codigo As Integer, AquisitivoInicial As DateTime, Gozo As Integer, Pecunia As Integer, Saldo As Integer, Dias As Integer?) As Boolean
         Try
             Dim Can_Conv As Integer = IIf(IsNothing(Dias), 0, Dias)
-            Dim Data As String = AquisitivoInicial.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim Data As String = AquisitivoInicial.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Banco.Execute("UPDATE ControleFerias SET Gozo = " & Gozo & ", Pecunia = " & Pecunia & ", can_conv = " & Can_Conv & ", Saldo = " & Saldo & " WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = " & Codigo & " AND AQUISITIVOINICIAL = '" & Data & "'")
             Return True
         Catch ex As Exception
@@ -230,7 +230,7 @@ Public Class ControleFeriasBusiness
     End Function
     Public Function UpdatePrescrito(Codigo As Integer, AquisitivoInicial As DateTime) As Boolean
         Try
-            Dim Data As String = AquisitivoInicial.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim Data As String = AquisitivoInicial.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Banco.Execute("UPDATE ControleFerias SET Prescrito = 1 WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = " & Codigo & " AND AQUISITIVOINICIAL = '" & Data & "'")
             Return True
         Catch ex As Exception
@@ -239,7 +239,7 @@ Public Class ControleFeriasBusiness
     End Function
     Public Function UpdateAfastado(QtAfastado As Integer, QtAuxilio As Integer, Codigo As Integer, AquisitivoInicial As DateTime) As Boolean
         Try
-            Dim Data As String = AquisitivoInicial.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim Data As String = AquisitivoInicial.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Banco.Execute("UPDATE ControleFerias SET Afastado = " & QtAfastado + QtAuxilio & " WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = " & Codigo & " AND AQUISITIVOINICIAL = '" & Data & "'")
             Return True
         Catch ex As Exception
@@ -248,7 +248,7 @@ Public Class ControleFeriasBusiness
     End Function
     Public Function UpdateFaltasInjustificadas(QtFaltas As Integer, Codigo As Integer, AquisitivoInicial As DateTime) As Boolean
         Try
-            Dim Data As String = AquisitivoInicial.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim Data As String = AquisitivoInicial.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Banco.Execute("UPDATE ControleFerias SET FaltasInjustificadas = " & QtFaltas & " WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = " & Codigo & " AND AquisitivoInicial = '" & Data & "' ")
             Return True
         Catch ex As Exception

@@ -140,7 +140,7 @@ Public Class FaixaSalarialBusiness
     Public Function Insert(faixaSalarial As FaixaSalarial) As Boolean
         Try
             Dim DataHora As String
-            DataHora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            DataHora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim parametros As New DynamicParameters(faixaSalarial)
             parametros.Add("MAQUINA", Environment.MachineName)
@@ -163,7 +163,7 @@ Public Class FaixaSalarialBusiness
     Public Function Update(faixaSalarial As FaixaSalarial) As Boolean
         Try
             Dim DataHora As String
-            DataHora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            DataHora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim parametros As New DynamicParameters(faixaSalarial)
             parametros.Add("MAQUINA", Environment.MachineName)
@@ -199,7 +199,7 @@ Public Class FaixaSalarialBusiness
     Public Function UpdateFaixa(FAIXA As String, valor As String) As Boolean
         Try
             Dim DataHora As String
-            DataHora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            DataHora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             banco.Execute("UPDATE AFPAI19 SET " &
                           "VALOR = @VALOR, " &

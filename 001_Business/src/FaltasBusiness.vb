@@ -175,7 +175,7 @@ New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Ano = [Shared].
     Public Function ContarInicio(ByVal codigo As Integer, ByVal dataInicio As String, ByVal dataRetorno As String) As Integer
         Try
             Dim Count As Integer = banco.Query(Of Integer)(
-                "SELECT COUNT(*) FROM FALTAS WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND CHAPA = @Codigo AND INICIO BETWEEN '" & CDate(dataInicio).ToString("yyyy/MM/dd HH:mm:ss") & "' AND '" & CDate(dataRetorno).ToString("yyyy/MM/dd HH:mm:ss") & "' AND Inicio < '" & CDate(dataRetorno).ToString("yyyy/MM/dd HH:mm:ss") & "'",
+                "SELECT COUNT(*) FROM FALTAS WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND CHAPA = @Codigo AND INICIO BETWEEN '" & CDate(dataInicio).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' AND '" & CDate(dataRetorno).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' AND Inicio < '" & CDate(dataRetorno).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'",
                 New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Codigo = codigo}).SingleOrDefault
 
             Return Count
@@ -188,7 +188,7 @@ New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Ano = [Shared].
     Public Function ContarRetorno(ByVal codigo As Integer, ByVal dataInicio As String, ByVal dataRetorno As String) As Integer
         Try
             Dim Count As Integer = banco.Query(Of Integer)(
-                "SELECT COUNT(*) FROM FALTAS WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND CHAPA = @Codigo AND Retorno BETWEEN '" & CDate(dataInicio).ToString("yyyy/MM/dd HH:mm:ss") & "' AND '" & CDate(dataRetorno).ToString("yyyy/MM/dd HH:mm:ss") & "' AND Retorno > '" & CDate(dataInicio).ToString("yyyy/MM/dd HH:mm:ss") & "' ",
+                "SELECT COUNT(*) FROM FALTAS WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND CHAPA = @Codigo AND Retorno BETWEEN '" & CDate(dataInicio).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' AND '" & CDate(dataRetorno).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' AND Retorno > '" & CDate(dataInicio).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' ",
                 New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Codigo = codigo}).SingleOrDefault
 
             Return Count
@@ -319,7 +319,7 @@ New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Ano = [Shared].
 
     Public Function VerificaFaltas(Codigo As Integer, Digito As Integer, Tipo As Integer, DataInicio As String)
         Try
-            Dim DATAINICIO2 = CDate(DataInicio).ToString("yyyy/MM/dd HH:mm:ss")
+            Dim DATAINICIO2 = CDate(DataInicio).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim Buscar = banco.Query(Of Integer)("SELECT COUNT (*) FROM Faltas WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND CHAPA = @Codigo AND DIGITO = @Digito AND INICIO = '" & DATAINICIO2 & "' AND TIPOFALTA = @Tipo",
                                        New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Codigo = Codigo, .Digito = Digito, .Tipo = Tipo}).SingleOrDefault
 
@@ -332,7 +332,7 @@ New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Ano = [Shared].
 
     Public Function Insert(falta As Faltas) As Boolean
         Try
-            Dim DataHora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim DataHora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             banco.Execute(
                 "INSERT INTO Faltas ( " &
                 "CODEMP, " &
@@ -399,7 +399,7 @@ New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Ano = [Shared].
 
     Public Function Update(falta As Faltas) As Boolean
         Try
-            Dim DataHora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim DataHora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             banco.Execute(
                 "UPDATE Faltas SET " &
                 "INICIO = @INICIO, " &

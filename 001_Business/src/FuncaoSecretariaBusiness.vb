@@ -63,7 +63,7 @@ Public Class FuncaoSecretariaBusiness
 
     Public Function Insert(funcao As FuncaoSecretaria) As Boolean
         Try
-            Dim DataHora As String = Now().ToString("yyyy/MM/dd HH:mm:ss")
+            Dim DataHora As String = Now().ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             ' CODFUN, SECRETARIA and VAGAS come from the properties of funcao. Usuario is added
             ' here because it is not on that object.

@@ -63,9 +63,9 @@ Public Class HistoricoFaixaBusiness
     Public Function InsertEstagio(historico As HistoricoFaixa) As Boolean
         Try
 
-            ' Year-first with a 24-hour clock. In a custom .NET format, "/" is replaced by the
-            ' current culture's date separator.
-            Dim dataAtual As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' Year-first with a 24-hour clock, as ISO 8601 text that the server reads the same under
+            ' any date format.
+            Dim dataAtual As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             banco.Execute("INSERT INTO HistoricoFaixa " & _
                           "(CodEmp, CodFirma, Chapa, Maquina, Usuario, DataHora, Historico) VALUES ( " & _
@@ -92,7 +92,7 @@ Public Class HistoricoFaixaBusiness
     Public Function Insert(historico As HistoricoFaixa) As Boolean
         Try
 
-            Dim dataAtual As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataAtual As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             banco.Execute("INSERT INTO HistoricoFaixa " & _
                           "(CodEmp, CodFirma, Chapa, Maquina, Usuario, DataHora, Historico, FaixaSalarial, Valor, DataIni, DataFim) VALUES ( " & _

@@ -207,7 +207,7 @@ Public Class HistoricoVagasBusiness
 
             ' Same year-first, 24-hour layout used in HistoricoFaixaBusiness, so DataHora
             ' values are written in one format by both classes.
-            Dim dataAtual As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataAtual As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             banco.Execute("INSERT INTO HISTORICOVAGAS ( CODEMP, CODFIRMA, DTINCLUSAO, CODFUN, TIPOALTERACAO, ATO, TIPOATO, NUMEROATO, ANOATO, DATA, VAGAS, DATAHISTORICO, MAQUINA, USUARIO, DATAHORA ) VALUES ( " &
                            [Shared].Empresa & ", " & _
@@ -240,7 +240,7 @@ Public Class HistoricoVagasBusiness
     Public Function InsertNao(historico As HistoricoVagas) As Boolean
         Try
 
-            Dim dataAtual As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataAtual As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             banco.Execute("INSERT INTO HISTORICOVAGAS ( CODEMP, CODFIRMA, DTINCLUSAO, CODFUN, TIPOALTERACAO, ATO, VAGAS, DATAHISTORICO, MAQUINA, USUARIO, DATAHORA ) VALUES ( " &
                            [Shared].Empresa & ", " & _
@@ -267,7 +267,7 @@ Public Class HistoricoVagasBusiness
 
             ' This timestamp is built per call, so each update records the time it ran rather
             ' than the original insert time.
-            Dim dataAtual As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataAtual As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             ' Matches on Id alone. CODFUN, DTINCLUSAO, company and firm are never changed by
             ' an update. Machine, user and timestamp are overwritten with the current values.
@@ -295,7 +295,7 @@ Public Class HistoricoVagasBusiness
     Public Function UpdateNao(historico As HistoricoVagas) As Boolean
         Try
 
-            Dim dataAtual As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataAtual As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             ' Clearing the act columns means switching a row from Sim to Não leaves no stale
             ' act data. ListHistorico then shows Não with an empty act description.

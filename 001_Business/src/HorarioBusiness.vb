@@ -130,7 +130,7 @@ Public Class HorarioBusiness
     ''' </summary>
     Public Function Insert(horario As Horario) As Boolean
         Try
-            Dim dataAgora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataAgora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' The properties of horario become @ID, @DESCRICAO and so on. UsuarioAtual is added
             ' separately so the audit user comes from [Shared].Usuario.
             Dim parametros As New DynamicParameters(horario)
@@ -149,7 +149,7 @@ Public Class HorarioBusiness
     ''' </summary>
     Public Function Update(horario As Horario) As Boolean
         Try
-            Dim dataAgora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataAgora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(horario)
             parametros.Add("UsuarioAtual", [Shared].Usuario)
             banco.Execute("UPDATE Horario " &

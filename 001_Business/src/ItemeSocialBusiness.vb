@@ -166,7 +166,7 @@ Public Class ItemeSocialBusiness : Inherits Connection
     Public Function Insert(IDTipoCalculo As Integer, codvendes As Integer, NatRubr As String, codIncCP As String, codIncCPRP As String, codIncIRRF As String, codIncFGTS As String, codIncSIND As String, CodIncPisPasep As String, CodigoEstabelecimento As Integer) As Boolean
         Try
 
-            Dim datacad As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim datacad As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim Coditem As String = Format(codvendes, "0000#") + "." + Format(IDTipoCalculo, "0#") & "-" & CodigoEstabelecimento & "-" & codIncCP & "-" & codIncCPRP & "-" & codIncFGTS & "-" & codIncIRRF & "-" & CodIncPisPasep
             banco.Execute("INSERT INTO ItemESocial ( CodEmp, CodFirma, Ano, Mes, IDTipoCalculo, CodVendes, CodRubr, NatRubr, CodIncCP, CodIncCPRP, CodIncIRRF, CodIncFGTS, CodIncSind, CodIncPisPasep, Usuario, Maquina, DataHora ) VALUES ( " & [Shared].Empresa & ", " & [Shared].Firma & ", " & [Shared].Ano & ", " & [Shared].Mes & ", " & IDTipoCalculo & ", " & codvendes & ", @CodRubr, @NatRubr, @CodIncCP, @CodIncCPRP, @CodIncIRRF, @CodIncFGTS, @CodIncSind, @CodIncPisPasep, @Usuario, @Maquina, @DataHora )",
                New With {.CodRubr = Coditem, .NatRubr = NatRubr, .CodIncCP = codIncCP, .CodIncCPRP = codIncCPRP, .CodIncIRRF = codIncIRRF, .CodIncFGTS = codIncFGTS, .CodIncSind = codIncSIND, .CodIncPisPasep = CodIncPisPasep, .Usuario = [Shared].Usuario, .Maquina = Environment.MachineName, .DataHora = datacad})
@@ -182,7 +182,7 @@ Public Class ItemeSocialBusiness : Inherits Connection
             Dim datahoraatual As DateTime = DateTime.Now
             Dim dia As Integer = Math.Min(datahoraatual.Day, Date.DaysInMonth(Ano, Mes))
             Dim _data As New DateTime(Ano, Mes, dia, datahoraatual.Hour, datahoraatual.Minute, datahoraatual.Second)
-            Dim datacad As String = _data.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim datacad As String = _data.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim Coditem As String = Format(codvendes, "0000#") + "." + Format(IDTipoCalculo, "0#") & "-" & CodigoEstabelecimento & "-" & codIncCP & "-" & codIncCPRP & "-" & codIncFGTS & "-" & codIncIRRF & "-" & CodIncPisPasep
             banco.Execute("INSERT INTO ItemESocial ( CodEmp, CodFirma, Ano, Mes, IDTipoCalculo, CodVendes, CodRubr, NatRubr, CodIncCP, CodIncCPRP, CodIncIRRF, CodIncFGTS, CodIncSind, CodIncPisPasep, Usuario, Maquina, DataHora ) VALUES ( " & [Shared].Empresa & ", " & [Shared].Firma & ", " & Ano & ", " & Mes & ", " & IDTipoCalculo & ", " & codvendes & ", @CodRubr, @NatRubr, @CodIncCP, @CodIncCPRP, @CodIncIRRF, @CodIncFGTS, @CodIncSind, @CodIncPisPasep, @Usuario, @Maquina, @DataHora )",
@@ -204,7 +204,7 @@ Public Class ItemeSocialBusiness : Inherits Connection
             Dim datahoraatual As DateTime = DateTime.Now
             Dim dia As Integer = Math.Min(datahoraatual.Day, Date.DaysInMonth(Ano, Mes))
             Dim _data As New DateTime(Ano, Mes, dia, datahoraatual.Hour, datahoraatual.Minute, datahoraatual.Second)
-            Dim datacad As String = _data.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim datacad As String = _data.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             banco.Execute("UPDATE ItemESocial SET NatRubr = @NatRubr, CodIncCP = @CodIncCP, CodIncCPRP = @CodIncCPRP, codIncIRRF = @CodIncIRRF, codIncFGTS = @CodIncFGTS, CodIncSind = @CodIncSind, CodIncPisPasep = @CodIncPisPasep, Usuario = @Usuario, Maquina = @Maquina, DataHora = @DataHora WHERE ID = " & Id & "",
                New With {.NatRubr = NatRubr, .CodIncCP = codIncCP, .CodIncCPRP = codIncCPRP, .CodIncIRRF = codIncIRRF, .CodIncFGTS = codIncFGTS, .CodIncSind = codIncSIND, .CodIncPisPasep = CodIncPisPasep, .Usuario = [Shared].Usuario, .Maquina = Environment.MachineName, .DataHora = datacad})
             Return True
@@ -217,7 +217,7 @@ Public Class ItemeSocialBusiness : Inherits Connection
     Public Function Update(NatRubr As String, codIncCP As String, codIncCPRP As String, codIncIRRF As String, codIncFGTS As String, codIncSIND As String, CodIncPisPasep As String, Id As Integer) As Boolean
         Try
 
-            Dim datacad As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim datacad As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             banco.Execute("UPDATE ItemESocial SET NatRubr = @NatRubr, CodIncCP = @CodIncCP, CodIncCPRP = @CodIncCPRP, codIncIRRF = @CodIncIRRF, codIncFGTS = @CodIncFGTS, CodIncSind = @CodIncSind, CodIncPisPasep = @CodIncPisPasep, Usuario = @Usuario, Maquina = @Maquina, DataHora = @DataHora WHERE ID = " & Id & "",
                New With {.NatRubr = NatRubr, .CodIncCP = codIncCP, .CodIncCPRP = codIncCPRP, .CodIncIRRF = codIncIRRF, .CodIncFGTS = codIncFGTS, .CodIncSind = codIncSIND, .CodIncPisPasep = CodIncPisPasep, .Usuario = [Shared].Usuario, .Maquina = Environment.MachineName, .DataHora = datacad})
             Return True
@@ -244,7 +244,7 @@ Public Class ItemeSocialBusiness : Inherits Connection
     Public Function DeleteUpdate(itemeSocial As ItemeSocial) As Boolean
         Try
 
-            Dim datahora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim datahora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim parametros = New DynamicParameters(itemeSocial)
             parametros.Add("UsuarioAlteracao", [Shared].Usuario)
@@ -308,7 +308,7 @@ Public Class ItemeSocialBusiness : Inherits Connection
     Public Function Update(itemeSocial As ItemeSocial) As Boolean
         Try
 
-            Dim datahora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim datahora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim coddoitem = New FirmaBusiness().GetCodEstabelecimento()
 

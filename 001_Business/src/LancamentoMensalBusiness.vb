@@ -94,7 +94,7 @@ Public Class LancamentoMensalBusiness
 
     Public Function InsertPagaRetroativo64(funcionario As FuncionarioEstagioProbatorio, codvendes As String, fvalor As Decimal, QtdMes As String) As Boolean
         Try
-            Dim data_Hora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data_Hora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             'Alterada em 12/05/2020 incluso a inclusao do movimento 
             banco.Execute("INSERT INTO AFTAI10 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora ) VALUES ( '" & Empresa & "', '" & Firma & "', '" & Ano & "', '" & Mes & "', @Codigo, @Digito, @Codvendes, @QtdMes, '" & Replace(fvalor, ",", ".") & "', " & Movimento & ", 64, @Usuario, @Maquina, @Datahora )",
                            New With {.codigo = funcionario.Codigo, funcionario.Digito, .Codvendes = codvendes, .fvalor = fvalor, Movimento, QtdMes, Usuario, .Maquina = Environment.MachineName, .Datahora = data_Hora}, Nothing, Nothing, Nothing)
@@ -107,7 +107,7 @@ Public Class LancamentoMensalBusiness
 
     Public Function InsertPagaRetroativo65(funcionario As Funcionario, codvendes As String, fvalor As Decimal, QtdMes As String) As Boolean
         Try
-            Dim data_Hora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data_Hora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             banco.Execute("INSERT INTO AFTAI10 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora ) VALUES ( '" & Empresa & "', '" & Firma & "', '" & Ano & "', '" & Mes & "', @Codigo, @Digito, @Codvendes, @QtdMes, '" & Replace(fvalor, ",", ".") & "', " & Movimento & ", 65, @Usuario, @Maquina, @Datahora )",
                            New With {.codigo = funcionario.Codigo, funcionario.Digito, .Codvendes = codvendes, .fvalor = fvalor, Movimento, QtdMes, Usuario, .Maquina = Environment.MachineName, .Datahora = data_Hora}, Nothing, Nothing, Nothing)
             Return True
@@ -157,7 +157,7 @@ Public Class LancamentoMensalBusiness
 
     Public Function InsertAdiantamento(nome As String, codigo As String, digito As String, CodigoItem As String, valorItem As Integer) As Boolean
         Try
-            Dim data_Hora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data_Hora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim Lote = banco.Execute("INSERT INTO AFTAI10 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, MOVTO, CODVENDES, VALVENDES, Usuario, Maquina, Datahora) values (@Empresa, @Firma, @Ano, @Mes, @Codigo, @Digito, @Movimento, @CodigoItem, @ValorItem, @Usuario, @Maquina, @Datahora)", New With {Empresa, Firma, Ano, Mes, codigo, Digito, Movimento, CodigoItem, valorItem, Usuario, .Maquina = Environment.MachineName, .Datahora = data_Hora}, Nothing, Nothing, Nothing)
             Return True
         Catch ex As Exception
@@ -195,7 +195,7 @@ Public Class LancamentoMensalBusiness
             Else
                 movto = Tipo
             End If
-            Dim data_Hora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data_Hora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim fator = banco.Execute("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora) VALUES (@Empresa, @Firma, @Ano, @Mes, @CodigoItem, @Codigo, @Digito, @Dia, @Movimento, @Tipo, @Usuario, @Maquina, @Datahora)", New With {Empresa, Firma, Ano, Mes, codigoItem, Codigo, Digito, dia, Movimento, .tipo = movto, Usuario, .Maquina = Environment.MachineName, .Datahora = data_Hora}, Nothing, Nothing, Nothing)
             Return True
         Catch ex As Exception
@@ -207,7 +207,7 @@ Public Class LancamentoMensalBusiness
     Public Function UpdateFaltas(item As String, Codigo As Integer, Digito As Integer, dias As String, Ano As Integer, Mes As Integer, Tipo As Integer) As Boolean
         Try
             Dim movto As Integer = IIf(Tipo = 2, 27, 55)
-            Dim data_Hora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data_Hora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             banco.Execute("UPDATE AFTAI10 SET `" & item.Replace("`", "``") & "` = @Dias, Usuario = @Usuario, Maquina = @Maquina, Datahora = @Datahora WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND ANO = " & Ano & " AND MES = " & Mes & " AND CHAPA = " & Codigo & " AND DIGITO = " & Digito & " AND MOVTO = " & Movimento & " AND CODTAB = " & movto, New With {.Dias = dias, Usuario, .Maquina = Environment.MachineName, .Datahora = data_Hora}, Nothing, Nothing, Nothing)
 

@@ -152,7 +152,7 @@ Public Class LancamentosVariaveisBusiness
             End If
             ' In a custom format, '/' and ':' are replaced by the current culture's date and time
             ' separators. The stored text therefore follows the machine's locale.
-            Dim DataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim DataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' DynamicParameters exposes lancamento's public properties as SQL parameters. Each
             ' @name in the statements below must match one of those properties or one of the names
             ' added here.
@@ -241,7 +241,7 @@ Public Class LancamentosVariaveisBusiness
             If mes = "" Then
                 mes = [Shared].Mes
             End If
-            Dim DataHora As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim DataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(lancamento)
             parametros.Add("AnoLancamento", ano)
             parametros.Add("MesLancamento", mes)

@@ -222,7 +222,7 @@ Public Class MovimentoBusiness
 
     Function Insert(movimento As Movimento) As Boolean
         Try
-            Dim data As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(movimento)
             parametros.Add("Usuario", Usuario)
             parametros.Add("Maquina", System.Environment.MachineName)
@@ -250,7 +250,7 @@ Public Class MovimentoBusiness
 
     Function Update(movimento As Movimento, ByVal ID As String, ByVal movime As String, ByVal ano As String, ByVal mes As String) As Boolean
         Try
-            Dim data As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(movimento)
             parametros.Add("Usuario", Usuario)
             parametros.Add("Maquina", System.Environment.MachineName)
@@ -514,9 +514,9 @@ Public Class MovimentoBusiness
 
     Function InsertMovimento(ByVal DataFec As String, ByVal DataPag As String, ByVal Trabalhadores As Integer, ByVal TipoCalculo As Integer, ByVal Diss As Integer) As Boolean
         Try
-            Dim data As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
-            Dim Fechamento As String = CDate(DataFec).ToString("yyyy/MM/dd HH:mm:ss")
-            Dim Pagamento As String = CDate(DataPag).ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+            Dim Fechamento As String = CDate(DataFec).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+            Dim Pagamento As String = CDate(DataPag).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             banco.Execute("INSERT INTO Movimento(CODEMP, CODFIRMA, ANO, MES, ENCERRADO, MOVTO, " & _
                           "FECHAMENTO, PAGAMENTO, TRABALHADORES, NATUREZA, USUARIO, MAQUINA, DATAHORA, IdTipoCalculo, DissidioColetivo) " & _
                            "VALUES ( @Empresa, @Firma, @Ano, @Mes, 'N', @Movimento, " & _
@@ -530,9 +530,9 @@ Public Class MovimentoBusiness
 
     Function UpdateMovimento(ByVal TipoCalculo As Integer, ByVal DataFec As String, ByVal DataPag As String, ByVal Trabalhadores As Integer, ByVal Diss As Integer) As Boolean
         Try
-            Dim data As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
-            Dim Fechamento As String = CDate(DataFec).ToString("yyyy/MM/dd HH:mm:ss")
-            Dim Pagamento As String = CDate(DataPag).ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+            Dim Fechamento As String = CDate(DataFec).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+            Dim Pagamento As String = CDate(DataPag).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             banco.Execute("Update Movimento SET IDTipoCalculo = @TipoCalculo, FECHAMENTO = @Fechamento, Pagamento = @Pagamento, Trabalhadores = @Trabalhadores, " & _
                           "USUARIO = @Usuario, MAQUINA = @Maquina, DATAHORA = @DataHora,DissidioColetivo = @Diss " & _
                           "WHERE codemp = @Empresa AND codfirma = @Firma AND ANO = @Ano AND MES = @Mes AND movto = @Movimento AND IdTipoCalculo is null",
@@ -546,9 +546,9 @@ Public Class MovimentoBusiness
 
     Function UpdateMov(ByVal TipoCalculo As Integer, ByVal DataFec As String, ByVal DataPag As String, ByVal Trabalhadores As Integer, ByVal Diss As Integer) As Boolean
         Try
-            Dim data As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
-            Dim Fechamento As String = CDate(DataFec).ToString("yyyy/MM/dd HH:mm:ss")
-            Dim Pagamento As String = CDate(DataPag).ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+            Dim Fechamento As String = CDate(DataFec).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+            Dim Pagamento As String = CDate(DataPag).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             banco.Execute("Update Movimento SET FECHAMENTO = @Fechamento, Pagamento = @Pagamento, Trabalhadores = @Trabalhadores, " & _
                           "USUARIO = @Usuario, MAQUINA = @Maquina, DATAHORA = @DataHora,DissidioColetivo = @Diss " & _
                           "WHERE codemp = @Empresa AND codfirma = @Firma AND ANO = @Ano AND MES = @Mes AND movto = @Movimento AND IDTipoCalculo = @TipoCalculo",

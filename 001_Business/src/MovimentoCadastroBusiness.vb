@@ -93,11 +93,11 @@ Public Class MovimentoCadastroBusiness
 
     ''' <summary>
     ''' DATA is not taken from the object. It is stamped with the local time of the save as
-    ''' yyyy/MM/dd HH:mm:ss.
+    ''' ISO 8601 text, read the same under any date format.
     ''' </summary>
     Public Function Insert(movimento As MovimentoCadastro) As Boolean
         Try
-            Dim data As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             banco.Execute("INSERT INTO MovimentoCadastro (CODEMP, CODFIRMA, ANO, MES, MOVIMENTO, DESCRICAO, DATA, Tipo) VALUES (" & [Shared].Empresa & ", " & [Shared].Firma & ", " & [Shared].Ano & ", " & [Shared].Mes & ",@movimento,@descricao,'" & data & "',@tipo)", movimento)
             Return True
         Catch ex As Exception
@@ -111,7 +111,7 @@ Public Class MovimentoCadastroBusiness
     ''' </summary>
     Public Function Update(movimento As MovimentoCadastro) As Boolean
         Try
-            Dim data As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
             Dim Descricao = movimento.Descricao
             banco.Execute("UPDATE MovimentoCadastro SET DESCRICAO = @Descricao, DATA = '" & data & "', Tipo = @tipo WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND ANO = " & [Shared].Ano & " AND MES = " & [Shared].Mes & " AND MOVIMENTO = @MOVIMENTO", movimento)

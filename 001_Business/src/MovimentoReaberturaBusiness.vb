@@ -44,9 +44,9 @@ Public Class MovimentoReaberturaBusiness
     Public Function Insert(movimento As MovimentoReabertura) As Boolean
 
         Try
-            ' The stamp is text in zero-padded year/month/day 24-hour form, so comparing it as
-            ' text also orders it by time.
-            Dim DATAHORA As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' The stamp is ISO 8601 text (zero-padded year-month-day, 24-hour), read the same under
+            ' any date format; comparing it as text also orders it by time.
+            Dim DATAHORA As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' movimento supplies @IDMovimento, @Motivo and @Data, and the stamp values are added
             ' on top of those.
             Dim parametros As New DynamicParameters(movimento)
@@ -65,7 +65,7 @@ Public Class MovimentoReaberturaBusiness
     Public Function Update(movimento As MovimentoReabertura) As Boolean
 
         Try
-            Dim DATAHORA As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim DATAHORA As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(movimento)
             parametros.Add("UsuarioReabertura", Usuario)
             parametros.Add("MaquinaReabertura", Environment.MachineName)

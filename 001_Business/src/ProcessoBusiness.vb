@@ -172,7 +172,7 @@ Public Class ProcessoBusiness
     Public Function Insert(processo As Processo) As Boolean
         Try
             ' The timestamp is sent as text in this fixed format.
-            Dim sData As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim sData As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(processo)
             parametros.Add("pUsuario", [Shared].Usuario)
             parametros.Add("pMaquina", Environment.MachineName)
@@ -190,7 +190,7 @@ Public Class ProcessoBusiness
     ''' </summary>
     Public Function Update(processo As Processo) As Boolean
         Try
-            Dim sData As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim sData As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(processo)
             parametros.Add("pUsuario", [Shared].Usuario)
             parametros.Add("pMaquina", Environment.MachineName)

@@ -74,9 +74,9 @@ Public Class ProcessoSuspensaoBusiness
 
     Public Function InsertSuspensao(processoSuspensao As ProcessoSuspensao) As Boolean
         Try
-            ' The stamp is local machine time sent as text in yyyy/MM/dd HH:mm:ss. The server
-            ' converts it into the datetime column.
-            Dim datahora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' The stamp is local machine time sent as ISO 8601 text, read the same under any date
+            ' format. The server converts it into the datetime column.
+            Dim datahora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' ID is left to the identity and DELETADO to NULL, which keeps the new row visible to
             ' every DELETADO IS NULL filter.
             banco.Execute("INSERT INTO ProcessoSuspensao (CODEMP, CODFIRMA,IDProcesso, IndSuspensao,IndSuspensaoDescricao ,CodigoSuspensao, DataDecisao, IndDeposito,MAQUINA, USUARIO, DATAHORA) VALUES (" & Empresa & " ," & Firma & ",  @IDProcesso, @IndSuspensao ,@IndSuspensaoDescricao, @CodigoSuspensao , @DataDecisao,@IndDeposito,@MAQUINA, @USUARIO,@DATAHORA)",
@@ -120,7 +120,7 @@ Public Class ProcessoSuspensaoBusiness
     ''' </summary>
     Public Function UpdateSuspensao(processoSuspensao As ProcessoSuspensao, codigo As Integer) As Boolean
         Try
-            Dim datahora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim datahora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             banco.Execute("Update ProcessoSuspensao SET CodigoSuspensao = @CodigoSuspensao, IndSuspensao =@IndSuspensao,IndSuspensaoDescricao = @IndSuspensaoDescricao,DataDecisao = @DataDecisao,IndDeposito = @IndDeposito, USUARIO = @USUARIO, MAQUINA = @MAQUINA, DATAHORA = @DATAHORA WHERE  CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & "  AND IDProcesso = @IDProcesso AND ID = @ID",
             New With {processoSuspensao.CodigoSuspensao, processoSuspensao.IndSuspensao, processoSuspensao.IndSuspensaoDescricao, processoSuspensao.DataDecisao, processoSuspensao.IndDeposito, .USUARIO = Usuario, .MAQUINA = System.Environment.MachineName, .DATAHORA = datahora, processoSuspensao.IDProcesso, processoSuspensao.ID})
             Return True

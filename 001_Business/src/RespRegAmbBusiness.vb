@@ -74,7 +74,7 @@ Public Class RespRegAmbBusiness
         Try
             Dim data As String
             ' The audit timestamp is text, year first, down to seconds.
-            data = Now().ToString("yyyy/MM/dd HH:mm:ss")
+            data = Now().ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' UsuarioLogado is added on top of the entity's properties to fill USUARIO.
             Dim parametros As New DynamicParameters(responsavel)
             parametros.Add("UsuarioLogado", Usuario)
@@ -91,7 +91,7 @@ Public Class RespRegAmbBusiness
     Public Function Update(ByVal responsavel As RespRegAmb) As Boolean
         Try
             Dim data As String
-            data = Now().ToString("yyyy/MM/dd HH:mm:ss")
+            data = Now().ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(responsavel)
             parametros.Add("UsuarioLogado", Usuario)
             banco.Execute("UPDATE RespRegAmb SET IDProfissionalSaude = @IDProfissionalSaude, " &
