@@ -216,7 +216,7 @@ Public Class FichaContagemTempoBusiness
 
     Public Function VerificaNaoTemDTDEMISSAO(ByVal Codigo As String, ByVal data As Date, Optional ByVal professor As String = "") As List(Of FichaContagemTempo)
         Try
-            Dim ano As String = data.ToString("yyyy/MM/dd")
+            Dim ano As String = data.ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture)
             Const SQL As String = "SELECT CHAPA AS Codigo, " & _
                                   "DTAADMISSAO, " & _
                                   "DTDEMISSAO, " & _

@@ -226,9 +226,9 @@ Public Class LotacaoHistoricoBusiness
     Public Function ContarLotacaoHistorico(codigo As Integer, funcao As Integer, dataExercicio As Date, dataLotacao As Date) As Integer
         Try
             Dim DtExer As String
-            DtExer = Format(dataExercicio, "yyyy/MM/dd")
+            DtExer = Format(dataExercicio, "yyyy-MM-dd'T'00:00:00")
             Dim DtLota As String
-            DtLota = Format(dataLotacao, "yyyy/MM/dd")
+            DtLota = Format(dataLotacao, "yyyy-MM-dd'T'00:00:00")
             Return banco.Query(Of Integer)("select count(*) FROM LOTACAOAGP WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = " & codigo & " AND FUNCAO = " & funcao & " AND TPREGISTRO = 1 AND DTEXERCICIO = '" & DtExer & "' AND DTLOTACAO = '" & DtLota & "'").SingleOrDefault()
         Catch ex As Exception
             Return -1

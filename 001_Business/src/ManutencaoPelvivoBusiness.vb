@@ -1252,11 +1252,9 @@ Public Class ManutencaoPelvivoBusiness
     ''' </summary>
     Public Function UPDATEAFPAI07(codigoNovo As Integer, DTAADMISSAO As Date, indexMes As Integer) As Boolean
         Try
-            ' In a .NET custom date format the "/" is replaced by the current culture's date
-            ' separator, not kept as a literal slash. Under a culture whose separator is "." or
-            ' "-", the literal becomes yyyy.MM.dd or yyyy-MM-dd. Any time of day in DTAADMISSAO is
-            ' dropped by the format.
-            banco.Execute("UPDATE AFPAI07 SET DTAADMISSAO = '" & DTAADMISSAO.ToString("yyyy/MM/dd") & "' WHERE CODEMP = " & empresa & " AND CODFIRMA = " & firma & " AND ANO = " & Ano & " AND MES = " & indexMes & " AND CHAPA = " & codigoNovo & "")
+            ' The date is sent as ISO 8601 text, which the server reads the same under any date
+            ' format. Any time of day in DTAADMISSAO is dropped by the format.
+            banco.Execute("UPDATE AFPAI07 SET DTAADMISSAO = '" & DTAADMISSAO.ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture) & "' WHERE CODEMP = " & empresa & " AND CODFIRMA = " & firma & " AND ANO = " & Ano & " AND MES = " & indexMes & " AND CHAPA = " & codigoNovo & "")
 
             Return True
         Catch ex As Exception

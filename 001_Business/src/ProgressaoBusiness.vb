@@ -12,8 +12,9 @@ Public Class ProgressaoBusiness
 
         'Criar variável com a data do momento para ser usada na consulta ao banco de dados 
         Try
-            ' Today as yyyy/MM/dd text, which the server compares with data_progressao.
-            Dim dataDeHoje = Now.ToString("yyyy/MM/dd")
+            ' Today as ISO 8601 text, read the same under any date format, which the server
+            ' compares with data_progressao.
+            Dim dataDeHoje = Now.ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture)
             Dim r As List(Of String) = banco.Query(Of String)("Select * from Progressao where codemp = @Empresa and codfirma = @Firma and chapa = @Codigo and data_progressao = @DataDeHoje",
                                                               New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Codigo = codigo, .DataDeHoje = dataDeHoje}).ToList
             Return r

@@ -77,13 +77,12 @@ Partial Public Class RelatorioGeralFuncionarioForm
             If dataInicialDemTextBox.Text <> "" Or dataFinalDemTextBox.Text <> "" Then
                 ordem &= " AND A7.DTDEMISSAO IS NOT NULL"
                 If dataInicialDemTextBox.Text <> "" Then
-                    ' CDate parses with the current culture, and the "/" in the format string is
-                    ' replaced by the culture's date separator. The literal depends on the
-                    ' machine's regional settings.
-                    ordem &= " AND A7.DTDEMISSAO >= '" & CDate(dataInicialDemTextBox.Text).ToString("yyyy/MM/dd") & "'"
+                    ' CDate parses with the current culture; the date goes into the query as
+                    ' ISO 8601 text, read the same under any date format.
+                    ordem &= " AND A7.DTDEMISSAO >= '" & CDate(dataInicialDemTextBox.Text).ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture) & "'"
                 End If
                 If dataFinalDemTextBox.Text <> "" Then
-                    ordem &= " AND A7.DTDEMISSAO <= '" & CDate(dataFinalDemTextBox.Text).ToString("yyyy/MM/dd") & "'"
+                    ordem &= " AND A7.DTDEMISSAO <= '" & CDate(dataFinalDemTextBox.Text).ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture) & "'"
                 End If
             End If
 
@@ -95,7 +94,7 @@ Partial Public Class RelatorioGeralFuncionarioForm
                 Exit Sub
             End If
             If dataInicialAdmTextBox.Text <> "" Then
-                ordem &= " AND A7.DTAADMISSAO >= '" & CDate(dataInicialAdmTextBox.Text).ToString("yyyy/MM/dd") & "'"
+                ordem &= " AND A7.DTAADMISSAO >= '" & CDate(dataInicialAdmTextBox.Text).ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture) & "'"
             End If
 
             If dataFinalAdmTextBox.Text <> "" And (Not IsDate(dataFinalAdmTextBox.Text) Or dataFinalAdmTextBox.Text.Length <> 10) Then
@@ -104,7 +103,7 @@ Partial Public Class RelatorioGeralFuncionarioForm
                 Exit Sub
             End If
             If dataFinalAdmTextBox.Text <> "" Then
-                ordem &= " AND A7.DTAADMISSAO <= '" & CDate(dataFinalAdmTextBox.Text).ToString("yyyy/MM/dd") & "'"
+                ordem &= " AND A7.DTAADMISSAO <= '" & CDate(dataFinalAdmTextBox.Text).ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture) & "'"
             End If
 
             If categoriaTextBox.Text <> "" Then
@@ -383,8 +382,8 @@ Partial Public Class RelatorioGeralFuncionarioForm
                 ' where those layouts ask; the dismissed and the list by function read their own query.
                 If Not anualFucaoCheckBox.Checked Then ordem &= " AND A7.MES = " & [Shared].Mes
                 If aniversariantesRadioButton.Checked And Not anualCheckBox.Checked And mesAniversarianteComboBox.SelectedIndex >= 0 Then ordem &= " AND MONTH(A9.DTNASC) = " & (mesAniversarianteComboBox.SelectedIndex + 1)
-                If CNHRadioButton.Checked And IsDate(dataInicialVencTextBox.Text) Then ordem &= " AND A9.CNHValidade >= '" & CDate(dataInicialVencTextBox.Text).ToString("yyyy/MM/dd") & "'"
-                If CNHRadioButton.Checked And IsDate(dataFinalVencTextBox.Text) Then ordem &= " AND A9.CNHValidade <= '" & CDate(dataFinalVencTextBox.Text).ToString("yyyy/MM/dd") & "'"
+                If CNHRadioButton.Checked And IsDate(dataInicialVencTextBox.Text) Then ordem &= " AND A9.CNHValidade >= '" & CDate(dataInicialVencTextBox.Text).ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture) & "'"
+                If CNHRadioButton.Checked And IsDate(dataFinalVencTextBox.Text) Then ordem &= " AND A9.CNHValidade <= '" & CDate(dataFinalVencTextBox.Text).ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture) & "'"
                 If desligadosRadioButton.Checked Then
                     ContarTodos = New RelatorioGeralFuncionarioBusiness().VerificaTodosFuncionarioDesligado(Sql:=ordem & " AND A7.DTDEMISSAO IS NOT NULL")
                 ElseIf separadoFuncaoRadioButton.Checked Then

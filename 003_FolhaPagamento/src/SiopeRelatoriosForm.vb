@@ -241,19 +241,19 @@ Public Class SiopeRelatoriosForm
                 If Not dataInicialDemissaoTextBox.Text = "" Then
                     ' CDate parses the text by the current culture. The LostFocus checks only let
                     ' a non-empty field through as a 10-character valid date. It is rewritten as
-                    ' yyyy/MM/dd for the query.
-                    s = s & " and a7.dtdemissao >= '" & CDate(dataInicialDemissaoTextBox.Text).ToString("yyyy/MM/dd") & "'"
+                    ' ISO 8601 text for the query, read the same under any date format.
+                    s = s & " and a7.dtdemissao >= '" & CDate(dataInicialDemissaoTextBox.Text).ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture) & "'"
                 End If
                 If Not dataFinalDemissaoTextBox.Text = "" Then
-                    s = s & " and a7.dtdemissao <= '" & CDate(dataFinalDemissaoTextBox.Text).ToString("yyyy/MM/dd") & "'"
+                    s = s & " and a7.dtdemissao <= '" & CDate(dataFinalDemissaoTextBox.Text).ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture) & "'"
                 End If
             End If
 
             If Not dataInicialAdmissaoTextBox.Text = "" Then
-                s = s & " and a7.dtaadmissao >= '" & CDate(dataInicialAdmissaoTextBox.Text).ToString("yyyy/MM/dd") & "'"
+                s = s & " and a7.dtaadmissao >= '" & CDate(dataInicialAdmissaoTextBox.Text).ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture) & "'"
             End If
             If Not dataFinalAdmissaoTextBox.Text = "" Then
-                s = s & " and a7.dtaadmissao <= '" & CDate(dataFinalAdmissaoTextBox.Text).ToString("yyyy/MM/dd") & "'"
+                s = s & " and a7.dtaadmissao <= '" & CDate(dataFinalAdmissaoTextBox.Text).ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture) & "'"
             End If
             '/////////////////////Categoria//////////////////////////
 

@@ -123,7 +123,7 @@ Public Class TempoAnteriorForm
             Exit Sub
         End If
         ' A period may not overlap another one of the same employee.
-        Dim filtro As String = " AND DTINI <= '" & CDate(fimTextBox.Text).ToString("yyyy-MM-dd") & "' AND DTFIM >= '" & CDate(inicioTextBox.Text).ToString("yyyy-MM-dd") & "'"
+        Dim filtro As String = " AND DTINI <= '" & CDate(fimTextBox.Text).ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture) & "' AND DTFIM >= '" & CDate(inicioTextBox.Text).ToString("yyyy-MM-dd'T'00:00:00", System.Globalization.CultureInfo.InvariantCulture) & "'"
         If operacao = OperacaoNet.Alteracao Then filtro &= " AND ID <> " & tempoAtual.Id
         Dim sobrepostos = (New TempoAnteriorBusiness).VerificaTempoAnterior(Codigo, filtro)
         If TypeOf sobrepostos Is List(Of TempoAnterior) AndAlso sobrepostos.Count > 0 Then
