@@ -62,7 +62,7 @@ Public Class CSVBusiness
             Return listCSV
 
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
             Return Nothing
         End Try
     End Function

@@ -248,7 +248,7 @@ proximo:
             Return False
         Catch ex As Exception
             ' After the message the function returns False.
-            MsgBox(ex)
+            MsgBox(ex.Message)
         End Try
     End Function
 
