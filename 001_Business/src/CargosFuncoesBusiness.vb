@@ -72,6 +72,7 @@ Public Class CargosFuncoesBusiness
         Try
             Return banco.Query(Of String)("SELECT DESCRICAO FROM AFPAI06 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes AND CODFUN = @Codigo", New With {Empresa, Firma, Ano, Mes, codigo}).SingleOrDefault
         Catch ex As Exception
+            MsgBox("Erro ao carregar descrição da função!", MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
@@ -116,12 +117,13 @@ Public Class CargosFuncoesBusiness
                                                AND A7.TIPMOVTO        <> 7
                                                AND ((YEAR(A7.DTAADMISSAO) < @Ano) OR ( YEAR (A7.DTAADMISSAO) = @Ano AND MONTH (A7.DTAADMISSAO) <= @Mes ))", New With {Empresa, Firma, Ano, Mes}).SingleOrDefault
         Catch ex As Exception
+            MsgBox("Erro ao buscar vagas providas!", MsgBoxStyle.Critical)
             Return 0
         End Try
     End Function
     Public Function Insert(ByVal cargo As CargosFuncoes) As Boolean
         Try
-            Dim dataAtual As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataAtual As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(cargo)
             parametros.Add("Maquina", My.Computer.Name)
             parametros.Add("Usuario", Usuario)
@@ -149,7 +151,7 @@ Public Class CargosFuncoesBusiness
     End Function
     Public Function Update(ByVal cargo As CargosFuncoes) As Boolean
         Try
-            Dim dataAtual As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataAtual As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(cargo)
             parametros.Add("Maquina", My.Computer.Name)
             parametros.Add("Usuario", Usuario)

@@ -6,7 +6,7 @@ Public Class FaltasBusiness
 
     Public Function List(codigoFuncionario As Integer) As List(Of Faltas)
         Try
-            Return banco.Query(Of Faltas)("select dias from Faltas where CodEmp = @Empresa and ano = @Ano and mes = @Mes and chapa = @Funcionario", New With {.Empresa = [Shared].Empresa, .Ano = [Shared].Ano, .Mes = [Shared].Mes, .Funcionario = codigoFuncionario}).ToList
+            Return banco.Query(Of Faltas)("select dias from Faltas where CodEmp = @Empresa and CodFirma = @Firma and ano = @Ano and mes = @Mes and chapa = @Funcionario", New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Ano = [Shared].Ano, .Mes = [Shared].Mes, .Funcionario = codigoFuncionario}).ToList
         Catch ex As Exception
             MsgBox("Erro ao listar faltas!", MsgBoxStyle.Exclamation, "List")
             Return Nothing
@@ -151,8 +151,8 @@ New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Codigo = codigo
     Public Function VerificaDescontaHoras(codigo As Integer, Tipo As Integer) As List(Of Faltas)
         Try
             Dim ant As List(Of Faltas) = banco.Query(Of Faltas)(
-  "Select INICIO, RETORNO, Horas from Faltas where ((year(INICIO) = @Ano and month(INICIO) = @Mes) OR (YEAR(RETORNO) = @Ano AND MONTH(RETORNO) = @Mes)) AND CHAPA = @Codigo and (Tipofalta = @Tipo)",
-New With {.Ano = [Shared].Ano, .Mes = [Shared].Mes, .Codigo = codigo, .Tipo = Tipo}).ToList
+  "Select INICIO, RETORNO, Horas from Faltas where CODEMP = @Empresa AND CODFIRMA = @Firma AND ((year(INICIO) = @Ano and month(INICIO) = @Mes) OR (YEAR(RETORNO) = @Ano AND MONTH(RETORNO) = @Mes)) AND CHAPA = @Codigo and (Tipofalta = @Tipo)",
+New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Ano = [Shared].Ano, .Mes = [Shared].Mes, .Codigo = codigo, .Tipo = Tipo}).ToList
 
             Return ant
         Catch ex As Exception
@@ -164,7 +164,7 @@ New With {.Ano = [Shared].Ano, .Mes = [Shared].Mes, .Codigo = codigo, .Tipo = Ti
                                                 DataRetorno As String) As List(Of Faltas)
         Try
             Dim ant As List(Of Faltas) = banco.Query(Of Faltas)(
-  "Select INICIO, RETORNO, Horas from Faltas where ((year(INICIO) = " & Year(DataInicio) & " and month(INICIO) = " & Month(DataInicio) & ") OR (YEAR(RETORNO) = " & Year(DataRetorno) & " AND MONTH(RETORNO) = " & Month(DataRetorno) & ")) AND CHAPA = " & codigo & " and (Tipofalta = " & Tipo & ")").ToList
+  "Select INICIO, RETORNO, Horas from Faltas where CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND ((year(INICIO) = " & Year(DataInicio) & " and month(INICIO) = " & Month(DataInicio) & ") OR (YEAR(RETORNO) = " & Year(DataRetorno) & " AND MONTH(RETORNO) = " & Month(DataRetorno) & ")) AND CHAPA = " & codigo & " and (Tipofalta = " & Tipo & ")").ToList
 
             Return ant
         Catch ex As Exception
@@ -175,7 +175,7 @@ New With {.Ano = [Shared].Ano, .Mes = [Shared].Mes, .Codigo = codigo, .Tipo = Ti
     Public Function ContarInicio(ByVal codigo As Integer, ByVal dataInicio As String, ByVal dataRetorno As String) As Integer
         Try
             Dim Count As Integer = banco.Query(Of Integer)(
-                "SELECT COUNT(*) FROM FALTAS WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND CHAPA = @Codigo AND INICIO BETWEEN '" & CDate(dataInicio).ToString("yyyy/MM/dd HH:mm:ss") & "' AND '" & CDate(dataRetorno).ToString("yyyy/MM/dd HH:mm:ss") & "' AND Inicio < '" & CDate(dataRetorno).ToString("yyyy/MM/dd HH:mm:ss") & "'",
+                "SELECT COUNT(*) FROM FALTAS WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND CHAPA = @Codigo AND INICIO BETWEEN '" & CDate(dataInicio).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' AND '" & CDate(dataRetorno).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' AND Inicio < '" & CDate(dataRetorno).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'",
                 New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Codigo = codigo}).SingleOrDefault
 
             Return Count
@@ -188,7 +188,7 @@ New With {.Ano = [Shared].Ano, .Mes = [Shared].Mes, .Codigo = codigo, .Tipo = Ti
     Public Function ContarRetorno(ByVal codigo As Integer, ByVal dataInicio As String, ByVal dataRetorno As String) As Integer
         Try
             Dim Count As Integer = banco.Query(Of Integer)(
-                "SELECT COUNT(*) FROM FALTAS WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND CHAPA = @Codigo AND Retorno BETWEEN '" & CDate(dataInicio).ToString("yyyy/MM/dd HH:mm:ss") & "' AND '" & CDate(dataRetorno).ToString("yyyy/MM/dd HH:mm:ss") & "' AND Retorno > '" & CDate(dataInicio).ToString("yyyy/MM/dd HH:mm:ss") & "' ",
+                "SELECT COUNT(*) FROM FALTAS WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND CHAPA = @Codigo AND Retorno BETWEEN '" & CDate(dataInicio).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' AND '" & CDate(dataRetorno).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' AND Retorno > '" & CDate(dataInicio).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' ",
                 New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Codigo = codigo}).SingleOrDefault
 
             Return Count
@@ -319,7 +319,7 @@ New With {.Ano = [Shared].Ano, .Mes = [Shared].Mes, .Codigo = codigo, .Tipo = Ti
 
     Public Function VerificaFaltas(Codigo As Integer, Digito As Integer, Tipo As Integer, DataInicio As String)
         Try
-            Dim DATAINICIO2 = CDate(DataInicio).ToString("yyyy/MM/dd HH:mm:ss")
+            Dim DATAINICIO2 = CDate(DataInicio).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim Buscar = banco.Query(Of Integer)("SELECT COUNT (*) FROM Faltas WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND CHAPA = @Codigo AND DIGITO = @Digito AND INICIO = '" & DATAINICIO2 & "' AND TIPOFALTA = @Tipo",
                                        New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Codigo = Codigo, .Digito = Digito, .Tipo = Tipo}).SingleOrDefault
 
@@ -332,7 +332,7 @@ New With {.Ano = [Shared].Ano, .Mes = [Shared].Mes, .Codigo = codigo, .Tipo = Ti
 
     Public Function Insert(falta As Faltas) As Boolean
         Try
-            Dim DataHora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim DataHora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             banco.Execute(
                 "INSERT INTO Faltas ( " &
                 "CODEMP, " &
@@ -399,7 +399,7 @@ New With {.Ano = [Shared].Ano, .Mes = [Shared].Mes, .Codigo = codigo, .Tipo = Ti
 
     Public Function Update(falta As Faltas) As Boolean
         Try
-            Dim DataHora = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim DataHora = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             banco.Execute(
                 "UPDATE Faltas SET " &
                 "INICIO = @INICIO, " &

@@ -17,6 +17,7 @@ Public Class MovimentoBusiness
                                      New With {.Empresa = Empresa, .Firma = Firma, .Ano = ano, .Mes = mes, .Movimento = [Shared].Movimento}).FirstOrDefault
             Return encerrado
         Catch ex As Exception
+            MsgBox("Erro ao verificar encerramento da competência!" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
@@ -35,8 +36,8 @@ Public Class MovimentoBusiness
             Dim Movimento As List(Of Movimento) = banco.Query(Of Movimento)("SELECT E.ID,E.ENCERRADO, E.ANO, E.MES, E.MOVTO AS MOVIMENTO, M.DESCRICAO, E.Fechamento, E.Pagamento, E.Trabalhadores,E.Natureza, E.GerouEmpenho AS Empenho " & _
                                        "FROM Movimento E " & _
                                        "LEFT JOIN MovimentoCadastro M ON E.CODEMP = M.CODEMP AND E.CODFIRMA = M.CODFIRMA AND E.ANO = M.ANO AND E.MES = M.MES AND E.MOVTO = M.MOVIMENTO " & _
-                                       "WHERE E.ANO = @Ano AND E.MES = @Mes",
-                                        New With {.Ano = Ano, .Mes = [Shared].Mes}).ToList()
+                                       "WHERE E.CODEMP = @Empresa AND E.CODFIRMA = @Firma AND E.ANO = @Ano AND E.MES = @Mes",
+                                        New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = [Shared].Mes}).ToList()
             Return Movimento
         Catch ex As Exception
             Return Nothing
@@ -48,8 +49,8 @@ Public Class MovimentoBusiness
             Dim Movimento As List(Of Movimento) = banco.Query(Of Movimento)("SELECT E.ID,E.ENCERRADO, E.ANO, E.MES, E.MOVTO AS MOVIMENTO, M.DESCRICAO, E.Fechamento, E.Pagamento, E.Trabalhadores,E.Natureza, E.GerouEmpenho AS Empenho " & _
                                        "FROM Movimento E " & _
                                        "LEFT JOIN MovimentoCadastro M ON E.CODEMP = M.CODEMP AND E.CODFIRMA = M.CODFIRMA AND E.ANO = M.ANO AND E.MES = M.MES AND E.MOVTO = M.MOVIMENTO " & _
-                                       "WHERE E.ANO = " & ano & mes & "",
-                                        New With {.Ano = ano}).ToList()
+                                       "WHERE E.CODEMP = @Empresa AND E.CODFIRMA = @Firma AND E.ANO = " & ano & mes & "",
+                                        New With {.Empresa = Empresa, .Firma = Firma, .Ano = ano}).ToList()
             Return Movimento
         Catch ex As Exception
             Return Nothing
@@ -63,9 +64,9 @@ Public Class MovimentoBusiness
                                          "FROM Movimento E " & _
                                          "LEFT JOIN MovimentoCadastro M ON E.CODEMP = M.CODEMP AND E.CODFIRMA = M.CODFIRMA AND E.ANO = M.ANO AND E.MES = M.MES AND E.MOVTO = M.MOVIMENTO " & _
                                          "INNER JOIN TipoCalculo T ON T.ID = E.IdTipoCalculo " & _
-                                         "WHERE E.CODFIRMA = @Firma AND E.ANO = " & ano & mes & tipoCalculo & "" & _
+                                         "WHERE E.CODEMP = @Empresa AND E.CODFIRMA = @Firma AND E.ANO = " & ano & mes & tipoCalculo & "" & _
                                          "order by ano,mes,MOVTO DESC,IdTipoCalculo",
-                                        New With {.Firma = Firma, .Ano = ano}).ToList()
+                                        New With {.Empresa = Empresa, .Firma = Firma, .Ano = ano}).ToList()
             Return Movimentos
         Catch ex As Exception
             Return Nothing
@@ -221,15 +222,22 @@ Public Class MovimentoBusiness
 
     Function Insert(movimento As Movimento) As Boolean
         Try
-            Dim data As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(movimento)
             parametros.Add("Usuario", Usuario)
             parametros.Add("Maquina", System.Environment.MachineName)
             parametros.Add("DataHora", data)
+            parametros.Add("Empresa", Empresa)
+            parametros.Add("Firma", Firma)
+            parametros.Add("AnoMovimento", Ano)
+            parametros.Add("MesMovimento", [Shared].Mes)
+            parametros.Add("Movto", [Shared].Movimento)
             banco.Execute("INSERT INTO Movimento ( " & _
+                                        "CODEMP, CODFIRMA, ANO, MES, MOVTO, " & _
                                         "PAGAMENTO, FECHAMENTO, NATUREZA, " & _
                                         "USUARIO, MAQUINA, DATAHORA " & _
                                         ") VALUES ( " & _
+                                        "@Empresa, @Firma, @AnoMovimento, @MesMovimento, @Movto, " & _
                                         "@PAGAMENTO, @FECHAMENTO, @NATUREZA, " & _
                                         "@Usuario, @Maquina, @DataHora " & _
                                         ")", parametros)
@@ -242,7 +250,7 @@ Public Class MovimentoBusiness
 
     Function Update(movimento As Movimento, ByVal ID As String, ByVal movime As String, ByVal ano As String, ByVal mes As String) As Boolean
         Try
-            Dim data As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(movimento)
             parametros.Add("Usuario", Usuario)
             parametros.Add("Maquina", System.Environment.MachineName)
@@ -506,9 +514,9 @@ Public Class MovimentoBusiness
 
     Function InsertMovimento(ByVal DataFec As String, ByVal DataPag As String, ByVal Trabalhadores As Integer, ByVal TipoCalculo As Integer, ByVal Diss As Integer) As Boolean
         Try
-            Dim data As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
-            Dim Fechamento As String = CDate(DataFec).ToString("yyyy/MM/dd HH:mm:ss")
-            Dim Pagamento As String = CDate(DataPag).ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+            Dim Fechamento As String = CDate(DataFec).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+            Dim Pagamento As String = CDate(DataPag).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             banco.Execute("INSERT INTO Movimento(CODEMP, CODFIRMA, ANO, MES, ENCERRADO, MOVTO, " & _
                           "FECHAMENTO, PAGAMENTO, TRABALHADORES, NATUREZA, USUARIO, MAQUINA, DATAHORA, IdTipoCalculo, DissidioColetivo) " & _
                            "VALUES ( @Empresa, @Firma, @Ano, @Mes, 'N', @Movimento, " & _
@@ -522,9 +530,9 @@ Public Class MovimentoBusiness
 
     Function UpdateMovimento(ByVal TipoCalculo As Integer, ByVal DataFec As String, ByVal DataPag As String, ByVal Trabalhadores As Integer, ByVal Diss As Integer) As Boolean
         Try
-            Dim data As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
-            Dim Fechamento As String = CDate(DataFec).ToString("yyyy/MM/dd HH:mm:ss")
-            Dim Pagamento As String = CDate(DataPag).ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+            Dim Fechamento As String = CDate(DataFec).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+            Dim Pagamento As String = CDate(DataPag).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             banco.Execute("Update Movimento SET IDTipoCalculo = @TipoCalculo, FECHAMENTO = @Fechamento, Pagamento = @Pagamento, Trabalhadores = @Trabalhadores, " & _
                           "USUARIO = @Usuario, MAQUINA = @Maquina, DATAHORA = @DataHora,DissidioColetivo = @Diss " & _
                           "WHERE codemp = @Empresa AND codfirma = @Firma AND ANO = @Ano AND MES = @Mes AND movto = @Movimento AND IdTipoCalculo is null",
@@ -538,9 +546,9 @@ Public Class MovimentoBusiness
 
     Function UpdateMov(ByVal TipoCalculo As Integer, ByVal DataFec As String, ByVal DataPag As String, ByVal Trabalhadores As Integer, ByVal Diss As Integer) As Boolean
         Try
-            Dim data As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
-            Dim Fechamento As String = CDate(DataFec).ToString("yyyy/MM/dd HH:mm:ss")
-            Dim Pagamento As String = CDate(DataPag).ToString("yyyy/MM/dd HH:mm:ss")
+            Dim data As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+            Dim Fechamento As String = CDate(DataFec).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+            Dim Pagamento As String = CDate(DataPag).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             banco.Execute("Update Movimento SET FECHAMENTO = @Fechamento, Pagamento = @Pagamento, Trabalhadores = @Trabalhadores, " & _
                           "USUARIO = @Usuario, MAQUINA = @Maquina, DATAHORA = @DataHora,DissidioColetivo = @Diss " & _
                           "WHERE codemp = @Empresa AND codfirma = @Firma AND ANO = @Ano AND MES = @Mes AND movto = @Movimento AND IDTipoCalculo = @TipoCalculo",
@@ -605,7 +613,7 @@ Public Class MovimentoBusiness
                                                  New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = [Shared].Mes, .Movimento = [Shared].Movimento}).FirstOrDefault
             Return Movimento
         Catch ex As Exception
-            Return 0
+            Throw
         End Try
     End Function
 

@@ -44,9 +44,9 @@ Public Class MovimentoReaberturaBusiness
     Public Function Insert(movimento As MovimentoReabertura) As Boolean
 
         Try
-            ' The stamp is text in zero-padded year/month/day 24-hour form, so comparing it as
-            ' text also orders it by time.
-            Dim DATAHORA As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            ' The stamp is ISO 8601 text (zero-padded year-month-day, 24-hour), read the same under
+            ' any date format; comparing it as text also orders it by time.
+            Dim DATAHORA As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             ' movimento supplies @IDMovimento, @Motivo and @Data, and the stamp values are added
             ' on top of those.
             Dim parametros As New DynamicParameters(movimento)
@@ -65,14 +65,14 @@ Public Class MovimentoReaberturaBusiness
     Public Function Update(movimento As MovimentoReabertura) As Boolean
 
         Try
-            Dim DATAHORA As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
+            Dim DATAHORA As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(movimento)
             parametros.Add("UsuarioReabertura", Usuario)
             parametros.Add("MaquinaReabertura", Environment.MachineName)
             parametros.Add("DataHoraReabertura", DATAHORA)
-            ' The match is on IDMovimento alone, so every reopening row of that period gets the
-            ' same motive, date and stamp.
-            banco.Execute("Update MovimentoReabertura SET Motivo = @Motivo, Data = @Data, USUARIO = @UsuarioReabertura, MAQUINA = @MaquinaReabertura, DATAHORA = @DataHoraReabertura WHERE IDMovimento = @IDMovimento", parametros)
+            ' The match is on the row's Id within its period, so only that reopening gets the
+            ' new motive, date and stamp.
+            banco.Execute("Update MovimentoReabertura SET Motivo = @Motivo, Data = @Data, USUARIO = @UsuarioReabertura, MAQUINA = @MaquinaReabertura, DATAHORA = @DataHoraReabertura WHERE Id = @Id AND IDMovimento = @IDMovimento", parametros)
             Return True
 
         Catch ex As Exception
@@ -84,7 +84,7 @@ Public Class MovimentoReaberturaBusiness
     Public Function ListMovimentoReabertura() As List(Of MovimentoReabertura)
         Try
 
-            Dim listMovimentos As List(Of MovimentoReabertura) = banco.Query(Of MovimentoReabertura)("SELECT Data,Motivo,Usuario,Maquina,DataHora FROM MovimentoReabertura WHERE DATA BETWEEN '2021-01-01' AND '2021-04-30' ORDER BY Data").ToList
+            Dim listMovimentos As List(Of MovimentoReabertura) = banco.Query(Of MovimentoReabertura)("SELECT Data,Motivo,Usuario,Maquina,DataHora FROM MovimentoReabertura ORDER BY Data").ToList
             Return listMovimentos
 
         Catch ex As Exception
