@@ -15,7 +15,7 @@ Public Class RelatorioFolhaPagamentoBusiness
 
             Return list
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
@@ -123,7 +123,7 @@ Public Class RelatorioFolhaPagamentoBusiness
                                                            New With {[Shared].Empresa, [Shared].Firma, [Shared].Movimento}).ToList()
             Return list
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
@@ -1103,7 +1103,7 @@ Public Class RelatorioFolhaPagamentoBusiness
                 Return list
             End If
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
@@ -1625,17 +1625,17 @@ Public Class RelatorioFolhaPagamentoBusiness
 
     Public Function ValorSalarioBruto(ByVal Codigo As Integer, ByVal Ano As Integer, ByVal Mes As Integer) As Decimal
         Try
-            Dim valor As Decimal = banco.Query(Of Decimal)("SELECT SUM(VALVENDES) FROM AFPAI12 " &
+            Dim valor As Decimal = banco.Query(Of Decimal?)("SELECT SUM(VALVENDES) FROM AFPAI12 " &
                                                            "WHERE CODEMP = @Empresa AND " &
                                                            "CODFIRMA = @Firma and movto = @Movimento AND " &
                                                            "ANO = @Ano AND " &
                                                            "MES= @Mes AND " &
                                                            "CHAPA = @Codigo AND " &
                                                            "CODVENDES < 500",
-                                                           New With {[Shared].Empresa, [Shared].Firma, [Shared].Movimento, Ano, Mes, Codigo}).FirstOrDefault()
+                                                           New With {[Shared].Empresa, [Shared].Firma, [Shared].Movimento, Ano, Mes, Codigo}).FirstOrDefault().GetValueOrDefault()
             Return valor
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
@@ -1896,81 +1896,81 @@ Public Class RelatorioFolhaPagamentoBusiness
 
     Public Function ValorSalarioBruto_DEC(ByVal Codigo As Integer, ByVal Ano As Integer, ByVal Mes As Integer) As Decimal
         Try
-            Dim valor As Decimal = banco.Query(Of Decimal)("SELECT SUM(VALVENDES) FROM AFPAI16 " &
+            Dim valor As Decimal = banco.Query(Of Decimal?)("SELECT SUM(VALVENDES) FROM AFPAI16 " &
                                                            "WHERE CODEMP = @Empresa AND " &
                                                            "CODFIRMA = @Firma and movto = @Movimento AND " &
                                                            "ANO = @Ano AND " &
                                                            "MES= @Mes AND " &
                                                            "CHAPA = @Codigo AND " &
                                                            "CODVENDES < 500",
-                                                           New With {[Shared].Empresa, [Shared].Firma, [Shared].Movimento, Ano, Mes, Codigo}).FirstOrDefault()
+                                                           New With {[Shared].Empresa, [Shared].Firma, [Shared].Movimento, Ano, Mes, Codigo}).FirstOrDefault().GetValueOrDefault()
             Return valor
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
     Public Function ValorSalarioBruto_REC(ByVal Codigo As Integer, ByVal Ano As Integer, ByVal Mes As Integer) As Decimal
         Try
-            Dim valor As Decimal = banco.Query(Of Decimal)("SELECT SUM(VALVENDES) FROM AFPAI20 " &
+            Dim valor As Decimal = banco.Query(Of Decimal?)("SELECT SUM(VALVENDES) FROM AFPAI20 " &
                                                            "WHERE CODEMP = @Empresa AND " &
                                                            "CODFIRMA = @Firma and movto = @Movimento AND " &
                                                            "ANO = @Ano AND " &
                                                            "MES= @Mes AND " &
                                                            "CHAPA = @Codigo AND " &
                                                            "CODVENDES < 500",
-                                                           New With {[Shared].Empresa, [Shared].Firma, [Shared].Movimento, Ano, Mes, Codigo}).FirstOrDefault()
+                                                           New With {[Shared].Empresa, [Shared].Firma, [Shared].Movimento, Ano, Mes, Codigo}).FirstOrDefault().GetValueOrDefault()
             Return valor
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
     Public Function ValorSalarioLiquido(ByVal Codigo As Integer, ByVal Ano As Integer, ByVal Mes As Integer) As Decimal
         Try
-            Dim valor As Decimal = banco.Query(Of Decimal)("SELECT SUM(VALVENDES) FROM AFPAI12 " &
+            Dim valor As Decimal = banco.Query(Of Decimal?)("SELECT SUM(VALVENDES) FROM AFPAI12 " &
                                                            "WHERE CODEMP = @Empresa AND " &
                                                            "CODFIRMA = @Firma and movto = @Movimento AND " &
                                                            "ANO = @Ano AND " &
                                                            "MES= @Mes AND " &
                                                            "CHAPA = @Codigo AND " &
                                                            "CODVENDES >= 500",
-                                                           New With {[Shared].Empresa, [Shared].Firma, [Shared].Movimento, Ano, Mes, Codigo}).FirstOrDefault()
+                                                           New With {[Shared].Empresa, [Shared].Firma, [Shared].Movimento, Ano, Mes, Codigo}).FirstOrDefault().GetValueOrDefault()
             Return valor
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
     Public Function ValorSalarioLiquido_DEC(ByVal Codigo As Integer, ByVal Ano As Integer, ByVal Mes As Integer) As Decimal
         Try
-            Dim valor As Decimal = banco.Query(Of Decimal)("SELECT SUM(VALVENDES) FROM AFPAI16 " &
+            Dim valor As Decimal = banco.Query(Of Decimal?)("SELECT SUM(VALVENDES) FROM AFPAI16 " &
                                                            "WHERE CODEMP = @Empresa AND " &
                                                            "CODFIRMA = @Firma and movto = @Movimento AND " &
                                                            "ANO = @Ano AND " &
                                                            "MES= @Mes AND " &
                                                            "CHAPA = @Codigo AND " &
                                                            "CODVENDES >= 500",
-                                                           New With {[Shared].Empresa, [Shared].Firma, [Shared].Movimento, Ano, Mes, Codigo}).FirstOrDefault()
+                                                           New With {[Shared].Empresa, [Shared].Firma, [Shared].Movimento, Ano, Mes, Codigo}).FirstOrDefault().GetValueOrDefault()
             Return valor
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
     Public Function ValorSalarioLiquido_REC(ByVal Codigo As Integer, ByVal Ano As Integer, ByVal Mes As Integer) As Decimal
         Try
-            Dim valor As Decimal = banco.Query(Of Decimal)("SELECT SUM(VALVENDES) FROM AFPAI20 " &
+            Dim valor As Decimal = banco.Query(Of Decimal?)("SELECT SUM(VALVENDES) FROM AFPAI20 " &
                                                            "WHERE CODEMP = @Empresa AND " &
                                                            "CODFIRMA = @Firma and movto = @Movimento AND " &
                                                            "ANO = @Ano AND " &
                                                            "MES= @Mes AND " &
                                                            "CHAPA = @Codigo AND " &
                                                            "CODVENDES >= 500",
-                                                           New With {[Shared].Empresa, [Shared].Firma, [Shared].Movimento, Ano, Mes, Codigo}).FirstOrDefault()
+                                                           New With {[Shared].Empresa, [Shared].Firma, [Shared].Movimento, Ano, Mes, Codigo}).FirstOrDefault().GetValueOrDefault()
             Return valor
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 End Class
