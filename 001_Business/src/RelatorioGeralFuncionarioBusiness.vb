@@ -280,7 +280,7 @@ Public Class RelatorioGeralFuncionarioBusiness
                 .ano = [Shared].Ano
                 }).ToList()
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
@@ -1061,6 +1061,7 @@ Public Class RelatorioGeralFuncionarioBusiness
                           WHEN '09' THEN '09 - Educação superior completa'
                           WHEN '10' THEN '10 - Mestrado completo'
                           WHEN '11' THEN '11 - Doutorado completo'
+                          WHEN '12' THEN '12 - Ensino Tecnico'
                           WHEN '13' THEN '13 - Pós-Doutorado'
                           WHEN '14' THEN '14 - Especialização'
                           ELSE ''
@@ -1351,8 +1352,8 @@ Public Class RelatorioGeralFuncionarioBusiness
     FROM LotacaoAGP LH
     WHERE LH.CODEMP = @Empresa
       AND LH.CODFIRMA = @Firma
-      AND LH.DtLotacao >= DATEFROMPARTS(@Ano, 1, 1)
-      AND LH.DtLotacao < DATEFROMPARTS(@Ano + 1, 1, 1)
+      AND (CASE WHEN LH.TPREGISTRO = 1 THEN LH.DtLotacao ELSE LH.DtHistorico END) >= DATEFROMPARTS(@Ano, 1, 1)
+      AND (CASE WHEN LH.TPREGISTRO = 1 THEN LH.DtLotacao ELSE LH.DtHistorico END) < DATEFROMPARTS(@Ano + 1, 1, 1)
 ),
 
 FuncionariosComissao AS (
