@@ -13,7 +13,8 @@ Public Class RelatorioIRRFBusiness
 
             Return retorno
         Catch ex As Exception
-            Return Nothing
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Return New List(Of RelatorioIRRF)
         End Try
     End Function
 
@@ -28,7 +29,8 @@ Public Class RelatorioIRRFBusiness
 
             Return retorno
         Catch ex As Exception
-            Return Nothing
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Return New List(Of RelatorioIRRF)
         End Try
     End Function
     Public Function VerificaTodosFuncionario13Mensal(sqlano As String, Sql As String)
@@ -42,7 +44,8 @@ Public Class RelatorioIRRFBusiness
 
             Return retorno
         Catch ex As Exception
-            Return Nothing
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Return New List(Of RelatorioIRRF)
         End Try
     End Function
     Public Function VerificaTodosFuncionarioRec(sqlano As String, Sql As String)
@@ -56,7 +59,8 @@ Public Class RelatorioIRRFBusiness
 
             Return retorno
         Catch ex As Exception
-            Return Nothing
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Return New List(Of RelatorioIRRF)
         End Try
     End Function
 
@@ -75,7 +79,7 @@ Public Class RelatorioIRRFBusiness
 
             Return retorno
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
@@ -140,7 +144,7 @@ Public Class RelatorioIRRFBusiness
                                                                    "A.MOVTO = @Movimento ORDER BY A.CODVENDES", New With {Key .Empresa = [Shared].Empresa, Key .Firma = [Shared].Firma, Key .Ano = Ano, Key .Mes = Mes, Key .Movimento = [Shared].Movimento, Key .codigo = codigo}).ToList()
             Return retorno
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
@@ -215,7 +219,7 @@ Public Class RelatorioIRRFBusiness
                                       New With {Key .empresa = [Shared].Empresa, Key .firma = [Shared].Firma, Key .ano = Ano, Key .mes = Mes, Key .codigo = codigo, Key .movimento = [Shared].Movimento}).FirstOrDefault()
             Return retorno
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
