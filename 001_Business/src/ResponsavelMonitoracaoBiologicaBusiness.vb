@@ -14,7 +14,7 @@ Public Class ResponsavelMonitoracaoBiologicaBusiness
     Public Function VerificaTabelaMonitoracaoBiologica() As Boolean
         Try
             Dim result = banco.Query(Of Integer)("SELECT COUNT(*) FROM MonitoracaoBiologica").FirstOrDefault
-            Return If(result <> Nothing, True, False)
+            Return True
         Catch ex As Exception
             Return False
         End Try
@@ -50,7 +50,7 @@ Public Class ResponsavelMonitoracaoBiologicaBusiness
 #Region "GetLast"
     Public Function GetLast() As ResponsavelMonitoracaoBiologica
         Try
-            Dim resp = banco.Query(Of ResponsavelMonitoracaoBiologica)("SELECT ID, IDServicoSaude, IDProfissionalSaude, DATAINICIO, DATAFIM FROM MonitoracaoBiologica WHERE DELETADO IS NULL").FirstOrDefault
+            Dim resp = banco.Query(Of ResponsavelMonitoracaoBiologica)("SELECT ID, IDServicoSaude, IDProfissionalSaude, DATAINICIO, DATAFIM FROM MonitoracaoBiologica WHERE DELETADO IS NULL ORDER BY ID DESC").FirstOrDefault
             Return resp
         Catch ex As Exception
             Return Nothing
@@ -152,7 +152,7 @@ Public Class ResponsavelMonitoracaoBiologicaBusiness
                                                    Usuario = @Usuario,
                                                    Maquina = @Maquina,
                                                    Datahora = @Datahora
-                                                   WHERE IDServicoSaude = @IDServicoSaude", parametros)
+                                                   WHERE ID = @ID AND IDServicoSaude = @IDServicoSaude", parametros)
             Return True
         Catch ex As Exception
             Return False
