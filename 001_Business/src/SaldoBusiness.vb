@@ -47,7 +47,7 @@ Public Class SaldoBusiness
                                                               .natureza = natureza}).FirstOrDefault
             Return x
         Catch ex As Exception
-            Return Nothing
+            Throw
         End Try
     End Function
 
