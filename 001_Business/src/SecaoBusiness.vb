@@ -35,7 +35,7 @@ Public Class SecaoBusiness
 
             Return result.ToList()
         Catch ex As Exception
-
+            MsgBox("Erro ao carregar registro!", MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
@@ -45,10 +45,10 @@ Public Class SecaoBusiness
                 New With {.EMPRESA = EMPRESA, .FIRMA = FIRMA, .ANO = ANO, .MES = MES, .CODIGO = codigo})
 
             ' SingleOrDefault gives Nothing when no row matches. If more than one row matches it
-            ' throws, and that path returns an empty string.
+            ' throws, and that path shows a message and returns an empty string.
             Return result.SingleOrDefault
         Catch ex As Exception
-
+            MsgBox("Erro ao carregar registro!", MsgBoxStyle.Critical)
             Return ""
         End Try
     End Function
@@ -60,7 +60,7 @@ Public Class SecaoBusiness
             ' Same result rules as GetSingle, but for the year and month passed in.
             Return result.SingleOrDefault
         Catch ex As Exception
-
+            MsgBox("Erro ao carregar registro!", MsgBoxStyle.Critical)
             Return ""
         End Try
     End Function
@@ -192,14 +192,14 @@ Public Class SecaoBusiness
     End Function
     Public Function VerificaSecao(ByVal codigo As Integer) As Integer
         Try
-            ' Returns the count of matching rows. On a database error it returns 0, which looks
-            ' the same as "not found".
+            ' Returns the count of matching rows. On a database error it shows a message and
+            ' returns 0.
             Dim result = banco.Query(Of Integer)("SELECT COUNT(*) FROM AFPAI35 WHERE CODEMP = @EMPRESA AND CODFIRMA = @FIRMA AND ANO = @ANO AND MES = @MES AND SECAO = @CODIGO",
             New With {.EMPRESA = EMPRESA, .FIRMA = FIRMA, .ANO = ANO, .MES = MES, .CODIGO = codigo})
 
             Return result.SingleOrDefault
         Catch ex As Exception
-
+            MsgBox("Erro ao carregar registro!", MsgBoxStyle.Critical)
             Return 0
         End Try
     End Function
@@ -208,7 +208,7 @@ Public Class SecaoBusiness
             Dim result = banco.Query(Of Secao)("SELECT SECAO AS CODIGO, DESCRICAO FROM AFPAI35 WHERE CODEMP = @EMPRESA AND CODFIRMA = @FIRMA AND ANO = @ANO AND MES = @MES and SECAO = @CODIGO  ",
                 New With {.EMPRESA = EMPRESA, .FIRMA = FIRMA, .ANO = ANO, .MES = MES, .CODIGO = codigo})
 
-            ' Unlike the lookups above, errors here show a message box and return Nothing.
+            ' Errors here show a message box and return Nothing.
             Return result.FirstOrDefault
         Catch ex As Exception
             MsgBox("Erro ao carregar registro!", MsgBoxStyle.Critical)
