@@ -69,7 +69,8 @@ Public Class SecretariaBusiness
             Dim parametros As New DynamicParameters(secretaria)
             parametros.Add("USUARIOATUAL", [Shared].Usuario)
             ' Any exception becomes False, so the caller cannot tell why the insert failed.
-            banco.Execute("INSERT INTO SECRETARIA(CODEMP,CODFIRMA,ANO,MES,SECRETARIA,DESCRICAO,USUARIO,MAQUINA,DATAHORA)VALUES(" & [Shared].Empresa & "," & [Shared].Firma & "," & [Shared].Ano & "," & [Shared].Mes & ",@CODIGO,@DESCRICAO,@USUARIOATUAL,'" & Environment.MachineName & "','" & Now & "')", parametros)
+            parametros.Add("DATAHORAATUAL", Now)
+            banco.Execute("INSERT INTO SECRETARIA(CODEMP,CODFIRMA,ANO,MES,SECRETARIA,DESCRICAO,USUARIO,MAQUINA,DATAHORA)VALUES(" & [Shared].Empresa & "," & [Shared].Firma & "," & [Shared].Ano & "," & [Shared].Mes & ",@CODIGO,@DESCRICAO,@USUARIOATUAL,'" & Environment.MachineName & "',@DATAHORAATUAL)", parametros)
             Return True
         Catch ex As Exception
             Return False
@@ -81,7 +82,8 @@ Public Class SecretariaBusiness
             parametros.Add("USUARIOATUAL", [Shared].Usuario)
             ' Changes only the description and the audit columns; the code is the key and stays as
             ' it is.
-            banco.Execute("UPDATE SECRETARIA SET DESCRICAO = @DESCRICAO, USUARIO = @USUARIOATUAL, MAQUINA = '" & Environment.MachineName & "', DATAHORA = '" & Now & "' WHERE codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and ano = " & [Shared].Ano & " and mes = " & [Shared].Mes & " and Secretaria = @Codigo", parametros)
+            parametros.Add("DATAHORAATUAL", Now)
+            banco.Execute("UPDATE SECRETARIA SET DESCRICAO = @DESCRICAO, USUARIO = @USUARIOATUAL, MAQUINA = '" & Environment.MachineName & "', DATAHORA = @DATAHORAATUAL WHERE codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and ano = " & [Shared].Ano & " and mes = " & [Shared].Mes & " and Secretaria = @Codigo", parametros)
             Return True
         Catch ex As Exception
             Return False
