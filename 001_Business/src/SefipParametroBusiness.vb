@@ -36,7 +36,7 @@ Public Class SefipParametroBusiness
             Dim DataHoraAtual As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
             Dim parametros As New DynamicParameters(sefip)
             parametros.Add("usuarioatual", [Shared].Usuario)
-            banco.Execute("INSERT INTO sefip_param ( reajuste, reajuste_rpps, reajuste_fgts, usuario, maquina, datahora ) VALUES ( @reajuste, @reajuste_rpps, @reajuste_fgts, @usuarioatual, '" & Environment.MachineName & "', '" & DataHoraAtual & "' )", parametros)
+            banco.Execute("INSERT INTO sefip_param ( reajuste, reajuste_rpps, reajuste_fgts, usuario, maquina, datahora ) VALUES ( @reajuste, @ReajusteRPPS, @ReajusteFGTS, @usuarioatual, '" & Environment.MachineName & "', '" & DataHoraAtual & "' )", parametros)
             Return True
         Catch ex As Exception
             Return False
