@@ -17,6 +17,7 @@ Public Class SindicatoBusiness
             ' by name.
             Return banco.Query(Of Sindicato)(sSql, New With {[Shared].Empresa, [Shared].Firma, codigo}).FirstOrDefault
         Catch ex As Exception
+            MsgBox("Erro ao carregar registro!", MsgBoxStyle.Information)
             Return Nothing
         End Try
     End Function
