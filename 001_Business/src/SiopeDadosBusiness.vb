@@ -7,6 +7,7 @@ Public Class SiopeDadosBusiness
         Try
             Return banco.Query(Of SiopeDados)("SELECT NivelMedioSuperior, Pedagogia, CursoTecnico, NotorioSaber, ComplementacaoPedagogica, OutrosLDB, ServicoPsicologia, ServicoSocial, Outros FROM AFPAI07 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes AND CHAPA = @Codigo", New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Ano = [Shared].Ano, .Mes = [Shared].Mes, .Codigo = codigo}).FirstOrDefault()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
@@ -37,8 +38,9 @@ Public Class SiopeDadosBusiness
 
     Public Function BuscaAnoMovimento() As Integer
         Try
-            Return banco.Query(Of Integer)("SELECT Max(Ano) FROM Movimento where CodEmp = @Empresa and CodFirma = @Firma", New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma}).FirstOrDefault()
+            Return banco.Query(Of Integer?)("SELECT Max(Ano) FROM Movimento where CodEmp = @Empresa and CodFirma = @Firma", New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma}).FirstOrDefault().GetValueOrDefault()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
             Return Nothing
         End Try
     End Function
