@@ -222,6 +222,7 @@ Public Class TempoAnteriorBusiness
                                                                         " ) AS TB GROUP BY TB.CHAPA").FirstOrDefault()
             Return values
         Catch ex As Exception
+            MsgBox("Erro ao listar Tempo Anterior!", vbCritical, "List")
             Return Nothing
         End Try
     End Function
