@@ -111,7 +111,8 @@ Public Class TomadorObraMovimentoBusiness
 
             Return Resultado
         Catch ex As Exception
-            Return Nothing
+            MsgBox("Erro ao listar movimentos!", MsgBoxStyle.Critical)
+            Return New List(Of TomadorObraMovimento)
         End Try
     End Function
     ''' <summary>
