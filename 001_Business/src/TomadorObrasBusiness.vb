@@ -16,13 +16,13 @@ Public Class TomadorObrasBusiness : Inherits Connection
     ''' <returns>Retorna verdadeiro se a tabela existir </returns>
     ''' <remarks></remarks>
     Public Function VerificaTabelaTomadorObra() As Boolean
-        ' Returns true only when the count query succeeds and finds at least one row. A table that
-        ' exists but is empty also gives false, as does any error.
+        ' Returns true when the count query succeeds, even if the table is empty. Any error gives
+        ' false.
         Try
             'Executa a query de verificação
             Dim SQL As Integer = banco.Query(Of Integer)("SELECT COUNT(*) FROM TomadorObra").FirstOrDefault
-            'Retorna verdadeiro se o SQL for diferente de zero
-            Return (SQL <> 0)
+            'Retorna verdadeiro se a consulta for executada com sucesso
+            Return True
         Catch ex As Exception
             'Caso aconteça algum erro retorna falso
             Return False
