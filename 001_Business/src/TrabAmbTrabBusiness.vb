@@ -54,7 +54,7 @@ Public Class TrabAmbTrabBusiness
                 "SELECT ID, CHAPA AS Codigo, IDAmbienteTrabalho, DescricaoAtividades, Data, " &
                 "CONVERT ( VARCHAR (10), IDAmbienteTrabalho ) + ' - ' + DescricaoAtividades AS Descricao " &
                 "FROM TrabalhadorAmbienteTrabalho " &
-                "WHERE CHAPA = @CODIGO AND DELETADO IS NULL",
+                "WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = @CODIGO AND DELETADO IS NULL",
                 New With {.CODIGO = codigo}
             ).ToList()
             Return lista
