@@ -11,7 +11,8 @@ Public Class TrabalhadorBeneficioPrevBusiness
 			Dim lista = Me.banco.Query(Of TrabalhadorBeneficioPrevidenciario)("SELECT ID, CHAPA AS Codigo, TipoBeneficio, NumeroBeneficio, NomePensionista, DataNascimento, QualificacaoPensionista, TipoDocumentoPessoal, NumeroDocumentoPessoal, IDAFPAI99, CessacaoBeneficio, TipoPensaoMorte, DataObitoInstituidor, MatriculaOrigem, CnpjOrigem, Paridade,PensaoJudicial FROM TrabalhadorBeneficioPrevidenciario WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND CHAPA = @Codigo AND ID = " & ID & " AND (DELETADO = 0 OR DELETADO IS NULL)", New With {.Codigo = codigo}).ToList()
 			Return lista
 		Catch ex As Exception
-			Return Nothing
+			MsgBox("Erro Ao Carregar" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
+			Return New List(Of TrabalhadorBeneficioPrevidenciario)
 		End Try
 	End Function
 
@@ -24,7 +25,8 @@ Public Class TrabalhadorBeneficioPrevBusiness
 			Dim list = Me.banco.Query(Of TrabalhadorBeneficioPrevidenciario)(String.Format("SELECT T.ID, T.CHAPA AS Codigo, A9.NOME, T.TipoBeneficio, T.TipoBeneficio + ' - ' + T25.Descricao AS TipoBeneficioDescricao, T.NumeroBeneficio, T.NomePensionista, T.DataNascimento, T.QualificacaoPensionista, T.TipoDocumentoPessoal, T.NumeroDocumentoPessoal, T.IDAFPAI99, CONVERT ( VARCHAR (10), T.CessacaoBeneficio ) + ' - ' + T26.Descricao AS CessacaoBeneficioDescricao, T.TipoPensaoMorte, T.DataObitoInstituidor, T.MatriculaOrigem, T.CnpjOrigem, T.Paridade, CASE T.Paridade WHEN 1 THEN 'Sim' WHEN 0 THEN 'Não' END AS ParidadeDescricao " & "FROM TrabalhadorBeneficioPrevidenciario T " & "INNER JOIN AFPAI09 A9 ON A9.CODEMP = T.CODEMP AND A9.CODFIRMA = T.CODFIRMA AND A9.CHAPA = T.CHAPA " & "INNER JOIN [FolhaAuxiliar].[dbo].Tabela25 T25 ON T25.Codigo = T.TipoBeneficio " & "LEFT JOIN [FolhaAuxiliar].[dbo].Tabela26 T26 ON T26.Codigo = T.CessacaoBeneficio " & "WHERE T.CODEMP = {0} AND T.CODFIRMA = {1} AND ( T.DELETADO = 0 OR T.DELETADO IS NULL ) " & "ORDER BY T.CHAPA", [Shared].Empresa, [Shared].Firma)).ToList()
 			Return list
 		Catch ex As Exception
-			Return Nothing
+			MsgBox("Erro Ao Carregar" & vbCrLf & ex.Message, MsgBoxStyle.Critical)
+			Return New List(Of TrabalhadorBeneficioPrevidenciario)
 		End Try
 	End Function
 
