@@ -18,7 +18,7 @@ Public Class TrabalhadorJornadaBusiness
         End Try
     End Function
     ''' <summary>
-    ''' The key is (CODEMP, CODFIRMA, CHAPA) and does not include ANO or MES. Any failure
+    ''' The key is (CODEMP, CODFIRMA, ANO, MES, CHAPA). Any failure
     ''' returns False, including a table that already exists.
     ''' </summary>
     Function CreateTableProfissional() As Boolean
@@ -29,14 +29,14 @@ Public Class TrabalhadorJornadaBusiness
                           "CODFIRMA INT NOT NULL, " & _
                           "ANO INT NOT NULL, " & _
                           "MES INT NOT NULL, " & _
-                          "CHAPA INT NOT NULL IDENTITY (1, 1), " & _
+                          "CHAPA INT NOT NULL, " & _
                           "IDJORNADA INT NOT NULL, " & _
                           "CARTAOPONTO BIT, " & _
                           "HORARIOTRABALHO BIT, " & _
                           "DELETADO BIT, " & _
                           "MAQUINA VARCHAR (50) NOT NULL, " & _
                           "USUARIO VARCHAR (50) NOT NULL, " & _
-                          "DATAHORA datetime PRIMARY KEY (CODEMP, CODFIRMA, CHAPA))")
+                          "DATAHORA datetime PRIMARY KEY (CODEMP, CODFIRMA, ANO, MES, CHAPA))")
             Return True
         Catch ex As Exception
             Return False
