@@ -23,7 +23,7 @@ Public Class TrabalhadorReintegracaoBusiness
     ''' </summary>
     Public Function CreateTableTrabalhadorReintegracao() As Boolean
         Try
-            banco.Execute("CREATE TABLE TrabalhadorReintegracao ( ID INT NOT NULL IDENTITY (1, 1), CODEMP INT, CODFIRMA INT, Trabalhador bigint, TpReint nvarchar (1), NrProcJud nvarchar (20), NrLeiAnistia nvarchar (13), IndPagtoJuizo nvarchar (1), DELETADO BIT, MAQUINA VARCHAR (50) NOT NULL, USUARIO VARCHAR (50) NOT NULL, DATAHORA datetime PRIMARY KEY (ID))")
+            banco.Execute("CREATE TABLE TrabalhadorReintegracao ( ID INT NOT NULL IDENTITY (1, 1), CODEMP INT, CODFIRMA INT, Trabalhador bigint, TpReint nvarchar (1), NrProcJud nvarchar (20), NrLeiAnistia nvarchar (13), IndPagtoJuizo nvarchar (1), DataReintegracao datetime, DELETADO BIT, MAQUINA VARCHAR (50) NOT NULL, USUARIO VARCHAR (50) NOT NULL, DATAHORA datetime PRIMARY KEY (ID))")
             Return True
         Catch ex As Exception
             Return False
@@ -35,7 +35,7 @@ Public Class TrabalhadorReintegracaoBusiness
     ''' </summary>
     Public Function GetLast(ByVal codigo As Integer) As TrabalhadorReintegracao
         Try
-            Dim resultado = banco.Query(Of TrabalhadorReintegracao)("SELECT ID, Trabalhador AS Codigo, TpReint, NrProcJud, NrLeiAnistia, IndPagtoJuizo, DataReintegracao FROM TrabalhadorReintegracao WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND Trabalhador = @Codigo AND DELETADO IS NULL ORDER BY Trabalhador DESC", _
+            Dim resultado = banco.Query(Of TrabalhadorReintegracao)("SELECT ID, Trabalhador AS Codigo, TpReint, NrProcJud, NrLeiAnistia, IndPagtoJuizo, DataReintegracao FROM TrabalhadorReintegracao WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND Trabalhador = @Codigo AND DELETADO IS NULL ORDER BY ID DESC", _
                                          New With {.empresa = Empresa, .firma = Firma, .codigo = codigo}).FirstOrDefault
             Return resultado
         Catch ex As Exception
