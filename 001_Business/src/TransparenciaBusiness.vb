@@ -122,6 +122,7 @@ Public Class TransparenciaBusiness
                 Dim sql As String = "SELECT DISTINCT A16.CHAPA AS CODIGO, A16.Codfirma AS Firma, A16.CODVENDES AS Item, A3.desres AS Descricao, A16.HVENDES AS Horas, A16.VALVENDES AS Valor, A16.ANO, A16.MES, A3.CODTAB FROM AFPAI16 AS A16 INNER JOIN AFPAI03 A3 ON A3.CODEMP = A16.CODEMP AND A3.CODFIRMA = A16.CODFIRMA AND A3.ANO = A16.ANO AND A3.MES = A16.MES AND A3.CODVENDES = A16.CODVENDES WHERE A16.CODEMP = @Empresa AND A16.CODFIRMA = @Firma AND A16.ANO = @Ano AND A16.MES = @Mes AND A16.CHAPA = @Codigo AND A16.movto = @Movimento AND A16.CODVENDES IN ("
 
                 Dim teste As List(Of Transparencia) = contarTodos.Where(Function(x) x.Codigo = codigo).ToList
+                If teste.Count = 0 Then Return New List(Of ConsultaCalculo)
 
                 For i = 0 To teste.Count - 1
 
@@ -174,6 +175,7 @@ Public Class TransparenciaBusiness
 
                 Dim teste As List(Of Transparencia) = Nothing
                 teste = contarTodos.Where(Function(x) x.Codigo = codigo).ToList
+                If teste.Count = 0 Then Return New List(Of ConsultaCalculo)
 
                 For i = 0 To teste.Count - 1
 
