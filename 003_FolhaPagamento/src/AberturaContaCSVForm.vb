@@ -361,9 +361,10 @@ Public Class AberturaContaCSVForm
             End If
             ' The file is written only after every line is built. An exception in the loop leaves
             ' no new file.
-            Dim xlsw As New System.IO.StreamWriter(caminho)
-            xlsw.Write(sb)
-            xlsw.Close()
+            Using xlsw As New System.IO.StreamWriter(caminho)
+                xlsw.Write(sb)
+                xlsw.Close()
+            End Using
 
             ' The report is shown only if at least one employee had something missing. Otherwise
             ' only a message box appears.
