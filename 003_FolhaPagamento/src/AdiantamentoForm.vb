@@ -18,6 +18,7 @@ Public Class AdiantamentoForm
     Dim tipoCalculo As Integer
     Dim itemAdiantamento As Integer
     Dim itemAdiantamentoDescricao As String
+    Dim metadeVencimento As Boolean
 #End Region
 
 #Region "Construtor"
@@ -111,6 +112,10 @@ Public Class AdiantamentoForm
             Return adiantamentoList
 
         Catch ex As Exception
+            Me.Enabled = True
+            Me.Cursor = Cursors.Arrow
+            DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False, True)
+            MsgBox(ex.Message, vbCritical)
             Return Nothing
         End Try
     End Function
@@ -124,6 +129,7 @@ Public Class AdiantamentoForm
             ' Cleared so that switching between net-pay and half-earnings modes replaces the rows
             ' instead of appending to them.
             adiantamentoList.Clear()
+            metadeVencimento = False
 
             result = New AdiantamentoBusiness().VerificaAdiantamento()
             If result > 0 Then
@@ -148,7 +154,7 @@ Public Class AdiantamentoForm
                 Next
                 adiantamentoGridControl.DataSource = adiantamentoList
                 ' The click handlers disable the other mode while loading, because DoEvents lets
-                ' clicks through; it is re-enabled only after the list is complete.
+                ' clicks through; it is re-enabled once loading ends.
                 vencimentoRadioButton.Enabled = True
 
                 adiantamentoProgressBar.EditValue = 0
@@ -157,7 +163,12 @@ Public Class AdiantamentoForm
 
             Return adiantamentoList
         Catch ex As Exception
+            adiantamentoList.Clear()
+            adiantamentoProgressBar.EditValue = 0
+            MsgBox(ex.Message, vbCritical)
             Return Nothing
+        Finally
+            vencimentoRadioButton.Enabled = True
         End Try
     End Function
 
@@ -168,6 +179,7 @@ Public Class AdiantamentoForm
             Dim funcionario As Object
 
             adiantamentoList.Clear()
+            metadeVencimento = True
 
             result = New AdiantamentoBusiness().VerificaAdiantamento()
             If result > 0 Then
@@ -214,7 +226,12 @@ Public Class AdiantamentoForm
 
             Return adiantamentoList
         Catch ex As Exception
+            adiantamentoList.Clear()
+            adiantamentoProgressBar.EditValue = 0
+            MsgBox(ex.Message, vbCritical)
             Return Nothing
+        Finally
+            liquidoRadioButton.Enabled = True
         End Try
     End Function
 
@@ -229,14 +246,15 @@ Public Class AdiantamentoForm
         Dim Nome = adiantamentoGridView.GetFocusedRowCellValue("Nome")
         Dim ValorAdiantado = adiantamentoGridView.GetFocusedRowCellValue("ValorAdiantado")
 
-        ' A click toggles the row. NÃO becomes SIM with the full net pay as the advance, and SIM
+        ' A click toggles the row. NÃO becomes SIM with the full net pay as the advance (half the
+        ' earnings in half-earnings mode), and SIM
         ' becomes NÃO with the value cleared.
         If adiantamento = "NÃO" Then
             ' The row is found in the list by Codigo, not by row handle, because the grid may be
             ' bound to a sorted query whose order differs from the list.
             Dim iAdiantamento = adiantamentoList.FindIndex(Function(x) x.Codigo = Codigo And x.Adianta = "NÃO")
             adiantamentoList(iAdiantamento).Adianta = "SIM"
-            adiantamentoList(iAdiantamento).ValorAdiantado = liquido
+            adiantamentoList(iAdiantamento).ValorAdiantado = IIf(metadeVencimento, Format(liquido / 2, "#,###.00"), liquido)
 
             If liquido Then
             End If
@@ -346,7 +364,7 @@ Public Class AdiantamentoForm
     End Sub
 
     Private Sub confirmaButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles confirmaButton.Click
-        Dim largeValue As Integer = 0
+        Dim largeValue As Decimal = 0
         Dim adiantamentoItem As Object
         Dim itemSalario As String = ""
         If MsgBox("Confirma o adiantamento salarial para o(s) funcionário(s) selecionado(s)?", vbYesNo + vbQuestion) = vbYes Then
@@ -370,8 +388,7 @@ Public Class AdiantamentoForm
                         Dim adiantamento = item.ValorAdiantado
                         Dim insert = New AdiantamentoBusiness().InsertAdiantamento(item.Nome, item.Codigo, item.Digito, itemAdiantamento, item.ValorAdiantado, itemAdiantamentoDescricao)
                         Dim insertLancamento = New LancamentoMensalBusiness().InsertAdiantamento(item.Nome, item.Codigo, item.Digito, itemAdiantamento, item.ValorAdiantado)
-                        ' largeValue is an Integer, so each addition rounds the running total to
-                        ' whole units, and the reported total has no cents.
+                        ' largeValue is a Decimal, so the running total keeps the cents.
                         largeValue = largeValue + adiantamento
                         adiantamento = 0
                     End If
