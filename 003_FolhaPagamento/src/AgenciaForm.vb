@@ -34,6 +34,8 @@ Public Class AgenciaForm
             End If
         Else
             bancoComboBox.SelectedIndex = -1
+            codigoBancoTextBox.Clear()
+            descricaoTextBox.Clear()
             codigoTextBox.Clear()
             nomeAgenciaTextBox.Clear()
             agenciaTextBox.Clear()
