@@ -160,6 +160,7 @@ Public Class AmbienteTrabalhoForm
                 Exit Sub
             End If
             retorno = New Business.AmbienteTrabalhoBusiness().Insert(ambiente)
+            If retorno Then Carregar(New Business.AmbienteTrabalhoBusiness().GetAmbiente(ambiente.Codigo))
         Else 'ALTERAÇÃO
             retorno = New Business.AmbienteTrabalhoBusiness().Update(ambiente)
         End If
@@ -193,6 +194,10 @@ Public Class AmbienteTrabalhoForm
     End Function
 
     Private Sub excluirButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles excluirButton.Click
+        If codigoTextBox.Text = "" Then
+            MsgBox("Registro não encontrado para exclusão!", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
         If MsgBox("Tem certeza que deseja excluir o registro?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
             ' Delete receives an object built from the screen fields, including the stored ID.
             ' Afterwards the last remaining record is shown.
@@ -232,6 +237,7 @@ Public Class AmbienteTrabalhoForm
             ambiente = New Business.AmbienteTrabalhoBusiness().GetAmbiente(CInt(pBusca.Codigo))
             Carregar(ambiente)
         End If
+        pBusca.Dispose()
 
     End Sub
 
