@@ -22,6 +22,7 @@ Partial Class ArquivoRetornoBancoForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ArquivoRetornoBancoForm))
         Me.Button2 = New System.Windows.Forms.Button()
         Me.Button1 = New System.Windows.Forms.Button()
@@ -31,7 +32,7 @@ Partial Class ArquivoRetornoBancoForm
         Me.principalPanel = New System.Windows.Forms.Panel()
         Me.retornoBancoProgressBar = New DevExpress.XtraEditors.ProgressBarControl()
         Me.retornoGridControl = New DevExpress.XtraGrid.GridControl()
-        Me.ArquivoRetornoBancoBindingSource = New System.Windows.Forms.BindingSource()
+        Me.ArquivoRetornoBancoBindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me.retornoGridView = New DevExpress.XtraGrid.Views.Grid.GridView()
         Me.colNome = New DevExpress.XtraGrid.Columns.GridColumn()
         Me.colValorPagamento = New DevExpress.XtraGrid.Columns.GridColumn()
