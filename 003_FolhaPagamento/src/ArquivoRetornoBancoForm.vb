@@ -28,9 +28,9 @@ Public Class ArquivoRetornoBancoForm
 
     Private Sub consultarButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles consultarButton.Click
 
-        retornoBancoList.Clear()
         OpenFileDialog1.Filter = "Arquivos de texto (*.ret;*.ret)|*.ret;*.ret|Todos os Arquivos|*.*;*.*"
         If OpenFileDialog1.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+            retornoBancoList.Clear()
             Dim RegistroHeaderOLD, RegistroCLOUD As String
             RegistroHeaderOLD = ""
             RegistroCLOUD = ""
@@ -41,9 +41,9 @@ Public Class ArquivoRetornoBancoForm
                 ' The file is read once in full here only to size the progress bar.
                 retornoBancoProgressBar.Properties.Maximum = IO.File.ReadAllLines(arquivo).Length
                 ' Encoding.Default is the system ANSI code page.
-                Dim objReader As New System.IO.StreamReader(arquivo, System.Text.Encoding.Default)
+                Using objReader As New System.IO.StreamReader(arquivo, System.Text.Encoding.Default)
                 Dim linha = objReader.ReadLine
-                While Not objReader.EndOfStream
+                While linha IsNot Nothing
 
                     ' Only records with "A" at offset 13 are read; any line shorter than 14
                     ' characters throws here.
@@ -65,12 +65,8 @@ Public Class ArquivoRetornoBancoForm
                     retornoBancoProgressBar.EditValue += 1
                     linha = objReader.ReadLine
                 End While
-                ' The last line read ends the loop without being counted, so this brings the bar
-                ' to Maximum.
-                If retornoBancoProgressBar.Properties.Maximum > 0 Then
-                    retornoBancoProgressBar.EditValue += 1
-                End If
                 objReader.Close()
+                End Using
 
                 '/// Atualiza grid.
                 retornoGridControl.DataSource = retornoBancoList.OrderBy(Function(x) x.Nome).ToList
