@@ -592,7 +592,7 @@ Partial Class AtestadoMedicoForm
         Me.observacaoTextBox.BackColor = System.Drawing.SystemColors.Window
         Me.observacaoTextBox.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.observacaoTextBox.Location = New System.Drawing.Point(9, 213)
-        Me.observacaoTextBox.MaxLength = 8
+        Me.observacaoTextBox.MaxLength = 255
         Me.observacaoTextBox.Multiline = True
         Me.observacaoTextBox.Name = "observacaoTextBox"
         Me.observacaoTextBox.Size = New System.Drawing.Size(757, 65)
@@ -603,7 +603,7 @@ Partial Class AtestadoMedicoForm
         Me.descricaoCidTextBox.BackColor = System.Drawing.SystemColors.Window
         Me.descricaoCidTextBox.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.descricaoCidTextBox.Location = New System.Drawing.Point(151, 169)
-        Me.descricaoCidTextBox.MaxLength = 8
+        Me.descricaoCidTextBox.MaxLength = 255
         Me.descricaoCidTextBox.Name = "descricaoCidTextBox"
         Me.descricaoCidTextBox.Size = New System.Drawing.Size(615, 21)
         Me.descricaoCidTextBox.TabIndex = 49
@@ -793,7 +793,7 @@ Partial Class AtestadoMedicoForm
         Me.unidadeMedicoTextBox.BackColor = System.Drawing.SystemColors.Window
         Me.unidadeMedicoTextBox.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.unidadeMedicoTextBox.Location = New System.Drawing.Point(9, 23)
-        Me.unidadeMedicoTextBox.MaxLength = 8
+        Me.unidadeMedicoTextBox.MaxLength = 255
         Me.unidadeMedicoTextBox.Name = "unidadeMedicoTextBox"
         Me.unidadeMedicoTextBox.Size = New System.Drawing.Size(269, 21)
         Me.unidadeMedicoTextBox.TabIndex = 29
