@@ -200,7 +200,7 @@ Public Class AtestadoMedicoForm
     Private Sub codigoCatTextBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles codigoCatTextBox.KeyDown
         If (Me.codigoCatTextBox.Text = "") Then
             If (e.KeyCode = Keys.Enter) Then
-                Dim frm As New PesquisaCATForm
+                Using frm As New PesquisaCATForm
                 Dim resultado As DialogResult = frm.ShowDialog()
                 If (frm.codigo) IsNot Nothing Then
                     Dim catNegocio As CATBusiness = New CATBusiness()
@@ -214,6 +214,7 @@ Public Class AtestadoMedicoForm
                         Me.dataHoraAcidenteTextBox.Text = (Me.catAtual.DataAcidente.ToString("dd/MM/yyyy") & " - " & Me.catAtual.HoraAcidente.ToString())
                     End If
                 End If
+                End Using
             End If
         End If
 
@@ -221,21 +222,31 @@ Public Class AtestadoMedicoForm
 
     ''' <summary>
     ''' Each assignment below raises that box's own TextChanged handler, which fills in the matching
-    ''' name, so setting the IDs is enough. When no report matches, the fields keep what they showed
-    ''' before.
+    ''' name, so setting the IDs is enough. When no report matches, the fields are cleared.
     ''' </summary>
     Private Sub codigoCatTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles codigoCatTextBox.TextChanged
         If Not String.IsNullOrEmpty(Me.codigoCatTextBox.Text.Trim()) Then
             Dim catNegocio As CATBusiness = New CATBusiness()
             ' Typed input is digits only with MaxLength 8, so at most 99999999, which fits an
             ' Integer.
-            Me.catAtual = catNegocio.GetCAT(CInt(Me.codigoCatTextBox.Text.Trim()))
+            Dim codigo As Integer
+            If Integer.TryParse(Me.codigoCatTextBox.Text.Trim(), codigo) Then
+                Me.catAtual = catNegocio.GetCAT(codigo)
+            Else
+                Me.catAtual = Nothing
+            End If
             If (Me.catAtual IsNot Nothing) Then
                 Me.IDEmitenteTextBox.Text = Me.catAtual.Emitente.ToString()
                 Me.IDTipoCatTextBox.Text = Me.catAtual.TipoCAT.ToString()
                 Me.IDEmpregadorTextBox.Text = Me.catAtual.Empregador.ToString()
                 Me.trabalhadorAcidentadoTextBox.Text = Me.catAtual.Acidentado.ToString()
                 Me.dataHoraAcidenteTextBox.Text = (Me.catAtual.DataAcidente.ToString("dd/MM/yyyy") & " - " & Me.catAtual.HoraAcidente.ToString())
+            Else
+                Me.IDEmitenteTextBox.Text = ""
+                Me.IDTipoCatTextBox.Text = ""
+                Me.IDEmpregadorTextBox.Text = ""
+                Me.trabalhadorAcidentadoTextBox.Text = ""
+                Me.dataHoraAcidenteTextBox.Text = ""
             End If
         Else
             ' Clearing the IDs also clears their name boxes through the same handlers.
