@@ -183,6 +183,11 @@ Public Class AtosNormativosForm
                 Exit Sub
             End If
             sucesso = New Business.AtoNormativoBusiness().Insert(Me.atoNormativo)
+            If sucesso Then
+                ' The new record is the last one, so reloading it brings its own ID into Me.ID.
+                Me.atoNormativo = New Business.AtoNormativoBusiness().GetLast()
+                Me.Carregar(Me.atoNormativo)
+            End If
         Else
             sucesso = New Business.AtoNormativoBusiness().Update(Me.atoNormativo)
         End If
@@ -414,7 +419,7 @@ Public Class AtosNormativosForm
     End Sub
 
     Private Sub pesquisarButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pesquisarButton.Click
-        Dim pesquisaForm As New PesquisaAtoNormativoForm
+        Using pesquisaForm As New PesquisaAtoNormativoForm
         Dim resultado As DialogResult = pesquisaForm.ShowDialog()
         ' codigo is checked rather than the dialog result. Nothing means no record was chosen, and
         ' the current screen stays as is.
@@ -422,5 +427,6 @@ Public Class AtosNormativosForm
             Me.atoNormativo = New Business.AtoNormativoBusiness().GetAtoNormativo(pesquisaForm.codigo)
             Me.Carregar(Me.atoNormativo)
         End If
+        End Using
     End Sub
 End Class
