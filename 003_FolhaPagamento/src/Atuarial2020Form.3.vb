@@ -122,11 +122,15 @@ Partial Public Class Atuarial2020Form
         End If
 
 
-        ' A grid is bound only when its list has rows. With an empty result the grid keeps
-        ' whatever it was bound to before, so a repeated query can leave earlier rows on screen.
+        ' A grid is bound only when its list has rows. With an empty result the grid is cleared,
+        ' so a repeated query leaves no earlier rows on screen.
         If ativos IsNot Nothing AndAlso ativos.Count > 0 Then
 
             Me.ativosGridControl.DataSource = ativos
+
+        Else
+
+            Me.ativosGridControl.DataSource = Nothing
 
         End If
 
@@ -134,11 +138,19 @@ Partial Public Class Atuarial2020Form
 
             Me.aposentadosGridControl.DataSource = aposentados
 
+        Else
+
+            Me.aposentadosGridControl.DataSource = Nothing
+
         End If
 
         If pensionistas IsNot Nothing AndAlso pensionistas.Count > 0 Then
 
             Me.pensionistasGridControl.DataSource = pensionistas
+
+        Else
+
+            Me.pensionistasGridControl.DataSource = Nothing
 
         End If
 
@@ -146,17 +158,29 @@ Partial Public Class Atuarial2020Form
 
             Me.ativoFalecidosGridControl.DataSource = ativoFalecidos
 
+        Else
+
+            Me.ativoFalecidosGridControl.DataSource = Nothing
+
         End If
 
         If aposentadoFalecidos IsNot Nothing AndAlso aposentadoFalecidos.Count > 0 Then
 
             Me.aposentadoFalecidosGridControl.DataSource = aposentadoFalecidos
 
+        Else
+
+            Me.aposentadoFalecidosGridControl.DataSource = Nothing
+
         End If
 
         If pensionistaFalecidos IsNot Nothing AndAlso pensionistaFalecidos.Count > 0 Then
 
             Me.pensionistaFalecidosGridControl.DataSource = pensionistaFalecidos
+
+        Else
+
+            Me.pensionistaFalecidosGridControl.DataSource = Nothing
 
         End If
 
