@@ -18,6 +18,8 @@ Partial Public Class Atuarial2020Form
     ''' and label repainting.
     ''' </summary>
     Sub ExportarExcel()
+        Dim Excel As Microsoft.Office.Interop.Excel.Application = Nothing
+        Dim wb As Microsoft.Office.Interop.Excel.Workbook = Nothing
         Try
             Dim pastaDBF As String
             ' The template folder is read from the INI file at this fixed path, and the template
@@ -33,12 +35,11 @@ Partial Public Class Atuarial2020Form
             ' Row counter for the sheet being filled. The first three sheets take data from row 2
             ' and the last three from row 3, so the template's heading rows are never overwritten.
             Dim cont As Integer = 2
-            Dim Excel As New Microsoft.Office.Interop.Excel.Application
-            Dim wb As Microsoft.Office.Interop.Excel.Workbook
+            Excel = New Microsoft.Office.Interop.Excel.Application
             ' The template is opened in place. The only save in this method is the SaveAs below,
             ' which writes to the file the user picks.
             wb = Excel.Workbooks.Open(pastaDBF & "\Atuarial2020.xlsx")
-            Dim wContext, wNaomembros, wMembros, wComissionados, wRpps, wcltPrevidenciacomplementar As New Microsoft.Office.Interop.Excel.Worksheet
+            Dim wContext, wNaomembros, wMembros, wComissionados, wRpps, wcltPrevidenciacomplementar As Microsoft.Office.Interop.Excel.Worksheet
             ' Excel is not made visible here, so its prompts are switched off. A prompt raised
             ' during SaveAs or Close would otherwise wait on a window nobody can see.
             Excel.DisplayAlerts = False
@@ -724,6 +725,7 @@ Partial Public Class Atuarial2020Form
             ' name decides the save format below.
             SaveFileDialog1.Filter = "Arquivos Excel 2007 - 2016 (*.xlsx;*.xlsx)|*.xlsx;*.xlsx|Arquivos Excel 97 - 2003 (*.xls;*.xls)|*.xls;*.xls"
             ' The dialog result is not read. A cancel is recognised below by an empty FileName.
+            SaveFileDialog1.FileName = ""
             SaveFileDialog1.ShowDialog()
             ' Only the "Segurados Ativos" sheet is auto-fitted, and the other sheets keep the
             ' template's column widths. This runs before SaveAs, so the widths are part of the
@@ -733,7 +735,7 @@ Partial Public Class Atuarial2020Form
             If SaveFileDialog1.FileName <> "" Then
                 ' The test looks for ".xlsx" anywhere in the full path. Any name without it, .xls
                 ' included, takes the 97-2003 branch.
-                If InStr(SaveFileDialog1.FileName, ".xlsx") > 0 Then 'Se foi especificado .xlsx, salva como 2007 >=
+                If InStr(1, SaveFileDialog1.FileName, ".xlsx", CompareMethod.Text) > 0 Then 'Se foi especificado .xlsx, salva como 2007 >=
                     ' Saved as Open XML with no passwords, no read-only recommendation and no
                     ' backup copy. The access mode is left unchanged and the file is added to
                     ' Excel's recent list.
@@ -759,9 +761,19 @@ Partial Public Class Atuarial2020Form
             wcltPrevidenciacomplementar = Nothing
             wb = Nothing
             Excel = Nothing
-            MsgBox("Dados exportados com sucesso!", MsgBoxStyle.Information)
-            informacaoLabel.Text = "Dados exportados com sucesso!"
+            If SaveFileDialog1.FileName <> "" Then
+                MsgBox("Dados exportados com sucesso!", MsgBoxStyle.Information)
+                informacaoLabel.Text = "Dados exportados com sucesso!"
+            End If
         Catch ex As Exception
+            Try
+                If wb IsNot Nothing Then wb.Close(False)
+            Catch
+            End Try
+            Try
+                If Excel IsNot Nothing Then Excel.Quit()
+            Catch
+            End Try
             ' Any failure, from a missing sheet to a failed save, ends here and is shown with the
             ' full exception text.
             MsgBox(ex.ToString, MsgBoxStyle.Critical)
