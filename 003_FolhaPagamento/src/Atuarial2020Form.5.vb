@@ -166,7 +166,7 @@ Partial Public Class Atuarial2020Form
             e.DisplayText = moeda(1)
         End If
 
-        If (e.Column.FieldName = "RemuneracaoMensal") AndAlso (e.ListSourceRowIndex <> Integer.MinValue) Then
+        If (e.Column.FieldName = "TetoConstitucional") AndAlso (e.ListSourceRowIndex <> Integer.MinValue) Then
             Dim priceValue As Decimal = Convert.ToDecimal(e.Value)
             Dim moeda As String()
             moeda = Split(String.Format("{0:c}", priceValue), "R$")
