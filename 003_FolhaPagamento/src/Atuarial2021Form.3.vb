@@ -96,8 +96,9 @@ Partial Public Class Atuarial2021Form
             aposentados = aposentados.Where(Function(x) x.ValorAposentadoria > 0).ToList
         End If
 
-        ' Pensioners are always filtered by benefit value, whatever the checkbox says.
-        pensionistas = pensionistas.Where(Function(x) x.ValorBeneficio > 0).ToList
+        If naoGerarTrabalhadoresCheckBox.CheckState = CheckState.Unchecked Then
+            pensionistas = pensionistas.Where(Function(x) x.ValorBeneficio > 0).ToList
+        End If
 
         If naoGerarTrabalhadoresCheckBox.CheckState = CheckState.Unchecked Then
             ativoFalecidos = ativoFalecidos.Where(Function(x) x.RemuneracaoMensal > 0).ToList
@@ -111,15 +112,15 @@ Partial Public Class Atuarial2021Form
             pensionistaFalecidos = pensionistaFalecidos.Where(Function(x) x.ValorBeneficio > 0).ToList
         End If
 
-        ' A grid is rebound only when its list has rows. An empty result leaves that grid's
-        ' previous DataSource in place.
-        If Not ativos Is Nothing AndAlso ativos.Count > 0 Then ativosGridControl.DataSource = ativos
-        If Not aposentados Is Nothing AndAlso aposentados.Count > 0 Then aposentadosGridControl.DataSource = aposentados
-        If Not pensionistas Is Nothing AndAlso pensionistas.Count > 0 Then pensionistasGridControl.DataSource = pensionistas
-        If Not dependentesList Is Nothing AndAlso dependentesList.Count > 0 Then dependentesGridControl.DataSource = dependentesList
-        If Not ativoFalecidos Is Nothing AndAlso ativoFalecidos.Count > 0 Then ativoFalecidosGridControl.DataSource = ativoFalecidos
-        If Not aposentadoFalecidos Is Nothing AndAlso aposentadoFalecidos.Count > 0 Then aposentadoFalecidosGridControl.DataSource = aposentadoFalecidos
-        If Not pensionistaFalecidos Is Nothing AndAlso pensionistaFalecidos.Count > 0 Then pensionistaFalecidosGridControl.DataSource = pensionistaFalecidos
+        ' A grid is rebound when its list has rows. An empty result clears that grid's
+        ' previous DataSource.
+        If Not ativos Is Nothing AndAlso ativos.Count > 0 Then ativosGridControl.DataSource = ativos Else ativosGridControl.DataSource = Nothing
+        If Not aposentados Is Nothing AndAlso aposentados.Count > 0 Then aposentadosGridControl.DataSource = aposentados Else aposentadosGridControl.DataSource = Nothing
+        If Not pensionistas Is Nothing AndAlso pensionistas.Count > 0 Then pensionistasGridControl.DataSource = pensionistas Else pensionistasGridControl.DataSource = Nothing
+        If Not dependentesList Is Nothing AndAlso dependentesList.Count > 0 Then dependentesGridControl.DataSource = dependentesList Else dependentesGridControl.DataSource = Nothing
+        If Not ativoFalecidos Is Nothing AndAlso ativoFalecidos.Count > 0 Then ativoFalecidosGridControl.DataSource = ativoFalecidos Else ativoFalecidosGridControl.DataSource = Nothing
+        If Not aposentadoFalecidos Is Nothing AndAlso aposentadoFalecidos.Count > 0 Then aposentadoFalecidosGridControl.DataSource = aposentadoFalecidos Else aposentadoFalecidosGridControl.DataSource = Nothing
+        If Not pensionistaFalecidos Is Nothing AndAlso pensionistaFalecidos.Count > 0 Then pensionistaFalecidosGridControl.DataSource = pensionistaFalecidos Else pensionistaFalecidosGridControl.DataSource = Nothing
 
         ' Export is enabled when at least one of the seven lists has rows, even if the others are
         ' empty.
