@@ -33,7 +33,7 @@ Partial Public Class Atuarial2021Form
                     Dim depedentesList As List(Of Dependente) = New DependenteBusiness().List(ativo.Matricula, 0)
                     For Each dependente In depedentesList
 
-                        If ativo.CPF <> "" Then
+                        If dependente.CPF <> "" Then
                             Me.dependentes.Ano = ativo.Ano
                             Me.dependentes.Mes = ativo.Mes
                             Me.dependentes.CodigoEnteIBGE = ativo.CodigoEnteIBGE
@@ -280,6 +280,7 @@ Partial Public Class Atuarial2021Form
 
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Function
 #End Region
