@@ -22,6 +22,8 @@ Partial Public Class Atuarial2021Form
 
             If Me.FolderBrowserDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                 caminho = Me.FolderBrowserDialog1.SelectedPath
+            Else
+                Return
             End If
 
             ' Lets the form repaint after the dialog closes, before the long loops start on the UI
@@ -50,7 +52,7 @@ Partial Public Class Atuarial2021Form
                               "CO_SEXO_SERVIDOR;CO_EST_CIVIL_SERVIDOR;DT_NASC_SERVIDOR;CO_SITUACAO_FUNCIONAL;" +
                               "CO_TIPO_VINCULO;DT_ING_SERV_PUB;DT_ING_ENTE;DT_ING_CARREIRA;NO_CARREIRA;DT_ING_CARGO;" +
                               "NO_CARGO;VL_BASE_CALCULO;VL_REMUNERACAO;VL_CONTRIBUICAO;NU_TEMPO_RGPS;" +
-                              vbTab + "NU_TEMPO_RPPS_MUN;NU_TEMPO_RPPS_EST;NU_TEMPO_RPPS_FED;NU_DEPENDENTES;" +
+                              "NU_TEMPO_RPPS_MUN;NU_TEMPO_RPPS_EST;NU_TEMPO_RPPS_FED;NU_DEPENDENTES;" +
                               "IN_ABONO_PERMANENCIA;DT_INICIO_ABONO;IN_PREV_COMP;VL_TETO_ESPECIFICO;" +
                               "DT_PROV_APOSENT")
 
@@ -151,11 +153,11 @@ Partial Public Class Atuarial2021Form
 
                 ' StreamWriter on a path uses UTF-8 without a byte order mark and creates or
                 ' truncates the file.
-                Dim arquivo As New StreamWriter(diretorio)
-                ' The buffer goes through Write(Object), which writes its ToString() in one call.
-                ' AppendLine used CRLF line ends.
-                arquivo.Write(sb)
-                arquivo.Close()
+                Using arquivo As New StreamWriter(diretorio)
+                    ' The buffer goes through Write(Object), which writes its ToString() in one call.
+                    ' AppendLine used CRLF line ends.
+                    arquivo.Write(sb)
+                End Using
 
             Catch ex As Exception
                 ' ex.ToString() includes the exception type and stack trace. Return skips all
@@ -261,9 +263,9 @@ Partial Public Class Atuarial2021Form
 
                 If File.Exists(diretorio) Then File.Delete(diretorio)
 
-                Dim arquivo As New StreamWriter(diretorio)
-                arquivo.Write(sb)
-                arquivo.Close()
+                Using arquivo As New StreamWriter(diretorio)
+                    arquivo.Write(sb)
+                End Using
 
             Catch ex As Exception
                 MsgBox(ex.ToString(), MsgBoxStyle.Critical)
@@ -359,9 +361,9 @@ Partial Public Class Atuarial2021Form
 
                 If File.Exists(diretorio) Then File.Delete(diretorio)
 
-                Dim arquivo As New StreamWriter(diretorio)
-                arquivo.Write(sb)
-                arquivo.Close()
+                Using arquivo As New StreamWriter(diretorio)
+                    arquivo.Write(sb)
+                End Using
 
             Catch ex As Exception
                 MsgBox(ex.ToString(), MsgBoxStyle.Critical)
@@ -409,9 +411,9 @@ Partial Public Class Atuarial2021Form
 
                 If File.Exists(diretorio) Then File.Delete(diretorio)
 
-                Dim arquivo As New StreamWriter(diretorio)
-                arquivo.Write(sb)
-                arquivo.Close()
+                Using arquivo As New StreamWriter(diretorio)
+                    arquivo.Write(sb)
+                End Using
 
             Catch ex As Exception
                 MsgBox(ex.ToString(), MsgBoxStyle.Critical)
@@ -521,10 +523,10 @@ Partial Public Class Atuarial2021Form
                 Dim diretorio As String = caminho & "\5.SERV_FALEC_EXON.csv"
 
                 If File.Exists(diretorio) Then File.Delete(diretorio)
-                Dim arquivo As New StreamWriter(diretorio)
+                Using arquivo As New StreamWriter(diretorio)
 
-                arquivo.Write(sb)
-                arquivo.Close()
+                    arquivo.Write(sb)
+                End Using
 
             Catch ex As Exception
                 MsgBox(ex.ToString(), MsgBoxStyle.Critical)
@@ -629,10 +631,10 @@ Partial Public Class Atuarial2021Form
                 Dim diretorio As String = caminho & "\6.APOS_FALEC.csv"
 
                 If File.Exists(diretorio) Then File.Delete(diretorio)
-                Dim arquivo As New StreamWriter(diretorio)
+                Using arquivo As New StreamWriter(diretorio)
 
-                arquivo.Write(sb)
-                arquivo.Close()
+                    arquivo.Write(sb)
+                End Using
 
             Catch ex As Exception
                 MsgBox(ex.ToString(), MsgBoxStyle.Critical)
@@ -743,10 +745,10 @@ Partial Public Class Atuarial2021Form
                 Dim diretorio As String = caminho & "\7.PENS_FALEC.csv"
 
                 If File.Exists(diretorio) Then File.Delete(diretorio)
-                Dim arquivo As New StreamWriter(diretorio)
+                Using arquivo As New StreamWriter(diretorio)
 
-                arquivo.Write(sb)
-                arquivo.Close()
+                    arquivo.Write(sb)
+                End Using
 
             Catch ex As Exception
                 MsgBox(ex.ToString(), MsgBoxStyle.Critical)
