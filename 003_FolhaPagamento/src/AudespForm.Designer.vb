@@ -254,7 +254,7 @@ Partial Class AudespForm
         'caminhoTextBox
         '
         Me.caminhoTextBox.Location = New System.Drawing.Point(7, 108)
-        Me.caminhoTextBox.MaxLength = 4
+        Me.caminhoTextBox.MaxLength = 32767
         Me.caminhoTextBox.Name = "caminhoTextBox"
         Me.caminhoTextBox.Size = New System.Drawing.Size(473, 21)
         Me.caminhoTextBox.TabIndex = 10
