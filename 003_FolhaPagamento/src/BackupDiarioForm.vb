@@ -70,7 +70,17 @@ Public Class BackupDiarioForm
         Else
             'Verifica se Drive Existe
             If Not Directory.Exists(caminhoServidor) Then
-                Directory.CreateDirectory(caminhoServidor)
+                Try
+                    Directory.CreateDirectory(caminhoServidor)
+                Catch ex As Exception
+                    Me.Cursor = Cursors.Arrow
+                    Application.DoEvents()
+                    DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False, True)
+                    Me.progressPanel1.Visible = False
+                    MsgBox("Houve uma falha na verificação do Caminho.", MsgBoxStyle.Information)
+                    Me.Close()
+                    Exit Sub
+                End Try
             End If
             'Verifica '\
             If Mid(caminhoServidor, caminhoServidor.Length, 1) <> "\" Then
@@ -79,13 +89,14 @@ Public Class BackupDiarioForm
             'Exclui Backups Antigos
             Try
                 For Each foundFile As String In Directory.GetFiles(caminhoServidor)
+                    Try
                     Dim wk1() = Split(foundFile, "\")
                     Dim wkQtd As Int32 = wk1.Count
                     Dim wkArquivoBackup As String = wk1(wkQtd - 1)
                     Dim wkArq() = Split(wkArquivoBackup, ".")
                     ' File names must end in ddMMyyyy before the first dot, so "Folha01022024.bak"
                     ' gives 01/02/2024, read in the current culture. A name that does not fit
-                    ' throws and ends the cleanup for every later file.
+                    ' is skipped and the cleanup goes on with the next file.
                     Dim wkDt = Utils.Right(wkArq(0), 8)
                     Dim wkDtArq As Date = Mid(wkDt, 1, 2) & "/" & Mid(wkDt, 3, 2) & "/" & Mid(wkDt, 5, 4)
                     Dim wkDiasArq As Integer = DateDiff(DateInterval.Day, wkDtArq, Now)
@@ -93,6 +104,8 @@ Public Class BackupDiarioForm
                     If wkDiasArq > 30 Then
                         File.Delete(foundFile)
                     End If
+                    Catch exArq As Exception
+                    End Try
                 Next
             Catch ex As Exception
                 MsgBox("Houve uma falha na verificação de Backup.", MsgBoxStyle.Information)
