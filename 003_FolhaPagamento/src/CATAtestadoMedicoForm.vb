@@ -525,7 +525,7 @@ Public Class CATAtestadoMedicoForm
             Exit Sub
         End If
 
-        DiagnosticoTextBox.Text.Trim()
+        DiagnosticoTextBox.Text = DiagnosticoTextBox.Text.Trim()
         If DiagnosticoTextBox.Text = "" Then
             MsgBox("Informe o Diagnóstico Provável!", vbInformation)
             Me.TabPrincipal.SelectTab(TabPrincipal.TabCount - 2)
@@ -579,12 +579,14 @@ Public Class CATAtestadoMedicoForm
             MsgBox("Informe o Numero CAT!", vbInformation)
             Me.TabPrincipal.SelectTab(TabPrincipal.TabCount - 1)
             NumeroCATTextBox.Focus()
+            Exit Sub
         End If
 
         If ServidorTextBox.Text = "" Then
             MsgBox("Informe o Servidor!", vbInformation)
             Me.TabPrincipal.SelectTab(TabPrincipal.TabCount - 1)
             ServidorTextBox.Focus()
+            Exit Sub
         End If
 
         ' Cancel on either notice aborts before anything is built or saved.
@@ -811,6 +813,7 @@ Public Class CATAtestadoMedicoForm
         If Utils.FormatTime(sender) = False Then
             MsgBox("Formato inválido! Use 4 Números. Exemplo (12:30)", MsgBoxStyle.Information)
             HoraAtendimentoTextBox.Focus()
+            e.Cancel = True
         End If
 
     End Sub
@@ -857,7 +860,7 @@ Public Class CATAtestadoMedicoForm
             End If
         End If
 
-        If e.KeyCode = Keys.Enter Then Me.LesaoTextBox.Focus()
+        If e.KeyCode = Keys.Enter Then Me.descLesaoTextBox.Focus()
     End Sub
     Private Sub LesaoTextBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LesaoTextBox.KeyDown
         If e.KeyCode = Keys.Enter Then Me.DiagnosticoTextBox.Focus()
@@ -923,7 +926,7 @@ Public Class CATAtestadoMedicoForm
             End If
         End If
 
-        If e.KeyCode = Keys.Enter Then Me.ObsTextBox.Focus()
+        If e.KeyCode = Keys.Enter Then Me.DiagnosticoTextBox.Focus()
 
     End Sub
 
