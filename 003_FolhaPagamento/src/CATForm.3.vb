@@ -51,9 +51,8 @@ Partial Public Class CATForm
         If Dados IsNot Nothing Then
             AcidentadoTextBox.Text = Dados.Acidentado
             CodigoTextBox.Text = Dados.Codigo
-            ' Optional dates are written only when present. A missing date leaves whatever the
-            ' text box already held, so loading over an earlier report can keep stale dates.
-            If Dados.DataEmissao IsNot Nothing Then DataEmissaoTextBox.Text = Convert.ToDateTime(Dados.DataEmissao).ToShortDateString
+            ' Optional dates are written only when present. A missing date clears the text box.
+            If Dados.DataEmissao IsNot Nothing Then DataEmissaoTextBox.Text = Convert.ToDateTime(Dados.DataEmissao).ToShortDateString Else DataEmissaoTextBox.Text = ""
             ResponsavelTextBox.Text = Dados.Responsavel
             ' Only types 1 and 2 carry an original CAT number and date. Any value other than 0, 1
             ' or 2 leaves all three radio buttons unchanged.
@@ -62,11 +61,11 @@ Partial Public Class CATForm
             ElseIf Dados.TipoCAT = 1 Then
                 ReaberturaRadioButton.Checked = True
                 CatOrigemTextBox.Text = Dados.NFCatOrig
-                If Dados.DtCatOrig IsNot Nothing Then DataCatTextBox.Text = Convert.ToDateTime(Dados.DtCatOrig).ToShortDateString
+                If Dados.DtCatOrig IsNot Nothing Then DataCatTextBox.Text = Convert.ToDateTime(Dados.DtCatOrig).ToShortDateString Else DataCatTextBox.Text = ""
             ElseIf Dados.TipoCAT = 2 Then
                 ComunicacaoObitoRadioButton.Checked = True
                 CatOrigemTextBox.Text = Dados.NFCatOrig
-                If Dados.DtCatOrig IsNot Nothing Then DataCatTextBox.Text = Convert.ToDateTime(Dados.DtCatOrig).ToShortDateString
+                If Dados.DtCatOrig IsNot Nothing Then DataCatTextBox.Text = Convert.ToDateTime(Dados.DtCatOrig).ToShortDateString Else DataCatTextBox.Text = ""
             End If
             ' IniciatCat is stored 1-based while the combo index is 0-based, so 1 selects the
             ' first item. A stored 0 gives -1, which clears the selection.
@@ -91,10 +90,10 @@ Partial Public Class CATForm
             ' Afastamento, Registro, Morte and TipoAcidente are stored as 0-based combo indexes,
             ' so values past the item count throw.
             AfastamentoComboBox.SelectedIndex = Dados.Afastamento
-            If Dados.UltimoDia IsNot Nothing Then UltimoDiaTextBox.Text = Convert.ToDateTime(Dados.UltimoDia).ToShortDateString
+            If Dados.UltimoDia IsNot Nothing Then UltimoDiaTextBox.Text = Convert.ToDateTime(Dados.UltimoDia).ToShortDateString Else UltimoDiaTextBox.Text = ""
             RegistroPolicialComboBox.SelectedIndex = Dados.Registro
             MorteComboBox.SelectedIndex = Dados.Morte
-            If Dados.DtObito IsNot Nothing Then DataObitoTextBox.Text = Convert.ToDateTime(Dados.DtObito).ToShortDateString
+            If Dados.DtObito IsNot Nothing Then DataObitoTextBox.Text = Convert.ToDateTime(Dados.DtObito).ToShortDateString Else DataObitoTextBox.Text = ""
             TipoAcidenteComboBox.SelectedIndex = Dados.TipoAcidente
             TipoESocialTextBox.Text = Dados.TipoAcidenteeSocial
             SituacaoTextBox.Text = Dados.CodSitGeradora
