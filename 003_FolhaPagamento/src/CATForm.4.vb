@@ -162,14 +162,16 @@ Partial Public Class CATForm
         End If
 
         CAT = AlimentaObjeto()
+        Dim catInserido As Boolean = False
 
         ' A new record is inserted before its body parts and agents. The first failed insert jumps
-        ' to Fim, and rows inserted before it are not removed here.
+        ' to Fim, where the record and the rows inserted before it are removed.
         If operacao = EnumHelper.OperacaoNet.Novo Then
 
             result = (New Business.CATBusiness).Insert(CAT)
 
             If result = True Then
+                catInserido = True
                 CATPartesCorpoList = PartesCorpoGridControl.DataSource
 
                 If CATPartesCorpoList Is Nothing = False Then
@@ -261,6 +263,12 @@ Partial Public Class CATForm
 
 Fim:
         If result = False Then
+            If catInserido Then
+                ' A new record left partly saved is removed so the next save inserts it whole.
+                Dim desfazer As Object = (New Business.CATPartesCorpoBusiness).DeleteCompleto(AlimentaParteCorpo())
+                desfazer = (New Business.CATAgentesCausadoresBusiness).DeleteCompleto(AlimentaAgenteCausador())
+                desfazer = (New Business.CATBusiness).Delete(CAT)
+            End If
             MsgBox("Erro ao Salvar!", MsgBoxStyle.Critical)
         Else
 
@@ -419,11 +427,10 @@ Fim:
         Dim CATPartesCorpo As Object = AlimentaParteCorpo()
         Dim CATAgenteCausador As Object = AlimentaAgenteCausador()
 
-        ' Only the result of the last DeleteCompleto decides the message, because the first two
-        ' results are overwritten.
+        ' Each delete runs only if the previous one succeeded, so any failure decides the message.
         Dim result As Object = (New Business.CATBusiness).Delete(CAT)
-        result = (New Business.CATPartesCorpoBusiness).DeleteCompleto(CATPartesCorpo)
-        result = (New Business.CATAgentesCausadoresBusiness).DeleteCompleto(CATAgenteCausador)
+        If result = True Then result = (New Business.CATPartesCorpoBusiness).DeleteCompleto(CATPartesCorpo)
+        If result = True Then result = (New Business.CATAgentesCausadoresBusiness).DeleteCompleto(CATAgenteCausador)
 
         If result = False Then
             MsgBox("Erro ao excluir registro!", MsgBoxStyle.Critical)
