@@ -228,6 +228,7 @@ Public Class CBOForm
 
             Carregar(cbo)
         End If
+        pesquisaCBOForm.Dispose()
     End Sub
 
     Private Sub primeiroButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles primeiroButton.Click
