@@ -61,8 +61,8 @@ Partial Public Class CIPAForm
         ' Actions and members are deleted by the same code as the committee, which
         ' AlimentaObjetoCipa reads from the code box.
         Dim _status As Boolean = New CIPABusiness().Delete(Me.cipa)
-        _status = New CIPAAcaoBusiness().DeleteList(Me.cipa.Codigo)
-        _status = New CIPAIntegranteBusiness().DeleteList(Me.cipa.Codigo)
+        _status = New CIPAAcaoBusiness().DeleteList(Me.cipa.Codigo) And _status
+        _status = New CIPAIntegranteBusiness().DeleteList(Me.cipa.Codigo) And _status
 
         If Not _status Then
             MsgBox("Erro ao excluir registro!", MsgBoxStyle.Critical)
@@ -79,9 +79,11 @@ Partial Public Class CIPAForm
 
             Me.cipaAcao = New CIPAAcaoBusiness().GetLast(Me.cipa.Codigo)
             CarregarCipaAcao(Me.cipaAcao)
+            AlimentaGridCipaAcao()
 
             Me.cipaIntegrante = New CIPAIntegranteBusiness().GetLast(Me.cipa.Codigo)
             CarregarCipaIntegrante(Me.cipaIntegrante)
+            AlimentaGridCipaIntegrante()
 
         End If
 
@@ -130,12 +132,14 @@ Partial Public Class CIPAForm
         ' lists would be stored twice.
         If Me.operacao = EnumHelper.OperacaoNet.Novo Then
             _status = New CIPABusiness().Insert(Me.cipa)
+            If Not _status Then MsgBox("Erro ao salvar!", MsgBoxStyle.Critical) : Exit Sub
             _status = New CIPAAcaoBusiness().DeleteList(Me.cipa.Codigo)
             _status = New CIPAAcaoBusiness().InsertList(cipaAcaoList, Me.cipa.Codigo)
             _status = New CIPAIntegranteBusiness().DeleteList(Me.cipa.Codigo)
             _status = New CIPAIntegranteBusiness().InsertList(Me.cipaIntegranteList, Me.cipa.Codigo)
         Else
             _status = New CIPABusiness().Update(Me.cipa)
+            If Not _status Then MsgBox("Erro ao salvar!", MsgBoxStyle.Critical) : Exit Sub
             _status = New CIPAAcaoBusiness().DeleteList(Me.cipa.Codigo)
             _status = New CIPAAcaoBusiness().InsertList(cipaAcaoList, Me.cipa.Codigo)
             _status = New CIPAIntegranteBusiness().DeleteList(Me.cipa.Codigo)
@@ -311,8 +315,10 @@ Partial Public Class CIPAForm
 
             If Not _cipaanterior Is Nothing Then
                 CarregarCipa(_cipaanterior)
+                Me.cipaIntegrante = New CIPAIntegranteBusiness().GetLast(Me.cipa.Codigo)
                 CarregarCipaIntegrante(Me.cipaIntegrante)
                 AlimentaGridCipaIntegrante()
+                Me.cipaAcao = New CIPAAcaoBusiness().GetLast(Me.cipa.Codigo)
                 CarregarCipaAcao(Me.cipaAcao)
                 AlimentaGridCipaAcao()
 
@@ -373,8 +379,10 @@ Partial Public Class CIPAForm
 
             If Not _cipaProximo Is Nothing Then
                 CarregarCipa(_cipaProximo)
+                Me.cipaIntegrante = New CIPAIntegranteBusiness().GetLast(Me.cipa.Codigo)
                 CarregarCipaIntegrante(Me.cipaIntegrante)
                 AlimentaGridCipaIntegrante()
+                Me.cipaAcao = New CIPAAcaoBusiness().GetLast(Me.cipa.Codigo)
                 CarregarCipaAcao(Me.cipaAcao)
                 AlimentaGridCipaAcao()
             End If
