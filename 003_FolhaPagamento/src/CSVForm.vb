@@ -46,14 +46,18 @@ Public Class CSVForm
 
         funcionarioList = New CSVBusiness().GeraCSVFuncionario(atuarialProgressBar)
 
-        ' An empty or null result leaves the grid and the export button as they were.
+        ' An empty or null result clears the grid and disables the export button.
         If (funcionarioList IsNot Nothing) AndAlso (funcionarioList.Count > 0) Then
             funcionarioGridControl.DataSource = funcionarioList
+        Else
+            funcionarioGridControl.DataSource = Nothing
         End If
 
         If (funcionarioList IsNot Nothing) AndAlso (funcionarioList.Count > 0) Then
             informacaoLabel.Text = "Informações prontas para serem exportadas"
             gerarButton.Enabled = True
+        Else
+            gerarButton.Enabled = False
         End If
 
     End Sub
@@ -65,6 +69,8 @@ Public Class CSVForm
             Dim gPath As String = ""
             If FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then
                 gPath = FolderBrowserDialog1.SelectedPath
+            Else
+                Return
             End If
 
             Application.DoEvents()
@@ -121,9 +127,9 @@ Public Class CSVForm
                     File.Delete(gFileName)
                 End If
 
-                Dim sw As New StreamWriter(gFileName)
-                sw.Write(sb)
-                sw.Close()
+                Using sw As New StreamWriter(gFileName)
+                    sw.Write(sb)
+                End Using
 
             Catch ex As Exception
                 MsgBox(ex.ToString(), MsgBoxStyle.Critical)
