@@ -57,7 +57,7 @@ Partial Public Class CadastroAutonomoForm
         End If
 
         If sexoComboBox.Text = "" Then
-            cadastroAutonomo.SEXO = CStr(True)
+            cadastroAutonomo.SEXO = ""
         ElseIf sexoComboBox.Text = "Feminino" Then
             cadastroAutonomo.SEXO = "F"
         ElseIf sexoComboBox.Text = "Masculino" Then
@@ -312,24 +312,28 @@ Partial Public Class CadastroAutonomoForm
                 If VReg > 0 Then
                     If MsgBox("Existe calculo para Autônomo nesta competência, tem certeza que deseja excluir?", MsgBoxStyle.Question + vbYesNo) = MsgBoxResult.Yes Then
                         ' The worker record is deleted first, then the calculation rows, then
-                        ' DeleteAutonono. bolContinua ends up holding only the result of the last
-                        ' call.
-                        bolContinua = New CadastroAutonomoBusiness().Delete(CInt(codigoTextBox.Text))
-                        bolContinua = New CalculoAutonomoBusiness().Delete(CInt(codigoTextBox.Text))
-                        bolContinua = New CalculoAutonomoBusiness().DeleteAutonono(CInt(codigoTextBox.Text))
+                        ' DeleteAutonono. A failed call skips the remaining ones and leaves
+                        ' bolContinua False.
+                        bolContinua = bolContinua AndAlso New CadastroAutonomoBusiness().Delete(CInt(codigoTextBox.Text))
+                        bolContinua = bolContinua AndAlso New CalculoAutonomoBusiness().Delete(CInt(codigoTextBox.Text))
+                        bolContinua = bolContinua AndAlso New CalculoAutonomoBusiness().DeleteAutonono(CInt(codigoTextBox.Text))
+                    Else
+                        Exit Sub
                     End If
                 Else
-                    bolContinua = New CadastroAutonomoBusiness().Delete(CInt(codigoTextBox.Text))
-                    bolContinua = New CalculoAutonomoBusiness().Delete(CInt(codigoTextBox.Text))
-                    bolContinua = New CalculoAutonomoBusiness().DeleteAutonono(CInt(codigoTextBox.Text))
+                    bolContinua = bolContinua AndAlso New CadastroAutonomoBusiness().Delete(CInt(codigoTextBox.Text))
+                    bolContinua = bolContinua AndAlso New CalculoAutonomoBusiness().Delete(CInt(codigoTextBox.Text))
+                    bolContinua = bolContinua AndAlso New CalculoAutonomoBusiness().DeleteAutonono(CInt(codigoTextBox.Text))
                 End If
             Else
                 MsgBox("O autônomo não pode ser excluído, existe movimentação em outros meses!", MsgBoxStyle.Information)
                 Exit Sub
             End If
+        Else
+            Exit Sub
         End If
-        ' bolContinua starts True. If the user answers No to either question, this branch still
-        ' runs and the last record is loaded.
+        ' bolContinua starts True. If the user answers No to either question, the sub exits
+        ' before this point and the form is left untouched.
         If bolContinua = False Then
             MsgBox("Erro ao excluir registro!", MsgBoxStyle.Critical)
 
