@@ -219,24 +219,24 @@ Public Class CadastroCargoForm
 #End Region
 #Region "Salvar Botão"
     Private Sub salvarButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles salvarButton.Click
-        ' These checks use the raw text. AlimentaObjeto trims afterwards, so a field holding only
-        ' spaces passes here and reaches the business layer as Nothing.
-        If funcaoTextBox.Text = "" Then
+        ' These checks use the trimmed text, as AlimentaObjeto does, so a field holding only
+        ' spaces counts as blank.
+        If funcaoTextBox.Text.Trim = "" Then
             MsgBox("Campo Função obrigatório em branco!", MsgBoxStyle.Information)
             funcaoTextBox.Focus()
             Exit Sub
         End If
-        If dataAvaliacaoTextBox.Text = "" Then
+        If dataAvaliacaoTextBox.Text.Trim = "" Then
             MsgBox("Campo Data Avaliação obrigatório em branco!", MsgBoxStyle.Information)
             dataAvaliacaoTextBox.Focus()
             Exit Sub
         End If
-        If situacaoTextBox.Text = "" Then
+        If situacaoTextBox.Text.Trim = "" Then
             MsgBox("Campo Situação obrigatório em branco!", MsgBoxStyle.Information)
             situacaoTextBox.Focus()
             Exit Sub
         End If
-        If atribuicoesTextBox.Text = "" Then
+        If atribuicoesTextBox.Text.Trim = "" Then
             MsgBox("Campo Atribuições obrigatório em branco!", MsgBoxStyle.Information)
             atribuicoesTextBox.Focus()
             Exit Sub
