@@ -44,6 +44,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 ' Because this runs before the focus change, the code taken from the search is
                 ' already in the field when the cursor reaches the next year.
                 faixa5ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         ' This Enter test is kept apart from the one above, so the cursor moves on whether or not
@@ -84,6 +85,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa6ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -120,6 +122,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa7ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -156,6 +159,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa8ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -192,6 +196,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa9ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -228,6 +233,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa10ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -264,6 +270,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa11ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -300,6 +307,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa12ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -336,6 +344,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa13ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -372,6 +381,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa14ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -408,6 +418,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa15ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -444,6 +455,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa16ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -480,6 +492,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa17ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -516,6 +529,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa18ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -552,6 +566,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa19ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -588,6 +603,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa20ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -624,6 +640,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa21ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -660,6 +677,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa22ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -696,6 +714,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa23ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -732,6 +751,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa24ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -768,6 +788,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa25ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -804,6 +825,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa26ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -840,6 +862,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa27ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -876,6 +899,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa28ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -912,6 +936,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = frm.ShowDialog()
                 faixa29ProgFaixaTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
