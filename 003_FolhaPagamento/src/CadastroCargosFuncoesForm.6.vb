@@ -28,6 +28,7 @@ Partial Public Class CadastroCargosFuncoesForm
 
                 ' The code the search form left in codigo replaces the blank text.
                 Me.faixa30ProgFaixaTextBox.Text = f.codigo
+                f.Dispose()
 
             End If
         End If
@@ -86,6 +87,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 ' Filled only after the modal search returns. A non-empty field keeps what the
                 ' user typed.
                 Me.faixa31ProgFaixaTextBox.Text = f.codigo
+                f.Dispose()
 
             End If
         End If
@@ -133,6 +135,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim dr As DialogResult = f.ShowDialog
 
                 Me.faixa32ProgFaixaTextBox.Text = f.codigo
+                f.Dispose()
 
             End If
         End If
@@ -176,6 +179,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim dr As DialogResult = f.ShowDialog
 
                 Me.faixa33ProgFaixaTextBox.Text = f.codigo
+                f.Dispose()
 
             End If
         End If
@@ -219,6 +223,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim dr As DialogResult = f.ShowDialog
 
                 Me.faixa34ProgFaixaTextBox.Text = f.codigo
+                f.Dispose()
 
             End If
         End If
@@ -262,6 +267,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim dr As DialogResult = f.ShowDialog
 
                 Me.faixa35ProgFaixaTextBox.Text = f.codigo
+                f.Dispose()
 
             End If
         End If
@@ -305,6 +311,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim dr As DialogResult = f.ShowDialog
 
                 Me.faixa36ProgFaixaTextBox.Text = f.codigo
+                f.Dispose()
 
             End If
         End If
@@ -348,6 +355,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim dr As DialogResult = f.ShowDialog
 
                 Me.faixa37ProgFaixaTextBox.Text = f.codigo
+                f.Dispose()
 
             End If
         End If
@@ -391,6 +399,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim dr As DialogResult = f.ShowDialog
 
                 Me.faixa38ProgFaixaTextBox.Text = f.codigo
+                f.Dispose()
 
             End If
         End If
@@ -434,6 +443,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim dr As DialogResult = f.ShowDialog
 
                 Me.faixa39ProgFaixaTextBox.Text = f.codigo
+                f.Dispose()
 
             End If
         End If
@@ -478,6 +488,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim dr As DialogResult = f.ShowDialog
 
                 Me.faixa40ProgFaixaTextBox.Text = f.codigo
+                f.Dispose()
 
             End If
         End If
