@@ -240,6 +240,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 ' The field takes codigo however the lookup was closed, with no check of which
                 ' button closed it.
                 faixa1ProgHorTextBox.Text = pesquisarProgressaoHorizontalForm.codigo
+                pesquisarProgressaoHorizontalForm.Dispose()
             End If
         End If
 
@@ -282,6 +283,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim pesquisarProgressaoHorizontalForm = New PesquisaProgressaoHorizontalForm
                 Dim dialogResultPesquisarProgressaoHorizontal As DialogResult = pesquisarProgressaoHorizontalForm.ShowDialog
                 faixa2ProgHorTextBox.Text = pesquisarProgressaoHorizontalForm.codigo
+                pesquisarProgressaoHorizontalForm.Dispose()
             End If
         End If
 
@@ -319,6 +321,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim pesquisarProgressaoHorizontalForm = New PesquisaProgressaoHorizontalForm
                 Dim dialogResultPesquisarProgressaoHorizontal As DialogResult = pesquisarProgressaoHorizontalForm.ShowDialog
                 faixa3ProgHorTextBox.Text = pesquisarProgressaoHorizontalForm.codigo
+                pesquisarProgressaoHorizontalForm.Dispose()
             End If
         End If
 
@@ -356,6 +359,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim pesquisarProgressaoHorizontalForm = New PesquisaProgressaoHorizontalForm
                 Dim dialogResultPesquisarProgressaoHorizontal As DialogResult = pesquisarProgressaoHorizontalForm.ShowDialog
                 faixa4ProgHorTextBox.Text = pesquisarProgressaoHorizontalForm.codigo
+                pesquisarProgressaoHorizontalForm.Dispose()
             End If
         End If
 
@@ -393,6 +397,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim pesquisarProgressaoHorizontalForm = New PesquisaProgressaoHorizontalForm
                 Dim dialogResultPesquisarProgressaoHorizontal As DialogResult = pesquisarProgressaoHorizontalForm.ShowDialog
                 faixa5ProgHorTextBox.Text = pesquisarProgressaoHorizontalForm.codigo
+                pesquisarProgressaoHorizontalForm.Dispose()
             End If
         End If
 
@@ -430,6 +435,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim pesquisarProgressaoHorizontalForm = New PesquisaProgressaoHorizontalForm
                 Dim dialogResultPesquisarProgressaoHorizontal As DialogResult = pesquisarProgressaoHorizontalForm.ShowDialog
                 faixa6ProgHorTextBox.Text = pesquisarProgressaoHorizontalForm.codigo
+                pesquisarProgressaoHorizontalForm.Dispose()
             End If
         End If
 
@@ -467,6 +473,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim pesquisarProgressaoHorizontalForm = New PesquisaProgressaoHorizontalForm
                 Dim dialogResultPesquisarProgressaoHorizontal As DialogResult = pesquisarProgressaoHorizontalForm.ShowDialog
                 faixa7ProgHorTextBox.Text = pesquisarProgressaoHorizontalForm.codigo
+                pesquisarProgressaoHorizontalForm.Dispose()
             End If
         End If
 
@@ -504,6 +511,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim pesquisarProgressaoHorizontalForm = New PesquisaProgressaoHorizontalForm
                 Dim dialogResultPesquisarProgressaoHorizontal As DialogResult = pesquisarProgressaoHorizontalForm.ShowDialog
                 faixa8ProgHorTextBox.Text = pesquisarProgressaoHorizontalForm.codigo
+                pesquisarProgressaoHorizontalForm.Dispose()
             End If
         End If
 
@@ -541,6 +549,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim pesquisarProgressaoHorizontalForm = New PesquisaProgressaoHorizontalForm
                 Dim dialogResultPesquisarProgressaoHorizontal As DialogResult = pesquisarProgressaoHorizontalForm.ShowDialog
                 faixa9ProgHorTextBox.Text = pesquisarProgressaoHorizontalForm.codigo
+                pesquisarProgressaoHorizontalForm.Dispose()
             End If
         End If
 
@@ -578,6 +587,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim pesquisarProgressaoHorizontalForm = New PesquisaProgressaoHorizontalForm
                 Dim dialogResultPesquisarProgressaoHorizontal As DialogResult = pesquisarProgressaoHorizontalForm.ShowDialog
                 faixa10ProgHorTextBox.Text = pesquisarProgressaoHorizontalForm.codigo
+                pesquisarProgressaoHorizontalForm.Dispose()
             End If
         End If
 
@@ -615,6 +625,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim pesquisarProgressaoHorizontalForm = New PesquisaProgressaoHorizontalForm
                 Dim dialogResultPesquisarProgressaoHorizontal As DialogResult = pesquisarProgressaoHorizontalForm.ShowDialog
                 faixa11ProgHorTextBox.Text = pesquisarProgressaoHorizontalForm.codigo
+                pesquisarProgressaoHorizontalForm.Dispose()
             End If
         End If
 
@@ -652,6 +663,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim pesquisarProgressaoHorizontalForm = New PesquisaProgressaoHorizontalForm
                 Dim dialogResultPesquisarProgressaoHorizontal As DialogResult = pesquisarProgressaoHorizontalForm.ShowDialog
                 faixa12ProgHorTextBox.Text = pesquisarProgressaoHorizontalForm.codigo
+                pesquisarProgressaoHorizontalForm.Dispose()
             End If
         End If
 
@@ -689,6 +701,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim pesquisarProgressaoHorizontalForm = New PesquisaProgressaoHorizontalForm
                 Dim dialogResultPesquisarProgressaoHorizontal As DialogResult = pesquisarProgressaoHorizontalForm.ShowDialog
                 faixa13ProgHorTextBox.Text = pesquisarProgressaoHorizontalForm.codigo
+                pesquisarProgressaoHorizontalForm.Dispose()
             End If
         End If
 
@@ -726,6 +739,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim pesquisarProgressaoHorizontalForm = New PesquisaProgressaoHorizontalForm
                 Dim dialogResultPesquisarProgressaoHorizontal As DialogResult = pesquisarProgressaoHorizontalForm.ShowDialog
                 faixa14ProgHorTextBox.Text = pesquisarProgressaoHorizontalForm.codigo
+                pesquisarProgressaoHorizontalForm.Dispose()
             End If
         End If
 
@@ -763,6 +777,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim pesquisarProgressaoHorizontalForm = New PesquisaProgressaoHorizontalForm
                 Dim dialogResultPesquisarProgressaoHorizontal As DialogResult = pesquisarProgressaoHorizontalForm.ShowDialog
                 faixa15ProgHorTextBox.Text = pesquisarProgressaoHorizontalForm.codigo
+                pesquisarProgressaoHorizontalForm.Dispose()
             End If
         End If
 
@@ -800,6 +815,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim pesquisarProgressaoHorizontalForm = New PesquisaProgressaoHorizontalForm
                 Dim dialogResultPesquisarProgressaoHorizontal As DialogResult = pesquisarProgressaoHorizontalForm.ShowDialog
                 faixa16ProgHorTextBox.Text = pesquisarProgressaoHorizontalForm.codigo
+                pesquisarProgressaoHorizontalForm.Dispose()
             End If
         End If
 
@@ -837,6 +853,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim pesquisarProgressaoHorizontalForm = New PesquisaProgressaoHorizontalForm
                 Dim dialogResultPesquisarProgressaoHorizontal As DialogResult = pesquisarProgressaoHorizontalForm.ShowDialog
                 faixa17ProgHorTextBox.Text = pesquisarProgressaoHorizontalForm.codigo
+                pesquisarProgressaoHorizontalForm.Dispose()
             End If
         End If
 
@@ -874,6 +891,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim pesquisarProgressaoHorizontalForm = New PesquisaProgressaoHorizontalForm
                 Dim dialogResultPesquisarProgressaoHorizontal As DialogResult = pesquisarProgressaoHorizontalForm.ShowDialog
                 faixa18ProgHorTextBox.Text = pesquisarProgressaoHorizontalForm.codigo
+                pesquisarProgressaoHorizontalForm.Dispose()
             End If
         End If
 
@@ -911,6 +929,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim pesquisarProgressaoHorizontalForm = New PesquisaProgressaoHorizontalForm
                 Dim dialogResultPesquisarProgressaoHorizontal As DialogResult = pesquisarProgressaoHorizontalForm.ShowDialog
                 faixa19ProgHorTextBox.Text = pesquisarProgressaoHorizontalForm.codigo
+                pesquisarProgressaoHorizontalForm.Dispose()
             End If
         End If
 
