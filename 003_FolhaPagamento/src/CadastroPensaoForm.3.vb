@@ -52,6 +52,7 @@ Partial Public Class CadastroPensaoForm
                 Else
                     codigoCidadeTextBox.Clear()
                     ufTextBox.Clear()
+                    descricaoCidadeTextBox.Text = pensao.CIDADE
                 End If
             Else
                 ' Only the code is set here. The TextChanged handler fills the description and UF
@@ -294,7 +295,7 @@ Partial Public Class CadastroPensaoForm
             ' A record spans AFPAI09 and AFPAI07, so both are inserted. Updates and deletes also
             ' touch both.
             resposta = New CadastroPensaoBusiness().InsertAFPAI09(pensao) 'insert no banco
-            resposta = New CadastroPensaoBusiness().InsertAFPAI07(pensao) 'insert no banco
+            resposta = resposta AndAlso New CadastroPensaoBusiness().InsertAFPAI07(pensao) 'insert no banco
 
         Else
             Dim vefCodigo = New CadastroPensaoBusiness().VerificaCodigo(CInt(codigoTextBox.Text))
@@ -306,7 +307,7 @@ Partial Public Class CadastroPensaoForm
                 Exit Sub
             End If
             resposta = New CadastroPensaoBusiness().UpdateAFPAI09(pensao) 'update no banco
-            resposta = New CadastroPensaoBusiness().UpdateAFPAI07(pensao) 'update no AFPAI07
+            resposta = resposta AndAlso New CadastroPensaoBusiness().UpdateAFPAI07(pensao) 'update no AFPAI07
 
         End If
 
@@ -432,7 +433,7 @@ Partial Public Class CadastroPensaoForm
         End If
 
         resposta = New CadastroPensaoBusiness().DeleteAFPAI09(CInt(codigoTextBox.Text))
-        resposta = New CadastroPensaoBusiness().DeleteAFPAI07(CInt(codigoTextBox.Text))
+        resposta = resposta AndAlso New CadastroPensaoBusiness().DeleteAFPAI07(CInt(codigoTextBox.Text))
 
         If resposta = False Then
             MsgBox("Erro ao excluir registro!", MsgBoxStyle.Critical)
@@ -474,6 +475,7 @@ Partial Public Class CadastroPensaoForm
             pensao = New CadastroPensaoBusiness().GetPensao(CInt(pesquisaForm.codigo))
             Carregar(pensao)
         End If
+        pesquisaForm.Dispose()
 
     End Sub
 
@@ -498,6 +500,7 @@ Partial Public Class CadastroPensaoForm
                 Dim pesquisaCidadesForm As New PesquisaCidadesIBGEForm()
                 Dim result As DialogResult = pesquisaCidadesForm.ShowDialog()
                 codigoCidadeTextBox.Text = pesquisaCidadesForm.Codigo
+                pesquisaCidadesForm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -534,6 +537,7 @@ Partial Public Class CadastroPensaoForm
                 Dim pesquisaSecaoForm As New PesquisaSecaoForm
                 Dim resposta As DialogResult = pesquisaSecaoForm.ShowDialog
                 codigoSecaoTextBox.Text = pesquisaSecaoForm.codigo
+                pesquisaSecaoForm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -568,6 +572,7 @@ Partial Public Class CadastroPensaoForm
                 pesquisaFuncionarioForm.Mes = CStr(Business.[Shared].Mes)
                 Dim resposta As DialogResult = pesquisaFuncionarioForm.ShowDialog
                 codigoProvedorTextBox.Text = pesquisaFuncionarioForm.codigo
+                pesquisaFuncionarioForm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
