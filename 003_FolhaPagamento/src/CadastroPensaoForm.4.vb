@@ -169,6 +169,7 @@ Partial Public Class CadastroPensaoForm
                 Dim pesquisa As New PesquisaConvenioForm
                 Dim resultado As DialogResult = pesquisa.ShowDialog
                 Me.convenioTextBox.Text = pesquisa.codigo
+                pesquisa.Dispose()
             End If
         End If
 
@@ -241,6 +242,7 @@ Partial Public Class CadastroPensaoForm
                 pesquisa.codigoBanco = Me.bancoTextBox.Text
                 Dim resultado As DialogResult = pesquisa.ShowDialog
                 Me.codigoContaTextBox.Text = pesquisa.codigo
+                pesquisa.Dispose()
             End If
         End If
 
@@ -317,6 +319,7 @@ Partial Public Class CadastroPensaoForm
         ' The button runs the same search as Enter, but always, even when a code is already
         ' present.
         Me.convenioTextBox.Text = pesquisa.codigo
+        pesquisa.Dispose()
         If Me.convenioTextBox.Text = "" Then
             Me.convenioTextBox.Focus()
         Else
@@ -331,6 +334,7 @@ Partial Public Class CadastroPensaoForm
         ' The chosen code replaces the current one. Its TextChanged reloads the branch before
         ' focus moves.
         Me.codigoContaTextBox.Text = pesquisa.codigo
+        pesquisa.Dispose()
         If Me.codigoContaTextBox.Text = "" Then
             Me.codigoContaTextBox.Focus()
         Else
