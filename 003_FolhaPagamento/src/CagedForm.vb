@@ -117,11 +117,11 @@ Public Class CagedForm
         ' Only status 1 reloads the stored record; any other status clears the selection.
         If status = 1 Then 'Registro existe
             caged = New Business.CagedBusiness().GetLast()
+            Carregar(caged)
         Else
             porteEstabelecimentoComboBox.SelectedIndex = -1
         End If
 
-        Carregar(caged)
         Trava(EnumHelper.Botoes.Inicio)
 
     End Sub
