@@ -187,12 +187,12 @@ Partial Public Class CalculoForm
                         TRABALHOU += 1
                     End If
                 End If
-                ' February counts of 27 or 28 are raised to 30.
-                If Business.Shared.Mes = 2 And (TRABALHOU = 28 Or TRABALHOU = 27) Then
+                ' February counts of 27, 28 or 29 are raised to 30.
+                If Business.Shared.Mes = 2 And (TRABALHOU = 29 Or TRABALHOU = 28 Or TRABALHOU = 27) Then
                     TRABALHOU = 30
                 End If
             End If
-            If Month(funcionarioAtual.DataDemissao) < Business.Shared.Mes Or Year(funcionarioAtual.DataDemissao) < Business.Shared.Ano Then
+            If Year(funcionarioAtual.DataDemissao) < Business.Shared.Ano Or (Year(funcionarioAtual.DataDemissao) = Business.Shared.Ano And Month(funcionarioAtual.DataDemissao) < Business.Shared.Mes) Then
                 TRABALHOU = 0
             End If
         Else
