@@ -170,11 +170,12 @@ Partial Public Class CalculoForm
                                                           And o.MesAno.PrimeiraDataCompetencia >= dataInicio _
                                                           And o.MesAno.PrimeiraDataCompetencia <= dataFim).ToList
 
-                ' Stored maternity entries dated before the window are added to the totals as
+                ' Stored maternity entries dated within the window are added to the totals as
                 ' well.
                 Dim salarioMaternidadeList As List(Of SalarioMaternidade) = (From o As SalarioMaternidade In New SalarioMaternidadeBusiness().Get(funcionarioAtual.Codigo, Nothing, False, True)
                                                                              Where o.Item = itemMaternidade.Codigo _
-                                                                             And o.MesAno.PrimeiraDataCompetencia < dataInicio).ToList
+                                                                             And o.MesAno.PrimeiraDataCompetencia >= dataInicio _
+                                                                             And o.MesAno.PrimeiraDataCompetencia <= dataFim).ToList
 
                 Dim horasTotal As Decimal = calculosSalMat.Sum(Function(x) x.Horas) + salarioMaternidadeList.Sum(Function(x) x.Horas)
                 Dim valorTotal As Decimal = calculosSalMat.Sum(Function(x) x.Valor) + salarioMaternidadeList.Sum(Function(x) x.Valor)
