@@ -311,6 +311,8 @@ Partial Public Class CalculoForm
             End If
 
         Catch ex As Exception
+            InconsistenciaCalculo += 1
+            calculoTextBox.Text &= vbCrLf & "Funcionário: " & funcionarioAtual.Codigo & " - " & funcionarioAtual.Nome & ". Erro ao calcular o item " & itemAtual.Codigo & ": " & ex.Message & vbCrLf
         End Try
 
     End Sub
