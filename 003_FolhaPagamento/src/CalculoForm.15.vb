@@ -58,7 +58,7 @@ Partial Public Class CalculoForm
         If Item.Lancamento = "V" Then
             If TipoCalc = "REC" Then
                 ' Termination reads the termination entry first and falls back to the employee's
-                ' first monetary monthly entry.
+                ' monetary monthly entry for this item.
                 Dim lancamentoRescisorioLista As LancamentoRescisorio = New LancamentoRescisorioBusiness().List(Funcionario.Codigo, Item.Codigo).FirstOrDefault()
                 If lancamentoRescisorioLista Is Nothing = False Then
                     HTOTAL = lancamentoRescisorioLista.Horas
@@ -67,7 +67,8 @@ Partial Public Class CalculoForm
                     Dim lancamentoMensalLista As LancamentoMensal = (From lancamentoMensal As LancamentoMensal In lancamentoMensalList
                                                                      Where
                                 lancamentoMensal.Funcionario = Funcionario.Codigo And
-                                lancamentoMensal.Monetario = Lancamento.MONETARIO.SIM).FirstOrDefault()
+                                lancamentoMensal.Monetario = Lancamento.MONETARIO.SIM And
+                                lancamentoMensal.Item = Item.Codigo).FirstOrDefault()
 
                     If Not lancamentoMensalLista Is Nothing Then
                         HTOTAL = lancamentoMensalLista.Horas
@@ -331,7 +332,7 @@ Partial Public Class CalculoForm
                     Horas = mesesProporcional13
                 Else
                     If TipoCalc = "D" And mesTextBox.Text <> "" Then
-                        Horas = Horas / 12 * Horas
+                        Horas = Horas / 12 * mesesProporcional13
                     End If
                 End If
 
@@ -437,11 +438,12 @@ Partial Public Class CalculoForm
 
         If Item.Lancamento = "F" And Item.Geral = "D" Then
             If Not Item.ValorReferencia Is Nothing AndAlso Item.ValorReferencia > 0 Then
-                ' When no function matches CodFuncao, FirstOrDefault returns Nothing and reading
-                ' Provimento throws before the empty check. An empty Provimento is the only path
+                ' When no function matches CodFuncao, FirstOrDefault returns Nothing, which
+                ' compares equal to "". An empty or missing Provimento is the only path
                 ' that returns False.
                 codigoFixo = (From funcao In funcaoList
-                              Where funcao.Codigo = CodFuncao).FirstOrDefault().Provimento
+                              Where funcao.Codigo = CodFuncao
+                              Select funcao.Provimento).FirstOrDefault()
 
                 If codigoFixo = "" Then
                     MsgBox("Função " & CodFuncao & " não encontrada Do funcionário " & Funcionario.Codigo & "!", MsgBoxStyle.Information)
@@ -467,7 +469,7 @@ Partial Public Class CalculoForm
                             Total = VALOR_DO_FIXO
 
 
-                        ElseIf (Item.OP13 = 2 And Funcionario.DataNascimento.Value.Month + 1 = Business.Shared.Mes) Then
+                        ElseIf (Item.OP13 = 2 And Funcionario.DataNascimento.Value.Month Mod 12 + 1 = Business.Shared.Mes) Then
                             Total = VALOR_DO_FIXO
 
                         End If
