@@ -105,7 +105,7 @@ Partial Public Class CalculoForm
                     pro = New Calculo
                 End If
 
-                If maternidade.Item <> 0 Or maternidade.Item <> 0 Or pro.Item <> 0 Then
+                If maternidade.Item <> 0 Or auxilio.Item <> 0 Or pro.Item <> 0 Then
                     If AuxilioDoenca = "S" And TRABALHOU = 0 Then
                         basea = auxilio.Valor + pro.Valor
                         horaba = auxilio.Horas + pro.Horas
