@@ -460,9 +460,9 @@ Partial Public Class CalculoForm
                         Me.Total = Me.TotalAfastM
 
                         If Me.TipoCalc = "D" Then
-                            Call GRAVA16(funcionarioAtual, itemAtual)
+                            Call GRAVA16(funcionarioAtual, itemMaternidade)
                         ElseIf Me.TipoCalc = "REC" Then
-                            Call GRAVA20(funcionarioAtual, itemAtual)
+                            Call GRAVA20(funcionarioAtual, itemMaternidade)
                         ElseIf Me.TipoCalc = "REC" Then
                             result = New CalculoBusiness().InsertRescisao(funcionarioAtual, itemAtual, Me.Horas, Me.Total, Me.FXIRRF)
                         Else
@@ -510,9 +510,9 @@ Partial Public Class CalculoForm
                     Me.Total = Me.TotalAfastProMat
 
                     If Me.TipoCalc = "D" Then
-                        Call GRAVA16(funcionarioAtual, itemAtual)
+                        Call GRAVA16(funcionarioAtual, itemProMaternidade)
                     ElseIf Me.TipoCalc = "REC" Then
-                        Call GRAVA20(funcionarioAtual, itemAtual)
+                        Call GRAVA20(funcionarioAtual, itemProMaternidade)
                     ElseIf Me.TipoCalc = "REC" Then
                         result = New CalculoBusiness().InsertRescisao(funcionarioAtual, itemAtual, Me.Horas, Me.Total, Me.FXIRRF)
                     Else
