@@ -48,7 +48,8 @@ Partial Public Class CalculoForm
             End If
         End If
 
-        ' Faixa was copied from fxSal on entry, so this lookup uses that value, not one set above.
+        ' Faixa is taken from fxSal again here, so this lookup uses any band set above.
+        Faixa = fxSal
         Dim faixaEncontrada = New FaixaSalarialBusiness().GetFaixaSalarial(Faixa, False)
 
         If faixaEncontrada IsNot Nothing Then
