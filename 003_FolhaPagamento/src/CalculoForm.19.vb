@@ -198,7 +198,7 @@ Partial Public Class CalculoForm
             Return True
 
         Catch ex As Exception
-
+            MsgBox("Erro ao descontar o adiantamento do 13º salário na rescisão: " & ex.Message, vbCritical)
         End Try
     End Function
     ''' <summary>
@@ -333,7 +333,7 @@ Partial Public Class CalculoForm
             Grava12(funcionarioAtual, itemAtual)
 
         Catch ex As Exception
-
+            MsgBox("Erro ao calcular o 13º salário proporcional na rescisão: " & ex.Message, vbCritical)
         End Try
 1:
     End Function
@@ -358,7 +358,7 @@ Partial Public Class CalculoForm
             End If
 
         Catch ex As Exception
-
+            MsgBox("Erro ao calcular o 13º salário complementar do profissional eventual: " & ex.Message, vbCritical)
         End Try
     End Function
 
