@@ -43,10 +43,16 @@ Partial Public Class CalculoForm
             MesIncorpTextBox.Text = [Shared].Mes
         End If
 
-        ' Only the length is checked here, so any text of four or more characters passes.
-        If AnoIncorpTextBox.Text.Length < 4 Then
+        ' The year must be numeric and have at least four characters, and the month must be numeric.
+        If AnoIncorpTextBox.Text.Length < 4 Or Not IsNumeric(AnoIncorpTextBox.Text) Then
             MsgBox("Ano de incorporação incorreto!", vbInformation)
             AnoIncorpTextBox.Focus()
+            Exit Sub
+        End If
+
+        If Not IsNumeric(MesIncorpTextBox.Text) Then
+            MsgBox("Mês de incorporação incorreto!", vbInformation)
+            MesIncorpTextBox.Focus()
             Exit Sub
         End If
 
