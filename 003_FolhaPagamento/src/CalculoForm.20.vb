@@ -35,6 +35,7 @@ Partial Public Class CalculoForm
                 Grava12(funcionarioAtual, itemAtual)
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Function
 
@@ -71,6 +72,7 @@ Partial Public Class CalculoForm
                     MsgBox("Não foi encontrado nenhum item para pagamento de 1/3 de Férias na rescisão " &
                            "com a classificação 35 - 1/3 sobre Férias Proporcionais (Rescisão)).",
                            MsgBoxStyle.Information)
+                    Exit Function
                 End If
 
                 Total = Total / 3
@@ -78,6 +80,7 @@ Partial Public Class CalculoForm
                 Grava12(funcionarioAtual, itemAtual)
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Function
 
@@ -100,6 +103,7 @@ Partial Public Class CalculoForm
                 Grava12(funcionarioAtual, itemAtual)
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Function
 
@@ -139,13 +143,13 @@ Partial Public Class CalculoForm
                 Dim Saldo_Ferias As Integer = periodo.Saldo
                 ' DateSerial with day 0 gives the last day of the start month, so Num_Dias counts
                 ' the days left in that month. For example, a start of 20 March gives 31 March and
-                ' 11 days, which falls below 15 and moves Ano_Mes_Ini to the previous month.
+                ' 11 days, which falls below 15 and moves Ano_Mes_Ini to the following month.
                 Dim Prox_Mes As DateTime = DateSerial(Year(periodo.AquisitivoInicial.Value), Month(periodo.AquisitivoInicial.Value) + 1, 0)
                 Dim Num_Dias As Long = DateDiff("d", periodo.AquisitivoInicial, Prox_Mes)
                 If Num_Dias >= 15 Then
                     Ano_Mes_Ini = Format(periodo.AquisitivoInicial, "yyyyMM")
                 Else
-                    Ano_Mes_Ini = DateSerial(Year(periodo.AquisitivoInicial.Value), Month(periodo.AquisitivoInicial.Value) - 1, Day(periodo.AquisitivoInicial.Value))
+                    Ano_Mes_Ini = DateSerial(Year(periodo.AquisitivoInicial.Value), Month(periodo.AquisitivoInicial.Value) + 1, 1)
                     Ano_Mes_Ini = Format(Ano_Mes_Ini, "yyyyMM")
                 End If
                 ' dia is a string, and the comparison below converts it to a number. An end day of
@@ -236,6 +240,7 @@ Partial Public Class CalculoForm
             Total = Total_Ferias / Total_Periodo
             Grava12(funcionarioAtual, itemAtual)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Function
@@ -268,6 +273,7 @@ Partial Public Class CalculoForm
                 End If
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Function
 
@@ -296,6 +302,7 @@ Partial Public Class CalculoForm
                 Grava12(funcionarioAtual, itemRescisao)
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Function
@@ -362,6 +369,7 @@ Partial Public Class CalculoForm
                 End If
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Function
 
@@ -385,6 +393,7 @@ Partial Public Class CalculoForm
                 End If
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Function
 
@@ -462,6 +471,7 @@ Partial Public Class CalculoForm
                 Grava12(funcionarioAtual, itemAtual)
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Function
@@ -486,9 +496,9 @@ Partial Public Class CalculoForm
     Public Function DecimoTerceiroIndenizadoEmpregador(ByVal funcionarioAtual As Funcionario, ByVal itemAtual As Item)
         Try
             Dim Horas_Trab As Integer = Me.ANO_TRAB
-            ' Notice days are 30 plus 3 per year, so ANO_TRAB 4 gives 42. This overwrites
-            ' HorasAvisoPrevio.
-            Me.HorasAvisoPrevio = 30 + (Horas_Trab * 3)
+            ' Notice days are 30 plus 3 per year from 2 on, capped at 90, so ANO_TRAB 4 gives 39.
+            ' This overwrites HorasAvisoPrevio.
+            Me.HorasAvisoPrevio = Math.Min(90, 30 + (Math.Max(Horas_Trab - 1, 0) * 3))
             Dim Dt_Final As DateTime = DateAdd("D", CDbl(HorasAvisoPrevio), funcionarioAtual.DataDemissao)
             ' DateDiff "M" counts calendar month boundaries crossed, not whole months. For
             ' example, 20 January plus 42 days is 3 March, which gives 2.
@@ -499,6 +509,7 @@ Partial Public Class CalculoForm
             Me.Horas = Meses_Trabalhados
             Grava12(funcionarioAtual, itemAtual)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Function
 
@@ -508,7 +519,7 @@ Partial Public Class CalculoForm
     Public Function FeriasAvisoPrevioIndenizado(ByVal funcionarioAtual As Funcionario, ByVal itemAtual As Item)
         Try
             Dim Horas_Trab As Integer = Me.ANO_TRAB
-            Me.HorasAvisoPrevio = 30 + (Horas_Trab * 3)
+            Me.HorasAvisoPrevio = Math.Min(90, 30 + (Math.Max(Horas_Trab - 1, 0) * 3))
             Dim Dt_Final As Date = DateAdd("D", CDbl(HorasAvisoPrevio), funcionarioAtual.DataDemissao)
             Dim Meses_Trabalhados As Long = DateDiff("M", funcionarioAtual.DataDemissao, Dt_Final)
             ' Same month count as the 13th salary calculation, applied to the vacation base and
@@ -518,6 +529,7 @@ Partial Public Class CalculoForm
             Grava12(funcionarioAtual, itemAtual)
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Function
 
