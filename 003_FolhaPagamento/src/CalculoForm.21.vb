@@ -33,6 +33,8 @@ Partial Public Class CalculoForm
                         Exit Function
                     End If
 
+                    If afastamentoAtual.Retorno < Dt1 Then Continue For
+
                     If IsNothing(afastamentoAtual.Retorno) = True OrElse (afastamentoAtual.Retorno < Dt2) = True Then
                         DtFim = afastamentoAtual.Retorno
                     Else
@@ -54,7 +56,7 @@ Partial Public Class CalculoForm
 
             Return RMA
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Function
@@ -130,6 +132,7 @@ Partial Public Class CalculoForm
 
             Return HorasProp13
         Catch ex As Exception
+            Throw
         End Try
 
         Return 0
@@ -157,7 +160,7 @@ Partial Public Class CalculoForm
             Dim calculoAtual As Calculo = (New CalculoBusiness).GetCalculoMensal(funcionarioAtual.Codigo, baseCalculoAtual.ItemBase, True, True, 0, 0, 0, Ano, Mes).FirstOrDefault
 
             If calculoAtual IsNot Nothing Then
-                If baseCalculoAtual.Proporcional = 2 Then
+                If baseCalculoAtual.Proporcional = 2 And TRABALHOU <> 0 Then
                     ' Proporcional 2 scales the value to a 30-day month, so 1000 for 20 days
                     ' worked becomes 1500.
                     val = (calculoAtual.Valor * 30) / TRABALHOU
@@ -178,9 +181,8 @@ Partial Public Class CalculoForm
         If formula = "" Then
         Else
             Dim FORMULMULT As String, vetor() As String
-            ' res is Integer, so every table or item value is rounded to a whole number before it
-            ' reaches Base.
-            Dim i, res As Integer
+            ' res is Decimal, so table and item values keep their cents.
+            Dim i As Integer, res As Decimal
             FORMULMULT = "S"
             ' A formula discards whatever the base-item list added above.
             Base = 0
@@ -202,12 +204,12 @@ Partial Public Class CalculoForm
                     If TipoCalc = "REC" And itemAtual.ValorIntegral = False And itemAtual.Lancamento <> "F" And itemAtual.Geral <> "V" Then
                         res = FormatNumber(res / 30 * TRABALHOU, 2)
                     End If
-                ElseIf campo.Substring(5) = "valor" Then
+                ElseIf Strings.Left(campo, 5) = "valor" Then
                     res = ValorItem(funcionarioAtual.Codigo, CType(Mid(campo, 7, Len(campo) - 7), Integer))
-                ElseIf campo.Substring(5) = "horas" Then
+                ElseIf Strings.Left(campo, 5) = "horas" Then
                     res = HorasItem(funcionarioAtual.Codigo, CType(Mid(campo, 7, Len(campo) - 7), Integer))
                 ElseIf IsNumeric(campo) Then
-                    res = CInt(campo)
+                    res = CDec(campo)
                 End If
                 ' A zero term is skipped, so it never zeroes a product or divides by zero.
                 If res = 0 Then GoTo proximo
@@ -394,11 +396,12 @@ Proximo:
             Dim Dia As Integer = 0
             If X Then
                 ' Days covered are 30 minus the start day plus one, plus the end day, capped at
-                ' 30. A start on day 10 gives 21, so 3000 over 30 days worked becomes 2100.
+                ' 30; when both fall in the month, end day minus start day plus one. A start on
+                ' day 10 gives 21, so 3000 over 30 days worked becomes 2100.
                 Dia = 30 - Day(funcionarioAtual.InicioComissao) + 1
             End If
             If Y Then
-                Dia = Dia + Day(funcionarioAtual.FimComissao)
+                Dia = If(X, Day(funcionarioAtual.FimComissao) - Day(funcionarioAtual.InicioComissao) + 1, Dia + Day(funcionarioAtual.FimComissao))
             End If
             If Dia > 30 Then Dia = 30
             If Dia <> 30 Then
