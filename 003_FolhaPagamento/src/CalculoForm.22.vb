@@ -145,14 +145,15 @@ Partial Public Class CalculoForm
 
             End If
         Catch ex As Exception
-
+            MsgBox("Funcionário " & funcionarioAtual.Codigo & "-" & funcionarioAtual.Nome & ", erro no cálculo do abatimento remuneratório: " & ex.Message, vbCritical)
+            canccalc = True
         End Try
 
     End Sub
 
 
     Public Sub PisoSalarialFuncao(ByVal funcionarioAtual As Funcionario, ByVal itemAtual As Item)
-        Dim pisoSalarial As Decimal? = funcaoList.Where(Function(x) x.Codigo = CodFuncao).FirstOrDefault().PisoSalarial
+        Dim pisoSalarial As Decimal? = funcaoList.Where(Function(x) x.Codigo = CodFuncao).FirstOrDefault()?.PisoSalarial
 
         If pisoSalarial Is Nothing Then
             Exit Sub
