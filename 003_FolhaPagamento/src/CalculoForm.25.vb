@@ -307,6 +307,7 @@ Partial Public Class CalculoForm
                 If [Shared].Empresa = 36 Then '=== para esta empresa pois lá o percentual está por tempo de servico
                     BASE_DE_CALCULO(funcionarioAtual, itemAtual)
                     TEMPO_SERVICO(funcionarioAtual, itemAtual, Nothing, "")
+                    Total = Base
                     If FXANOS > 0 Then
                         If ANO_TRAB >= FXANOS Then
                             Total = Base
