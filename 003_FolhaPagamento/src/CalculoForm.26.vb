@@ -38,7 +38,7 @@ Partial Public Class CalculoForm
             ' Periods starting before this cutoff are counted in fixed five-year blocks. From the
             ' cutoff on, days actually worked are added up instead.
             Dim dataAte As Date = DateSerial(2005, 6, 1)
-            While dataInicio < dataAte AndAlso dataInicio < dataFim
+            While dataInicio < dataAte AndAlso DateAdd("d", -1, DateAdd("yyyy", 5, dataInicio)) <= dataFim
                 Dim dataack As Date = DateAdd("yyyy", 5, dataInicio)
                 dataack = DateAdd("d", -1, dataack)
                 Dim total_afastamento As Integer = 0
@@ -82,7 +82,7 @@ Partial Public Class CalculoForm
                 End If
                 dataInicio = DateAdd("yyyy", 5, dataInicio)
             End While
-            total_dias += DateDiff("d", dataInicio, dataAte)
+            If dataInicio < dataAte Then total_dias += DateDiff("d", dataInicio, dataAte)
             If total_dias >= 1825 Then
                 totalQuinquenios += 1
                 total_dias -= 1825
