@@ -288,6 +288,8 @@ Partial Public Class CalculoForm
 
             Return True
         Catch ex As Exception
+            InconsistenciaCalculo += 1
+            calculoTextBox.Text += vbNewLine & "Erro ao calcular o item " & itemAtual.Codigo & " para o funcionário " & funcionarioAtual.Codigo & " - " & funcionarioAtual.Nome & ": " & ex.Message & vbNewLine
             Return False
         End Try
     End Function
