@@ -95,7 +95,7 @@ Partial Class CalculoForm
                 End If
 
                 Dim codAux As String
-                codAux = (New MovimentoCadastroBusiness().List().Where(Function(x) x.Tipo.Contains("04")).Select(Function(x) x.Movimento = [Shared].Movimento)).FirstOrDefault()
+                codAux = (New MovimentoCadastroBusiness().List().Where(Function(x) x.Tipo.Contains("04")).Select(Function(x) x.Movimento)).FirstOrDefault()
 
                 valorTotal += (From c In CalculoMensal
                         Where (c.Ano > anoInicio OrElse c.Ano = anoInicio AndAlso c.Mes >= MesInicio) AndAlso (c.Ano < AnoFim OrElse c.Ano = AnoFim AndAlso c.Mes <= MesFim) AndAlso c.Codigo = codAux).Sum(Function(c) c.Valor) 'SOMA DIFERENCA INSS - V
@@ -147,6 +147,8 @@ Partial Class CalculoForm
                         DataFim = DateAdd("M", 1, DataFimCorreta)
                         DataFimComAno = "01" & "/" & Format(Month(DataFim), "00") & "/" & Year(DataFim)
                         DataFimComAno2 = DateAdd("D", -1, DataFimComAno)
+                        MesFim = Month(MaxLP.AquisitivoFinal)
+                        AnoFim = Year(MaxLP.AquisitivoFinal)
 
                         If DataFimComAno2 = DataFimCorreta Then
                         Else
@@ -171,6 +173,8 @@ Partial Class CalculoForm
                     DataFim = DateAdd("M", 1, DataFimCorreta)
                     DataFimComAno = "01" & "/" & Format(Month(DataFim), "00") & "/" & Year(DataFim)
                     DataFimComAno2 = DateAdd("D", -1, DataFimComAno)
+                    MesFim = Month(MaxLP.AquisitivoFinal)
+                    AnoFim = Year(MaxLP.AquisitivoFinal)
 
                     If DataFimComAno2 = DataFimCorreta Then
                     Else
@@ -190,7 +194,7 @@ Partial Class CalculoForm
                                  Where (c.Ano > anoInicio OrElse c.Ano = anoInicio AndAlso c.Mes >= MesInicio) AndAlso (c.Ano < AnoFim OrElse c.Ano = AnoFim AndAlso c.Mes <= MesFim)).Sum(Function(c) c.Horas)
 
                     totalHorasAuxilio = (From a In New AuxilioDoencaBusiness().GetAnual(funcionarioAtual.Codigo, item.Codigo)
-                                         Where a.Ano > anoInicio OrElse a.Ano = anoInicio AndAlso a.Mes >= MesInicio And a.Ano < AnoFim OrElse a.Ano = AnoFim And a.Mes <= MesFim).Sum(Function(a) a.Horas)
+                                         Where (a.Ano > anoInicio OrElse a.Ano = anoInicio AndAlso a.Mes >= MesInicio) AndAlso (a.Ano < AnoFim OrElse a.Ano = AnoFim AndAlso a.Mes <= MesFim)).Sum(Function(a) a.Horas)
 
                 End If
                 If totalHoras > 0 Or totalHorasAuxilio > 0 Then
@@ -214,6 +218,8 @@ GravaMedia:
                 DataFim = DateAdd("M", 1, DataFimCorreta)
                 DataFimComAno = "01" & "/" & Format(Month(DataFim), "00") & "/" & Year(DataFim)
                 DataFimComAno2 = DateAdd("D", -1, DataFimComAno)
+                MesFim = Month(MaxLP.AquisitivoFinal)
+                AnoFim = Year(MaxLP.AquisitivoFinal)
 
                 If DataFimComAno2 = DataFimCorreta Then
                 Else
