@@ -92,13 +92,13 @@ Partial Public Class CalculoForm
 
                     If Not calculo Is Nothing Then
                         If bc.Proporcional = 2 Then
-                            Valor = ((calculo.Valor * 30) / calculo.Horas)
+                            If calculo.Horas > 0 Then Valor = ((calculo.Valor * 30) / calculo.Horas) Else Valor = 0
                         Else
                             ' For termination pay, table codes 27/55 with under 30 hours, or
                             ' integral-value items, are scaled up from days worked. For example,
-                            ' 400 / 10 days * 30 gives 1200. TRABALHOU must be above zero when
-                            ' ValorIntegral is set, or the Decimal division throws.
-                            If (((itemAtual.CodigoTabela = "27" Or itemAtual.CodigoTabela = "55") And (calculo.Horas < 30 And TRABALHOU > 0)) Or (itemAtual.ValorIntegral)) Then
+                            ' 400 / 10 days * 30 gives 1200. Either case scales only when TRABALHOU
+                            ' is above zero.
+                            If (((itemAtual.CodigoTabela = "27" Or itemAtual.CodigoTabela = "55") And (calculo.Horas < 30 And TRABALHOU > 0)) Or (itemAtual.ValorIntegral And TRABALHOU > 0)) Then
                                 Valor = ((calculo.Valor / TRABALHOU) * 30)
                             Else
                                 Valor = calculo.Valor
@@ -170,6 +170,7 @@ Partial Public Class CalculoForm
                         ElseIf ad IsNot Nothing And sm IsNot Nothing Then
                             If Not ad Is Nothing Then
                                 vlNovo = vlNovo + ad.Valor
+                                Horax = Horax + ad.Horas
                             End If
                             If Not sm Is Nothing Then
                                 vlNovo = vlNovo + sm.Valor
@@ -229,7 +230,7 @@ Partial Public Class CalculoForm
             ' "", "fxsal", "*", "2", adds fxsal to zero, then multiplies by 2.
             For i = 1 To UBound(Tokens) Step 1
                 Dim Operador As String = ""
-                Dim deParam As Integer = 0
+                Dim deParam As Decimal = 0
 
                 Dim tk As String = LCase(Tokens(i))
 
@@ -243,7 +244,7 @@ Partial Public Class CalculoForm
 
 
                     If TipoCalc = "REC" And Not itemAtual.ValorIntegral And itemAtual.Lancamento <> "F" And itemAtual.Geral <> "V" Then
-                        ' deParam is an Integer, so the pro-rated value is rounded to whole units.
+                        ' The pro-rated value is rounded to two decimals.
                         ' For example, 3000 / 30 * 10 days gives 1000.
                         deParam = FormatNumber(deParam / 30 * TRABALHOU, 2)
                     End If
