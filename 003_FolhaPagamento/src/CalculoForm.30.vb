@@ -100,7 +100,7 @@ Partial Public Class CalculoForm
                             End If
                         End If
                     Else
-                        If itemAtualBase.CodigoTabela = "11" Or itemAtualBase.CodigoTabela = "14" And itemAtual.CodigoTabela <> "21" And itemAtual.CodigoTabela <> "95" Then
+                        If (itemAtualBase.CodigoTabela = "11" Or itemAtualBase.CodigoTabela = "14") And itemAtual.CodigoTabela <> "21" And itemAtual.CodigoTabela <> "95" Then
                             PREV1 = PREV1 + calculo.Valor
                         ElseIf (itemAtual.CodigoTabela = "21" Or itemAtual.CodigoTabela = "95") And (itemAtualBase.CodigoTabela = "20" Or itemAtualBase.CodigoTabela = "23") Then
                             PREV1 = PREV1 + calculo.Valor
@@ -333,7 +333,7 @@ cai:
                         Else
                             If DiasAfast = 0 And DiasMaternidade = 0 And DiasProMaternidade = 0 And itemAtual.ValorIntegral = False Then
                                 If TRABALHOU + rDiasFeriasPecunia < 30 Then
-                                    Base = ((Base / TRABALHOU) + rDiasFeriasPecunia) * 30
+                                    Base = Base / (TRABALHOU + rDiasFeriasPecunia) * 30
                                 End If
                             Else
                                 If [Shared].Empresa <> 32 And [Shared].Empresa <> 72 Then
@@ -432,6 +432,7 @@ ErrorHandler:
                                  Where x.Selecionado = True
                                  Select x.Codigo).ToList
         End If
+        form.Dispose()
     End Sub
 
     Private Sub funcionarioTextBox_TextChanged(sender As Object, e As EventArgs) Handles funcionarioTextBox.TextChanged
@@ -469,6 +470,7 @@ ErrorHandler:
                         calcularButton.Select()
                     End If
                 End If
+                form.Dispose()
             Else
                 If tipoCalculoTextBox.Text = "" Then
                     tipoCalculoTextBox.Focus()
