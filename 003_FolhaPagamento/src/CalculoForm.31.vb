@@ -118,13 +118,13 @@ Partial Public Class CalculoForm
                             ' Day 0 of a month is the last day of the month before. So Mes - 11
                             ' with day 0 lands in month Mes of the previous year.
                             Dim AV As String = DateSerial(Ano, Mes - 11, 0).ToString
-                            AV = CStr(Year(AV) & Month(AV)).ToString
+                            AV = CStr(Year(AV) & Format(Month(AV), "00")).ToString
 
 
                             calculoLista = New CalculoBusiness().GetCalculoMensal(funcionarioAtual.Codigo, item.Codigo, False, False, 0, 0, 0, Nothing, Nothing)
                             HorasBase = (From x In calculoLista
-                                        Where Year(x.Date) & Month(x.Date) >= "2016" & "2" _
-                                        And Year(x.Date) & Month(x.Date) <= AV).Sum(Function(x) x.Horas)
+                                        Where Year(x.Date) & Format(Month(x.Date), "00") >= AnoInicialAqu & Format(MesInicialAqu, "00") _
+                                        And Year(x.Date) & Format(Month(x.Date), "00") <= AV).Sum(Function(x) x.Horas)
 
 
                             AuxDo = (From x In New AuxilioDoencaBusiness().Get(funcionarioAtual.Codigo, item.Codigo, False, False)
@@ -175,6 +175,7 @@ Partial Public Class CalculoForm
 
                                 ' Each month of the period found for the item earns one twelfth of
                                 ' the base. For example, 8 months at 1200 add 800.
+                                Dim ValorMediaAnterior As Decimal = ValorMediaFerias
                                 ValorMediaFerias += Qte_Linhas * (itemValorBase / 12)
                                 ' When the same item comes round again, SalBase sums its shares.
                                 ' Any excess over one full base is taken back. For example, 12
@@ -191,10 +192,9 @@ Partial Public Class CalculoForm
                                 End If
 
                                 'Inserir na tabela para imprimir as bases
-                                If ValorMediaFerias > 0 Then
-                                    ' This records the running ValorMediaFerias, which includes
-                                    ' amounts added by earlier items, not just this item's share.
-                                    BasesItem(item.Codigo, 12, ValorMediaFerias, GravaIRRFBase, funcionarioAtual, itemAtual)
+                                If ValorMediaFerias - ValorMediaAnterior > 0 Then
+                                    ' This records only this item's share of ValorMediaFerias.
+                                    BasesItem(item.Codigo, 12, ValorMediaFerias - ValorMediaAnterior, GravaIRRFBase, funcionarioAtual, itemAtual)
                                 End If
                                 Continue For 'Após a geração, vai para o próximo item
                             End If
@@ -214,7 +214,7 @@ Partial Public Class CalculoForm
 
 
                                 If calculoLista.Count > 0 Then
-                                    itemValorBase = calculoLista.OrderByDescending(Function(x) x.Ano).ThenBy(Function(x) x.Mes).FirstOrDefault.Valor
+                                    itemValorBase = calculoLista.OrderByDescending(Function(x) x.Ano).ThenByDescending(Function(x) x.Mes).FirstOrDefault.Valor
                                 Else
                                     Continue For
                                 End If
@@ -263,9 +263,9 @@ Partial Public Class CalculoForm
                         'Verificar se existe horas a calcular
 
                         If HorasBase > 0 Or AuxDo > 0 Or SalMate > 0 Or SalProMat > 0 Then
-                            ' Average hours per month, dividing by Qte_Linhas when it is nonzero
-                            ' and by 12 otherwise. For example, 1800 hours over 12 gives 150.
-                            Dim ValorBaseHora = (HorasBase + AuxDo + SalMate + SalProMat) / IIf(Qte_Linhas <> 0, Qte_Linhas, 12)
+                            ' Average hours per month, dividing by 12. For example, 1800 hours
+                            ' over 12 gives 150.
+                            Dim ValorBaseHora = (HorasBase + AuxDo + SalMate + SalProMat) / 12
                             BASE_DE_CALCULO(funcionarioAtual, item)
 
                             'Irá calcular as horas (Linha de Férias calculando)
@@ -303,19 +303,19 @@ Partial Public Class CalculoForm
                         Dim HorasExt_6_Meses As Decimal = 0
 
                         ' A start month of 0 or less means the six months reach into the year
-                        ' before. The sum then starts from January of Ano instead.
+                        ' before. The sum then starts from that month of the year before.
                         If MesParaCompararItem062 > 0 Then
                             'Soma os meses até dezembro
                             HorasExt_6_Meses = (From x In calculoLista
                                     Where Year(x.Date) & Format(Month(x.Date), "00") >= (Ano & Format(MesParaCompararItem062, "00")).ToString _
-                                    And Year(x.Date) & Format(Month(x.Date), "00") <= AnoInicialAqu & Format(MesInicialAqu, "00")).Sum(Function(x) x.Valor)
+                                    And Year(x.Date) & Format(Month(x.Date), "00") < Ano & Format(Mes, "00")).Sum(Function(x) x.Valor)
                         Else
-                            'Inverter o ano. Não está somando no ano passado
+                            'Inverter o ano.
                             MesParaCompararItem062 = 12 + MesParaCompararItem062
-                            'Soma os meses apartir de janeiro 
+                            'Soma os meses a partir do ano anterior
                             HorasExt_6_Meses = (From x In calculoLista
-                        Where Year(x.Date) & Format(Month(x.Date), "00") >= (Ano & Format(1, "00")).ToString _
-                        And Year(x.Date) & Format(Month(x.Date), "00") <= AnoInicialAqu & Format(MesInicialAqu, "00")).Sum(Function(x) x.Valor)
+                        Where Year(x.Date) & Format(Month(x.Date), "00") >= ((Ano - 1) & Format(MesParaCompararItem062, "00")).ToString _
+                        And Year(x.Date) & Format(Month(x.Date), "00") < Ano & Format(Mes, "00")).Sum(Function(x) x.Valor)
                         End If
 
                         Dim Media_Ultimos6Meses As Decimal = 0
