@@ -87,11 +87,10 @@ Partial Public Class CalculoForm
                         ' a number in the later arithmetic.
                         Dim MediaAcumulada As String = FormatNumber(CTAcumulador / 12, 2)
 
-                        ' This assigns rather than adds, so a later "V" item replaces the
-                        ' figure left by an earlier one.
-                        ValorMediaFerias = FormatNumber(CTAcumulador / 12, 2)
+                        ' This adds to the total, so figures left by earlier items are kept.
+                        ValorMediaFerias += FormatNumber(CTAcumulador / 12, 2)
 
-                        Dim Dias As Decimal = lancamentoMensalList.Where(Function(y) y.Movimento <> Business.Shared.Ano).Sum(Function(x) x.Horas)
+                        Dim Dias As Decimal = lancamentoMensalList.Where(Function(y) y.Funcionario = funcionarioAtual.Codigo And y.Movimento = Business.Shared.Movimento).Sum(Function(x) x.Horas)
 
                         ' The monthly average is prorated by days on a 30-day month. For
                         ' example, 200 / 30 * 15 = 100.
@@ -130,6 +129,8 @@ Partial Public Class CalculoForm
                         ' reference hours.
                         If HRAS <> 0 Then
                             Total = (Base / HRAS) * Soma
+                        Else
+                            Total = 0
                         End If
                         ValorMediaFerias += Total
                     End If
@@ -150,9 +151,8 @@ Partial Public Class CalculoForm
     Public Sub AuxilioAlimentacao(ByVal funcionarioAtual As Funcionario, ByVal itemAtual As Item)
         If itemAtual.Lancamento = "F" And itemAtual.Geral = "D" Then
             If itemAtual.ReferenciaSalarial > 0 And itemAtual.ValorReferencia > 0 Then
-                ' CodFuncao must exist in funcaoList. Otherwise FirstOrDefault returns Nothing
-                ' and reading Provimento throws.
-                Dim provimento As String = funcaoList.Where(Function(x) x.Codigo = CodFuncao).FirstOrDefault().Provimento
+                ' A CodFuncao missing from funcaoList gives no Provimento, which is not "3".
+                Dim provimento As String = funcaoList.Where(Function(x) x.Codigo = CodFuncao).FirstOrDefault()?.Provimento
                 ' Employees whose function has Provimento "3" never receive the allowance.
                 If provimento <> "3" Then
                     Total = itemAtual.ValorReferencia.Value
@@ -336,7 +336,7 @@ limpar:
 
     ''' <summary>
     ''' Returns True when the type is blocked, after telling the user why. Any exception is
-    ''' treated as no existing calculation.
+    ''' reported and treated as blocked.
     ''' </summary>
     Function MovimentoVerificaTipoCalculo(ByVal TipoCalculo As Integer) As Boolean
 
@@ -376,7 +376,8 @@ limpar:
             Return False
 
         Catch ex As Exception
-            Return False
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Folha de Pagamento")
+            Return True
         End Try
 
     End Function
