@@ -78,8 +78,9 @@ Partial Public Class CalculoForm
         MovtoIncorpTextBox.Text = ""
 
         If AnoIncorpTextBox.Text <> "" And MesIncorpTextBox.Text <> "" Then
-            ' The check waits for a four-digit year, so partly typed input raises no message.
-            If AnoIncorpTextBox.Text.Length = 4 Then
+            ' The check waits for a numeric four-digit year and month, so partly typed input raises no
+            ' message.
+            If AnoIncorpTextBox.Text.Length = 4 AndAlso IsNumeric(AnoIncorpTextBox.Text) AndAlso IsNumeric(MesIncorpTextBox.Text) Then
                 ' A competence later than the current one is rejected, and both fields go back to
                 ' the current year and month.
                 If AnoIncorpTextBox.Text > Business.Shared.Ano Or
@@ -112,7 +113,7 @@ Partial Public Class CalculoForm
         MovtoIncorpTextBox.Text = ""
 
         If AnoIncorpTextBox.Text <> "" And MesIncorpTextBox.Text <> "" Then
-            If AnoIncorpTextBox.Text.Length = 4 Then
+            If AnoIncorpTextBox.Text.Length = 4 AndAlso IsNumeric(AnoIncorpTextBox.Text) AndAlso IsNumeric(MesIncorpTextBox.Text) Then
                 If AnoIncorpTextBox.Text > Business.Shared.Ano Or
                         (AnoIncorpTextBox.Text = Business.Shared.Ano And MesIncorpTextBox.Text > Business.Shared.Mes) Then
                     MsgBox("Não é possível incorporar competência posterior!", MsgBoxStyle.Information)
@@ -174,7 +175,7 @@ Partial Public Class CalculoForm
     ''' <summary>
     ''' Values an item from the employee's salary band. An entry for the current calculation type
     ''' takes priority: hours x band value. Otherwise the employee's fixed entry decides. Grava12
-    ''' records the result on every path except a missing reference value.
+    ''' records the result on every path except a missing reference value or salary band.
     ''' </summary>
     Public Sub SALARIO_DIA(ByVal funcionarioAtual As Business.Funcionario, ByVal itemAtual As Business.Item)
 
@@ -186,6 +187,15 @@ Partial Public Class CalculoForm
         fxSal = Trim(funcionarioAtual.FxsAL)
 
         Dim fx = faixaSalarialList.FirstOrDefault(Function(x) x.Codigo = fxSal)
+
+        ' A blank or unknown band code is counted as an inconsistency and the item is skipped.
+        If fx Is Nothing Then
+            InconsistenciaCalculo += 1
+            Me.calculoTextBox.Text += vbCrLf & "O item " & itemAtual.Codigo & " - " & itemAtual.DescricaoDetalhada &
+                " não será calculado para o funcionário " & funcionarioAtual.Codigo & "-" & funcionarioAtual.Nome & ". " &
+                "A faixa salarial '" & fxSal & "' não foi encontrada!" & vbCrLf
+            Exit Sub
+        End If
 
         Valor = fx.Valor
 
