@@ -73,12 +73,15 @@ Partial Public Class CalculoForm
                     End If
 
                     If Me.TipoCalc = "REC" Then    'Calcula verba somente na Rescisao
-                        Dim calculoMensal As Calculo = New Business.CalculoBusiness().GetCalculoMensalCalcular(funcionarioAtual.Codigo, itemAtual.Codigo).FirstOrDefault
+                        Dim calculoMensal As Calculo = New Business.CalculoBusiness().GetCalculoMensalCalcular(funcionarioAtual.Codigo, itemAtualBC.Codigo).FirstOrDefault
                         If Not calculoMensal Is Nothing Then
                             If linhaBC.Proporcional = 2 Then 'sim dia
-                                ' Horas is not checked for zero here. A zero value raises, and the
-                                ' function returns 0.
-                                Valor = (calculoMensal.Valor * 30) / calculoMensal.Horas
+                                ' When Horas is zero, the value is zero and nothing is divided.
+                                If calculoMensal.Horas > 0 Then
+                                    Valor = (calculoMensal.Valor * 30) / calculoMensal.Horas
+                                Else
+                                    Valor = 0
+                                End If
                             Else
                                 Valor = calculoMensal.Valor
                             End If
@@ -190,7 +193,7 @@ Partial Public Class CalculoForm
 
                                 If auxDoenca.Item <> 0 Or SalMaternidade.Item <> 0 Or ProMaternidade.Item <> 0 Then
                                     TotalAD = auxDoenca.Valor + SalMaternidade.Valor + calculoMensal.Valor + ProMaternidade.Valor
-                                    Horas30 = SalMaternidade.Horas + TRABALHOU
+                                    Horas30 = auxDoenca.Horas + SalMaternidade.Horas + TRABALHOU
                                 Else
 
                                     If SalMaternidade.Item <> 0 Then
@@ -238,8 +241,8 @@ Partial Public Class CalculoForm
                     Dim str() As String = Split(base1, "|")
                     For i = 1 To UBound(str)
                         Dim operador As String = ""
-                        ' valor_aux is an Integer, so every operand is rounded to a whole number.
-                        Dim valor_aux As Integer = 0
+                        ' valor_aux is a Decimal, so operands keep their cents.
+                        Dim valor_aux As Decimal = 0
 
 
                         ' Operand names must be in lower case without surrounding spaces. Only
@@ -269,7 +272,7 @@ Partial Public Class CalculoForm
                             ElseIf x.StartsWith("horas", StringComparison.Ordinal) Then
                                 valor_aux = HorasItem(funcionarioAtual.Codigo, CInt(Mid(x, 7, Len(x) - 7)))
                             ElseIf IsNumeric(x) Then
-                                valor_aux = CInt(x)
+                                valor_aux = CDec(x)
                             End If
 
                             ' A zero operand is skipped entirely. So "*" or "/" by zero leaves the
@@ -294,7 +297,7 @@ Partial Public Class CalculoForm
 
                 End If
 
-                If Me.todosCheckBox.Checked = 1 Then
+                If Me.todosCheckBox.Checked Then
                     If Not [Shared].Movimento = 99 And Base = 0 And [Shared].gbglobal = "" Then
 
                         ' Marks the retry pass. Movimento 99 stops the next pass from looping
