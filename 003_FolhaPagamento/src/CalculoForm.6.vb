@@ -46,7 +46,7 @@ Partial Public Class CalculoForm
                                     TotalAfastProMat = FormatNumber(Total / DiasTrab * DiasProMaternidade, 2)
                                     Total = Total - (CDbl(valorAtual) + CDbl(TotalAfastProMat))
                                 Else
-                                    valorAtual = CDec(FormatNumber(Total / TRABALHOU * DiasMaternidade, 2))
+                                    valorAtual = CDec(FormatNumber(Total / Math.Min(DiasProMaternidade + DiasMaternidade, 30) * DiasMaternidade, 2))
                                 End If
                             Else
                                 If DiasAfast <> 0 Then
@@ -152,7 +152,7 @@ Partial Public Class CalculoForm
                             TotalAfastProMat = FormatNumber(Total / DiasTrab * DiasProMaternidade, 2)
                             Total = Total - (CDbl(valorAtual) + CDbl(TotalAfastProMat))
                         Else
-                            valorAtual = CDec(FormatNumber(Total / TRABALHOU * DiasMaternidade, 2))
+                            valorAtual = CDec(FormatNumber(Total / Math.Min(DiasProMaternidade + DiasMaternidade, 30) * DiasMaternidade, 2))
                         End If
                     Else
                         If itemAtual.CodigoTabela <> "26" Then
@@ -262,7 +262,7 @@ Partial Public Class CalculoForm
                             End If
                             Total = CDbl(Total) - CDbl(TotalAfastProMat)
                         Else
-                            valorAtual = CDec(FormatNumber(Total / TRABALHOU * DiasProMaternidade, 2))
+                            valorAtual = CDec(FormatNumber(Total / Math.Min(DiasProMaternidade + DiasMaternidade, 30) * DiasProMaternidade, 2))
                         End If
                     Else
                         If itemAtual.CodigoTabela <> "26" Then
