@@ -92,9 +92,10 @@ Partial Public Class CalculoForm
                 JORESP = busca_horas_mensais(funcionarioAtual) 'BuscandoHorasMensais
 
                 ' This must run before BloqueiaFuncao and the branches below, since they all read
-                ' Atividade. It can set Atividade to 0 when a leave ended this period, or to -1
-                ' when an open leave exists.
-                funcionarioAtual.Atividade = CorrigeAtividade(funcionarioAtual)
+                ' Atividade. It can set Atividade to 0 when a leave ended this period; when an open
+                ' leave exists it returns -1 and Atividade is kept as it is.
+                Dim atividadeCorrigida As Integer = CorrigeAtividade(funcionarioAtual)
+                If atividadeCorrigida <> -1 Then funcionarioAtual.Atividade = atividadeCorrigida
 
                 ' True means the employee is skipped.
                 result = BloqueiaFuncao(funcionarioAtual)
@@ -231,6 +232,9 @@ calcatividade:
             If canccalc Then
                 Return True
             End If
+            If funcionarioAtual Is Nothing Then
+                GoTo proximo
+            End If
             contar = New CalculoBusiness().GetCalculoMensal(funcionarioAtual.Codigo, Nothing, True, True, 0, 0, 0, Nothing, Nothing).Count
 
             ' Counts as success when all employees are selected, a monthly calculation exists, or
@@ -254,7 +258,7 @@ proximo:
 
     ''' <summary>
     ''' Returns the possibly corrected Atividade, or -1 when a leave has no return date; -1 is not
-    ''' saved. On error the catch returns 0.
+    ''' saved. On error the exception is passed on to the caller.
     ''' </summary>
     Public Function CorrigeAtividade(funcionarioAtual As Funcionario) As Integer
         Try
@@ -281,7 +285,7 @@ proximo:
             End If
             Return funcionarioAtual.Atividade
         Catch ex As Exception
-
+            Throw
         End Try
     End Function
 
