@@ -94,9 +94,9 @@ Partial Public Class CalculoForm
 
                 Else
 
-                    ' Hired before this year: months run from the first day of the current month
-                    ' (Mes) to termination. Days run from 1 January.
-                    mesesProporcional13 = DateDiff("M", "01/" & Business.Shared.Mes & "/" & Business.Shared.Ano, funcionarioAtual.DataDemissao)
+                    ' Hired before this year: months run from 1 January to termination. Days run
+                    ' from 1 January.
+                    mesesProporcional13 = DateDiff("M", "01/" & "1" & "/" & Business.Shared.Ano, funcionarioAtual.DataDemissao)
                     TRABALHOU_13 = DateDiff("D", "01" & "/" & "1" & "/" & Business.Shared.Ano, funcionarioAtual.DataDemissao)
 
 
@@ -145,6 +145,7 @@ Partial Public Class CalculoForm
 
                     If cat.SAL13 <> 3 Then
 
+                        Cont1 = 0
                         If cat.Retorno.HasValue Then
 
                             ' Leave periods are clipped to 1 January and 31 December of Ano before
@@ -182,7 +183,13 @@ Partial Public Class CalculoForm
                             End If
                             L_DTFIN = dataFim
 
-                            Cont1 = DateDiff("D", cat.Inicio, L_DTFIN)
+                            If Year(cat.Inicio) < Business.Shared.Ano Then
+                                L_DTINI = "01" & "/" & "01" & "/" & Business.Shared.Ano
+                            Else
+                                L_DTINI = cat.Inicio
+                            End If
+
+                            Cont1 = DateDiff("D", L_DTINI, L_DTFIN)
                         End If
                         TOT_FALT_13 = Cont1 + TOT_FALT_13
 
