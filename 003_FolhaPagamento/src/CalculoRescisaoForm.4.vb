@@ -47,6 +47,12 @@ Partial Public Class CalculoRescisaoForm
 
             End If
 
+            If funcionario Is Nothing Then
+                MsgBox("Funcionário não encontrado.", MsgBoxStyle.Information)
+                codigoTextBox.Focus()
+                Exit Sub
+            End If
+
 
             Dim Id As Integer
             Dim compare As Object
