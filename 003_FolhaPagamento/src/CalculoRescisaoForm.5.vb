@@ -152,6 +152,7 @@ Partial Public Class CalculoRescisaoForm
 
                         If inss13 = 0 Then
                             MsgBox("Não foi encontrado o item com código de tabela 20 - Desconto de FMSS 13º Salário!", MsgBoxStyle.Information)
+                            Exit Function
                         End If
                     End If
                     '#########################################################################
