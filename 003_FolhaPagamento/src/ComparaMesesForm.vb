@@ -50,6 +50,7 @@ Public Class ComparaMesesForm
     Dim NomeAnt As Object
     Dim NomeAP As Object
     Dim Codigo As Object
+    Dim fonteTotal As New Font("Tahoma", 8.25, FontStyle.Bold)
 
     ''' <summary>
     ''' True whenever any ComparaMesesForm is open, including this instance if it is already shown.
@@ -189,6 +190,7 @@ Public Class ComparaMesesForm
                 pesquisaFuncionarioForm.Mes = Mes
                 Dim result As DialogResult = pesquisaFuncionarioForm.ShowDialog()
                 codigoTextBox.Text = pesquisaFuncionarioForm.codigo
+                pesquisaFuncionarioForm.Dispose()
                 If (codigoTextBox.Text <> "") Then
                     BuscaNome()
                     codigoTextBox.Focus()
@@ -568,6 +570,7 @@ Public Class ComparaMesesForm
             Application.DoEvents()
             comparaGridView.RefreshData()
         Catch ex As Exception
+            MsgBox("Erro ao carregar a comparação: " & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Function
 
@@ -582,10 +585,14 @@ Public Class ComparaMesesForm
         Try
             Dim valor = view.GetRowCellDisplayText(e.RowHandle, view.Columns("Descricao"))
             If valor = "Total Vencimentos" Or valor = "Total Descontos" Or valor = "Total Líquido" Then
-                e.Appearance.Font = New Font("Tahoma", 8.25, FontStyle.Bold)
+                e.Appearance.Font = fonteTotal
             End If
         Catch
         End Try
+    End Sub
+
+    Private Sub ComparaMesesForm_Disposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        fonteTotal.Dispose()
     End Sub
 
     Private Sub ultimoButton_Click(sender As Object, e As EventArgs) Handles ultimoButton.Click
