@@ -127,7 +127,7 @@ Partial Public Class ConsultaCalculoForm
 
     Private Sub AlimentaExercicio()
 
-        ' Any failure is swallowed and leaves the year list unbound.
+        ' Any failure is reported to the user and leaves the year list unbound.
         Try
             Dim dtExecicio As DataTable = New DataTable
             ' Both columns get the same year text, so the shown year and the selected value are
@@ -151,7 +151,7 @@ Partial Public Class ConsultaCalculoForm
                 exercicioComboBox.ValueMember = "id"
             End If
         Catch ex As Exception
-
+            MsgBox("Erro ao carregar os exercícios: " & ex.Message, vbCritical)
         End Try
 
     End Sub
