@@ -190,7 +190,7 @@ Partial Public Class ConsultaCalculoForm
 
     ''' <summary>
     ''' Fills the calculation type combo for the chosen year and month. A nonzero IDTipoCal limits
-    ''' the lookup to that type. Any exception is swallowed and leaves the combo as it was.
+    ''' the lookup to that type. Any exception is reported to the user and leaves the combo as it was.
     ''' </summary>
     Private Sub AlimentaTipocalculo()
         Try
@@ -252,7 +252,7 @@ Partial Public Class ConsultaCalculoForm
             End If
 
         Catch ex As Exception
-
+            MsgBox("Erro ao carregar Tipo de Calculo: " & ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
@@ -380,6 +380,7 @@ Partial Public Class ConsultaCalculoForm
                 ' A Nothing code sets the box to an empty string, which raises TextChanged and
                 ' clears the screen.
                 codigoTextBox.Text = j.codigo
+                j.Dispose()
 
                 If codigoTextBox.Text <> "" Then
                     BuscaNome()
@@ -475,12 +476,15 @@ Partial Public Class ConsultaCalculoForm
 
             End If
 
-            ' When no employee is found, reading DataAdmissao raises an exception that the empty
-            ' Catch swallows, so the Covid label keeps its previous text.
-            Dim tempo = Tempo_ServicoCovid(funcionario, funcionario.DataAdmissao, "")
-            tempoServicoCovidLabel.Text = "Tempo Serviço período Covid19 : " & tempo
+            ' When no employee is found, the Covid label is left without a value.
+            If funcionario IsNot Nothing Then
+                Dim tempo = Tempo_ServicoCovid(funcionario, funcionario.DataAdmissao, "")
+                tempoServicoCovidLabel.Text = "Tempo Serviço período Covid19 : " & tempo
+            Else
+                tempoServicoCovidLabel.Text = "Tempo Serviço período Covid19 : "
+            End If
         Catch ex As Exception
-
+            MsgBox("Erro ao buscar funcionário: " & ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
     End Function
