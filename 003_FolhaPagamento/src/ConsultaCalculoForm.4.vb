@@ -36,7 +36,7 @@ Partial Public Class ConsultaCalculoForm
             ' because DateSerial carries month 13 into the next year.
             If vo.Inicio <= DateSerial(Ano, Mes + 1, 0) Then
               If (vo.Retorno > DateSerial(Ano, Mes + 1, 0)) Then
-                data1 = DateSerial(Ano, Mes, 30)
+                data1 = DateSerial(Ano, Mes + 1, 0)
               Else
                 data1 = vo.Retorno
               End If
@@ -72,7 +72,7 @@ Partial Public Class ConsultaCalculoForm
         Return Nothing
       End If
 
-      Dim anoTrab As Integer = DateDiff(DateInterval.Year, CDate(aux), DateSerial(Ano, Mes + 1, 0))
+      Dim anoTrab As Integer = DateDiff(DateInterval.Month, CDate(aux), DateSerial(Ano, Mes + 1, 0)) \ 12
       Dim mesTrab As Integer = DateDiff(DateInterval.Month, CDate(aux), DateSerial(Ano, Mes + 1, 0)) Mod 12
       Dim diaTrab As Integer = DateSerial(Ano, Mes + 1, 0).Day - aux.Day
 
@@ -92,6 +92,7 @@ Partial Public Class ConsultaCalculoForm
 
       Return tempoAnteriorTexto
     Catch ex As Exception
+      MsgBox(ex.Message)
       Return Nothing
     End Try
 
@@ -123,7 +124,7 @@ Partial Public Class ConsultaCalculoForm
 
       Return tempoAnteriorTexto
     Catch ex As Exception
-      Return Nothing
+      Throw
     End Try
   End Function
 
