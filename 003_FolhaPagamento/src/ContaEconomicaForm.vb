@@ -75,7 +75,7 @@ Public Class ContaEconomicaForm
         If Me.operacao = EnumHelper.OperacaoNet.Novo Then
             ' A new record cleared the fields, so there is no code to look up; the last record in
             ' the list is shown instead.
-            Me.Carregar(listContaEconomica.Last)
+            Me.Carregar(listContaEconomica.LastOrDefault)
         Else
             ' Relies on the code in the box matching a record in the list; the code box is
             ' read-only while altering, so it still holds the loaded record's code.
@@ -104,8 +104,9 @@ Public Class ContaEconomicaForm
             Return
         End If
 
-        ' After a delete, the last record is shown.
+        ' After a delete, the last record is shown, or the fields are cleared when none is left.
         upContaEconomica = New Business.ContaEconomicaBusiness().GetLast()
+        If upContaEconomica Is Nothing Then Me.Limpar()
         Me.Carregar(upContaEconomica)
     End Sub
 
@@ -166,9 +167,11 @@ Public Class ContaEconomicaForm
 
         If sucesso = False Then
             MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
-            ' On failure the fields are cleared and the form stays in edit mode, because Trava is
-            ' not called.
-            Me.Limpar()
+            ' On failure a new record's fields are cleared and the form stays in edit mode, because
+            ' Trava is not called.
+            If operacao = EnumHelper.OperacaoNet.Novo Then
+                Me.Limpar()
+            End If
             Return
         End If
 
