@@ -72,6 +72,11 @@ Partial Public Class ControleFeriasForm
             'DELETA OS ANOS ANTERIORES OU SUPERIOR A ULTIMA ADMISSÃO
             Dim IDelt = New ControleFeriasBusiness().Delete("delete from ControleFerias" & " where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & codigo & " and year(aquisitivofinal) < " & Ano & " and saldo = 30")
 
+            If IDelt = False Then
+                MsgBox("Erro ao Deletar!", MsgBoxStyle.Critical)
+                Exit Function
+            End If
+
             IDelt = New ControleFeriasBusiness().Delete("delete from ControleFerias" & " where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & codigo & " and year(aquisitivofinal) > (" & AnoAnt & " + 1) and saldo = 30")
 
             If IDelt = False Then
@@ -217,12 +222,17 @@ Partial Public Class ControleFeriasForm
                         IDelt = New ControleFeriasBusiness().Insert("INSERT INTO CONTROLEFERIAS(CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS, AFASTADO, SALDO)VALUES(" & [Shared].Empresa & "," & [Shared].Firma & "," & [Shared].Ano & "," & [Shared].Mes & "," & codigo & "," & Val(digitoTextBox.Text) & ",'" & Format(aqInicial, "MM/dd/yyyy") & "','" & Format(aqFinal, "MM/dd/yyyy") & "','" & Format(Limite, "MM/dd/yyyy") & "'," & Pe & "," & gabi & ", " & 20 & ")")
 
                     End If
+
+                    If IDelt = False Then
+                        MsgBox("Erro ao Inserir!", MsgBoxStyle.Critical)
+                        Exit Function
+                    End If
                 End If
             Next i
 
 13:
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Function
 
