@@ -16,8 +16,7 @@ Partial Public Class ControleFeriasForm
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
         KeyAscii = Utils.SoNumeros(KeyAscii, "")
 
-        ' A zero from SoNumeros marks a key to drop. Handled keeps it out of the box, but the
-        ' slash check below still runs for that key.
+        ' A zero from SoNumeros marks a key to drop. Handled keeps it out of the box.
         If KeyAscii = 0 Then
             e.Handled = True
         End If
@@ -27,7 +26,7 @@ Partial Public Class ControleFeriasForm
         ' the text reaches 2 characters (25/) and again at 5 (25/12/), and then the digit lands
         ' after it. Key code 8 (backspace) is left out so that erasing back to a slash does not
         ' add it again.
-        If (Len(Me.dataDocumentoTextBox.Text) = 2 Or Len(Me.dataDocumentoTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(Me.dataDocumentoTextBox.Text) = 2 Or Len(Me.dataDocumentoTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             Me.dataDocumentoTextBox.Text = Me.dataDocumentoTextBox.Text & "/"
             ' Assigning Text puts the caret back at the start. Moving it to the end makes the
             ' pending keystroke land after the new slash instead of in front of the day digits.
@@ -82,6 +81,7 @@ Partial Public Class ControleFeriasForm
                 ' codigo is read whatever the dialog result was. Assigning it raises TextChanged,
                 ' which fills descricaoInicialTextBox.
                 Me.funcionarioInicialTextBox.Text = form.codigo
+                form.Dispose()
 
             End If
 
@@ -127,6 +127,7 @@ Partial Public Class ControleFeriasForm
 
                 Dim result As DialogResult = form.ShowDialog()
                 Me.funcaoInicialTextBox.Text = form.codigo
+                form.Dispose()
 
             End If
 
@@ -165,6 +166,7 @@ Partial Public Class ControleFeriasForm
                 form = New PesquisaRhControleForm()
                 Dim result As DialogResult = form.ShowDialog()
                 Me.rhControleTextBox.Text = form.codigo
+                form.Dispose()
             End If
         End If
 
@@ -203,6 +205,7 @@ Partial Public Class ControleFeriasForm
                 form = New PesquisaFuncaoForm()
                 Dim result As DialogResult = form.ShowDialog()
                 Me.codigoFuncaoTextBox.Text = form.codigo
+                form.Dispose()
             End If
         End If
 
@@ -224,7 +227,7 @@ Partial Public Class ControleFeriasForm
 
         ' Same slash rule as the other date fields. The length test uses the text before the
         ' pending key, so slashes end up at positions 3 and 6 of a dd/mm/yyyy entry.
-        If (Len(Me.dataPagamentoTextBox.Text) = 2 Or Len(Me.dataPagamentoTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(Me.dataPagamentoTextBox.Text) = 2 Or Len(Me.dataPagamentoTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             Me.dataPagamentoTextBox.Text = Me.dataPagamentoTextBox.Text & "/"
             Me.dataPagamentoTextBox.SelectionStart = Len(Me.dataPagamentoTextBox.Text) + 1
 
@@ -240,7 +243,7 @@ Partial Public Class ControleFeriasForm
             e.Handled = True
         End If
 
-        If (Len(Me.novaDataTextBox.Text) = 2 Or Len(Me.novaDataTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(Me.novaDataTextBox.Text) = 2 Or Len(Me.novaDataTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             Me.novaDataTextBox.Text = Me.novaDataTextBox.Text & "/"
             Me.novaDataTextBox.SelectionStart = Len(Me.novaDataTextBox.Text) + 1
 
@@ -271,7 +274,7 @@ Partial Public Class ControleFeriasForm
             e.Handled = True
         End If
 
-        If (Len(Me.aquisitivoInicialPeriodoAquiTextBox.Text) = 2 Or Len(Me.aquisitivoInicialPeriodoAquiTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(Me.aquisitivoInicialPeriodoAquiTextBox.Text) = 2 Or Len(Me.aquisitivoInicialPeriodoAquiTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             Me.aquisitivoInicialPeriodoAquiTextBox.Text = Me.aquisitivoInicialPeriodoAquiTextBox.Text & "/"
             Me.aquisitivoInicialPeriodoAquiTextBox.SelectionStart = Len(Me.aquisitivoInicialPeriodoAquiTextBox.Text) + 1
 
@@ -333,7 +336,7 @@ Partial Public Class ControleFeriasForm
             e.Handled = True
         End If
 
-        If (Len(Me.aquisitivoFinalPeriodoAquiTextBox.Text) = 2 Or Len(Me.aquisitivoFinalPeriodoAquiTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(Me.aquisitivoFinalPeriodoAquiTextBox.Text) = 2 Or Len(Me.aquisitivoFinalPeriodoAquiTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             Me.aquisitivoFinalPeriodoAquiTextBox.Text = Me.aquisitivoFinalPeriodoAquiTextBox.Text & "/"
             Me.aquisitivoFinalPeriodoAquiTextBox.SelectionStart = Len(Me.aquisitivoFinalPeriodoAquiTextBox.Text) + 1
 
@@ -359,7 +362,7 @@ Partial Public Class ControleFeriasForm
             e.Handled = True
         End If
 
-        If (Len(Me.limitePagaPeriAquiTextBox.Text) = 2 Or Len(Me.limitePagaPeriAquiTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(Me.limitePagaPeriAquiTextBox.Text) = 2 Or Len(Me.limitePagaPeriAquiTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             Me.limitePagaPeriAquiTextBox.Text = Me.limitePagaPeriAquiTextBox.Text & "/"
             Me.limitePagaPeriAquiTextBox.SelectionStart = Len(Me.limitePagaPeriAquiTextBox.Text) + 1
 
@@ -375,7 +378,7 @@ Partial Public Class ControleFeriasForm
             e.Handled = True
         End If
 
-        If (Len(Me.dataVerificadoTextBox.Text) = 2 Or Len(Me.dataVerificadoTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(Me.dataVerificadoTextBox.Text) = 2 Or Len(Me.dataVerificadoTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             Me.dataVerificadoTextBox.Text = Me.dataVerificadoTextBox.Text & "/"
             Me.dataVerificadoTextBox.SelectionStart = Len(Me.dataVerificadoTextBox.Text) + 1
 
