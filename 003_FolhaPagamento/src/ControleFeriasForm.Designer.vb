@@ -2085,7 +2085,7 @@ Partial Class ControleFeriasForm
         Me.observacaoPeriodoTextBox.BackColor = System.Drawing.Color.White
         Me.observacaoPeriodoTextBox.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.observacaoPeriodoTextBox.Location = New System.Drawing.Point(282, 75)
-        Me.observacaoPeriodoTextBox.MaxLength = 10
+        Me.observacaoPeriodoTextBox.MaxLength = 100
         Me.observacaoPeriodoTextBox.Name = "observacaoPeriodoTextBox"
         Me.observacaoPeriodoTextBox.Size = New System.Drawing.Size(389, 21)
         Me.observacaoPeriodoTextBox.TabIndex = 76
@@ -3025,7 +3025,7 @@ Partial Class ControleFeriasForm
         Me.observacaoCancelamentoTextBox.BackColor = System.Drawing.Color.White
         Me.observacaoCancelamentoTextBox.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.observacaoCancelamentoTextBox.Location = New System.Drawing.Point(12, 82)
-        Me.observacaoCancelamentoTextBox.MaxLength = 10
+        Me.observacaoCancelamentoTextBox.MaxLength = 100
         Me.observacaoCancelamentoTextBox.Name = "observacaoCancelamentoTextBox"
         Me.observacaoCancelamentoTextBox.Size = New System.Drawing.Size(683, 21)
         Me.observacaoCancelamentoTextBox.TabIndex = 78
