@@ -254,8 +254,10 @@ Public Class ConvenioForm
         If Not resultado Then
             MsgBox("Erro ao excluir registro!", MsgBoxStyle.Critical)
         Else
-            ' After a delete the form moves to the last remaining record.
+            ' After a delete the form moves to the last remaining record, or clears the fields when
+            ' none is left.
             convenioAtual = New ConvenioBusiness().GetLast()
+            If convenioAtual Is Nothing Then Utils.Limpar(Me.principalPanel, Nothing)
             Carregar(convenioAtual)
         End If
 
