@@ -244,8 +244,8 @@ Public Class ConvocacaoExameForm
 
     ''' <summary>
     ''' After Novo, the record in memory is only the cleared screen, so the last stored record is
-    ''' fetched. Otherwise convocacaoExameAtual is restored, which the navigation buttons do not
-    ''' update.
+    ''' fetched. Otherwise convocacaoExameAtual is restored, which the navigation buttons keep
+    ''' up to date.
     ''' </summary>
     Private Sub cancelarButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cancelarButton.Click
         If (Me.operacao = EnumHelper.OperacaoNet.Novo) Then
@@ -370,20 +370,18 @@ Public Class ConvocacaoExameForm
     Private Sub horaTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles horaTextBox.TextChanged
     End Sub
 
-    ''' <summary>
-    ''' e.Cancel stays False, so an invalid time only warns and refocuses. It does not stop the
-    ''' focus change.
-    ''' </summary>
     Private Sub horaTextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles horaTextBox.Validating
         If (Utils.FormatTime(CType(sender, TextBox)) = False) Then
             MsgBox("Formato inválido! Use 4 Números. Exemplo (12:30)", MsgBoxStyle.Information)
             sender.focus
+            e.Cancel = True
         End If
     End Sub
 
     Private Sub primeiroButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles primeiroButton.Click
         ' If GetFirst returns Nothing, Carregar clears the fields.
         Dim registro As ConvocacaoExame = New ConvocacaoExameBusiness().GetFirst
+        Me.convocacaoExameAtual = registro
         Me.Carregar(registro)
     End Sub
 
@@ -392,6 +390,7 @@ Public Class ConvocacaoExameForm
             ' Nothing means there is no neighbouring record, and the screen is left unchanged.
             Dim registro As ConvocacaoExame = New ConvocacaoExameBusiness().GetPrevious(CInt(Me.codigoTextBox.Text.Trim()))
             If (Not registro Is Nothing) Then
+                Me.convocacaoExameAtual = registro
                 Me.Carregar(registro)
             End If
         End If
@@ -401,6 +400,7 @@ Public Class ConvocacaoExameForm
         If (Not String.IsNullOrEmpty(Me.codigoTextBox.Text.Trim())) Then
             Dim registro As ConvocacaoExame = New ConvocacaoExameBusiness().GetNext(CInt(Me.codigoTextBox.Text.Trim()))
             If (Not registro Is Nothing) Then
+                Me.convocacaoExameAtual = registro
                 Me.Carregar(registro)
             End If
         End If
@@ -408,6 +408,7 @@ Public Class ConvocacaoExameForm
 
     Private Sub ultimoButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ultimoButton.Click
         Dim registro As ConvocacaoExame = New ConvocacaoExameBusiness().GetLast
+        Me.convocacaoExameAtual = registro
         Me.Carregar(registro)
     End Sub
 
