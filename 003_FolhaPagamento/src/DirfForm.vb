@@ -19,12 +19,12 @@ Public Class DirfForm
 
         If dirf IsNot Nothing Then
 
-            ' The base year shown comes from Business.Shared.Ano, not from the saved record,
-            ' combined with today's day and month. On 15 March with Ano 2023 this builds
-            ' "15/3/2023", which CDate parses using the current culture.
-            Dim anobase As String = Now.Day & "/" & Now.Month & "/" & Business.Shared.Ano
+            ' The base year shown comes from Business.Shared.Ano, the year a save writes, not
+            ' from the saved record, combined with today's day and month. The day is capped at
+            ' the length of that month in the base year.
+            Dim anobase As Integer = Business.Shared.Ano
 
-            anoTextBox.Value = CDate(anobase)
+            anoTextBox.Value = New Date(anobase, Now.Month, Math.Min(Now.Day, Date.DaysInMonth(anobase, Now.Month)))
 
             ' Only code 561 is mapped back to the list. Any other stored code leaves the combo
             ' unchanged.
@@ -126,14 +126,13 @@ Public Class DirfForm
 
                     Else
 
-                        ' A zero result leads to an insert. The method then returns at once, so
-                        ' the error message and the toolbar reset below run only after an update.
+                        ' A zero result leads to an insert. The error message and the toolbar
+                        ' reset below run after either an insert or an update.
                         Dim i As Integer = New Business.DirfBusiness().VerificaDados()
 
                         If i = 0 Then
 
                             resut = New Business.DirfBusiness().Insert(dirf)
-                            Exit Sub
 
                         Else
                             resut = New Business.DirfBusiness().Update(dirf)
@@ -175,9 +174,10 @@ Public Class DirfForm
             ' The search dialog opens only when the box is empty. Its Codigo is copied whatever
             ' DialogResult is returned.
             If Me.codigoResponsavelTextBox.Text = "" Then
-                Dim Form As New PesquisaResponsavelInformacaoesEletronicaForm()
-                Dim Resultado As DialogResult = Form.ShowDialog()
-                codigoResponsavelTextBox.Text = Form.Codigo
+                Using Form As New PesquisaResponsavelInformacaoesEletronicaForm()
+                    Dim Resultado As DialogResult = Form.ShowDialog()
+                    codigoResponsavelTextBox.Text = Form.Codigo
+                End Using
             End If
 
         End If
