@@ -48,15 +48,16 @@ Public Class DirfPlanoSaudeForm
             Me.nomeTextBox.Text = registro.NomeEmpresa
             Dim myArr As String()
             If Me.itemComboBox.Items.Count > 0 Then
+                Me.itemComboBox.SelectedIndex = -1
                 For item As Integer = 0 To Me.itemComboBox.Items.Count - 1
-                    ' Each row is selected in turn so its display text can be read. If no row
-                    ' matches, the last row stays selected.
-                    Me.itemComboBox.SelectedIndex = item
-                    myArr = Split(Me.itemComboBox.Text, "-")
+                    ' Each row's display text is read in turn. If no row matches, no row stays
+                    ' selected.
+                    myArr = Split(Me.itemComboBox.GetItemText(Me.itemComboBox.Items(item)), "-")
                     ' Compares the trimmed text before the first "-" with the stored item.
                     ' AlimentaObjeto saves the first three characters of that text, so the two
                     ' must agree for a saved record to reselect its item.
                     If registro.Item = Trim(myArr(0)) Then
+                        Me.itemComboBox.SelectedIndex = item
                         Exit For
                     End If
                 Next
@@ -67,8 +68,7 @@ Public Class DirfPlanoSaudeForm
     '-----------------------------------------------------------------------------------------------------------
     Private Sub Trava(ByVal botoes As EnumHelper.Botoes)
         Utils.Trava(Me.botoesToolStrip, botoes, Me.principalFrame, Nothing)
-        ' The duplicate check in salvar runs only for new records, so the CNPJ is locked while an
-        ' existing record is altered.
+        ' The CNPJ is locked while an existing record is altered.
         If botoes = EnumHelper.Botoes.Editar AndAlso operacao = EnumHelper.OperacaoNet.Alteracao Then
             Me.cnpjTextBox.ReadOnly = True
             Me.cnpjTextBox.BackColor = SystemColors.ControlLight
@@ -102,7 +102,7 @@ Public Class DirfPlanoSaudeForm
             End If
 
         Catch ex As Exception
-
+            MsgBox("Erro ao carregar os itens relacionados: " & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
     '-----------------------------------------------------------------------------------------------------------
@@ -159,16 +159,17 @@ Public Class DirfPlanoSaudeForm
 
         planoSaudeAtual = AlimentaObjeto()
         Dim result As Boolean
+        ' The duplicate key is CNPJ plus item, so one CNPJ may be registered under several
+        ' items. A positive result is a count of existing records; when altering, it counts the
+        ' record itself unless its item was changed.
+        Dim IDCNPJ As Integer = (New DirfPlanoSaudeBusiness).VerificaCNPJ(Me.cnpjTextBox.Text, Mid(Me.itemComboBox.Text, 1, 3))
+        If IDCNPJ > 0 AndAlso (Me.operacao = EnumHelper.OperacaoNet.Novo OrElse (New DirfPlanoSaudeBusiness).GetDirfPlanoSaude(CStr(ID)).Item <> Mid(Me.itemComboBox.Text, 1, 3)) Then
+            MsgBox("CNPJ: " & Me.cnpjTextBox.Text & "  já cadastrado para esse Item Relacionado: " & Me.itemComboBox.Text & ", favor mudar o CNPJ ou a descrição do Item Relacionado !", MsgBoxStyle.Information)
+            Exit Sub
+        End If
         If Me.operacao = EnumHelper.OperacaoNet.Novo Then
-            ' The duplicate key is CNPJ plus item, so one CNPJ may be registered under several
-            ' items. A positive result is an existing record's key.
-            Dim IDCNPJ As Integer = (New DirfPlanoSaudeBusiness).VerificaCNPJ(Me.cnpjTextBox.Text, Mid(Me.itemComboBox.Text, 1, 3))
-            If IDCNPJ > 0 Then
-                MsgBox("CNPJ: " & Me.cnpjTextBox.Text & "  já cadastrado para esse Item Relacionado: " & Me.itemComboBox.Text & ", favor mudar o CNPJ ou a descrição do Item Relacionado !", MsgBoxStyle.Information)
-                Exit Sub
-            End If
-
             result = (New DirfPlanoSaudeBusiness).Insert(planoSaudeAtual)
+            If result Then Carregar((New DirfPlanoSaudeBusiness).GetLast)
         Else
             result = (New DirfPlanoSaudeBusiness).Update(planoSaudeAtual)
         End If
