@@ -90,9 +90,9 @@ Public Class ElementoDespesaForm
         Dim elementoDespesas As List(Of ElementoDespesa) = (New ElementoDespesaBusiness).List()
 
         If operacao = EnumHelper.OperacaoNet.Novo Then
-            ' Cancelling an insert shows the last item of List again. Last throws if the list is
-            ' empty.
-            Carregar(elementoDespesas.Last)
+            ' Cancelling an insert shows the last item of List again. If the list is empty the
+            ' fields stay cleared.
+            Carregar(elementoDespesas.LastOrDefault)
         Else
             ' First throws if no record has the code in the box, so this branch needs the box to
             ' hold an existing code. That is the case after Alterar or browsing, but not when the
@@ -123,6 +123,7 @@ Public Class ElementoDespesaForm
                 ' Exibe último registro
                 elemento = (New ElementoDespesaBusiness).GetLast()
                 ' After a delete, the last record is shown.
+                Limpar()
                 Carregar(elemento)
                 descricaoTextBox.Focus()
             End If
