@@ -187,7 +187,7 @@ Partial Public Class EntidadeForm
             Else
                 ' Zero codes are left out of the maximum, so for codes 3 and 5 the next new
                 ' manager gets 6.
-                codigo = gestoresList.Where(Function(x) x.Codigo <> 0).Max(Function(x) x.Codigo)
+                codigo = If(gestoresList.Any(Function(x) x.Codigo <> 0), gestoresList.Where(Function(x) x.Codigo <> 0).Max(Function(x) x.Codigo), 0)
             End If
             ' With no usable code, the first generated code is 3.
             If codigo = 0 Then
@@ -277,7 +277,9 @@ Partial Public Class EntidadeForm
 
 
             If File.Exists(filename) Then
-                Me.imagemPictureBox.BackgroundImage = Image.FromFile(filename)
+                Using imagemArquivo As Image = Image.FromFile(filename)
+                    Me.imagemPictureBox.BackgroundImage = New Bitmap(imagemArquivo)
+                End Using
             Else
                 MsgBox("Selecione o Brasão que deseja gravar!", MsgBoxStyle.Information)
                 Exit Sub
@@ -305,7 +307,7 @@ Partial Public Class EntidadeForm
 
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub
@@ -439,6 +441,7 @@ Partial Public Class EntidadeForm
                 End If
             End If
 
+            IncluirNaAlteracaoGestores = False
             LIMPAR()
 
             ' The grid always gets a new list sorted by code, so handlers read the list back from
@@ -451,6 +454,13 @@ Partial Public Class EntidadeForm
             ' Before the grid has a source, the current gestoresList is used as the starting list.
             If gestoresGridControl.DataSource Is Nothing = False Then
                 gestoresList = gestoresGridControl.DataSource
+            End If
+
+            If codigoGestor Is Nothing = False Then
+                Dim gestorAnterior As Business.CadastroGestores = gestoresList.Where(Function(x) x.Codigo = codigoGestor).FirstOrDefault()
+                If gestorAnterior Is Nothing = False Then
+                    gestoresList.Remove(gestorAnterior)
+                End If
             End If
 
             gestores = AlimentaGestores()
