@@ -479,7 +479,8 @@ Partial Public Class EntidadeForm
     Private Sub verbaPrefeitoTextBox_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles verbaPrefeitoTextBox.KeyPress
         Dim Caracter As Short
         Caracter = CShort(Asc(e.KeyChar))
-        Caracter = Utils.SoNumeros(Caracter, "")
+        'Utilizando a propriedade Text da TextBox
+        Caracter = Utils.SoDecimal(Caracter, sender) 'Se quiser apenas numeros inteiros, utilize a funcao SoNumeros
         If Caracter = 0 Then
             e.Handled = True
         End If
