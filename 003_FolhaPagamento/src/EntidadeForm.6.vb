@@ -247,10 +247,10 @@ Partial Public Class EntidadeForm
     ' Validating
     '------------
     Private Sub tabPrevRenda1TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabPrevRenda1TextBox.Validating
-        ' Blank text becomes zero first because FormatNumber has to convert its text to a number,
-        ' and an empty string cannot be converted. Without this step, leaving an empty field would
-        ' throw.
-        If tabPrevRenda1TextBox.Text = "" Then
+        ' Blank or non-numeric text becomes zero first because FormatNumber has to convert its text
+        ' to a number, and such text cannot be converted. Without this step, leaving such a field
+        ' would throw.
+        If Not IsNumeric(tabPrevRenda1TextBox.Text) Then
             ' Assigning the Integer 0 to Text depends on implicit conversion to "0". Under Option
             ' Strict On this line would not compile.
             tabPrevRenda1TextBox.Text = 0
@@ -266,7 +266,7 @@ Partial Public Class EntidadeForm
     ''' added, so the text stays parseable when it is read back.
     ''' </summary>
     Private Sub tabPrevAliq1TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabPrevAliq1TextBox.Validating
-        If tabPrevAliq1TextBox.Text = "" Then
+        If Not IsNumeric(tabPrevAliq1TextBox.Text) Then
             tabPrevAliq1TextBox.Text = 0
         End If
         tabPrevAliq1TextBox.Text = FormatNumber(tabPrevAliq1TextBox.Text, 2)
@@ -275,25 +275,25 @@ Partial Public Class EntidadeForm
     ''' Deduction amounts follow the same blank-to-zero and two-decimal rule as the income limits.
     ''' </summary>
     Private Sub tabPrevDed1TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabPrevDed1TextBox.Validating
-        If tabPrevDed1TextBox.Text = "" Then
+        If Not IsNumeric(tabPrevDed1TextBox.Text) Then
             tabPrevDed1TextBox.Text = 0
         End If
         tabPrevDed1TextBox.Text = FormatNumber(tabPrevDed1TextBox.Text, 2)
     End Sub
     Private Sub tabPrevRenda2TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabPrevRenda2TextBox.Validating
-        If tabPrevRenda2TextBox.Text = "" Then
+        If Not IsNumeric(tabPrevRenda2TextBox.Text) Then
             tabPrevRenda2TextBox.Text = 0
         End If
         tabPrevRenda2TextBox.Text = FormatNumber(tabPrevRenda2TextBox.Text, 2)
     End Sub
     Private Sub tabPrevAliq2TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabPrevAliq2TextBox.Validating
-        If tabPrevAliq2TextBox.Text = "" Then
+        If Not IsNumeric(tabPrevAliq2TextBox.Text) Then
             tabPrevAliq2TextBox.Text = 0
         End If
         tabPrevAliq2TextBox.Text = FormatNumber(tabPrevAliq2TextBox.Text, 2)
     End Sub
     Private Sub tabPrevDed2TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabPrevDed2TextBox.Validating
-        If tabPrevDed2TextBox.Text = "" Then
+        If Not IsNumeric(tabPrevDed2TextBox.Text) Then
             tabPrevDed2TextBox.Text = 0
         End If
         tabPrevDed2TextBox.Text = FormatNumber(tabPrevDed2TextBox.Text, 2)
@@ -303,37 +303,37 @@ Partial Public Class EntidadeForm
     ''' decimals once it has been left.
     ''' </summary>
     Private Sub tabPrevRenda3TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabPrevRenda3TextBox.Validating
-        If tabPrevRenda3TextBox.Text = "" Then
+        If Not IsNumeric(tabPrevRenda3TextBox.Text) Then
             tabPrevRenda3TextBox.Text = 0
         End If
         tabPrevRenda3TextBox.Text = FormatNumber(tabPrevRenda3TextBox.Text, 2)
     End Sub
     Private Sub tabPrevAliq3TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabPrevAliq3TextBox.Validating
-        If tabPrevAliq3TextBox.Text = "" Then
+        If Not IsNumeric(tabPrevAliq3TextBox.Text) Then
             tabPrevAliq3TextBox.Text = 0
         End If
         tabPrevAliq3TextBox.Text = FormatNumber(tabPrevAliq3TextBox.Text, 2)
     End Sub
     Private Sub tabPrevDed3TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabPrevDed3TextBox.Validating
-        If tabPrevDed3TextBox.Text = "" Then
+        If Not IsNumeric(tabPrevDed3TextBox.Text) Then
             tabPrevDed3TextBox.Text = 0
         End If
         tabPrevDed3TextBox.Text = FormatNumber(tabPrevDed3TextBox.Text, 2)
     End Sub
     Private Sub tabPrevRenda4TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabPrevRenda4TextBox.Validating
-        If tabPrevRenda4TextBox.Text = "" Then
+        If Not IsNumeric(tabPrevRenda4TextBox.Text) Then
             tabPrevRenda4TextBox.Text = 0
         End If
         tabPrevRenda4TextBox.Text = FormatNumber(tabPrevRenda4TextBox.Text, 2)
     End Sub
     Private Sub tabPrevAliq4TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabPrevAliq4TextBox.Validating
-        If tabPrevAliq4TextBox.Text = "" Then
+        If Not IsNumeric(tabPrevAliq4TextBox.Text) Then
             tabPrevAliq4TextBox.Text = 0
         End If
         tabPrevAliq4TextBox.Text = FormatNumber(tabPrevAliq4TextBox.Text, 2)
     End Sub
     Private Sub tabPrevDed4TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabPrevDed4TextBox.Validating
-        If tabPrevDed4TextBox.Text = "" Then
+        If Not IsNumeric(tabPrevDed4TextBox.Text) Then
             tabPrevDed4TextBox.Text = 0
         End If
         tabPrevDed4TextBox.Text = FormatNumber(tabPrevDed4TextBox.Text, 2)
@@ -343,25 +343,25 @@ Partial Public Class EntidadeForm
     ''' therefore reads "0.00" rather than staying empty.
     ''' </summary>
     Private Sub salFamRenda1INSSTextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles salFamRenda1INSSTextBox.Validating
-        If salFamRenda1INSSTextBox.Text = "" Then
+        If Not IsNumeric(salFamRenda1INSSTextBox.Text) Then
             salFamRenda1INSSTextBox.Text = 0
         End If
         salFamRenda1INSSTextBox.Text = FormatNumber(salFamRenda1INSSTextBox.Text, 2)
     End Sub
     Private Sub salFamValor1INSSTextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles salFamValor1INSSTextBox.Validating
-        If salFamValor1INSSTextBox.Text = "" Then
+        If Not IsNumeric(salFamValor1INSSTextBox.Text) Then
             salFamValor1INSSTextBox.Text = 0
         End If
         salFamValor1INSSTextBox.Text = FormatNumber(salFamValor1INSSTextBox.Text, 2)
     End Sub
     Private Sub salFamRenda2INSSTextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles salFamRenda2INSSTextBox.Validating
-        If salFamRenda2INSSTextBox.Text = "" Then
+        If Not IsNumeric(salFamRenda2INSSTextBox.Text) Then
             salFamRenda2INSSTextBox.Text = 0
         End If
         salFamRenda2INSSTextBox.Text = FormatNumber(salFamRenda2INSSTextBox.Text, 2)
     End Sub
     Private Sub salFamValor2INSSTextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles salFamValor2INSSTextBox.Validating
-        If salFamValor2INSSTextBox.Text = "" Then
+        If Not IsNumeric(salFamValor2INSSTextBox.Text) Then
             salFamValor2INSSTextBox.Text = 0
         End If
         salFamValor2INSSTextBox.Text = FormatNumber(salFamValor2INSSTextBox.Text, 2)
@@ -370,25 +370,25 @@ Partial Public Class EntidadeForm
     ''' The RPPS band fields repeat the INSS handling.
     ''' </summary>
     Private Sub salFamRenda1RPPSTextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles salFamRenda1RPPSTextBox.Validating
-        If salFamRenda1RPPSTextBox.Text = "" Then
+        If Not IsNumeric(salFamRenda1RPPSTextBox.Text) Then
             salFamRenda1RPPSTextBox.Text = 0
         End If
         salFamRenda1RPPSTextBox.Text = FormatNumber(salFamRenda1RPPSTextBox.Text, 2)
     End Sub
     Private Sub salFamValor1RPPSTextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles salFamValor1RPPSTextBox.Validating
-        If salFamValor1RPPSTextBox.Text = "" Then
+        If Not IsNumeric(salFamValor1RPPSTextBox.Text) Then
             salFamValor1RPPSTextBox.Text = 0
         End If
         salFamValor1RPPSTextBox.Text = FormatNumber(salFamValor1RPPSTextBox.Text, 2)
     End Sub
     Private Sub salFamRenda2RPPSTextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles salFamRenda2RPPSTextBox.Validating
-        If salFamRenda2RPPSTextBox.Text = "" Then
+        If Not IsNumeric(salFamRenda2RPPSTextBox.Text) Then
             salFamRenda2RPPSTextBox.Text = 0
         End If
         salFamRenda2RPPSTextBox.Text = FormatNumber(salFamRenda2RPPSTextBox.Text, 2)
     End Sub
     Private Sub salFamValor2RPPSTextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles salFamValor2RPPSTextBox.Validating
-        If salFamValor2RPPSTextBox.Text = "" Then
+        If Not IsNumeric(salFamValor2RPPSTextBox.Text) Then
             salFamValor2RPPSTextBox.Text = 0
         End If
         salFamValor2RPPSTextBox.Text = FormatNumber(salFamValor2RPPSTextBox.Text, 2)
@@ -398,7 +398,7 @@ Partial Public Class EntidadeForm
     ''' and is shown with two decimals.
     ''' </summary>
     Private Sub tetoFMSSTextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tetoFMSSTextBox.Validating
-        If tetoFMSSTextBox.Text = "" Then
+        If Not IsNumeric(tetoFMSSTextBox.Text) Then
             tetoFMSSTextBox.Text = 0
         End If
         tetoFMSSTextBox.Text = FormatNumber(tetoFMSSTextBox.Text, 2)
@@ -408,7 +408,7 @@ Partial Public Class EntidadeForm
     ''' formatting.
     ''' </summary>
     Private Sub percFMSSTextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles percFMSSTextBox.Validating
-        If percFMSSTextBox.Text = "" Then
+        If Not IsNumeric(percFMSSTextBox.Text) Then
             percFMSSTextBox.Text = 0
         End If
         percFMSSTextBox.Text = FormatNumber(percFMSSTextBox.Text, 2)
@@ -416,18 +416,18 @@ Partial Public Class EntidadeForm
 
 
     ''' <summary>
-    ''' Income-tax fields follow the same rule as the pension fields: blank becomes zero before
-    ''' formatting, because formatting an empty string would throw.
+    ''' Income-tax fields follow the same rule as the pension fields: blank or non-numeric text
+    ''' becomes zero before formatting, because formatting it would throw.
     ''' </summary>
     Private Sub tabIRRFRenda1TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabIRRFRenda1TextBox.Validating
-        If tabIRRFRenda1TextBox.Text = "" Then
+        If Not IsNumeric(tabIRRFRenda1TextBox.Text) Then
             tabIRRFRenda1TextBox.Text = 0
         End If
 
         tabIRRFRenda1TextBox.Text = FormatNumber(tabIRRFRenda1TextBox.Text, 2)
     End Sub
     Private Sub tabIRRFAliq1TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabIRRFAliq1TextBox.Validating
-        If tabIRRFAliq1TextBox.Text = "" Then
+        If Not IsNumeric(tabIRRFAliq1TextBox.Text) Then
             tabIRRFAliq1TextBox.Text = 0
         End If
         ' A rate typed as a whole number, such as 15, is shown as "15.00". Any decimals beyond two
@@ -435,56 +435,56 @@ Partial Public Class EntidadeForm
         tabIRRFAliq1TextBox.Text = FormatNumber(tabIRRFAliq1TextBox.Text, 2)
     End Sub
     Private Sub tabIRRFDed1TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabIRRFDed1TextBox.Validating
-        If tabIRRFDed1TextBox.Text = "" Then
+        If Not IsNumeric(tabIRRFDed1TextBox.Text) Then
             tabIRRFDed1TextBox.Text = 0
         End If
         tabIRRFDed1TextBox.Text = FormatNumber(tabIRRFDed1TextBox.Text, 2)
     End Sub
     Private Sub tabIRRFRenda2TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabIRRFRenda2TextBox.Validating
-        If tabIRRFRenda2TextBox.Text = "" Then
+        If Not IsNumeric(tabIRRFRenda2TextBox.Text) Then
             tabIRRFRenda2TextBox.Text = 0
         End If
         tabIRRFRenda2TextBox.Text = FormatNumber(tabIRRFRenda2TextBox.Text, 2)
     End Sub
     Private Sub tabIRRFAliq2TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabIRRFAliq2TextBox.Validating
-        If tabIRRFAliq2TextBox.Text = "" Then
+        If Not IsNumeric(tabIRRFAliq2TextBox.Text) Then
             tabIRRFAliq2TextBox.Text = 0
         End If
         tabIRRFAliq2TextBox.Text = FormatNumber(tabIRRFAliq2TextBox.Text, 2)
     End Sub
     Private Sub tabIRRFDed2TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabIRRFDed2TextBox.Validating
-        If tabIRRFDed2TextBox.Text = "" Then
+        If Not IsNumeric(tabIRRFDed2TextBox.Text) Then
             tabIRRFDed2TextBox.Text = 0
         End If
         tabIRRFDed2TextBox.Text = FormatNumber(tabIRRFDed2TextBox.Text, 2)
     End Sub
     Private Sub tabIRRFRenda3TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabIRRFRenda3TextBox.Validating
-        If tabIRRFRenda3TextBox.Text = "" Then
+        If Not IsNumeric(tabIRRFRenda3TextBox.Text) Then
             tabIRRFRenda3TextBox.Text = 0
         End If
         tabIRRFRenda3TextBox.Text = FormatNumber(tabIRRFRenda3TextBox.Text, 2)
     End Sub
     Private Sub tabIRRFAliq3TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabIRRFAliq3TextBox.Validating
-        If tabIRRFAliq3TextBox.Text = "" Then
+        If Not IsNumeric(tabIRRFAliq3TextBox.Text) Then
             tabIRRFAliq3TextBox.Text = 0
         End If
         tabIRRFAliq3TextBox.Text = FormatNumber(tabIRRFAliq3TextBox.Text, 2)
     End Sub
     Private Sub tabIRRFDed3TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabIRRFDed3TextBox.Validating
-        If tabIRRFDed3TextBox.Text = "" Then
+        If Not IsNumeric(tabIRRFDed3TextBox.Text) Then
             tabIRRFDed3TextBox.Text = 0
         End If
         tabIRRFDed3TextBox.Text = FormatNumber(tabIRRFDed3TextBox.Text, 2)
     End Sub
     Private Sub tabIRRFRenda4TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabIRRFRenda4TextBox.Validating
-        If tabIRRFRenda4TextBox.Text = "" Then
+        If Not IsNumeric(tabIRRFRenda4TextBox.Text) Then
             tabIRRFRenda4TextBox.Text = 0
         End If
         ' The fourth tax row's income limit is normalized like the earlier rows.
         tabIRRFRenda4TextBox.Text = FormatNumber(tabIRRFRenda4TextBox.Text, 2)
     End Sub
     Private Sub tabIRRFAliq4TextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tabIRRFAliq4TextBox.Validating
-        If tabIRRFAliq4TextBox.Text = "" Then
+        If Not IsNumeric(tabIRRFAliq4TextBox.Text) Then
             tabIRRFAliq4TextBox.Text = 0
         End If
         tabIRRFAliq4TextBox.Text = FormatNumber(tabIRRFAliq4TextBox.Text, 2)
