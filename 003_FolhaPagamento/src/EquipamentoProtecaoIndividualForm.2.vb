@@ -122,7 +122,7 @@ Partial Public Class EquipamentoProtecaoIndividualForm
         ' This runs before the typed character is inserted. At length 2 or 5 a slash is appended
         ' first, so typing "1" after "31" yields "31/1". Backspace (8) is excluded so deleting
         ' never re-adds a slash.
-        If (Len(dataValidadeTextBox.Text) = 2 Or Len(dataValidadeTextBox.Text) = 5) And Keys <> 8 Then
+        If (Len(dataValidadeTextBox.Text) = 2 Or Len(dataValidadeTextBox.Text) = 5) And Keys <> 8 And Keys <> 0 Then
             dataValidadeTextBox.Text = dataValidadeTextBox.Text & "/"
             ' Moves the caret past the slash so the pending character lands after it.
             dataValidadeTextBox.SelectionStart = Len(dataValidadeTextBox.Text) + 1
