@@ -129,7 +129,7 @@ Partial Public Class EquipamentoProtecaoIndividualForm
     Private Sub validadeUtilizacaoTextBox_KeyDown(sender As Object, e As KeyEventArgs) Handles validadeUtilizacaoTextBox.KeyDown
         If Not String.IsNullOrEmpty(validadeUtilizacaoTextBox.Text.Trim) Then
             If e.KeyCode = Keys.Enter Then
-                validadeUtilizacaoTextBox.Focus()
+                Me.SelectNextControl(validadeUtilizacaoTextBox, True, True, True, True)
             End If
         End If
     End Sub
@@ -525,6 +525,7 @@ Partial Public Class EquipamentoProtecaoIndividualForm
             epi = (New EPIBusiness).GetEpi(pesquisaForm.Codigo)
             Carregar(epi)
         End If
+        pesquisaForm.Dispose()
     End Sub
 
     Private Sub codigoUsoTextBox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles codigoUsoTextBox.KeyPress
@@ -615,6 +616,7 @@ Partial Public Class EquipamentoProtecaoIndividualForm
         ' The grid is replaced by the list the search dialog returns, and the rows shown before
         ' are discarded.
         selecaoGridControl.DataSource = lista
+        pesquisaForm.Dispose()
 
     End Sub
 
@@ -743,7 +745,7 @@ Partial Public Class EquipamentoProtecaoIndividualForm
         ' KeyPress runs before the typed character reaches the box, so a slash added at length 2
         ' or 5 lands ahead of that digit. Typing 1, 5, 0, 3, 2, 0, 2, 4 builds "15/03/2024". Code
         ' 8 is Backspace, which is left alone so deleting does not add a slash again.
-        If (Len(dataMovimentacaoTextBox.Text) = 2 Or Len(dataMovimentacaoTextBox.Text) = 5) And keyAscii <> 8 Then
+        If (Len(dataMovimentacaoTextBox.Text) = 2 Or Len(dataMovimentacaoTextBox.Text) = 5) And keyAscii <> 8 And keyAscii <> 0 Then
             dataMovimentacaoTextBox.Text = dataMovimentacaoTextBox.Text & "/"
             ' Moves the caret to the end so the pending character goes after the new slash, not
             ' before it.
@@ -762,7 +764,7 @@ Partial Public Class EquipamentoProtecaoIndividualForm
         End If
         ' Same mask as the movement date: slashes go in at lengths 2 and 5 to build dd/MM/yyyy,
         ' and Backspace (8) is skipped.
-        If (Len(dataSubtituicaoTextBox.Text) = 2 Or Len(dataSubtituicaoTextBox.Text) = 5) And keyAscii <> 8 Then
+        If (Len(dataSubtituicaoTextBox.Text) = 2 Or Len(dataSubtituicaoTextBox.Text) = 5) And keyAscii <> 8 And keyAscii <> 0 Then
             dataSubtituicaoTextBox.Text = dataSubtituicaoTextBox.Text & "/"
             dataSubtituicaoTextBox.SelectionStart = Len(dataSubtituicaoTextBox.Text) + 1
         End If
