@@ -222,7 +222,7 @@ Partial Public Class EquipamentoProtecaoIndividualForm
             End If
             'verifica se colocaram funcionario com chapa diferente
             Dim funcionarioChapa = (From dados In listaMovimento Select dados.Chapa).FirstOrDefault
-            If funcionarioChapa <> CInt(funcionarioTextBox.Text) Then
+            If listaMovimento.Count > 0 AndAlso funcionarioChapa <> CInt(funcionarioTextBox.Text) Then
                 MsgBox("Não é possivel incluir funcionario com chapa diferente da já cadastrada")
                 Exit Sub
             End If
