@@ -129,7 +129,7 @@ Public Class EspecialidadeForm
             Exit Sub
         End If
 
-        If ativaComboBox.SelectedValue = -1 Then
+        If ativaComboBox.SelectedIndex = -1 Then
             MsgBox("Campo Ativo obrigatório em branco", MsgBoxStyle.Information)
             ativaComboBox.Focus()
             Exit Sub
