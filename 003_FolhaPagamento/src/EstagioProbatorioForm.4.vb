@@ -94,7 +94,7 @@ Partial Public Class EstagioProbatorioForm
         For Each web In New Business.FuncionarioBusiness().FormularioModRelaçãoMod(web, SQL)
             Dim retorno As String = New Business.FuncionarioBusiness().VerificaDtaAdmissaoEstagioProbatorio(web.Codigo)
             If retorno Is Nothing Then
-                web.DataAdmissao = CDate("")
+                web.DataAdmissao = Nothing
             Else
                 web.DataAdmissao = CDate(retorno)
             End If
@@ -193,20 +193,20 @@ Partial Public Class EstagioProbatorioForm
                             web.LocalTrabalhoDescricao = localtrab
                         End If
 
-                        ' Period for the scores. The year comes from the system clock, while the
-                        ' day count of the month comes from [Shared].Ano.
+                        ' Period for the scores. The year and the day count of the month both
+                        ' come from the system clock.
                         Dim dataaux As String = Now.ToString("yyyy/MM/dd HH:mm:ss")
-                        Dim diaf As Integer = DateTime.DaysInMonth([Shared].Ano, Fmes)
+                        Dim diaf As Integer = DateTime.DaysInMonth(Year(CDate(dataaux)), Fmes)
 
                         Dim data01 As String = diaf & "/" & Fmes & "/" & Year(CDate(dataaux))
                         Dim mesf As Integer
-                        ' Uses the typed month, not Fmes. DateSerial turns month 13 into January,
-                        ' so month 12 gives mesf = 1.
-                        mesf = Month(DateSerial(Year(CDate(dataaux)), mesTextBox.Text + 1, 1))
+                        ' Uses Fmes. DateSerial turns month 13 into January of the next year, so
+                        ' month 12 gives mesf = 1 and the start falls in the current year.
+                        mesf = Month(DateSerial(Year(CDate(dataaux)) - 1, Fmes + 1, 1))
                         ' With month 5 in 2024: data01 = 31/5/2024 and dataf = 01/6/2023. teste1
                         ' is the end and teste2 is the start, and they are passed to the Verifica
                         ' calls in that order.
-                        Dim dataf As String = "01" & "/" & mesf & "/" & Year(CDate(dataaux)) - 1
+                        Dim dataf As String = "01" & "/" & mesf & "/" & Year(DateSerial(Year(CDate(dataaux)) - 1, Fmes + 1, 1))
 
                         Dim teste1 As String = CDate(data01).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
                         Dim teste2 As String = CDate(dataf).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
@@ -217,18 +217,18 @@ Partial Public Class EstagioProbatorioForm
                         web.ADVERTENCIAS = 0
                         web.SUSPENSOES = 0
 
-                        ' Each pass tests the whole QtdAusencias value, not foundx, so every pass
-                        ' adds the same band's points. The bands are 8–15 → 25, 16–31 → 50, 32–47
+                        ' Each pass tests the hours of foundx and adds the points of its band. The bands are
+                        ' 8–15 → 25, 16–31 → 50, 32–47
                         ' → 75 and 48 or more → 100. Fewer than 8 adds nothing. Late binding on
                         ' Object needs Option Strict Off.
                         For Each foundx As Object In QtdAusencias
-                            If (QtdAusencias >= 8) And (QtdAusencias <= 15) Then
+                            If (foundx.horas >= 8) And (foundx.horas <= 15) Then
                                 web.PONTOSCURSOS += 25
-                            ElseIf (QtdAusencias >= 16) And (QtdAusencias <= 31) Then
+                            ElseIf (foundx.horas >= 16) And (foundx.horas <= 31) Then
                                 web.PONTOSCURSOS += 50
-                            ElseIf (QtdAusencias >= 32) And (QtdAusencias <= 47) Then
+                            ElseIf (foundx.horas >= 32) And (foundx.horas <= 47) Then
                                 web.PONTOSCURSOS += 75
-                            ElseIf (QtdAusencias >= 48) Then
+                            ElseIf (foundx.horas >= 48) Then
                                 web.PONTOSCURSOS += 100
                             End If
                         Next
@@ -238,12 +238,12 @@ Partial Public Class EstagioProbatorioForm
 
                         Dim HistSal As Object = New Business.EstagioProbatorioBusiness().VerificaHorasPontos(web.Codigo, teste1, teste2)
 
-                        ' Each pass reads HistSal.horas and HistSal.pontos, not found. The score
+                        ' Each pass reads found.horas and found.pontos. The score
                         ' is the sum of hours × points, and the hours are summed separately.
                         For Each found As Object In HistSal
 
-                            web.PONTOSSEMANA = web.PONTOSSEMANA + (HistSal.horas * HistSal.pontos)
-                            web.horasatual = web.horasatual + HistSal.horas
+                            web.PONTOSSEMANA = web.PONTOSSEMANA + (found.horas * found.pontos)
+                            web.horasatual = web.horasatual + found.horas
                         Next
 
                         ' Both scores are capped at 100 only after the loops have finished adding.
