@@ -16,16 +16,14 @@ Partial Public Class EstagioProbatorioForm
             For Ano As Integer = anoProgressaoTextBox.Text To [Shared].Ano
                 ' In the current year the months stop one short of [Shared].Mes. If that is 5, the
                 ' last month taken is 4; earlier years run to 12.
-                For Mes As Integer = mesProgressaoTextBox.Text To IIf(Ano = [Shared].Ano, [Shared].Mes - 1, 12)
+                For Mes As Integer = IIf(Ano = anoProgressaoTextBox.Text, mesProgressaoTextBox.Text, 1) To IIf(Ano = [Shared].Ano, [Shared].Mes - 1, 12)
                     gbtela_aux = "frmavaliacao"
                     Using Calculo = New CalculoForm
                         Calculo.calcular(Ano, Mes, funcionario.Codigo, Nothing, IIf(Cont = 0, False, True))
                     End Using
                     gbtela_aux = ""
                     Cont += 1
-                    Exit For
                 Next
-                Exit For
             Next
 
             ' The first pass filters pay items without contribution incidence. TipoPrevidencia "1"
@@ -99,7 +97,8 @@ Partial Public Class EstagioProbatorioForm
 
         Catch ex As Exception
 
-            ' Any exception ends the method without a message. Entries already inserted remain.
+            ' Any exception ends the method with a message. Entries already inserted remain.
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
             Return
 
         End Try
@@ -107,6 +106,8 @@ Partial Public Class EstagioProbatorioForm
     End Sub
 
     Public Sub GeraCSV(codigo As String, nome As String, nomeArquivo As String, CriaDiretorioArquivos As String, caminho_ger As String)
+
+        Dim ApkDoExcel As Excel.Application = Nothing
 
         Try
 
@@ -119,7 +120,6 @@ Partial Public Class EstagioProbatorioForm
             Dim tributavelExcel As Decimal
             Dim naoTributavelExcel As Decimal
 
-            Dim ApkDoExcel As Excel.Application
             Dim wbDoExcel As Excel.Workbook
             Dim wsDoExcel As Excel.Worksheet
             ' Row 3 holds headers and items start at row 4. Column 1 is the item, column 2 the
@@ -137,7 +137,7 @@ Partial Public Class EstagioProbatorioForm
             wsDoExcel.Cells(3, 2) = "Tributável"
 
             For Ano As Integer = anoProgressaoTextBox.Text To [Shared].Ano
-                For Mes As Integer = mesProgressaoTextBox.Text To IIf(Ano = [Shared].Ano, [Shared].Mes - 1, 12)
+                For Mes As Integer = IIf(Ano = anoProgressaoTextBox.Text, mesProgressaoTextBox.Text, 1) To IIf(Ano = [Shared].Ano, [Shared].Mes - 1, 12)
                     wsDoExcel.Cells(3, col) = Mes & "/" & Ano
                     col = col + 1
                     ' Each month label sits over its old-value column; the new-value column beside
@@ -145,7 +145,6 @@ Partial Public Class EstagioProbatorioForm
                     wsDoExcel.Cells(3, col) = ""
                     col = col + 1
                 Next
-                Exit For
             Next
 
             wsDoExcel.Cells(3, col) = "Diferença"
@@ -196,7 +195,7 @@ Partial Public Class EstagioProbatorioForm
 
                 For Ano As Integer = Me.anoProgressaoTextBox.Text To [Shared].Ano
 
-                    For Mes As Integer = mesProgressaoTextBox.Text To IIf(Ano = [Shared].Ano, [Shared].Mes - 1, 12)
+                    For Mes As Integer = IIf(Ano = Me.anoProgressaoTextBox.Text, mesProgressaoTextBox.Text, 1) To IIf(Ano = [Shared].Ano, [Shared].Mes - 1, 12)
 
                         Dim valorAntigo As Object = New CalculoBusiness().VerificaEstagioProbatorio(Ano, Mes, codigo, item.Codigo)
 
@@ -232,8 +231,6 @@ Partial Public Class EstagioProbatorioForm
                         valorAntigoDecimal += IIf(valorNovo Is Nothing, 0, valorNovo1)
 
                     Next
-
-                    Exit For
 
                 Next
 
@@ -309,7 +306,12 @@ Partial Public Class EstagioProbatorioForm
 
         Catch ex As Exception
 
-            ' Failures end the export silently, with no file and no message.
+            ' Failures end the export with a message and close the Excel instance.
+            If Not ApkDoExcel Is Nothing Then
+                ApkDoExcel.DisplayAlerts = False
+                ApkDoExcel.Quit()
+            End If
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
             Return
 
         End Try
