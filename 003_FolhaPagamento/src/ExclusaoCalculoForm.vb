@@ -65,7 +65,7 @@ Public Class ExclusaoCalculoForm
             ' Each assignment fires tipoCalculoComboBox_SelectedIndexChanged, which clears the
             ' code box and resets IDTipoCalculo and TipoCalc. After the loop they hold the values
             ' of the item whose first two characters equal IDTipoCal.
-            For t As Integer = 0 To cont
+            For t As Integer = 0 To cont - 1
                 tipoCalculoComboBox.SelectedIndex = t
                 If IDTipoCal = Mid(tipoCalculoComboBox.Text, 1, 2) Then
                     Exit For
@@ -139,6 +139,7 @@ Public Class ExclusaoCalculoForm
                 End If
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub
@@ -187,6 +188,7 @@ Public Class ExclusaoCalculoForm
                 resultado.Mes = [Shared].Mes
                 Dim resp As DialogResult = resultado.ShowDialog
                 codigoTextBox.Text = resultado.codigo
+                resultado.Dispose()
             End If
 
 
@@ -222,6 +224,8 @@ Public Class ExclusaoCalculoForm
             TipoCalc = "D"
         ElseIf Mid(tipoCalculoComboBox.Text, 1, 2) = 30 Or Mid(tipoCalculoComboBox.Text, 1, 2) = 31 Then
             TipoCalc = "REC"
+        Else
+            TipoCalc = ""
         End If
     End Sub
 
@@ -256,6 +260,7 @@ Public Class ExclusaoCalculoForm
 
         ' From here on, Sql holds only the employee exclusion clauses built below.
         Sql = ""
+        Bloqueado = ""
         If TipoCalc = "M" Then
             CAlterado = "Mensal"
         ElseIf TipoCalc = "D" Then
