@@ -78,7 +78,7 @@ Partial Public Class FPPE96
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -90,7 +90,7 @@ Partial Public Class FPPE96
                 Me.tipoCalculoCheckedListBoxControl.Items.Add(item.ID & " - " & item.Descricao, CheckState.Checked)
             Next
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -104,6 +104,7 @@ Partial Public Class FPPE96
         Me.fucaoNaoSelecionadosList = SelecaoForm.fucaoNaoSelecionadosList
         Me.localTrabalhoNaoSelecionadosList = SelecaoForm.localTrabalhoNaoSelecionadosList
         Me.especialidadeNaoSelecionadosList = SelecaoForm.especialidadeNaoSelecionadosList
+        SelecaoForm.Dispose()
     End Sub
 
 
