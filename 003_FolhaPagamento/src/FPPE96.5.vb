@@ -4,8 +4,7 @@ Partial Class FPPE96
 #Region "Métodos"
     ''' <summary>
     ''' Sums this period's movement values for every table '08' item whose DEDUCAO_FMSS flag is "O"
-    ''' or "P". Any exception is swallowed and the function returns 0, not the partial total built
-    ''' so far.
+    ''' or "P". Any exception is shown and the function returns 0.
     ''' </summary>
     Function Deducao_SalarioFamilia() As Decimal
         Try
@@ -33,7 +32,7 @@ Partial Class FPPE96
 
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Function
     ''' <summary>
@@ -59,6 +58,7 @@ Partial Class FPPE96
 
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -78,6 +78,7 @@ Partial Class FPPE96
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -96,6 +97,7 @@ Partial Class FPPE96
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -114,6 +116,7 @@ Partial Class FPPE96
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -211,11 +214,12 @@ Partial Class FPPE96
             ' Enter on an empty code opens the employee search for the current year and month.
             ' Pesquisa.codigo is copied whatever DialogResult comes back.
             If funcionarioInicialTextBox.Text = "" Then
-                Dim Pesquisa As New PesquisaFuncionarioForm()
-                Pesquisa.Ano = Business.[Shared].Ano
-                Pesquisa.Mes = Business.[Shared].Mes
-                Dim dr As DialogResult = Pesquisa.ShowDialog()
-                funcionarioInicialTextBox.Text = Pesquisa.codigo
+                Using Pesquisa As New PesquisaFuncionarioForm()
+                    Pesquisa.Ano = Business.[Shared].Ano
+                    Pesquisa.Mes = Business.[Shared].Mes
+                    Dim dr As DialogResult = Pesquisa.ShowDialog()
+                    funcionarioInicialTextBox.Text = Pesquisa.codigo
+                End Using
             End If
         End If
 
@@ -240,11 +244,12 @@ Partial Class FPPE96
     Private Sub funcionarioFinalTextBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles funcionarioFinalTextBox.KeyDown
         If e.KeyCode = Keys.Enter Then
             If funcionarioFinalTextBox.Text = "" Then
-                Dim Pesquisa As New PesquisaFuncionarioForm()
-                Pesquisa.Ano = Business.[Shared].Ano
-                Pesquisa.Mes = Business.[Shared].Mes
-                Dim dr As DialogResult = Pesquisa.ShowDialog()
-                funcionarioFinalTextBox.Text = Pesquisa.codigo
+                Using Pesquisa As New PesquisaFuncionarioForm()
+                    Pesquisa.Ano = Business.[Shared].Ano
+                    Pesquisa.Mes = Business.[Shared].Mes
+                    Dim dr As DialogResult = Pesquisa.ShowDialog()
+                    funcionarioFinalTextBox.Text = Pesquisa.codigo
+                End Using
             End If
         End If
 
@@ -473,7 +478,7 @@ Partial Class FPPE96
     Private Sub Vinculo1TextBox_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Vinculo1TextBox.LostFocus
         If Vinculo1TextBox.Text <> "" Then
             ' An empty field is skipped, so leaving it blank is accepted.
-            Dim Valor As Object = New Business.VinculoBusiness().ContarVinculo(CInt(Vinculo1TextBox.Text))
+            Dim Valor As Object = New Business.VinculoBusiness().ContarVinculo(Val(Vinculo1TextBox.Text))
 
             ' A count of zero means no bond has this code. Focus goes back to the field so the
             ' value gets corrected before moving on.
@@ -494,7 +499,7 @@ Partial Class FPPE96
         If Vinculo2TextBox.Text <> "" Then
 
 
-            Dim Valor As Object = New Business.VinculoBusiness().ContarVinculo(CInt(Vinculo2TextBox.Text))
+            Dim Valor As Object = New Business.VinculoBusiness().ContarVinculo(Val(Vinculo2TextBox.Text))
 
             If Valor = 0 Then
                 MsgBox("Vínculo inválido !", MsgBoxStyle.Information)
