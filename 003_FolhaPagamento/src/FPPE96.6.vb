@@ -11,7 +11,7 @@ Partial Public Class FPPE96
     ''' </summary>
     Private Sub Vinculo3TextBox_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Vinculo3TextBox.LostFocus
         If Vinculo3TextBox.Text <> "" Then
-            Dim valor = New VinculoBusiness().ContarVinculo(Vinculo3TextBox.Text)
+            Dim valor = New VinculoBusiness().ContarVinculo(Val(Vinculo3TextBox.Text))
             If valor = 0 Then
                 MsgBox("Vínculo inválido !", MsgBoxStyle.Information)
                 Vinculo3TextBox.Focus()
@@ -21,7 +21,7 @@ Partial Public Class FPPE96
     End Sub
     Private Sub Vinculo4TextBox_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Vinculo4TextBox.LostFocus
         If Vinculo4TextBox.Text <> "" Then
-            Dim valor = New VinculoBusiness().ContarVinculo(Vinculo4TextBox.Text)
+            Dim valor = New VinculoBusiness().ContarVinculo(Val(Vinculo4TextBox.Text))
             If valor = 0 Then
                 MsgBox("Vínculo inválido !", MsgBoxStyle.Information)
                 Vinculo4TextBox.Focus()
@@ -31,7 +31,7 @@ Partial Public Class FPPE96
     End Sub
     Private Sub Vinculo5TextBox_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Vinculo5TextBox.LostFocus
         If Vinculo5TextBox.Text <> "" Then
-            Dim valor = New VinculoBusiness().ContarVinculo(Vinculo5TextBox.Text)
+            Dim valor = New VinculoBusiness().ContarVinculo(Val(Vinculo5TextBox.Text))
             If valor = 0 Then
                 MsgBox("Vínculo inválido !", MsgBoxStyle.Information)
                 Vinculo5TextBox.Focus()
@@ -41,7 +41,7 @@ Partial Public Class FPPE96
     End Sub
     Private Sub Vinculo6TextBox_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Vinculo6TextBox.LostFocus
         If Vinculo6TextBox.Text <> "" Then
-            Dim valor = New VinculoBusiness().ContarVinculo(Vinculo6TextBox.Text)
+            Dim valor = New VinculoBusiness().ContarVinculo(Val(Vinculo6TextBox.Text))
             If valor = 0 Then
                 MsgBox("Vínculo inválido !", MsgBoxStyle.Information)
                 Vinculo6TextBox.Focus()
