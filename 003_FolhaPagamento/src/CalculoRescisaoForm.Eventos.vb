@@ -89,6 +89,7 @@ Partial Public Class CalculoRescisaoForm
             Dim pesquisa As New PesquisaFuncionarioForm With {.Ano = [Shared].Ano, .Mes = [Shared].Mes}
             pesquisa.ShowDialog()
             If pesquisa.codigo IsNot Nothing Then codigoTextBox.Text = pesquisa.codigo
+            pesquisa.Dispose()
         End If
         If codigoTextBox.Text <> "" Then tipoCalculoTextBox.Focus()
     End Sub
