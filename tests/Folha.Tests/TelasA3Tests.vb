@@ -49,6 +49,67 @@ Public Class TelasA3Tests
     End Sub
 
     <Fact>
+    Public Sub ExclusaoCalculoApagaOAlteradoAposUmaRecusa()
+        Contexto(440, 2023, 1)
+        Executar("INSERT INTO Movimento (CODEMP, CODFIRMA, ANO, MES, MOVTO, IDTipoCalculo, ENCERRADO) VALUES (440, 1, 2023, 1, 99, 10, 'N')",
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, Alterado) VALUES (440, 1, 2023, 1, 602, 1, 0, 'Mensal')",
+                 "INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, VALVENDES) VALUES (440, 1, 2023, 1, 99, 601, 1, 1, 1500), (440, 1, 2023, 1, 99, 602, 1, 1, 1800)")
+        Using f As New ExclusaoCalculoForm
+            Dialogos.Capturar(Sub() f.Show())
+            ' No to keeping the changed calculation and No to the deletion: nothing is deleted.
+            Dialogos.Capturar(Sub() X(f, "confirmaButton").PerformClick(), DialogResult.No)
+            Assert.Equal(2, Valor(Of Integer)("SELECT COUNT(*) FROM AFPAI12 WHERE CODEMP = 440"))
+            ' Then Yes to both: the changed employee's calculation goes too.
+            Dialogos.Capturar(Sub() X(f, "confirmaButton").PerformClick())
+        End Using
+        Assert.Equal(0, Valor(Of Integer)("SELECT COUNT(*) FROM AFPAI12 WHERE CODEMP = 440"))
+    End Sub
+
+    <Fact>
+    Public Sub RescisaoRecusaCodigoSemFuncionarioEFmssSemItem()
+        Contexto(441, 2023, 10)
+        Executar("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, DTAADMISSAO, DTDEMISSAO, TIPOPREV) VALUES (441, 1, 2023, 10, 9511, 1, 1, '2015-01-10', '2023-10-20', 2)",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (441, 1, 9511, 1, 'PAULA FMSS')")
+        Using f As New CalculoRescisaoForm
+            Dialogos.Capturar(Sub() f.Show())
+            f.tipoCalculoTextBox.Text = "30"
+            Dim calcular = Function() Dialogos.Capturar(Sub() C(Of ToolStrip)(f, "botoesToolStrip").Items("calcularButton").PerformClick())
+            ' A code of no employee, keeping the monthly calculation: refused before the period is touched.
+            f.codigoTextBox.Text = "9999"
+            f.manterCalculoMesCheckBox.Checked = True
+            Assert.Contains("Funcionário não encontrado.", calcular())
+            Assert.Equal(0, Valor(Of Integer)("SELECT COUNT(*) FROM MOVIMENTO WHERE CODEMP = 441"))
+            ' An RPPS (FMSS) employee with no table 20 deduction item: refused, nothing saved.
+            f.codigoTextBox.Text = "9511"
+            For Each caixa In {f.salarioProporcionalCheckBox, f.salarioAvisoPrevioIndenizadoCheckBox, f.feriasProporcionaisCheckBox, f.sobreFeriasPropCheckBox, f.feriasVencidasCheckBox,
+                               f.sobreFeriasVencidasCheckBox, f.licencaPremioCheckBox, f.feriasVencidasDobroCheckBox, f.sobreFeriasVencidasDobroCheckBox}
+                caixa.Checked = False
+            Next
+            f.baseCalculoFinsRescTextBox.Text = "1000,00"
+            Assert.Contains("Não foi encontrado o item com código de tabela 20 - Desconto de FMSS 13º Salário!", calcular())
+            Assert.Null((New MarcacaoCalculoRescisorioBusiness).GetMarcacao(9511))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ConsultaContaOTempoDeServicoEmMesesCompletos()
+        Contexto(442, 2026, 2)
+        Executar("INSERT INTO AFPAI01 (CODEMP, ANO, MES) VALUES (442, 2026, 2)",
+                 "INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA) VALUES (442, 1, 2026, 2, 'PREFEITURA')",
+                 "INSERT INTO Movimento (CODEMP, CODFIRMA, ANO, MES, MOVTO, IDTipoCalculo) VALUES (442, 1, 2026, 2, 99, 10)",
+                 "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, DESDET, CodTab) VALUES (442, 1, 2026, 2, 1, 'SALARIO', 'SALARIO', '01')",
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, DTAADMISSAO) VALUES (442, 1, 2026, 2, 9521, 1, 0, '2025-11-10')",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (442, 1, 9521, 1, 'RITA NOVATA')",
+                 "INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES, CodTab) VALUES (442, 1, 2026, 2, 99, 9521, 1, 1, 30, 2000, 1)")
+        Using f As New ConsultaCalculoForm
+            Dialogos.Capturar(Sub() f.Show())
+            Clicar(f, "ultimoButton")
+            ' Admitted on 10/11/2025: three months and some days by the end of February 2026.
+            Assert.Equal("Tempo de Contribuição: 0 Anos, 3 Mês(es)", X(f, "tempoServicoLabel").Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub FourPrevGeraOsTresLayoutsDoMesmoMovimento()
         Contexto(233, 2023, 5, 2)
         Executar("INSERT INTO Movimento (CODEMP, CODFIRMA, ANO, MES, MOVTO, IDTipoCalculo, ENCERRADO) VALUES (233, 2, 2023, 5, 99, 10, 'S')",
