@@ -180,8 +180,8 @@ Public Class DialogosCalculoTests
 
     ''' <summary>
     ''' The advance's own rules: nothing confirmed with no employee chosen; the list sorted by net
-    ''' pay; the half-earnings mode offers half of each employee's earnings; a value above the net
-    ''' pay is warned of but kept.
+    ''' pay; the half-earnings mode offers half of each employee's earnings, also when a row is
+    ''' clicked; a value above the net pay is warned of but kept.
     ''' </summary>
     <Fact>
     Public Sub AdiantamentoMetadeDosVencimentosEAvisos()
@@ -196,6 +196,9 @@ Public Class DialogosCalculoTests
             a.numericaRadioButton.Checked = True
             a.vencimentoRadioButton.PerformClick()
             Assert.Equal({"1.500,00", "1.000,00"}, {v.GetRowCellValue(0, "ValorAdiantado"), v.GetRowCellValue(1, "ValorAdiantado")})
+            v.FocusedRowHandle = 0
+            v.GetType().GetMethod("RaiseRowCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(v, {New DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs(MouseButtons.Left, 1, 0, 0, 0, a.colAdianta)})
+            Assert.Equal({"SIM", "1.500,00"}, {v.GetRowCellValue(0, "Adianta"), v.GetRowCellValue(0, "ValorAdiantado")})
             v.FocusedRowHandle = 1
             Dim aviso = Dialogos.Capturar(Sub() v.SetRowCellValue(1, "ValorAdiantado", "2500")).Single()
             Assert.StartsWith("Valor do adiantamento do funcionário: 2 - BRUNO, é maior que o valor de líquido.", aviso)
