@@ -274,6 +274,20 @@ Public Class TelasA1Tests
     End Sub
 
     <Fact>
+    Public Sub ArquivoRetornoBancoLeORegistroDaUltimaLinha()
+        Contexto(460, 2021, 1)
+        Dim arquivo = Path.Combine(Ambiente.Dados, "retorno460.ret")
+        File.WriteAllLines(arquivo, {"0000000000000H CABECALHO", "0000000000000A" & New String("0"c, 29) & "BETO SEM TRAILER".PadRight(30) & New String(" "c, 47) & "00000000035000"})
+        Using f As New ArquivoRetornoBancoForm
+            f.Show()
+            f.OpenFileDialog1.InitialDirectory = Ambiente.Dados
+            f.OpenFileDialog1.FileName = arquivo
+            Assert.Empty(Aceitando(f, Sub() X(f, "consultarButton").PerformClick()))
+            Assert.Equal(350D, CType(X(f, "retornoGridControl").DataSource, List(Of ArquivoRetornoBanco)).Single().ValorPagamento)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub BackupDiarioCopiaOBancoNaPastaDoIni()
         Contexto(96, 2022, 6)
         Executa("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (96, 1, 1, 1, 'Copia Segura')")
