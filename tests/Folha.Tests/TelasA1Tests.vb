@@ -283,7 +283,7 @@ Public Class TelasA1Tests
             f.OpenFileDialog1.InitialDirectory = Ambiente.Dados
             f.OpenFileDialog1.FileName = arquivo
             Assert.Empty(Aceitando(f, Sub() X(f, "consultarButton").PerformClick()))
-            Assert.Equal(350D, CType(X(f, "retornoGridControl").DataSource, List(Of ArquivoRetornoBanco)).Single().ValorPagamento)
+            Assert.Equal(350D, CType(X(f, "retornoGridControl").DataSource, List(Of ArquivoRetornoBanco)).Single().ValorPagamento.Value)
         End Using
     End Sub
 
