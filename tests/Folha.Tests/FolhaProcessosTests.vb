@@ -232,4 +232,30 @@ Public Class FolhaProcessosTests
         Assert.Equal(3, csv.Length)
         Assert.StartsWith("21;SERVIDOR 21;", csv(1))
     End Sub
+
+    ''' <summary>A mistyped incorporation year on the calculation screen is refused with a message. Company 420.</summary>
+    <Fact>
+    Public Sub CalculoRecusaAnoDeIncorporacaoNaoNumerico()
+        Contexto(420, 2026, 6)
+        Using f As New CalculoForm
+            Dialogos.Capturar(Sub() f.Show())
+            C(Of TextBox)(f, "AnoIncorpTextBox").Text = "2O26"
+            Assert.Contains("Ano de incorporação incorreto!", Clicar(f, "calcularButton"))
+        End Using
+    End Sub
+
+    ''' <summary>The employer's indemnified 13th counts a notice of 30 days plus 3 a year from the second, at most 90: 26 years of service give 90 days. Company 421.</summary>
+    <Fact>
+    Public Sub AvisoDoDecimoTerceiroIndenizadoVaiAte90Dias()
+        Contexto(421, 2026, 6)
+        Using f As New CalculoForm
+            f.afastamentoList = New List(Of Afastamento)
+            f.CalculoRescisaoForm = New MarcacaoCalculoRescisorio With {.BaseCalculo13 = 6000}
+            Dim funcionario As New Funcionario With {.DataAdmissao = #1/10/2000#, .DataDemissao = #6/20/2026#}
+            f.TEMPO_SERVICO(funcionario, Nothing, Nothing, "")
+            Assert.Empty(Dialogos.Capturar(Sub() f.DecimoTerceiroIndenizadoEmpregador(funcionario, Nothing)))
+            Assert.Equal(90D, CDec(X(f, "HorasAvisoPrevio")))
+        End Using
+    End Sub
+
 End Class
