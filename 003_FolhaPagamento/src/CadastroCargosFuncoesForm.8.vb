@@ -44,6 +44,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 ' This replaces the empty text, so a second Enter on the box no longer opens the
                 ' lookup.
                 faixa20ProgHorTextBox.Text = pesquisaProgHorForm.codigo
+                pesquisaProgHorForm.Dispose()
             End If
         End If
         ' This runs after the lookup has returned, so focus moves on only once the range box holds
@@ -76,6 +77,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim Resposta As DialogResult = pesquisaProgHorForm.ShowDialog
 
                 faixa21ProgHorTextBox.Text = pesquisaProgHorForm.codigo
+                pesquisaProgHorForm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then ano22ProgHorTextBox.Focus()
@@ -106,6 +108,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim Resposta As DialogResult = pesquisaProgHorForm.ShowDialog
 
                 faixa22ProgHorTextBox.Text = pesquisaProgHorForm.codigo
+                pesquisaProgHorForm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then ano23ProgHorTextBox.Focus()
@@ -136,6 +139,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim Resposta As DialogResult = pesquisaProgHorForm.ShowDialog
 
                 faixa23ProgHorTextBox.Text = pesquisaProgHorForm.codigo
+                pesquisaProgHorForm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then ano24ProgHorTextBox.Focus()
@@ -166,6 +170,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim Resposta As DialogResult = pesquisaProgHorForm.ShowDialog
 
                 faixa24ProgHorTextBox.Text = pesquisaProgHorForm.codigo
+                pesquisaProgHorForm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then ano25ProgHorTextBox.Focus()
@@ -196,6 +201,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim Resposta As DialogResult = pesquisaProgHorForm.ShowDialog
 
                 faixa25ProgHorTextBox.Text = pesquisaProgHorForm.codigo
+                pesquisaProgHorForm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then ano26ProgHorTextBox.Focus()
@@ -226,6 +232,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim Resposta As DialogResult = pesquisaProgHorForm.ShowDialog
 
                 faixa26ProgHorTextBox.Text = pesquisaProgHorForm.codigo
+                pesquisaProgHorForm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then ano27ProgHorTextBox.Focus()
@@ -256,6 +263,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim Resposta As DialogResult = pesquisaProgHorForm.ShowDialog
 
                 faixa27ProgHorTextBox.Text = pesquisaProgHorForm.codigo
+                pesquisaProgHorForm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then ano28ProgHorTextBox.Focus()
@@ -286,6 +294,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim Resposta As DialogResult = pesquisaProgHorForm.ShowDialog
 
                 faixa28ProgHorTextBox.Text = pesquisaProgHorForm.codigo
+                pesquisaProgHorForm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then ano29ProgHorTextBox.Focus()
@@ -316,6 +325,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim Resposta As DialogResult = pesquisaProgHorForm.ShowDialog
 
                 faixa29ProgHorTextBox.Text = pesquisaProgHorForm.codigo
+                pesquisaProgHorForm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then ano30ProgHorTextBox.Focus()
@@ -346,6 +356,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim Resposta As DialogResult = pesquisaProgHorForm.ShowDialog
 
                 faixa30ProgHorTextBox.Text = pesquisaProgHorForm.codigo
+                pesquisaProgHorForm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then ano31ProgHorTextBox.Focus()
@@ -362,6 +373,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim Resposta As DialogResult = pesquisaProgHorForm.ShowDialog
 
                 faixa31ProgHorTextBox.Text = pesquisaProgHorForm.codigo
+                pesquisaProgHorForm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then ano32ProgHorTextBox.Focus()
@@ -392,6 +404,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim Resposta As DialogResult = pesquisaProgHorForm.ShowDialog
 
                 faixa32ProgHorTextBox.Text = pesquisaProgHorForm.codigo
+                pesquisaProgHorForm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then ano33ProgHorTextBox.Focus()
@@ -422,6 +435,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim Resposta As DialogResult = pesquisaProgHorForm.ShowDialog
 
                 faixa33ProgHorTextBox.Text = pesquisaProgHorForm.codigo
+                pesquisaProgHorForm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then ano34ProgHorTextBox.Focus()
@@ -452,6 +466,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim Resposta As DialogResult = pesquisaProgHorForm.ShowDialog
 
                 faixa34ProgHorTextBox.Text = pesquisaProgHorForm.codigo
+                pesquisaProgHorForm.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then ano35ProgHorTextBox.Focus()
