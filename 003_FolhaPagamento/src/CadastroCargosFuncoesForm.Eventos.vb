@@ -726,6 +726,7 @@ Partial Public Class CadastroCargosFuncoesForm
                 Dim frm As New PesquisaFaixaSalarialForm
                 frm.ShowDialog()
                 caixa.Text = frm.codigo
+                frm.Dispose()
             End If
             Controls.Find("ano" & (n + 1) & "ProgFaixaTextBox", True)(0).Focus()
         End If
