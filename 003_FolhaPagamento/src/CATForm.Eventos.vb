@@ -327,6 +327,7 @@ Partial Public Class CATForm
         If Utils.FormatTime(sender) = False Then
             MsgBox("Formato inválido! Use 4 Números. Exemplo (12:30)", MsgBoxStyle.Information)
             CType(sender, TextBox).Focus()
+            e.Cancel = True
         End If
     End Sub
 
