@@ -8,7 +8,7 @@ Imports Xunit
 ''' Registers, health and process screens opened as their launcher buttons open them, each driven
 ''' through the step that gave a wrong result: what they save is read back from the database, what
 ''' they print from the report stand-in's file and what they export from the files written.
-''' Companies 63 to 67.
+''' Companies 63 to 67, 480 and 481.
 ''' </summary>
 <Collection("Banco")>
 Public Class CorrecoesCadastrosTests
@@ -79,6 +79,43 @@ Public Class CorrecoesCadastrosTests
             Assert.Equal(1, f.acaoGridView.DataRowCount)
             Assert.Equal("Inspeção do almoxarifado", CStr(f.acaoGridView.GetRowCellValue(0, "Descricao")))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub CipaExcluidaRecarregaOsIntegrantesDaQueFica()
+        Contexto(480, 2026, 3)
+        Executar("INSERT INTO cipa (CODEMP, CODFIRMA, ANO, MES, Codigo, NOME) VALUES (480, 1, 2026, 3, 1, 'CIPA 2025')",
+                 "INSERT INTO cipa (CODEMP, CODFIRMA, ANO, MES, Codigo, NOME) VALUES (480, 1, 2026, 3, 2, 'CIPA 2026')",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (480, 1, 48001, 1, 'Rita Cipeira')",
+                 "INSERT INTO CIPA_Integrantes (CODEMP, CODFIRMA, cipa, CHAPA, Tipo) VALUES (480, 1, 2, 48001, '0')")
+        Using f As New CIPAForm
+            f.Show()
+            Assert.Equal(1, f.integrantesGridView.DataRowCount)
+            Clicar(f, "excluirButton")
+            Assert.Equal("1", C(Of TextBox)(f, "codigoCadastroTextBox").Text)
+            Assert.Equal(0, f.integrantesGridView.DataRowCount)
+        End Using
+    End Sub
+
+    ' ----- Ambiente de Trabalho -----
+
+    <Fact>
+    Public Sub AmbienteTrabalhoIncluidoEAlteradoGravaNoProprio()
+        Contexto(481, 2026, 3)
+        Dim codigo As Integer
+        Using f As New AmbienteTrabalhoForm
+            f.Show()
+            X(f, "novoButton").PerformClick()
+            codigo = CInt(X(f, "codigoTextBox").Text)
+            X(f, "nomeTextBox").Text = "ALMOXARIFADO"
+            X(f, "descricaoDetalhadaTextBox").Text = "Almoxarifado central"
+            X(f, "estabProprio01RadioButton").Checked = True
+            Assert.Empty(Clicar(X(f, "salvarButton")))
+            X(f, "alterarButton").PerformClick()
+            X(f, "nomeTextBox").Text = "ALMOXARIFADO GERAL"
+            Assert.Empty(Clicar(X(f, "salvarButton")))
+        End Using
+        Assert.Equal("ALMOXARIFADO GERAL", (New AmbienteTrabalhoBusiness).GetAmbiente(codigo).Descricao)
     End Sub
 
     ' ----- Convocação de Exame -----
