@@ -141,7 +141,7 @@ Partial Public Class EntidadeForm
         If e.KeyCode = Keys.Enter Then Me.SelectNextControl(CType(sender, Control), True, True, True, True)
     End Sub
 
-    ''' <summary>Blank becomes zero, then the amount is shown with two decimals.</summary>
+    ''' <summary>Blank or non-numeric text becomes zero, then the amount is shown with two decimals.</summary>
     Private Sub formataValor_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles deducaoDependenteTextBox.Validating,
             descAcima65TextBox.Validating, esquerdaTextBox.Validating, pisoSalarialTextBox.Validating, plaIndPorc1TextBox.Validating, plaIndRenda1TextBox.Validating,
             plaIndividual1TextBox.Validating, porcAnuenioTextBox.Validating, salMinFederalTextBox.Validating, salarioEsposaTextBox.Validating,
@@ -149,7 +149,7 @@ Partial Public Class EntidadeForm
             topoTextBox.Validating, valorMinimoTextBox.Validating, verbaPrefeitoTextBox.Validating, verbaPresidenteCamaraTextBox.Validating,
             verbaVereadorTextBox.Validating, verbaVicePrefeitoTextBox.Validating
         Dim caixa = CType(sender, TextBox)
-        If caixa.Text = "" Then caixa.Text = 0
+        If Not IsNumeric(caixa.Text) Then caixa.Text = 0
         caixa.Text = FormatNumber(caixa.Text, 2)
     End Sub
 
