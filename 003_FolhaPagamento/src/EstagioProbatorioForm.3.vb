@@ -248,16 +248,16 @@ Partial Public Class EstagioProbatorioForm
 
                                                 'IDENTIFICO SE O MES DE ENTRADA E IGUAL COM ENVIADO PARA PEGAR VALOR
                                                 Dim ans = Now.ToString("yyyy/MM/dd HH:mm:ss")
-                                                ' The day count uses Ano, while the year in dia
-                                                ' comes from the clock.
-                                                Dim aqa = DateTime.DaysInMonth(Ano, Fmes)
+                                                ' The day count and the year in dia both come
+                                                ' from the clock.
+                                                Dim aqa = DateTime.DaysInMonth(Year(CDate(ans)), Fmes)
 
                                                 Dim dia = aqa & "/" & Fmes & "/" & Year(CDate(ans))
 
-                                                ' Uses the typed month, not Fmes. DateSerial rolls a
-                                                ' month of 13 into January.
-                                                Dim dtf = Month(DateSerial(Year(CDate(ans)), CDbl(mesTextBox.Text) + 1, 1))
-                                                Dim dti = "01/" & dtf & "/" & Year(CDate(ans)) - 1
+                                                ' Uses Fmes. DateSerial rolls a month of 13 into
+                                                ' January of the next year.
+                                                Dim dtf = Month(DateSerial(Year(CDate(ans)) - 1, CDbl(Fmes) + 1, 1))
+                                                Dim dti = "01/" & dtf & "/" & Year(DateSerial(Year(CDate(ans)) - 1, CDbl(Fmes) + 1, 1))
 
                                                 ' CDate reads dia and dti day first under the
                                                 ' current culture. Both are then passed on as
@@ -284,13 +284,13 @@ Partial Public Class EstagioProbatorioForm
                                                 ' 20 hours give 75.
                                                 For Each hr In horasc
                                                     'para cada hora um da tabela vamos calcular
-                                                    If hr >= 8 And hr <= 15 Then
+                                                    If hr.horas >= 8 And hr.horas <= 15 Then
                                                         obj.PONTOSCURSOS += 25
-                                                    ElseIf hr >= 16 And hr <= 31 Then
+                                                    ElseIf hr.horas >= 16 And hr.horas <= 31 Then
                                                         obj.PONTOSCURSOS += 50
-                                                    ElseIf hr >= 32 And hr <= 47 Then
+                                                    ElseIf hr.horas >= 32 And hr.horas <= 47 Then
                                                         obj.PONTOSCURSOS += 75
-                                                    ElseIf hr >= 48 Then
+                                                    ElseIf hr.horas >= 48 Then
                                                         obj.PONTOSCURSOS += 100
                                                     End If
                                                 Next
