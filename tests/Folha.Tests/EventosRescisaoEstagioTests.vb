@@ -122,6 +122,32 @@ Public Class EventosRescisaoEstagioTests
         End Using
     End Sub
 
+    ''' <summary>Model 01 scores each course of the last twelve months by its own hours: one course of 10 hours gives 25 points.</summary>
+    <Fact>
+    Public Sub EstagioProbatorioModelo1PontuaCadaCursoPelasSuasHoras()
+        Contexto(500, 2024, 5)
+        For Each t In {"AFPAI06", "AFPAI07", "AFPAI09", "AFPAI19", "tbcadcurso"}
+            Executa("DELETE FROM " & t & " WHERE CODEMP = 500")
+        Next
+        Executar("INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, PROVIMENTO) VALUES (500, 1, 2024, 5, 41, 'PROFESSOR', 3)",
+                 "INSERT INTO AFPAI19 (CODEMP, CODFIRMA, ANO, MES, FAIXA, Valor) VALUES (500, 1, 2024, 5, 10, 1000)",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (500, 1, 70, 1, 'ELISA CURSOS')",
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, DTAADMISSAO, CGFUNCAO, FXSAL) VALUES (500, 1, 2024, 5, 70, 1, 0, '2018-05-10', 41, '10')",
+                 "INSERT INTO tbcadcurso (CODEMP, CODFIRMA, CHAPA, Natureza, DTFIM, Horas) VALUES (500, 1, 70, 4, '" & Now.Year & "-01-15', 10)")
+        Dim relatorio = Path.Combine(Ambiente.Dados, "relatorio_ComprovanteDeEntrega.txt")
+        File.Delete(relatorio)
+        Using f As New EstagioProbatorioForm
+            Dialogos.Capturar(Sub() f.Show())
+            C(Of TabControl)(f, "tabEstagioProbatorio").SelectedTab = CType(X(f, "tabEmissao"), TabPage)
+            C(Of System.Windows.Forms.ComboBox)(f, "modeloComboBox").SelectedIndex = 0
+            C(Of TextBox)(f, "mesTextBox").Text = "5"
+            Assert.Empty(Clicar(f, "comprovanteButton"))
+        End Using
+        Dim linhas = File.ReadAllLines(relatorio).SkipWhile(Function(l) Not l.Contains("PONTOSCURSOS")).ToList()
+        Dim coluna = Array.IndexOf(linhas(0).Split({" | "}, StringSplitOptions.None), "PONTOSCURSOS")
+        Assert.Equal("25", linhas.Single(Function(l) l.Contains("ELISA CURSOS")).Split({" | "}, StringSplitOptions.None)(coluna))
+    End Sub
+
     <Fact>
     Public Sub FaltaNavegadaEExcluida()
         Contexto(22, 2026, 9)
