@@ -73,6 +73,7 @@ Public Class TelasA2Tests
             Assert.Equal("PROFESSOR", X(f, "funcaoDescricaoTextBox").Text)
             X(f, "cboTextBox").Text = "231210"
             X(f, "vagasTextBox").Text = "3"
+            Assert.Contains("Campo Ativo obrigatório em branco", Clicar(X(f, "salvarButton")))
             X(f, "ativaComboBox").SelectedIndex = 0
             Assert.Empty(Clicar(X(f, "salvarButton")))
             Dim e = (New EspecialidadeBusiness).GetEspecialidade("41", "7")
@@ -146,6 +147,29 @@ Public Class TelasA2Tests
             X(f, "itemComboBox").SelectedIndex = 0
             Assert.Contains("já cadastrado", String.Join("", Clicar(X(f, "salvarButton"))))
         End Using
+    End Sub
+
+    ''' <summary>A record just included and then altered is the one saved; the one shown before it stays as it was.</summary>
+    <Fact>
+    Public Sub DirfPlanoSaudeAlteraORegistroRecemIncluido()
+        Contexto(501, 2020, 12)
+        Executar("DELETE FROM TbDirfPlanoSaude WHERE CODEMP = 501")
+        Executar("INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESDET, CLASSIFICA) VALUES (501, 1, 2020, 12, 520, 'UNIMED', 9)")
+        Executar("INSERT INTO TbDirfPlanoSaude (CODEMP, CODFIRMA, CNPJ, RegistroANS, NomeEmpresa, Item) VALUES (501, 1, '11222333000181', '123456', 'Antiga', '520')")
+        Using f As New DirfPlanoSaudeForm
+            f.Show()
+            X(f, "novoButton").PerformClick()
+            X(f, "cnpjTextBox").Text = "11444777000161"
+            X(f, "registroTextBox").Text = "654321"
+            X(f, "nomeTextBox").Text = "Nova"
+            X(f, "itemComboBox").SelectedIndex = 0
+            Assert.Empty(Clicar(X(f, "salvarButton")))
+            X(f, "alterarButton").PerformClick()
+            X(f, "nomeTextBox").Text = "Nova Alterada"
+            Assert.Empty(Clicar(X(f, "salvarButton")))
+        End Using
+        Dim nomes = Dapper.SqlMapper.Query(Of String)((New Connection).banco, "SELECT NomeEmpresa FROM TbDirfPlanoSaude WHERE CODEMP = 501 ORDER BY ID").ToList()
+        Assert.Equal({"Antiga", "Nova Alterada"}, nomes)
     End Sub
 
 
