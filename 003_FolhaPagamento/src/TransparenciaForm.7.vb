@@ -508,13 +508,10 @@ Partial Public Class TransparenciaForm
                                         End If
 
                                         If IsDate(TrabalhadorCadastroAdms.DataExercicio) Then
-                                            ' DateDiff with "yyyy" counts calendar year boundaries
-                                            ' crossed, not completed years. A start in December
-                                            ' with today in the next January counts as 1.
-                                            transparencia.Ano = DateDiff("yyyy", TrabalhadorCadastroAdms.DataExercicio, Now)
+                                            ' Whole years served: the months elapsed divided by 12.
+                                            transparencia.Ano = DateDiff("m", TrabalhadorCadastroAdms.DataExercicio, Now) \ 12
 
-                                            ' Stability requires more than 2 counted year
-                                            ' boundaries, that is, at least 3.
+                                            ' Stability requires at least 3 whole years.
                                             transparencia.Estavel = IIf(transparencia.Ano > 2, "Sim", "Não")
 
                                             transparencia.DataExercicio = TrabalhadorCadastroAdms.DataExercicio

@@ -554,12 +554,9 @@ Partial Public Class TransparenciaForm
                                             End If
 
                                             If IsDate(trabalhador.DataExercicio) Then
-                                                ' DateDiff with "yyyy" counts calendar-year
-                                                ' boundaries crossed, not full years served. Going
-                                                ' from December of one year to January of the next
-                                                ' already counts as 1, so Estavel is "Sim" only once
-                                                ' three or more boundaries have passed.
-                                                transparencia.Ano = DateDiff("yyyy", trabalhador.DataExercicio, Now)
+                                                ' Whole years served (the months elapsed divided by 12);
+                                                ' Estavel is "Sim" from three years on.
+                                                transparencia.Ano = DateDiff("m", trabalhador.DataExercicio, Now) \ 12
                                                 transparencia.Estavel = IIf(transparencia.Ano > 2, "Sim", "Não")
                                                 transparencia.DataExercicio = trabalhador.DataExercicio
                                             End If
