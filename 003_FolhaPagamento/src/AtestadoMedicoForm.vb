@@ -160,7 +160,7 @@ Public Class AtestadoMedicoForm
         ' Adds the slash once two or five characters are present, unless the key is Backspace (8).
         ' Typing 1, 2, 0 gives "12/0". A full dd/MM/yyyy entry is ten characters, which matches
         ' MaxLength.
-        If (Len(Me.dataAtendimentoTextBox.Text) = 2 Or Len(Me.dataAtendimentoTextBox.Text) = 5) And p <> 8 Then
+        If (Len(Me.dataAtendimentoTextBox.Text) = 2 Or Len(Me.dataAtendimentoTextBox.Text) = 5) And p <> 8 And p <> 0 Then
             Me.dataAtendimentoTextBox.Text = Me.dataAtendimentoTextBox.Text & "/"
             ' Puts the caret past the slash so the pending digit lands after it.
             Me.dataAtendimentoTextBox.SelectionStart = Len(Me.dataAtendimentoTextBox.Text) + 1
@@ -174,7 +174,7 @@ Public Class AtestadoMedicoForm
             e.Handled = True
         End If
         ' Same slash insertion as dataAtendimentoTextBox_KeyPress.
-        If (Len(Me.dataTextBox.Text) = 2 Or Len(Me.dataTextBox.Text) = 5) And p <> 8 Then
+        If (Len(Me.dataTextBox.Text) = 2 Or Len(Me.dataTextBox.Text) = 5) And p <> 8 And p <> 0 Then
             Me.dataTextBox.Text = Me.dataTextBox.Text & "/"
             Me.dataTextBox.SelectionStart = Len(Me.dataTextBox.Text) + 1
         End If

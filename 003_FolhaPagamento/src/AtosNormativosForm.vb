@@ -319,7 +319,7 @@ Public Class AtosNormativosForm
         ' A slash is appended after the 2nd and 5th characters, before the typed digit lands.
         ' Typing 05032020 yields "05/03/2020", which fits MaxLength 10 and the length check in
         ' salvarButton_Click. Key code 8 (backspace) adds no slash.
-        If (Len(dataPublicacaoTextBox.Text) = 2 Or Len(dataPublicacaoTextBox.Text) = 5) And Not tecla = 8 Then
+        If (Len(dataPublicacaoTextBox.Text) = 2 Or Len(dataPublicacaoTextBox.Text) = 5) And Not tecla = 8 And Not tecla = 0 Then
             dataPublicacaoTextBox.Text = dataPublicacaoTextBox.Text & "/"
             dataPublicacaoTextBox.SelectionStart = Len(dataPublicacaoTextBox.Text) + 1
         End If
@@ -332,7 +332,7 @@ Public Class AtosNormativosForm
             e.Handled = True
         End If
         ' This is the same dd/mm/yyyy masking as the publication date.
-        If (Len(dataVigenciaTextBox.Text) = 2 Or Len(dataVigenciaTextBox.Text) = 5) And Not tecla = 8 Then
+        If (Len(dataVigenciaTextBox.Text) = 2 Or Len(dataVigenciaTextBox.Text) = 5) And Not tecla = 8 And Not tecla = 0 Then
             dataVigenciaTextBox.Text = dataVigenciaTextBox.Text & "/"
             dataVigenciaTextBox.SelectionStart = Len(dataVigenciaTextBox.Text) + 1
         End If

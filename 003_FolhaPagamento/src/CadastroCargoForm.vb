@@ -111,7 +111,7 @@ Public Class CadastroCargoForm
         End If
         ' Inserts the slashes while the user types, except on backspace (8). Typing
         ' 2,5,0,3,2,0,2,4 gives "25/03/2024".
-        If (Len(dataAvaliacaoTextBox.Text) = 2 Or Len(dataAvaliacaoTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(dataAvaliacaoTextBox.Text) = 2 Or Len(dataAvaliacaoTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             dataAvaliacaoTextBox.Text = dataAvaliacaoTextBox.Text & "/"
             ' Moves the caret to the end so the pending digit lands after the slash.
             dataAvaliacaoTextBox.SelectionStart = Len(dataAvaliacaoTextBox.Text) + 1

@@ -495,7 +495,7 @@ limpar:
         KeyAscii = Utils.SoNumeros(KeyAscii, "")
         If KeyAscii = 0 Then e.Handled = True
 
-        If (Len(dataPagamentoTextBox.Text) = 2 Or Len(dataPagamentoTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(dataPagamentoTextBox.Text) = 2 Or Len(dataPagamentoTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             dataPagamentoTextBox.Text = dataPagamentoTextBox.Text & "/"
             dataPagamentoTextBox.SelectionStart = Len(dataPagamentoTextBox.Text) + 1
         End If
@@ -506,7 +506,7 @@ limpar:
         KeyAscii = Utils.SoNumeros(KeyAscii, "")
         If KeyAscii = 0 Then e.Handled = True
 
-        If (Len(dataFechamentoTextBox.Text) = 2 Or Len(dataFechamentoTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(dataFechamentoTextBox.Text) = 2 Or Len(dataFechamentoTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             dataFechamentoTextBox.Text = dataFechamentoTextBox.Text & "/"
             dataFechamentoTextBox.SelectionStart = Len(dataFechamentoTextBox.Text) + 1
         End If

@@ -259,7 +259,7 @@ Partial Public Class ControleFeriasForm
         If KeyAscii = 0 Then
             e.Handled = True
         End If
-        If (Len(aquisitivoInicialPerTextBox.Text) = 2 Or Len(aquisitivoInicialPerTextBox.Text) = 5) And Not KeyAscii = 8 Then
+        If (Len(aquisitivoInicialPerTextBox.Text) = 2 Or Len(aquisitivoInicialPerTextBox.Text) = 5) And Not KeyAscii = 8 And Not KeyAscii = 0 Then
             Me.aquisitivoInicialPerTextBox.Text = Me.aquisitivoInicialPerTextBox.Text + "/"
             Me.aquisitivoInicialPerTextBox.SelectionStart = Len(aquisitivoInicialPerTextBox.Text) + 1
         End If
@@ -279,7 +279,7 @@ Partial Public Class ControleFeriasForm
         If KeyAscii = 0 Then
             e.Handled = True
         End If
-        If (Len(aquisitivoFinalPerTextBox.Text) = 2 Or Len(aquisitivoFinalPerTextBox.Text) = 5) And Not KeyAscii = 8 Then
+        If (Len(aquisitivoFinalPerTextBox.Text) = 2 Or Len(aquisitivoFinalPerTextBox.Text) = 5) And Not KeyAscii = 8 And Not KeyAscii = 0 Then
             Me.aquisitivoFinalPerTextBox.Text = Me.aquisitivoFinalPerTextBox.Text + "/"
             Me.aquisitivoFinalPerTextBox.SelectionStart = Len(aquisitivoFinalPerTextBox.Text) + 1
         End If
@@ -385,7 +385,7 @@ Partial Public Class ControleFeriasForm
             e.Handled = True
         End If
 
-        If (Len(dataCancelamentoTextBox.Text) = 2 Or Len(dataCancelamentoTextBox.Text) = 5) And Not KeyAscii = 8 Then
+        If (Len(dataCancelamentoTextBox.Text) = 2 Or Len(dataCancelamentoTextBox.Text) = 5) And Not KeyAscii = 8 And Not KeyAscii = 0 Then
             Me.dataCancelamentoTextBox.Text = Me.dataCancelamentoTextBox.Text + "/"
             Me.dataCancelamentoTextBox.SelectionStart = Len(dataCancelamentoTextBox.Text) + 1
         End If
@@ -404,7 +404,7 @@ Partial Public Class ControleFeriasForm
             e.Handled = True
         End If
 
-        If (Len(dataConvocacaoTextBox.Text) = 2 Or Len(dataConvocacaoTextBox.Text) = 5) And Not KeyAscii = 8 Then
+        If (Len(dataConvocacaoTextBox.Text) = 2 Or Len(dataConvocacaoTextBox.Text) = 5) And Not KeyAscii = 8 And Not KeyAscii = 0 Then
             Me.dataConvocacaoTextBox.Text = Me.dataConvocacaoTextBox.Text + "/"
             Me.dataConvocacaoTextBox.SelectionStart = Len(dataConvocacaoTextBox.Text) + 1
         End If

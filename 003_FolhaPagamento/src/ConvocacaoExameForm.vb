@@ -53,7 +53,7 @@ Public Class ConvocacaoExameForm
         ' KeyPress runs before the typed character lands. At length 2 or 5 a "/" is appended
         ' first, so typing 12 then 3 gives "12/3". This builds dd/MM/yyyy within MaxLength 10. Key
         ' 8 is Backspace, which must not add a slash.
-        If (Len(Me.dataTextBox.Text) = 2 Or Len(Me.dataTextBox.Text) = 5) And Not key = 8 Then
+        If (Len(Me.dataTextBox.Text) = 2 Or Len(Me.dataTextBox.Text) = 5) And Not key = 8 And Not key = 0 Then
             Me.dataTextBox.Text = Me.dataTextBox.Text + "/"
             Me.dataTextBox.SelectionStart = Len(Me.dataTextBox.Text) + 1
         End If

@@ -326,7 +326,7 @@ Public Class ExameToxicologicoForm
         ' KeyPress fires before the typed character enters Text, so the slash goes in when two or
         ' five characters are already there. For example, with "12" typed, the next digit "0"
         ' gives "12/0", and "12/05" plus "2" gives "12/05/2". Backspace (8) never adds a slash.
-        If (Len(Me.dataTextBox.Text) = 2 Or Len(Me.dataTextBox.Text) = 5) And KeyAscii <> 8 Then '//formata automaticamente para a data
+        If (Len(Me.dataTextBox.Text) = 2 Or Len(Me.dataTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then '//formata automaticamente para a data
             Me.dataTextBox.Text = Me.dataTextBox.Text & "/"
             ' Puts the caret past the new slash so the pending character lands after it; a start
             ' beyond the text length is clamped to the end.

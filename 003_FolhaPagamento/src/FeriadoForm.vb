@@ -134,7 +134,7 @@ Public Class FeriadoForm
         End If
         ' The length is checked before this key is added, so a slash follows the 2nd and 5th
         ' digits (typing 2,5,1,2 shows "25/12"). Backspace (8) never adds one.
-        If ((Len(dataTextBox.Text) = 2) Or (Len(dataTextBox.Text) = 5)) And (keyAscii <> 8) Then
+        If ((Len(dataTextBox.Text) = 2) Or (Len(dataTextBox.Text) = 5)) And (keyAscii <> 8) And (keyAscii <> 0) Then
             dataTextBox.Text = dataTextBox.Text & "/"
             dataTextBox.SelectionStart = Len(dataTextBox.Text) + 1
         End If

@@ -263,7 +263,7 @@ L0:
 
         ' The length is read before the key lands, so typing 0 after "01" gives "01/0". Eight
         ' digits become "01/01/2020", and backspace (8) never adds a slash.
-        If (Len(dataInicialTextBox.Text) = 2 Or Len(dataInicialTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(dataInicialTextBox.Text) = 2 Or Len(dataInicialTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             dataInicialTextBox.Text = dataInicialTextBox.Text & "/"
             dataInicialTextBox.SelectionStart = Len(dataInicialTextBox.Text) + 1
         End If
@@ -300,7 +300,7 @@ L0:
 
         ' Same slash insertion as the start date: a slash after the 2nd and 5th characters, but
         ' not on backspace.
-        If (Len(dataFinalTextBox.Text) = 2 Or Len(dataFinalTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(dataFinalTextBox.Text) = 2 Or Len(dataFinalTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             dataFinalTextBox.Text = dataFinalTextBox.Text & "/"
             dataFinalTextBox.SelectionStart = Len(dataFinalTextBox.Text) + 1
         End If

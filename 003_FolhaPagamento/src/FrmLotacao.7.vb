@@ -438,7 +438,7 @@ Partial Public Class FrmLotacao
         ' A slash is added when the text already holds 2 or 5 characters. Typing "12" then "3"
         ' gives "12/3", building dd/mm/yyyy. Backspace (8) is excluded so deleting never adds a
         ' slash back.
-        If (Len(dataExercicioTextBox.Text) = 2 Or Len(dataExercicioTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(dataExercicioTextBox.Text) = 2 Or Len(dataExercicioTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             dataExercicioTextBox.Text = dataExercicioTextBox.Text & "/"
             dataExercicioTextBox.SelectionStart = Len(dataExercicioTextBox.Text) + 1
         End If
@@ -464,7 +464,7 @@ Partial Public Class FrmLotacao
         KeyAscii = Utils.SoNumeros(KeyAscii, "")
         If KeyAscii = 0 Then e.Handled = True
 
-        If (Len(dataLotacaoTextBox.Text) = 2 Or Len(dataLotacaoTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(dataLotacaoTextBox.Text) = 2 Or Len(dataLotacaoTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             dataLotacaoTextBox.Text = dataLotacaoTextBox.Text & "/"
             dataLotacaoTextBox.SelectionStart = Len(dataLotacaoTextBox.Text) + 1
         End If
@@ -486,7 +486,7 @@ Partial Public Class FrmLotacao
         KeyAscii = Utils.SoNumeros(KeyAscii, "")
         If KeyAscii = 0 Then e.Handled = True
 
-        If (Len(admissaoEntidadeTextBox.Text) = 2 Or Len(admissaoEntidadeTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(admissaoEntidadeTextBox.Text) = 2 Or Len(admissaoEntidadeTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             admissaoEntidadeTextBox.Text = admissaoEntidadeTextBox.Text & "/"
             admissaoEntidadeTextBox.SelectionStart = Len(admissaoEntidadeTextBox.Text) + 1
         End If

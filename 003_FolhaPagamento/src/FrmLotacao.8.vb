@@ -40,7 +40,7 @@ Partial Public Class FrmLotacao
         ' Adds a slash once two or five characters are present, so typing 12032020 becomes
         ' 12/03/2020, the 10 characters checked on leaving the field. Key code 8 (backspace) adds
         ' no slash.
-        If (Len(dataHistoricoTextBox.Text) = 2 Or Len(dataHistoricoTextBox.Text) = 5) And Not KeyAscii = 8 Then
+        If (Len(dataHistoricoTextBox.Text) = 2 Or Len(dataHistoricoTextBox.Text) = 5) And Not KeyAscii = 8 And Not KeyAscii = 0 Then
             dataHistoricoTextBox.Text = dataHistoricoTextBox.Text & "/"
             ' Assigning Text moves the caret to the start, and an index past the end is clamped to
             ' the end, so typing continues after the new slash.

@@ -460,7 +460,7 @@ Public Class LogForm
         If n = 0 Then e.Handled = True
 
         If (Len(dataInicialTextBox.Text) = 2) Or (Len(dataInicialTextBox.Text) = 5) Then
-            If n <> 8 Then
+            If n <> 8 And n <> 0 Then
                 dataInicialTextBox.Text = dataInicialTextBox.Text & "/"
                 dataInicialTextBox.SelectionStart = Len(dataInicialTextBox.Text) + 1
             End If
@@ -485,7 +485,7 @@ Public Class LogForm
         If n = 0 Then e.Handled = True
 
         If (Len(dataFinalTextBox.Text) = 2) Or (Len(dataFinalTextBox.Text) = 5) Then
-            If n <> 8 Then
+            If n <> 8 And n <> 0 Then
                 dataFinalTextBox.Text = dataFinalTextBox.Text & "/"
                 dataFinalTextBox.SelectionStart = Len(dataFinalTextBox.Text) + 1
             End If

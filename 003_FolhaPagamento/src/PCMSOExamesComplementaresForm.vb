@@ -236,7 +236,7 @@ Public Class PCMSOExamesComplementaresForm
 
         ' Inserts the slashes after the day and the month as the user types, so the 10-character
         ' limit holds dd/mm/yyyy. Key code 8 is Backspace, which must not add a slash.
-        If (Len(dataExameTextBox.Text) = 2 Or Len(dataExameTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(dataExameTextBox.Text) = 2 Or Len(dataExameTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             dataExameTextBox.Text = dataExameTextBox.Text & "/"
             dataExameTextBox.SelectionStart = Len(dataExameTextBox.Text) + 1
         End If

@@ -70,7 +70,7 @@ Public Class RelCTPSForm
         If codigo = 0 Then e.Handled = True
 
         '' coloca o caracter "/" só na máscara
-        If (Len(dataTextBox.Text) = 2 Or Len(dataTextBox.Text) = 5) And codigo <> Keys.Back Then
+        If (Len(dataTextBox.Text) = 2 Or Len(dataTextBox.Text) = 5) And codigo <> Keys.Back And codigo <> 0 Then
             ' At lengths 2 and 5 a slash is added before the typed digit lands, so "12" plus "0"
             ' gives "12/0", matching dd/MM/yyyy. Backspace is excluded.
             dataTextBox.Text = dataTextBox.Text + "/"

@@ -258,7 +258,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
         ' The "/" is appended after 2 and 5 characters, before the typed key is inserted. For
         ' example "12" becomes "12/" and then takes the digit. Backspace (8) is excluded so
         ' deleting back past a separator does not re-add it.
-        If (Len(dataInicialTextBox.Text) = 2 Or Len(dataInicialTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(dataInicialTextBox.Text) = 2 Or Len(dataInicialTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             dataInicialTextBox.Text = dataInicialTextBox.Text & "/"
             ' A SelectionStart past the end puts the caret after the new separator.
             dataInicialTextBox.SelectionStart = Len(dataInicialTextBox.Text) + 1
@@ -271,7 +271,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
         If KeyAscii = 0 Then
             e.Handled = True
         End If
-        If (Len(dataFinalTextBox.Text) = 2 Or Len(dataFinalTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(dataFinalTextBox.Text) = 2 Or Len(dataFinalTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             dataFinalTextBox.Text = dataFinalTextBox.Text & "/"
             dataFinalTextBox.SelectionStart = Len(dataFinalTextBox.Text) + 1
         End If

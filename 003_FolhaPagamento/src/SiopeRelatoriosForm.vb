@@ -711,7 +711,7 @@ Public Class SiopeRelatoriosForm
         ' Date mask: the check sees the text before the current key is added. Typing a third or
         ' sixth character first appends "/", so "01022024" becomes "01/02/2024", matching
         ' MaxLength 10. Backspace (8) is left alone.
-        If (Len(dataInicialAdmissaoTextBox.Text) = 2 Or Len(dataInicialAdmissaoTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(dataInicialAdmissaoTextBox.Text) = 2 Or Len(dataInicialAdmissaoTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             dataInicialAdmissaoTextBox.Text = dataInicialAdmissaoTextBox.Text & "/"
             ' SelectionStart past the end places the caret after the inserted "/".
             dataInicialAdmissaoTextBox.SelectionStart = Len(dataInicialAdmissaoTextBox.Text) + 1
@@ -745,7 +745,7 @@ Public Class SiopeRelatoriosForm
         KeyAscii = SoNumeros(KeyAscii, "")
         If KeyAscii = 0 Then e.Handled = True
 
-        If (Len(dataFinalAdmissaoTextBox.Text) = 2 Or Len(dataFinalAdmissaoTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(dataFinalAdmissaoTextBox.Text) = 2 Or Len(dataFinalAdmissaoTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             dataFinalAdmissaoTextBox.Text = dataFinalAdmissaoTextBox.Text & "/"
             dataFinalAdmissaoTextBox.SelectionStart = Len(dataFinalAdmissaoTextBox.Text) + 1
         End If
@@ -776,7 +776,7 @@ Public Class SiopeRelatoriosForm
         KeyAscii = SoNumeros(KeyAscii, "")
         If KeyAscii = 0 Then e.Handled = True
 
-        If (Len(dataInicialDemissaoTextBox.Text) = 2 Or Len(dataInicialDemissaoTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(dataInicialDemissaoTextBox.Text) = 2 Or Len(dataInicialDemissaoTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             dataInicialDemissaoTextBox.Text = dataInicialDemissaoTextBox.Text & "/"
             dataInicialDemissaoTextBox.SelectionStart = Len(dataInicialDemissaoTextBox.Text) + 1
         End If
@@ -807,7 +807,7 @@ Public Class SiopeRelatoriosForm
         KeyAscii = SoNumeros(KeyAscii, "")
         If KeyAscii = 0 Then e.Handled = True
 
-        If (Len(dataFinalDemissaoTextBox.Text) = 2 Or Len(dataFinalDemissaoTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(dataFinalDemissaoTextBox.Text) = 2 Or Len(dataFinalDemissaoTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             dataFinalDemissaoTextBox.Text = dataFinalDemissaoTextBox.Text & "/"
             dataFinalDemissaoTextBox.SelectionStart = Len(dataFinalDemissaoTextBox.Text) + 1
         End If

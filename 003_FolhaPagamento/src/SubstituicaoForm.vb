@@ -314,7 +314,7 @@ Public Class SubstituicaoForm
         ' a slash is appended first. Typing 12345678 therefore yields "12/34/5678", which fits
         ' MaxLength 10.
         If (Len(dataInicialTextBox.Text) = 2 Or Len(dataInicialTextBox.Text) = 5) And
-           KeyAscii <> 8 Then
+           KeyAscii <> 8 And KeyAscii <> 0 Then
             dataInicialTextBox.Text = dataInicialTextBox.Text & "/"
             ' Assigning Text moves the caret to the start; putting it back at the end makes the
             ' typed digit land after the slash.
@@ -326,7 +326,7 @@ Public Class SubstituicaoForm
         KeyAscii = Utils.SoNumeros(KeyAscii, "")
         If KeyAscii = 0 Then e.Handled = True
         If (Len(dataFinalTextBox.Text) = 2 Or Len(dataFinalTextBox.Text) = 5) And
-           KeyAscii <> 8 Then
+           KeyAscii <> 8 And KeyAscii <> 0 Then
             dataFinalTextBox.Text = dataFinalTextBox.Text & "/"
             dataFinalTextBox.SelectionStart = Len(dataFinalTextBox.Text) + 1
         End If

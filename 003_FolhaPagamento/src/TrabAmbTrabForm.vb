@@ -109,7 +109,7 @@ Public Class TrabAmbTrabForm
         ' At lengths 2 and 5 a slash is appended before the typed digit lands. Typing "1", "2" and
         ' then "0" gives "12/0", and MaxLength 10 fits dd/mm/yyyy. Code 8 is backspace, so erasing
         ' back to a slash does not add another one.
-        If (Len(dataTextBox.Text) = 2 Or Len(dataTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(dataTextBox.Text) = 2 Or Len(dataTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             dataTextBox.Text = dataTextBox.Text & "/"
             ' Moves the caret to the end, so the pending character goes after the new slash.
             dataTextBox.SelectionStart = Len(dataTextBox.Text) + 1
