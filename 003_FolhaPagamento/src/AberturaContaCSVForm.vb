@@ -65,6 +65,7 @@ Public Class AberturaContaCSVForm
             secoesSelecionadas = From x In selecao.secaoList Where x.Selecionado Select x.Codigo
             secoesSelecionadas = secoesSelecionadas.ToList
         End If
+        selecao.Dispose()
 
         ' Gerar stays disabled unless at least one employee or one section is selected.
         If (funcionariosSelecionados Is Nothing OrElse funcionariosSelecionados.Count = 0) And (secoesSelecionadas Is Nothing OrElse secoesSelecionadas.Count = 0) Then

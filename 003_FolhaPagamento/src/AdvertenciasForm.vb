@@ -280,6 +280,7 @@ Public Class AdvertenciasForm
                 Dim pesquisa As New PesquisaFuncionarioForm
                 pesquisa.ShowDialog()
                 If pesquisa.codigo IsNot Nothing Then codigoTextBox.Text = pesquisa.codigo
+                pesquisa.Dispose()
             End If
             tipoComboBox.Focus()
         End If

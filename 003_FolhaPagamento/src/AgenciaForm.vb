@@ -303,6 +303,7 @@ Public Class AgenciaForm
             Dim agencia As Business.Agencia = New Business.AgenciaBusiness().GetAgencia(pesquisar.codigo)
             Carregar(agencia)
         End If
+        pesquisar.Dispose()
     End Sub
 
 #End Region
@@ -503,6 +504,7 @@ Public Class AgenciaForm
                 Dim resultad1 As DialogResult = pesquisa.ShowDialog
                 'atribui o valor do código escolhido no Banco para o Código utilizado
                 codigoBancoTextBox.Text = pesquisa.Codigo
+                pesquisa.Dispose()
             End If
             'foca na agenciaTextBox
             If e.KeyCode = Keys.Enter Then

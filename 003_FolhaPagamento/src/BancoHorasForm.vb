@@ -262,6 +262,7 @@ Public Class BancoHorasForm
                 Dim pesquisa As New PesquisaFuncionarioForm
                 pesquisa.ShowDialog()
                 If pesquisa.codigo IsNot Nothing Then codigoTextBox.Text = pesquisa.codigo
+                pesquisa.Dispose()
             End If
             dataTextBox.Focus()
         End If

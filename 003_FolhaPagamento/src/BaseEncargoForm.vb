@@ -215,6 +215,7 @@ Public Class BaseEncargoForm
                 Dim pesquisa As New PesquisaFuncionarioForm
                 pesquisa.ShowDialog()
                 If pesquisa.codigo IsNot Nothing Then codigoTextBox.Text = pesquisa.codigo
+                pesquisa.Dispose()
             End If
             secaoTextBox.Focus()
         End If
@@ -226,6 +227,7 @@ Public Class BaseEncargoForm
                 Dim pesquisa As New PesquisaSecaoForm
                 pesquisa.ShowDialog()
                 If pesquisa.codigo IsNot Nothing Then secaoTextBox.Text = pesquisa.codigo
+                pesquisa.Dispose()
             End If
             salarioTextBox.Focus()
         End If

@@ -189,6 +189,7 @@ Public Class BloqueioItemForm
                 CarregarFuncionario(CInt(pesquisaForm.codigo))
             End If
         End If
+        pesquisaForm.Dispose()
     End Sub
 
     Private Sub codigoTextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles codigoTextBox.TextChanged
@@ -208,6 +209,7 @@ Public Class BloqueioItemForm
         If pesquisaItem.codigo IsNot Nothing Then
             itemTextBox.Text = pesquisaItem.codigo
         End If
+        pesquisaItem.Dispose()
     End Sub
 
     Private Sub itemTextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles itemTextBox.TextChanged

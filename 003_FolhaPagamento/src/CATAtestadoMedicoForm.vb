@@ -260,6 +260,7 @@ Public Class CATAtestadoMedicoForm
                 Dim frm As New PesquisaCATForm
                 Dim result As DialogResult = frm.ShowDialog
                 Me.CodigoTextBox.Text = frm.codigo
+                frm.Dispose()
             Else
                 Me.CodigoTextBox.Focus()
             End If
@@ -303,6 +304,7 @@ Public Class CATAtestadoMedicoForm
                 Dim frm As New PesquisaCidForm
                 Dim result As DialogResult = frm.ShowDialog
                 Me.CidTextBox.Text = frm.codigo
+                frm.Dispose()
             Else
                 Me.CidTextBox.Focus()
             End If
@@ -354,6 +356,7 @@ Public Class CATAtestadoMedicoForm
                 Dim frm As New PesquisaProfissionalSaudeForm
                 Dim result As DialogResult = frm.ShowDialog
                 Me.MedicoTextBox.Text = frm.codigo
+                frm.Dispose()
             Else
                 Me.MedicoTextBox.Focus()
             End If
@@ -921,6 +924,7 @@ Public Class CATAtestadoMedicoForm
                 Dim frm As New PesquisaTabela17Form
                 Dim result As DialogResult = frm.ShowDialog
                 descLesaoTextBox.Text = frm.codigo
+                frm.Dispose()
             Else
                 descLesaoTextBox.Focus()
             End If
@@ -953,6 +957,7 @@ Public Class CATAtestadoMedicoForm
         ' The CAT chosen loads its certificate; a CAT without one leaves the screen as it is.
         Dim frm As New PesquisaCATForm
         frm.ShowDialog()
+        frm.Dispose()
         If String.IsNullOrEmpty(frm.codigo) Then Exit Sub
         Dim pesquisado As Business.CATAtestadoMedico = New Business.CATAtestadoMedicoBusiness().GetByCodigo(frm.codigo)
         If Not pesquisado Is Nothing Then

@@ -103,6 +103,7 @@ Partial Public Class CATForm
         Dim frm As New PesquisaCATForm
         frm.ShowDialog()
         If Not String.IsNullOrEmpty(frm.codigo) Then Navegar(New CATBusiness().GetCAT(frm.codigo))
+        frm.Dispose()
     End Sub
 
     Private Sub imprimirButton_Click(sender As Object, e As EventArgs) Handles imprimirButton.Click
@@ -194,10 +195,12 @@ Partial Public Class CATForm
         If caixa Is AcidentadoTextBox Then
             Dim frm As New PesquisaFuncionarioForm
             frm.ShowDialog()
+            frm.Dispose()
             Return frm.codigo
         ElseIf caixa Is MunicipioTextBox Then
             Dim frm As New PesquisaCidadesIBGEForm
             frm.ShowDialog()
+            frm.Dispose()
             Return frm.Codigo
         ElseIf caixa Is TipoESocialTextBox Then
             Return PesquisaTabela("Tipo de Acidente (eSocial)", New TipoAcidenteeSocialBusiness().ListPesquisaForm())
@@ -440,6 +443,7 @@ Partial Public Class CATForm
     Private Sub ImportarTestemunha(nome As TextBox, endereco As TextBox, bairro As TextBox, cep As TextBox, cidade As TextBox, uf As TextBox, telefone As TextBox)
         Dim frm As New PesquisaFuncionarioForm
         frm.ShowDialog()
+        frm.Dispose()
         If String.IsNullOrEmpty(frm.codigo) Then Exit Sub
         Dim testemunha = New CATBusiness().GetFuncionario(frm.codigo)
         If testemunha Is Nothing Then Exit Sub

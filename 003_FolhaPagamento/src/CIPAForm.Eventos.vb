@@ -71,6 +71,7 @@ Partial Public Class CIPAForm
             Dim pesquisa As New PesquisaFuncionarioForm
             pesquisa.ShowDialog()
             If Not String.IsNullOrEmpty(pesquisa.codigo) Then codigoFuncionarioTextBox.Text = pesquisa.codigo
+            pesquisa.Dispose()
         Else
             tipoComboBox.Focus()
         End If

@@ -375,6 +375,7 @@ Partial Public Class CadastroAutonomoForm
             autonomo = New CadastroAutonomoBusiness().GetAutonomo(CInt(form.codigo))
             Carregar(autonomo)
         End If
+        form.Dispose()
 
     End Sub
 

@@ -218,17 +218,17 @@ Partial Public Class CadastroAutonomoForm
         If caixa.Text = "" Then
             Dim codigo As String = Nothing
             If caixa Is secaoTextBox Then
-                Dim f As New PesquisaSecaoForm : f.ShowDialog() : codigo = f.codigo
+                Dim f As New PesquisaSecaoForm : f.ShowDialog() : codigo = f.codigo : f.Dispose()
             ElseIf caixa Is secretariaTextBox Then
-                Dim f As New PesquisaSecretariaForm : f.ShowDialog() : codigo = f.codigo
+                Dim f As New PesquisaSecretariaForm : f.ShowDialog() : codigo = f.codigo : f.Dispose()
             ElseIf caixa Is localTrabalhoTextBox Then
-                Dim f As New PesquisaLocalTrabalhoForm : f.ShowDialog() : codigo = f.codigo
+                Dim f As New PesquisaLocalTrabalhoForm : f.ShowDialog() : codigo = f.codigo : f.Dispose()
             ElseIf caixa Is funcaoTextBox Then
-                Dim f As New PesquisaFuncaoForm : f.ShowDialog() : codigo = f.codigo
+                Dim f As New PesquisaFuncaoForm : f.ShowDialog() : codigo = f.codigo : f.Dispose()
             ElseIf caixa Is CBOTextBox Then
-                Dim f As New PesquisaCBOForm : f.ShowDialog() : codigo = f.Codigo
+                Dim f As New PesquisaCBOForm : f.ShowDialog() : codigo = f.Codigo : f.Dispose()
             Else
-                Dim f As New PesquisaCidadesIBGEForm : f.ShowDialog() : codigo = f.Codigo
+                Dim f As New PesquisaCidadesIBGEForm : f.ShowDialog() : codigo = f.Codigo : f.Dispose()
             End If
             If codigo IsNot Nothing Then caixa.Text = codigo
         End If

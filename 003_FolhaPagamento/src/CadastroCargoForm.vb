@@ -81,6 +81,7 @@ Public Class CadastroCargoForm
                 Dim frmPesquisaFuncao As New PesquisaFuncaoForm
                 Dim DialogResult As DialogResult = frmPesquisaFuncao.ShowDialog
                 funcaoTextBox.Text = frmPesquisaFuncao.codigo
+                frmPesquisaFuncao.Dispose()
             End If
         End If
 
@@ -285,6 +286,7 @@ Public Class CadastroCargoForm
             cargo = New CadastroCargoBusiness().GetSingle(frmPesquisaCargo.cargo)
             Carregar(cargo)
         End If
+        frmPesquisaCargo.Dispose()
     End Sub
 #End Region
 #Region "Primeiro Registro Botão"

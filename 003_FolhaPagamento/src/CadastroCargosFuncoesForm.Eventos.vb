@@ -153,6 +153,7 @@ Partial Public Class CadastroCargosFuncoesForm
         Dim frm As New PesquisaFuncaoForm
         frm.ShowDialog()
         If Not String.IsNullOrEmpty(frm.codigo) Then Navegar(New CargosFuncoesBusiness().GetCargosFuncoes(CInt(Val(frm.codigo))))
+        frm.Dispose()
     End Sub
 
     Private Sub primeiroButton_Click(sender As Object, e As EventArgs) Handles primeiroButton.Click
@@ -449,6 +450,7 @@ Partial Public Class CadastroCargosFuncoesForm
     Private Sub buscarButton_Click(sender As Object, e As EventArgs) Handles buscarButton.Click
         Dim frm As New PesquisaAtoNormativoForm
         frm.ShowDialog()
+        frm.Dispose()
         If String.IsNullOrEmpty(frm.codigo) Then Exit Sub
         Dim ato = New AtoNormativoBusiness().GetAtoNormativo(frm.codigo)
         If ato Is Nothing Then Exit Sub
@@ -739,15 +741,15 @@ Partial Public Class CadastroCargosFuncoesForm
         If caixa.Text = "" Then
             Dim codigo As String = Nothing
             If caixa Is cboTextBox Then
-                Dim f As New PesquisaCBOForm : f.ShowDialog() : codigo = f.Codigo
+                Dim f As New PesquisaCBOForm : f.ShowDialog() : codigo = f.Codigo : f.Dispose()
             ElseIf caixa Is faixaIniTextBox Then
-                Dim f As New PesquisaFaixaSalarialForm : f.ShowDialog() : codigo = f.codigo
+                Dim f As New PesquisaFaixaSalarialForm : f.ShowDialog() : codigo = f.codigo : f.Dispose()
             ElseIf caixa Is codigoSecretariaTextBox Then
-                Dim f As New PesquisaSecretariaForm : f.ShowDialog() : codigo = f.codigo
+                Dim f As New PesquisaSecretariaForm : f.ShowDialog() : codigo = f.codigo : f.Dispose()
             ElseIf caixa Is codigoItemTextBox Then
-                Dim f As New PesquisaItemForm : f.ShowDialog() : codigo = f.Codigo
+                Dim f As New PesquisaItemForm : f.ShowDialog() : codigo = f.Codigo : f.Dispose()
             Else
-                Dim f As New PesquisaFuncaoForm : f.ShowDialog() : codigo = f.codigo
+                Dim f As New PesquisaFuncaoForm : f.ShowDialog() : codigo = f.codigo : f.Dispose()
             End If
             If codigo IsNot Nothing Then caixa.Text = codigo
         End If

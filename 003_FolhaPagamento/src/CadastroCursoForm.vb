@@ -217,6 +217,7 @@ Public Class CadastroCursoForm
             pesquisaForm.Mes = [Shared].Mes
             pesquisaForm.ShowDialog()
             chapaTextBox.Text = pesquisaForm.codigo & ""
+            pesquisaForm.Dispose()
         End If
         If e.KeyCode = Keys.Enter Then exercicioTextBox.Focus()
     End Sub

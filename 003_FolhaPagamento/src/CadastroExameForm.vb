@@ -137,6 +137,7 @@ Public Class CadastroExameForm
         pesquisaForm.ShowDialog()
         ' Nada escolhido deixa o código vazio e o registro da tela fica.
         Dim codigo As String = pesquisaForm.codigo & ""
+        pesquisaForm.Dispose()
         If codigo <> "" Then
             exameAtual = (New CadastroExameBusiness).GetCadastroExame(Val(codigo))
             Carregar(exameAtual)

@@ -139,6 +139,7 @@ Public Class CadastroLaboratorioForm
         pesquisaForm.ShowDialog()
         ' A pesquisa devolve o CNPJ do laboratório (como no exame toxicológico).
         Dim codigo As String = pesquisaForm.Codigo & ""
+        pesquisaForm.Dispose()
         If codigo <> "" Then
             laboratorioAtual = (New CadastroLaboratorioBusiness).GetLaboratorio(codigo)
             Carregar(laboratorioAtual)

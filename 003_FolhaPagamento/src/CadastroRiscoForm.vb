@@ -151,6 +151,7 @@ Public Class CadastroRiscoForm
                     result = pesquisaSecretaria.ShowDialog()
 
                     CodigoAtuacaoTextBox.Text = pesquisaSecretaria.codigo
+                    pesquisaSecretaria.Dispose()
 
                 ElseIf (SecaoRadioButton.Checked) Then
                     Dim pesquisaSecao As New PesquisaSecaoForm
@@ -160,6 +161,7 @@ Public Class CadastroRiscoForm
                     result = pesquisaSecao.ShowDialog()
 
                     CodigoAtuacaoTextBox.Text = pesquisaSecao.codigo
+                    pesquisaSecao.Dispose()
 
                 ElseIf (LocalDeTrabalhoRadioButton.Checked) Then
                     Dim pesquisaLocalTrabalho As New PesquisaLocalTrabalhoForm
@@ -169,6 +171,7 @@ Public Class CadastroRiscoForm
                     result = pesquisaLocalTrabalho.ShowDialog()
 
                     CodigoAtuacaoTextBox.Text = pesquisaLocalTrabalho.codigo
+                    pesquisaLocalTrabalho.Dispose()
 
                 ElseIf (FuncaoRadioButton.Checked) Then
                     Dim pesquisaFuncao As New PesquisaFuncaoForm
@@ -178,6 +181,7 @@ Public Class CadastroRiscoForm
                     result = pesquisaFuncao.ShowDialog()
 
                     CodigoAtuacaoTextBox.Text = pesquisaFuncao.codigo
+                    pesquisaFuncao.Dispose()
 
                 ElseIf (FuncionarioRadioButton.Checked) Then
                     Dim pesquisaFuncionario As New PesquisaFuncionarioForm
@@ -187,6 +191,7 @@ Public Class CadastroRiscoForm
                     result = pesquisaFuncionario.ShowDialog()
 
                     CodigoAtuacaoTextBox.Text = pesquisaFuncionario.codigo
+                    pesquisaFuncionario.Dispose()
 
                 End If
             Else
@@ -533,6 +538,7 @@ Public Class CadastroRiscoForm
             Carregar(Risco)
 
         End If
+        pesquisaRisco.Dispose()
     End Sub
 
     Private Sub CodigoAtuacaoTextBox_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles CodigoAtuacaoTextBox.KeyPress

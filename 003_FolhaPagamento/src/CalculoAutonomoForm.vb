@@ -194,6 +194,7 @@ Public Class CalculoAutonomoForm
 
                 result = frm.ShowDialog
                 ocorrenciaTextBox.Text = frm.codigo
+                frm.Dispose()
 
             End If
         End If
@@ -224,6 +225,7 @@ Public Class CalculoAutonomoForm
                 frm.gbTela = "CalculoAutonomo"
                 result = frm.ShowDialog
                 categoriaeSocialTextBox.Text = frm.codigo
+                frm.Dispose()
 
             End If
         End If
@@ -426,6 +428,7 @@ Public Class CalculoAutonomoForm
             autonomo = New Business.CalculoAutonomoBusiness().GetCalculoAutonomo(frm.codigo)
             Carregar(autonomo)
         End If
+        frm.Dispose()
 
 
     End Sub
@@ -1019,6 +1022,7 @@ Public Class CalculoAutonomoForm
 
                 result = frm.ShowDialog
                 categoriaTextBox.Text = frm.codigo
+                frm.Dispose()
 
             End If
         End If

@@ -197,6 +197,7 @@ Partial Public Class CalculoForm
                 If f.Codigo IsNot Nothing AndAlso f.Codigo <> "" Then
                     tipoCalculoTextBox.Text = f.Codigo
                 End If
+                f.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -520,6 +521,7 @@ limpar:
                 Dim pesquisa As New PesquisaItemForm
                 pesquisa.gbtela = tela
                 Dim result As DialogResult = pesquisa.ShowDialog()
+                pesquisa.Dispose()
                 If pesquisa.Codigo IsNot Nothing AndAlso pesquisa.Codigo <> "" Then
                     itemAdiantamentoTextBox.Text = pesquisa.Codigo
                     Exit Sub

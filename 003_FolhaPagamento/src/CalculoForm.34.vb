@@ -158,6 +158,7 @@ Partial Public Class CalculoForm
                 tipoCalculoTextBox.Text = tela.Codigo
             End If
         End If
+        tela.Dispose()
         If (tipoCalculoTextBox.Text = "") Then
             tipoCalculoTextBox.Focus()
         Else

@@ -209,6 +209,7 @@ Partial Public Class CalculoRescisaoForm
             Dim DialogResult As System.Windows.Forms.DialogResult = lancamentoVariavelForm.ShowDialog()
             If lancamentoVariavelForm.chapa <> 0 Then
             End If
+            lancamentoVariavelForm.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
         End Try

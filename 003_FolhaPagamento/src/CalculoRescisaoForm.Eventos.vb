@@ -135,6 +135,7 @@ Partial Public Class CalculoRescisaoForm
         Dim tela As New PesquisaTipoCalculoForm
         tela.ShowDialog()
         If tela.Codigo IsNot Nothing AndAlso tela.Codigo <> "" Then tipoCalculoTextBox.Text = tela.Codigo
+        tela.Dispose()
         If tipoCalculoTextBox.Text = "" Then tipoCalculoTextBox.Focus()
     End Sub
 

@@ -643,6 +643,7 @@ Public Class ComparaMesesForm
                 BuscaNome()
             End If
         End If
+        pesquisaFuncionarioForm.Dispose()
     End Sub
 
     Private Sub codigoTextBox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles codigoTextBox.KeyPress

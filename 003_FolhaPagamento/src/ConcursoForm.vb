@@ -236,6 +236,7 @@ Public Class ConcursoForm
         Dim pesquisa As New PesquisaConcursoForm
         pesquisa.ShowDialog()
         If pesquisa.ID IsNot Nothing Then Carregar((New ConcursoBusiness).GetConcurso(CInt(pesquisa.ID)))
+        pesquisa.Dispose()
     End Sub
 
     Private Sub imprimirButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imprimirButton.Click
@@ -282,6 +283,7 @@ Public Class ConcursoForm
                 Dim pesquisa As New PesquisaAtoNormativoForm
                 pesquisa.ShowDialog()
                 If pesquisa.codigo IsNot Nothing Then sender.Text = pesquisa.codigo
+                pesquisa.Dispose()
             End If
             SelectNextControl(sender, True, True, True, True)
         End If

@@ -165,6 +165,7 @@ Public Class CondAmbTrabForm
             Dim pesquisaForm As New PesquisaAmbienteTrabalhoForm
             pesquisaForm.ShowDialog()
             ambienteTextBox.Text = pesquisaForm.Codigo & ""
+            pesquisaForm.Dispose()
         End If
         If e.KeyCode = Keys.Enter Then
             botoesToolStrip.Focus()

@@ -298,6 +298,7 @@ Partial Public Class ConsultaCalculoForm
             End If
 
         End If
+        j.Dispose()
     End Sub
 
     Private Sub tipoCalculoComboBox_SelectedIndexChanged(

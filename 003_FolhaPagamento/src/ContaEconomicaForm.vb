@@ -192,6 +192,7 @@ Public Class ContaEconomicaForm
 
             Me.Carregar(contaEconomica)
         End If
+        pesquisaContaEconomicaForm.Dispose()
     End Sub
 
     Private Sub codigoTextBox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles codigoTextBox.KeyPress

@@ -165,6 +165,7 @@ Public Class ContasEntidadeForm
         Dim pesquisa As New PesquisaContasEntidadeForm
         pesquisa.ShowDialog()
         If pesquisa.codigo IsNot Nothing Then Carregar((New ContasEntidadeBusiness).GetContasEntidade(pesquisa.codigo))
+        pesquisa.Dispose()
     End Sub
 
     Private Sub imprimirButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imprimirButton.Click
@@ -199,6 +200,7 @@ Public Class ContasEntidadeForm
                 Dim pesquisa As New PesquisaAgenciaForm
                 pesquisa.ShowDialog()
                 If pesquisa.codigo IsNot Nothing Then codBancoTextBox.Text = pesquisa.codigo
+                pesquisa.Dispose()
             End If
             operacaoTextBox.Focus()
         End If

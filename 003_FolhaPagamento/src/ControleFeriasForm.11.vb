@@ -82,6 +82,7 @@ Partial Public Class ControleFeriasForm
             controle = New ControleFeriasBusiness().GetFuncionarioFerias(formPesquisa.codigo)
             Call CarregarFuncionario(controle)
         End If
+        formPesquisa.Dispose()
     End Sub
 
     Private Sub GravarDataVerificacaoButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GravarDataVerificacaoButton.Click
@@ -186,6 +187,7 @@ Partial Public Class ControleFeriasForm
         Me.funcionariosNaoSelecionadosList = frmSelecao.funcionariosNaoSelecionadosList
         Me.fucaoNaoSelecionadosList = frmSelecao.fucaoNaoSelecionadosList
         Me.rhResponsavelNaoSelecionadosList = frmSelecao.RHResponsavelNaoSelecionadosList
+        frmSelecao.Dispose()
     End Sub
 
     Private Sub lancamentoGridView_RowCellClick(sender As System.Object, e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles lancamentoGridView.RowCellClick

@@ -308,6 +308,7 @@ Public Class ConvenioForm
             convenioAtual = New ConvenioBusiness().GetConvenio(pesquisaConvenioForm.codigo)
             Carregar(convenioAtual)
         End If
+        pesquisaConvenioForm.Dispose()
 
     End Sub
 
@@ -328,6 +329,7 @@ Public Class ConvenioForm
                 If Not pesquisaContasEntidadeForm.codigo Is Nothing Then
                     CarregarEntidade(pesquisaContasEntidadeForm.codigo)
                 End If
+                pesquisaContasEntidadeForm.Dispose()
 
             End If
 

@@ -91,6 +91,7 @@ Public Class ConvocacaoExameForm
                         End If
                     End If
                 End If
+                FuncionarioForm.Dispose()
             End If
         Else
             Me.codigoExameTextBox.Focus()
@@ -146,6 +147,7 @@ Public Class ConvocacaoExameForm
                         Me.codigoExameTextBox.Text = exame.Codigo
                     End If
                 End If
+                formExame.Dispose()
             End If
         Else
             Me.dataTextBox.Focus()
@@ -448,6 +450,7 @@ Public Class ConvocacaoExameForm
             Me.convocacaoExameAtual = New ConvocacaoExameBusiness().GetSingle(pesquisaForm.codigo)
             Me.Carregar(Me.convocacaoExameAtual)
         End If
+        pesquisaForm.Dispose()
     End Sub
 
 End Class

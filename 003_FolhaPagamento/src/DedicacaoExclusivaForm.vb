@@ -223,6 +223,7 @@ Public Class DedicacaoExclusivaForm
                 Dim pesquisa As New PesquisaFuncionarioForm
                 pesquisa.ShowDialog()
                 If pesquisa.codigo IsNot Nothing Then codigoTextBox.Text = pesquisa.codigo
+                pesquisa.Dispose()
             End If
             exercicioTextBox.Focus()
         End If

@@ -199,6 +199,7 @@ Public Class DepartamentoForm
                 Dim pesquisa As New PesquisaSecaoForm
                 pesquisa.ShowDialog()
                 If pesquisa.codigo IsNot Nothing Then secaoTextBox.Text = pesquisa.codigo
+                pesquisa.Dispose()
             End If
             botoesToolStrip.Focus()
             salvarButton.Select()

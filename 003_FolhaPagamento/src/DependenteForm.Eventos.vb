@@ -229,6 +229,7 @@ Partial Public Class DependenteForm
         Dim pesquisa As New PesquisaFuncionarioForm
         pesquisa.ShowDialog()
         If pesquisa.codigo IsNot Nothing Then funcionarioTextBox.Text = pesquisa.codigo
+        pesquisa.Dispose()
     End Sub
 
     Private Sub primeiroButton_Click(sender As Object, e As EventArgs) Handles primeiroButton.Click
@@ -282,6 +283,7 @@ Partial Public Class DependenteForm
             Dim pesquisa As New PesquisaItemForm
             pesquisa.ShowDialog()
             If pesquisa.Codigo IsNot Nothing Then vencimentoTextBox.Text = pesquisa.Codigo
+            pesquisa.Dispose()
         End If
         Dim ordem As Control() = {nomeTextBox, dataNascimentoTextBox, sexoComboBox, deficienteFisicoComboBox, tipoDependenteTextBox, estudanteComboBox,
             dataDeclaracaoTextBox, trabalhaComboBox, salarioFamiliaComboBox, impostoRendaComboBox, planoSaudeComboBox, cpfTextBox, incapacitadoParaTrabalhoComboBox,
@@ -360,6 +362,7 @@ Partial Public Class DependenteForm
         selecao.gbtela = Me.Name
         selecao.ShowDialog()
         funcionariosNaoSelecionadosList = selecao.funcionariosNaoSelecionadosList
+        selecao.Dispose()
     End Sub
 
     ' Modelo1 lists dependants (by code or name, link); Modelo2 the employees with theirs.

@@ -263,6 +263,7 @@ Public Class DirfPlanoSaudeForm
             planoSaudeAtual = (New DirfPlanoSaudeBusiness()).GetDirfPlanoSaude(pesquisaDirfPlanoSaudeForm.codigo)
             Carregar(planoSaudeAtual)
         End If
+        pesquisaDirfPlanoSaudeForm.Dispose()
 
     End Sub
     '-----------------------------------------------------------------------------------------------------------

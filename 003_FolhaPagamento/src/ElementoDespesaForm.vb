@@ -200,6 +200,7 @@ Public Class ElementoDespesaForm
             elementoSelecionado = (New ElementoDespesaBusiness).GetElementoDespesa(pesquisaElementoDespesaForm.codigo)
             Carregar(elementoSelecionado)
         End If
+        pesquisaElementoDespesaForm.Dispose()
     End Sub
 
     Private Sub codigoTextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles codigoTextBox.KeyPress

@@ -374,6 +374,7 @@ Partial Public Class EquipamentoProtecaoIndividualForm
                 If e.KeyCode() = Keys.Enter Then
                     Dim pesquisa As New PesquisaFuncionarioForm
                     Dim result As DialogResult = pesquisa.ShowDialog()
+                    pesquisa.Dispose()
                     If Not pesquisa.codigo Is Nothing Then
                         Dim funcionario As Business.Funcionario = (New Business.FuncionarioBusiness).GetAdvertencia(pesquisa.codigo)
                         If Not funcionario Is Nothing Then
@@ -401,6 +402,7 @@ Partial Public Class EquipamentoProtecaoIndividualForm
                         Dim secretaria As Business.Secretaria = (New Business.SecretariaBusiness).GetSecretaria(pesquisa.codigo)
                         selecioneTextBox.Text = pesquisa.codigo.ToString
                         End If
+                        pesquisa.Dispose()
                     End If
                 End If
         End If
@@ -413,6 +415,7 @@ Partial Public Class EquipamentoProtecaoIndividualForm
                         Dim secao As String = (New Business.SecaoBusiness).GetSingle(pesquisa.codigo)
                         selecioneTextBox.Text = pesquisa.codigo.ToString
                         End If
+                        pesquisa.Dispose()
                     End If
                 End If
         End If
@@ -425,6 +428,7 @@ Partial Public Class EquipamentoProtecaoIndividualForm
                         Dim funcao As String = (New Business.FuncaoBusiness).GetSingle(pesquisa.codigo)
                         selecioneTextBox.Text = pesquisa.codigo.ToString
                         End If
+                        pesquisa.Dispose()
                     End If
                 End If
         End If
@@ -437,6 +441,7 @@ Partial Public Class EquipamentoProtecaoIndividualForm
                         Dim localTrabalho As Business.LocalTrabalho = (New Business.LocalTrabalhoBusiness).GetLocalTrabalho(pesquisa.codigo)
                         selecioneTextBox.Text = pesquisa.codigo.ToString
                         End If
+                        pesquisa.Dispose()
                     End If
                 End If
             End If
@@ -557,6 +562,7 @@ Partial Public Class EquipamentoProtecaoIndividualForm
                         codigoEpiTextBox.Text = pesquisa.Codigo.ToString
                     End If
                 End If
+                pesquisa.Dispose()
             End If
         End If
     End Sub

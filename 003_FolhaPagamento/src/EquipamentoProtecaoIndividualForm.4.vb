@@ -50,6 +50,7 @@ Partial Public Class EquipamentoProtecaoIndividualForm
             If String.IsNullOrEmpty(funcionarioTextBox.Text.Trim) Then
                 Dim pesquisa As New PesquisaFuncionarioForm
                 Dim dialog As DialogResult = pesquisa.ShowDialog
+                pesquisa.Dispose()
                 If Not IsNothing(pesquisa.codigo) Then
                     ' The code is copied into the box only when GetAdvertencia returns a record
                     ' and VerificaAdvertenciaDemitido returns Nothing.
@@ -117,6 +118,7 @@ Partial Public Class EquipamentoProtecaoIndividualForm
                 pesquisa.Chapa = funcionarioTextBox.Text.Trim
                 Dim dialog As DialogResult = pesquisa.ShowDialog
                 equipamentoTextBox.Text = pesquisa.Codigo
+                pesquisa.Dispose()
             Else
                 quantidadeSaidaTextBox.Focus()
             End If
@@ -179,6 +181,7 @@ Partial Public Class EquipamentoProtecaoIndividualForm
                         movimentacaoCodigoEpiTextBox.Text = pesquisa.Codigo.ToString
                     End If
                 End If
+                pesquisa.Dispose()
             End If
         End If
     End Sub

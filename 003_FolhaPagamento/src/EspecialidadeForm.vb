@@ -234,6 +234,7 @@ Public Class EspecialidadeForm
             End If
             Carregar(especialidade)
         End If
+        pesquisaEspecialidadeForm.Dispose()
 
     End Sub
 
@@ -279,6 +280,7 @@ Public Class EspecialidadeForm
                 Dim dr As DialogResult
                 dr = pesquisaFuncaoForm.ShowDialog
                 funcaoTextBox.Text = pesquisaFuncaoForm.codigo
+                pesquisaFuncaoForm.Dispose()
             Else
                 cboTextBox.Focus()
             End If
@@ -300,6 +302,7 @@ Public Class EspecialidadeForm
                 Dim dr As DialogResult
                 dr = pesquisaCBOForm.ShowDialog
                 cboTextBox.Text = pesquisaCBOForm.Codigo
+                pesquisaCBOForm.Dispose()
             End If
         End If
 

@@ -357,6 +357,7 @@ Partial Public Class EstagioProbatorioForm
                         Me.funcionarioGridView.SetFocusedRowCellValue("ProximaFaixaSalarial", proximaFaixaAtual)
 
                     End If
+                    pesquisaFaixaSalarial.Dispose()
 
                     Exit Sub
 
@@ -388,6 +389,7 @@ Partial Public Class EstagioProbatorioForm
                     Me.funcionarioGridView.SetFocusedRowCellValue("ProximaFaixaSalarial", proximaFaixaAtual)
 
                 End If
+                pesquisaFaixaSalarial.Dispose()
 
             End If
 

@@ -207,6 +207,7 @@ Partial Public Class EstagioProbatorioForm
     Private Sub pesquisarButton_Click(sender As Object, e As EventArgs) Handles pesquisarButton.Click
         Dim pesquisa As New PesquisaFuncionarioForm With {.Ano = [Shared].Ano, .Mes = [Shared].Mes}
         pesquisa.ShowDialog()
+        pesquisa.Dispose()
         If pesquisa.codigo Is Nothing OrElse pesquisa.codigo = "" Then Exit Sub
         Dim registro = (New EstagioProbatorioBusiness).GetEstagioProbatorio(CInt(pesquisa.codigo))
         If registro Is Nothing Then
@@ -286,18 +287,22 @@ Partial Public Class EstagioProbatorioForm
                 Dim pesquisa As New PesquisaFuncionarioForm With {.Ano = [Shared].Ano, .Mes = [Shared].Mes}
                 pesquisa.ShowDialog()
                 caixa.Text = pesquisa.codigo
+                pesquisa.Dispose()
             ElseIf caixa Is codigoRHControleTextBox Then
                 Dim pesquisa As New PesquisaRhControleForm
                 pesquisa.ShowDialog()
                 caixa.Text = pesquisa.codigo
+                pesquisa.Dispose()
             ElseIf caixa Is codigoLocalTrabalhoTextBox Then
                 Dim pesquisa As New PesquisaLocalTrabalhoForm
                 pesquisa.ShowDialog()
                 caixa.Text = pesquisa.codigo
+                pesquisa.Dispose()
             ElseIf caixa Is codigoFuncaoTextBox Then
                 Dim pesquisa As New PesquisaFuncaoForm
                 pesquisa.ShowDialog()
                 caixa.Text = pesquisa.codigo
+                pesquisa.Dispose()
             End If
         End If
         If caixa Is codigoFuncionarioTextBox Then

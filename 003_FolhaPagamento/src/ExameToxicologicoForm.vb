@@ -251,6 +251,7 @@ Public Class ExameToxicologicoForm
             Carregar(Me.exame)
 
         End If
+        frm.Dispose()
 
     End Sub
 
@@ -291,6 +292,7 @@ Public Class ExameToxicologicoForm
                 Dim frm As New PesquisaFuncionarioForm
                 Dim result As DialogResult = frm.ShowDialog()
                 Me.codigoTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
 
@@ -362,6 +364,7 @@ Public Class ExameToxicologicoForm
                 Dim frm As New PesquisaCadastroLaboratorioForm
                 Dim result As DialogResult = frm.ShowDialog()
                 laboratorioTextBox.Text = frm.Codigo
+                frm.Dispose()
             End If
         End If
 
@@ -398,6 +401,7 @@ Public Class ExameToxicologicoForm
                 Dim frm As New PesquisaProfissionalSaudeForm
                 Dim result As DialogResult = frm.ShowDialog()
                 medicoTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
 
