@@ -138,6 +138,7 @@ Public Class FPPE45
         If pesquisaForm.codigo IsNot Nothing AndAlso pesquisaForm.codigo <> "" Then
             Carregar((New FuncionarioBusiness).Getlast("AND A9.CHAPA = " & CInt(Val(pesquisaForm.codigo)), ""))
         End If
+        pesquisaForm.Dispose()
     End Sub
 
     Private Sub codigoTextBox_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles codigoTextBox.Validated
@@ -186,6 +187,7 @@ Public Class FPPE45
         Dim pesquisaFaixaSalarial As New PesquisaFaixaSalarialForm
         pesquisaFaixaSalarial.ShowDialog()
         If pesquisaFaixaSalarial.codigo IsNot Nothing Then faixaTextBox.Text = pesquisaFaixaSalarial.codigo
+        pesquisaFaixaSalarial.Dispose()
     End Sub
 
     Private Sub faixaTextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles faixaTextBox.TextChanged

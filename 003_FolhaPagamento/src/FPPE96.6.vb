@@ -64,7 +64,7 @@ Partial Public Class FPPE96
         If secaoInicialTextBox.Text = "" Then
             If e.KeyCode = Keys.Enter Then
                 Dim f As New PesquisaSecaoForm
-                Dim result As DialogResult = f.ShowDialog() : secaoInicialTextBox.Text = f.codigo
+                Dim result As DialogResult = f.ShowDialog() : secaoInicialTextBox.Text = f.codigo : f.Dispose()
             End If
         End If
 
@@ -95,7 +95,7 @@ Partial Public Class FPPE96
         If secaoFinalTextBox.Text = "" Then
             If e.KeyCode = Keys.Enter Then
                 Dim f As New PesquisaSecaoForm
-                Dim result As DialogResult = f.ShowDialog() : secaoFinalTextBox.Text = f.codigo
+                Dim result As DialogResult = f.ShowDialog() : secaoFinalTextBox.Text = f.codigo : f.Dispose()
             End If
         End If
 

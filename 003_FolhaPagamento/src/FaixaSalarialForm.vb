@@ -363,6 +363,7 @@ Public Class FaixaSalarialForm
     Private Sub pesquisarButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pesquisarButton.Click
         Dim pesquisaFaixaSalarialForm As PesquisaFaixaSalarialForm = New PesquisaFaixaSalarialForm()
         Dim result As DialogResult = pesquisaFaixaSalarialForm.ShowDialog()
+        pesquisaFaixaSalarialForm.Dispose()
         ' A Nothing codigo means the search closed without a choice; the dialog result itself is
         ' not consulted.
         If pesquisaFaixaSalarialForm.codigo Is Nothing Then

@@ -187,6 +187,7 @@ Public Class FeriadoForm
 
             Carregar(feriadoAtual)
         End If
+        pesquisaForm.Dispose()
     End Sub
 
     Private Sub primeiroButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles primeiroButton.Click

@@ -40,6 +40,7 @@ Public Class FichaContagemTempoForm
         Dim selecao As New SelecaoForm
         selecao.gbtela = Me.Name
         selecao.ShowDialog()
+        selecao.Dispose()
     End Sub
 
     Private Sub processarButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles processarButton.Click

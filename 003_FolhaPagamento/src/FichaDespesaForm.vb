@@ -94,6 +94,7 @@ Public Class FichaDespesaForm
                 Dim pesquisaConta As New PesquisaContaEconomicaForm()
                 Dim pesquisa = pesquisaConta.ShowDialog()
                 Me.contaEconomicaTextBox.Text = pesquisaConta.Codigo
+                pesquisaConta.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -340,6 +341,7 @@ Public Class FichaDespesaForm
             fichaDespesa = New FichaDespesaBusiness().GetFichaDespesa(CInt(pesquisarFicha.Codigo))
             Carregar(fichaDespesa)
         End If
+        pesquisarFicha.Dispose()
     End Sub
 
     Private Sub FichaDespesaForm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown

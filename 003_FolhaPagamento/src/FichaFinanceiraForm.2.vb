@@ -210,6 +210,7 @@ Partial Public Class FichaFinanceiraForm
                 form.Mes = [Shared].Mes
                 Dim rstDiag As DialogResult = form.ShowDialog()
                 funcionarioInicialTextBox.Text = form.codigo
+                form.Dispose()
             End If
         End If
 
@@ -241,6 +242,7 @@ Partial Public Class FichaFinanceiraForm
                 form.Mes = [Shared].Mes
                 Dim rstDiag As DialogResult = form.ShowDialog()
                 funcionarioFinalTextBox.Text = form.codigo
+                form.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -272,6 +274,7 @@ Partial Public Class FichaFinanceiraForm
                 Dim form2 As New PesquisaSecaoForm
                 Dim rstDiag As DialogResult = form2.ShowDialog()
                 secaoInicialTextBox.Text = form2.codigo
+                form2.Dispose()
             End If
         End If
 
@@ -298,6 +301,7 @@ Partial Public Class FichaFinanceiraForm
                 Dim form2 As New PesquisaSecaoForm
                 Dim rstDiag As DialogResult = form2.ShowDialog()
                 secaoFinalTextBox.Text = form2.codigo
+                form2.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -324,6 +328,7 @@ Partial Public Class FichaFinanceiraForm
                 Dim form2 As New PesquisaFuncaoForm
                 Dim rstDiag As DialogResult = form2.ShowDialog()
                 funcaoInicialTextBox.Text = form2.codigo
+                form2.Dispose()
             End If
         End If
 
@@ -350,6 +355,7 @@ Partial Public Class FichaFinanceiraForm
                 Dim form2 As New PesquisaFuncaoForm
                 Dim rstDiag As DialogResult = form2.ShowDialog()
                 funcaoFinalTextBox.Text = form2.codigo
+                form2.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -382,6 +388,7 @@ Partial Public Class FichaFinanceiraForm
         itemNaoSelecionadosList = form.itemNaoSelecionadosList
         fucaoNaoSelecionadosList = form.fucaoNaoSelecionadosList
         vinculoSelecionadosList = form.vinculoSelecionadosList
+        form.Dispose()
 
     End Sub
 

@@ -328,6 +328,7 @@ Public Class FichaReceitaForm
             Me.fichaReceita = New FichaReceitaBusiness().GetFichaReceita(CInt(pesquisaForm.Codigo))
             Carregar(Me.fichaReceita)
         End If
+        pesquisaForm.Dispose()
 
     End Sub
 

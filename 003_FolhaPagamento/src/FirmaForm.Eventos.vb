@@ -33,6 +33,7 @@ Partial Public Class FirmaForm
         Dim f As New PesquisaCNAEForm
         f.ShowDialog()
         If f.codigo IsNot Nothing Then codigoCNAETextBox.Text = f.codigo
+        f.Dispose()
         codigoCNAETextBox.Focus()
     End Sub
 
@@ -198,6 +199,7 @@ Partial Public Class FirmaForm
             Dim f As New PesquisaCidadesIBGEForm
             f.ShowDialog()
             If f.Codigo IsNot Nothing Then codigoCidadeEnderecoTextBox.Text = f.Codigo
+            f.Dispose()
         End If
         ProximoCampo(sender)
     End Sub

@@ -53,6 +53,7 @@ Public Class FornecedorForm
             fornecedores = New FornecedorBusiness().GetFornecedor(CInt(pesquisa.codigo))
             Carregar(fornecedores)
         End If
+        pesquisa.Dispose()
 
     End Sub
 

@@ -104,6 +104,7 @@ L0:
             End If
 
         End If
+        limitesForm.Dispose()
 
     End Sub
 
@@ -391,6 +392,7 @@ L0:
                 Dim limitesForm As New PesquisaFaixaSalarialForm
                 Dim result As DialogResult = limitesForm.ShowDialog()
                 faixaTextBox.Text = limitesForm.codigo
+                limitesForm.Dispose()
             End If
         End If
 

@@ -168,6 +168,7 @@ Partial Public Class FrmLotacao
         ' The code is copied whatever the dialog result. Setting the text fires
         ' TxtChapa_TextChanged, which loads the name and the grid.
         codigoTextBox.Text = f.codigo
+        f.Dispose()
     End Sub
 
     Private Sub continuarButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles continuarButton.Click
@@ -341,6 +342,7 @@ Partial Public Class FrmLotacao
                 dataLotacaoTextBox.Text = Obj.DTLOTACAO
             End If
         End If
+        f.Dispose()
     End Sub
 
     Private Sub pesquisaFaixaSalarialButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pesquisaFaixaSalarialButton.Click
@@ -364,6 +366,7 @@ Partial Public Class FrmLotacao
             End If
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub valorTextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles valorTextBox.Validating
@@ -390,6 +393,7 @@ Partial Public Class FrmLotacao
                 ' The field is filled with whatever the dialog returns, including Nothing when it
                 ' closes without a choice.
                 faixaSalarialTextBox.Text = f.codigo
+                f.Dispose()
 
             End If
         End If
@@ -522,6 +526,7 @@ Partial Public Class FrmLotacao
                 ' The field is filled with whatever the dialog returns, including Nothing when it
                 ' closes without a choice.
                 funcaoTextBox.Text = f.codigo
+                f.Dispose()
 
             End If
         End If

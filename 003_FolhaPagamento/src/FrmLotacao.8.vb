@@ -24,6 +24,7 @@ Partial Public Class FrmLotacao
                 FormPesquisa.ShowDialog()
 
                 codigoTextBox.Text = FormPesquisa.codigo
+                FormPesquisa.Dispose()
             End If
 
         End If
@@ -100,6 +101,7 @@ Partial Public Class FrmLotacao
                 FormPesquisa.ShowDialog()
 
                 codigoMunicipioTextBox.Text = FormPesquisa.codigoMunicipio
+                FormPesquisa.Dispose()
             End If
 
 
@@ -126,6 +128,7 @@ Partial Public Class FrmLotacao
                 descricaoCodMunLotadoTextBox.Text = entidade.Municipio
             End If
         End If
+        formPesquisa.Dispose()
     End Sub
     Private Sub TxtCodEnt_KeyPress(sender As Object, e As KeyPressEventArgs) Handles codigoEntidadeTextBox.KeyPress
         Dim KeyAscii As Int16 = Asc(e.KeyChar)
@@ -152,6 +155,7 @@ Partial Public Class FrmLotacao
                 FormPesquisa.ShowDialog()
 
                 codigoEntidadeTextBox.Text = FormPesquisa.CodigoEntidade
+                FormPesquisa.Dispose()
             End If
 
 
@@ -175,6 +179,7 @@ Partial Public Class FrmLotacao
                 descricaoCodMunLotadoTextBox.Text = entidade.Municipio
             End If
         End If
+        formPesquisa.Dispose()
     End Sub
     Private Sub TxtCedidoMun_KeyPress(sender As Object, e As KeyPressEventArgs) Handles codigoMunTextBox.KeyPress
         Dim KeyAscii As Int16 = Asc(e.KeyChar)
@@ -208,6 +213,7 @@ Partial Public Class FrmLotacao
                 FormPesquisa.ShowDialog()
 
                 codigoMunTextBox.Text = FormPesquisa.codigoMunicipio
+                FormPesquisa.Dispose()
             End If
 
         End If
@@ -229,6 +235,7 @@ Partial Public Class FrmLotacao
                 nomeMunicipioTextBox.Text = entidade.Municipio
             End If
         End If
+        formPesquisa.Dispose()
     End Sub
     Private Sub TxtCedidoEnt_KeyPress(sender As Object, e As KeyPressEventArgs) Handles codigoEntTextBox.KeyPress
         Dim KeyAscii As Int16 = Asc(e.KeyChar)
@@ -250,6 +257,7 @@ Partial Public Class FrmLotacao
                 FormPesquisa.ShowDialog()
 
                 codigoEntTextBox.Text = FormPesquisa.CodigoEntidade
+                FormPesquisa.Dispose()
             End If
 
         End If
@@ -271,6 +279,7 @@ Partial Public Class FrmLotacao
                 nomeEntidadeTextBox.Text = entidade.Municipio
             End If
         End If
+        formPesquisa.Dispose()
     End Sub
 
 End Class

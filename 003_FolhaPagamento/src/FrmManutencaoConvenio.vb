@@ -208,6 +208,7 @@ Public Class FrmManutencaoConvenio
                 Dim form = New PesquisaConvenioForm
                 Dim ok = form.ShowDialog
                 convenioTextBox.Text = form.codigo
+                form.Dispose()
             End If
         End If
 
@@ -263,5 +264,6 @@ Public Class FrmManutencaoConvenio
             Me.convenioTextBox.Text = item.Id
             Me.descricaoConvenioTextBox.Text = item.NomeConvenio
         End If
+        form.Dispose()
     End Sub
 End Class

@@ -160,6 +160,7 @@ Public Class FrmRelAbonada
 
                 Dim dr As DialogResult = f.ShowDialog()
                 localTrabalhoTextBox.Text = f.codigo
+                f.Dispose()
             End If
         End If
 
@@ -188,6 +189,7 @@ Public Class FrmRelAbonada
                 Dim f As New PesquisaRhControleForm
                 Dim dr As DialogResult = f.ShowDialog()
                 rhControleTextBox.Text = f.codigo
+                f.Dispose()
             End If
         End If
 
@@ -217,6 +219,7 @@ Public Class FrmRelAbonada
                 f.gbtela = "FrmRelAbonada"
                 Dim dr As DialogResult = f.ShowDialog()
                 funcionarioTextBox.Text = f.codigo
+                f.Dispose()
             End If
         End If
 

@@ -374,6 +374,7 @@ Public Class FrmRelFaltasAfast
                 }
                 Dim result As DialogResult = f.ShowDialog
                 funcionarioTextBox.Text = f.codigo
+                f.Dispose()
             End If
         End If
 
@@ -426,6 +427,7 @@ Public Class FrmRelFaltasAfast
                 f = New PesquisaFuncaoForm()
                 Dim result As DialogResult = f.ShowDialog
                 funcaoTextBox.Text = f.codigo
+                f.Dispose()
             End If
         End If
 
@@ -476,6 +478,7 @@ Public Class FrmRelFaltasAfast
                 f = New PesquisaLocalTrabalhoForm()
                 Dim result As DialogResult = f.ShowDialog
                 localTrabalhoTextBox.Text = f.codigo
+                f.Dispose()
             End If
         End If
 
@@ -524,6 +527,7 @@ Public Class FrmRelFaltasAfast
                 f = New PesquisaRhControleForm()
                 Dim result As DialogResult = f.ShowDialog
                 rhControleTextBox.Text = f.codigo
+                f.Dispose()
             End If
 
         End If

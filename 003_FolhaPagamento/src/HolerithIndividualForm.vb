@@ -160,6 +160,7 @@ Public Class HolerithIndividualForm
 
         Dim frm As PesquisaHolerithForm = New PesquisaHolerithForm
         Dim outroForm As DialogResult = frm.ShowDialog()
+        frm.Dispose()
 
         ' A Nothing codigo leaves the current record on screen.
         If frm.codigo Is Nothing Then
@@ -191,6 +192,7 @@ Public Class HolerithIndividualForm
 
                 ' Setting the code raises TextChanged, which fills in the employee name.
                 funcionarioTextBox.Text = f.codigo
+                f.Dispose()
             End If
         End If
 
@@ -326,6 +328,7 @@ Public Class HolerithIndividualForm
                 Dim x As DialogResult = f.ShowDialog()
 
                 funcionarioInicialTextBox.Text = f.codigo
+                f.Dispose()
             End If
         End If
 
@@ -363,6 +366,7 @@ Public Class HolerithIndividualForm
                 Dim x As DialogResult = f.ShowDialog()
 
                 funcionarioFinalTextBox.Text = f.codigo
+                f.Dispose()
             End If
         End If
 
@@ -449,6 +453,7 @@ Public Class HolerithIndividualForm
 
         ' A TextBox turns Nothing into "", so an empty codigo falls back to the first record.
         Me.funcionarioTextBox.Text = frm.codigo
+        frm.Dispose()
 
         If Me.funcionarioTextBox.Text = "" Then
 

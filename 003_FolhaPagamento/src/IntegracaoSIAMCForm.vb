@@ -196,6 +196,7 @@ Public Class IntegracaoSIAMCForm
                 pesquisa.gbtela = "IntegracaoConsigNet"
                 Dim dr = pesquisa.ShowDialog()
                 codvendesTextBox.Text = pesquisa.Codigo
+                pesquisa.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then

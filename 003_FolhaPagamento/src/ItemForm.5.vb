@@ -642,6 +642,7 @@ Partial Public Class ItemForm
             item = New ItemBusiness().GetItem(pesquisaItemForm.Codigo)
             Carregar(item)
         End If
+        pesquisaItemForm.Dispose()
     End Sub
 
     Private Sub imprimirButton_Click(sender As Object, e As EventArgs) Handles imprimirButton.Click
@@ -705,6 +706,7 @@ Partial Public Class ItemForm
 
 
         classificacaoTextBox.Text = pesquisaTabelaForm.codigo
+        pesquisaTabelaForm.Dispose()
     End Sub
 
     Private Sub classificacaoTextBox_KeyDown(sender As Object, e As KeyEventArgs) Handles classificacaoTextBox.KeyDown
@@ -715,6 +717,7 @@ Partial Public Class ItemForm
                 Dim pesquisaTabelaForm As New PesquisaCodigoTabelaForm()
                 Dim resultado As DialogResult = pesquisaTabelaForm.ShowDialog()
                 classificacaoTextBox.Text = pesquisaTabelaForm.codigo
+                pesquisaTabelaForm.Dispose()
             End If
         End If
 
@@ -746,6 +749,7 @@ Partial Public Class ItemForm
         Dim resultado As DialogResult = pesquisaTabela03Form.ShowDialog()
 
         naturezaTextBox.Text = pesquisaTabela03Form.codigo
+        pesquisaTabela03Form.Dispose()
     End Sub
 
     Private Sub naturezaTextBox_KeyDown(sender As Object, e As KeyEventArgs) Handles naturezaTextBox.KeyDown
@@ -754,6 +758,7 @@ Partial Public Class ItemForm
                 Dim pesquisaTabela03Form As New PesquisaTabela03Form()
                 Dim resultado As DialogResult = pesquisaTabela03Form.ShowDialog()
                 naturezaTextBox.Text = pesquisaTabela03Form.codigo
+                pesquisaTabela03Form.Dispose()
             End If
         End If
 

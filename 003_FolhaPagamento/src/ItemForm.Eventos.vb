@@ -513,13 +513,13 @@ Partial Public Class ItemForm
     ''' <summary>The search dialog of a code box; "" when it has none or nothing was chosen.</summary>
     Private Function PesquisarCodigo(caixa As Control) As String
         Select Case caixa.Name
-            Case "fichaTextBox" : Dim p As New PesquisaFichaDespesaForm : p.ShowDialog() : Return p.Codigo
-            Case "fichaReceitaTextBox" : Dim p As New PesquisaFichaReceitaForm : p.ShowDialog() : Return p.Codigo
-            Case "fornecedorTextBox" : Dim p As New PesquisaFornecedorForm : p.ShowDialog() : Return p.codigo
-            Case "elementoDespesaTextBox" : Dim p As New PesquisaElementoDespesaForm : p.ShowDialog() : Return p.codigo
-            Case "codigoBancoTextBox" : Dim p As New PesquisaBancoForm : p.ShowDialog() : Return p.Codigo
-            Case "itemTextBox" : Dim p As New PesquisaItemForm : p.ShowDialog() : Return p.Codigo
-            Case "FxSalRefTextBox" : Dim p As New PesquisaFaixaSalarialForm : p.ShowDialog() : Return p.codigo
+            Case "fichaTextBox" : Using p As New PesquisaFichaDespesaForm : p.ShowDialog() : Return p.Codigo : End Using
+            Case "fichaReceitaTextBox" : Using p As New PesquisaFichaReceitaForm : p.ShowDialog() : Return p.Codigo : End Using
+            Case "fornecedorTextBox" : Using p As New PesquisaFornecedorForm : p.ShowDialog() : Return p.codigo : End Using
+            Case "elementoDespesaTextBox" : Using p As New PesquisaElementoDespesaForm : p.ShowDialog() : Return p.codigo : End Using
+            Case "codigoBancoTextBox" : Using p As New PesquisaBancoForm : p.ShowDialog() : Return p.Codigo : End Using
+            Case "itemTextBox" : Using p As New PesquisaItemForm : p.ShowDialog() : Return p.Codigo : End Using
+            Case "FxSalRefTextBox" : Using p As New PesquisaFaixaSalarialForm : p.ShowDialog() : Return p.codigo : End Using
             Case "tipoVerbaTextBox"
                 ' No search dialog for the Audesp types: a plain list of them.
                 Dim lista As New ListBox With {.Dock = DockStyle.Fill}

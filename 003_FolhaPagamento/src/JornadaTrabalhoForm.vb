@@ -178,6 +178,7 @@ Public Class JornadaTrabalhoForm
         If pesquisa.codigo IsNot Nothing AndAlso pesquisa.codigo.ToString <> "" Then
             Carregar((New JornadaTrabalhoBusiness).GetJornadaTrabalho(CInt(pesquisa.codigo)))
         End If
+        pesquisa.Dispose()
     End Sub
 
     Private Sub primeiroButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles primeiroButton.Click

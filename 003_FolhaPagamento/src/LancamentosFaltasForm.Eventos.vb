@@ -85,6 +85,7 @@ Partial Public Class LancamentosFaltasForm
         pesquisa.Ano = [Shared].Ano
         pesquisa.Mes = [Shared].Mes
         pesquisa.ShowDialog()
+        pesquisa.Dispose()
         If pesquisa.codigo Is Nothing OrElse pesquisa.codigo = "" Then Exit Sub
         Dim lista = (New FaltasBusiness).GetFaltas(CInt(pesquisa.codigo))
         If lista Is Nothing OrElse lista.Count = 0 Then
@@ -125,6 +126,7 @@ Partial Public Class LancamentosFaltasForm
             pesquisa.Mes = [Shared].Mes
             pesquisa.ShowDialog()
             If pesquisa.codigo IsNot Nothing Then codigoTextBox.Text = pesquisa.codigo
+            pesquisa.Dispose()
         End If
         If nomeTextBox.Text = "" Then Exit Sub
         Dim funcionarioAtual = (New FuncionarioBusiness).GetFuncionario(codigoTextBox.Text)
@@ -221,10 +223,12 @@ Partial Public Class LancamentosFaltasForm
                 Dim pesquisa As New PesquisaProfissionalSaudeForm
                 pesquisa.ShowDialog()
                 If pesquisa.codigo IsNot Nothing Then caixa.Text = pesquisa.codigo
+                pesquisa.Dispose()
             Else
                 Dim pesquisa As New PesquisaCidForm
                 pesquisa.ShowDialog()
                 If pesquisa.codigo IsNot Nothing Then caixa.Text = pesquisa.codigo
+                pesquisa.Dispose()
             End If
         End If
         SelectNextControl(caixa, True, True, True, True)
@@ -260,6 +264,7 @@ Partial Public Class LancamentosFaltasForm
         fr.ShowDialog()
         funcionariosNaoSelecionadosList = fr.funcionariosNaoSelecionadosList
         secoesNaoSelecionadosList = fr.secoesNaoSelecionadosList
+        fr.Dispose()
     End Sub
 
     Private Sub Funcionarios_TextChanged(sender As Object, e As EventArgs) Handles funcionarioInicialTextBox.TextChanged, funcionarioFinalTextBox.TextChanged
@@ -277,6 +282,7 @@ Partial Public Class LancamentosFaltasForm
             pesquisa.Mes = [Shared].Mes
             pesquisa.ShowDialog()
             If pesquisa.codigo IsNot Nothing Then caixa.Text = pesquisa.codigo
+            pesquisa.Dispose()
         End If
         If caixa Is funcionarioInicialTextBox Then
             funcionarioFinalTextBox.Focus()

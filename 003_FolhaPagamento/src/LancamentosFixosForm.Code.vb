@@ -280,6 +280,7 @@ Partial Public Class LancamentosFixosForm
         pesquisa.Ano = [Shared].Ano
         pesquisa.Mes = [Shared].Mes
         pesquisa.ShowDialog()
+        pesquisa.Dispose()
         If pesquisa.codigo Is Nothing OrElse Not IsNumeric(pesquisa.codigo) Then Exit Sub
         Dim registro = (New LancamentoFixoBusiness).GetFuncionario(CInt(pesquisa.codigo)).FirstOrDefault
         If registro Is Nothing Then
@@ -298,6 +299,7 @@ Partial Public Class LancamentosFixosForm
         Dim pesquisa As New PesquisaAtoNormativoForm
         pesquisa.ato = Split(idAtoComboBox.Text, "-")(0)
         pesquisa.ShowDialog()
+        pesquisa.Dispose()
         If pesquisa.codigo Is Nothing Then Exit Sub
         Dim ato As AtoNormativo = (New AtoNormativoBusiness).GetAtoNormativo(pesquisa.codigo)
         If ato Is Nothing Then Exit Sub

@@ -262,6 +262,7 @@ Public Class LancamentosVariaveisForm
                 CarregarFuncionario(CInt(pesquisaForm.codigo))
             End If
         End If
+        pesquisaForm.Dispose()
     End Sub
 
     Private Sub codigoTextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles codigoTextBox.TextChanged
@@ -281,6 +282,7 @@ Public Class LancamentosVariaveisForm
         If pesquisaItem.codigo IsNot Nothing Then
             itemTextBox.Text = pesquisaItem.codigo
         End If
+        pesquisaItem.Dispose()
     End Sub
 
     Private Sub itemTextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles itemTextBox.TextChanged

@@ -22,6 +22,7 @@ Partial Public Class LiquidosForm
                 ' Setting Text raises TextChanged, which fills in the name. That happens before
                 ' focus leaves this box.
                 funcionarioInicialTextBox.Text = f.codigo
+                f.Dispose()
             End If
         End If
 
@@ -60,6 +61,7 @@ Partial Public Class LiquidosForm
                 f.Mes = [Shared].Mes
                 Dim r As DialogResult = f.ShowDialog
                 funcionarioFinalTextBox.Text = f.codigo
+                f.Dispose()
             End If
         End If
 
@@ -99,6 +101,7 @@ Partial Public Class LiquidosForm
                 Dim f As New PesquisaSecaoForm
                 Dim r As DialogResult = f.ShowDialog
                 secaoInicialTextBox.Text = f.codigo
+                f.Dispose()
 
             End If
 
@@ -133,6 +136,7 @@ Partial Public Class LiquidosForm
                 Dim f As New PesquisaSecaoForm
                 Dim r As DialogResult = f.ShowDialog
                 secaoFinalTextBox.Text = f.codigo
+                f.Dispose()
 
             End If
         End If
@@ -172,6 +176,7 @@ Partial Public Class LiquidosForm
                 Dim f As New PesquisaAgenciaForm
                 Dim r As DialogResult = f.ShowDialog
                 agenciaInicialTextBox.Text = f.codigo
+                f.Dispose()
 
             End If
         End If
@@ -207,6 +212,7 @@ Partial Public Class LiquidosForm
                 Dim f As New PesquisaAgenciaForm
                 Dim r As DialogResult = f.ShowDialog
                 agenciaFinalTextBox.Text = f.codigo
+                f.Dispose()
 
             End If
         End If
@@ -239,6 +245,7 @@ Partial Public Class LiquidosForm
         ' Both lists are replaced each time the dialog closes, whatever button closed it.
         funcionariosSelecionadosList = fr.funcionariosNaoSelecionadosList
         secoesNaoSelecionadosList = fr.secoesNaoSelecionadosList
+        fr.Dispose()
 
     End Sub
 End Class

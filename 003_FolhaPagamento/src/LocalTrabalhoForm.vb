@@ -169,6 +169,7 @@ Public Class LocalTrabalhoForm
         If pesquisa.codigo IsNot Nothing AndAlso pesquisa.codigo.ToString <> "" Then
             Carregar((New LocalTrabalhoBusiness).Get(pesquisa.codigo))
         End If
+        pesquisa.Dispose()
     End Sub
 
     Private Sub primeiroButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles primeiroButton.Click

@@ -865,6 +865,7 @@ Public Class LogForm
 
                 Dim libera As DialogResult = pesquisalogForm.ShowDialog
                 funcionarioTextBox.Text = pesquisalogForm.codigo
+                pesquisalogForm.Dispose()
 
             End If
 
