@@ -38,6 +38,7 @@ Partial Class ManadForm
         Dim fr As New SelecaoForm
         fr.gbtela = Me.Name
         fr.ShowDialog()
+        fr.Dispose()
     End Sub
 
 End Class

@@ -216,6 +216,7 @@ Public Class ManutencaoPelvivoForm
                 pesquisa.Mes = Mes
                 Dim resultado As DialogResult = pesquisa.ShowDialog()
                 funcionarioInicialTextBox.Text = pesquisa.codigo
+                pesquisa.Dispose()
 
             End If
         End If
@@ -247,6 +248,7 @@ Public Class ManutencaoPelvivoForm
                 pesquisa.Mes = Mes
                 Dim resultado As DialogResult = pesquisa.ShowDialog()
                 funcionarioFinalTextBox.Text = pesquisa.codigo
+                pesquisa.Dispose()
 
             End If
 

@@ -197,6 +197,7 @@ Public Class MovimentoCadastroForm
             movimento = New MovimentoCadastroBusiness().GetMovimento(frmPesq.Movimento)
             Carregar(movimento)
         End If
+        frmPesq.Dispose()
 
     End Sub
 

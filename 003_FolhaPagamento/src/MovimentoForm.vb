@@ -157,6 +157,7 @@ Public Class MovimentoForm
             Call New MovimentoBusiness().UpdateReabrir(movimentoAtual.ID, movimentoAtual.Movimento, movimentoAtual.Ano, movimentoAtual.Mes, "N")
             Listar()
         End If
+        reabertura.Dispose()
     End Sub
 
     Private Sub MovimentoForm_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown

@@ -285,6 +285,7 @@ Public Class PCMSOExamesComplementaresForm
                 Dim form As New PesquisaTabela27Form()
                 Dim result As DialogResult = form.ShowDialog()
                 codigoProcedimentoTextBox.Text = form.Codigo
+                form.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then

@@ -222,6 +222,7 @@ Public Class PCMSOExamesOcupacionaisForm
             pesquisaForm.Mes = [Shared].Mes
             pesquisaForm.ShowDialog()
             chapaTextBox.Text = pesquisaForm.codigo & ""
+            pesquisaForm.Dispose()
         End If
         If e.KeyCode = Keys.Enter Then profissionalTextBox.Focus()
     End Sub
@@ -231,6 +232,7 @@ Public Class PCMSOExamesOcupacionaisForm
             Dim pesquisaForm As New PesquisaProfissionalSaudeForm
             pesquisaForm.ShowDialog()
             profissionalTextBox.Text = pesquisaForm.codigo & ""
+            pesquisaForm.Dispose()
         End If
         If e.KeyCode = Keys.Enter Then tipoExameComboBox.Focus()
     End Sub

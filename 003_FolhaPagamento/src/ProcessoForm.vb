@@ -210,6 +210,7 @@ Public Class ProcessoForm
         Dim pesquisa As New PesquisaProcessoForm
         pesquisa.ShowDialog()
         If pesquisa.codigo IsNot Nothing Then Carregar((New ProcessoBusiness).GetProcesso(CInt(pesquisa.codigo)))
+        pesquisa.Dispose()
     End Sub
 
     Private Sub imprimirButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imprimirButton.Click
@@ -249,6 +250,7 @@ Public Class ProcessoForm
                 Dim pesquisa As New PesquisaCidadesIBGEForm
                 pesquisa.ShowDialog()
                 If pesquisa.Codigo IsNot Nothing Then codigoMunicipioTextBox.Text = pesquisa.Codigo
+                pesquisa.Dispose()
             End If
             idVaraTextBox.Focus()
         End If

@@ -159,6 +159,7 @@ Public Class ProfissionalSaudeForm
         pesquisaForm.ShowDialog()
         ' Nada escolhido deixa o código vazio (ou zero) e o registro da tela fica.
         Dim codigo As String = pesquisaForm.codigo & ""
+        pesquisaForm.Dispose()
         If codigo <> "" AndAlso codigo <> "0" Then
             profissionalAtual = (New ProfissionalSaudeBusiness).GetProfissional(Val(codigo))
             Carregar(profissionalAtual)

@@ -234,6 +234,7 @@ Public Class ProgressaoHorizontalForm
             progressao = New Business.ProgressaoHorizontalBusiness().GetProgressaoHorizontal(formPesquisa.codigo)
             Me.Carregar(progressao)
         End If
+        formPesquisa.Dispose()
 
     End Sub
 

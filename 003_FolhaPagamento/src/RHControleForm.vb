@@ -145,6 +145,7 @@ Public Class RHControleForm
         If pesquisa.codigo IsNot Nothing AndAlso pesquisa.codigo.ToString <> "" Then
             Carregar((New RHControleBusiness).GetRHControle(CInt(pesquisa.codigo)))
         End If
+        pesquisa.Dispose()
     End Sub
 
     Private Sub primeiroButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles primeiroButton.Click

@@ -294,6 +294,7 @@ Public Class RaisForm
                 Dim formPesquisaResponsavel As New PesquisaResponsavelInformacaoesEletronicaForm
                 Dim resultado As DialogResult = formPesquisaResponsavel.ShowDialog()
                 codigoResponsavelTextBox.Text = formPesquisaResponsavel.Codigo
+                formPesquisaResponsavel.Dispose()
 
             End If
         End If

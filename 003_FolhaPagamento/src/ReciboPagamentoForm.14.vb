@@ -67,6 +67,7 @@ Partial Public Class ReciboPagamentoForm
                 pesquisa.gbTela = "ReciboPagamentoForm"
                 Dim resultPesquisa As DialogResult = pesquisa.ShowDialog()
                 Me.funcaoInicialTextBox.Text = pesquisa.codigo
+                pesquisa.Dispose()
             End If
         End If
 
@@ -87,6 +88,7 @@ Partial Public Class ReciboPagamentoForm
                 pesquisa.gbTela = "ReciboPagamentoForm"
                 Dim resultPesquisa As DialogResult = pesquisa.ShowDialog()
                 Me.funcaoFinalTextBox.Text = pesquisa.codigo
+                pesquisa.Dispose()
             End If
         End If
 

@@ -60,6 +60,7 @@ Partial Public Class ReciboPagamentoForm
         Me.secoesNaoSelecionadosList = selecaoForm.secoesNaoSelecionadosList
         Me.fucaoNaoSelecionadosList = selecaoForm.fucaoNaoSelecionadosList
         Me.funcionariosNaoSelecionadosList = selecaoForm.funcionariosNaoSelecionadosList
+        selecaoForm.Dispose()
     End Sub
 
     Private Sub dataTextBox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles dataAssinaturaTextBox.KeyPress, dataPagamentoTextBox.KeyPress
@@ -98,6 +99,7 @@ Partial Public Class ReciboPagamentoForm
             Dim pesquisa As New PesquisaFuncionarioForm With {.TipoCalc = Me.TipoCalc, .Ano = Me.Ano, .Mes = Me.Mes}
             pesquisa.ShowDialog()
             caixa.Text = pesquisa.Codigo
+            pesquisa.Dispose()
         End If
         If caixa Is funcionarioInicialTextBox Then funcionarioFinalTextBox.Focus() Else secaoInicialTextBox.Focus()
     End Sub
@@ -109,6 +111,7 @@ Partial Public Class ReciboPagamentoForm
             Dim pesquisa As New PesquisaSecaoForm
             pesquisa.ShowDialog()
             caixa.Text = pesquisa.Codigo
+            pesquisa.Dispose()
         End If
         If caixa Is secaoInicialTextBox Then
             secaoFinalTextBox.Focus()

@@ -252,6 +252,7 @@ Public Class RelatorioFolhaAutonomoForm
                 pesquisaFuncionarioForm.ShowDialog()
 
                 funcionarioInicialTextBox.Text = pesquisaFuncionarioForm.codigo
+                pesquisaFuncionarioForm.Dispose()
             End If
         End If
         ' Runs after any search, so focus moves on once a code is filled.
@@ -277,6 +278,7 @@ Public Class RelatorioFolhaAutonomoForm
                 pesquisaFuncionarioForm.ShowDialog()
 
                 funcionarioFinalTextBox.Text = pesquisaFuncionarioForm.codigo
+                pesquisaFuncionarioForm.Dispose()
             End If
         End If
 

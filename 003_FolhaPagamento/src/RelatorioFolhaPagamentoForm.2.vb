@@ -266,6 +266,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
                 Dim resultado As DialogResult = pesquisa.ShowDialog
 
                 funcionarioInicialTextBox.Text = pesquisa.Codigo
+                pesquisa.Dispose()
 
             End If
         End If
@@ -307,6 +308,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
                 Dim resultado As DialogResult = pesquisa.ShowDialog
 
                 funcionarioFinalTextBox.Text = pesquisa.Codigo
+                pesquisa.Dispose()
 
             End If
         End If
@@ -355,6 +357,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
                 Dim resultado As DialogResult = pesquisa.ShowDialog
 
                 secaoInicialTextBox.Text = pesquisa.Codigo
+                pesquisa.Dispose()
 
             End If
         End If
@@ -395,6 +398,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
                 Dim resultado As DialogResult = pesquisa.ShowDialog
 
                 secaoFinalTextBox.Text = pesquisa.Codigo
+                pesquisa.Dispose()
 
             End If
         End If
@@ -439,6 +443,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
                 Dim resultado As DialogResult = pesquisa.ShowDialog
 
                 funcaoInicialTextBox.Text = pesquisa.Codigo
+                pesquisa.Dispose()
 
             End If
         End If

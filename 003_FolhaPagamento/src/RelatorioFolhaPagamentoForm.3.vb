@@ -22,6 +22,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
                 pesquisa = New PesquisaFuncaoForm
                 resultado = pesquisa.ShowDialog()
                 funcaoFinalTextBox.Text = pesquisa.codigo
+                pesquisa.Dispose()
             End If
 
 
@@ -60,6 +61,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
         Me.funcionariosNaoSelecionadosList = selecaoForm.funcionariosNaoSelecionadosList
         Me.itemNaoSelecionadosList = selecaoForm.itemNaoSelecionadosList
         Me.localTrabalhoNaoSelecionadosList = selecaoForm.localTrabalhoNaoSelecionadosList
+        selecaoForm.Dispose()
 
     End Sub
 

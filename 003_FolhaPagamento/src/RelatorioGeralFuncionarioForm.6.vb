@@ -518,6 +518,7 @@ Partial Public Class RelatorioGeralFuncionarioForm
                 ' Assigning Text fires TextChanged, so the description is refreshed before focus
                 ' leaves the field.
                 rhResponsavelTextBox.Text = formPesquisa.codigo
+                formPesquisa.Dispose()
             End If
         End If
 
@@ -563,6 +564,7 @@ Partial Public Class RelatorioGeralFuncionarioForm
                 Dim Pesquisa As DialogResult = formPesquisa.ShowDialog
                 ' Setting Text here refreshes descricaoRhControleTextBox through TextChanged.
                 rhControleTextBox.Text = formPesquisa.codigo
+                formPesquisa.Dispose()
             End If
         End If
 
@@ -610,6 +612,7 @@ Partial Public Class RelatorioGeralFuncionarioForm
                 formPesquisa.Mes = [Shared].Mes
                 Dim Pesquisa As DialogResult = formPesquisa.ShowDialog
                 funcionarioInicialTextBox.Text = formPesquisa.codigo
+                formPesquisa.Dispose()
             End If
         End If
 
@@ -652,6 +655,7 @@ Partial Public Class RelatorioGeralFuncionarioForm
                 formPesquisa.Mes = [Shared].Mes
                 Dim Pesquisa As DialogResult = formPesquisa.ShowDialog
                 funcionarioFinalTextBox.Text = formPesquisa.codigo
+                formPesquisa.Dispose()
             End If
         End If
 
@@ -697,6 +701,7 @@ Partial Public Class RelatorioGeralFuncionarioForm
                 formPesquisa.Mes = [Shared].Mes
                 Dim Pesquisa As DialogResult = formPesquisa.ShowDialog
                 secaoInicialTextBox.Text = formPesquisa.codigo
+                formPesquisa.Dispose()
             End If
         End If
 
@@ -732,6 +737,7 @@ Partial Public Class RelatorioGeralFuncionarioForm
                 formPesquisa.Mes = [Shared].Mes
                 Dim Pesquisa As DialogResult = formPesquisa.ShowDialog
                 secaoFinalTextBox.Text = formPesquisa.codigo
+                formPesquisa.Dispose()
             End If
         End If
 
@@ -768,6 +774,7 @@ Partial Public Class RelatorioGeralFuncionarioForm
                 Dim formPesquisa As New PesquisaFuncaoForm
                 Dim Pesquisa As DialogResult = formPesquisa.ShowDialog
                 funcaoInicialTextBox.Text = formPesquisa.codigo
+                formPesquisa.Dispose()
             End If
         End If
 
@@ -800,6 +807,7 @@ Partial Public Class RelatorioGeralFuncionarioForm
                 Dim formPesquisa As New PesquisaFuncaoForm
                 Dim Pesquisa As DialogResult = formPesquisa.ShowDialog
                 funcaoFinalTextBox.Text = formPesquisa.codigo
+                formPesquisa.Dispose()
             End If
         End If
 
@@ -838,6 +846,7 @@ Partial Public Class RelatorioGeralFuncionarioForm
                 Dim formPesquisaEspecialidade As New PesquisaEspecialidadeForm
                 Dim PesquisaEspecialidade As DialogResult = formPesquisaEspecialidade.ShowDialog
                 especialidadeInicialTextBox.Text = formPesquisaEspecialidade.especialidade
+                formPesquisaEspecialidade.Dispose()
             End If
         End If
 

@@ -103,6 +103,7 @@ Partial Public Class RelatorioGeralFuncionarioForm
         Me.secoesNaoSelecionadosList = selecaoForm.secoesNaoSelecionadosList
         Me.fucaoNaoSelecionadosList = selecaoForm.fucaoNaoSelecionadosList
         Me.funcionariosNaoSelecionadosList = selecaoForm.funcionariosNaoSelecionadosList
+        selecaoForm.Dispose()
     End Sub
 
     Private Sub dataTextBox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles dataInicialAdmTextBox.KeyPress, dataFinalAdmTextBox.KeyPress, dataInicialDemTextBox.KeyPress, dataFinalDemTextBox.KeyPress, dataInicialVencTextBox.KeyPress, dataFinalVencTextBox.KeyPress
@@ -139,6 +140,7 @@ Partial Public Class RelatorioGeralFuncionarioForm
             Dim formPesquisaEspecialidade As New PesquisaEspecialidadeForm
             formPesquisaEspecialidade.ShowDialog()
             especialidadeFinalTextBox.Text = formPesquisaEspecialidade.especialidade
+            formPesquisaEspecialidade.Dispose()
         End If
         botoesToolStrip.Focus()
         imprimirButton.Select()

@@ -771,6 +771,7 @@ Public Class RelatorioIRRFForm
                 form.Mes = Business.Shared.Mes
                 Dim resultado As DialogResult = form.ShowDialog()
                 funcionarioInicialTextBox.Text = form.codigo
+                form.Dispose()
             End If
         End If
 
@@ -801,6 +802,7 @@ Public Class RelatorioIRRFForm
                 form.Mes = Business.Shared.Mes
                 Dim resultado As DialogResult = form.ShowDialog()
                 funcionarioFinalTextBox.Text = form.codigo
+                form.Dispose()
             End If
         End If
 

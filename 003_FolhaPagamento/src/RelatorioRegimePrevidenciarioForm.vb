@@ -273,6 +273,7 @@ Public Class RelatorioRegimePrevidenciarioForm
                 Dim dr As DialogResult = pesq.ShowDialog()
 
                 funcionarioInicialTextBox.Text = pesq.codigo
+                pesq.Dispose()
             End If
         End If
 
@@ -303,6 +304,7 @@ Public Class RelatorioRegimePrevidenciarioForm
                 Dim dr As DialogResult = pesq.ShowDialog()
 
                 funcionarioFinalTextBox.Text = pesq.codigo
+                pesq.Dispose()
             End If
         End If
 

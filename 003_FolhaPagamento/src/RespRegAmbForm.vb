@@ -89,6 +89,7 @@ Public Class RespRegAmbForm
             Dim frm As New PesquisaProfissionalSaudeForm
             frm.ShowDialog()
             profissionalTextBox.Text = frm.codigo & ""
+            frm.Dispose()
         End If
         If e.KeyCode = Keys.Enter Then dataInicioTextBox.Focus()
     End Sub

@@ -194,6 +194,7 @@ Public Class ResponsavelInformacoesEletronicaForm
         pesquisaForm.ShowDialog()
         ' Nada escolhido deixa o código vazio (ou zero) e o registro da tela fica.
         Dim codigo As String = pesquisaForm.Codigo & ""
+        pesquisaForm.Dispose()
         If codigo <> "" AndAlso codigo <> "0" Then
             responsavelAtual = (New ResponsavelInformacoesEletronicaBusiness).GetResponsavelInformacao(codigo)
             Carregar(responsavelAtual)

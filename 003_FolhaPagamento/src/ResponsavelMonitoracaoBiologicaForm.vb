@@ -202,6 +202,7 @@ Public Class ResponsavelMonitoracaoBiologicaForm
             Dim frm As New PesquisaProfissionalSaudeForm
             frm.ShowDialog()
             profissionalTextBox.Text = frm.codigo & ""
+            frm.Dispose()
         End If
         If e.KeyCode = Keys.Enter Then dataInicioTextBox.Focus()
     End Sub

@@ -185,6 +185,7 @@ Public Class ResponsavelTreinamentoForm
             Dim pesquisaForm As New PesquisaCBOForm
             pesquisaForm.ShowDialog()
             cboTextBox.Text = pesquisaForm.Codigo & ""
+            pesquisaForm.Dispose()
         End If
         If e.KeyCode = Keys.Enter Then formacaoTextBox.Focus()
     End Sub

@@ -111,6 +111,7 @@ Public Class ResumoDepartamentoForm
 
                 Dim result As DialogResult = frm.ShowDialog()
                 funcionarioInicialTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
 
 
@@ -152,6 +153,7 @@ Public Class ResumoDepartamentoForm
 
                 Dim result As DialogResult = frm.ShowDialog()
                 funcionarioFinalTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
 
@@ -184,6 +186,7 @@ Public Class ResumoDepartamentoForm
                 Dim frm As New PesquisaSecaoForm
                 Dim result As DialogResult = frm.ShowDialog()
                 secaoInicialTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
 
@@ -214,6 +217,7 @@ Public Class ResumoDepartamentoForm
                 Dim frm As New PesquisaSecaoForm
                 Dim result As DialogResult = frm.ShowDialog()
                 secaoFinalTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
 
@@ -252,6 +256,7 @@ Public Class ResumoDepartamentoForm
 
                 Dim result As DialogResult = frm.ShowDialog()
                 funcaoInicialTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
 
@@ -297,6 +302,7 @@ Public Class ResumoDepartamentoForm
 
                 Dim result As DialogResult = frm.ShowDialog()
                 funcaoFinalTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
 
@@ -350,6 +356,7 @@ Public Class ResumoDepartamentoForm
                 Dim frm As New PesquisaLocalTrabalhoForm
                 Dim result As DialogResult = frm.ShowDialog()
                 localTrabalhoTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
 
@@ -505,6 +512,7 @@ Public Class ResumoDepartamentoForm
 
                 Dim result As DialogResult = frm.ShowDialog()
                 banco1TextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
 
@@ -523,6 +531,7 @@ Public Class ResumoDepartamentoForm
 
                 Dim result As DialogResult = frm.ShowDialog()
                 banco2TextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
 
@@ -540,6 +549,7 @@ Public Class ResumoDepartamentoForm
 
                 Dim result As DialogResult = frm.ShowDialog()
                 banco3TextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
 
@@ -557,6 +567,7 @@ Public Class ResumoDepartamentoForm
 
                 Dim result As DialogResult = frm.ShowDialog()
                 banco4TextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
 
@@ -574,6 +585,7 @@ Public Class ResumoDepartamentoForm
 
                 Dim result As DialogResult = frm.ShowDialog()
                 banco5TextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
 
@@ -591,6 +603,7 @@ Public Class ResumoDepartamentoForm
 
                 Dim result As DialogResult = frm.ShowDialog()
                 banco6TextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
 
@@ -697,6 +710,7 @@ Public Class ResumoDepartamentoForm
         rhControleNaoSelecionadosList = frm.RHControleNaoSelecionadosList
         rhResponsavelNaoSelecionadosList = frm.RHResponsavelNaoSelecionadosList
         especialidadeNaoSelecionadosList = frm.especialidadeNaoSelecionadosList
+        frm.Dispose()
 
 
     End Sub

@@ -223,6 +223,7 @@ Public Class SESMTForm
             pesquisaForm.Mes = [Shared].Mes
             pesquisaForm.ShowDialog()
             chapaTextBox.Text = pesquisaForm.codigo & ""
+            pesquisaForm.Dispose()
         End If
         If e.KeyCode = Keys.Enter Then especialidadeTextBox.Focus()
     End Sub

@@ -473,6 +473,7 @@ Partial Public Class SISCAAForm
                 Dim restrito As New PesquisaResponsavelInformacaoesEletronicaForm
                 Dim result As DialogResult = restrito.ShowDialog
                 codigoResponsavelTextBox.Text = restrito.Codigo
+                restrito.Dispose()
             End If
         End If
 
@@ -507,6 +508,7 @@ Partial Public Class SISCAAForm
                 Dim restrito As New PesquisaResponsavelInformacaoesEletronicaForm
                 Dim result As DialogResult = restrito.ShowDialog
                 codigoElaboradorTextBox.Text = restrito.Codigo
+                restrito.Dispose()
             End If
         End If
 

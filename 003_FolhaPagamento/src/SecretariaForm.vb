@@ -177,6 +177,7 @@ Public Class SecretariaForm
         If pesquisa.codigo IsNot Nothing AndAlso pesquisa.codigo.ToString <> "" Then
             Carregar((New SecretariaBusiness).GetSecretaria(CInt(pesquisa.codigo)))
         End If
+        pesquisa.Dispose()
     End Sub
 
     Private Sub primeiroButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles primeiroButton.Click
@@ -250,6 +251,7 @@ Public Class SecretariaForm
                 Dim pesquisa As New PesquisaSecaoForm
                 pesquisa.ShowDialog()
                 If pesquisa.codigo IsNot Nothing Then secaoTextBox.Text = pesquisa.codigo
+                pesquisa.Dispose()
             Else
                 incluirSecaoButton.PerformClick()
             End If

@@ -204,6 +204,7 @@ Public Class SindicatoForm
         If pesquisa.Codigo IsNot Nothing AndAlso pesquisa.Codigo.ToString <> "" Then
             Carregar((New SindicatoBusiness).GetSindicato(CInt(pesquisa.Codigo)))
         End If
+        pesquisa.Dispose()
     End Sub
 
     Private Sub primeiroButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles primeiroButton.Click

@@ -472,6 +472,7 @@ Public Class SiopeRelatoriosForm
                 tela.Mes = Business.Shared.Mes
                 r = tela.ShowDialog()
                 funcionarioInicialTextBox.Text = tela.codigo
+                tela.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -501,6 +502,7 @@ Public Class SiopeRelatoriosForm
                 tela.Mes = Business.Shared.Mes
                 r = tela.ShowDialog()
                 funcionarioFinalTextBox.Text = tela.codigo
+                tela.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -533,6 +535,7 @@ Public Class SiopeRelatoriosForm
                 tela.Mes = Business.Shared.Mes
                 r = tela.ShowDialog()
                 secaoInicialTextBox.Text = tela.codigo
+                tela.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -562,6 +565,7 @@ Public Class SiopeRelatoriosForm
                 tela.Mes = Business.Shared.Mes
                 r = tela.ShowDialog()
                 secaoFinalTextBox.Text = tela.codigo
+                tela.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -590,6 +594,7 @@ Public Class SiopeRelatoriosForm
                 Dim tela As New PesquisaFuncaoForm
                 r = tela.ShowDialog()
                 funcaoInicialTextBox.Text = tela.codigo
+                tela.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -620,6 +625,7 @@ Public Class SiopeRelatoriosForm
 
                 r = tela.ShowDialog()
                 funcaoFinalTextBox.Text = tela.codigo
+                tela.Dispose()
 
             End If
         End If
@@ -649,6 +655,7 @@ Public Class SiopeRelatoriosForm
                 Dim tela As New PesquisaEspecialidadeForm
                 r = tela.ShowDialog()
                 especialidadeInicialTextBox.Text = tela.especialidade
+                tela.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -676,6 +683,7 @@ Public Class SiopeRelatoriosForm
                 Dim tela As New PesquisaEspecialidadeForm
                 r = tela.ShowDialog()
                 especialidadeFinalTextBox.Text = tela.especialidade
+                tela.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -851,6 +859,7 @@ Public Class SiopeRelatoriosForm
         ' The selection form receives this form's Name. The button is hidden in the designer.
         tela.gbtela = Name
         tela.ShowDialog()
+        tela.Dispose()
 
     End Sub
 

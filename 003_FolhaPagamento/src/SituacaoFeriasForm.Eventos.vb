@@ -47,6 +47,7 @@ Partial Public Class SituacaoFeriasForm
         Me.secoesNaoSelecionadosList = selecaoForm.secoesNaoSelecionadosList
         Me.fucaoNaoSelecionadosList = selecaoForm.fucaoNaoSelecionadosList
         Me.funcionariosNaoSelecionadosList = selecaoForm.funcionariosNaoSelecionadosList
+        selecaoForm.Dispose()
     End Sub
 
     Private Sub dataTextBox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles dataInicialTextBox.KeyPress, dataFinalTextBox.KeyPress
@@ -90,14 +91,17 @@ Partial Public Class SituacaoFeriasForm
                 Dim pesquisa As New PesquisaFuncionarioForm With {.Ano = [Shared].Ano, .Mes = [Shared].Mes}
                 pesquisa.ShowDialog()
                 caixa.Text = pesquisa.codigo
+                pesquisa.Dispose()
             ElseIf caixa Is secaoInicialTextBox Or caixa Is secaoFinalTextBox Then
                 Dim pesquisa As New PesquisaSecaoForm
                 pesquisa.ShowDialog()
                 caixa.Text = pesquisa.codigo
+                pesquisa.Dispose()
             ElseIf caixa Is funcaoTextBox Then
                 Dim pesquisa As New PesquisaFuncaoForm
                 pesquisa.ShowDialog()
                 caixa.Text = pesquisa.codigo
+                pesquisa.Dispose()
             End If
         End If
         Me.SelectNextControl(caixa, True, True, True, True)

@@ -219,6 +219,7 @@ Public Class SubstituicaoForm
             substituicao = New SubstituicaoBusiness().GetSubstituicao(f.Codigo)
             Carregar(substituicao)
         End If
+        f.Dispose()
     End Sub
 
     Private Sub primeiroButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles primeiroButton.Click
@@ -361,6 +362,7 @@ Public Class SubstituicaoForm
                 Dim f As New PesquisaFuncionarioForm
                 Dim resultado As DialogResult = f.ShowDialog()
                 codigoSubstituidoTextBox.Text = f.codigo
+                f.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -409,6 +411,7 @@ Public Class SubstituicaoForm
                 Dim f As New PesquisaFuncionarioForm
                 Dim resultado As DialogResult = f.ShowDialog()
                 codigoSubstitutoTextBox.Text = f.codigo
+                f.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -434,6 +437,7 @@ Public Class SubstituicaoForm
                 Dim f As New PesquisaFuncaoForm
                 Dim resultado As DialogResult = f.ShowDialog()
                 cargoSubstituirTextBox.Text = f.codigo
+                f.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -461,6 +465,7 @@ Public Class SubstituicaoForm
                 Dim f As New PesquisaFuncaoForm
                 Dim resultado As DialogResult = f.ShowDialog()
                 cargoSubstituidoTextBox.Text = f.codigo
+                f.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then

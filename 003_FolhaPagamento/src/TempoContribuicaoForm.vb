@@ -140,6 +140,7 @@ Public Class TempoContribuicaoForm
                 Dim result As DialogResult = pesquisaFuncionarioForm.ShowDialog()
                 ' Writing the chosen code raises TextChanged, which refreshes the employee name.
                 funcionarioInicialTextBox.Text = pesquisaFuncionarioForm.codigo
+                pesquisaFuncionarioForm.Dispose()
             End If
         End If
 
@@ -176,6 +177,7 @@ Public Class TempoContribuicaoForm
         If pesquisaAtoNormativoForm.codigo IsNot Nothing Then
             CarregarAto(pesquisaAtoNormativoForm.codigo)
         End If
+        pesquisaAtoNormativoForm.Dispose()
 
     End Sub
 

@@ -245,6 +245,7 @@ Public Class TipoAfastamentoForm
             tipoAfastamento = objeto.GetTipoAfastamento(tela.Codigo)
             Carregar(tipoAfastamento)
         End If
+        tela.Dispose()
     End Sub
 
     Private Sub codigoTextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles codigoTextBox.KeyPress
@@ -378,6 +379,7 @@ Public Class TipoAfastamentoForm
                 ' fills the description that Salvar later checks.
                 Dim resultado As DialogResult = tela.ShowDialog
                 raisTextBox.Text = tela.codigo
+                tela.Dispose()
             End If
         End If
 
@@ -409,6 +411,7 @@ Public Class TipoAfastamentoForm
                 Dim tela As New PesquisaSefipCodMotForm
                 Dim resultado As DialogResult = tela.ShowDialog
                 sefipTextBox.Text = tela.codigo
+                tela.Dispose()
             End If
         End If
 
@@ -429,6 +432,7 @@ Public Class TipoAfastamentoForm
                 Dim tela As New PesquisaESocialCodMotForm
                 Dim resultado As DialogResult = tela.ShowDialog
                 eSocialTextBox.Text = tela.codigo
+                tela.Dispose()
             End If
         End If
 

@@ -266,6 +266,7 @@ Public Class TomadorObrasForm
             Dim pesquisaForm As New PesquisaCNAEForm
             pesquisaForm.ShowDialog()
             cnaeTextBox.Text = pesquisaForm.codigo & ""
+            pesquisaForm.Dispose()
         End If
         If e.KeyCode = Keys.Enter Then ratTextBox.Focus()
     End Sub
@@ -275,6 +276,7 @@ Public Class TomadorObrasForm
             Dim pesquisaForm As New PesquisaCidadesIBGEForm
             pesquisaForm.ShowDialog()
             codigoMunicipioTextBox.Text = pesquisaForm.Codigo & ""
+            pesquisaForm.Dispose()
         End If
         If e.KeyCode = Keys.Enter Then cepTextBox.Focus()
     End Sub

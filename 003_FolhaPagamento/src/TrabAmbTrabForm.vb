@@ -81,6 +81,7 @@ Public Class TrabAmbTrabForm
                 Dim form As New PesquisaAmbienteTrabalhoForm
                 Dim result As DialogResult = form.ShowDialog()
                 Dim ambiente As AmbienteTrabalho = New AmbienteTrabalhoBusiness().GetAmbiente(Val(form.Codigo))
+                form.Dispose()
                 codigoAmbienteTextBox.Text = If(ambiente Is Nothing, "", CStr(ambiente.ID))
             End If
 

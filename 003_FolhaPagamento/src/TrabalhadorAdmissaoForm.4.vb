@@ -31,6 +31,7 @@ Partial Public Class TrabalhadorAdmissaoForm
             Else
                 CarregarAto(formPesquisaAtoNormativo.codigo)
             End If
+            formPesquisaAtoNormativo.Dispose()
         End If
     End Sub 'pronto
 
@@ -160,6 +161,7 @@ Partial Public Class TrabalhadorAdmissaoForm
         ' The ID is copied even when the dialog returns none. In that case the ID box is emptied,
         ' but year, number and description keep their previous values.
         Me.IdConcursoTextBox.Text = formPesquisaConcurso.ID
+        formPesquisaConcurso.Dispose()
         If IdConcursoTextBox.Text <> "" Then
             Dim concursoBusiness As New Business.ConcursoBusiness
             Dim concurso As Business.Concurso
@@ -187,6 +189,7 @@ Partial Public Class TrabalhadorAdmissaoForm
         Dim resultado As DialogResult = formPesquisaProcesso.ShowDialog()
         ' Setting the text raises TextChanged, which fetches the process description.
         processoTextBox.Text = formPesquisaProcesso.codigo
+        formPesquisaProcesso.Dispose()
     End Sub 'pronto
 
     Private Sub processoTextBox_TextChanged(sender As Object, e As EventArgs) Handles processoTextBox.TextChanged
@@ -203,6 +206,7 @@ Partial Public Class TrabalhadorAdmissaoForm
                 ' As with the search button, assigning the code triggers the description lookup
                 ' through TextChanged.
                 processoTextBox.Text = formPesquisaProcesso.codigo
+                formPesquisaProcesso.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -217,6 +221,7 @@ Partial Public Class TrabalhadorAdmissaoForm
                 ' This path fills only the ID. Year, number and description are filled only by the
                 ' search button.
                 IdConcursoTextBox.Text = formPesquisaConcurso.ID
+                formPesquisaConcurso.Dispose()
             End If
         End If
     End Sub 'pronto

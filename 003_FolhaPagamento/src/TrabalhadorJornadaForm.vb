@@ -228,6 +228,7 @@ Public Class TrabalhadorJornadaForm
                 Dim teste As DialogResult = cbxForm.ShowDialog
 
                 jornadaTextBox.Text = cbxForm.codigo
+                cbxForm.Dispose()
             End If
         End If
     End Sub
@@ -262,6 +263,7 @@ Public Class TrabalhadorJornadaForm
 
         ' This is replaced every time the dialog closes, whatever the dialog result.
         funcionariosNaoSelecionadosList = _selecaoForm.funcionariosNaoSelecionadosList
+        _selecaoForm.Dispose()
 
     End Sub
 

@@ -155,6 +155,7 @@ Public Class TrabalhadorReintegracaoForm
         If pesquisaForm.codigo IsNot Nothing AndAlso IsNumeric(pesquisaForm.codigo) Then
             codigoTextBox.Text = pesquisaForm.codigo
         End If
+        pesquisaForm.Dispose()
     End Sub
 
     Private Sub codigoTextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles codigoTextBox.TextChanged

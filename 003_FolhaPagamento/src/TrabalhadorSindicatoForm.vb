@@ -39,6 +39,7 @@ Public Class TrabalhadorSindicatoForm
         Dim result As DialogResult = form.ShowDialog()
 
         Me.sindicatoTextBox.Text = form.Codigo
+        form.Dispose()
 
     End Sub
 
@@ -255,6 +256,7 @@ Public Class TrabalhadorSindicatoForm
 
                 ' This search opens only when Enter is pressed on an empty code field.
                 Me.sindicatoTextBox.Text = form.Codigo
+                form.Dispose()
 
             End If
         End If

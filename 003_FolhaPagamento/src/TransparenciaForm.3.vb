@@ -185,6 +185,7 @@ Partial Public Class TransparenciaForm
                 pesquisa.Mes = [Shared].Mes
                 Dim resultado As DialogResult = pesquisa.ShowDialog
                 funcionarioInicialTextBox.Text = pesquisa.codigo
+                pesquisa.Dispose()
             End If
         End If
         ' Enter always moves to the final employee field, after the search if one was shown.
@@ -215,6 +216,7 @@ Partial Public Class TransparenciaForm
                 pesquisa.Mes = [Shared].Mes
                 Dim resultado As DialogResult = pesquisa.ShowDialog
                 funcionarioFinalTextBox.Text = pesquisa.codigo
+                pesquisa.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -244,6 +246,7 @@ Partial Public Class TransparenciaForm
                 Dim pesquisa As New PesquisaSecaoForm
                 Dim resultado As DialogResult = pesquisa.ShowDialog
                 secaoInicialTextBox.Text = pesquisa.codigo
+                pesquisa.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -269,6 +272,7 @@ Partial Public Class TransparenciaForm
                 Dim pesquisa As New PesquisaSecaoForm
                 Dim resultado As DialogResult = pesquisa.ShowDialog
                 secaoFinalTextBox.Text = pesquisa.codigo
+                pesquisa.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -298,5 +302,6 @@ Partial Public Class TransparenciaForm
         localTrabalhoNaoSelecionadosList = selecao.localTrabalhoNaoSelecionadosList
         rhControleNaoSelecionadosList = selecao.RHControleNaoSelecionadosList
         rhResponsavelNaoSelecionadosList = selecao.RHResponsavelNaoSelecionadosList
+        selecao.Dispose()
     End Sub
 End Class
