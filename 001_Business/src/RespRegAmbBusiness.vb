@@ -129,7 +129,7 @@ Public Class RespRegAmbBusiness
     Public Function VerificaRegistro(ByVal ID As Integer, ByVal DataInicio As Date, ByVal DataTermino As String) As Integer
         Try
             ' Counts active rows matching the ID and both dates exactly. Returns -1 on error.
-            Dim teste = banco.Query(Of Integer)("SELECT COUNT(*) FROM RespRegAmb WHERE ID = @ID AND DataInicio = @DataInicio AND DataTermino = @DataTermino AND DELETADO IS NULL",
+            Dim teste = banco.Query(Of Integer)("SELECT COUNT(*) FROM RespRegAmb WHERE ID = @ID AND DataInicio = @DataInicio AND (DataTermino = @DataTermino OR (DataTermino IS NULL AND ISNULL(@DataTermino, '') = '')) AND DELETADO IS NULL",
                                              New With {.id = ID, .datainicio = DataInicio, .DataTermino = DataTermino}).SingleOrDefault()
             Return teste
         Catch ex As Exception
