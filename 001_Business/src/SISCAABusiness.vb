@@ -65,9 +65,9 @@ Public Class SISCAABusiness
 
         Try
 
-            ' COUNT(VAGAS) is the number of matching AFPAI06 rows with a non-null VAGAS, not the
-            ' sum of their values. It gives 0 when the function has no row for that month.
-            Dim vagas = banco.Query(Of Int32)("SELECT COUNT (VAGAS) FROM AFPAI06 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes AND CODFUN = @Funcao", New With {[Shared].Empresa, [Shared].Firma, [Shared].Ano, [Shared].Mes, .Funcao = funcionario.CGFUNCAO}).SingleOrDefault
+            ' The vacancies of the function that month. It gives 0 when the function has no row
+            ' for that month.
+            Dim vagas = banco.Query(Of Int32)("SELECT ISNULL(SUM(VAGAS), 0) FROM AFPAI06 WHERE CODEMP = @Empresa AND CODFIRMA = @Firma AND ANO = @Ano AND MES = @Mes AND CODFUN = @Funcao", New With {[Shared].Empresa, [Shared].Firma, [Shared].Ano, [Shared].Mes, .Funcao = funcionario.CGFUNCAO}).SingleOrDefault
             Return vagas
 
         Catch ex As Exception
