@@ -274,7 +274,7 @@ Public Class LotacaoHistoricoBusiness
                                    "indRemunCargo = @indRemunCargo, " &
                                    "MAQUINA = '" & Environment.MachineName & "', " &
                                    "USUARIO = @UsuarioLogado, " &
-                                   "DATAHORA = '" & Now & "' " &
+                                   "DATAHORA = '" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' " &
                                    "WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " " &
                                    "AND CHAPA = @Chapa AND FUNCAO = @Funcao AND TPREGISTRO = @TPREGISTRO AND DTEXERCICIO = @DtExercicioAnt AND DTLOTACAO = @DtLotacaoAnt AND ID = @ID", parametros)
             Return True
@@ -291,7 +291,7 @@ Public Class LotacaoHistoricoBusiness
                                    "DTLOTACAO = @DataLotacao, " &
                                    "MAQUINA = '" & Environment.MachineName & "', " &
                                    "USUARIO = @UsuarioLogado, " &
-                                   "DATAHORA = '" & Now & "' " &
+                                   "DATAHORA = '" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' " &
                                    "WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " " &
                                    "AND CHAPA = @CHAPA AND FUNCAO = @FUNCAO AND TPREGISTRO = 2 AND DTEXERCICIO = @DtExercicioAnt AND DTLOTACAO = @DtLotacaoAnt", parametros)
             Return True
@@ -373,7 +373,7 @@ Public Class LotacaoHistoricoBusiness
                                    "@indRemunCargo, " &
                                    "'" & Environment.MachineName & "', " &
                                    "@UsuarioLogado, " &
-                                   "'" & Now & "' )", parametros)
+                                   "'" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' )", parametros)
             Return True
         Catch ex As Exception
             Return False
@@ -444,7 +444,7 @@ Public Class LotacaoHistoricoBusiness
                                    "0, " &
                                    "'" & Environment.MachineName & "', " &
                                    "@UsuarioLogado, " &
-                                   "'" & Now & "' )", parametros)
+                                   "'" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' )", parametros)
             Return True
         Catch ex As Exception
             Return False
