@@ -158,7 +158,7 @@ Partial Public Class ControleFeriasForm
                                                      ",data_canc='" & Format(CDate(Me.dataCancelamentoTextBox.Text), "MM/dd/yyyy") & "',data_conv='" & Format(CDate(Me.dataConvocacaoTextBox.Text), "MM/dd/yyyy") & "',tip_doc='" & Replace(Me.tipoDocumentoComboBox.Text, "'", "''") & _
                                                      "',n_doc=" & Me.numeroDocumentoTextBox.Text & ",data_doc='" & Format(CDate(Me.dataDocumentoTextBox.Text), "MM/dd/yyyy") & _
                                                      "',obs='" & Replace(Me.observacaoCancelamentoTextBox.Text, "'", "''") & "',maquina = '" & Environment.MachineName & "',usuario = '" & _
-                                                     [Shared].Usuario & "',datahora = '" & Now & "' where codemp=" & [Shared].Empresa & " and codfirma=" & _
+                                                     [Shared].Usuario & "',datahora = '" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' where codemp=" & [Shared].Empresa & " and codfirma=" & _
                                                      [Shared].Firma & " and chapa=" & CInt(codigoTextBox.Text) & " and aquisitivoinicial='" & Format(Me.controleGridView.GetFocusedRowCellValue("AquisitivoInicial"), "MM/dd/yyyy") & "' and item=" & ItemLanc))
         Else
             Ret = (New Business.TbControleFeriasBusiness().Insert("insert into tb_controleferias_cc " & _
