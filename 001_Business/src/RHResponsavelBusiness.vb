@@ -94,9 +94,8 @@ Public Class RHResponsavelBusiness
             Dim parametros As New DynamicParameters(rhResponsavel)
             parametros.Add("UsuarioLogado", Usuario)
             ' The code is inserted explicitly, so the caller must pick a free one, e.g. via
-            ' GeraCodigo and VerificaCodigo. DATAHORA comes from Now()'s default text form, which
-            ' follows the current culture.
-            banco.Execute("INSERT INTO RHResp (RHResp,Nome,Responsavel,MAQUINA,USUARIO,DATAHORA) Values (@Codigo,@Descricao,@Responsavel,'" & Environment.MachineName & "', @UsuarioLogado, '" & Now() & "') ", parametros)
+            ' GeraCodigo and VerificaCodigo.
+            banco.Execute("INSERT INTO RHResp (RHResp,Nome,Responsavel,MAQUINA,USUARIO,DATAHORA) Values (@Codigo,@Descricao,@Responsavel,'" & Environment.MachineName & "', @UsuarioLogado, '" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "') ", parametros)
             Return True
         Catch ex As Exception
             Return False
@@ -109,7 +108,7 @@ Public Class RHResponsavelBusiness
             parametros.Add("UsuarioLogado", Usuario)
             ' The code is the match key, so Update can never change it.
             banco.Execute("Update RHResp set Nome = @descricao, Responsavel = @Responsavel, " &
-                        "Maquina = '" & Environment.MachineName & "', Usuario = @UsuarioLogado, Datahora = '" & Now() & "' Where RHResp = @Codigo", parametros)
+                        "Maquina = '" & Environment.MachineName & "', Usuario = @UsuarioLogado, Datahora = '" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' Where RHResp = @Codigo", parametros)
             Return True
         Catch ex As Exception
             Return False
