@@ -88,9 +88,7 @@ Public Class LocalTrabalhoBusiness
             Dim parametros As New DynamicParameters(localTrabalho)
             parametros.Add("maquina", System.Environment.MachineName)
             parametros.Add("usuario", [Shared].Usuario)
-            ' CStr(Now) formats the time with the current culture, so the stored text follows the
-            ' machine's regional settings.
-            parametros.Add("dataHora", CStr(Now))
+            parametros.Add("dataHora", Now)
             banco.Execute("insert into localtrabalho (localTrabalho, Nome, SegmentoAtuacao, Bairro, Endereco, Numero, Distrito, CodigoINEP, maquina, usuario, dataHora) values (@codigo, @descricao, @SegmentoAtuacao, @bairro, @endereco, @numero, @distrito, @CodigoINEP, @maquina, @usuario, @dataHora)", parametros)
 
             Return True
@@ -104,7 +102,7 @@ Public Class LocalTrabalhoBusiness
             Dim parametros As New DynamicParameters(localTrabalho)
             parametros.Add("maquina", System.Environment.MachineName)
             parametros.Add("usuario", [Shared].Usuario)
-            parametros.Add("dataHora", CStr(Now))
+            parametros.Add("dataHora", Now)
             ' Returns True even when no row has this code, because the affected-row count is never
             ' checked.
             banco.Execute("update localtrabalho set Nome = @descricao, SegmentoAtuacao = @SegmentoAtuacao, Bairro = @Bairro, Endereco = @Endereco, Numero = @Numero, Distrito = @Distrito, CodigoINEP = @CodigoINEP, maquina = @maquina, usuario = @usuario, dataHora = @dataHora where localTrabalho = @codigo", parametros)
