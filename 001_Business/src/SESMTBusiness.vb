@@ -57,12 +57,11 @@ Public Class SESMTBusiness
     'FUNÇÃO DE INCLUSÃO
     Public Function Insert(registros As SESMT) As Boolean
         Try
-            ' The parameters come from the record's properties, plus three audit values. CStr(Now)
-            ' stores the timestamp as text in the current culture's date format.
+            ' The parameters come from the record's properties, plus three audit values.
             Dim parametros As New DynamicParameters(registros)
             parametros.Add("MaquinaRegistro", Environment.MachineName)
             parametros.Add("UsuarioRegistro", [Shared].Usuario)
-            parametros.Add("DataHoraRegistro", CStr(Now))
+            parametros.Add("DataHoraRegistro", Now)
             ' Company, branch, year and month come from [Shared], not from the record, so the row
             ' is always written to the current period. Failure returns False without a message.
             banco.Execute("INSERT INTO SESMT (codemp, codfirma, ano, mes, chapa, codigo, nome, funcao_mt, RegOrgaoClasse, OrgaoEmissorClasse, " & _
@@ -83,7 +82,7 @@ Public Class SESMTBusiness
             Dim parametros As New DynamicParameters(registros)
             parametros.Add("MaquinaRegistro", Environment.MachineName)
             parametros.Add("UsuarioRegistro", [Shared].Usuario)
-            parametros.Add("DataHoraRegistro", CStr(Now))
+            parametros.Add("DataHoraRegistro", Now)
             ' Only the specialty, active flag, validity dates and audit fields change; all other
             ' columns keep their inserted values.
             banco.Execute("UPDATE SESMT " &
