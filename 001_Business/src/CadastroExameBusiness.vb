@@ -134,12 +134,11 @@ Public Class CadastroExameBusiness
         Try
 
             ' The parameters are built from the model's properties, plus the audit values for
-            ' machine, user and time. CStr(Now) formats the time using the current culture
-            ' settings.
+            ' machine, user and time.
             Dim parametros As New DynamicParameters(registro)
             parametros.Add("MaquinaAtual", Environment.MachineName)
             parametros.Add("UsuarioAtual", [Shared].Usuario)
-            parametros.Add("DataHoraAtual", CStr(Now))
+            parametros.Add("DataHoraAtual", Now)
 
             banco.Execute("INSERT INTO Exame (Exame,Descricao,Tipo,Motivo,MAQUINA,USUARIO,DATAHORA) Values (@Codigo,@Nome,@Tipo,@Motivo,@MaquinaAtual, @UsuarioAtual, @DataHoraAtual) ", parametros)
             Return True
@@ -163,7 +162,7 @@ Public Class CadastroExameBusiness
             Dim parametros As New DynamicParameters(registro)
             parametros.Add("MaquinaAtual", Environment.MachineName)
             parametros.Add("UsuarioAtual", [Shared].Usuario)
-            parametros.Add("DataHoraAtual", CStr(Now))
+            parametros.Add("DataHoraAtual", Now)
 
             banco.Execute("Update Exame set Descricao = @Nome, Tipo = @Tipo, Motivo = @Motivo, Maquina = @MaquinaAtual, Usuario = @UsuarioAtual, Datahora = @DataHoraAtual Where Exame = @Codigo", parametros)
             Return True
