@@ -95,8 +95,7 @@ Public Class RHControleBusiness
             ' A missing user is stored as an empty string.
             parametros.Add("Usuario", If(Usuario, ""))
             parametros.Add("Maquina", Environment.MachineName)
-            ' The timestamp is stored as text in the current culture's date format.
-            parametros.Add("DataHora", CStr(Now))
+            parametros.Add("DataHora", Now)
             banco.Execute("Insert Into RHControle (RHControle,Nome,Responsavel,Usuario,Maquina,DataHora)values(@Codigo,@Descricao,@Responsavel,@Usuario,@Maquina,@DataHora )",
                          parametros)
             Return True
@@ -110,7 +109,7 @@ Public Class RHControleBusiness
             Dim parametros As New DynamicParameters(rhControle)
             parametros.Add("Usuario", If(Usuario, ""))
             parametros.Add("Maquina", Environment.MachineName)
-            parametros.Add("DataHora", CStr(Now))
+            parametros.Add("DataHora", Now)
             ' Matches rows on Codigo. Returns True even when no row matches.
             banco.Execute("Update RHControle set Nome = @descricao, Responsavel = @Responsavel, Usuario = @Usuario, Maquina = @Maquina, Datahora = @DataHora where RHControle = @Codigo", parametros)
             Return True
