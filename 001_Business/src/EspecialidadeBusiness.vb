@@ -66,9 +66,7 @@ Public Class EspecialidadeBusiness
             Dim parametros As New DynamicParameters(especialidade)
             parametros.Add("USUARIO", [Shared].Usuario)
             parametros.Add("MAQUINA", Environment.MachineName)
-            ' CStr formats the time in the current culture, so the stored text follows the
-            ' machine's settings.
-            parametros.Add("DATAHORA", CStr(Now))
+            parametros.Add("DATAHORA", Now)
             banco.Execute("INSERT INTO ESPECIALIDADE(FUNCAO,ESPECIALIDADE,NOME,VAGAS,INATIVA,CBO,USUARIO,MAQUINA,DATAHORA) VALUES (@FUNCAO,@ESPECIALIDADE,@NOME,@VAGAS,@INATIVA,@CBO,@USUARIO,@MAQUINA,@DATAHORA)", parametros)
             Return True
         Catch ex As Exception
@@ -81,7 +79,7 @@ Public Class EspecialidadeBusiness
             Dim parametros As New DynamicParameters(especialidade)
             parametros.Add("USUARIO", [Shared].Usuario)
             parametros.Add("MAQUINA", Environment.MachineName)
-            parametros.Add("DATAHORA", CStr(Now))
+            parametros.Add("DATAHORA", Now)
             ' FUNCAO and ESPECIALIDADE identify the row and are never changed here. True means no
             ' exception, even if no row matched.
             banco.Execute("UPDATE ESPECIALIDADE SET NOME = @NOME, VAGAS = @VAGAS, INATIVA = @INATIVA,CBO = @CBO ,USUARIO = @USUARIO, MAQUINA = @MAQUINA, datahora = @DATAHORA WHERE  FUNCAO = @FUNCAO AND ESPECIALIDADE = @ESPECIALIDADE  ", parametros)
