@@ -200,4 +200,42 @@ Public Class SaudeSegurancaTests
         Assert.Equal(idProfissional & " - Fabio Medico", salvo.NomeProfissionalSaude)
         Assert.Null(salvo.DataTermino)
     End Sub
+
+    ''' <summary>Changing the professional of one assignment leaves the service's other assignments as they were.</summary>
+    <Fact>
+    Public Sub MonitoracaoBiologicaAlteraSoOResponsavelEscolhido()
+        Contexto(400, 2026, 3)
+        Dim servico As New ServicoSaudeBusiness
+        servico.CreateTableProfissional()
+        Assert.True(servico.Insert(New ServicoSaude With {.NOME = "Laboratorio Norte", .CNPJ = "11222333000181", .CNES = "4000400", .FORMACONTRATO = "Proprio"}))
+        Dim idServico = servico.GetLast().ID
+        Dim primeiro = NovoProfissional("Lia Primeira"), segundo = NovoProfissional("Caio Segundo")
+        Assert.True((New ResponsavelMonitoracaoBiologicaBusiness).Insert(New ResponsavelMonitoracaoBiologica With {.IdServicoSaude = idServico, .IdProfissionalSaude = primeiro, .DataInicio = #1/1/2026#, .DataFim = "28/02/2026"}))
+        Using f As New ResponsavelMonitoracaoBiologicaForm
+            f.Show()
+            f.novoButton.PerformClick()
+            f.servicoTextBox.Text = idServico
+            f.profissionalTextBox.Text = primeiro
+            f.dataInicioTextBox.Text = "01/03/2026"
+            Assert.Empty(Dialogos.Capturar(Sub() f.salvarButton.PerformClick()))
+            f.alterarButton.PerformClick()
+            f.profissionalTextBox.Text = segundo
+            Assert.Empty(Dialogos.Capturar(Sub() f.salvarButton.PerformClick()))
+        End Using
+        Dim servicoSql = " FROM MonitoracaoBiologica WHERE IDServicoSaude = " & idServico & ")"
+        Assert.Equal(primeiro, Valor(Of Integer)("SELECT IDProfissionalSaude FROM MonitoracaoBiologica WHERE ID = (SELECT MIN(ID)" & servicoSql))
+        Assert.Equal(segundo, Valor(Of Integer)("SELECT IDProfissionalSaude FROM MonitoracaoBiologica WHERE ID = (SELECT MAX(ID)" & servicoSql))
+    End Sub
+
+    ''' <summary>The worker's environments are those of the company open, not those of the same code in another company.</summary>
+    <Fact>
+    Public Sub TrabAmbTrabListaSoAEmpresaAberta()
+        Contexto(401, 2026, 3)
+        Executa("INSERT INTO TrabalhadorAmbienteTrabalho (CODEMP, CODFIRMA, CHAPA, IDAmbienteTrabalho, DescricaoAtividades) VALUES (401, 1, 4010, 1, 'Solda')")
+        Executa("INSERT INTO TrabalhadorAmbienteTrabalho (CODEMP, CODFIRMA, CHAPA, IDAmbienteTrabalho, DescricaoAtividades) VALUES (402, 1, 4010, 2, 'Pintura')")
+        Using f As New TrabAmbTrabForm With {.CHAPA = 4010}
+            f.Show()
+            Assert.Equal({"Solda"}, CType(f.ambienteGridControl.DataSource, List(Of TrabAmbTrab)).Select(Function(t) t.DescricaoAtividades))
+        End Using
+    End Sub
 End Class
