@@ -276,4 +276,11 @@ Public Class CalculoTests
         Assert.Equal(900D, (New CalculoBusiness).RemuneracaoAFPAI12("1", " AND A3.incrpps = 'N'", "2025", "11"))
     End Sub
 
+    ''' <summary>The 13th salary's complementary pension keeps the employee's value apart from the employer's base.</summary>
+    <Fact>
+    Public Sub Valores13GravaAPrevidenciaComplementarDoFuncionario()
+        Contexto(402, 2026, 12)
+        Assert.True((New Valores13Business).Insert(New Valores13 With {.Funcionario = 4020, .Digito = 1, .BasePrevComplementarFunc = 3000, .BaseprevComplementarPatro = 3000, .ValorPrevComplementarFunc = 225, .ValorPrevComplementarPatro = 240}))
+        Assert.Equal(225D, Valor(Of Decimal)("SELECT ValorPrevComplFunc FROM valores_13 WHERE CODEMP = 402 AND CHAPA = 4020"))
+    End Sub
 End Class
