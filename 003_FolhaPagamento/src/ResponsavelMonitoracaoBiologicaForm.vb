@@ -49,7 +49,7 @@ Public Class ResponsavelMonitoracaoBiologicaForm
 
     Private Sub Trava(ByVal estado As Botoes)
         Utils.Trava(botoesToolStrip, estado, principalFrame, Nothing)
-        ' O serviço identifica o registro na alteração (o Update grava pelo serviço).
+        ' O serviço identifica o registro na alteração (o Update grava pelo serviço e pelo ID).
         servicoTextBox.ReadOnly = (estado = Botoes.Editar And operacao = OperacaoNet.Alteracao)
         servicoTextBox.BackColor = If(servicoTextBox.ReadOnly, SystemColors.ControlLight, Color.White)
     End Sub
