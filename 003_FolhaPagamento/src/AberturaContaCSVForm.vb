@@ -65,6 +65,7 @@ Public Class AberturaContaCSVForm
             secoesSelecionadas = From x In selecao.secaoList Where x.Selecionado Select x.Codigo
             secoesSelecionadas = secoesSelecionadas.ToList
         End If
+        selecao.Dispose()
 
         ' Gerar stays disabled unless at least one employee or one section is selected.
         If (funcionariosSelecionados Is Nothing OrElse funcionariosSelecionados.Count = 0) And (secoesSelecionadas Is Nothing OrElse secoesSelecionadas.Count = 0) Then
@@ -361,9 +362,10 @@ Public Class AberturaContaCSVForm
             End If
             ' The file is written only after every line is built. An exception in the loop leaves
             ' no new file.
-            Dim xlsw As New System.IO.StreamWriter(caminho)
-            xlsw.Write(sb)
-            xlsw.Close()
+            Using xlsw As New System.IO.StreamWriter(caminho)
+                xlsw.Write(sb)
+                xlsw.Close()
+            End Using
 
             ' The report is shown only if at least one employee had something missing. Otherwise
             ' only a message box appears.

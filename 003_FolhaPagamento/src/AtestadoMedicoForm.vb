@@ -160,7 +160,7 @@ Public Class AtestadoMedicoForm
         ' Adds the slash once two or five characters are present, unless the key is Backspace (8).
         ' Typing 1, 2, 0 gives "12/0". A full dd/MM/yyyy entry is ten characters, which matches
         ' MaxLength.
-        If (Len(Me.dataAtendimentoTextBox.Text) = 2 Or Len(Me.dataAtendimentoTextBox.Text) = 5) And p <> 8 Then
+        If (Len(Me.dataAtendimentoTextBox.Text) = 2 Or Len(Me.dataAtendimentoTextBox.Text) = 5) And p <> 8 And p <> 0 Then
             Me.dataAtendimentoTextBox.Text = Me.dataAtendimentoTextBox.Text & "/"
             ' Puts the caret past the slash so the pending digit lands after it.
             Me.dataAtendimentoTextBox.SelectionStart = Len(Me.dataAtendimentoTextBox.Text) + 1
@@ -174,7 +174,7 @@ Public Class AtestadoMedicoForm
             e.Handled = True
         End If
         ' Same slash insertion as dataAtendimentoTextBox_KeyPress.
-        If (Len(Me.dataTextBox.Text) = 2 Or Len(Me.dataTextBox.Text) = 5) And p <> 8 Then
+        If (Len(Me.dataTextBox.Text) = 2 Or Len(Me.dataTextBox.Text) = 5) And p <> 8 And p <> 0 Then
             Me.dataTextBox.Text = Me.dataTextBox.Text & "/"
             Me.dataTextBox.SelectionStart = Len(Me.dataTextBox.Text) + 1
         End If
@@ -200,7 +200,7 @@ Public Class AtestadoMedicoForm
     Private Sub codigoCatTextBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles codigoCatTextBox.KeyDown
         If (Me.codigoCatTextBox.Text = "") Then
             If (e.KeyCode = Keys.Enter) Then
-                Dim frm As New PesquisaCATForm
+                Using frm As New PesquisaCATForm
                 Dim resultado As DialogResult = frm.ShowDialog()
                 If (frm.codigo) IsNot Nothing Then
                     Dim catNegocio As CATBusiness = New CATBusiness()
@@ -214,6 +214,7 @@ Public Class AtestadoMedicoForm
                         Me.dataHoraAcidenteTextBox.Text = (Me.catAtual.DataAcidente.ToString("dd/MM/yyyy") & " - " & Me.catAtual.HoraAcidente.ToString())
                     End If
                 End If
+                End Using
             End If
         End If
 
@@ -221,21 +222,31 @@ Public Class AtestadoMedicoForm
 
     ''' <summary>
     ''' Each assignment below raises that box's own TextChanged handler, which fills in the matching
-    ''' name, so setting the IDs is enough. When no report matches, the fields keep what they showed
-    ''' before.
+    ''' name, so setting the IDs is enough. When no report matches, the fields are cleared.
     ''' </summary>
     Private Sub codigoCatTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles codigoCatTextBox.TextChanged
         If Not String.IsNullOrEmpty(Me.codigoCatTextBox.Text.Trim()) Then
             Dim catNegocio As CATBusiness = New CATBusiness()
             ' Typed input is digits only with MaxLength 8, so at most 99999999, which fits an
             ' Integer.
-            Me.catAtual = catNegocio.GetCAT(CInt(Me.codigoCatTextBox.Text.Trim()))
+            Dim codigo As Integer
+            If Integer.TryParse(Me.codigoCatTextBox.Text.Trim(), codigo) Then
+                Me.catAtual = catNegocio.GetCAT(codigo)
+            Else
+                Me.catAtual = Nothing
+            End If
             If (Me.catAtual IsNot Nothing) Then
                 Me.IDEmitenteTextBox.Text = Me.catAtual.Emitente.ToString()
                 Me.IDTipoCatTextBox.Text = Me.catAtual.TipoCAT.ToString()
                 Me.IDEmpregadorTextBox.Text = Me.catAtual.Empregador.ToString()
                 Me.trabalhadorAcidentadoTextBox.Text = Me.catAtual.Acidentado.ToString()
                 Me.dataHoraAcidenteTextBox.Text = (Me.catAtual.DataAcidente.ToString("dd/MM/yyyy") & " - " & Me.catAtual.HoraAcidente.ToString())
+            Else
+                Me.IDEmitenteTextBox.Text = ""
+                Me.IDTipoCatTextBox.Text = ""
+                Me.IDEmpregadorTextBox.Text = ""
+                Me.trabalhadorAcidentadoTextBox.Text = ""
+                Me.dataHoraAcidenteTextBox.Text = ""
             End If
         Else
             ' Clearing the IDs also clears their name boxes through the same handlers.

@@ -183,6 +183,11 @@ Public Class AtosNormativosForm
                 Exit Sub
             End If
             sucesso = New Business.AtoNormativoBusiness().Insert(Me.atoNormativo)
+            If sucesso Then
+                ' The new record is the last one, so reloading it brings its own ID into Me.ID.
+                Me.atoNormativo = New Business.AtoNormativoBusiness().GetLast()
+                Me.Carregar(Me.atoNormativo)
+            End If
         Else
             sucesso = New Business.AtoNormativoBusiness().Update(Me.atoNormativo)
         End If
@@ -314,7 +319,7 @@ Public Class AtosNormativosForm
         ' A slash is appended after the 2nd and 5th characters, before the typed digit lands.
         ' Typing 05032020 yields "05/03/2020", which fits MaxLength 10 and the length check in
         ' salvarButton_Click. Key code 8 (backspace) adds no slash.
-        If (Len(dataPublicacaoTextBox.Text) = 2 Or Len(dataPublicacaoTextBox.Text) = 5) And Not tecla = 8 Then
+        If (Len(dataPublicacaoTextBox.Text) = 2 Or Len(dataPublicacaoTextBox.Text) = 5) And Not tecla = 8 And Not tecla = 0 Then
             dataPublicacaoTextBox.Text = dataPublicacaoTextBox.Text & "/"
             dataPublicacaoTextBox.SelectionStart = Len(dataPublicacaoTextBox.Text) + 1
         End If
@@ -327,7 +332,7 @@ Public Class AtosNormativosForm
             e.Handled = True
         End If
         ' This is the same dd/mm/yyyy masking as the publication date.
-        If (Len(dataVigenciaTextBox.Text) = 2 Or Len(dataVigenciaTextBox.Text) = 5) And Not tecla = 8 Then
+        If (Len(dataVigenciaTextBox.Text) = 2 Or Len(dataVigenciaTextBox.Text) = 5) And Not tecla = 8 And Not tecla = 0 Then
             dataVigenciaTextBox.Text = dataVigenciaTextBox.Text & "/"
             dataVigenciaTextBox.SelectionStart = Len(dataVigenciaTextBox.Text) + 1
         End If
@@ -414,7 +419,7 @@ Public Class AtosNormativosForm
     End Sub
 
     Private Sub pesquisarButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pesquisarButton.Click
-        Dim pesquisaForm As New PesquisaAtoNormativoForm
+        Using pesquisaForm As New PesquisaAtoNormativoForm
         Dim resultado As DialogResult = pesquisaForm.ShowDialog()
         ' codigo is checked rather than the dialog result. Nothing means no record was chosen, and
         ' the current screen stays as is.
@@ -422,5 +427,6 @@ Public Class AtosNormativosForm
             Me.atoNormativo = New Business.AtoNormativoBusiness().GetAtoNormativo(pesquisaForm.codigo)
             Me.Carregar(Me.atoNormativo)
         End If
+        End Using
     End Sub
 End Class

@@ -260,6 +260,7 @@ Public Class CATAtestadoMedicoForm
                 Dim frm As New PesquisaCATForm
                 Dim result As DialogResult = frm.ShowDialog
                 Me.CodigoTextBox.Text = frm.codigo
+                frm.Dispose()
             Else
                 Me.CodigoTextBox.Focus()
             End If
@@ -303,6 +304,7 @@ Public Class CATAtestadoMedicoForm
                 Dim frm As New PesquisaCidForm
                 Dim result As DialogResult = frm.ShowDialog
                 Me.CidTextBox.Text = frm.codigo
+                frm.Dispose()
             Else
                 Me.CidTextBox.Focus()
             End If
@@ -354,6 +356,7 @@ Public Class CATAtestadoMedicoForm
                 Dim frm As New PesquisaProfissionalSaudeForm
                 Dim result As DialogResult = frm.ShowDialog
                 Me.MedicoTextBox.Text = frm.codigo
+                frm.Dispose()
             Else
                 Me.MedicoTextBox.Focus()
             End If
@@ -525,7 +528,7 @@ Public Class CATAtestadoMedicoForm
             Exit Sub
         End If
 
-        DiagnosticoTextBox.Text.Trim()
+        DiagnosticoTextBox.Text = DiagnosticoTextBox.Text.Trim()
         If DiagnosticoTextBox.Text = "" Then
             MsgBox("Informe o Diagnóstico Provável!", vbInformation)
             Me.TabPrincipal.SelectTab(TabPrincipal.TabCount - 2)
@@ -579,12 +582,14 @@ Public Class CATAtestadoMedicoForm
             MsgBox("Informe o Numero CAT!", vbInformation)
             Me.TabPrincipal.SelectTab(TabPrincipal.TabCount - 1)
             NumeroCATTextBox.Focus()
+            Exit Sub
         End If
 
         If ServidorTextBox.Text = "" Then
             MsgBox("Informe o Servidor!", vbInformation)
             Me.TabPrincipal.SelectTab(TabPrincipal.TabCount - 1)
             ServidorTextBox.Focus()
+            Exit Sub
         End If
 
         ' Cancel on either notice aborts before anything is built or saved.
@@ -811,6 +816,7 @@ Public Class CATAtestadoMedicoForm
         If Utils.FormatTime(sender) = False Then
             MsgBox("Formato inválido! Use 4 Números. Exemplo (12:30)", MsgBoxStyle.Information)
             HoraAtendimentoTextBox.Focus()
+            e.Cancel = True
         End If
 
     End Sub
@@ -857,7 +863,7 @@ Public Class CATAtestadoMedicoForm
             End If
         End If
 
-        If e.KeyCode = Keys.Enter Then Me.LesaoTextBox.Focus()
+        If e.KeyCode = Keys.Enter Then Me.descLesaoTextBox.Focus()
     End Sub
     Private Sub LesaoTextBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles LesaoTextBox.KeyDown
         If e.KeyCode = Keys.Enter Then Me.DiagnosticoTextBox.Focus()
@@ -918,12 +924,13 @@ Public Class CATAtestadoMedicoForm
                 Dim frm As New PesquisaTabela17Form
                 Dim result As DialogResult = frm.ShowDialog
                 descLesaoTextBox.Text = frm.codigo
+                frm.Dispose()
             Else
                 descLesaoTextBox.Focus()
             End If
         End If
 
-        If e.KeyCode = Keys.Enter Then Me.ObsTextBox.Focus()
+        If e.KeyCode = Keys.Enter Then Me.DiagnosticoTextBox.Focus()
 
     End Sub
 
@@ -950,6 +957,7 @@ Public Class CATAtestadoMedicoForm
         ' The CAT chosen loads its certificate; a CAT without one leaves the screen as it is.
         Dim frm As New PesquisaCATForm
         frm.ShowDialog()
+        frm.Dispose()
         If String.IsNullOrEmpty(frm.codigo) Then Exit Sub
         Dim pesquisado As Business.CATAtestadoMedico = New Business.CATAtestadoMedicoBusiness().GetByCodigo(frm.codigo)
         If Not pesquisado Is Nothing Then

@@ -81,6 +81,7 @@ Public Class CadastroCargoForm
                 Dim frmPesquisaFuncao As New PesquisaFuncaoForm
                 Dim DialogResult As DialogResult = frmPesquisaFuncao.ShowDialog
                 funcaoTextBox.Text = frmPesquisaFuncao.codigo
+                frmPesquisaFuncao.Dispose()
             End If
         End If
 
@@ -111,7 +112,7 @@ Public Class CadastroCargoForm
         End If
         ' Inserts the slashes while the user types, except on backspace (8). Typing
         ' 2,5,0,3,2,0,2,4 gives "25/03/2024".
-        If (Len(dataAvaliacaoTextBox.Text) = 2 Or Len(dataAvaliacaoTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(dataAvaliacaoTextBox.Text) = 2 Or Len(dataAvaliacaoTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             dataAvaliacaoTextBox.Text = dataAvaliacaoTextBox.Text & "/"
             ' Moves the caret to the end so the pending digit lands after the slash.
             dataAvaliacaoTextBox.SelectionStart = Len(dataAvaliacaoTextBox.Text) + 1
@@ -219,24 +220,24 @@ Public Class CadastroCargoForm
 #End Region
 #Region "Salvar Botão"
     Private Sub salvarButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles salvarButton.Click
-        ' These checks use the raw text. AlimentaObjeto trims afterwards, so a field holding only
-        ' spaces passes here and reaches the business layer as Nothing.
-        If funcaoTextBox.Text = "" Then
+        ' These checks use the trimmed text, as AlimentaObjeto does, so a field holding only
+        ' spaces counts as blank.
+        If funcaoTextBox.Text.Trim = "" Then
             MsgBox("Campo Função obrigatório em branco!", MsgBoxStyle.Information)
             funcaoTextBox.Focus()
             Exit Sub
         End If
-        If dataAvaliacaoTextBox.Text = "" Then
+        If dataAvaliacaoTextBox.Text.Trim = "" Then
             MsgBox("Campo Data Avaliação obrigatório em branco!", MsgBoxStyle.Information)
             dataAvaliacaoTextBox.Focus()
             Exit Sub
         End If
-        If situacaoTextBox.Text = "" Then
+        If situacaoTextBox.Text.Trim = "" Then
             MsgBox("Campo Situação obrigatório em branco!", MsgBoxStyle.Information)
             situacaoTextBox.Focus()
             Exit Sub
         End If
-        If atribuicoesTextBox.Text = "" Then
+        If atribuicoesTextBox.Text.Trim = "" Then
             MsgBox("Campo Atribuições obrigatório em branco!", MsgBoxStyle.Information)
             atribuicoesTextBox.Focus()
             Exit Sub
@@ -285,6 +286,7 @@ Public Class CadastroCargoForm
             cargo = New CadastroCargoBusiness().GetSingle(frmPesquisaCargo.cargo)
             Carregar(cargo)
         End If
+        frmPesquisaCargo.Dispose()
     End Sub
 #End Region
 #Region "Primeiro Registro Botão"

@@ -47,6 +47,12 @@ Partial Public Class CalculoRescisaoForm
 
             End If
 
+            If funcionario Is Nothing Then
+                MsgBox("Funcionário não encontrado.", MsgBoxStyle.Information)
+                codigoTextBox.Focus()
+                Exit Sub
+            End If
+
 
             Dim Id As Integer
             Dim compare As Object
@@ -203,6 +209,7 @@ Partial Public Class CalculoRescisaoForm
             Dim DialogResult As System.Windows.Forms.DialogResult = lancamentoVariavelForm.ShowDialog()
             If lancamentoVariavelForm.chapa <> 0 Then
             End If
+            lancamentoVariavelForm.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
         End Try

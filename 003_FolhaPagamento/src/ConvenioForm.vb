@@ -254,8 +254,10 @@ Public Class ConvenioForm
         If Not resultado Then
             MsgBox("Erro ao excluir registro!", MsgBoxStyle.Critical)
         Else
-            ' After a delete the form moves to the last remaining record.
+            ' After a delete the form moves to the last remaining record, or clears the fields when
+            ' none is left.
             convenioAtual = New ConvenioBusiness().GetLast()
+            If convenioAtual Is Nothing Then Utils.Limpar(Me.principalPanel, Nothing)
             Carregar(convenioAtual)
         End If
 
@@ -306,6 +308,7 @@ Public Class ConvenioForm
             convenioAtual = New ConvenioBusiness().GetConvenio(pesquisaConvenioForm.codigo)
             Carregar(convenioAtual)
         End If
+        pesquisaConvenioForm.Dispose()
 
     End Sub
 
@@ -326,6 +329,7 @@ Public Class ConvenioForm
                 If Not pesquisaContasEntidadeForm.codigo Is Nothing Then
                     CarregarEntidade(pesquisaContasEntidadeForm.codigo)
                 End If
+                pesquisaContasEntidadeForm.Dispose()
 
             End If
 

@@ -53,7 +53,7 @@ Public Class ConvocacaoExameForm
         ' KeyPress runs before the typed character lands. At length 2 or 5 a "/" is appended
         ' first, so typing 12 then 3 gives "12/3". This builds dd/MM/yyyy within MaxLength 10. Key
         ' 8 is Backspace, which must not add a slash.
-        If (Len(Me.dataTextBox.Text) = 2 Or Len(Me.dataTextBox.Text) = 5) And Not key = 8 Then
+        If (Len(Me.dataTextBox.Text) = 2 Or Len(Me.dataTextBox.Text) = 5) And Not key = 8 And Not key = 0 Then
             Me.dataTextBox.Text = Me.dataTextBox.Text + "/"
             Me.dataTextBox.SelectionStart = Len(Me.dataTextBox.Text) + 1
         End If
@@ -91,6 +91,7 @@ Public Class ConvocacaoExameForm
                         End If
                     End If
                 End If
+                FuncionarioForm.Dispose()
             End If
         Else
             Me.codigoExameTextBox.Focus()
@@ -146,6 +147,7 @@ Public Class ConvocacaoExameForm
                         Me.codigoExameTextBox.Text = exame.Codigo
                     End If
                 End If
+                formExame.Dispose()
             End If
         Else
             Me.dataTextBox.Focus()
@@ -244,8 +246,8 @@ Public Class ConvocacaoExameForm
 
     ''' <summary>
     ''' After Novo, the record in memory is only the cleared screen, so the last stored record is
-    ''' fetched. Otherwise convocacaoExameAtual is restored, which the navigation buttons do not
-    ''' update.
+    ''' fetched. Otherwise convocacaoExameAtual is restored, which the navigation buttons keep
+    ''' up to date.
     ''' </summary>
     Private Sub cancelarButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cancelarButton.Click
         If (Me.operacao = EnumHelper.OperacaoNet.Novo) Then
@@ -370,20 +372,18 @@ Public Class ConvocacaoExameForm
     Private Sub horaTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles horaTextBox.TextChanged
     End Sub
 
-    ''' <summary>
-    ''' e.Cancel stays False, so an invalid time only warns and refocuses. It does not stop the
-    ''' focus change.
-    ''' </summary>
     Private Sub horaTextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles horaTextBox.Validating
         If (Utils.FormatTime(CType(sender, TextBox)) = False) Then
             MsgBox("Formato inválido! Use 4 Números. Exemplo (12:30)", MsgBoxStyle.Information)
             sender.focus
+            e.Cancel = True
         End If
     End Sub
 
     Private Sub primeiroButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles primeiroButton.Click
         ' If GetFirst returns Nothing, Carregar clears the fields.
         Dim registro As ConvocacaoExame = New ConvocacaoExameBusiness().GetFirst
+        Me.convocacaoExameAtual = registro
         Me.Carregar(registro)
     End Sub
 
@@ -392,6 +392,7 @@ Public Class ConvocacaoExameForm
             ' Nothing means there is no neighbouring record, and the screen is left unchanged.
             Dim registro As ConvocacaoExame = New ConvocacaoExameBusiness().GetPrevious(CInt(Me.codigoTextBox.Text.Trim()))
             If (Not registro Is Nothing) Then
+                Me.convocacaoExameAtual = registro
                 Me.Carregar(registro)
             End If
         End If
@@ -401,6 +402,7 @@ Public Class ConvocacaoExameForm
         If (Not String.IsNullOrEmpty(Me.codigoTextBox.Text.Trim())) Then
             Dim registro As ConvocacaoExame = New ConvocacaoExameBusiness().GetNext(CInt(Me.codigoTextBox.Text.Trim()))
             If (Not registro Is Nothing) Then
+                Me.convocacaoExameAtual = registro
                 Me.Carregar(registro)
             End If
         End If
@@ -408,6 +410,7 @@ Public Class ConvocacaoExameForm
 
     Private Sub ultimoButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ultimoButton.Click
         Dim registro As ConvocacaoExame = New ConvocacaoExameBusiness().GetLast
+        Me.convocacaoExameAtual = registro
         Me.Carregar(registro)
     End Sub
 
@@ -447,6 +450,7 @@ Public Class ConvocacaoExameForm
             Me.convocacaoExameAtual = New ConvocacaoExameBusiness().GetSingle(pesquisaForm.codigo)
             Me.Carregar(Me.convocacaoExameAtual)
         End If
+        pesquisaForm.Dispose()
     End Sub
 
 End Class

@@ -251,6 +251,7 @@ Public Class ExameToxicologicoForm
             Carregar(Me.exame)
 
         End If
+        frm.Dispose()
 
     End Sub
 
@@ -291,6 +292,7 @@ Public Class ExameToxicologicoForm
                 Dim frm As New PesquisaFuncionarioForm
                 Dim result As DialogResult = frm.ShowDialog()
                 Me.codigoTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
 
@@ -326,7 +328,7 @@ Public Class ExameToxicologicoForm
         ' KeyPress fires before the typed character enters Text, so the slash goes in when two or
         ' five characters are already there. For example, with "12" typed, the next digit "0"
         ' gives "12/0", and "12/05" plus "2" gives "12/05/2". Backspace (8) never adds a slash.
-        If (Len(Me.dataTextBox.Text) = 2 Or Len(Me.dataTextBox.Text) = 5) And KeyAscii <> 8 Then '//formata automaticamente para a data
+        If (Len(Me.dataTextBox.Text) = 2 Or Len(Me.dataTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then '//formata automaticamente para a data
             Me.dataTextBox.Text = Me.dataTextBox.Text & "/"
             ' Puts the caret past the new slash so the pending character lands after it; a start
             ' beyond the text length is clamped to the end.
@@ -362,6 +364,7 @@ Public Class ExameToxicologicoForm
                 Dim frm As New PesquisaCadastroLaboratorioForm
                 Dim result As DialogResult = frm.ShowDialog()
                 laboratorioTextBox.Text = frm.Codigo
+                frm.Dispose()
             End If
         End If
 
@@ -398,6 +401,7 @@ Public Class ExameToxicologicoForm
                 Dim frm As New PesquisaProfissionalSaudeForm
                 Dim result As DialogResult = frm.ShowDialog()
                 medicoTextBox.Text = frm.codigo
+                frm.Dispose()
             End If
         End If
 

@@ -168,6 +168,7 @@ Partial Public Class FrmLotacao
         ' The code is copied whatever the dialog result. Setting the text fires
         ' TxtChapa_TextChanged, which loads the name and the grid.
         codigoTextBox.Text = f.codigo
+        f.Dispose()
     End Sub
 
     Private Sub continuarButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles continuarButton.Click
@@ -341,6 +342,7 @@ Partial Public Class FrmLotacao
                 dataLotacaoTextBox.Text = Obj.DTLOTACAO
             End If
         End If
+        f.Dispose()
     End Sub
 
     Private Sub pesquisaFaixaSalarialButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pesquisaFaixaSalarialButton.Click
@@ -364,6 +366,7 @@ Partial Public Class FrmLotacao
             End If
 
         End If
+        f.Dispose()
     End Sub
 
     Private Sub valorTextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles valorTextBox.Validating
@@ -390,6 +393,7 @@ Partial Public Class FrmLotacao
                 ' The field is filled with whatever the dialog returns, including Nothing when it
                 ' closes without a choice.
                 faixaSalarialTextBox.Text = f.codigo
+                f.Dispose()
 
             End If
         End If
@@ -438,7 +442,7 @@ Partial Public Class FrmLotacao
         ' A slash is added when the text already holds 2 or 5 characters. Typing "12" then "3"
         ' gives "12/3", building dd/mm/yyyy. Backspace (8) is excluded so deleting never adds a
         ' slash back.
-        If (Len(dataExercicioTextBox.Text) = 2 Or Len(dataExercicioTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(dataExercicioTextBox.Text) = 2 Or Len(dataExercicioTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             dataExercicioTextBox.Text = dataExercicioTextBox.Text & "/"
             dataExercicioTextBox.SelectionStart = Len(dataExercicioTextBox.Text) + 1
         End If
@@ -464,7 +468,7 @@ Partial Public Class FrmLotacao
         KeyAscii = Utils.SoNumeros(KeyAscii, "")
         If KeyAscii = 0 Then e.Handled = True
 
-        If (Len(dataLotacaoTextBox.Text) = 2 Or Len(dataLotacaoTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(dataLotacaoTextBox.Text) = 2 Or Len(dataLotacaoTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             dataLotacaoTextBox.Text = dataLotacaoTextBox.Text & "/"
             dataLotacaoTextBox.SelectionStart = Len(dataLotacaoTextBox.Text) + 1
         End If
@@ -486,7 +490,7 @@ Partial Public Class FrmLotacao
         KeyAscii = Utils.SoNumeros(KeyAscii, "")
         If KeyAscii = 0 Then e.Handled = True
 
-        If (Len(admissaoEntidadeTextBox.Text) = 2 Or Len(admissaoEntidadeTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(admissaoEntidadeTextBox.Text) = 2 Or Len(admissaoEntidadeTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             admissaoEntidadeTextBox.Text = admissaoEntidadeTextBox.Text & "/"
             admissaoEntidadeTextBox.SelectionStart = Len(admissaoEntidadeTextBox.Text) + 1
         End If
@@ -522,6 +526,7 @@ Partial Public Class FrmLotacao
                 ' The field is filled with whatever the dialog returns, including Nothing when it
                 ' closes without a choice.
                 funcaoTextBox.Text = f.codigo
+                f.Dispose()
 
             End If
         End If

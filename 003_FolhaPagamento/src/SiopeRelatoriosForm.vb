@@ -472,6 +472,7 @@ Public Class SiopeRelatoriosForm
                 tela.Mes = Business.Shared.Mes
                 r = tela.ShowDialog()
                 funcionarioInicialTextBox.Text = tela.codigo
+                tela.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -501,6 +502,7 @@ Public Class SiopeRelatoriosForm
                 tela.Mes = Business.Shared.Mes
                 r = tela.ShowDialog()
                 funcionarioFinalTextBox.Text = tela.codigo
+                tela.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -533,6 +535,7 @@ Public Class SiopeRelatoriosForm
                 tela.Mes = Business.Shared.Mes
                 r = tela.ShowDialog()
                 secaoInicialTextBox.Text = tela.codigo
+                tela.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -562,6 +565,7 @@ Public Class SiopeRelatoriosForm
                 tela.Mes = Business.Shared.Mes
                 r = tela.ShowDialog()
                 secaoFinalTextBox.Text = tela.codigo
+                tela.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -590,6 +594,7 @@ Public Class SiopeRelatoriosForm
                 Dim tela As New PesquisaFuncaoForm
                 r = tela.ShowDialog()
                 funcaoInicialTextBox.Text = tela.codigo
+                tela.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -620,6 +625,7 @@ Public Class SiopeRelatoriosForm
 
                 r = tela.ShowDialog()
                 funcaoFinalTextBox.Text = tela.codigo
+                tela.Dispose()
 
             End If
         End If
@@ -649,6 +655,7 @@ Public Class SiopeRelatoriosForm
                 Dim tela As New PesquisaEspecialidadeForm
                 r = tela.ShowDialog()
                 especialidadeInicialTextBox.Text = tela.especialidade
+                tela.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -676,6 +683,7 @@ Public Class SiopeRelatoriosForm
                 Dim tela As New PesquisaEspecialidadeForm
                 r = tela.ShowDialog()
                 especialidadeFinalTextBox.Text = tela.especialidade
+                tela.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -711,7 +719,7 @@ Public Class SiopeRelatoriosForm
         ' Date mask: the check sees the text before the current key is added. Typing a third or
         ' sixth character first appends "/", so "01022024" becomes "01/02/2024", matching
         ' MaxLength 10. Backspace (8) is left alone.
-        If (Len(dataInicialAdmissaoTextBox.Text) = 2 Or Len(dataInicialAdmissaoTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(dataInicialAdmissaoTextBox.Text) = 2 Or Len(dataInicialAdmissaoTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             dataInicialAdmissaoTextBox.Text = dataInicialAdmissaoTextBox.Text & "/"
             ' SelectionStart past the end places the caret after the inserted "/".
             dataInicialAdmissaoTextBox.SelectionStart = Len(dataInicialAdmissaoTextBox.Text) + 1
@@ -745,7 +753,7 @@ Public Class SiopeRelatoriosForm
         KeyAscii = SoNumeros(KeyAscii, "")
         If KeyAscii = 0 Then e.Handled = True
 
-        If (Len(dataFinalAdmissaoTextBox.Text) = 2 Or Len(dataFinalAdmissaoTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(dataFinalAdmissaoTextBox.Text) = 2 Or Len(dataFinalAdmissaoTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             dataFinalAdmissaoTextBox.Text = dataFinalAdmissaoTextBox.Text & "/"
             dataFinalAdmissaoTextBox.SelectionStart = Len(dataFinalAdmissaoTextBox.Text) + 1
         End If
@@ -776,7 +784,7 @@ Public Class SiopeRelatoriosForm
         KeyAscii = SoNumeros(KeyAscii, "")
         If KeyAscii = 0 Then e.Handled = True
 
-        If (Len(dataInicialDemissaoTextBox.Text) = 2 Or Len(dataInicialDemissaoTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(dataInicialDemissaoTextBox.Text) = 2 Or Len(dataInicialDemissaoTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             dataInicialDemissaoTextBox.Text = dataInicialDemissaoTextBox.Text & "/"
             dataInicialDemissaoTextBox.SelectionStart = Len(dataInicialDemissaoTextBox.Text) + 1
         End If
@@ -807,7 +815,7 @@ Public Class SiopeRelatoriosForm
         KeyAscii = SoNumeros(KeyAscii, "")
         If KeyAscii = 0 Then e.Handled = True
 
-        If (Len(dataFinalDemissaoTextBox.Text) = 2 Or Len(dataFinalDemissaoTextBox.Text) = 5) And KeyAscii <> 8 Then
+        If (Len(dataFinalDemissaoTextBox.Text) = 2 Or Len(dataFinalDemissaoTextBox.Text) = 5) And KeyAscii <> 8 And KeyAscii <> 0 Then
             dataFinalDemissaoTextBox.Text = dataFinalDemissaoTextBox.Text & "/"
             dataFinalDemissaoTextBox.SelectionStart = Len(dataFinalDemissaoTextBox.Text) + 1
         End If
@@ -851,6 +859,7 @@ Public Class SiopeRelatoriosForm
         ' The selection form receives this form's Name. The button is hidden in the designer.
         tela.gbtela = Name
         tela.ShowDialog()
+        tela.Dispose()
 
     End Sub
 

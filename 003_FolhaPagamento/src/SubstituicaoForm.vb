@@ -219,6 +219,7 @@ Public Class SubstituicaoForm
             substituicao = New SubstituicaoBusiness().GetSubstituicao(f.Codigo)
             Carregar(substituicao)
         End If
+        f.Dispose()
     End Sub
 
     Private Sub primeiroButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles primeiroButton.Click
@@ -314,7 +315,7 @@ Public Class SubstituicaoForm
         ' a slash is appended first. Typing 12345678 therefore yields "12/34/5678", which fits
         ' MaxLength 10.
         If (Len(dataInicialTextBox.Text) = 2 Or Len(dataInicialTextBox.Text) = 5) And
-           KeyAscii <> 8 Then
+           KeyAscii <> 8 And KeyAscii <> 0 Then
             dataInicialTextBox.Text = dataInicialTextBox.Text & "/"
             ' Assigning Text moves the caret to the start; putting it back at the end makes the
             ' typed digit land after the slash.
@@ -326,7 +327,7 @@ Public Class SubstituicaoForm
         KeyAscii = Utils.SoNumeros(KeyAscii, "")
         If KeyAscii = 0 Then e.Handled = True
         If (Len(dataFinalTextBox.Text) = 2 Or Len(dataFinalTextBox.Text) = 5) And
-           KeyAscii <> 8 Then
+           KeyAscii <> 8 And KeyAscii <> 0 Then
             dataFinalTextBox.Text = dataFinalTextBox.Text & "/"
             dataFinalTextBox.SelectionStart = Len(dataFinalTextBox.Text) + 1
         End If
@@ -361,6 +362,7 @@ Public Class SubstituicaoForm
                 Dim f As New PesquisaFuncionarioForm
                 Dim resultado As DialogResult = f.ShowDialog()
                 codigoSubstituidoTextBox.Text = f.codigo
+                f.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -409,6 +411,7 @@ Public Class SubstituicaoForm
                 Dim f As New PesquisaFuncionarioForm
                 Dim resultado As DialogResult = f.ShowDialog()
                 codigoSubstitutoTextBox.Text = f.codigo
+                f.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -434,6 +437,7 @@ Public Class SubstituicaoForm
                 Dim f As New PesquisaFuncaoForm
                 Dim resultado As DialogResult = f.ShowDialog()
                 cargoSubstituirTextBox.Text = f.codigo
+                f.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
@@ -461,6 +465,7 @@ Public Class SubstituicaoForm
                 Dim f As New PesquisaFuncaoForm
                 Dim resultado As DialogResult = f.ShowDialog()
                 cargoSubstituidoTextBox.Text = f.codigo
+                f.Dispose()
             End If
         End If
         If e.KeyCode = Keys.Enter Then
