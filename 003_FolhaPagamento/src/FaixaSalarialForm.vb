@@ -75,6 +75,7 @@ Public Class FaixaSalarialForm
         Me.numeroTextBox.Text = faixaSalarial.Classe
         Me.ano1TextBox.Text = faixaSalarial.Ano1
         Me.ano2TextBox.Text = faixaSalarial.Ano2
+        Me.mesesTextBox.Text = faixaSalarial.Meses
 
         ' The combo index mirrors FaixaAtiva: 1 = "Sim", 0 = "Não".
         If faixaSalarial.FaixaAtiva Then
@@ -357,6 +358,7 @@ Public Class FaixaSalarialForm
 
         ' The toolbar goes back to browse mode only when both the save and ATUALIZA succeed; on
         ' any failure the form stays in edit mode.
+        CodigoAnterior = Me.faixaSalarial.Codigo
         Trava(Botoes.Inicio)
     End Sub
 
