@@ -29,8 +29,8 @@ Partial Public Class FichaFinanceiraForm
         Me.Location = New Point((Screen.PrimaryScreen.WorkingArea.Width - Me.Width) / 2, ((Screen.PrimaryScreen.WorkingArea.Height - Me.Height) / 2))
         Activate()
         Windows.Forms.Application.EnableVisualStyles()
-        ' Years are loaded before calculation types. Both loaders swallow their own errors, so a
-        ' failure in one does not stop the other.
+        ' Years are loaded before calculation types. Both loaders catch and report their own
+        ' errors, so a failure in one does not stop the other.
         Call AlimentaExercicio()
         AlimentaTipocalculo()
 
@@ -46,7 +46,7 @@ Partial Public Class FichaFinanceiraForm
 
     Private Sub AlimentaTipocalculo()
         Dim TipoCalculo
-        ' Any failure leaves the list empty or half filled without a message.
+        ' Any failure leaves the list empty or half filled and shows a message.
         Try
             TipoCalculo = New FichaFinanceiraBusiness().VerificaTipoCalculo
             For Each Tipo In TipoCalculo
@@ -56,6 +56,7 @@ Partial Public Class FichaFinanceiraForm
                 tipoCalculoCheckedListBoxControl.Items.Add(Tipo.ID & " - " & Tipo.Descricao, CheckState.Checked)
             Next
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
 
         End Try
 
@@ -136,6 +137,7 @@ Partial Public Class FichaFinanceiraForm
             Me.exercicioFinalComboBox.Text = [Shared].Ano
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
 
         End Try
     End Sub
