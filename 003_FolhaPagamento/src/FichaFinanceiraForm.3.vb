@@ -37,7 +37,7 @@ Partial Public Class FichaFinanceiraForm
                     If funcionarioInicialTextBox.Text <> "" And funcionarioFinalTextBox.Text <> "" Then
                         ' Employee codes are compared as numbers here, so "9" to "10" counts as
                         ' ascending.
-                        If CInt(funcionarioFinalTextBox.Text) < CInt(funcionarioInicialTextBox.Text) And funcionarioFinalTextBox.Text <> "" Then
+                        If Val(funcionarioFinalTextBox.Text) < Val(funcionarioInicialTextBox.Text) And funcionarioFinalTextBox.Text <> "" Then
                             MsgBox("Funcionário final deve ser maior que o funcionário inicial.", MsgBoxStyle.Information)
                             funcionarioFinalTextBox.Focus()
                             ' Only the employee check leaves with Exit Sub. The section and job
@@ -53,14 +53,14 @@ Partial Public Class FichaFinanceiraForm
                     Else
                         ' When both boxes are empty this check is skipped, and the full default
                         ' section range is added below.
-                        If secaoFinalTextBox.Text < secaoInicialTextBox.Text And secaoFinalTextBox.Text <> "" Then
+                        If Val(secaoFinalTextBox.Text) < Val(secaoInicialTextBox.Text) And secaoFinalTextBox.Text <> "" Then
                             MsgBox("Seção final deve ser maior que a seção inicial.", MsgBoxStyle.Information)
                             secaoFinalTextBox.Focus()
                         Else
                             If funcaoInicialTextBox.Text <> "" And funcaoFinalTextBox.Text = "" Or funcaoInicialTextBox.Text = "" And funcaoFinalTextBox.Text <> "" Then
                                 MsgBox("Favor preencher Função Inicial e Final!", MsgBoxStyle.Information)
                             Else
-                                If funcaoFinalTextBox.Text < funcaoInicialTextBox.Text And funcaoFinalTextBox.Text <> "" Then
+                                If Val(funcaoFinalTextBox.Text) < Val(funcaoInicialTextBox.Text) And funcaoFinalTextBox.Text <> "" Then
                                     MsgBox("Função final deve ser maior que a função inicial.", MsgBoxStyle.Information)
                                     funcaoFinalTextBox.Focus()
                                 Else
@@ -458,11 +458,12 @@ Partial Public Class FichaFinanceiraForm
                                                     End If
                                                 End If
 
-                                                ' The plain model 2 layout requires bases, hour
-                                                ' detail and funcionarioExercicio all unchecked.
+                                                ' The plain model 2 layout requires bases and hour
+                                                ' detail unchecked, and funcionarioExercicio
+                                                ' unchecked unless naoSaltarPagina is checked.
                                                 ' Both page-break states use the same template and
                                                 ' differ only in NewPageBefore.
-                                                If naoSaltarPaginaFuncionarioCheckBox.CheckState = CheckState.Checked AndAlso basesCheckBox.CheckState = CheckState.Unchecked AndAlso detalharHoraCheckBox.CheckState = CheckState.Unchecked AndAlso funcionarioExercicioCheckBox.Checked = False Then
+                                                If naoSaltarPaginaFuncionarioCheckBox.CheckState = CheckState.Checked AndAlso basesCheckBox.CheckState = CheckState.Unchecked AndAlso detalharHoraCheckBox.CheckState = CheckState.Unchecked Then
                                                     If Not System.IO.File.Exists("C:\SyveLio\Folha_Net\relatorios\relatorio_FichaFina2.mrt") Then
                                                         Me.Enabled = True : Me.Cursor = System.Windows.Forms.Cursors.Arrow
                                                         Application.DoEvents()
