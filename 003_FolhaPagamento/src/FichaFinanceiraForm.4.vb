@@ -208,7 +208,7 @@ Partial Public Class FichaFinanceiraForm
                                 fichaFinanceira.RG = fun.RG
                                 fichaFinanceira.Ano = fun.Ano
                                 fichaFinanceira.DescricaoExercicio = exercicioInicialComboBox.Text & " a " & exercicioFinalComboBox.Text
-                                fichaFinanceira.Mes = Tot
+                                fichaFinanceira.Mes = Math.Min(Tot, 12)
 
                                 ' CARTEIRA is number and series joined by "-". For example,
                                 ' "12345" and "001" give "12345-001". With no number but a series
