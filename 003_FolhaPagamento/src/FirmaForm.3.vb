@@ -295,9 +295,9 @@ Partial Public Class FirmaForm
                 feriasAutomaticaCheckBox.Checked = False
             End If
 
-            ' The box is checked whenever any value is stored, whatever that value is. Only
+            ' The box is checked only when the stored value is non-zero (the form saves 1). 0 or
             ' Nothing leaves it unchecked.
-            If firma.LancamentoPeriodoPrescrito Is Nothing = False Then
+            If firma.LancamentoPeriodoPrescrito <> 0 Then
                 lancamentoPeriodoPrescritoCheckBox.Checked = True
             Else
                 lancamentoPeriodoPrescritoCheckBox.Checked = False
@@ -423,9 +423,9 @@ Partial Public Class FirmaForm
                 ratAjustadoTextBox.Text = ""
             End If
 
-            ' As with the prescribed-period flag, any stored value checks the box. Only Nothing
-            ' unchecks it.
-            If firma.GerarObrigacoesPatronais Is Nothing = False Then
+            ' As with the prescribed-period flag, only a stored non-zero value checks the box. 0
+            ' or Nothing unchecks it.
+            If firma.GerarObrigacoesPatronais <> 0 Then
                 gerarObrigacoesPatronaisCheckBox.Checked = True
             Else
                 gerarObrigacoesPatronaisCheckBox.Checked = False
