@@ -193,8 +193,8 @@ Partial Public Class FirmaForm
         End If
         If Me.mesFechamentoComboBox.Text = "" Then
             MsgBox("Mês de fechamento do 13° salário é obrigatório.", MsgBoxStyle.Information)
-            Me.mesFechamentoComboBox.Focus()
             Me.TabPrincipal.SelectTab(Me.TabPrincipal.TabCount - 3)
+            Me.mesFechamentoComboBox.Focus()
             Return
         End If
         ' Same pattern as the street type: a blank description means the lotação code is rejected,
