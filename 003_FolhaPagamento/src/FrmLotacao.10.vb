@@ -15,10 +15,11 @@ Partial Public Class FrmLotacao
 
         Dim FUN As String() = Split(lotacaoGridView.GetFocusedRowCellValue("Funcao"), "-")
 
-        ' CODFUN changes only when the text before the first "-" is numeric; otherwise it keeps
-        ' the previous row's value.
+        ' CODFUN takes the text before the first "-" when it is numeric; otherwise it is set to 0.
         If IsNumeric(FUN(0)) Then
             CODFUN = CInt(FUN(0))
+        Else
+            CODFUN = 0
         End If
 
         ' Keeps only the leading digit, e.g. "1 - Lotação" gives "1".
