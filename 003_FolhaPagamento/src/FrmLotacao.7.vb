@@ -283,12 +283,17 @@ Partial Public Class FrmLotacao
             FraLotado.Visible = True
 
             ' -1 clears the selection when the function has no exercicioatividade.
-            exercicioAtividadeComboBox.SelectedIndex = IIf(IsNothing(Args.exercicioatividade) = True, -1, Args.exercicioatividade)
+            If Args Is Nothing Then
+                exercicioAtividadeComboBox.SelectedIndex = -1
+            Else
+                exercicioAtividadeComboBox.SelectedIndex = IIf(IsNothing(Args.exercicioatividade) = True, -1, Args.exercicioatividade)
+            End If
 
             ' Provimento codes from AFPAI06 map to combo positions that are the SEFIP code minus
             ' one. Efetivo (3) gives SEFIP 5, so index 4. Several codes share a position: 2 and 4
             ' give 1, 5 and 7 give 2, 3 and 6 give 4. Any other code leaves no selection.
             formaProvimentoComboBox.SelectedIndex = -1
+            If Args Is Nothing = False Then
             If Args.Provimento = 1 Then formaProvimentoComboBox.SelectedIndex = 3       ' Aproveitamento = 1 sefip = 4
             If Args.Provimento = 2 Then formaProvimentoComboBox.SelectedIndex = 1       ' Designação =2 sefip = 2 
             If Args.Provimento = 3 Then formaProvimentoComboBox.SelectedIndex = 4       ' Efetivo = 3 sefip = 5 
@@ -296,6 +301,7 @@ Partial Public Class FrmLotacao
             If Args.Provimento = 6 Then formaProvimentoComboBox.SelectedIndex = 4       ' Eventual= 6 sefip = 5 
             If Args.Provimento = 4 Then formaProvimentoComboBox.SelectedIndex = 1       ' Nomeação= 4 sefip = 2
             If Args.Provimento = 7 Then formaProvimentoComboBox.SelectedIndex = 2       ' Outros= 7 sefip = 3
+            End If
 
             funcaoGovernoComboBox.Focus()
         Else
@@ -371,9 +377,9 @@ Partial Public Class FrmLotacao
 
     Private Sub valorTextBox_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles valorTextBox.Validating
         Dim valor As String
-        ' An empty value becomes 0 before formatting. Under pt-BR, 1500 becomes "1.500,00" and 0
-        ' becomes "0,00".
-        If valorTextBox.Text = "" Then valorTextBox.Text = 0
+        ' An empty or non-numeric value becomes 0 before formatting. Under pt-BR, 1500 becomes
+        ' "1.500,00" and 0 becomes "0,00".
+        If valorTextBox.Text = "" OrElse Not IsNumeric(valorTextBox.Text) Then valorTextBox.Text = 0
         valor = FormatNumber(valorTextBox.Text, 2)
         valorTextBox.Text = valor
     End Sub
@@ -427,7 +433,7 @@ Partial Public Class FrmLotacao
                                                 " AND MES = " & [Shared].Mes & _
                                                 " AND CODFUN = " & Val(funcaoTextBox.Text))
 
-        If IsNothing(Args.FXINI) = False Then
+        If Args Is Nothing = False AndAlso IsNothing(Args.FXINI) = False Then
             faixaSalarialTextBox.Text = Args.FXINI
         Else
             MsgBox("Função " & funcaoTextBox.Text & " - " & funcaoCargoDescricaoTextBox.Text & " sem faixa salarial inicial no cadastro.", MsgBoxStyle.Critical)
