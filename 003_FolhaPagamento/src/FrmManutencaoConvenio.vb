@@ -114,6 +114,7 @@ Public Class FrmManutencaoConvenio
                                         ' concatenated into the SQL text. A non-numeric code stops
                                         ' the whole run.
                                         If Not Long.TryParse(Convert.ToString(secao), idSecao) OrElse Not Long.TryParse(Convert.ToString(VariaveisGlobais.Banco), idBanco) Then
+                                            RestauraTela()
                                             MsgBox("Erro ao salvar !", MsgBoxStyle.Critical)
                                             Exit Sub
                                         End If
@@ -133,6 +134,7 @@ Public Class FrmManutencaoConvenio
                                         ' The first failed update stops the loop. Updates already
                                         ' run stay applied.
                                         If retorno = False Then
+                                            RestauraTela()
                                             MsgBox("Erro ao salvar !", MsgBoxStyle.Critical)
                                             Exit Sub
                                         End If
@@ -143,7 +145,7 @@ Public Class FrmManutencaoConvenio
                                         Else
                                             ' A mismatched branch code is appended only if it is
                                             ' not already in the comma-separated text.
-                                            achaBanco = InStr(1, NemListados, VariaveisGlobais.Banco, vbTextCompare)
+                                            achaBanco = InStr(1, ", " & NemListados & ", ", ", " & VariaveisGlobais.Banco & ", ", vbTextCompare)
                                             If achaBanco = 0 Then NemListados = NemListados & ", " & VariaveisGlobais.Banco
                                         End If
                                     End If
@@ -172,7 +174,16 @@ Public Class FrmManutencaoConvenio
                 End If
             End If
 
-        Catch : End Try
+        Catch ex As Exception
+            RestauraTela()
+            MsgBox("Erro ao salvar ! " & ex.Message, MsgBoxStyle.Critical)
+        End Try
+    End Sub
+
+    Private Sub RestauraTela()
+        Me.Enabled = True
+        Me.Cursor = Cursors.Arrow
+        SplashScreenManager.CloseForm(False, True)
     End Sub
 
     Public Function AlimentaSecao()
