@@ -128,8 +128,8 @@ Public Class FrmRelFaltasAfast
         Dim report As StiReport = New StiReport
         Dim firma As Firma = New FirmaBusiness().GetFirma
 
-        ' Only showing the wait screen is guarded. An error from Alimenta or the report load is
-        ' not caught here, and the form then stays disabled.
+        ' Only showing the wait screen is guarded here. An error from Alimenta or the report load
+        ' re-enables the form, closes the wait screen and is shown to the user.
         Try
             Enabled = False
             Cursor = Cursors.WaitCursor
@@ -141,10 +141,18 @@ Public Class FrmRelFaltasAfast
             Application.DoEvents()
         Catch : End Try
 
-        Alimenta()
-        Application.DoEvents()
+        Try
+            Alimenta()
+            Application.DoEvents()
 
-        report.Load("C:\SyveLio\Folha_Net\relatorios\relatorio_FaltasAfast.mrt")
+            report.Load("C:\SyveLio\Folha_Net\relatorios\relatorio_FaltasAfast.mrt")
+        Catch ex As Exception
+            Enabled = True
+            Cursor = Cursors.Arrow
+            DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False, True)
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Exit Sub
+        End Try
 
         ' Only one of these filters can hold a description at a time, because each TextChanged
         ' handler disables the other boxes. The test is on the description, so a code that finds
@@ -203,7 +211,7 @@ Public Class FrmRelFaltasAfast
             whereadcional = whereadcional & " AND YEAR (INICIO) = " & exercicioComboBox.Text & ""
         End If
 
-        If mesComboBox.Text <> "00 - Todos" Then
+        If mesComboBox.Text <> "00 - Todos" AndAlso mesComboBox.Text <> "" Then
             whereadcional = whereadcional & " AND MONTH(INICIO) = " & Mid(mesComboBox.Text, 1, 2) & ""
         End If
 
