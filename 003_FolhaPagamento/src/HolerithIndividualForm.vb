@@ -304,7 +304,7 @@ Public Class HolerithIndividualForm
                 MsgBox("Mensagem para Funcionário já cadastrada !", MsgBoxStyle.Exclamation)
                 Me.Carregar(holerithAtual)
             End If
-        Else
+        ElseIf operacao <> EnumHelper.OperacaoNet.Alteracao Then
             operacao = EnumHelper.OperacaoNet.Novo
         End If
 
