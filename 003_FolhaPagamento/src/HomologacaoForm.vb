@@ -53,10 +53,10 @@ Public Class HomologacaoForm
 
         If operacao = EnumHelper.OperacaoNet.Novo Then
             ' List() must return at least one item, since First and Last throw on an empty list;
-            ' outside Novo the first item is restored.
+            ' outside Novo the last record, as shown on load, is restored.
             Carregar(listObjetos.Last)
         Else
-            Carregar(listObjetos.First)
+            Carregar(bus.GetLast())
         End If
 
         Utils.Trava(botoesToolStrip, EnumHelper.Botoes.Inicio, principalFrame, Nothing)
