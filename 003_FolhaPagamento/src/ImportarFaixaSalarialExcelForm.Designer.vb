@@ -68,7 +68,7 @@ Partial Class ImportarFaixaSalarialExcelForm
         'caminhoTextBox
         '
         Me.caminhoTextBox.Location = New System.Drawing.Point(9, 24)
-        Me.caminhoTextBox.MaxLength = 4
+        Me.caminhoTextBox.MaxLength = 32767
         Me.caminhoTextBox.Name = "caminhoTextBox"
         Me.caminhoTextBox.Size = New System.Drawing.Size(473, 21)
         Me.caminhoTextBox.TabIndex = 389
