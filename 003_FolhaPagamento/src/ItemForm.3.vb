@@ -136,6 +136,7 @@ Partial Public Class ItemForm
             periodoInicialComboBox.Text = Format(Mes, "00") & "/" & Ano
             periodoFinalComboBox.Text = Format(Mes, "00") & "/" & Ano
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
