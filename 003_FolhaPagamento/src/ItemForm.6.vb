@@ -42,7 +42,7 @@ Partial Public Class ItemForm
             If CODVENDES = 0 Then
                 achou = (New ItemeSocialBusiness).DeleteTodos(False)
             End If
-            ' Each item in this list that appears in a monthly or 13th calculation stops the run
+            ' Each item in this list (1 = active items without a nature) that appears in a monthly or 13th calculation stops the run
             ' before anything is written, and the report names every such item. With a zero code
             ' the table has already been cleared by this point, so a blocked full run leaves it
             ' empty.
@@ -798,7 +798,7 @@ Partial Public Class ItemForm
 
             Return True
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ItemESocial_Alimenta")
             Return False
         End Try
     End Function
