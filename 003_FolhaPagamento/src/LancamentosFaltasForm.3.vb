@@ -71,8 +71,8 @@ Partial Public Class LancamentosFaltasForm
             Digito = faltas.Digito
             dataInicioTextBox.Text = faltas.Inicio
             inicioAnt = faltas.Inicio
-            ' Retorno is nullable, so a record loaded here must have a return date or Value fails.
-            dataRetornoTextBox.Text = faltas.Retorno.Value
+            ' Retorno is nullable, so a record without a return date shows an empty box.
+            dataRetornoTextBox.Text = If(faltas.Retorno.HasValue, CStr(faltas.Retorno.Value), "")
 
             'Passando dados para o formulário para dias afastado aposentado
             If faltas.Dias Is Nothing Then
