@@ -67,19 +67,21 @@ Partial Public Class LancamentosFaltasForm
             If faltas.Retorno > CDate(dataInicioTextBox.Text) And faltas.Retorno <= CDate(dataRetornoTextBox.Text) Then contarRetorno -= 1
         ElseIf Me.operacao <> OperacaoNet.Alteracao And (contarInicio > 1 Or contarRetorno > 1) Then
         End If
-        ' This branch shows the message and reloads the record whose start is inicioAnt, but it
-        ' has no Exit Sub, so execution goes on to the checks below.
+        ' This branch shows the message, reloads the record whose start is inicioAnt and stops.
         If contarInicio > 0 Then
             MsgBox("Já existe lançamento de falta com a Data de início entre o período lançado e anterior a data de retorno!", vbInformation)
             Me.faltasList = New Business.FaltasBusiness().GetFaltas(Me.codigoTextBox.Text)
-            ' First throws when no stored absence starts on inicioAnt.
+            ' The record is reloaded only when a stored absence starts on inicioAnt.
             Me.faltasList = Me.faltasList.Where(Function(x) x.Inicio = Me.inicioAnt).ToList
-            Me.faltas = Me.faltasList.First
+            If Me.faltasList.Count > 0 Then
+                Me.faltas = Me.faltasList.First
 
-            Me.Carregar(Me.faltas)
+                Me.Carregar(Me.faltas)
+            End If
             Me.funcionarioButton.Enabled = True
             Me.principalFrame2.Enabled = False
             Me.Trava(EnumHelper.Botoes.Inicio)
+            Exit Sub
         End If
 
         ' Only this overlap lets the user choose. Answering No reloads the earlier record and
@@ -335,10 +337,10 @@ Partial Public Class LancamentosFaltasForm
                                 ' at 0 and accumulates over the loop.
                                 If Month(itemalta.Inicio) = Mes And Year(itemalta.Inicio) = Ano And Month(itemalta.Retorno) = Mes And Year(itemalta.Retorno) = Ano Then
                                     teste = Replace(itemalta.Horas, ":", ",")
-                                    gra = gra + teste
+                                    gra = gra + Int(teste) * 60 + (teste - Int(teste)) * 100
                                 End If
                             Next
-                            Dim horas = gra
+                            Dim horas = Int(gra / 60) + (gra Mod 60) / 100
                             If gra > 0 Then
                                 ' The summed hours are posted as type 27 under the hour item code.
                                 res = New Business.LancamentoMensalBusiness().InsertFaltas(Me.codigoTextBox.Text, Digito, ano1, mes1, empdatahora, horas, 27)
