@@ -152,7 +152,7 @@ Partial Class LancamentosFaltasForm
         Me.lancamentoGridView.OptionsView.ShowAutoFilterRow = True
         Me.lancamentoGridView.OptionsView.ShowGroupPanel = False
         Me.lancamentoGridView.OptionsView.ShowIndicator = False
-        Me.lancamentoGridView.SortInfo.AddRange(New DevExpress.XtraGrid.Columns.GridColumnSortInfo() {New DevExpress.XtraGrid.Columns.GridColumnSortInfo(Me.colDescricaoFerias, DevExpress.Data.ColumnSortOrder.Ascending)})
+        Me.lancamentoGridView.SortInfo.AddRange(New DevExpress.XtraGrid.Columns.GridColumnSortInfo() {New DevExpress.XtraGrid.Columns.GridColumnSortInfo(Me.colInicio, DevExpress.Data.ColumnSortOrder.Descending)})
         '
         'colCodigo
         '
