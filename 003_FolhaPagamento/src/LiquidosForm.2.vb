@@ -77,6 +77,7 @@ Partial Public Class LiquidosForm
                 tipoCalculoCheckedListBoxControl.Items.Add(obj.ID & " - " & obj.Descricao, CheckState.Checked)
             Next
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
