@@ -131,7 +131,7 @@ Partial Public Class LiquidosForm
                             ' year and month. A missing section stops the run.
                             Dim secao As Object = (New SecaoBusiness).GetSecaoConvenio(periodo.SECAO, periodo.Ano, periodo.Mes)
                             If secao Is Nothing Then
-                                MsgBox("A seção (" & secao & ") cadastrada para o funcionário " & periodo.Codigo & "-" & periodo.Mes & " - " & periodo.Nome & " não existe!", MsgBoxStyle.Information)
+                                MsgBox("A seção (" & periodo.SECAO & ") cadastrada para o funcionário " & periodo.Codigo & "-" & periodo.Mes & " - " & periodo.Nome & " não existe!", MsgBoxStyle.Information)
                                 Exit Function
                             End If
                             liquido.DescricaoSecao = Trim(secao.DESCRICAO)
