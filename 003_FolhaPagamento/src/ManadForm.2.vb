@@ -88,8 +88,8 @@ Partial Public Class ManadForm
         End If
 
         ' The text is converted to a number because it is compared with an Integer. Text that is
-        ' not numeric raises a conversion error here.
-        If MesIniTextBox.Text > 12 Then
+        ' not numeric is rejected before the conversion.
+        If Not IsNumeric(MesIniTextBox.Text) OrElse CDbl(MesIniTextBox.Text) > 12 OrElse CDbl(MesIniTextBox.Text) < 1 Then
             MsgBox("Informe um Mês Inicial válido!", MsgBoxStyle.Information)
             MesIniTextBox.Focus()
             Exit Sub
@@ -101,9 +101,15 @@ Partial Public Class ManadForm
             Exit Sub
         End If
 
-        If MesFimTextBox.Text > 12 Then
+        If Not IsNumeric(MesFimTextBox.Text) OrElse CDbl(MesFimTextBox.Text) > 12 OrElse CDbl(MesFimTextBox.Text) < 1 Then
             MsgBox("Informe um Mês Final válido!", MsgBoxStyle.Information)
             MesFimTextBox.Focus()
+            Exit Sub
+        End If
+
+        If CDbl(MesIniTextBox.Text) > CDbl(MesFimTextBox.Text) Then
+            MsgBox("Mês inicial maior que final. Informe um Mês Inicial válido!", MsgBoxStyle.Information)
+            MesIniTextBox.Focus()
             Exit Sub
         End If
 
@@ -113,9 +119,21 @@ Partial Public Class ManadForm
             Exit Sub
         End If
 
-        If AnoIniTextBox.Text > Year(Now) Then
+        If Not IsNumeric(AnoIniTextBox.Text) OrElse CDbl(AnoIniTextBox.Text) > Year(Now) Then
             MsgBox("Informe um Ano Inicial válido!", MsgBoxStyle.Information)
             AnoIniTextBox.Focus()
+            Exit Sub
+        End If
+
+        If AnoFimTextBox.Text = "" Then
+            MsgBox("Informe um Ano Final!", MsgBoxStyle.Information)
+            AnoFimTextBox.Focus()
+            Exit Sub
+        End If
+
+        If Not IsNumeric(AnoFimTextBox.Text) OrElse CDbl(AnoFimTextBox.Text) > Year(Now) Then
+            MsgBox("Informe um Ano Final válido!", MsgBoxStyle.Information)
+            AnoFimTextBox.Focus()
             Exit Sub
         End If
 
@@ -140,18 +158,6 @@ Partial Public Class ManadForm
             Exit Sub
         End If
 
-
-        If AnoFimTextBox.Text = "" Then
-            MsgBox("Informe um Ano Final!", MsgBoxStyle.Information)
-            AnoFimTextBox.Focus()
-            Exit Sub
-        End If
-
-        If AnoFimTextBox.Text > Year(Now) Then
-            MsgBox("Informe um Ano Final válido!", MsgBoxStyle.Information)
-            AnoFimTextBox.Focus()
-            Exit Sub
-        End If
 
         'VALIDANDO QUAL O TIPO DE CALCULO - INCLUIR TRABALHADORES OU NAO
 
