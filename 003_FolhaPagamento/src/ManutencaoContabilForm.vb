@@ -72,9 +72,8 @@ Public Class ManutencaoContabilForm
                 MsgBox("Ocorreu um erro ao efetuar a importação dos dados da seção!", MsgBoxStyle.Critical)
             End If
 
-            resultadoSecao = (New SecaoBusiness).ManutencaoContabilizacao(anoDestinoTextBox.Text, mesDestinoTextBox.Text, anoOrigemTextBox.Text, mesOrigemTextBox.Text)
-
-            If resultadoSecao = False Then
+            If (New SecaoBusiness).ManutencaoContabilizacao(anoDestinoTextBox.Text, mesDestinoTextBox.Text, anoOrigemTextBox.Text, mesOrigemTextBox.Text) = False Then
+                resultadoSecao = False
                 MsgBox("Ocorreu um erro ao efetuar a importação dos dados da seção!", MsgBoxStyle.Critical)
             End If
 
