@@ -50,9 +50,9 @@ Partial Public Class ManutencaoEsocialForm
                     Dim calculo_13 As Integer = New ItemBusiness().VerificaCalculo13ItemManutencao(i.CODVENDES, True, 0, Ano, Mes)
                     Dim calculo_recisao As Integer = New ItemBusiness().VerificaCalculoRescisaoItemManutencao(i.CODVENDES, True, 0, Ano, Mes)
 
-                    ' Only the monthly and 13th-salary counts decide the report line. An item with
-                    ' both counts positive is still listed once.
-                    If calculo_mensal > 0 Or calculo_13 > 0 Then
+                    ' The monthly, 13th-salary and rescission counts decide the report line. An item
+                    ' with several counts positive is still listed once.
+                    If calculo_mensal > 0 Or calculo_13 > 0 Or calculo_recisao > 0 Then
                         N = N + 1
                         relatorio = relatorio & "Item: " & i.CODVENDES & ". Cadastrar Natureza e-Social!" & vbCrLf
                     End If
@@ -113,12 +113,11 @@ Partial Public Class ManutencaoEsocialForm
                 Dim calculoMolestia13 As Integer = New ItemBusiness().VerificaCalculoMolestia13Manutencao(Ano, Mes)
                 Dim calculoDescontoSimp As Integer = New ItemBusiness().VerificaCalculoDescontoManutencao(Ano, Mes)
                 Dim calculoDescontoSimp13 As Integer = New ItemBusiness().VerificaCalculoDesconto13Manutencao(Ano, Mes)
-                ' Of the month-wide counts, only autonomo, FGTS and FGTS 13 are tested here. Once
-                ' any of them is nonzero, every item in the list passes this test. The retired,
-                ' illness and simplified-discount counts are not tested, so their blocks below run
-                ' only when some count in this condition is nonzero.
+                ' All month-wide counts are tested here. Once any of them is nonzero, every item
+                ' in the list passes this test.
                 If (calculoMensal10 <> 0) Or (calculoMensal11 <> 0) Or (calculoMensal12 <> 0) Or (calculo1320 <> 0) Or (calculo1321 <> 0) Or (calculo1322 <> 0) _
-                    Or (calculoRescisao30 <> 0) Or (calculoRescisao31 <> 0) Or (calculoFerias <> 0) Or (calculoautonomo <> 0) Or (calculoFGTS <> 0) Or (calculoFGTS_13 <> 0) Then
+                    Or (calculoRescisao30 <> 0) Or (calculoRescisao31 <> 0) Or (calculoFerias <> 0) Or (calculoautonomo <> 0) Or (calculoFGTS <> 0) Or (calculoFGTS_13 <> 0) _
+                    Or (calculoAposentado <> 0) Or (calculoAposentado13 <> 0) Or (calculoMolestia <> 0) Or (calculoMolestia13 <> 0) Or (calculoDescontoSimp <> 0) Or (calculoDescontoSimp13 <> 0) Then
 
                     If item.CODVENDES = 1013 Then
                         Dim irrul As String = "irrul"
@@ -908,6 +907,10 @@ Partial Public Class ManutencaoEsocialForm
             Return True
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "ItemESocial_Alimenta", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Cursor = Cursors.Arrow
+            manutencaoButton.Enabled = True
+            Application.DoEvents()
             Return False
         End Try
 
