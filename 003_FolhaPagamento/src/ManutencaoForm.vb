@@ -91,8 +91,14 @@ Public Class ManutencaoForm
             ' The old FolhaAuxiliar is dropped before the restore is run.
             If BancoExiste > 0 Then
                 wkSucesso = (New Business.ManutencaoBusiness).DeleteBancoManutencao(sqlconn, NomeBanco)
-                ' If the delete fails, Load ends here, skipping the restore and the close.
-                If wkSucesso = False Then Exit Sub
+                ' If the delete fails, the restore is skipped and the form closes.
+                If wkSucesso = False Then
+                    Me.Enabled = True
+                    Me.Cursor = Cursors.Arrow
+                    SplashScreenManager.CloseForm(False, True)
+                    Me.Close()
+                    Exit Sub
+                End If
                 Application.DoEvents()
 
             End If
