@@ -199,6 +199,7 @@ Public Class ManutencaoPelvivoForm
             periodoFinalComboBox.Text = Format(Mes, "00") & "/" & Ano
 
         Catch ex As Exception
+            MsgBox("Erro ao carregar os períodos: " & ex.Message, MsgBoxStyle.Critical, "Folha de Pagamento")
 
         End Try
     End Sub
@@ -272,8 +273,8 @@ Public Class ManutencaoPelvivoForm
         Dim firmaAtual As Firma = (New FirmaBusiness).GetFirma
 
         ' This check runs only when a final employee is entered. The comparison is between the two
-        ' text values.
-        If funcionarioFinalTextBox.Text < funcionarioInicialTextBox.Text And funcionarioFinalTextBox.Text <> "" Then
+        ' numeric values.
+        If Val(funcionarioFinalTextBox.Text) < Val(funcionarioInicialTextBox.Text) And funcionarioFinalTextBox.Text <> "" Then
             MsgBox("Funcionário final deve ser maior que o funcionário inicial", MsgBoxStyle.Information)
             funcionarioFinalTextBox.Focus()
             Exit Sub
@@ -295,8 +296,8 @@ Public Class ManutencaoPelvivoForm
         Dim chapaInicial As String = CLng(Val(funcionarioInicialTextBox.Text)).ToString()
         Dim chapaFinal As String = CLng(Val(funcionarioFinalTextBox.Text)).ToString()
 
-        ' Employee filters are added only when both ends are given or only the initial one is. A
-        ' final employee without an initial one adds no employee filter.
+        ' Employee filters are added when both ends are given or only one of them is. A final
+        ' employee without an initial one filters up to the final employee.
         If funcionarioInicialTextBox.Text <> "" And funcionarioFinalTextBox.Text <> "" Then
             If TipoCalc = "D" Then
                 Sql = Sql & " AND A16.CHAPA >= " & chapaInicial & " AND A16.CHAPA <= " & chapaFinal & ""
@@ -313,6 +314,15 @@ Public Class ManutencaoPelvivoForm
                 Sql = Sql & " AND A20.CHAPA >= " & chapaInicial & ""
             Else
                 Sql = Sql & " AND A12.CHAPA >= " & chapaInicial & ""
+            End If
+
+        ElseIf funcionarioInicialTextBox.Text = "" And funcionarioFinalTextBox.Text <> "" Then
+            If TipoCalc = "D" Then
+                Sql = Sql & " AND A16.CHAPA <= " & chapaFinal & ""
+            ElseIf TipoCalc = "REC" Then
+                Sql = Sql & " AND A20.CHAPA <= " & chapaFinal & ""
+            Else
+                Sql = Sql & " AND A12.CHAPA <= " & chapaFinal & ""
             End If
 
         End If
@@ -499,7 +509,7 @@ Public Class ManutencaoPelvivoForm
 
 
         Catch ex As Exception
-
+            MsgBox("Erro ao executar a manutenção: " & ex.Message, MsgBoxStyle.Critical, "Folha de Pagamento")
         End Try
         Return Nothing
     End Function
