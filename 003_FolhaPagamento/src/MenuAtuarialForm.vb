@@ -17,15 +17,18 @@ Public Class MenuAtuarialForm
         ' menu until it closes.
         Dim IODialog As New AtuarialForm
         Dim result As DialogResult = IODialog.ShowDialog()
+        IODialog.Dispose()
     End Sub
 
     Private Sub TileIAtuarial2020_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs) Handles TileIAtuarial2020.ItemClick
         Dim IODialog As New Atuarial2020Form
         Dim result As DialogResult = IODialog.ShowDialog()
+        IODialog.Dispose()
     End Sub
 
     Private Sub TileIAtuarial2021_ItemClick(sender As Object, e As DevExpress.XtraEditors.TileItemEventArgs) Handles TileIAtuarial2021.ItemClick
         Dim IODialog As New Atuarial2021Form
         Dim result As DialogResult = IODialog.ShowDialog()
+        IODialog.Dispose()
     End Sub
 End Class
