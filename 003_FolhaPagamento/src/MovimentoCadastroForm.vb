@@ -101,6 +101,9 @@ Public Class MovimentoCadastroForm
             If vrMovimento > 0 Then
                 If MsgBox("Movimento Já Cadastrado, Deseja Editar?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     retorno = New Business.MovimentoCadastroBusiness().Update(movimento)
+                    If Not retorno Then
+                        MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
+                    End If
                     descricaoTextBox.Focus()
                     Exit Sub
                 Else
