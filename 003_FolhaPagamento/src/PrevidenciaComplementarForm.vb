@@ -53,6 +53,8 @@ Public Class PrevidenciaComplementarForm
                         If listPrevComplementar.Count > 0 Then
                             arquivoProgressBar.EditValue = 0
                             arquivoProgressBar.Properties.Maximum = listPrevComplementar.Count
+                            gerarButton.Enabled = False
+                            retornoButton.Enabled = False
 
                             ' Only the properties copied below reach ServidoresLinha. Others it
                             ' writes, such as CodigoMovimento, Banco or DataDemissao, keep
@@ -163,11 +165,13 @@ Public Class PrevidenciaComplementarForm
                                 novoItem = New Business.PrevidenciaComplementar
 
                                 ' DoEvents lets the progress bar repaint during the copy. It also
-                                ' runs pending clicks, so these handlers can be re-entered
-                                ' mid-loop.
+                                ' runs pending clicks, so both buttons stay disabled during the
+                                ' loop.
                                 Application.DoEvents()
                                 arquivoProgressBar.EditValue += 1
                             Next
+                            gerarButton.Enabled = True
+                            retornoButton.Enabled = True
                         End If
 
 
@@ -231,8 +235,8 @@ Public Class PrevidenciaComplementarForm
                 Dim linhas As List(Of String) = Me.ServidoresLinha(listPC)
 
 
-                ' Write errors are swallowed here, so GeraTodos still returns True. Only a failure
-                ' while building the name or creating the file returns False.
+                ' A write error returns False, as does a failure while building the name or
+                ' creating the file.
                 Try
 
                     If File.Exists(caminhoRealNovo) Then
@@ -253,7 +257,7 @@ Public Class PrevidenciaComplementarForm
                         End Using
                     End If
                 Catch ex As Exception
-
+                    Return False
                 End Try
 
 
@@ -302,7 +306,7 @@ Public Class PrevidenciaComplementarForm
                         End Using
                     End If
                 Catch ex As Exception
-
+                    Return False
                 End Try
 
 
@@ -344,6 +348,8 @@ Public Class PrevidenciaComplementarForm
 
                 arquivoProgressBar.EditValue = 0
                 arquivoProgressBar.Properties.Maximum = listPrevComplementar.Count
+                gerarButton.Enabled = False
+                retornoButton.Enabled = False
 
                 For Each item As Business.PrevidenciaComplementar In listPrevComplementar
                     Dim novoItem As New Business.PrevidenciaComplementar
@@ -373,6 +379,8 @@ Public Class PrevidenciaComplementarForm
                     Application.DoEvents()
                     arquivoProgressBar.EditValue += 1
                 Next
+                gerarButton.Enabled = True
+                retornoButton.Enabled = True
 
                 Dim retorno = GeraRetorno()
                 If retorno Then
@@ -471,7 +479,7 @@ Public Class PrevidenciaComplementarForm
 
                     linha &= Campo(item.Email, 40, False, " ")
 
-                    linha &= Campo(item.NumeroRG.Replace(".", "").Replace("-", "").Replace("/", ""), 20, False, " ")
+                    linha &= Campo(If(item.NumeroRG, "").Replace(".", "").Replace("-", "").Replace("/", ""), 20, False, " ")
 
                     linha &= Campo(item.OrgaoExpRG, 20, False, " ")
 
