@@ -563,9 +563,9 @@ Partial Public Class RPPSForm
                         _PessoasRPPS.Codigo = item.Codigo
                         _PessoasRPPS.Nome = item.Nome
                         ' Unlike the Pendente branch, Sexo and EstadoCivil here come from the
-                        ' check record temp, not from item.
-                        _PessoasRPPS.Sexo = temp.Sexo
-                        _PessoasRPPS.EstadoCivil = temp.EstadoCivil
+                        ' check record temp (Nothing when there is no record), not from item.
+                        _PessoasRPPS.Sexo = If(temp Is Nothing, Nothing, temp.Sexo)
+                        _PessoasRPPS.EstadoCivil = If(temp Is Nothing, Nothing, temp.EstadoCivil)
                         _PessoasRPPS.Cor = item.Cor
                         _PessoasRPPS.Escolaridade = item.Escolaridade
                         _PessoasRPPS.Formacao = item.Formacao
@@ -781,8 +781,8 @@ Partial Public Class RPPSForm
                         _PessoasRPPS.Segurado = "pessoa"
                         _PessoasRPPS.Codigo = item.Codigo
                         _PessoasRPPS.Nome = item.Nome
-                        _PessoasRPPS.Sexo = temp.Sexo
-                        _PessoasRPPS.EstadoCivil = temp.EstadoCivil
+                        _PessoasRPPS.Sexo = If(temp Is Nothing, Nothing, temp.Sexo)
+                        _PessoasRPPS.EstadoCivil = If(temp Is Nothing, Nothing, temp.EstadoCivil)
                         _PessoasRPPS.Cor = item.Cor
                         _PessoasRPPS.Escolaridade = item.Escolaridade
                         _PessoasRPPS.Deficiente = item.Deficiente
@@ -1506,7 +1506,7 @@ Partial Public Class RPPSForm
                     If item.CNPJEntidade Is Nothing Or item.CPF Is Nothing Or Not item.DataNascimento Is Nothing = False Or item.MatriculaBeneficio = 0 Or Not item.InicioBeneficio Is Nothing = False Then
                         _BeneficioRPPS1.Beneficio = "beneficio"
                         _BeneficioRPPS1.CNPJEntidade = item.CNPJEntidade
-                        If item.CPF.Length < 11 Then
+                        If item.CPF IsNot Nothing AndAlso item.CPF.Length < 11 Then
                             _BeneficioRPPS1.CPF = item.CPF.PadLeft(11, "0")
                         Else
                             _BeneficioRPPS1.CPF = item.CPF
@@ -1514,15 +1514,15 @@ Partial Public Class RPPSForm
                         ' Invalid sick-leave rows use the current culture's short date pattern,
                         ' while Pendente rows use the "yyyy/MM/dd" format below, so the two kinds
                         ' of row can show the same date differently.
-                        _BeneficioRPPS1.DataNascimento = item.DataNascimento.Value.ToShortDateString
+                        _BeneficioRPPS1.DataNascimento = If(item.DataNascimento Is Nothing, Nothing, item.DataNascimento.Value.ToShortDateString)
                         ' Sick-leave rows always get TipoBeneficio 1 and pension rows 6;
                         ' retirement rows keep the type returned by the query.
                         _BeneficioRPPS1.TipoBeneficio = 1
                         _BeneficioRPPS1.MatriculaBeneficio = item.MatriculaBeneficio
-                        _BeneficioRPPS1.InicioBeneficio = item.InicioBeneficio.Value.ToShortDateString
+                        _BeneficioRPPS1.InicioBeneficio = If(item.InicioBeneficio Is Nothing, Nothing, item.InicioBeneficio.Value.ToShortDateString)
                         ' Payment start is always taken from InicioBeneficio; there is no separate
                         ' payment date.
-                        _BeneficioRPPS1.InicioPagamento = item.InicioBeneficio.Value.ToShortDateString
+                        _BeneficioRPPS1.InicioPagamento = If(item.InicioBeneficio Is Nothing, Nothing, item.InicioBeneficio.Value.ToShortDateString)
                         ' FimBeneficio stays Nothing for a benefit with no end date.
                         If Not item.FimBeneficio Is Nothing Then _BeneficioRPPS1.FimBeneficio = item.FimBeneficio.Value.ToShortDateString : Else: _BeneficioRPPS1.FimBeneficio = Nothing
                         _BeneficioRPPS1.DiasBeneficio = item.DiasBeneficio
@@ -1591,7 +1591,7 @@ Partial Public Class RPPSForm
                     If item.CNPJEntidade Is Nothing Or item.CPF Is Nothing Or Not item.DataNascimento Is Nothing = False Or item.MatriculaBeneficio = 0 Or Not item.InicioBeneficio Is Nothing = False Then
                         _BeneficioRPPS1.Beneficio = "beneficio"
                         _BeneficioRPPS1.CNPJEntidade = item.CNPJEntidade
-                        If item.CPF.Length < 11 Then
+                        If item.CPF IsNot Nothing AndAlso item.CPF.Length < 11 Then
                             _BeneficioRPPS1.CPF = item.CPF.PadLeft(11, "0")
                         Else
                             _BeneficioRPPS1.CPF = item.CPF
@@ -1664,7 +1664,7 @@ Partial Public Class RPPSForm
                     If item.CNPJEntidade Is Nothing Or item.CPF Is Nothing Or Not item.DataNascimentoPencionista Is Nothing = False Or item.MatriculaBeneficio = 0 Or Not item.InicioBeneficio Is Nothing = False Then
                         _BeneficioRPPS1.Beneficio = "beneficio"
                         _BeneficioRPPS1.CNPJEntidade = item.CNPJEntidade
-                        If item.CPF.Length < 11 Then
+                        If item.CPF IsNot Nothing AndAlso item.CPF.Length < 11 Then
                             _BeneficioRPPS1.CPF = item.CPF.PadLeft(11, "0")
                         Else
                             _BeneficioRPPS1.CPF = item.CPF
@@ -2097,7 +2097,7 @@ Partial Public Class RPPSForm
                                 _ContribuicaoRPPS1.ValorPatronal = FormatDecimal(temp.ValorPatronal13, 2)
                                 _ContribuicaoRPPS1.TaxaAdministrativa = FormatDecimal(temp.TaxaAdministrativa13, 2)
                                 _ContribuicaoRPPS1.ContribuicaoAdicional = FormatDecimal(temp.ContribuicaoAdicional13, 2)
-                                _ContribuicaoRPPS1.BaseFuncional = FormatDecimal(temp.BasePatronal13, 2)
+                                _ContribuicaoRPPS1.BaseFuncional = FormatDecimal(temp.BaseFuncional13, 2)
                                 _ContribuicaoRPPS1.ValorFuncional = FormatDecimal(temp.ValorFuncional13, 2)
                                 _ContribuicaoRPPS1.Status = 2
                                 _ContribuicaoRPPS1.StatusDescricao = Status.Pendente.ToString
