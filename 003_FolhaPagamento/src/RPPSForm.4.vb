@@ -117,14 +117,14 @@ Partial Public Class RPPSForm
         ' method with no file.
         Dim nomeArquivo As String = "Orgao-" & MonthName([Shared].Mes, False) & [Shared].Ano & "-" & Today.ToString("ddMMyyyy") & ".txt"
         Dim pathString As String = Destino & "\" & nomeArquivo
+        ' Lines are built first; if building fails, it throws before any file is created.
+        Dim linha = OrgaoLinha(DadosOrgao)
+
         ' Creating and closing first truncates any file of the same name. The append writer below
         ' therefore starts empty, and a second run on the same day replaces the content rather
         ' than doubling it.
         Dim fs As FileStream = File.Create(pathString)
         fs.Close()
-
-        ' If line building fails, it returns Nothing, which leaves the freshly created file empty.
-        Dim linha = OrgaoLinha(DadosOrgao)
 
         Try
           If System.IO.File.Exists(pathString) Then
@@ -148,7 +148,7 @@ Partial Public Class RPPSForm
       End If
 
     Catch ex As Exception
-
+      MsgBox(ex.Message)
     End Try
   End Function
 
@@ -197,7 +197,7 @@ Partial Public Class RPPSForm
           texto = texto & "|"
 
           ' Celular is the only field here allowed to be null. A null reference in any other field
-          ' throws, and the catch returns Nothing for the whole batch.
+          ' throws, and the catch rethrows it for the whole batch.
           If String.IsNullOrEmpty(it.Celular) Then
             texto = texto & "".ToString
           Else
@@ -219,9 +219,9 @@ Partial Public Class RPPSForm
 
     Catch ex As Exception
 
-      ' The message goes to the DevExpress wait form description instead of being rethrown.
+      ' The message goes to the DevExpress wait form description and is then rethrown.
       DevExpress.XtraSplashScreen.SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
-      Return Nothing
+      Throw
 
     End Try
 
@@ -247,10 +247,10 @@ Partial Public Class RPPSForm
 
         Dim nomeArquivo As String = "Secoes-" & MonthName([Shared].Mes, False) & [Shared].Ano & "-" & Today.ToString("ddMMyyyy") & ".txt"
         Dim pathString As String = Destino & "\" & nomeArquivo
+        Dim linha = SecoesLinha(DadosSecoes)
+
         Dim fs As FileStream = File.Create(pathString)
         fs.Close()
-
-        Dim linha = SecoesLinha(DadosSecoes)
 
         Try
           If System.IO.File.Exists(pathString) Then
@@ -272,7 +272,7 @@ Partial Public Class RPPSForm
       End If
 
     Catch ex As Exception
-
+      MsgBox(ex.Message)
     End Try
   End Function
 
@@ -315,7 +315,7 @@ Partial Public Class RPPSForm
     Catch ex As Exception
 
       DevExpress.XtraSplashScreen.SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
-      Return Nothing
+      Throw
 
     End Try
 
@@ -341,10 +341,10 @@ Partial Public Class RPPSForm
 
         Dim nomeArquivo As String = "Beneficios-" & MonthName([Shared].Mes, False) & [Shared].Ano & "-" & Today.ToString("ddMMyyyy") & ".txt"
         Dim pathString As String = Destino & "\" & nomeArquivo
+        Dim linha = BeneficioLinha(DadosBeneficios)
+
         Dim fs As FileStream = File.Create(pathString)
         fs.Close()
-
-        Dim linha = BeneficioLinha(DadosBeneficios)
 
         Try
           If System.IO.File.Exists(pathString) Then
@@ -366,7 +366,7 @@ Partial Public Class RPPSForm
       End If
 
     Catch ex As Exception
-
+      MsgBox(ex.Message)
     End Try
   End Function
 
@@ -563,7 +563,7 @@ Partial Public Class RPPSForm
     Catch ex As Exception
 
       DevExpress.XtraSplashScreen.SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
-      Return Nothing
+      Throw
 
     End Try
 
@@ -590,10 +590,10 @@ Partial Public Class RPPSForm
 
         Dim nomeArquivo As String = "Cargos-" & MonthName([Shared].Mes, False) & [Shared].Ano & "-" & Today.ToString("ddMMyyyy") & ".txt"
         Dim pathString As String = Destino & "\" & nomeArquivo
+        Dim linha = CargosLinha(DadosCargos)
+
         Dim fs As FileStream = File.Create(pathString)
         fs.Close()
-
-        Dim linha = CargosLinha(DadosCargos)
 
         Try
           If System.IO.File.Exists(pathString) Then
@@ -615,13 +615,13 @@ Partial Public Class RPPSForm
       End If
 
     Catch ex As Exception
-
+      MsgBox(ex.Message)
     End Try
   End Function
 
   ''' <summary>
   ''' Eleven pipe-terminated fields per line. Fields without a null check throw on a null reference,
-  ''' and the whole batch then returns Nothing.
+  ''' and the exception is then rethrown for the whole batch.
   ''' </summary>
   Public Function CargosLinha(ByVal dt As List(Of CargosRPPS))
 
@@ -697,7 +697,7 @@ Partial Public Class RPPSForm
     Catch ex As Exception
 
       DevExpress.XtraSplashScreen.SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
-      Return Nothing
+      Throw
 
     End Try
 
@@ -724,10 +724,10 @@ Partial Public Class RPPSForm
 
         Dim nomeArquivo As String = "AtoNormativo-" & MonthName([Shared].Mes, False) & [Shared].Ano & "-" & Today.ToString("ddMMyyyy") & ".txt"
         Dim pathString As String = Destino & "\" & nomeArquivo
+        Dim linha = AtoNormativoLinha(DadosAtoNormativo)
+
         Dim fs As FileStream = File.Create(pathString)
         fs.Close()
-
-        Dim linha = AtoNormativoLinha(DadosAtoNormativo)
 
         Try
           If System.IO.File.Exists(pathString) Then
@@ -749,7 +749,7 @@ Partial Public Class RPPSForm
       End If
 
     Catch ex As Exception
-
+      MsgBox(ex.Message)
     End Try
   End Function
 
@@ -819,7 +819,7 @@ Partial Public Class RPPSForm
     Catch ex As Exception
 
       DevExpress.XtraSplashScreen.SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
-      Return Nothing
+      Throw
 
     End Try
 
