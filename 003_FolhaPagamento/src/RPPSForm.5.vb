@@ -157,9 +157,9 @@ Partial Public Class RPPSForm
         End Try
     End Function
     ''' <summary>
-    ''' Returns an ArrayList of strings with 14 fields each, every field followed by "|". Unlike
-    ''' VinculoFuncionalLinha, an exception here returns the lines built before the failing record
-    ''' rather than Nothing. A Nothing list gives an empty result.
+    ''' Returns an ArrayList of strings with 14 fields each, every field followed by "|". As in
+    ''' VinculoFuncionalLinha, an exception while building a record discards the lines built so far
+    ''' and returns Nothing. A Nothing list gives an empty result.
     ''' </summary>
     Public Function MovimentacaoFuncionalLinha(dt As List(Of Business.HistoricoFuncionalRPPS)) As Object
         Dim resposta = New ArrayList
@@ -241,6 +241,7 @@ Partial Public Class RPPSForm
 
         Catch ex As Exception
             SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
+            If dt IsNot Nothing Then Return Nothing
         End Try
 
         Return resposta
