@@ -67,8 +67,8 @@ Partial Public Class RPPSForm
                 ' False and the later blocks are never written, though earlier blocks stay in the
                 ' file.
                 Dim vOrgao = Me.OrgaoLinha(orgaoRPPSListToFile)
-                ' The inner Try discards write errors, so a failed block is skipped, the next
-                ' blocks still append, and GeraTodos still returns True.
+                ' A write error in the inner Try ends GeraTodos with False, and the later blocks
+                ' are not written.
                 Try
 
                     If File.Exists(nomeCompletoArquivo) Then
@@ -87,7 +87,7 @@ Partial Public Class RPPSForm
                         End Using
                     End If
                 Catch ex As Exception
-                    Dim cc = ex
+                    Return False
                 End Try
             End If
             'END ORGAO
@@ -112,7 +112,7 @@ Partial Public Class RPPSForm
                         End Using
                     End If
                 Catch ex As Exception
-                    Dim cc = ex
+                    Return False
                 End Try
             End If
             'END ATO NORMATIVO
@@ -136,7 +136,7 @@ Partial Public Class RPPSForm
                         End Using
                     End If
                 Catch ex As Exception
-                    Dim cc = ex
+                    Return False
                 End Try
             End If
             'END SECAO
@@ -161,7 +161,7 @@ Partial Public Class RPPSForm
                         End Using
                     End If
                 Catch ex As Exception
-                    Dim cc = ex
+                    Return False
                 End Try
             End If
             'END CARGO
@@ -186,7 +186,7 @@ Partial Public Class RPPSForm
                         End Using
                     End If
                 Catch ex As Exception
-                    Dim cc = ex
+                    Return False
                 End Try
             End If
             'END PESSOA RPPS
@@ -210,7 +210,7 @@ Partial Public Class RPPSForm
                         End Using
                     End If
                 Catch ex As Exception
-                    Dim cc = ex
+                    Return False
                 End Try
             End If
             'END Vinculo funcional
@@ -235,7 +235,7 @@ Partial Public Class RPPSForm
                         End Using
                     End If
                 Catch ex As Exception
-                    Dim cc = ex
+                    Return False
                 End Try
             End If
             'END DEPENDENTE RPPS
@@ -259,7 +259,7 @@ Partial Public Class RPPSForm
                         End Using
                     End If
                 Catch ex As Exception
-                    Dim cc = ex
+                    Return False
                 End Try
             End If
             'END BENEFICIO
@@ -283,7 +283,7 @@ Partial Public Class RPPSForm
                         End Using
                     End If
                 Catch ex As Exception
-                    Dim cc = ex
+                    Return False
                 End Try
             End If
             'END CONTRIBUIÇÕES
@@ -307,7 +307,7 @@ Partial Public Class RPPSForm
                         End Using
                     End If
                 Catch ex As Exception
-                    Dim cc = ex
+                    Return False
                 End Try
             End If
             'END COMPOSIÇÃO CONTRIBUIÇÕES
@@ -332,7 +332,7 @@ Partial Public Class RPPSForm
                         End Using
                     End If
                 Catch ex As Exception
-                    Dim cc = ex
+                    Return False
                 End Try
             End If
             'END DEDUÇÃO TEMPO CONTRIB ANTERIOR
@@ -392,15 +392,16 @@ Partial Public Class RPPSForm
                         End Using
                     End If
                 Catch ex As Exception
-                    ' Write errors are discarded here, so the caller cannot tell a partial file
+                    ' Write errors end the export with False, so the caller can tell a partial file
                     ' from a complete one.
-                    Dim cc = ex
+                    Return False
                 End Try
             End If
 
+            Return True
         Catch ex As Exception
-            ' Any exception is discarded, including a failure to create the folder or the file.
-            Dim cc = ex
+            ' Any exception ends the export with False, including a failure to create the folder or the file.
+            Return False
         End Try
     End Function
 
