@@ -331,8 +331,8 @@ Partial Public Class RPPSForm
 
     ''' <summary>
     ''' Builds the dependents file in the folder typed in destinoTextBox and creates the folder if
-    ''' needed. DependentesRPPSList must be loaded first. Any exception ends the export without a
-    ''' message, and the function returns Nothing in every case.
+    ''' needed. DependentesRPPSList must be loaded first. An exception outside the write loop ends the
+    ''' export with a message box, and the function returns Nothing in every case.
     ''' </summary>
     Public Function GeraDependentes()
         Try
@@ -379,7 +379,7 @@ Partial Public Class RPPSForm
             End If
 
         Catch ex As Exception
-
+            MsgBox("Ocorreu um erro ao gerar o arquivo de dependentes:" + vbNewLine + ex.Message)
         End Try
     End Function
 
@@ -431,7 +431,7 @@ Partial Public Class RPPSForm
 
     ''' <summary>
     ''' Same flow as GeraDependentes. ContribuicoesRPPSList must be loaded first, and an empty
-    ''' destinoTextBox makes CreateDirectory throw, which ends the export silently.
+    ''' destinoTextBox makes CreateDirectory throw, which ends the export with a message box.
     ''' </summary>
     Public Function GeraContribuicoes()
         Try
@@ -471,7 +471,7 @@ Partial Public Class RPPSForm
             End If
 
         Catch ex As Exception
-
+            MsgBox("Ocorreu um erro ao gerar o arquivo de contribuições:" + vbNewLine + ex.Message)
         End Try
     End Function
 
