@@ -20,7 +20,7 @@ Partial Public Class RPPSForm
             ' Cria a chave secreta para o HMACSHA1
             Dim key As Byte() = ue.GetBytes("CHAVE_HMAC_AQUI")
 
-            Dim Arq1 As System.IO.Stream = New System.IO.FileStream(filePath, System.IO.FileMode.Open, _
+            Using Arq1 As System.IO.Stream = New System.IO.FileStream(filePath, System.IO.FileMode.Open, _
                                                                     System.IO.FileAccess.Read)
             ' True selects the managed SHA-1 implementation for the HMAC.
             Dim HMACSHA1 As New System.Security.Cryptography.HMACSHA1(key, True)
@@ -29,6 +29,7 @@ Partial Public Class RPPSForm
 
             Arq1.Close()
             Return hashbytes
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
             Return Nothing
@@ -47,9 +48,10 @@ Partial Public Class RPPSForm
             Dim response As Net.FtpWebResponse = ex.Response
             ' Server reply 550 is reported as False. Servers also send it when the folder already
             ' exists.
-            If (response.StatusCode = Net.FtpStatusCode.ActionNotTakenFileUnavailable) Then
+            If (response IsNot Nothing AndAlso response.StatusCode = Net.FtpStatusCode.ActionNotTakenFileUnavailable) Then
                 Return False
             End If
+            Return False
         End Try
         Return True
 
