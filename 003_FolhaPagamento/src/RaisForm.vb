@@ -30,7 +30,7 @@ Public Class RaisForm
 
             ' The picker shows only the year, so the day and month are filler. The year comes from
             ' Business.Shared.Ano, not from the loaded record.
-            ano = Now.Day & "/" & Now.Month & "/" & Business.Shared.Ano
+            ano = Math.Min(Now.Day, Date.DaysInMonth(CInt(Business.Shared.Ano), Now.Month)) & "/" & Now.Month & "/" & Business.Shared.Ano
             Me.anoTextBox.Value = ano
             Me.codigoMunicipioTextBox.Text = rais.CodigoMunicipio
             Me.codigoResponsavelTextBox.Text = rais.RESPONSA
