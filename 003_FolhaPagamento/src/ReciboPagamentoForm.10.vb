@@ -117,8 +117,7 @@ Partial Public Class ReciboPagamentoForm
                     ElseIf alfabeticaRadioButton.Checked = True Then
                         filtro = filtro & " AND A7.SECAO >= " & ValorFiltroNumerico(secaoInicialTextBox.Text) & " AND A7.SECAO <= " & ValorFiltroNumerico(secaoFinalTextBox.Text) & " ORDER BY A7.SECAO, A9.NOME, A7.OLRSECAO "
                     End If
-                End If
-                If funcionarioInicialTextBox.Text <> "" And funcionarioFinalTextBox.Text <> "" Then
+                ElseIf funcionarioInicialTextBox.Text <> "" And funcionarioFinalTextBox.Text <> "" Then
                     filtro = filtro & " AND A12.CHAPA >= " & ValorFiltroNumerico(funcionarioInicialTextBox.Text) & " AND A12.CHAPA <= " & ValorFiltroNumerico(funcionarioFinalTextBox.Text) & " ORDER BY A7.SECAO, A7.OLRSECAO "
                 End If
                 If secaoInicialTextBox.Text = "" And funcionarioInicialTextBox.Text = "" Then
@@ -505,8 +504,8 @@ Partial Public Class ReciboPagamentoForm
                                 ss11 = ValorTotalLiquido
                                 vao = InStr(ValorTotalLiquido, ",")
                                 If ValorTotalLiquido = 0 Then
-                                    m.Print("0,00")
                                     m.CurrentX = m.ScaleWidth - (18)
+                                    m.Print("0,00")
                                 Else
                                     If vao = 0 Then
                                         m.CurrentX = m.ScaleWidth - (14 + Len(ValorTotalLiquido) + 3)
@@ -843,8 +842,8 @@ Partial Public Class ReciboPagamentoForm
                                 ss11 = ValorTotalLiquido
                                 vao = InStr(ValorTotalLiquido, ",")
                                 If ValorTotalLiquido = 0 Then
-                                    m.Print("0,00")
                                     m.CurrentX = m.ScaleWidth - (18)
+                                    m.Print("0,00")
                                 Else
                                     If vao = 0 Then
                                         m.CurrentX = m.ScaleWidth - (14 + Len(ValorTotalLiquido) + 3)
@@ -936,6 +935,7 @@ Partial Public Class ReciboPagamentoForm
             Next
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
 
