@@ -15,9 +15,11 @@ Partial Public Class ReciboPagamentoForm
     Inherits System.Windows.Forms.Form
 
     Function Matricial_Verde()
-        ' Any exception inside ends the run in the Catch below without a message. Sheets already
+        ' Any exception inside ends the run in the Catch below, which shows the error and ends the
+        ' open sheet. Sheets already
         ' ended stay printed. Causes include range text that is not numeric, a missing lookup row
         ' and hours without a comma.
+        Dim impressoraAtual As Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.Printer = Nothing
         Try
 
             ' This is cleared first so that a selection from an earlier run does not restrict this
@@ -143,7 +145,7 @@ Partial Public Class ReciboPagamentoForm
 
                     End If
 
-                    If funcionarioInicialTextBox.Text <> "" And funcionarioFinalTextBox.Text <> "" Then
+                    If funcionarioInicialTextBox.Text <> "" And funcionarioFinalTextBox.Text <> "" And Not (secaoInicialTextBox.Text <> "" And secaoFinalTextBox.Text <> "") Then
                         strOrdem = strOrdem & " AND A12.CHAPA >= " & CLng(funcionarioInicialTextBox.Text) & " AND A12.CHAPA <= " & CLng(funcionarioFinalTextBox.Text) & " ORDER BY A7.SECAO "
 
                     End If
@@ -175,7 +177,7 @@ Partial Public Class ReciboPagamentoForm
 
                     End If
 
-                    If funcionarioInicialTextBox.Text <> "" And funcionarioFinalTextBox.Text <> "" Then
+                    If funcionarioInicialTextBox.Text <> "" And funcionarioFinalTextBox.Text <> "" And Not (secaoInicialTextBox.Text <> "" And secaoFinalTextBox.Text <> "") Then
                         strOrdem = strOrdem & " AND A12.CHAPA >= " & CLng(funcionarioInicialTextBox.Text) & " AND A12.CHAPA <= " & CLng(funcionarioFinalTextBox.Text) & " ORDER BY A7.SECAO, A7.Departamento "
                     End If
                     'FIM
@@ -216,6 +218,7 @@ Partial Public Class ReciboPagamentoForm
                 If Printer.DeviceName = impressoraComboBox.Text Then
 
                     Dim impressora As Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.Printer = Printer
+                    impressoraAtual = impressora
 
                     If reciboList.Count > 0 Then
                         ' ScaleMode 4 is the VB6 character scale. CurrentX counts 120-twip
@@ -268,6 +271,7 @@ Partial Public Class ReciboPagamentoForm
                                 ' slip.
                                 Dim consultahollerith = New ReciboPagamentoBusiness().VerificaHolerithWeb(holerite.Codigo)
                                 If consultahollerith Is Nothing Then
+                                    bbb = ""
                                     GoTo Continua_Matricial
                                 End If
                                 teste = CStr(holerite.Codigo)
@@ -361,6 +365,7 @@ Partial Public Class ReciboPagamentoForm
                                         ' with this message, and employees after this one are not
                                         ' printed.
                                         MsgBox("Verifique o departamento cadastrado para o funcionário " & holerite.Codigo & "")
+                                        impressora.EndDoc()
                                         Exit Function
                                     End If
                                 End If
@@ -526,13 +531,13 @@ Partial Public Class ReciboPagamentoForm
                                 busca_base_prev = New ReciboPagamentoBusiness().BUSCA_PREV(holerite.Codigo, Ano, Mes)
 
                                 If busca_base_prev IsNot Nothing Then
-                                    If Not IsDate(busca_base_prev.DTFGTS) Or Not IsDate(busca_base_prev.BASEFGTS) Then
+                                    If Not IsDate(busca_base_prev.DTFGTS) Or Not IsNumeric(busca_base_prev.BASEFGTS) Then
                                         base_fgts_prolabore = 0
                                         valor_fgts = 0
                                     Else
                                         ' The fund value is 8% of the fund base, so 2500,00 gives
-                                        ' 200,00. It is only computed when both fields pass
-                                        ' IsDate; otherwise both print 0,00. The social-security
+                                        ' 200,00. It is only computed when the date passes IsDate
+                                        ' and the base is numeric; otherwise both print 0,00. The social-security
                                         ' base comes from the same row either way. When no row is
                                         ' found, all three stay 0.
                                         valor_fgts = (busca_base_prev.BASEFGTS * 8) / 100
@@ -646,12 +651,12 @@ Partial Public Class ReciboPagamentoForm
                                 Else
                                     pula_fl = InStr(CStr(total_proventos), ",")
                                     If pula_fl = 0 Then
-                                        impressora.CurrentX = impressora.ScaleWidth - (30 + Len(total_proventos) + 3)
+                                        impressora.CurrentX = impressora.ScaleWidth - (30 + Len(CStr(total_proventos)) + 3)
                                     Else
-                                        Dim CorrPosi1 As Integer = Len(total_proventos)
+                                        Dim CorrPosi1 As Integer = Len(CStr(total_proventos))
                                         Dim CorrPosi2 As Object = CorrPosi1 - pula_fl
                                         If CorrPosi2 <> 1 Then CorrPosi2 = 0
-                                        impressora.CurrentX = impressora.ScaleWidth - (30 + CorrPosi2 + Len(total_proventos))
+                                        impressora.CurrentX = impressora.ScaleWidth - (30 + CorrPosi2 + Len(CStr(total_proventos)))
                                     End If
                                     impressora.Print(Utils.FormatDecimal(CStr(total_proventos), 2))
                                 End If
@@ -688,7 +693,7 @@ Partial Public Class ReciboPagamentoForm
                                 impressora.FontBold = True
                                 impressora.CurrentY = 26.9
 
-                                If total_liquido > 0 Then
+                                If total_liquido <> 0 Then
                                     valor_texto = total_liquido
                                 End If
 
@@ -698,7 +703,7 @@ Partial Public Class ReciboPagamentoForm
                                     impressora.CurrentX = impressora.ScaleWidth - 22
                                 Else
                                     If pula_fl = 0 Then
-                                        impressora.CurrentX = impressora.ScaleWidth - (18 + Len(total_liquido) + 3)
+                                        impressora.CurrentX = impressora.ScaleWidth - (18 + Len(valor_texto) + 3)
                                     Else
                                         Dim CorrPosi1 As Integer = Len(valor_texto)
                                         Dim CorrPosi2 As Object = CorrPosi1 - pula_fl
@@ -854,6 +859,7 @@ Partial Public Class ReciboPagamentoForm
                                         depart = "Dep." & holerite.Departamento & "-" & Mid(depart_Desc, 1, 20)
                                     Else
                                         MsgBox("Verifique o departamento cadastrado para o funcionário " & holerite.Codigo & "")
+                                        impressora.EndDoc()
                                         Exit Function
                                     End If
                                 End If
@@ -983,7 +989,7 @@ Partial Public Class ReciboPagamentoForm
                                 busca_base_prev = New ReciboPagamentoBusiness().BUSCA_PREV(holerite.Codigo, Ano, Mes)
 
                                 If busca_base_prev IsNot Nothing Then
-                                    If Not IsDate(busca_base_prev.DTFGTS) Or Not IsDate(busca_base_prev.BASEFGTS) Then
+                                    If Not IsDate(busca_base_prev.DTFGTS) Or Not IsNumeric(busca_base_prev.BASEFGTS) Then
                                         base_fgts_prolabore = 0
                                         valor_fgts = 0
                                     Else
@@ -1079,12 +1085,12 @@ Partial Public Class ReciboPagamentoForm
                                 Else
                                     pula_fl = InStr(CStr(total_proventos), ",")
                                     If pula_fl = 0 Then
-                                        impressora.CurrentX = impressora.ScaleWidth - (30 + Len(total_proventos) + 3)
+                                        impressora.CurrentX = impressora.ScaleWidth - (30 + Len(CStr(total_proventos)) + 3)
                                     Else
-                                        Dim CorrPosi1 As Integer = Len(total_proventos)
+                                        Dim CorrPosi1 As Integer = Len(CStr(total_proventos))
                                         Dim CorrPosi2 As Object = CorrPosi1 - pula_fl
                                         If CorrPosi2 <> 1 Then CorrPosi2 = 0
-                                        impressora.CurrentX = impressora.ScaleWidth - (30 + CorrPosi2 + Len(total_proventos))
+                                        impressora.CurrentX = impressora.ScaleWidth - (30 + CorrPosi2 + Len(CStr(total_proventos)))
                                     End If
                                     impressora.Print(Utils.FormatDecimal(CStr(total_proventos), 2))
                                 End If
@@ -1125,7 +1131,7 @@ Partial Public Class ReciboPagamentoForm
                                 impressora.FontBold = True
                                 impressora.CurrentY = 59.9
 
-                                If total_liquido > 0 Then
+                                If total_liquido <> 0 Then
                                     valor_texto = total_liquido
                                 End If
 
@@ -1135,7 +1141,7 @@ Partial Public Class ReciboPagamentoForm
                                     impressora.CurrentX = impressora.ScaleWidth - 22
                                 Else
                                     If pula_fl = 0 Then
-                                        impressora.CurrentX = impressora.ScaleWidth - (18 + Len(total_liquido) + 3)
+                                        impressora.CurrentX = impressora.ScaleWidth - (18 + Len(valor_texto) + 3)
                                     Else
                                         Dim CorrPosi1 As Integer = Len(valor_texto)
                                         Dim CorrPosi2 As Object = CorrPosi1 - pula_fl
@@ -1221,7 +1227,8 @@ Continua_Matricial:
                 End If
             Next
         Catch ex As Exception
-
+            If impressoraAtual IsNot Nothing Then impressoraAtual.EndDoc()
+            MsgBox("Erro ao imprimir os recibos: " & ex.Message)
         End Try
     End Function
 
