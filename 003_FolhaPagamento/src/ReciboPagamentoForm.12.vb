@@ -133,7 +133,7 @@ Partial Public Class ReciboPagamentoForm
                     End If
                 End If
 
-                If funcionarioInicialTextBox.Text <> "" And funcionarioFinalTextBox.Text <> "" Then
+                If funcionarioInicialTextBox.Text <> "" And funcionarioFinalTextBox.Text <> "" And Not (secaoInicialTextBox.Text <> "" And secaoFinalTextBox.Text <> "") Then
                     Order = Order & " AND A20.CHAPA >= " & NumeroSql(funcionarioInicialTextBox.Text) & " AND A20.CHAPA <= " & NumeroSql(funcionarioFinalTextBox.Text) & " ORDER BY A7.SECAO "
                 End If
 
@@ -489,10 +489,10 @@ prox_item:
 
                                     If Not tra Is Nothing Then
 
-                                        ' If either IsDate test fails, the FGTS base and deposit
+                                        ' If the IsDate or IsNumeric test fails, the FGTS base and deposit
                                         ' both print as zero; the INSS base is taken either way.
                                         ' When BUSCA_PREV returns Nothing, all three stay at zero.
-                                        If Not IsDate(tra.DTFGTS) Or Not IsDate(tra.BASEFGTS) Then
+                                        If Not IsDate(tra.DTFGTS) Or Not IsNumeric(tra.BASEFGTS) Then
                                             Base_FGTS_P_Imprimir = 0
                                             FGTS_do_Mes_P_Imprimir = 0
                                         Else
@@ -619,7 +619,7 @@ final_itens:
                                     X = descontos
                                     Virgula = InStr(descontos, ",")
                                     If descontos = 0 Then
-
+                                        impressoraVB6.Print("0,00")
                                     Else
                                         If Virgula = 0 Then
                                             impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (18 + Len(X) + 3)
@@ -971,7 +971,7 @@ prox_item_2:
 
                                 If Not tra Is Nothing Then
 
-                                    If Not IsDate(tra.DTFGTS) Or Not IsDate(tra.BASEFGTS) Then
+                                    If Not IsDate(tra.DTFGTS) Or Not IsNumeric(tra.BASEFGTS) Then
                                         Base_FGTS_P_Imprimir = 0
                                         FGTS_do_Mes_P_Imprimir = 0
                                     Else
@@ -1209,6 +1209,7 @@ Proximo_Registro:
             Next
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Function
 End Class
