@@ -13,8 +13,9 @@ Partial Public Class ReciboPagamentoForm
     ''' Mes, two per Letter sheet, on the printer named in impressoraComboBox.
     ''' </summary>
     Function Matricial_Verde_13()
-        ' Any exception, from a query or a value conversion, lands in the empty Catch. Printing
-        ' stops with no message and the final EndDoc is not reached.
+        ' Any exception, from a query or a value conversion, lands in the Catch. Printing
+        ' stops, the message is shown and the sheet being composed is ended.
+        Dim impressoraAtual As Printer = Nothing
         Try
             reciboList.Clear()
 
@@ -105,7 +106,7 @@ Partial Public Class ReciboPagamentoForm
                         parte_where += " AND A7.SECAO >= " & Format(Val(secaoInicialTextBox.Text), "0") & " AND A7.SECAO <= " & Format(Val(secaoFinalTextBox.Text), "0") & " ORDER BY A7.SECAO, A9.NOME "
                     End If
                 End If
-                If funcionarioInicialTextBox.Text <> "" And funcionarioFinalTextBox.Text <> "" Then
+                If funcionarioInicialTextBox.Text <> "" And funcionarioFinalTextBox.Text <> "" And Not (secaoInicialTextBox.Text <> "" And secaoFinalTextBox.Text <> "") Then
                     parte_where += " AND A16.CHAPA >= " & Format(Val(funcionarioInicialTextBox.Text), "0") & " AND A16.CHAPA <= " & Format(Val(funcionarioFinalTextBox.Text), "0") & " ORDER BY A7.SECAO "
                 End If
                 If secaoInicialTextBox.Text = "" And funcionarioInicialTextBox.Text = "" Then
@@ -123,6 +124,7 @@ Partial Public Class ReciboPagamentoForm
             ' match, or an empty list, nothing is printed and no message appears.
             For Each p As Printer In Printers
                 If p.DeviceName = impressoraComboBox.Text Then
+                    impressoraAtual = p
 
                     If reciboList.Count > 0 Then
                         ' ScaleMode 4 is the VB6 character scale: CurrentX counts columns of 120
@@ -449,7 +451,7 @@ Partial Public Class ReciboPagamentoForm
 
                                     If prev IsNot Nothing Then
 
-                                        If IsDate(prev.DTFGTS) = False Or IsDate(prev.BASEFGTS) = False Then
+                                        If IsDate(prev.DTFGTS) = False Or IsNumeric(prev.BASEFGTS) = False Then
                                             Base_FGTS = 0
                                             Valor_FGTS = 0
                                         Else
@@ -542,15 +544,15 @@ Partial Public Class ReciboPagamentoForm
                                         ' decimal separator, as in pt-BR.
                                         Posicao = InStr(Total_Vencimentos, ",")
                                         If Posicao = 0 Then
-                                            p.CurrentX = (p.ScaleWidth - (30 + Len(Total_Vencimentos) + 3))
+                                            p.CurrentX = (p.ScaleWidth - (30 + Len(CStr(Total_Vencimentos)) + 3))
                                         Else
-                                            Dim TotalC = Len(Total_Vencimentos)
+                                            Dim TotalC = Len(CStr(Total_Vencimentos))
                                             Dim Acresc As Object
                                             Acresc = TotalC - Posicao
                                             If Acresc <> 1 Then
                                                 Acresc = 0
                                             End If
-                                            p.CurrentX = (p.ScaleWidth - (30 + Acresc + Len(Total_Vencimentos)))
+                                            p.CurrentX = (p.ScaleWidth - (30 + Acresc + Len(CStr(Total_Vencimentos))))
                                         End If
                                         p.Print(FormatDecimal(Total_Vencimentos, 2))
                                     End If
@@ -600,7 +602,7 @@ Partial Public Class ReciboPagamentoForm
                                         p.CurrentX = p.ScaleWidth - 22
                                     Else
                                         If Posicao = 0 Then
-                                            p.CurrentX = p.ScaleWidth - (18 + Len(Resultado_Liquido) + 3)
+                                            p.CurrentX = p.ScaleWidth - (18 + Len(CStr(Resultado_Liquido)) + 3)
                                         Else
                                             Dim TotalC = Len(total)
                                             Dim Acresc As Object
@@ -896,7 +898,7 @@ Partial Public Class ReciboPagamentoForm
 
                                     If prev IsNot Nothing Then
 
-                                        If IsDate(prev.DTFGTS) = False Or IsDate(prev.BASEFGTS) = False Then
+                                        If IsDate(prev.DTFGTS) = False Or IsNumeric(prev.BASEFGTS) = False Then
                                             Base_FGTS = 0
                                             Valor_FGTS = 0
                                         Else
@@ -971,15 +973,15 @@ Partial Public Class ReciboPagamentoForm
                                     Else
                                         Posicao = InStr(Total_Vencimentos, ",")
                                         If Posicao = 0 Then
-                                            p.CurrentX = p.ScaleWidth - (35 + Len(Total_Vencimentos) + 3)
+                                            p.CurrentX = p.ScaleWidth - (35 + Len(CStr(Total_Vencimentos)) + 3)
                                         Else
-                                            Dim TotalC = Len(Total_Vencimentos)
+                                            Dim TotalC = Len(CStr(Total_Vencimentos))
                                             Dim Acresc As Object
                                             Acresc = TotalC - Posicao
                                             If Acresc <> 1 Then
                                                 Acresc = 0
                                             End If
-                                            p.CurrentX = p.ScaleWidth - (35 + Acresc + Len(Total_Vencimentos))
+                                            p.CurrentX = p.ScaleWidth - (35 + Acresc + Len(CStr(Total_Vencimentos)))
                                         End If
                                         p.Print(FormatDecimal(Total_Vencimentos, 2))
                                     End If
@@ -1032,7 +1034,7 @@ Partial Public Class ReciboPagamentoForm
                                         p.CurrentX = p.ScaleWidth - 22
                                     Else
                                         If Posicao = 0 Then
-                                            p.CurrentX = p.ScaleWidth - (18 + Len(Resultado_Liquido) + 3)
+                                            p.CurrentX = p.ScaleWidth - (18 + Len(CStr(Resultado_Liquido)) + 3)
                                         Else
                                             Dim TotalC = Len(total)
                                             Dim Acresc As Object
@@ -1128,7 +1130,11 @@ fechar:
                 End If
             Next
 
-        Catch
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            If impressoraAtual IsNot Nothing Then
+                impressoraAtual.EndDoc()
+            End If
         End Try
 sair:
     End Function
