@@ -175,7 +175,7 @@ Partial Public Class ReciboPagamentoForm
                         Exit Sub
 
 
-                    ElseIf CDate(periodoInicialComboBox.Text) > CDate(periodoFinalComboBox.Text) Then
+                    ElseIf periodoInicialComboBox.Text <> "" AndAlso CDate(periodoInicialComboBox.Text) > CDate(periodoFinalComboBox.Text) Then
 
                         ' CDate parses the period texts with the current culture. This line is
                         ' reached only after the two one-sided cases above, so the two boxes are
@@ -400,6 +400,13 @@ Partial Public Class ReciboPagamentoForm
                                     If TipoRecibo = "1" Or TipoRecibo = "2" Or TipoRecibo = "5" Or TipoRecibo = "6" Then
                                         Dim Result As Integer = New Business.FirmaBusiness().VerificaBrasao()
                                         If Result = 0 Then
+                                            ' Habilita a tela
+                                            Me.Enabled = True
+                                            Me.Cursor = Cursors.Arrow
+                                            Application.DoEvents()
+                                            DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False, True)
+                                            Me.Enabled = True
+
                                             MsgBox("Para impressão deste recibo é necessário que tenha um brasão no cadastro da firma!", MsgBoxStyle.Information)
 
                                             imprimirButton.Enabled = True
@@ -566,10 +573,9 @@ Partial Public Class ReciboPagamentoForm
                                                 End If
 
                                                 If alfabeticaRadioButton.Checked = True And secaoRadioButton.Checked = True Then
-                                                    Relatorio1.RegData("Hole3D", relatorioListTotal)
+                                                    Relatorio1.RegData("Hole3D", relatorioListTotal.OrderBy(Function(x) x.SECAO).ThenBy(Function(x) x.NOME).ToList)
                                                 ElseIf numericaRadioButton.Checked = True And secaoRadioButton.Checked = True Then
-                                                    reciboListTotal = reciboListTotal.OrderBy(Function(x) x.SECAO).ThenBy(Function(x) x.Codigo).ToList
-                                                    Relatorio1.RegData("Hole3D", relatorioListTotal)
+                                                    Relatorio1.RegData("Hole3D", relatorioListTotal.OrderBy(Function(x) x.SECAO).ThenBy(Function(x) x.Codigo).ToList)
                                                 End If
 
                                             ElseIf TipoRecibo = "1" Or TipoRecibo = "" Or IsNothing(TipoRecibo) Then ' Holerith Chapa
@@ -1046,10 +1052,9 @@ Partial Public Class ReciboPagamentoForm
                                                 End If
 
                                                 If alfabeticaRadioButton.Checked = True And secaoRadioButton.Checked = True Then
-                                                    Relatorio1.RegData("Hole3D", relatorioListTotal)
+                                                    Relatorio1.RegData("Hole3D", relatorioListTotal.OrderBy(Function(x) x.SECAO).ThenBy(Function(x) x.NOME).ToList)
                                                 ElseIf numericaRadioButton.Checked = True And secaoRadioButton.Checked = True Then
-                                                    reciboListTotal = reciboListTotal.OrderBy(Function(x) x.SECAO).ThenBy(Function(x) x.Codigo).ToList
-                                                    Relatorio1.RegData("Hole3D", relatorioListTotal)
+                                                    Relatorio1.RegData("Hole3D", relatorioListTotal.OrderBy(Function(x) x.SECAO).ThenBy(Function(x) x.Codigo).ToList)
                                                 End If
                                             ElseIf TipoRecibo = "1" Or TipoRecibo = "" Or IsNothing(TipoRecibo) Then ' Holerith Chapa
 
