@@ -42,13 +42,14 @@ Partial Public Class ReciboPagamentoForm
                 If Not ValorNumerico(secaoInicialTextBox.Text) OrElse Not ValorNumerico(secaoFinalTextBox.Text) Then
                     Exit Sub
                 End If
-                filtro = " AND A7.SECAO >= " & secaoInicialTextBox.Text & " AND A7.SECAO <= " & secaoFinalTextBox.Text & ""
+                filtro &= " AND A7.SECAO >= " & secaoInicialTextBox.Text & " AND A7.SECAO <= " & secaoFinalTextBox.Text & ""
             End If
 
-            ' Nothing on a Decimal is zero. Both totals are declared once per run, so they
-            ' accumulate across every line of every employee returned.
+            ' Nothing on a Decimal is zero. Both totals are reset whenever the employee code
+            ' changes, so they accumulate across the lines of one employee.
             Dim TotDesconto As Decimal = Nothing
             Dim TotVencimento As Decimal = Nothing
+            Dim codigoAnterior As String = Nothing
 
             If TipoCalc = "M" Then
 
@@ -60,6 +61,12 @@ Partial Public Class ReciboPagamentoForm
 
                     'encontrei funcionarios! Crio o primeiro objeto reciboPagamento
                     For Each item In reciboPagamentoList
+
+                        If CStr(item.Codigo) <> codigoAnterior Then
+                            TotDesconto = 0
+                            TotVencimento = 0
+                            codigoAnterior = CStr(item.Codigo)
+                        End If
 
                         ' reciboPagamento must already hold an instance before the first pass.
                         ' Later passes fill the instance created at the end of the previous
@@ -123,9 +130,11 @@ Partial Public Class ReciboPagamentoForm
                         ' still added to the list.
                         If item.Item <> 0 Then
                             If item.Item < 10 Then
-                                reciboPagamento.Item = CInt("00" & item.Item)
+                                reciboPagamento.Item = "00" & item.Item
                             ElseIf item.Item < 100 Then
-                                reciboPagamento.Item = CInt("0" & item.Item)
+                                reciboPagamento.Item = "0" & item.Item
+                            Else
+                                reciboPagamento.Item = CStr(item.Item)
                             End If
                             reciboPagamento.DescricaoItem = item.Item & " - " & item.DescricaoItem & ""
 
@@ -145,11 +154,11 @@ Partial Public Class ReciboPagamentoForm
 
                         End If
 
-                        ' Written on every line, so the words reflect the totals accumulated up to
-                        ' and including this line, taken as deductions minus earnings. Example:
+                        ' Written on every line, so the words reflect the employee's totals up to
+                        ' and including this line, taken as earnings minus deductions. Example:
                         ' after an earning of 1000,00 and a deduction of 100,00, the value passed
-                        ' is 100,00 - 1000,00.
-                        reciboPagamento.ValorExtenso = NumeroToExtenso(TotDesconto - TotVencimento)
+                        ' is 1000,00 - 100,00.
+                        reciboPagamento.ValorExtenso = NumeroToExtenso(TotVencimento - TotDesconto)
 
                         reciboList.Add(reciboPagamento)
                         ' A fresh instance after Add keeps each list entry a separate object, and
@@ -222,6 +231,8 @@ Partial Public Class ReciboPagamentoForm
                                 reciboPagamento.Item = CInt("00" & item.Item)
                             ElseIf item.Item < 100 Then
                                 reciboPagamento.Item = CInt("0" & item.Item)
+                            Else
+                                reciboPagamento.Item = item.Item
                             End If
                             reciboPagamento.DescricaoItem = item.Item & " - " & item.DescricaoItem & ""
 
@@ -307,6 +318,8 @@ Partial Public Class ReciboPagamentoForm
                                 reciboPagamento.Item = CInt("00" & item.Item)
                             ElseIf item.Item < 100 Then
                                 reciboPagamento.Item = CInt("0" & item.Item)
+                            Else
+                                reciboPagamento.Item = item.Item
                             End If
                             reciboPagamento.DescricaoItem = item.Item & " - " & item.DescricaoItem & ""
 
@@ -333,7 +346,7 @@ Partial Public Class ReciboPagamentoForm
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
