@@ -82,7 +82,7 @@ Partial Public Class ReciboPagamentoForm
             If Not periodoInicialComboBox.Text = "" And Not periodoFinalComboBox.Text = "" Then
                 ' The period text is expected as MM/YYYY. Characters from position 4 give the
                 ' year and the first two give the month. Non-numeric text makes CLng throw,
-                ' which the Catch below absorbs, so the method returns with whatever was
+                ' which the Catch below reports, and the method returns with whatever was
                 ' built.
                 Dim ANO1 As String = CStr(CLng(Mid(periodoInicialComboBox.Text, 4, 7)))
                 Dim ANO2 As String = CStr(CLng(Mid(periodoFinalComboBox.Text, 4, 7)))
@@ -155,9 +155,9 @@ Partial Public Class ReciboPagamentoForm
                                 If MSG = "" Then
                                     If Not IsNothing(objL.DataNascimento) Then
                                         ' Characters 4 and 5 of DataNascimento are compared
-                                        ' with the form's Mes, not objL.Mes. This assumes a
+                                        ' with the slip's objL.Mes. This assumes a
                                         ' dd/mm/yyyy string.
-                                        If Mid(objL.DataNascimento, 4, 2) = Mes Then
+                                        If Mid(objL.DataNascimento, 4, 2) = objL.Mes Then
                                             MSG = "Feliz Aniversário!"
                                         End If
                                     End If
@@ -321,12 +321,12 @@ Partial Public Class ReciboPagamentoForm
                                             reciboPagamento.Horas = Nothing
 
                                         Else
-                                            ' Horas is text with a decimal comma and must
-                                            ' contain a comma here. If the fraction part parses
+                                            ' Horas is text with a decimal comma. Without a
+                                            ' comma the fraction counts as zero. If the fraction part parses
                                             ' to zero, only the integer part is shown: "8,0000"
                                             ' shows as "8", while "8,5000" stays as is.
                                             Dim posic = Split(CType(Obj3.Horas, String), ",")
-                                            Dim POSICAO = CType(CType(posic(1), Integer), String)
+                                            Dim POSICAO = If(posic.Length > 1, CType(CType(posic(1), Integer), String), "0")
                                             If Obj3.Item < 500 Then
 
                                                 If Not POSICAO = "0" Then
@@ -481,7 +481,7 @@ Proximo:
             Next
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 ' Reached from the invalid-section check. The function returns no value.
 Sair:
