@@ -15,8 +15,7 @@ Partial Public Class ReciboPagamentoForm
     Dim secoesNaoSelecionadosList, funcionariosNaoSelecionadosList, fucaoNaoSelecionadosList As Object
 
     ''' <summary>
-    ''' If ContarTodos is Nothing, the query throws, the exception is swallowed and the list stays
-    ''' Nothing.
+    ''' If ContarTodos is Nothing, the query throws and the exception goes on to the caller.
     ''' </summary>
     Public Sub SelecaoSecoes()
         Try
@@ -46,7 +45,7 @@ Partial Public Class ReciboPagamentoForm
             End If
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
@@ -75,7 +74,7 @@ Partial Public Class ReciboPagamentoForm
             End If
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
@@ -103,7 +102,7 @@ Partial Public Class ReciboPagamentoForm
             End If
 
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
