@@ -112,8 +112,8 @@ Partial Public Class ReciboPagamentoForm
                                 If msg = "" Then
                                     If Not IsNothing(recibo.DataNascimento) Then
                                         ' Characters 4-5 of DataNascimento are compared with the
-                                        ' form's Mes, not with recibo.Mes.
-                                        If Mid(recibo.DataNascimento, 4, 2) = Mes Then
+                                        ' payslip's own month, recibo.Mes.
+                                        If Mid(recibo.DataNascimento, 4, 2) = recibo.Mes Then
                                             msg = "Feliz Aniversário!"
                                         End If
                                     End If
@@ -244,16 +244,15 @@ Partial Public Class ReciboPagamentoForm
                                         reciboPagamento.Horas = referencia.ReferenciaItem
                                     Else
                                         ' Horas is text with a comma as the decimal separator, and
-                                        ' "0,0000" or "0" means nothing is shown. Any other value
-                                        ' must contain a comma, because element 1 of the split is
-                                        ' read.
+                                        ' "0,0000" or "0" means nothing is shown. A value without a
+                                        ' comma counts as having no decimal part.
                                         If itemConsultaCalculo.Horas = "0,0000" Or itemConsultaCalculo.Horas = "0" Then
                                             reciboPagamento.Horas = Nothing
                                         Else
                                             ' A zero decimal part is dropped: "8,0000" shows as
                                             ' "8", while "7,5000" is kept as is.
                                             Dim ParArraySplit() As String = Split(itemConsultaCalculo.Horas, ",")
-                                            Dim pHor As String = CInt(ParArraySplit(1))
+                                            Dim pHor As String = If(ParArraySplit.Length > 1, CInt(ParArraySplit(1)), 0)
                                             If itemConsultaCalculo.Item < 500 Then
                                                 'VENCIMENTOS
                                                 If pHor <> "0" Then
@@ -314,7 +313,7 @@ Partial Public Class ReciboPagamentoForm
                                         reciboPagamento.Horas = Nothing
                                     Else
                                         Dim ParArraySplit() As String = Split(itemConsultaCalculo.Horas, ",")
-                                        Dim pHor As String = CInt(ParArraySplit(1))
+                                        Dim pHor As String = If(ParArraySplit.Length > 1, CInt(ParArraySplit(1)), 0)
                                         If itemConsultaCalculo.Item < 500 Then
                                             'VENCIMENTOS
                                             If pHor <> "0" Then
@@ -342,6 +341,7 @@ Partial Public Class ReciboPagamentoForm
                                     reciboPagamento.VencimentoRecibo = itemConsultaCalculo.Valor
                                     reciboPagamento.DescricaoItemVencimento = "" & itemConsultaCalculo.Item & "     " & itemConsultaCalculo.Descricao & ""
                                 Else
+                                    reciboPagamento.Item = itemConsultaCalculo.Item
                                     reciboPagamento.DescontoRecibo = itemConsultaCalculo.Valor
                                     reciboPagamento.DescricaoItemDesconto = "" & itemConsultaCalculo.Item & "     " & itemConsultaCalculo.Descricao & ""
                                 End If
@@ -364,9 +364,7 @@ Partial Public Class ReciboPagamentoForm
                                     Dim countV As Integer = consultaCalculoList.Where(Function(calculo) calculo.Item < 500).ToList.Count
                                     Dim countD As Integer = consultaCalculoList.Where(Function(calculo) calculo.Item >= 500).ToList.Count
                                     If countD <= countV Then
-                                        ' On a merged row Item is overwritten with the deduction's
-                                        ' item number, replacing the earning's.
-                                        reciboList(construindoLista).Item = reciboPagamento.Item
+                                        ' A merged row keeps the earning's item number.
                                         reciboList(construindoLista).HorasDesconto = reciboPagamento.HorasDesconto
                                         reciboList(construindoLista).DescontoRecibo = reciboPagamento.DescontoRecibo
                                         reciboList(construindoLista).DescricaoItemDesconto = reciboPagamento.DescricaoItemDesconto
@@ -378,7 +376,6 @@ Partial Public Class ReciboPagamentoForm
                                             reciboList.Add(reciboPagamento)
                                             reciboPagamento = New ReciboPagamento
                                         ElseIf construindoLista <= (countV - 1) Then
-                                            reciboList(construindoLista).Item = reciboPagamento.Item
                                             reciboList(construindoLista).HorasDesconto = reciboPagamento.HorasDesconto
                                             reciboList(construindoLista).DescontoRecibo = reciboPagamento.DescontoRecibo
                                             reciboList(construindoLista).DescricaoItemDesconto = reciboPagamento.DescricaoItemDesconto
@@ -401,7 +398,9 @@ Partial Public Class ReciboPagamentoForm
                 reciboList = New List(Of ReciboPagamento)
             Next
         Catch ex As Exception
-
+            reciboList.Clear()
+            reciboListTotal.Clear()
+            MsgBox("Erro ao gerar os recibos: " & ex.Message, vbCritical)
         End Try
     End Function
 
