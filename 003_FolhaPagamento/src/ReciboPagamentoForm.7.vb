@@ -89,9 +89,9 @@ Partial Public Class ReciboPagamentoForm
                                     If IsNothing(funcionarioIte.DataNascimento) = False Then
                                         ' Takes characters 4–5 of the birth date, e.g.
                                         ' "15/03/1980" gives "03", and compares them with the
-                                        ' form's Mes.
+                                        ' slip's month.
                                         Dim Aniversariante As String = Mid(funcionarioIte.DataNascimento, 4, 2)
-                                        If Aniversariante = Mes Then
+                                        If Val(Aniversariante) = Val(funcionarioIte.Mes) Then
                                             mensagem = "Feliz Aniversário!"
                                         End If
                                     End If
@@ -215,7 +215,7 @@ Partial Public Class ReciboPagamentoForm
                                             ' is not 0.
                                             Dim Horas As String() = Split(consultaCalculoIte.Horas, ",")
                                             Dim segundaPartehora As String
-                                            segundaPartehora = CInt(Horas(1))
+                                            segundaPartehora = If(Horas.Length > 1, CInt(Horas(1)).ToString(), "0")
                                             If (consultaCalculoIte.Item < 500) Then
                                                 If segundaPartehora <> "0" Then
                                                     ' When the QtdQuinquenio option is on, earnings from
@@ -267,7 +267,7 @@ Partial Public Class ReciboPagamentoForm
 
                                         Dim Horas As String() = Split(consultaCalculoIte.Horas, ",")
                                         Dim segundaPartehora As String
-                                        segundaPartehora = CInt(Horas(1))
+                                        segundaPartehora = If(Horas.Length > 1, CInt(Horas(1)).ToString(), "0")
 
 
                                         If (consultaCalculoIte.Item < 500) Then
@@ -357,6 +357,7 @@ Partial Public Class ReciboPagamentoForm
                 reciboList = New List(Of ReciboPagamento)
             Next
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Function
 
