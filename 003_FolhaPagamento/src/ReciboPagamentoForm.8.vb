@@ -290,16 +290,14 @@ Partial Public Class ReciboPagamentoForm
                                 ElseIf (Not itemReferenciaItem Is Nothing) AndAlso itemReferenciaItem.ReferenciaItem <> "" Then
                                     reciboPagamento.Horas = itemReferenciaItem.ReferenciaItem
                                 Else
-                                    ' Hours text uses a comma as the decimal mark and must contain
-                                    ' one unless it is exactly "0" or "0,0000". Otherwise the
-                                    ' second part is missing, the index fails, and the whole run
-                                    ' returns Nothing through the outer Catch. Example: "8,5000"
+                                    ' Hours text uses a comma as the decimal mark; text without
+                                    ' one counts as having no decimal part. Example: "8,5000"
                                     ' keeps "8,5000", while "8,0000" prints as "8".
                                     If (calculo.Horas = "0,0000" Or calculo.Horas = "0") Then
                                         reciboPagamento.Horas = "0"
                                     Else
                                         Dim valoresSeparados() As String = Split(calculo.Horas, ",")
-                                        Dim decimalValor As String = CInt(valoresSeparados(1))
+                                        Dim decimalValor As String = If(valoresSeparados.Length > 1, CInt(valoresSeparados(1)), 0)
                                         If decimalValor <> "0" Then
                                             reciboPagamento.Horas = calculo.Horas
                                         Else
@@ -663,8 +661,9 @@ Partial Public Class ReciboPagamentoForm
             Return relatorioListTotal
         Catch ex As Exception
 
-            ' Any exception ends the run with Nothing and shows no message. Callers must check for
-            ' Nothing.
+            ' Any exception ends the run with Nothing after showing its message. Callers must check
+            ' for Nothing.
+            MsgBox("Erro ao gerar: " & ex.Message, MsgBoxStyle.Critical)
             Return Nothing
         End Try
 
