@@ -16,7 +16,7 @@ Partial Public Class ReciboPagamentoForm
     ''' </summary>
     Function GERA_TP3_REC()
 
-        ' Any exception ends the whole run without a message, and the function then returns
+        ' Any exception ends the whole run with a message, and the function then returns
         ' Nothing instead of a list. The rows built up to that point are not returned.
         Try
 
@@ -298,11 +298,11 @@ Partial Public Class ReciboPagamentoForm
                                 If (cst.Horas = "0,0000") Or (cst.Horas = "0") Then
                                     Me.reciboPagamento.Horas = Nothing
                                 Else
-                                    ' Horas must contain a comma, because s(1) is read without
-                                    ' checking. Zero decimals are dropped: "8,0000" prints as "8",
+                                    ' Horas without a comma prints as it is. Zero decimals are
+                                    ' dropped: "8,0000" prints as "8",
                                     ' while "8,5000" prints unchanged.
                                     Dim s() As String = Split(cst.Horas, ",")
-                                    Dim pontodecimal As String = CInt(s(1))
+                                    Dim pontodecimal As String = If(s.Length > 1, CStr(CInt(s(1))), "0")
                                     If cst.Item < 500 Then
                                         If pontodecimal <> "0" Then
                                             Me.reciboPagamento.Horas = cst.Horas
@@ -354,7 +354,7 @@ Partial Public Class ReciboPagamentoForm
                                         Me.reciboPagamento.INSS = Me.reciboPagamento.INSS & cst.Valor
 
                                     Else
-                                        Me.reciboPagamento.INSS = Me.reciboPagamento.INSS & cst.Valor
+                                        Me.reciboPagamento.INSS = Me.reciboPagamento.INSS - cst.Valor
                                     End If
 
                                 End If
@@ -689,8 +689,8 @@ Partial Public Class ReciboPagamentoForm
 
             Return relatorioListTotal
 
-        Catch
-
+        Catch ex As Exception
+            MsgBox("Erro ao gerar: " & ex.Message, MsgBoxStyle.Information)
         End Try
 
     End Function
