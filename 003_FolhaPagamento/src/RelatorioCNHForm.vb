@@ -39,6 +39,7 @@ Public Class RelatorioCNHForm
         Catch
         End Try
 
+        Try
         If dataTextBox.Text <> "" Then
             Dim dtCNH As DateTime = (dataTextBox.Text)
             ' An empty box leaves the filter empty and lists every employee. Otherwise only
@@ -66,11 +67,13 @@ Public Class RelatorioCNHForm
             .RegData("Firma", Firma)
         End With
 
+        Finally
         Me.Enabled = True
         Me.Cursor = Cursors.Arrow
         Application.DoEvents()
         DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
         Me.Enabled = True
+        End Try
 
         IMP_RELCNH.Compile()
         IMP_RELCNH.Show()
