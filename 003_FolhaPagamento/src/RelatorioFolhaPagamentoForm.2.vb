@@ -89,7 +89,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
             Dim TipoCalc As List(Of String) = New List(Of String)
             TipoCalc.Clear()
 
-            ' A Nothing list throws here and is swallowed by the empty Catch, so the combo keeps
+            ' A Nothing list throws here and is reported by the Catch, so the combo keeps
             ' its previous binding.
             For Each Linha In Lista
 
@@ -123,7 +123,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show("Erro ao carregar os tipos de cálculo: " & ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -240,7 +240,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
             periodoFinalComboBox.Text = Format(Mes, "00") & "/" & Ano
 
         Catch ex As Exception
-
+            MessageBox.Show("Erro ao carregar os períodos: " & ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
