@@ -10,8 +10,8 @@ Partial Public Class RelatorioFolhaPagamentoForm
             Dim sb As New Text.StringBuilder
             Dim products = transparencia
             Dim directory = "C:\PisoEnfermagem"
-            ' The folder name plus ".csv" gives a file path, not a folder: "C:\PisoEnfermagem" &
-            ' ".csv" becomes "C:\PisoEnfermagem.csv" in the root of drive C.
+            ' The folder name plus ".csv" gives the file C:\PisoEnfermagem.csv, the path the
+            ' message after the export and the README name.
             Dim csvfile As String = directory & ".csv"
             Dim file As System.IO.StreamWriter
             Dim sNome As String
@@ -50,7 +50,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
             file.Write(sb)
             file.Close()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "CSV", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -187,7 +187,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
                 reciboList = New List(Of RelatorioFolhaPagamento)()
             Next
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Relatório", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Function
