@@ -16,7 +16,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
                 ContarTodos = ContarTodos.Where(Function(x) x.SECAO <> 0 And secoesNaoSelecionadosList.Contains(x.SECAO) = True).ToList
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
     Public Sub SelecaoFuncionarios()
@@ -71,7 +71,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
