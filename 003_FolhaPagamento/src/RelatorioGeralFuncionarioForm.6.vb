@@ -196,11 +196,11 @@ Partial Public Class RelatorioGeralFuncionarioForm
             End If
 
             ' This block runs on every selection of this layout. It leaves codigo, nome,
-            ' vinculoRais and CPF as the enabled orders.
+            ' vinculoRais and CPF as the enabled orders, plus secao when an initial section is given.
             codigoRadioButton.Checked = True
             codigoRadioButton.Enabled = True
             nomeRadioButton.Enabled = True
-            secaoRadioButton.Enabled = False
+            secaoRadioButton.Enabled = (secaoInicialTextBox.Text <> "")
             atividadeRadioButton.Enabled = False
             tipoMovimentoRadioButton.Enabled = False
             dataAdmissaoRadioButton.Enabled = False
