@@ -141,12 +141,14 @@ Public Class RelatorioRegimePrevidenciarioForm
                     Else
                         SB += " AND A7.ATIVID = 2 "
                     End If
+                ElseIf AtivoCheckBox.CheckState = CheckState.Checked Or DemitidoCheckBox.CheckState = CheckState.Checked Then
+                    SB += ") "
                 End If
             End If
 
 
-            ' With neither regime ticked the report covers both, TIPOPREV 1 and 2.
-            If FederalCheckBox.CheckState = CheckState.Unchecked And PropriaCheckBox.CheckState = CheckState.Unchecked Then
+            ' With neither regime ticked, or both, the report covers both, TIPOPREV 1 and 2.
+            If (FederalCheckBox.CheckState = CheckState.Unchecked And PropriaCheckBox.CheckState = CheckState.Unchecked) Or (FederalCheckBox.CheckState = CheckState.Checked And PropriaCheckBox.CheckState = CheckState.Checked) Then
                 SB += " AND (A7.TIPOPREV = " & 1 & " OR A7.TIPOPREV = " & 2 & ")"
             Else
                 ' The INSS box maps to TIPOPREV 1 and the RPPS box to 2.
@@ -243,6 +245,7 @@ Public Class RelatorioRegimePrevidenciarioForm
             System.Windows.Forms.Application.DoEvents()
             DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False, True)
             Me.Enabled = True
+            MsgBox(ex.Message, vbCritical)
         End Try
 
     End Sub
