@@ -28,7 +28,7 @@ Partial Public Class SISCAAForm
 
         ' The date text is parsed with the current culture, so the day/month order of the string
         ' must match it. Only the year (Ano) matters here; day and month are today's.
-        anoTextBox.Value = (CType(Now.Day & "/" & Now.Month & "/" & Ano, Date))
+        anoTextBox.Value = (CType(Math.Min(Now.Day, Date.DaysInMonth(Ano, Now.Month)) & "/" & Now.Month & "/" & Ano, Date))
 
         ' When nothing has been saved yet, Carregar leaves the defaults set above.
         SisCAA = New SISCAABusiness().GetLast()
@@ -42,9 +42,9 @@ Partial Public Class SISCAAForm
 
         Else
             Id = registro.ID
-            ' Only the year comes from the saved record; day and month are today's, e.g. today 5/3
-            ' with Exercicio 2023 gives 5/3/2023.
-            Dim dataSecundaria As String = DateTime.Now.Day & "/" & DateTime.Now.Month & "/" & registro.Exercicio
+            ' Only the year comes from the saved record; day and month are today's (the day capped at
+            ' that month's length in the saved year), e.g. today 5/3 with Exercicio 2023 gives 5/3/2023.
+            Dim dataSecundaria As String = Math.Min(DateTime.Now.Day, DateTime.DaysInMonth(CInt(registro.Exercicio), DateTime.Now.Month)) & "/" & DateTime.Now.Month & "/" & registro.Exercicio
             anoTextBox.Value = CType(dataSecundaria, Date)
             codigoResponsavelTextBox.Text = registro.IDResponsavelInformacoesEletronicaResponsavel
             codigoElaboradorTextBox.Text = registro.IDResponsavelInformacoesEletronicaElaborador
