@@ -272,6 +272,7 @@ Partial Public Class SISCAAForm
                         Dim Lei As Object = New SISCAABusiness().AlimentaLei(IdAtos)
                         dadostempoDeterminado.IdConcurso = IdConcurso.IdConcurso
                         dadostempoDeterminado.Exercicio = Ano
+                        dadostempoDeterminado.Funcao = Func.Funcao
                         dadostempoDeterminado.Descricao = Func.FuncaoDescricao
                         dadostempoDeterminado.Numero = Func.Numero
                         dadostempoDeterminado.Lei = Lei
@@ -744,7 +745,6 @@ Valor_Invalido:
                         Relatorio.RegData("Firma", firma)
                         ' Only Invalido records are passed to the report.
                         Relatorio.RegData("complementacao", complementacaoAposentadoriaPensaoSISCAAList.Where(Function(x) x.Status = Valores.Invalido).ToList)
-                        Relatorio.Design()
                         Relatorio.Compile()
                         Relatorio.Show()
                     End If
