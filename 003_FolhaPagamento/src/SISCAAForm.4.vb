@@ -25,7 +25,7 @@ Partial Public Class SISCAAForm
         Try
             Dim destino As String = caminhoTextBox.Text
             ' CreateDirectory also makes missing parent folders. An empty or invalid path throws
-            ' here, and the outer Catch ends the export with no file and no message.
+            ' here, and the outer Catch ends the export with no file and shows the error message.
             If Not Directory.Exists(destino) Then
                 Directory.CreateDirectory(destino)
             End If
@@ -88,6 +88,7 @@ Partial Public Class SISCAAForm
                 End Try
             End If
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Function
 
@@ -102,12 +103,12 @@ Partial Public Class SISCAAForm
                     Linha += row.Exercicio.ToString.PadLeft(4, "0") 'Preencher com Zeros a Esquerda
                     ' PadRight only fills and never cuts. A number longer than 20 stays whole and
                     ' pushes every later column to the right. The same holds for every PadLeft and
-                    ' PadRight in these builders except the two followed by Substring.
+                    ' PadRight in these builders except those followed by Substring.
                     Linha += row.Numero.ToString.PadRight(20, " ").ToString 'Preencher com Brancos a Direita
                     ' The / in the format is the current culture's date separator, so the date
                     ' fills ten characters only where that separator is one character.
                     Linha += CDate(row.Homologado).ToString("dd/MM/yyyy")
-                    Linha += row.Descricao.ToString.ToString.PadRight(40, " ") 'Preencher com Brancos a Direita
+                    Linha += row.Descricao.ToString.ToString.PadRight(40, " ").Substring(0, 40) 'Preencher com Brancos a Direita
                     Linha += row.Vagas.ToString.PadLeft(5, "0") 'Preencher com Zeros a Esquerda
                     Linha += row.DataInicial.Value.ToString("dd/MM/yyyy")
                     If IsNothing(row.DataProrrogado) Then
@@ -131,9 +132,9 @@ Partial Public Class SISCAAForm
             End If
         Catch ex As Exception
             ' An exception ends the loop at the failing record, for example a null text field on
-            ' ToString. Lines built before it are still returned and written, so the file can hold
-            ' only part of the records.
+            ' ToString. The exception is passed on to the caller, so a partial list is not written.
             SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
+            Throw
         End Try
         Return Resultados
     End Function
@@ -160,6 +161,7 @@ Partial Public Class SISCAAForm
             End If
         Catch ex As Exception
             SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
+            Throw
         End Try
         Return Resultados
     End Function
@@ -216,6 +218,7 @@ Partial Public Class SISCAAForm
                 End Try
             End If
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Function
 
@@ -229,7 +232,7 @@ Partial Public Class SISCAAForm
                     Linha += "1" 'Informação de Processo de Seleção 
 
                     Linha += row.Exercicio.ToString.PadLeft(4, "0") 'Preencher com Zeros a Esquerda
-                    Linha += row.Descricao.ToString.PadRight(40, " ").ToString 'Preencher com Brancos a Direita
+                    Linha += row.Descricao.ToString.PadRight(40, " ").Substring(0, 40) 'Preencher com Brancos a Direita
                     Linha += row.Numero.ToString.PadRight(20, " ").ToString 'Preencher com Brancos a Direita
                     ' Substring after PadRight fixes this field at exactly 30 characters. A longer
                     ' law text is cut instead of shifting the columns after it.
@@ -247,6 +250,7 @@ Partial Public Class SISCAAForm
             End If
         Catch ex As Exception
             SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
+            Throw
         End Try
         Return Resultados
     End Function
@@ -263,9 +267,12 @@ Partial Public Class SISCAAForm
                     Linha += row.Nome.ToString.PadRight(60, " ").ToString  'Preencher com Brancos a Direita
                     Linha += row.PIS.ToString.PadLeft(11, "0") 'Preencher com Zeros a Esquerda
                     Linha += row.DataAdmissao.Value.ToString("dd/MM/yyyy")
-                    ' .Value throws when DataTermino is empty, and the Catch below ends the list
-                    ' at this record.
-                    Linha += row.DataTermino.Value.ToString("dd/MM/yyyy")
+                    ' Ten blanks keep the column width when DataTermino is empty.
+                    If IsNothing(row.DataTermino) Then
+                        Linha += " ".ToString.PadLeft(10, " ")
+                    Else
+                        Linha += row.DataTermino.Value.ToString("dd/MM/yyyy")
+                    End If
 
                     ' With no field overflowing, this line is 2+60+11+10+10 = 93 characters.
                     Resultados.Add(Linha)
@@ -273,6 +280,7 @@ Partial Public Class SISCAAForm
             End If
         Catch ex As Exception
             SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
+            Throw
         End Try
         Return Resultados
     End Function
@@ -330,6 +338,7 @@ Partial Public Class SISCAAForm
                 End Try
             End If
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Function
 
@@ -353,6 +362,7 @@ Partial Public Class SISCAAForm
             End If
         Catch ex As Exception
             SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
+            Throw
         End Try
         Return Resultados
     End Function
@@ -368,9 +378,12 @@ Partial Public Class SISCAAForm
 
                     Linha += row.Nome.ToString.PadRight(60, " ").ToString  'Preencher com Brancos a Direita
                     Linha += row.PIS.ToString.PadLeft(11, "0") 'Preencher com Zeros a Esquerda
-                    ' .Value throws when DataPensao is empty, and the Catch below ends the list at
-                    ' this record.
-                    Linha += row.DataPensao.Value.ToString("dd/MM/yyyy")
+                    ' Ten blanks keep the column width when DataPensao is empty.
+                    If IsNothing(row.DataPensao) Then
+                        Linha += " ".ToString.PadLeft(10, " ")
+                    Else
+                        Linha += row.DataPensao.Value.ToString("dd/MM/yyyy")
+                    End If
                     Linha += row.NumeroProcesso.ToString.PadRight(30, " ") 'Preencher com Brancos a Direita
 
                     ' With no field overflowing, this line is 2+60+11+10+30 = 113 characters.
@@ -379,6 +392,7 @@ Partial Public Class SISCAAForm
             End If
         Catch ex As Exception
             SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
+            Throw
         End Try
         Return Resultados
     End Function
@@ -436,6 +450,7 @@ Partial Public Class SISCAAForm
                 End Try
             End If
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Function
 
@@ -459,6 +474,7 @@ Partial Public Class SISCAAForm
             End If
         Catch ex As Exception
             SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
+            Throw
         End Try
         Return Resultados
     End Function
@@ -474,9 +490,12 @@ Partial Public Class SISCAAForm
 
                     Linha += row.Nome.ToString.PadRight(60, " ").ToString  'Preencher com Brancos a Direita
                     Linha += row.PIS.ToString.PadLeft(11, "0") 'Preencher com Zeros a Esquerda
-                    ' .Value throws when DataDemissao is empty, and the Catch below ends the list
-                    ' at this record.
-                    Linha += row.DataDemissao.Value.ToString("dd/MM/yyyy")
+                    ' Ten blanks keep the column width when DataDemissao is empty.
+                    If IsNothing(row.DataDemissao) Then
+                        Linha += " ".ToString.PadLeft(10, " ")
+                    Else
+                        Linha += row.DataDemissao.Value.ToString("dd/MM/yyyy")
+                    End If
                     ' Substring after PadRight fixes this field at exactly 60 characters, cutting
                     ' a longer rule text.
                     Linha += row.RegraAposentadoriaSisCAA.ToString.PadRight(60, " ").Substring(0, 60) 'Preencher com Brancos a Direita
@@ -489,6 +508,7 @@ Partial Public Class SISCAAForm
             End If
         Catch ex As Exception
             SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
+            Throw
         End Try
         Return Resultados
     End Function
