@@ -60,7 +60,8 @@ Partial Public Class SelecaoForm
                                                    Select x.Codigo).ToList
                 End If
             Catch ex As Exception
-                ' Errors here return Nothing with no message shown.
+                ' Errors here show a message and return Nothing.
+                MsgBox("Erro ao gravar seleção da Firma!", MsgBoxStyle.Critical, "Insert")
                 Return Nothing
             End Try
         End If
