@@ -375,9 +375,8 @@ Partial Public Class SelecaoForm
             End If
 
             If gbtela = "FrmRecalcular" Then
+                gravarCheckBox.Enabled = True
             End If
-
-            gravarCheckBox.Enabled = True
 
         Catch ex As Exception
 
@@ -503,6 +502,7 @@ Partial Public Class SelecaoForm
                 itemGridControl.DataSource = itemList
 
             Else
+                ' The saved items are the unticked ones (GravaItem writes those), so they load unticked.
                 For Each item As Item In itemList
                     If selecaoItemList.Contains(item.Codigo) Then
                         item.Selecionado = False
