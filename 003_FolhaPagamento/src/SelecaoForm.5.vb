@@ -74,6 +74,7 @@ Partial Public Class SelecaoForm
             End If
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -106,6 +107,7 @@ Partial Public Class SelecaoForm
             End If
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -137,6 +139,7 @@ Partial Public Class SelecaoForm
             End If
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -169,6 +172,7 @@ Partial Public Class SelecaoForm
                 funcaoGridControl.DataSource = funcaoList
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -199,6 +203,7 @@ Partial Public Class SelecaoForm
                 firmaGridControl.DataSource = firmaList
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -231,6 +236,7 @@ Partial Public Class SelecaoForm
             End If
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -507,23 +513,26 @@ Partial Public Class SelecaoForm
     Public Sub MarcarVinculo()
 
 
-        ' There is no alimentou check here. Every state change rewrites the whole vinculo list,
-        ' whatever alimentou holds.
-        If marcarCheckBox.Checked = True Then
-            For Each vinc As Vinculo In vinculoList
-                vinc.Selecionado = True
-            Next
-
+        ' While alimentou is 1 the vinculo flags stay as loaded, as on the other tabs.
+        If alimentou = 1 Then
             marcarCheckBox.Text = "Desmarcar Todos"
         Else
-            For Each vinc As Vinculo In vinculoList
-                vinc.Selecionado = False
-            Next
+            If marcarCheckBox.Checked = True Then
+                For Each vinc As Vinculo In vinculoList
+                    vinc.Selecionado = True
+                Next
 
-            marcarCheckBox.Text = "Marcar Todos"
+                marcarCheckBox.Text = "Desmarcar Todos"
+            Else
+                For Each vinc As Vinculo In vinculoList
+                    vinc.Selecionado = False
+                Next
+
+                marcarCheckBox.Text = "Marcar Todos"
+            End If
+
+            vinculoGridControl.RefreshDataSource()
         End If
-
-        vinculoGridControl.RefreshDataSource()
 
 
     End Sub
