@@ -376,9 +376,7 @@ Public Class SiopeRelatoriosForm
                     End If
 
                     report.Load("C:\SyveLio\Folha_Net\relatorios\relatorio_Siop.mrt")
-                    If codigoRadioButton.Checked = True Then
-                        report.RegData("Funcionario", ContarTodos.ToList())
-                    End If
+                    report.RegData("Funcionario", ContarTodos.ToList())
 
                     ' The template must contain a text component named "descricaoMesText". The
                     ' header names the birthday month or is blanked.
@@ -407,9 +405,7 @@ Public Class SiopeRelatoriosForm
                     End If
 
                     report.Load("C:\SyveLio\Folha_Net\relatorios\relatorio_SiopTrib.mrt")
-                    If codigoRadioButton.Checked = True Then
-                        report.RegData("Funcionario", ContarTodos.ToList())
-                    End If
+                    report.RegData("Funcionario", ContarTodos.ToList())
                     Dim MostraAniversariante As Stimulsoft.Report.Components.StiText = CType(report.GetComponentByName("descricaoMesText"), Stimulsoft.Report.Components.StiText)
 
                     If Not mesAniversarianteComboBox.Text = "" Then
@@ -445,7 +441,10 @@ Public Class SiopeRelatoriosForm
 
             report.Show()
         Catch ex As Exception
-
+            Me.Enabled = True
+            Me.Cursor = Cursors.Arrow
+            DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False, True)
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
