@@ -847,7 +847,7 @@ Partial Class SituacaoFeriasForm
         '
         Me.mensagemAniversarioTextBox.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.mensagemAniversarioTextBox.Location = New System.Drawing.Point(103, 23)
-        Me.mensagemAniversarioTextBox.MaxLength = 8
+        Me.mensagemAniversarioTextBox.MaxLength = 32767
         Me.mensagemAniversarioTextBox.Name = "mensagemAniversarioTextBox"
         Me.mensagemAniversarioTextBox.Size = New System.Drawing.Size(385, 21)
         Me.mensagemAniversarioTextBox.TabIndex = 36
