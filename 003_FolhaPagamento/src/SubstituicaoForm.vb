@@ -115,6 +115,16 @@ Public Class SubstituicaoForm
             cargoSubstituirDescricaoTextBox.Focus()
             Exit Sub
         End If
+        If Not IsDate(dataInicialTextBox.Text) Then
+            MsgBox("Campo Data Inicial inválido!", MsgBoxStyle.Information)
+            dataInicialTextBox.Focus()
+            Exit Sub
+        End If
+        If Not IsDate(dataFinalTextBox.Text) Then
+            MsgBox("Campo Data Final inválido!", MsgBoxStyle.Information)
+            dataFinalTextBox.Focus()
+            Exit Sub
+        End If
         If CDate(dataInicialTextBox.Text) > CDate(dataFinalTextBox.Text) Then
             MsgBox("Data Inícial maior que Final!", MsgBoxStyle.Information)
             dataFinalTextBox.Focus()
