@@ -485,7 +485,7 @@ Public Class TipoAfastamentoForm
                 sender.selectedindex = -1
             Case Keys.Enter
                 FlyoutPanel1.HideBeakForm()
-                TabControl.SelectTab(TabControl.TabCount - 3)
+                TabControl.SelectTab(TabControl.TabCount - 4)
                 raisTextBox.Focus()
         End Select
     End Sub
