@@ -135,7 +135,7 @@ Partial Public Class TrabalhadorAdmissaoForm
                         idAtoComboBox.Focus()
                         Exit Sub
                     Else
-                        If IdConcursoTextBox.Text = "" Then
+                        If IdConcursoTextBox.Text <> "" Or descricaoConcursoTextBox.Text = "" Then
                             If descricaoConcursoTextBox.Text = "" Then
                                 MsgBox("Campo Concurso/Processo Seletivo obrigatório em branco!", MsgBoxStyle.Information)
                                 IdConcursoTextBox.Focus()
