@@ -158,9 +158,9 @@ Partial Public Class TrabalhadorAdmissaoForm
     Private Sub pesquisaConcursoButton_Click(sender As Object, e As EventArgs) Handles pesquisaConcursoButton.Click
         Dim formPesquisaConcurso As New PesquisaConcursoForm
         Dim resultado As DialogResult = formPesquisaConcurso.ShowDialog()
-        ' The ID is copied even when the dialog returns none. In that case the ID box is emptied,
-        ' but year, number and description keep their previous values.
-        Me.IdConcursoTextBox.Text = formPesquisaConcurso.ID
+        ' The ID is copied only when the dialog returns one. Otherwise the ID, year, number and
+        ' description all keep their previous values.
+        If CStr(formPesquisaConcurso.ID) <> "" Then Me.IdConcursoTextBox.Text = formPesquisaConcurso.ID
         formPesquisaConcurso.Dispose()
         If IdConcursoTextBox.Text <> "" Then
             Dim concursoBusiness As New Business.ConcursoBusiness
