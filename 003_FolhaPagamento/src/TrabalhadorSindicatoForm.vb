@@ -35,10 +35,12 @@ Public Class TrabalhadorSindicatoForm
     Private Sub pesquisaSindicatoButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pesquisaSindicatoButton.Click
 
         Dim form As New PesquisaSindicatoForm
-        ' The dialog result is ignored, and form.Codigo is copied even if the search is cancelled.
+        ' form.Codigo is copied only when the search is confirmed.
         Dim result As DialogResult = form.ShowDialog()
 
-        Me.sindicatoTextBox.Text = form.Codigo
+        If result = DialogResult.OK Then
+            Me.sindicatoTextBox.Text = form.Codigo
+        End If
         form.Dispose()
 
     End Sub
@@ -277,13 +279,14 @@ Public Class TrabalhadorSindicatoForm
 
     Private Sub sindicalGridView_RowCellClick(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowCellClickEventArgs) Handles sindicalGridView.RowCellClick
 
-        ' Codigo is replaced with the clicked row's value, and later saves, deletes and grid
-        ' reloads all use whatever Codigo holds.
-        Codigo = Me.sindicalGridView.GetFocusedRowCellValue("Codigo")
+        ' Codigo is replaced with the clicked row's value when it is numeric, and later saves,
+        ' deletes and grid reloads all use whatever Codigo holds.
+        Dim codigoLinha As Object = Me.sindicalGridView.GetFocusedRowCellValue("Codigo")
 
         ' A row whose Codigo is not numeric clears the inputs and disables delete instead of
         ' loading the row.
-        If IsNumeric(Codigo) = True Then
+        If IsNumeric(codigoLinha) = True Then
+            Codigo = codigoLinha
             Me.sindicatoTextBox.Text = Me.sindicalGridView.GetFocusedRowCellValue("IDCADSINDICATO")
             Me.dataFiliacaoTextBox.Text = Me.sindicalGridView.GetFocusedRowCellValue("DATAFILIACAO")
             Me.dataDesfiliacaoTextBox.Text = Me.sindicalGridView.GetFocusedRowCellValue("DATADESFILIACAO")
