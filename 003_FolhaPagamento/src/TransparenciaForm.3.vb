@@ -19,15 +19,20 @@ Partial Public Class TransparenciaForm
         ' For an Integer, Nothing is 0, so a caller-supplied code of 0 counts as "not set".
         If IDTipoCal <> Nothing Then
             Dim count As Integer = tipoCalculoComboBox.Items.Count
+            Dim encontrado As Boolean = False
             For x As Integer = 0 To count - 1
                 tipoCalculoComboBox.SelectedIndex = x
                 ' IDTipoCal is matched against the first two characters of each item's text,
-                ' converted to a number. Each candidate index is selected in turn, so if nothing
-                ' matches, the last item stays selected.
+                ' converted to a number. Each candidate index is selected in turn; if nothing
+                ' matches, the selection is cleared.
                 If IDTipoCal = Mid(tipoCalculoComboBox.Text, 1, 2) Then
+                    encontrado = True
                     Exit For
                 End If
             Next
+            If Not encontrado Then
+                tipoCalculoComboBox.SelectedIndex = -1
+            End If
         Else
             If tipoCalculoComboBox.SelectedIndex = -1 Then
                 tipoCalculoComboBox.Text = ""
@@ -112,7 +117,7 @@ Partial Public Class TransparenciaForm
     End Sub
 
     Private Sub AlimentaTipocalculo(Ano As Integer, Mes As Integer)
-        ' Any failure while loading leaves the combo unbound and is not reported.
+        ' Any failure while loading leaves the combo unbound and is shown to the user.
         Try
             Dim cole As Object
             cole = New RelatorioFolhaPagamentoBusiness().VerificaTipoCalculo(Ano, Mes)
@@ -140,7 +145,7 @@ Partial Public Class TransparenciaForm
                 tipoCalculoComboBox.DataSource = ds.Tables(0).DefaultView
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
