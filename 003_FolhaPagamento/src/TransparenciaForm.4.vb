@@ -272,6 +272,24 @@ Partial Public Class TransparenciaForm
 
                 End If
 
+                If File.Exists("C:\SyveLio\Folha_Net\relatorios\relatorio_FolPagAlfNum.mrt") = False Then
+
+                    Me.Enabled = True
+
+                    Me.Cursor = Cursors.Arrow
+
+                    Application.DoEvents()
+
+                    DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
+
+                    Me.Enabled = True
+
+                    MsgBox("Arquivo do relatório não encontrado. Favor contatar o Suporte!", MsgBoxStyle.Critical)
+
+                    Exit Sub
+
+                End If
+
                 If Me.numericaRadioButton.Checked Then
 
                     ' Both orderings use the same template, and only the sort of the registered
