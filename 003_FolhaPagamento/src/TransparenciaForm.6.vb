@@ -85,9 +85,10 @@ Partial Public Class TransparenciaForm
 
                         End If
 
-                        ' Counts the deduction rows placed so far for this item. It is also the
-                        ' index into reciboList for the next deduction to merge.
-                        Dim contMemoria As Integer = 0
+                        ' The index into reciboList for the next deduction to merge. It starts at
+                        ' this item's first row, so each entry's deductions meet its own earnings.
+                        Dim inicioItem As Integer = reciboList.Count
+                        Dim contMemoria As Integer = inicioItem
 
 
                         For count As Integer = 1 To 2
@@ -211,7 +212,7 @@ Partial Public Class TransparenciaForm
                                         ' A zero fractional part shows only the whole part. For
                                         ' example, "8,0000" shows as 8 and "8,5000" is formatted
                                         ' to two decimals, 8,50 under a comma-decimal culture.
-                                        Str = CStr(CInt(horasSplit(1)))
+                                        Str = If(horasSplit.Length > 1, CStr(CInt(horasSplit(1))), "0")
 
                                         If item6.Item < 500 Then
                                             If Str <> "0" Then
@@ -354,7 +355,7 @@ semFuncao:
                                             reciboList.Add(folhaPagamento)
                                             folhaPagamento = New Transparencia
                                         Else
-                                            If contMemoria <= maxVencimento - 1 Then
+                                            If contMemoria - inicioItem <= maxVencimento - 1 Then
 
                                                 reciboList(contMemoria).Item = reciboList(contMemoria).Item
                                                 reciboList(contMemoria).HorasDesconto = folhaPagamento.HorasDesconto
