@@ -156,6 +156,7 @@ Public Class FeriadoForm
                 Dim negocio As New FeriadoBusiness
                 Dim registro2 As Feriado = negocio.GetLast
 
+                Limpar()
                 Carregar(registro2)
             End If
         End If
