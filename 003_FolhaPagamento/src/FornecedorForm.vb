@@ -200,9 +200,10 @@ Public Class FornecedorForm
     Private Sub cancelarButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cancelarButton.Click
 
         Dim fornecedores As New Fornecedor
-        ' Cancelling a new record falls back to the last supplier. Cancelling an edit reloads the
+        ' Cancelling a new record, or an edit whose panel a failed save cleared, falls back to the
+        ' last supplier. Cancelling any other edit reloads the
         ' stored values for the current code.
-        If operacao = EnumHelper.OperacaoNet.Novo Then
+        If operacao = EnumHelper.OperacaoNet.Novo OrElse codigoTextBox.Text = "" Then
             fornecedores = New FornecedorBusiness().GetLast()
         Else
             fornecedores = New FornecedorBusiness().GetFornecedor((CInt(codigoTextBox.Text)))
