@@ -149,15 +149,31 @@ L0:
             Exit Sub
         End If
 
+        If valorTextBox.Text = "" Then
+            MsgBox("Faixa salarial não encontrada.", MsgBoxStyle.Information)
+            faixaTextBox.Focus()
+            Exit Sub
+        End If
+
         If dataInicialTextBox.Text = "" Then
             MsgBox("Campo Data inicial é obrigatório.", MsgBoxStyle.Information)
             dataInicialTextBox.Focus()
             Exit Sub
         End If
 
+        If Not IsDate(dataInicialTextBox.Text) Then
+            MsgBox("Data Inválida", MsgBoxStyle.Information)
+            dataInicialTextBox.Focus()
+            Exit Sub
+        End If
+
         If dataFinalTextBox.Text <> "" Then
-            ' The order is checked only when both texts parse as dates. Otherwise the save goes
-            ' on.
+            If Not IsDate(dataFinalTextBox.Text) Then
+                MsgBox("Data Inválida", MsgBoxStyle.Information)
+                dataFinalTextBox.Focus()
+                Exit Sub
+            End If
+            ' Both texts parse as dates here, so the order is always checked.
             If IsDate(dataInicialTextBox.Text) AndAlso IsDate(dataFinalTextBox.Text) AndAlso CDate(dataInicialTextBox.Text) > CDate(dataFinalTextBox.Text) Then
                 MsgBox("Data final não pode ser menor do que a data inicial.", MsgBoxStyle.Information)
                 dataFinalTextBox.Focus()
