@@ -175,8 +175,8 @@ Partial Public Class FrmLotacao
             Dim entidade As OrgaoAudesp = New OrgaoAudespBusiness().GetOrgaoAudespEntidade(formPesquisa.codigoMunicipio, formPesquisa.CodigoEntidade)
 
             If Not entidade Is Nothing Then
-                codigoMunicipioTextBox.Text = entidade.CodigoMunicipio
-                descricaoCodMunLotadoTextBox.Text = entidade.Municipio
+                codigoEntidadeTextBox.Text = entidade.CodigoEntidade
+                descricaoCodEntLotadoTextBox.Text = entidade.NomeEntidade
             End If
         End If
         formPesquisa.Dispose()
@@ -188,7 +188,7 @@ Partial Public Class FrmLotacao
             e.Handled = True
         End If
     End Sub
-    Private Sub TxtCedidoMun_TextChanged(sender As Object, e As KeyEventArgs) Handles codigoMunTextBox.TextChanged
+    Private Sub TxtCedidoMun_TextChanged(sender As Object, e As EventArgs) Handles codigoMunTextBox.TextChanged
         ' This mirrors the workplace group: ceded entity input is enabled only while the ceded
         ' municipality code resolves to a name.
         nomeMunicipioTextBox.Text = New OrgaoAudespBusiness().GetSingleMunicipio(codigoMunTextBox.Text)
@@ -244,7 +244,7 @@ Partial Public Class FrmLotacao
             e.Handled = True
         End If
     End Sub
-    Private Sub TxtCedidoEnt_TextChanged(sender As Object, e As KeyPressEventArgs) Handles codigoEntTextBox.TextChanged
+    Private Sub TxtCedidoEnt_TextChanged(sender As Object, e As EventArgs) Handles codigoEntTextBox.TextChanged
         nomeEntidadeTextBox.Text = New OrgaoAudespBusiness().GetSingleEntidade(codigoMunTextBox.Text, codigoEntTextBox.Text)
     End Sub
     Private Sub TxtCedidoEnt_KeyDown(sender As Object, e As KeyEventArgs) Handles codigoEntTextBox.KeyDown
@@ -253,6 +253,7 @@ Partial Public Class FrmLotacao
             If codigoEntTextBox.Text = "" Then
                 Dim FormPesquisa As New PesquisaOrgaoAudespForm
                 FormPesquisa.wkAux = "Entidade"
+                FormPesquisa.codigoMunicipio = codigoMunTextBox.Text
 
                 FormPesquisa.ShowDialog()
 
@@ -267,6 +268,7 @@ Partial Public Class FrmLotacao
     Private Sub pesqEntidadeCedidoButton_Click(sender As Object, e As EventArgs) Handles pesqEntidadeCedidoButton.Click
         Dim formPesquisa As New PesquisaOrgaoAudespForm
         formPesquisa.wkAux = "Entidade"
+        formPesquisa.codigoMunicipio = codigoMunTextBox.Text
 
         Dim result As DialogResult = formPesquisa.ShowDialog()
 
@@ -275,8 +277,8 @@ Partial Public Class FrmLotacao
             Dim entidade As OrgaoAudesp = New OrgaoAudespBusiness().GetOrgaoAudespEntidade(formPesquisa.codigoMunicipio, formPesquisa.CodigoEntidade)
 
             If Not entidade Is Nothing Then
-                codigoEntTextBox.Text = entidade.CodigoMunicipio
-                nomeEntidadeTextBox.Text = entidade.Municipio
+                codigoEntTextBox.Text = entidade.CodigoEntidade
+                nomeEntidadeTextBox.Text = entidade.NomeEntidade
             End If
         End If
         formPesquisa.Dispose()
