@@ -269,13 +269,13 @@ Partial Public Class FirmaForm
             ' Each radio button is set from its own flag, and neither flag is checked against the
             ' other. If both buttons share a container with the default AutoCheck, and both flags
             ' are True, the later assignment wins and liquido ends up checked.
-            If firma.EmpenhoBruto = True Then
+            If firma.EmpenhoBruto <> 0 Then
                 brutoRadioButton.Checked = True
             Else
                 brutoRadioButton.Checked = False
             End If
 
-            If firma.EmpenhoLiquido = True Then
+            If firma.EmpenhoLiquido <> 0 Then
                 liquidoRadioButton.Checked = True
             Else
                 liquidoRadioButton.Checked = False
@@ -287,9 +287,9 @@ Partial Public Class FirmaForm
             decimoTerceiroTextBox.Text = firma.DecimoTerceiro
 
             cnpjSindicalTextBox.Text = firma.CNPJSindical
-            ' If this property holds Nothing, the comparison is not True, so a missing value also
-            ' unchecks the box.
-            If firma.FeriasAutomatica = True Then
+            ' A stored 1 checks the box; 0 or Nothing (the comparison is then not True) unchecks
+            ' it.
+            If firma.FeriasAutomatica <> 0 Then
                 feriasAutomaticaCheckBox.Checked = True
             Else
                 feriasAutomaticaCheckBox.Checked = False
@@ -309,7 +309,7 @@ Partial Public Class FirmaForm
                 faltaFinalSemanaCheckBox.Checked = IIf(firma.FaltaFinalSemana, 1, 0)
             End If
 
-            If firma.FaltaMesCorrente = True Then
+            If firma.FaltaMesCorrente <> 0 Then
                 faltaMesCorrenteCheckBox.Checked = True
             Else
                 faltaMesCorrenteCheckBox.Checked = False
@@ -502,7 +502,7 @@ Partial Public Class FirmaForm
             End If
 
 
-            If firma.RPPSBaseApenasIncidente = True Then
+            If firma.RPPSBaseApenasIncidente <> 0 Then
                 RPPSBaseApenasIncidenteCheckBox.Checked = True
             Else
                 RPPSBaseApenasIncidenteCheckBox.Checked = False
