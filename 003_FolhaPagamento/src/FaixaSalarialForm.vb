@@ -176,8 +176,10 @@ Public Class FaixaSalarialForm
                 Exit Sub
             End If
         End If
-        ' Whatever the user answers, the last record is reloaded afterwards.
+        ' Whatever the user answers, the last record is reloaded afterwards; with none left the
+        ' fields are cleared.
         Me.faixaSalarial = New FaixaSalarialBusiness().GetLast()
+        If Me.faixaSalarial Is Nothing Then Limpar()
         Carregar(Me.faixaSalarial)
     End Sub
 
