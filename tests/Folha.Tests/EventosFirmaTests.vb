@@ -125,4 +125,19 @@ Public Class EventosFirmaTests
         End Using
     End Sub
 
+    ''' <summary>The firm's flags show what is stored (1 or 0), so a save keeps them.</summary>
+    <Fact>
+    Public Sub FirmaMostraEGuardaOsIndicadoresComoGravados()
+        Firma(600)
+        Executar("UPDATE AFPAI02 SET feriasaut = 1, ferias_prescrita = 0, retencao_obrigacao = '1', Faltas = 1 WHERE CODEMP = 600")
+        Using f As New FirmaForm
+            f.Show()
+            Assert.Equal({True, False, True, True}, {f.feriasAutomaticaCheckBox.Checked, f.lancamentoPeriodoPrescritoCheckBox.Checked, f.gerarObrigacoesPatronaisCheckBox.Checked, f.faltaMesCorrenteCheckBox.Checked})
+            Clicar(f, "alterarButton")
+            Assert.Empty(Clicar(f, "salvarButton"))
+        End Using
+        Dim salvo = (New FirmaBusiness).GetLast()
+        Assert.Equal({1, 0, 1, 1}, {salvo.FeriasAutomatica.Value, salvo.LancamentoPeriodoPrescrito.Value, salvo.gerarObrigacoesPatronais.Value, salvo.FaltaMesCorrente.Value})
+    End Sub
+
 End Class

@@ -109,4 +109,24 @@ Public Class LotacaoTests
         Assert.Equal(2, Valor(Of Integer)("SELECT COUNT(*) FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 231"))
     End Sub
 
+    ''' <summary>A ceded history record opens with the ceded municipality and entity named.</summary>
+    <Fact>
+    Public Sub HistoricoCedidoAbreComMunicipioEEntidade()
+        Call (New Utils).AlimentaShared(602, 1, 2023, 7, "BW", False, 99)
+        Executar("DELETE FROM LOTACAOAGP WHERE CODEMP = 602", "DELETE FROM AFPAI06 WHERE CODEMP = 602", "DELETE FROM AFPAI07 WHERE CODEMP = 602", "DELETE FROM AFPAI09 WHERE CODEMP = 602",
+                 "INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, FuncaoAtiva, TipoCadastro, GeraAudesp, ExercicioAtividade, PROVIMENTO) VALUES (602, 1, 2023, 7, 41, 'PROFESSOR', 1, 2, 0, 1, 3)",
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, DTAADMISSAO, SECAO) VALUES (602, 1, 2023, 7, 600, 1, 0, '2020-02-03', 3)",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, NOME, CPF) VALUES (602, 1, 600, 'ANA CEDIDA', '11144477735')",
+                 "INSERT INTO LOTACAOAGP (CODEMP, CODFIRMA, CHAPA, FUNCAO, TPREGISTRO, DTEXERCICIO, DTLOTACAO, DTHISTORICO, SITUACAO, MUNCEDIDO, ENTCEDIDO) VALUES (602, 1, 600, 41, 2, '2020-02-03', '2020-02-03', '2023-01-02', 4, '6001', '6002')",
+                 "DELETE FROM [FolhaAuxiliar].[dbo].OrgaoAudesp WHERE CodigoMunicipio = '6001'",
+                 "INSERT INTO [FolhaAuxiliar].[dbo].OrgaoAudesp (CodigoEntidade, CodigoMunicipio, Municipio, NomeEntidade) VALUES ('6002', '6001', 'VALINHOS', 'CAMARA DE VALINHOS')")
+        Using f As New FrmLotacao
+            f.codigo = 600
+            Dialogos.Capturar(Sub() f.Show())
+            Dim id = Valor(Of Integer)("SELECT ID FROM LOTACAOAGP WHERE CODEMP = 602 AND CHAPA = 600")
+            Assert.Empty(Dialogos.Capturar(Sub() Clicar(f, id)))
+            Assert.Equal({"6001", "VALINHOS", "6002", "CAMARA DE VALINHOS"}, {f.codigoMunTextBox.Text, f.nomeMunicipioTextBox.Text, f.codigoEntTextBox.Text, f.nomeEntidadeTextBox.Text})
+        End Using
+    End Sub
+
 End Class

@@ -397,4 +397,48 @@ Public Class TelasA2Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub FaixaSalarialAlteradaGuardaMesesELogoAposIncluidaNaoTocaOutra()
+        Contexto(601, 2025, 1)
+        Executar("DELETE FROM AFPAI19 WHERE CODEMP = 601")
+        Executar("INSERT INTO AFPAI19 (CODEMP, CODFIRMA, ANO, MES, FAIXA, VALOR, MESES, FAIXAATIVA) VALUES (601, 1, 2025, 1, '01A', 1000, '6', 1)")
+        Using f As New FaixaSalarialForm
+            f.Show()
+            X(f, "alterarButton").PerformClick()
+            X(f, "valorTextBox").Text = "1100,00"
+            Assert.Empty(Clicar(X(f, "salvarButton")))
+            ' A band saved and altered at once is updated under its own code.
+            X(f, "novoButton").PerformClick()
+            X(f, "faixaTextBox").Text = "02B"
+            X(f, "valorTextBox").Text = "1500,00"
+            Assert.Empty(Clicar(X(f, "salvarButton")))
+            X(f, "alterarButton").PerformClick()
+            X(f, "valorTextBox").Text = "1600,00"
+            Assert.Empty(Clicar(X(f, "salvarButton")))
+        End Using
+        Dim a = (New FaixaSalarialBusiness).GetFaixaSalarial("01A")
+        Assert.Equal(("6", 1100D), (a.Meses, Decimal.Parse(a.Valor.Replace(",", "."), Globalization.CultureInfo.InvariantCulture)))
+        Assert.Equal(1600D, Decimal.Parse((New FaixaSalarialBusiness).GetFaixaSalarial("02B").Valor.Replace(",", "."), Globalization.CultureInfo.InvariantCulture))
+    End Sub
+
+    <Fact>
+    Public Sub HistoricoFaixaRecusaFaixaInexistenteEDataInvalida()
+        Contexto(603, 2021, 10)
+        Executar("DELETE FROM AFPAI19 WHERE CODEMP = 603")
+        Executar("INSERT INTO AFPAI19 (CODEMP, CODFIRMA, ANO, MES, FAIXA, VALOR, FAIXAATIVA) VALUES (603, 1, 2021, 10, '05C', 2500, 1)")
+        Using f As New FrmHistoricoFaixa
+            f.codigo = "232" : f.nome = "PEDRO LIMA"
+            f.Show()
+            X(f, "novoButton").PerformClick()
+            X(f, "faixaTextBox").Text = "99"
+            X(f, "dataInicialTextBox").Text = "01/03/2021"
+            X(f, "historicoTextBox").Text = "Enquadramento"
+            Assert.Contains("Faixa salarial não encontrada.", Clicar(X(f, "salvarButton")))
+            X(f, "faixaTextBox").Text = "05C"
+            X(f, "dataInicialTextBox").Text = "31/02/2021"
+            Assert.Contains("Data Inválida", Clicar(X(f, "salvarButton")))
+        End Using
+        Assert.Empty((New HistoricoFaixaBusiness).GetHistoricoFaixa("232"))
+    End Sub
+
 End Class
