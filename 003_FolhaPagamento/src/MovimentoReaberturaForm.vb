@@ -74,7 +74,6 @@ Public Class MovimentoReaberturaForm
         relatorio.RegData("Firma", dadosFirma)
         relatorio.RegData("Reabertura", Reabertura)
 
-        relatorio.Design()
         relatorio.Compile()
         relatorio.Show()
 
