@@ -253,12 +253,12 @@ Partial Public Class LancamentosFaltasForm
 
         'Variaveis para verificação de alteração
         codigoAnt = CType(codigoTextBox.Text, Integer)
-        ' Month and year of start and return are kept for comparison after editing. The boxes must
-        ' hold dates valid in the current culture, or CType fails.
+        ' Month and year of start and return are kept for comparison after editing. The start box
+        ' must hold a date valid in the current culture, or CType fails; an empty return gives 0.
         MesInicioAnt = Month(CType(dataInicioTextBox.Text, Date))
         AnoInicioAnt = Year(CType(dataInicioTextBox.Text, Date))
-        MesRetornoAnt = Month(CType(dataRetornoTextBox.Text, Date))
-        AnoRetornoAnt = Year(CType(dataRetornoTextBox.Text, Date))
+        MesRetornoAnt = If(IsDate(dataRetornoTextBox.Text), Month(CType(dataRetornoTextBox.Text, Date)), 0)
+        AnoRetornoAnt = If(IsDate(dataRetornoTextBox.Text), Year(CType(dataRetornoTextBox.Text, Date)), 0)
 
         ' Foco no dataInicioTextBox
         dataInicioTextBox.Focus()
