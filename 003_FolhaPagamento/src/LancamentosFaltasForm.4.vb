@@ -90,9 +90,11 @@ Partial Public Class LancamentosFaltasForm
             If MsgBox("Existe um lançamento de falta com a data de retorno maior que a data de início deste lançamento. Deseja continuar mesmo assim?", vbQuestion + vbYesNo) = vbNo Then
                 Me.faltasList = New Business.FaltasBusiness().GetFaltas(Me.codigoTextBox.Text)
                 Me.faltasList = Me.faltasList.Where(Function(x) x.Inicio = Me.inicioAnt).ToList
-                Me.faltas = Me.faltasList.First
+                If Me.faltasList.Count > 0 Then
+                    Me.faltas = Me.faltasList.First
 
-                Me.Carregar(Me.faltas)
+                    Me.Carregar(Me.faltas)
+                End If
                 Me.operacao = OperacaoNet.Nenhum
                 Me.funcionarioButton.Enabled = True
                 Me.principalFrame2.Enabled = False
