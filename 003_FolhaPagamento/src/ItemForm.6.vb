@@ -42,8 +42,9 @@ Partial Public Class ItemForm
             If CODVENDES = 0 Then
                 achou = (New ItemeSocialBusiness).DeleteTodos(False)
             End If
-            ' Each item in this list (1 = active items without a nature) that appears in a monthly or 13th calculation stops the run
-            ' before anything is written, and the report names every such item. With a zero code
+            ' Each item in this list (1 = active items without a nature) that appears in a monthly,
+            ' 13th or rescission calculation stops the run before anything is written, and the
+            ' report names every such item. With a zero code
             ' the table has already been cleared by this point, so a blocked full run leaves it
             ' empty.
             itensrescisao = (New ItemBusiness).ListItemeSocial(1)
@@ -52,8 +53,8 @@ Partial Public Class ItemForm
                     Dim it As Integer = (New ItemBusiness).VerificaCalculoMensalItem(emp.CODVENDES, True, 0)
                     Dim it13 As Integer = (New ItemBusiness).VerificaCalculo13Item(emp.CODVENDES, True, 0)
                     Dim itR As Integer = (New ItemBusiness).VerificaCalculoRescisaoItem(emp.CODVENDES, True, 0)
-                    ' Only the monthly and 13th results decide whether an item blocks the run.
-                    If it > 0 Or it13 > 0 Then
+                    ' The monthly, 13th and rescission results decide whether an item blocks the run.
+                    If it > 0 Or it13 > 0 Or itR > 0 Then
 
                         errodebase = errodebase + 1
                         msg = msg & "Item: " & emp.CODVENDES & ". Cadastrar Natureza e-Social!" & vbCrLf
