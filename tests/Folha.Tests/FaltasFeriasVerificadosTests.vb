@@ -67,4 +67,23 @@ Public Class FaltasFeriasVerificadosTests
         Assert.DoesNotContain("BRUNO PENDENTE", texto)
     End Sub
 
+    ''' <summary>An open absence (no return date yet) opens, is changed and gets its return date.</summary>
+    <Fact>
+    Public Sub FaltaSemRetornoAbreEGanhaORetorno()
+        Contexto(610, 2026, 9)
+        Executar({"AFPAI07", "AFPAI09", "Faltas"}.Select(Function(t) "DELETE FROM " & t & " WHERE CODEMP = 610").ToArray())
+        Executar("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, SEXO) VALUES (610, 1, 32, 1, 'RITA AFASTADA', 'F')",
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, DTAADMISSAO) VALUES (610, 1, 2026, 9, 32, 1, 0, '2020-02-03')",
+                 "INSERT INTO Faltas (CODEMP, CODFIRMA, CHAPA, DIGITO, INICIO, RETORNO, TIPOFALTA) VALUES (610, 1, 32, 1, '2026-09-08', NULL, 1)")
+        Using f As New LancamentosFaltasForm
+            Dialogos.Capturar(Sub() f.Show())
+            Assert.Equal("08/09/2026", C(Of TextBox)(f, "dataInicioTextBox").Text)
+            Assert.Equal("", C(Of TextBox)(f, "dataRetornoTextBox").Text)
+            Assert.Empty(Clicar(f, "alterarButton"))
+            C(Of TextBox)(f, "dataRetornoTextBox").Text = "10/09/2026"
+            C(Of TextBox)(f, "diasTextBox").Text = "3"
+            Assert.Empty(Clicar(f, "salvarButton"))
+        End Using
+        Assert.Equal(New Date(2026, 9, 10), (New FaltasBusiness).GetFaltas(32).Single().Retorno.Value)
+    End Sub
 End Class
