@@ -187,6 +187,9 @@ Public Class PCMSOExamesComplementaresForm
         examesGridView.RefreshData()
         'TIRA DO BANCO
         Dim concluido As Boolean = New Business.PCMSOExamesComplementaresBusiness().DeleteUpdate(examesComplementares)
+        If Not concluido Then
+            MsgBox("Erro ao excluir!", MsgBoxStyle.Critical)
+        End If
 
         LIMPAR()
         examesComplementaresList = New Business.PCMSOExamesComplementaresBusiness().List(IdOcupacionais, IDTrabalhador)
