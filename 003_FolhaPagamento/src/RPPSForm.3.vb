@@ -573,8 +573,8 @@ Partial Public Class RPPSForm
 
                         ' A CPF shorter than 11 characters is left-padded with zeros, e.g.
                         ' "123456789" becomes "00123456789"; longer values pass unchanged.
-                        ' item.CPF must not be Nothing, because Length is read first.
-                        If item.CPF.Length < 11 Then
+                        ' A missing CPF stays Nothing.
+                        If item.CPF IsNot Nothing AndAlso item.CPF.Length < 11 Then
                             _PessoasRPPS.CPF = item.CPF.PadLeft(11, "0")
                         Else
                             _PessoasRPPS.CPF = item.CPF
@@ -1364,7 +1364,7 @@ Partial Public Class RPPSForm
                     ' TipoDependente, marks the dependant invalid.
                     If temp Is Nothing OrElse temp.CPFSegurado Is Nothing OrElse temp.Nome Is Nothing OrElse temp.DataNascimento Is Nothing OrElse temp.Sexo Is Nothing OrElse temp.TipoDependente Is Nothing Then
                         _dependesRGPS.Dependente = "dependente"
-                        If item.CPFSegurado.Length < 11 Then
+                        If item.CPFSegurado IsNot Nothing AndAlso item.CPFSegurado.Length < 11 Then
                             _dependesRGPS.CPFSegurado = item.CPFSegurado.PadLeft(11, "0")
                         Else
                             _dependesRGPS.CPFSegurado = item.CPFSegurado
