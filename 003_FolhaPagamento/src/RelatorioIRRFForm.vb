@@ -32,7 +32,7 @@ Public Class RelatorioIRRFForm
     Private Sub AlimentaTodosTipocalculo()
 
         Try
-            ' If loading fails, the list stays empty and no message is shown. Print will then
+            ' If loading fails, a message is shown and the list stays empty. Print will then
             ' stop, because no type is checked.
             Dim todosTipoCalculo = New FichaFinanceiraBusiness().VerificaTipoCalculo
 
@@ -44,7 +44,7 @@ Public Class RelatorioIRRFForm
                 tipoCalculoCheckedListBoxControl.Items.Add(tipo.ID & " - " & tipo.Descricao, CheckState.Checked)
             Next
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub
@@ -113,7 +113,7 @@ Public Class RelatorioIRRFForm
 
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
@@ -386,7 +386,11 @@ Public Class RelatorioIRRFForm
                             Application.DoEvents()
                         Next
                     Catch ex As Exception
-
+                        Me.Enabled = True
+                        Cursor = Cursors.Arrow
+                        DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False, True)
+                        MsgBox(ex.Message, MsgBoxStyle.Critical)
+                        Exit Sub
                     End Try
 
 
@@ -483,7 +487,11 @@ Public Class RelatorioIRRFForm
                             Application.DoEvents()
                         Next
                     Catch ex As Exception
-
+                        Me.Enabled = True
+                        Cursor = Cursors.Arrow
+                        DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False, True)
+                        MsgBox(ex.Message, MsgBoxStyle.Critical)
+                        Exit Sub
                     End Try
                 End If
             End If
@@ -575,7 +583,11 @@ Public Class RelatorioIRRFForm
                             Application.DoEvents()
                         Next
                     Catch ex As Exception
-
+                        Me.Enabled = True
+                        Cursor = Cursors.Arrow
+                        DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False, True)
+                        MsgBox(ex.Message, MsgBoxStyle.Critical)
+                        Exit Sub
                     End Try
                 End If
             End If
@@ -669,7 +681,11 @@ Public Class RelatorioIRRFForm
                             Application.DoEvents()
                         Next
                     Catch ex As Exception
-
+                        Me.Enabled = True
+                        Cursor = Cursors.Arrow
+                        DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False, True)
+                        MsgBox(ex.Message, MsgBoxStyle.Critical)
+                        Exit Sub
                     End Try
                 End If
             End If
