@@ -39,7 +39,7 @@ Public Class SiopeRelatoriosForm
     ''' <summary>
     ''' Fills the calculation-type list with every type, all checked. ImprimirSQL reads the ID back
     ''' by splitting the item text on "-", so the "ID - Descricao" format must be kept. If loading
-    ''' fails the list stays empty and printing stops at the "select a type" message.
+    ''' fails a message is shown, the list stays empty and printing stops at the "select a type" message.
     ''' </summary>
     Private Sub AlimentaTipocalculo()
         Dim TipoCalculo As Object
@@ -50,7 +50,7 @@ Public Class SiopeRelatoriosForm
                 tipoCalculoCheckedListBoxControl.Items.Add(T.ID & " - " & T.Descricao, CheckState.Checked)
             Next
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 #End Region
@@ -108,7 +108,7 @@ Public Class SiopeRelatoriosForm
             periodoInicialComboBox.Text = Format(Mes, "00") & "/" & Ano
             periodoFinalComboBox.Text = Format(Mes, "00") & "/" & Ano
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub
