@@ -370,14 +370,14 @@ Partial Public Class RPPSForm
                 ' overwrite each other.
                 Dim nomeArquivo As String = "Servidores-" + MonthName([Shared].Mes) + [Shared].Ano.ToString() + "-" + Today.ToString("ddMMyyyy") + ".txt"
                 Dim nomeCompletoArquivo As String = destino + "\" + nomeArquivo
+                ' An exception from ServidoresLinha falls to the outer Catch before any file is
+                ' created or emptied.
+                Dim vPessoa = Me.ServidoresLinha(PessoaRPPSListToFile)
                 ' As in GeraTodos, an existing file with this name is truncated before the servant
                 ' lines are appended.
                 Dim objArquivo As FileStream = File.Create(nomeCompletoArquivo)
                 objArquivo.Close()
 
-                ' An exception from ServidoresLinha falls to the outer Catch, leaving the empty
-                ' file just created.
-                Dim vPessoa = Me.ServidoresLinha(PessoaRPPSListToFile)
                 Try
 
                     If File.Exists(nomeCompletoArquivo) Then

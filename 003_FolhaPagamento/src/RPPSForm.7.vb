@@ -10,7 +10,7 @@ Partial Public Class RPPSForm
     ''' <summary>
     ''' Builds one pipe-delimited line per insured person, in the fixed column order below. Values
     ''' are not escaped, so a "|" inside any text field shifts every later column. Any exception
-    ''' discards the whole batch: the message goes to the wait form and Nothing is returned.
+    ''' discards the whole batch: the message goes to the wait form and the exception is rethrown.
     ''' </summary>
     Public Function ServidoresLinha(ByVal dt As List(Of PessoasRPPS))
         Try
@@ -325,7 +325,7 @@ Partial Public Class RPPSForm
             Return arr
         Catch ex As Exception
             SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
-            Return Nothing
+            Throw
         End Try
     End Function
 
@@ -350,15 +350,14 @@ Partial Public Class RPPSForm
                 ' accented month names. The name is unique only per month, year and export day.
                 Dim arquivonome As String = "Dependentes-" & MonthName([Shared].Mes) & [Shared].Ano & "-" & Today.ToString("ddMMyyyy") & ".txt"
                 Dim destinoArquivo As String = destino & "\" & arquivonome
+                ' If DependentesLinha fails it throws before the file is created or emptied.
+                Dim ptr = DependentesLinha(ItensList)
                 ' File.Create followed by Close empties any file already at this path. A second
                 ' export on the same day replaces the earlier file instead of appending to it,
                 ' even though the writer below opens in append mode.
                 Dim fs As FileStream = File.Create(destinoArquivo)
                 fs.Close()
 
-                ' If DependentesLinha fails it returns Nothing. The file then exists but stays
-                ' empty, and the error text only goes to the wait form.
-                Dim ptr = DependentesLinha(ItensList)
                 Try
                     If File.Exists(destinoArquivo) Then
                         ' StreamWriter with this constructor writes UTF-8 without a byte order
@@ -385,7 +384,7 @@ Partial Public Class RPPSForm
 
     ''' <summary>
     ''' One line per dependent. CPF may be empty, but both birth dates are required. A missing one
-    ''' throws, and the whole list becomes Nothing.
+    ''' throws, and the exception is rethrown for the whole list.
     ''' </summary>
     Public Function DependentesLinha(ByVal dt As List(Of DependentesRPPS))
         Try
@@ -425,7 +424,7 @@ Partial Public Class RPPSForm
             Return arr
         Catch ex As Exception
             SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
-            Return Nothing
+            Throw
         End Try
     End Function
 
@@ -447,12 +446,12 @@ Partial Public Class RPPSForm
             If ItensList.Count > 0 Then
                 Dim arquivonome As String = "Contribuições-" & MonthName([Shared].Mes) & [Shared].Ano & "-" & Today.ToString("ddMMyyyy") & ".txt"
                 Dim destinoArquivo As String = destino & "\" & arquivonome
+                Dim ptr = ContribuicoesLinha(ItensList)
                 ' Creating and closing the file empties any same-day export before the append
                 ' below.
                 Dim fs As FileStream = File.Create(destinoArquivo)
                 fs.Close()
 
-                Dim ptr = ContribuicoesLinha(ItensList)
                 Try
                     If File.Exists(destinoArquivo) Then
                         Using yorFile As System.IO.StreamWriter = New StreamWriter(destinoArquivo, True)
@@ -477,7 +476,7 @@ Partial Public Class RPPSForm
 
     ''' <summary>
     ''' One line per contribution, in the column order below. A missing DataNascimento, or a Nothing
-    ''' in any unchecked field, discards the entire list.
+    ''' in any unchecked field, rethrows for the entire list.
     ''' </summary>
     Public Function ContribuicoesLinha(ByVal dt As List(Of ContribuicoesRPPS))
         Try
@@ -537,13 +536,13 @@ Partial Public Class RPPSForm
             Return arr
         Catch ex As Exception
             SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
-            Return Nothing
+            Throw
         End Try
     End Function
 
     ''' <summary>
     ''' One line per contribution breakdown entry. Only Referencia may be empty. Any exception
-    ''' returns Nothing for the whole list.
+    ''' is rethrown for the whole list.
     ''' </summary>
     Public Function ComposicaoContribuicoesLinha(ByVal dt As List(Of ComposicaoContribuicoesRPPS))
         Try
@@ -595,14 +594,14 @@ Partial Public Class RPPSForm
             Return arr
         Catch ex As Exception
             SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
-            Return Nothing
+            Throw
         End Try
     End Function
 
 
     ''' <summary>
     ''' One line per service-time deduction. DataInicio and DataFinal are formatted directly,
-    ''' without .Value, while DataNascimento still needs a value or the whole list is discarded.
+    ''' without .Value, while DataNascimento still needs a value or the whole list throws.
     ''' </summary>
     Public Function DeducaoTempoContribuicao(ByVal dt As List(Of DeducaoTempoContribuicaoRPPS))
         Try
@@ -656,7 +655,7 @@ Partial Public Class RPPSForm
             Return arr
         Catch ex As Exception
             SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
-            Return Nothing
+            Throw
         End Try
     End Function
 
