@@ -351,4 +351,23 @@ Public Class TelasB1Tests
         Assert.Contains("INSTITUTO PREV", File.ReadAllText(arquivo))
     End Sub
 
+    ''' <summary>An agency without e-mail cannot make its line: the export says so instead of reporting success without it.</summary>
+    <Fact>
+    Public Sub RPPSOrgaoSemEmailNaoRelataSucesso()
+        Contexto(630, 2026, 9, 2)
+        Executar("INSERT INTO AFPAI01 (CODEMP, ANO, MES, NOMEMP, CNPJ) VALUES (630, 2026, 9, 'INSTITUTO SEM EMAIL', '11222333000181')",
+                 "INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA, CEP, ENDER, Numero, BAIRRO, Complemento, CodigoCidadeIBGE, DDD, DDDFONE) VALUES (630, 2, 2026, 9, 'INSTITUTO SEM EMAIL', '13000000', 'Rua B', '5', 'Centro', 'Sala 1', '3509502', '19', '32320000')",
+                 "INSERT INTO TbAudesp (CODEMP, CODFIRMA, TipoEntidade) VALUES (630, 2, '1')")
+        Dim destino = Path.Combine(Ambiente.Dados, "rpps630")
+        Directory.CreateDirectory(destino)
+        Using f As New RPPSForm
+            f.Show()
+            For Each caixa In C(Of GroupBox)(f, "GroupBox1").Controls.OfType(Of CheckBox)()
+                caixa.Checked = caixa.Name = "orgaoCheckBox"
+            Next
+            C(Of TextBox)(f, "destinoTextBox").Text = destino
+            Assert.Contains("Erro na Geração dos Arquivos!", Clicar(f, "gerarButton"))
+        End Using
+    End Sub
+
 End Class
