@@ -109,10 +109,10 @@ Partial Public Class ReciboPagamentoForm
                             Else
                                 'Vamos colocar num array as horas para saber se existe valor com centesimo
                                 Dim hdiv As String() = Split(item.Horas, ",")
-                                ' Requires a comma in item.Horas, or the index fails and loading
-                                ' stops in the catch. Example: "8,0000" gives hdiv(1) "0000",
+                                ' Without a comma in item.Horas the text is shown whole.
+                                ' Example: "8,0000" gives hdiv(1) "0000",
                                 ' which is 0, so "8" is shown, while "7,5000" is kept whole.
-                                Dim valortoInt As String = CStr(CInt(hdiv(1)))
+                                Dim valortoInt As String = If(hdiv.Length > 1, CStr(CInt(hdiv(1))), "0")
                                 If valortoInt <> "0" Then
                                     'Tem valor com centesimo 
                                     reciboPagamento.Horas = item.Horas
@@ -212,7 +212,7 @@ Partial Public Class ReciboPagamentoForm
                             Else
                                 'Vamos colocar num array as horas para saber se existe valor com centesimo
                                 Dim hdiv As String() = Split(item.Horas, ",")
-                                Dim valortoInt As String = CStr(CInt(hdiv(1)))
+                                Dim valortoInt As String = If(hdiv.Length > 1, CStr(CInt(hdiv(1))), "0")
                                 If valortoInt <> "0" Then
                                     'Tem valor com centesimo 
                                     reciboPagamento.Horas = item.Horas
@@ -299,7 +299,7 @@ Partial Public Class ReciboPagamentoForm
                             Else
                                 'Vamos colocar num array as horas para saber se existe valor com centesimo
                                 Dim hdiv As String() = Split(item.Horas, ",")
-                                Dim valortoInt As String = CStr(CInt(hdiv(1)))
+                                Dim valortoInt As String = If(hdiv.Length > 1, CStr(CInt(hdiv(1))), "0")
                                 If valortoInt <> "0" Then
                                     'Tem valor com centesimo 
                                     reciboPagamento.Horas = item.Horas
