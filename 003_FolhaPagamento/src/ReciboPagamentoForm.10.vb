@@ -321,11 +321,10 @@ Partial Public Class ReciboPagamentoForm
                                             Else
                                                 ' Hours keep at most one decimal, cut rather than
                                                 ' rounded. "8,5000" prints "8,5", "220,7500" prints
-                                                ' "220,7" and "8,0000" prints "8". The split expects
-                                                ' a comma as the decimal separator in Horas.
+                                                ' "220,7" and "8,0000" prints "8", and so does "8".
                                                 Dim ress
                                                 ress = Split(itemCalculo.Horas, ",")
-                                                Dim Rfrl = CInt(ress(1))
+                                                Dim Rfrl = If(UBound(ress) > 0, CInt(ress(1)), 0)
 
                                                 If Rfrl <> "0" Then
                                                     Dim Vlf As Integer
@@ -693,7 +692,7 @@ Partial Public Class ReciboPagamentoForm
                                             Else
                                                 Dim ress
                                                 ress = Split(itemCalculo.Horas, ",")
-                                                Dim Rfrl = CInt(ress(1))
+                                                Dim Rfrl = If(UBound(ress) > 0, CInt(ress(1)), 0)
 
                                                 If Rfrl <> "0" Then
                                                     Dim Vlf As Integer
