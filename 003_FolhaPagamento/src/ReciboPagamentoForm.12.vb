@@ -373,7 +373,7 @@ Partial Public Class ReciboPagamentoForm
                                                 ' on the item itself.
                                                 Dim valorq As String() = Split(itemCalculo.Horas, ",")
 
-                                                Dim valorq1 As String = CInt(valorq(1))
+                                                Dim valorq1 As String = If(valorq.Length > 1, CInt(valorq(1)), 0)
 
                                                 If valorq1 <> "0" Then
                                                     Dim W_pos As Integer
@@ -878,7 +878,7 @@ final_itens:
 
                                             Dim valorq As String() = Split(itemCalculo.Horas, ",")
 
-                                            Dim valorq1 As String = CInt(valorq(1))
+                                            Dim valorq1 As String = If(valorq.Length > 1, CInt(valorq(1)), 0)
 
                                             If valorq1 <> "0" Then
                                                 Dim W_pos As Integer
