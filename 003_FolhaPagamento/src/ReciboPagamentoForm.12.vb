@@ -221,15 +221,15 @@ Partial Public Class ReciboPagamentoForm
                             If codi <> W_Com Then
 
                                 ' Both values are set before the payslip check below. An employee
-                                ' skipped there still uses up the top half, and the next receipt
-                                ' prints below it.
+                                ' skipped there frees the top half again for the next receipt.
                                 W_Com = Recibo.Codigo
                                 codi = Recibo.Codigo
 
                                 ' When VerificaHolerithWeb returns Nothing, the employee is
-                                ' skipped and this slot stays blank.
+                                ' skipped.
                                 Dim Hollerith As Object = (New ReciboPagamentoBusiness).VerificaHolerithWeb(Recibo.Codigo)
                                 If Hollerith Is Nothing Then
+                                    W_Com = ""
                                     GoTo Proximo_Registro
                                 Else
                                     W_Chapa = Recibo.Codigo
