@@ -6,7 +6,8 @@ Imports Xunit
 ''' <summary>
 ''' Amounts and hours with decimals, read from the database in the program's own culture (pt-BR,
 ''' decimal comma), as the payslip and the IRRF report print them (company 25, 05/2026) and the
-''' salary band screen shows and saves them again (company 26).
+''' salary band screen shows and saves them again (company 26), and the trainee receipt's net pay in
+''' words (company 640).
 ''' </summary>
 <Collection("Banco")>
 Public Class CulturaTests
@@ -51,6 +52,38 @@ Public Class CulturaTests
         Assert.Matches("IRRF +27,5 +750,50", impresso)
         Assert.Matches("4755,85 +750,50", impresso)
         Assert.Contains("4005,35", impresso)
+    End Sub
+
+    <Fact>
+    Public Sub ReciboEstagiarioEscreveLiquidoDeCadaUmPorExtenso()
+        ' Company 640, 05/2026: two trainees (role with PROVIMENTO 7), 1000,00 less 100,00 and 500,00.
+        For Each t In {"AFPAI01", "AFPAI02", "Movimento", "AFPAI35", "AFPAI06", "AFPAI07", "AFPAI03", "AFPAI12", "AFPAI09"}
+            Executa("DELETE FROM " & t & " WHERE CODEMP = 640")
+        Next
+        Executar("INSERT INTO AFPAI01 (CODEMP, ANO, MES, HOLERITH, Recibo, Assinatura, FaixaSalarial, QtdQuinquenio, TamanhoFonte) VALUES (640, 2026, 5, 0, '1', 'Sim', '0', 0, 7)",
+                 "INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA, CGC, ENDER, Numero, BAIRRO, CIDADE, UF, CEP, TIPO_PREV) VALUES (640, 1, 2026, 5, 'PREFEITURA ESTAGIO', '11222333000181', 'Rua A', '10', 'Centro', 'Campinas', 'SP', '13000000', 'R')",
+                 "INSERT INTO Movimento (CODEMP, CODFIRMA, ANO, MES, ENCERRADO, MOVTO, IDTipoCalculo) VALUES (640, 1, 2026, 5, 'S', 99, 10)",
+                 "INSERT INTO AFPAI35 (CODEMP, CODFIRMA, ANO, MES, SECAO, DESCRICAO) VALUES (640, 1, 2026, 5, 1, 'Educação')",
+                 "INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, PROVIMENTO) VALUES (640, 1, 2026, 5, 9, 'Estagiario', 7)",
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, CGFUNCAO, FUNCDESCR, DTAADMISSAO, ATIVID, VINCRAIS, MostrarSegunda, fxsal_fc_calc) VALUES (640, 1, 2026, 5, 6401, 1, 1, 9, 'Estagiario', '2025-02-01', 0, 30, 0, 0)",
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, CGFUNCAO, FUNCDESCR, DTAADMISSAO, ATIVID, VINCRAIS, MostrarSegunda, fxsal_fc_calc) VALUES (640, 1, 2026, 5, 6402, 2, 1, 9, 'Estagiario', '2025-02-01', 0, 30, 0, 0)",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, CPF, DTNASC, PensaoJudicial, HolerithWeb) VALUES (640, 1, 6401, 1, 'Ana Estagio', '12345678909', '2004-05-04', 'N', 0)",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, CPF, DTNASC, PensaoJudicial, HolerithWeb) VALUES (640, 1, 6402, 2, 'Bia Estagio', '98765432100', '2005-06-04', 'N', 0)",
+                 "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, CodTab, INCIRRF, ocultohollerith) VALUES (640, 1, 2026, 5, 1, 'Bolsa', '01', 'N', 0)",
+                 "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, CodTab, INCIRRF, ocultohollerith) VALUES (640, 1, 2026, 5, 540, 'Vale', '13', 'N', 0)",
+                 "INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES) VALUES (640, 1, 2026, 5, 99, 6401, 1, 1, 0, 1000)",
+                 "INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES) VALUES (640, 1, 2026, 5, 99, 6401, 1, 540, 0, 100)",
+                 "INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES) VALUES (640, 1, 2026, 5, 99, 6402, 2, 1, 0, 500)")
+        Call New Utils().AlimentaShared(640, 1, 2026, 5, "BW", False, 99)
+        Using f As New ReciboPagamentoForm With {.Ano = 2026, .Mes = 5}
+            f.Show()
+            C(Of CheckBox)(f, "estagiarioCheckBox").Checked = True
+            Clicar(f, "imprimirButton")
+        End Using
+        Dim relatorio = File.ReadAllText(Path.Combine(Ambiente.Dados, "relatorio_ReciboEstagiario.txt"))
+        ' Each trainee's receipt ends on its own net pay, earnings less deductions, in words.
+        Assert.Contains("Novecentos Reais", relatorio)
+        Assert.Contains("Quinhentos Reais", relatorio)
     End Sub
 
     <Fact>
