@@ -7,7 +7,7 @@ Imports Xunit
 ''' Amounts and hours with decimals, read from the database in the program's own culture (pt-BR,
 ''' decimal comma), as the payslip and the IRRF report print them (company 25, 05/2026) and the
 ''' salary band screen shows and saves them again (company 26), and the trainee receipt's net pay in
-''' words (company 640).
+''' words (company 640) and the termination slip's FGTS (company 641).
 ''' </summary>
 <Collection("Banco")>
 Public Class CulturaTests
@@ -84,6 +84,34 @@ Public Class CulturaTests
         ' Each trainee's receipt ends on its own net pay, earnings less deductions, in words.
         Assert.Contains("Novecentos Reais", relatorio)
         Assert.Contains("Quinhentos Reais", relatorio)
+    End Sub
+
+    <Fact>
+    Public Sub ReciboRescisaoImprimeBaseEDepositoDoFGTS()
+        ' Company 641, 05/2026: a termination (type 30) with an FGTS base of 2500,00 from 01/02/2020.
+        For Each t In {"AFPAI01", "AFPAI02", "Movimento", "AFPAI35", "AFPAI06", "AFPAI07", "AFPAI03", "AFPAI20", "AFPAI09", "VALORES"}
+            Executa("DELETE FROM " & t & " WHERE CODEMP = 641")
+        Next
+        Executar("INSERT INTO AFPAI01 (CODEMP, ANO, MES, HOLERITH, Recibo, Assinatura, FaixaSalarial, QtdQuinquenio, TamanhoFonte) VALUES (641, 2026, 5, 0, '1', 'Sim', '0', 0, 7)",
+                 "INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA, CGC, ENDER, Numero, BAIRRO, CIDADE, UF, CEP, TIPO_PREV) VALUES (641, 1, 2026, 5, 'PREFEITURA RESCISAO', '11222333000181', 'Rua A', '10', 'Centro', 'Campinas', 'SP', '13000000', 'R')",
+                 "INSERT INTO Movimento (CODEMP, CODFIRMA, ANO, MES, ENCERRADO, MOVTO, IDTipoCalculo) VALUES (641, 1, 2026, 5, 'S', 99, 30)",
+                 "INSERT INTO AFPAI35 (CODEMP, CODFIRMA, ANO, MES, SECAO, DESCRICAO) VALUES (641, 1, 2026, 5, 1, 'Educação')",
+                 "INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, PROVIMENTO) VALUES (641, 1, 2026, 5, 5, 'Professor', 2)",
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, CGFUNCAO, FUNCDESCR, DTAADMISSAO, DTFGTS, Departamento, ATIVID, VINCRAIS, MostrarSegunda, fxsal_fc_calc) VALUES (641, 1, 2026, 5, 6411, 1, 1, 5, 'Professor', '2020-02-01', '2020-02-01', 1, 0, 30, 0, 0)",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, CPF, DTNASC, PensaoJudicial, HolerithWeb) VALUES (641, 1, 6411, 1, 'Rui Rescisao', '12345678909', '1980-05-04', 'N', 0)",
+                 "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, CodTab, INCIRRF, ocultohollerith) VALUES (641, 1, 2026, 5, 1, 'Salario Base', '01', 'S', 0)",
+                 "INSERT INTO AFPAI20 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES) VALUES (641, 1, 2026, 5, 99, 6411, 1, 1, 30, 2500)",
+                 "INSERT INTO VALORES (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, MOVTO, BaseFGTS, FGTS, BasePrev, VALOR_FUNC) VALUES (641, 1, 2026, 5, 6411, 1, 99, 2500, 200, 2500, 275)")
+        Call New Utils().AlimentaShared(641, 1, 2026, 5, "BW", False, 99)
+        Dim arquivo = Path.Combine(Ambiente.Dados, "impressora.txt")
+        If File.Exists(arquivo) Then File.Delete(arquivo)
+        Using f As New ReciboPagamentoForm With {.Ano = 2026, .Mes = 5}
+            f.Show()
+            C(Of RadioButton)(f, "holerithRadioButton").Checked = True
+            Assert.Contains("Holerites impressos com sucesso.", Clicar(f, "imprimirButton"))
+        End Using
+        ' The FGTS deposit is 8% of its base.
+        Assert.Contains("200,00", File.ReadAllText(arquivo))
     End Sub
 
     <Fact>
