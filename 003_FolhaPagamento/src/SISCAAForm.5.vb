@@ -8,7 +8,7 @@ Partial Public Class SISCAAForm
     ''' <summary>
     ''' Only records with Status 2 are written. If there are none, no file is created and an earlier
     ''' file of the same name is left as it is. Any failure, including a null list or a bad folder
-    ''' path, ends here with no file and no message.
+    ''' path, ends here with the error message.
     ''' </summary>
     Public Function GeraReformaTransferencia()
         Try
@@ -76,6 +76,7 @@ Partial Public Class SISCAAForm
 
 
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Function
 
@@ -106,9 +107,10 @@ Partial Public Class SISCAAForm
                 Next
             End If
         Catch ex As Exception
-            ' On failure, the lines built before the failing record are still returned and
-            ' written. The message goes to the wait form.
+            ' On failure, the message goes to the wait form and the exception on to the caller,
+            ' which shows it.
             SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
+            Throw
 
         End Try
 
@@ -154,6 +156,7 @@ Partial Public Class SISCAAForm
             End If
         Catch ex As Exception
             SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
+            Throw
 
         End Try
 
@@ -223,6 +226,7 @@ Partial Public Class SISCAAForm
 
 
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Function
 
@@ -246,7 +250,7 @@ Partial Public Class SISCAAForm
                     'exercício(4)
                     linha &= objt.Exercicio.ToString.PadLeft(4, "0")
                     'funcao descricao(40)
-                    linha &= objt.FuncaoDescricao.ToString.PadRight(40, " ")
+                    linha &= objt.FuncaoDescricao.ToString.PadRight(40, " ").Substring(0, 40)
                     'numero(20)
                     linha &= objt.Numero.ToString.PadRight(20, " ")
                     'elaborador(40)
@@ -265,6 +269,7 @@ Partial Public Class SISCAAForm
             End If
         Catch ex As Exception
             SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
+            Throw
 
         End Try
 
@@ -301,6 +306,7 @@ Partial Public Class SISCAAForm
             End If
         Catch ex As Exception
             SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
+            Throw
 
         End Try
 
@@ -369,6 +375,7 @@ Partial Public Class SISCAAForm
 
 
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Function
 
@@ -393,7 +400,7 @@ Partial Public Class SISCAAForm
                     'numero(20)
                     linha &= objt.Numero.ToString.PadRight(20, " ")
                     'descriçao(40)
-                    linha &= objt.Descricao.ToString.PadRight(40, " ")
+                    linha &= objt.Descricao.ToString.PadRight(40, " ").Substring(0, 40)
                     'elaborador(40)
                     linha &= objt.Elaborador.ToString.PadRight(40, " ")
                     'responsavel(40)
@@ -410,6 +417,7 @@ Partial Public Class SISCAAForm
             End If
         Catch ex As Exception
             SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
+            Throw
 
         End Try
 
@@ -455,6 +463,7 @@ Partial Public Class SISCAAForm
             End If
         Catch ex As Exception
             SplashScreenManager.Default.SetWaitFormDescription(ex.Message)
+            Throw
 
         End Try
 
