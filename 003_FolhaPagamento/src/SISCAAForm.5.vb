@@ -522,7 +522,8 @@ Partial Public Class SISCAAForm
         End If
 
         If e.KeyCode = Keys.Enter Then
-            codigoElaboradorTextBox.Focus()
+            botoesToolStrip.Focus()
+            gerarButton.Select()
         End If
     End Sub
 
