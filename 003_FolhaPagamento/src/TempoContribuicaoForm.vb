@@ -117,8 +117,7 @@ Public Class TempoContribuicaoForm
             relatorio.Show()
 
         Catch ex As Exception
-            ' Any failure re-enables the form and closes the wait screen, so the screen is not
-            ' left disabled.
+            ' Any failure re-enables the form, closes the wait screen and is shown to the user.
             Me.Enabled = True
             Me.Cursor = Cursors.Arrow
             Application.DoEvents()
@@ -126,6 +125,7 @@ Public Class TempoContribuicaoForm
             DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False, True)
             'WaitForm
             Me.Enabled = True
+            MsgBox("Não foi possível gerar o relatório: " & ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub
