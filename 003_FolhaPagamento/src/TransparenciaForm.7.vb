@@ -261,7 +261,7 @@ Partial Public Class TransparenciaForm
                                     End If
 
                                     ' Function 0 skips the lookup, so Provimento and HorasMensais
-                                    ' keep whatever the instance already holds.
+                                    ' stay empty.
                                     If Not transparencia.Funcao = 0 Then
                                         Dim FuncaoDesc = New FuncaoBusiness().VerificaProvimento(CodigoFirma, transparencia.Funcao)
 
@@ -411,15 +411,16 @@ Partial Public Class TransparenciaForm
 
 
                                     Dim Provimen = New FuncaoBusiness().VerificaProvimento(CodigoFirma, transparencia.Funcao)
-                                    ' If VerificaProvimento returns Nothing, reading Provimento
-                                    ' throws. The Catch below then makes the whole report return
-                                    ' Nothing.
-                                    If Provimen.Provimento = 1 Then 'COMISSIONADO
+                                    ' If VerificaProvimento returns Nothing, the employee is
+                                    ' classified as OUTROS.
+                                    If Provimen Is Nothing Then
+                                        transparencia.DescricaoTipMovto = "OUTROS"
+                                    ElseIf Provimen.Provimento = 1 Then 'COMISSIONADO
                                         transparencia.DescricaoTipMovto = "COMISSIONADO"
                                     ElseIf Provimen.Provimento = 2 Then 'EFETIVO
                                         transparencia.DescricaoTipMovto = "EFETIVO"
 
-                                    ElseIf Provimen.Provimento = 3 Or item.Provimento = 5 Or item.Provimento = 6 Then 'TEMPORARIO
+                                    ElseIf Provimen.Provimento = 3 Or Provimen.Provimento = 5 Or Provimen.Provimento = 6 Then 'TEMPORARIO
                                         transparencia.DescricaoTipMovto = "TEMPORÁRIO"
 
                                     Else
@@ -482,13 +483,10 @@ Partial Public Class TransparenciaForm
                                     Dim Jornada As String = "0"
 
 
-                                    If Not IsNothing(item.JORESP) Then
-                                        If item.JORESP > 0 Then
-                                            transparencia.CargaHoraria = item.JORESP
-                                        End If
-                                    End If
-                                    If Not transparencia.HorasMensais = 0 Then
-                                        transparencia.CargaHoraria = item.HorasMensais
+                                    If Not IsNothing(item.JORESP) AndAlso item.JORESP > 0 Then
+                                        transparencia.CargaHoraria = item.JORESP
+                                    ElseIf Not transparencia.HorasMensais = 0 Then
+                                        transparencia.CargaHoraria = transparencia.HorasMensais
                                     Else
                                         transparencia.CargaHoraria = item.CargaHoraria
                                     End If
@@ -530,10 +528,11 @@ Partial Public Class TransparenciaForm
 
 
                             End If
-' Records removed by a filter jump here and skip the add. Because transparencia is only replaced
-' after an add, the next employee is written onto the same instance.
+' Records removed by a filter jump here and skip the add. A new instance is also created here,
+' so the next employee starts from empty fields.
 Continue4:
 15:
+                        transparencia = New Transparencia
                         Next
 
 
