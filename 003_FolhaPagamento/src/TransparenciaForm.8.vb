@@ -452,7 +452,7 @@ Partial Public Class TransparenciaForm
                                                 transparencia.DescricaoTipMovto = "COMISSIONADO"
                                             ElseIf resProvimento.Provimento = 2 Then
                                                 transparencia.DescricaoTipMovto = "EFETIVO"
-                                            ElseIf resProvimento.Provimento = 3 Or f.Provimento = 5 Or f.Provimento = 6 Then
+                                            ElseIf resProvimento.Provimento = 3 Or resProvimento.Provimento = 5 Or resProvimento.Provimento = 6 Then
                                                 transparencia.DescricaoTipMovto = "TEMPORÁRIO"
                                             Else
                                                 transparencia.DescricaoTipMovto = "OUTROS"
@@ -528,16 +528,16 @@ Partial Public Class TransparenciaForm
                                         transparencia.FuncaoComissao = f.FuncaoComissao
                                         transparencia.DescricaoFComissao = f.DescricaoFComissao
 
+                                        If transparencia.HorasMensais <> 0 Then
+                                            transparencia.CargaHoraria = transparencia.HorasMensais
+                                        Else
+                                            transparencia.CargaHoraria = f.CargaHoraria
+                                        End If
+
                                         If Not IsNothing(f.Jornada) Then
                                             If f.Jornada > 0 Then
                                                 transparencia.CargaHoraria = f.Jornada
                                             End If
-                                        End If
-
-                                        If transparencia.HorasMensais <> 0 Then
-                                            transparencia.CargaHoraria = f.HorasMensais
-                                        Else
-                                            transparencia.CargaHoraria = f.CargaHoraria
                                         End If
 
                                         Dim trabalhador As Object = New TrabalhadorAdmissaoBusiness().VerificaAtoNormativo(f.Codigo)
@@ -572,6 +572,7 @@ Partial Public Class TransparenciaForm
 
                                 End If
 pula:
+                                transparencia = New Transparencia
 15:
 
                             Next
@@ -582,7 +583,8 @@ pula:
                         transparenciaList = New List(Of Transparencia)
 
                     Catch ex As Exception
-
+                        transparencia = New Transparencia
+                        MsgBox("Erro ao processar o funcionário " & funcionario.Codigo & ": " & ex.Message, MsgBoxStyle.Exclamation)
                     End Try
 16:
 
