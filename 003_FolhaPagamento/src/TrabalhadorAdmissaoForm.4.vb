@@ -187,8 +187,9 @@ Partial Public Class TrabalhadorAdmissaoForm
     Private Sub pesquisaProcessoButton_Click(sender As Object, e As EventArgs) Handles pesquisaProcessoButton.Click
         Dim formPesquisaProcesso As New PesquisaProcessoForm
         Dim resultado As DialogResult = formPesquisaProcesso.ShowDialog()
-        ' Setting the text raises TextChanged, which fetches the process description.
-        processoTextBox.Text = formPesquisaProcesso.codigo
+        ' Setting the text raises TextChanged, which fetches the process description. A search
+        ' closed without a choice keeps the process already shown.
+        If CStr(formPesquisaProcesso.codigo) <> "" Then processoTextBox.Text = formPesquisaProcesso.codigo
         formPesquisaProcesso.Dispose()
     End Sub 'pronto
 
