@@ -262,6 +262,24 @@ Public Class TelasB2Tests
     End Sub
 
     <Fact>
+    Public Sub SubstituicaoRecusaDataInexistente()
+        Contexto(670, 2018, 12)
+        Funcionario(670, 2018, 12, 101, "Ana Titular")
+        Funcionario(670, 2018, 12, 102, "Bia Substituta")
+        Executar("INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO) VALUES (670, 1, 2018, 12, 1, 'Diretor')")
+        Using f As New SubstituicaoForm
+            f.Show()
+            Clicar(f, "novoButton")
+            T(f, "codigoSubstituidoTextBox").Text = "101"
+            T(f, "codigoSubstitutoTextBox").Text = "102"
+            T(f, "dataInicialTextBox").Text = "01/12/2018"
+            T(f, "dataFinalTextBox").Text = "31/13/2018"
+            Assert.Contains("Campo Data Final inválido!", Clicar(f, "salvarButton"))
+        End Using
+        Assert.Null(New SubstituicaoBusiness().GetLast())
+    End Sub
+
+    <Fact>
     Public Sub RelatorioRegimePrevidenciarioListaRpps()
         Contexto(162, 2025, 3)
         Executar("INSERT INTO AFPAI01 (CODEMP, ANO, MES) VALUES (162, 2025, 3)",
