@@ -477,4 +477,69 @@ Public Class TelasB2Tests
         Assert.Equal(2500D, linhas.Single().RENDIMENTO.Value)
         Assert.Equal(2225D, linhas.Single().LIQUIDO.Value)
     End Sub
+
+    <Fact>
+    Public Sub RelatorioRegimePrevidenciarioListaAmbosRegimes()
+        Contexto(622, 2025, 3)
+        Executar("INSERT INTO AFPAI01 (CODEMP, ANO, MES) VALUES (622, 2025, 3)")
+        For Each chapa In {41, 42, 43}
+            Executar(String.Format("INSERT INTO VALORES (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO) VALUES (622, 1, 2025, 3, {0}, 1)", chapa))
+        Next
+        Funcionario(622, 2025, 3, 41, "Ivo Proprio")
+        Funcionario(622, 2025, 3, 42, "Jon Federal")
+        Funcionario(622, 2025, 3, 43, "Lia Demitida")
+        Executar("UPDATE AFPAI07 SET TIPOPREV = 2 WHERE CODEMP = 622 AND CHAPA = 41", "UPDATE AFPAI07 SET TIPOPREV = 1 WHERE CODEMP = 622 AND CHAPA IN (42, 43)",
+                 "UPDATE AFPAI07 SET ATIVID = 1 WHERE CODEMP = 622 AND CHAPA = 43")
+        Using f As New RelatorioRegimePrevidenciarioForm
+            f.Show()
+            f.DemitidoCheckBox.Checked = False
+            f.FederalCheckBox.Checked = True
+            f.PropriaCheckBox.Checked = True
+            ComLayout("relatorio_RegimePrevidenciario", Sub() C(Of ToolStrip)(f, "botoesToolStrip").Items("imprimirButton").PerformClick())
+        End Using
+        Dim texto = Relatorio("relatorio_RegimePrevidenciario")
+        Assert.Contains("Ivo Proprio", texto)
+        Assert.Contains("Jon Federal", texto)
+        Assert.DoesNotContain("Lia Demitida", texto)
+    End Sub
+
+    <Fact>
+    Public Sub SiopeRelatoriosImprimePorNome()
+        Contexto(623, 2022, 12)
+        Executar("INSERT INTO AFPAI01 (CODEMP, ANO, MES, HMES) VALUES (623, 2022, 12, 200)",
+                 "INSERT INTO AFPAI35 (CODEMP, CODFIRMA, ANO, MES, SECAO, DESCRICAO) VALUES (623, 1, 2022, 12, 1, 'Escola Norte')",
+                 "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, CodTab, SalarioBase) VALUES (623, 1, 2022, 12, 1, 'Salario Base', '01', 1)",
+                 "INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES) VALUES (623, 1, 2022, 12, 99, 3602, 1, 1, 0, 2800)")
+        Funcionario(623, 2022, 12, 3602, "Otilia Pedagoga")
+        Using f As New SiopeRelatoriosForm
+            f.Show()
+            f.nomeRadioButton.Checked = True
+            ComLayout("relatorio_Siop", Sub() C(Of ToolStrip)(f, "botoesToolStrip").Items("imprimirButton").PerformClick())
+        End Using
+        Assert.Contains("Otilia Pedagoga", Relatorio("relatorio_Siop"))
+    End Sub
+
+    ''' <summary>
+    ''' SISCAA lines keep their fixed width: a pension or retirement with no date gets a blank date
+    ''' and the records after it stay in the file; a description over 40 characters is cut.
+    ''' </summary>
+    <Fact>
+    Public Sub SISCAALinhasMantemRegistrosELargura()
+        Using f As New SISCAAForm
+            Dim pensoes = f.PensaoSegundaLinha(New List(Of PensaoSISCAA) From {
+                New PensaoSISCAA With {.Nome = "Ana Pensionista", .PIS = "1", .NumeroProcesso = "10"},
+                New PensaoSISCAA With {.Nome = "Bia Pensionista", .PIS = "2", .DataPensao = #3/1/2024#, .NumeroProcesso = "11"}})
+            Assert.Equal(2, pensoes.Count)
+            Assert.Equal(113, CStr(pensoes(0)).Length)
+            Dim aposentados = f.AposentadoriaSegundaLinha(New List(Of AposentadoriaSISCAA) From {
+                New AposentadoriaSISCAA With {.Nome = "Caio Aposentado", .PIS = "3", .RegraAposentadoriaSisCAA = 1, .NumeroProcesso = "12", .NumeroRegistro = "5"},
+                New AposentadoriaSISCAA With {.Nome = "Davi Aposentado", .PIS = "4", .DataDemissao = #2/1/2024#, .RegraAposentadoriaSisCAA = 1, .NumeroProcesso = "13", .NumeroRegistro = "6"}})
+            Assert.Equal(2, aposentados.Count)
+            Dim concurso = f.ConcursoPrimeiraLinha(New List(Of ConcursoPublicoSISCAA) From {
+                New ConcursoPublicoSISCAA With {.Exercicio = 2024, .Numero = "1", .Homologado = "01/09/2023", .Descricao = New String("P"c, 50),
+                                                .Vagas = 3, .DataInicial = #9/1/2023#, .Elaborador = "Elio", .Responsavel = "Rita"}})
+            Assert.Equal(181, CStr(concurso(0)).Length)
+        End Using
+    End Sub
+
 End Class
