@@ -180,9 +180,9 @@ Partial Public Class ReciboPagamentoForm
 
                                     Dim funcionario As Business.ReciboPagamento = New ReciboPagamentoBusiness().VerificaHolerithWeb(rec.Codigo)
                                     If funcionario Is Nothing Then
-                                        ' A code with no data here skips the slip. Both codes
-                                        ' already hold it, so the next record goes to the bottom
-                                        ' half of a sheet whose top stays blank.
+                                        ' A code with no data here skips the slip. cod_atual is
+                                        ' cleared, so the next record still takes the top half.
+                                        cod_atual = ""
                                         GoTo fechar
                                     End If
 
@@ -282,8 +282,8 @@ Partial Public Class ReciboPagamentoForm
                                             MsgBox("Verifique o departamento cadastrado para o funcionário " & rec.Codigo & "")
                                             ' A department with no description for this section
                                             ' and period stops the whole run after the message.
-                                            ' The function returns without calling EndDoc for the
-                                            ' sheet being composed.
+                                            ' The sheet being composed is ended first.
+                                            p.EndDoc()
                                             GoTo sair
                                         End If
                                     End If
@@ -593,7 +593,7 @@ Partial Public Class ReciboPagamentoForm
 
                                     p.FontBold = True
                                     p.CurrentY = 26.9
-                                    If Resultado_Liquido > 0 Then
+                                    If Resultado_Liquido <> 0 Then
                                         total = Resultado_Liquido
                                     End If
                                     Posicao = InStr(Resultado_Liquido, ",")
@@ -767,6 +767,7 @@ Partial Public Class ReciboPagamentoForm
                                             var_desc_depto = "Dep." & rec.Departamento & "-" & Mid(var_unidade, 1, 20)
                                         Else
                                             MsgBox("Verifique o departamento cadastrado para o funcionário " & rec.Codigo & "")
+                                            p.EndDoc()
                                             GoTo sair
                                         End If
                                     End If
@@ -1025,7 +1026,7 @@ Partial Public Class ReciboPagamentoForm
 
                                     p.FontBold = True
                                     p.CurrentY = 59.9
-                                    If Resultado_Liquido > 0 Then
+                                    If Resultado_Liquido <> 0 Then
                                         total = Resultado_Liquido
                                     End If
                                     Posicao = InStr(Resultado_Liquido, ",")
