@@ -121,10 +121,11 @@ Partial Public Class ReciboPagamentoForm
     Private Sub periodoInicialComboBox_Leave(sender As Object, e As EventArgs) Handles periodoInicialComboBox.Leave
         ' Runs only while no calculation type is selected. The text is read as month/year, so
         ' "03/2024" sets Mes 3 and Ano 2024. Both periods are set equal before the calculation
-        ' types for that month are loaded.
+        ' types for that month are loaded. Text without a slash, or none, changes no period.
         If tipoCalculoComboBox.SelectedIndex = -1 Then
             Dim Grupo() As String = Split(Me.periodoInicialComboBox.Text, "/")
             Me.periodoFinalComboBox.Text = Me.periodoInicialComboBox.Text
+            If UBound(Grupo) < 1 Then Exit Sub
             Me.Mes = Grupo(0)
             Me.Ano = Grupo(1)
             Me.AlimentaTipocalculo(Ano, Mes)
@@ -137,6 +138,7 @@ Partial Public Class ReciboPagamentoForm
         If tipoCalculoComboBox.SelectedIndex = -1 Then
             Dim Grupo() As String = Split(Me.periodoFinalComboBox.Text, "/")
             Me.periodoInicialComboBox.Text = Me.periodoFinalComboBox.Text
+            If UBound(Grupo) < 1 Then Exit Sub
             Me.Mes = Grupo(0)
             Me.Ano = Grupo(1)
             Me.AlimentaTipocalculo(Ano, Mes)
