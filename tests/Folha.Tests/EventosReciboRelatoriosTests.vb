@@ -63,6 +63,52 @@ Public Class EventosReciboRelatoriosTests
         Assert.Contains("Salario Base", impresso, StringComparison.OrdinalIgnoreCase)
     End Sub
 
+    ''' <summary>
+    ''' The monthly (650) and 13th-salary (651) holeriths, grouped by section with both the section
+    ''' and the employee range filled: the first employee (no holerith record) is skipped and the
+    ''' second one's slip takes the top of the sheet, with its FGTS base and 8% amount.
+    ''' </summary>
+    <Theory>
+    <InlineData(650, 10, "AFPAI12")>
+    <InlineData(651, 20, "AFPAI16")>
+    Public Sub HolerithPorSecaoComFaixasImprimeBaseFgtsNoTopo(emp As Integer, tipo As Integer, itens As String)
+        Telas.Contexto(emp, 2024, 3)
+        Executar("INSERT INTO AFPAI01 (CODEMP, ANO, MES, HOLERITH, Recibo, Assinatura, FaixaSalarial, QtdQuinquenio, TamanhoFonte) VALUES (" & emp & ", 2024, 3, 0, '1', 'Sim', '0', 0, 7)",
+                 "INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA, CGC, ENDER, Numero, BAIRRO, CIDADE, UF, CEP, TIPO_PREV) VALUES (" & emp & ", 1, 2024, 3, 'CAMARA HOLERITH', '11222333000181', 'Rua B', '20', 'Centro', 'Campinas', 'SP', '13000000', 'R')",
+                 "INSERT INTO Movimento (CODEMP, CODFIRMA, ANO, MES, ENCERRADO, MOVTO, IDTipoCalculo) VALUES (" & emp & ", 1, 2024, 3, 'S', 99, " & tipo & ")",
+                 "INSERT INTO AFPAI35 (CODEMP, CODFIRMA, ANO, MES, SECAO, DESCRICAO) VALUES (" & emp & ", 1, 2024, 3, 1, 'Gabinete')",
+                 "INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, PROVIMENTO) VALUES (" & emp & ", 1, 2024, 3, 5, 'Assessor', 2)",
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, CGFUNCAO, FUNCDESCR, DTAADMISSAO, ATIVID, VINCRAIS) VALUES (" & emp & ", 1, 2024, 3, 6501, 1, 1, 5, 'Assessor', '2020-02-01', 0, 30)",
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, CGFUNCAO, FUNCDESCR, DTAADMISSAO, ATIVID, VINCRAIS, DTFGTS) VALUES (" & emp & ", 1, 2024, 3, 6502, 2, 1, 5, 'Assessor', '2021-03-01', 0, 30, '2021-03-01')",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, CPF, DTNASC, PensaoJudicial) VALUES (" & emp & ", 1, 6501, 1, 'Ana Sem Web', '12345678909', '1980-05-04', 'N')",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, CPF, DTNASC, PensaoJudicial, HolerithWeb) VALUES (" & emp & ", 1, 6502, 2, 'Bruno Fundo', '98765432100', '1990-07-08', 'N', 0)",
+                 "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, CodTab, ocultohollerith) VALUES (" & emp & ", 1, 2024, 3, 1, 'Salario Base', '01', 0)",
+                 "INSERT INTO " & itens & " (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES) VALUES (" & emp & ", 1, 2024, 3, 99, 6501, 1, 1, 0, 1800)",
+                 "INSERT INTO " & itens & " (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES) VALUES (" & emp & ", 1, 2024, 3, 99, 6502, 2, 1, 0, 2500)",
+                 "INSERT INTO VALORES (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, MOVTO, BaseFGTS, FGTS, BasePrev) VALUES (" & emp & ", 1, 2024, 3, 6502, 2, 1, 99, 2400, 192, 2500)")
+        Dim arquivo = Path.Combine(Ambiente.Dados, "impressora.txt")
+        If File.Exists(arquivo) Then File.Delete(arquivo)
+        Using f As New ReciboPagamentoForm With {.Ano = 2024, .Mes = 3}
+            f.Show()
+            C(Of RadioButton)(f, "holerithRadioButton").Checked = True
+            C(Of RadioButton)(f, "secaoRadioButton").Checked = True
+            C(Of RadioButton)(f, "numericaRadioButton").Checked = True
+            C(Of TextBox)(f, "secaoInicialTextBox").Text = "1"
+            C(Of TextBox)(f, "secaoFinalTextBox").Text = "1"
+            C(Of TextBox)(f, "funcionarioInicialTextBox").Text = "6501"
+            C(Of TextBox)(f, "funcionarioFinalTextBox").Text = "6502"
+            Dim msgs = Clicar(f, "imprimirButton")
+            Assert.Contains("Holerites impressos com sucesso.", msgs)
+            Assert.True(File.Exists(arquivo), String.Join(" | ", msgs))
+        End Using
+        Dim impresso = File.ReadAllText(arquivo)
+        Assert.Equal("CAMARA HOLERITH", impresso.Split(ChrW(10))(0).Trim())
+        Assert.Contains("Bruno Fundo", impresso)
+        Assert.DoesNotContain("Ana Sem Web", impresso)
+        Assert.Contains("2400,00", impresso)
+        Assert.Contains("192,00", impresso)
+    End Sub
+
     <Fact>
     Public Sub ReciboRecusaFuncionarioInexistenteESemCalculo()
         Using f As New ReciboPagamentoForm With {.Ano = 2024, .Mes = 3}
