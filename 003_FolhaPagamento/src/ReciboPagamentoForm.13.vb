@@ -178,7 +178,7 @@ Partial Public Class ReciboPagamentoForm
                                     cod_atual = rec.Codigo
                                     cod_anterior = rec.Codigo
 
-                                    Dim funcionario As Business.ReciboPagamento = New ReciboPagamentoBusiness().VerificaHolerithWeb(rec.Codigo)
+                                    Dim funcionario As Object = New ReciboPagamentoBusiness().VerificaHolerithWeb(rec.Codigo)
                                     If funcionario Is Nothing Then
                                         ' A code with no data here skips the slip. cod_atual is
                                         ' cleared, so the next record still takes the top half.
