@@ -17,8 +17,8 @@ Partial Public Class ReciboPagamentoForm
     Function Matricial_Verde()
         ' Any exception inside ends the run in the Catch below, which shows the error and ends the
         ' open sheet. Sheets already
-        ' ended stay printed. Causes include range text that is not numeric, a missing lookup row
-        ' and hours without a comma.
+        ' ended stay printed. Causes include range text that is not numeric and a missing lookup
+        ' row.
         Dim impressoraAtual As Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.Printer = Nothing
         Try
 
@@ -446,11 +446,10 @@ Partial Public Class ReciboPagamentoForm
                                             Else 'Ajuste da visualização da hora mensal
                                                 ' Hours are cut to one decimal: "220,5000" becomes
                                                 ' "220,5" and "7,3333" becomes "7,3". A zero
-                                                ' fraction such as "220,0000" prints as "220". Text
-                                                ' without a comma has no aux(1), so it throws and
-                                                ' the Catch ends the run.
+                                                ' fraction such as "220,0000" prints as "220", and
+                                                ' so does "220".
                                                 Dim aux As String() = Split(item.Horas, ",")
-                                                Dim aux1 As String = CInt(aux(1))
+                                                Dim aux1 As String = If(aux.Length > 1, CInt(aux(1)), 0)
                                                 If aux1 <> "0" Then
                                                     Dim pos As Integer = InStr(item.Horas, ",")
                                                     pos = pos + 1
@@ -925,7 +924,7 @@ Partial Public Class ReciboPagamentoForm
                                                 item.Horas = Nothing
                                             Else 'Ajuste da visualização da hora mensal
                                                 Dim aux As String() = Split(item.Horas, ",")
-                                                Dim aux1 As String = CInt(aux(1))
+                                                Dim aux1 As String = If(aux.Length > 1, CInt(aux(1)), 0)
                                                 If aux1 <> "0" Then
                                                     Dim pos As Integer = InStr(item.Horas, ",")
                                                     pos = pos + 1

@@ -356,13 +356,10 @@ Partial Public Class ReciboPagamentoForm
                                                     Else
                                                         ' Keeps one decimal digit, or none when the decimals
                                                         ' are zero: "8,5000" becomes "8,5", "7,25" becomes
-                                                        ' "7,2" and "8,0000" becomes "8". The text must
-                                                        ' contain a comma; without one there is no second
-                                                        ' part, the index fails and the outer Catch ends the
-                                                        ' run. The trimmed text is written back into the
-                                                        ' item.
+                                                        ' "7,2" and "8,0000" or "8" becomes "8". The trimmed
+                                                        ' text is written back into the item.
                                                         Dim varHoras As String() = Split(consultac.Horas, ",")
-                                                        Dim ParteDecimal = CInt(varHoras(1))
+                                                        Dim ParteDecimal = If(varHoras.Length > 1, CInt(varHoras(1)), 0)
                                                         If ParteDecimal <> "0" Then
                                                             Dim PosicaoVr1 As Integer = InStr(consultac.Horas, ",")
                                                             PosicaoVr1 = PosicaoVr1 + 1
@@ -830,7 +827,7 @@ Partial Public Class ReciboPagamentoForm
                                                         consultac.Horas = vbNullString
                                                     Else
                                                         Dim varHoras As String() = Split(consultac.Horas, ",")
-                                                        Dim ParteDecimal = CInt(varHoras(1))
+                                                        Dim ParteDecimal = If(varHoras.Length > 1, CInt(varHoras(1)), 0)
                                                         If ParteDecimal <> "0" Then
                                                             Dim PosicaoVr1 As Integer = InStr(consultac.Horas, ",")
                                                             PosicaoVr1 = PosicaoVr1 + 1
