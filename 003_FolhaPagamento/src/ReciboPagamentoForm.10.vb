@@ -117,8 +117,7 @@ Partial Public Class ReciboPagamentoForm
                     ElseIf alfabeticaRadioButton.Checked = True Then
                         filtro = filtro & " AND A7.SECAO >= " & ValorFiltroNumerico(secaoInicialTextBox.Text) & " AND A7.SECAO <= " & ValorFiltroNumerico(secaoFinalTextBox.Text) & " ORDER BY A7.SECAO, A9.NOME, A7.OLRSECAO "
                     End If
-                End If
-                If funcionarioInicialTextBox.Text <> "" And funcionarioFinalTextBox.Text <> "" Then
+                ElseIf funcionarioInicialTextBox.Text <> "" And funcionarioFinalTextBox.Text <> "" Then
                     filtro = filtro & " AND A12.CHAPA >= " & ValorFiltroNumerico(funcionarioInicialTextBox.Text) & " AND A12.CHAPA <= " & ValorFiltroNumerico(funcionarioFinalTextBox.Text) & " ORDER BY A7.SECAO, A7.OLRSECAO "
                 End If
                 If secaoInicialTextBox.Text = "" And funcionarioInicialTextBox.Text = "" Then
@@ -322,11 +321,10 @@ Partial Public Class ReciboPagamentoForm
                                             Else
                                                 ' Hours keep at most one decimal, cut rather than
                                                 ' rounded. "8,5000" prints "8,5", "220,7500" prints
-                                                ' "220,7" and "8,0000" prints "8". The split expects
-                                                ' a comma as the decimal separator in Horas.
+                                                ' "220,7" and "8,0000" prints "8", and so does "8".
                                                 Dim ress
                                                 ress = Split(itemCalculo.Horas, ",")
-                                                Dim Rfrl = CInt(ress(1))
+                                                Dim Rfrl = If(UBound(ress) > 0, CInt(ress(1)), 0)
 
                                                 If Rfrl <> "0" Then
                                                     Dim Vlf As Integer
@@ -505,8 +503,8 @@ Partial Public Class ReciboPagamentoForm
                                 ss11 = ValorTotalLiquido
                                 vao = InStr(ValorTotalLiquido, ",")
                                 If ValorTotalLiquido = 0 Then
-                                    m.Print("0,00")
                                     m.CurrentX = m.ScaleWidth - (18)
+                                    m.Print("0,00")
                                 Else
                                     If vao = 0 Then
                                         m.CurrentX = m.ScaleWidth - (14 + Len(ValorTotalLiquido) + 3)
@@ -694,7 +692,7 @@ Partial Public Class ReciboPagamentoForm
                                             Else
                                                 Dim ress
                                                 ress = Split(itemCalculo.Horas, ",")
-                                                Dim Rfrl = CInt(ress(1))
+                                                Dim Rfrl = If(UBound(ress) > 0, CInt(ress(1)), 0)
 
                                                 If Rfrl <> "0" Then
                                                     Dim Vlf As Integer
@@ -843,8 +841,8 @@ Partial Public Class ReciboPagamentoForm
                                 ss11 = ValorTotalLiquido
                                 vao = InStr(ValorTotalLiquido, ",")
                                 If ValorTotalLiquido = 0 Then
-                                    m.Print("0,00")
                                     m.CurrentX = m.ScaleWidth - (18)
+                                    m.Print("0,00")
                                 Else
                                     If vao = 0 Then
                                         m.CurrentX = m.ScaleWidth - (14 + Len(ValorTotalLiquido) + 3)
@@ -936,6 +934,7 @@ Partial Public Class ReciboPagamentoForm
             Next
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
 

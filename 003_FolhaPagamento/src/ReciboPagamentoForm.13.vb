@@ -13,8 +13,9 @@ Partial Public Class ReciboPagamentoForm
     ''' Mes, two per Letter sheet, on the printer named in impressoraComboBox.
     ''' </summary>
     Function Matricial_Verde_13()
-        ' Any exception, from a query or a value conversion, lands in the empty Catch. Printing
-        ' stops with no message and the final EndDoc is not reached.
+        ' Any exception, from a query or a value conversion, lands in the Catch. Printing
+        ' stops, the message is shown and the sheet being composed is ended.
+        Dim impressoraAtual As Printer = Nothing
         Try
             reciboList.Clear()
 
@@ -105,7 +106,7 @@ Partial Public Class ReciboPagamentoForm
                         parte_where += " AND A7.SECAO >= " & Format(Val(secaoInicialTextBox.Text), "0") & " AND A7.SECAO <= " & Format(Val(secaoFinalTextBox.Text), "0") & " ORDER BY A7.SECAO, A9.NOME "
                     End If
                 End If
-                If funcionarioInicialTextBox.Text <> "" And funcionarioFinalTextBox.Text <> "" Then
+                If funcionarioInicialTextBox.Text <> "" And funcionarioFinalTextBox.Text <> "" And Not (secaoInicialTextBox.Text <> "" And secaoFinalTextBox.Text <> "") Then
                     parte_where += " AND A16.CHAPA >= " & Format(Val(funcionarioInicialTextBox.Text), "0") & " AND A16.CHAPA <= " & Format(Val(funcionarioFinalTextBox.Text), "0") & " ORDER BY A7.SECAO "
                 End If
                 If secaoInicialTextBox.Text = "" And funcionarioInicialTextBox.Text = "" Then
@@ -123,6 +124,7 @@ Partial Public Class ReciboPagamentoForm
             ' match, or an empty list, nothing is printed and no message appears.
             For Each p As Printer In Printers
                 If p.DeviceName = impressoraComboBox.Text Then
+                    impressoraAtual = p
 
                     If reciboList.Count > 0 Then
                         ' ScaleMode 4 is the VB6 character scale: CurrentX counts columns of 120
@@ -176,11 +178,11 @@ Partial Public Class ReciboPagamentoForm
                                     cod_atual = rec.Codigo
                                     cod_anterior = rec.Codigo
 
-                                    Dim funcionario As Business.ReciboPagamento = New ReciboPagamentoBusiness().VerificaHolerithWeb(rec.Codigo)
+                                    Dim funcionario As Object = New ReciboPagamentoBusiness().VerificaHolerithWeb(rec.Codigo)
                                     If funcionario Is Nothing Then
-                                        ' A code with no data here skips the slip. Both codes
-                                        ' already hold it, so the next record goes to the bottom
-                                        ' half of a sheet whose top stays blank.
+                                        ' A code with no data here skips the slip. cod_atual is
+                                        ' cleared, so the next record still takes the top half.
+                                        cod_atual = ""
                                         GoTo fechar
                                     End If
 
@@ -280,8 +282,8 @@ Partial Public Class ReciboPagamentoForm
                                             MsgBox("Verifique o departamento cadastrado para o funcionário " & rec.Codigo & "")
                                             ' A department with no description for this section
                                             ' and period stops the whole run after the message.
-                                            ' The function returns without calling EndDoc for the
-                                            ' sheet being composed.
+                                            ' The sheet being composed is ended first.
+                                            p.EndDoc()
                                             GoTo sair
                                         End If
                                     End If
@@ -354,13 +356,10 @@ Partial Public Class ReciboPagamentoForm
                                                     Else
                                                         ' Keeps one decimal digit, or none when the decimals
                                                         ' are zero: "8,5000" becomes "8,5", "7,25" becomes
-                                                        ' "7,2" and "8,0000" becomes "8". The text must
-                                                        ' contain a comma; without one there is no second
-                                                        ' part, the index fails and the outer Catch ends the
-                                                        ' run. The trimmed text is written back into the
-                                                        ' item.
+                                                        ' "7,2" and "8,0000" or "8" becomes "8". The trimmed
+                                                        ' text is written back into the item.
                                                         Dim varHoras As String() = Split(consultac.Horas, ",")
-                                                        Dim ParteDecimal = CInt(varHoras(1))
+                                                        Dim ParteDecimal = If(varHoras.Length > 1, CInt(varHoras(1)), 0)
                                                         If ParteDecimal <> "0" Then
                                                             Dim PosicaoVr1 As Integer = InStr(consultac.Horas, ",")
                                                             PosicaoVr1 = PosicaoVr1 + 1
@@ -449,7 +448,7 @@ Partial Public Class ReciboPagamentoForm
 
                                     If prev IsNot Nothing Then
 
-                                        If IsDate(prev.DTFGTS) = False Or IsDate(prev.BASEFGTS) = False Then
+                                        If IsDate(prev.DTFGTS) = False Or IsNumeric(prev.BASEFGTS) = False Then
                                             Base_FGTS = 0
                                             Valor_FGTS = 0
                                         Else
@@ -542,15 +541,15 @@ Partial Public Class ReciboPagamentoForm
                                         ' decimal separator, as in pt-BR.
                                         Posicao = InStr(Total_Vencimentos, ",")
                                         If Posicao = 0 Then
-                                            p.CurrentX = (p.ScaleWidth - (30 + Len(Total_Vencimentos) + 3))
+                                            p.CurrentX = (p.ScaleWidth - (30 + Len(CStr(Total_Vencimentos)) + 3))
                                         Else
-                                            Dim TotalC = Len(Total_Vencimentos)
+                                            Dim TotalC = Len(CStr(Total_Vencimentos))
                                             Dim Acresc As Object
                                             Acresc = TotalC - Posicao
                                             If Acresc <> 1 Then
                                                 Acresc = 0
                                             End If
-                                            p.CurrentX = (p.ScaleWidth - (30 + Acresc + Len(Total_Vencimentos)))
+                                            p.CurrentX = (p.ScaleWidth - (30 + Acresc + Len(CStr(Total_Vencimentos))))
                                         End If
                                         p.Print(FormatDecimal(Total_Vencimentos, 2))
                                     End If
@@ -591,7 +590,7 @@ Partial Public Class ReciboPagamentoForm
 
                                     p.FontBold = True
                                     p.CurrentY = 26.9
-                                    If Resultado_Liquido > 0 Then
+                                    If Resultado_Liquido <> 0 Then
                                         total = Resultado_Liquido
                                     End If
                                     Posicao = InStr(Resultado_Liquido, ",")
@@ -600,7 +599,7 @@ Partial Public Class ReciboPagamentoForm
                                         p.CurrentX = p.ScaleWidth - 22
                                     Else
                                         If Posicao = 0 Then
-                                            p.CurrentX = p.ScaleWidth - (18 + Len(Resultado_Liquido) + 3)
+                                            p.CurrentX = p.ScaleWidth - (18 + Len(CStr(Resultado_Liquido)) + 3)
                                         Else
                                             Dim TotalC = Len(total)
                                             Dim Acresc As Object
@@ -765,6 +764,7 @@ Partial Public Class ReciboPagamentoForm
                                             var_desc_depto = "Dep." & rec.Departamento & "-" & Mid(var_unidade, 1, 20)
                                         Else
                                             MsgBox("Verifique o departamento cadastrado para o funcionário " & rec.Codigo & "")
+                                            p.EndDoc()
                                             GoTo sair
                                         End If
                                     End If
@@ -827,7 +827,7 @@ Partial Public Class ReciboPagamentoForm
                                                         consultac.Horas = vbNullString
                                                     Else
                                                         Dim varHoras As String() = Split(consultac.Horas, ",")
-                                                        Dim ParteDecimal = CInt(varHoras(1))
+                                                        Dim ParteDecimal = If(varHoras.Length > 1, CInt(varHoras(1)), 0)
                                                         If ParteDecimal <> "0" Then
                                                             Dim PosicaoVr1 As Integer = InStr(consultac.Horas, ",")
                                                             PosicaoVr1 = PosicaoVr1 + 1
@@ -896,7 +896,7 @@ Partial Public Class ReciboPagamentoForm
 
                                     If prev IsNot Nothing Then
 
-                                        If IsDate(prev.DTFGTS) = False Or IsDate(prev.BASEFGTS) = False Then
+                                        If IsDate(prev.DTFGTS) = False Or IsNumeric(prev.BASEFGTS) = False Then
                                             Base_FGTS = 0
                                             Valor_FGTS = 0
                                         Else
@@ -971,15 +971,15 @@ Partial Public Class ReciboPagamentoForm
                                     Else
                                         Posicao = InStr(Total_Vencimentos, ",")
                                         If Posicao = 0 Then
-                                            p.CurrentX = p.ScaleWidth - (35 + Len(Total_Vencimentos) + 3)
+                                            p.CurrentX = p.ScaleWidth - (35 + Len(CStr(Total_Vencimentos)) + 3)
                                         Else
-                                            Dim TotalC = Len(Total_Vencimentos)
+                                            Dim TotalC = Len(CStr(Total_Vencimentos))
                                             Dim Acresc As Object
                                             Acresc = TotalC - Posicao
                                             If Acresc <> 1 Then
                                                 Acresc = 0
                                             End If
-                                            p.CurrentX = p.ScaleWidth - (35 + Acresc + Len(Total_Vencimentos))
+                                            p.CurrentX = p.ScaleWidth - (35 + Acresc + Len(CStr(Total_Vencimentos)))
                                         End If
                                         p.Print(FormatDecimal(Total_Vencimentos, 2))
                                     End If
@@ -1023,7 +1023,7 @@ Partial Public Class ReciboPagamentoForm
 
                                     p.FontBold = True
                                     p.CurrentY = 59.9
-                                    If Resultado_Liquido > 0 Then
+                                    If Resultado_Liquido <> 0 Then
                                         total = Resultado_Liquido
                                     End If
                                     Posicao = InStr(Resultado_Liquido, ",")
@@ -1032,7 +1032,7 @@ Partial Public Class ReciboPagamentoForm
                                         p.CurrentX = p.ScaleWidth - 22
                                     Else
                                         If Posicao = 0 Then
-                                            p.CurrentX = p.ScaleWidth - (18 + Len(Resultado_Liquido) + 3)
+                                            p.CurrentX = p.ScaleWidth - (18 + Len(CStr(Resultado_Liquido)) + 3)
                                         Else
                                             Dim TotalC = Len(total)
                                             Dim Acresc As Object
@@ -1128,7 +1128,11 @@ fechar:
                 End If
             Next
 
-        Catch
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            If impressoraAtual IsNot Nothing Then
+                impressoraAtual.EndDoc()
+            End If
         End Try
 sair:
     End Function

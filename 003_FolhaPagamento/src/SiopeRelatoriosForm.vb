@@ -39,7 +39,7 @@ Public Class SiopeRelatoriosForm
     ''' <summary>
     ''' Fills the calculation-type list with every type, all checked. ImprimirSQL reads the ID back
     ''' by splitting the item text on "-", so the "ID - Descricao" format must be kept. If loading
-    ''' fails the list stays empty and printing stops at the "select a type" message.
+    ''' fails a message is shown, the list stays empty and printing stops at the "select a type" message.
     ''' </summary>
     Private Sub AlimentaTipocalculo()
         Dim TipoCalculo As Object
@@ -50,7 +50,7 @@ Public Class SiopeRelatoriosForm
                 tipoCalculoCheckedListBoxControl.Items.Add(T.ID & " - " & T.Descricao, CheckState.Checked)
             Next
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 #End Region
@@ -108,7 +108,7 @@ Public Class SiopeRelatoriosForm
             periodoInicialComboBox.Text = Format(Mes, "00") & "/" & Ano
             periodoFinalComboBox.Text = Format(Mes, "00") & "/" & Ano
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub
@@ -376,9 +376,7 @@ Public Class SiopeRelatoriosForm
                     End If
 
                     report.Load("C:\SyveLio\Folha_Net\relatorios\relatorio_Siop.mrt")
-                    If codigoRadioButton.Checked = True Then
-                        report.RegData("Funcionario", ContarTodos.ToList())
-                    End If
+                    report.RegData("Funcionario", ContarTodos.ToList())
 
                     ' The template must contain a text component named "descricaoMesText". The
                     ' header names the birthday month or is blanked.
@@ -407,9 +405,7 @@ Public Class SiopeRelatoriosForm
                     End If
 
                     report.Load("C:\SyveLio\Folha_Net\relatorios\relatorio_SiopTrib.mrt")
-                    If codigoRadioButton.Checked = True Then
-                        report.RegData("Funcionario", ContarTodos.ToList())
-                    End If
+                    report.RegData("Funcionario", ContarTodos.ToList())
                     Dim MostraAniversariante As Stimulsoft.Report.Components.StiText = CType(report.GetComponentByName("descricaoMesText"), Stimulsoft.Report.Components.StiText)
 
                     If Not mesAniversarianteComboBox.Text = "" Then
@@ -445,7 +441,10 @@ Public Class SiopeRelatoriosForm
 
             report.Show()
         Catch ex As Exception
-
+            Me.Enabled = True
+            Me.Cursor = Cursors.Arrow
+            DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False, True)
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 

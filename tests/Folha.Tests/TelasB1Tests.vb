@@ -351,4 +351,63 @@ Public Class TelasB1Tests
         Assert.Contains("INSTITUTO PREV", File.ReadAllText(arquivo))
     End Sub
 
+    ''' <summary>An agency without e-mail cannot make its line: the export says so instead of reporting success without it.</summary>
+    <Fact>
+    Public Sub RPPSOrgaoSemEmailNaoRelataSucesso()
+        Contexto(630, 2026, 9, 2)
+        Executar("INSERT INTO AFPAI01 (CODEMP, ANO, MES, NOMEMP, CNPJ) VALUES (630, 2026, 9, 'INSTITUTO SEM EMAIL', '11222333000181')",
+                 "INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA, CEP, ENDER, Numero, BAIRRO, Complemento, CodigoCidadeIBGE, DDD, DDDFONE) VALUES (630, 2, 2026, 9, 'INSTITUTO SEM EMAIL', '13000000', 'Rua B', '5', 'Centro', 'Sala 1', '3509502', '19', '32320000')",
+                 "INSERT INTO TbAudesp (CODEMP, CODFIRMA, TipoEntidade) VALUES (630, 2, '1')")
+        Dim destino = Path.Combine(Ambiente.Dados, "rpps630")
+        Directory.CreateDirectory(destino)
+        Using f As New RPPSForm
+            f.Show()
+            For Each caixa In C(Of GroupBox)(f, "GroupBox1").Controls.OfType(Of CheckBox)()
+                caixa.Checked = caixa.Name = "orgaoCheckBox"
+            Next
+            C(Of TextBox)(f, "destinoTextBox").Text = destino
+            Assert.Contains("Erro na Geração dos Arquivos!", Clicar(f, "gerarButton"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PrevidenciaComplementarGravaPessoaSemRG()
+        Contexto(620, 2026, 7)
+        Executar("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, CGFUNCAO, DTAADMISSAO, ATIVID, TipoPrev, PrevidenciaComplementar) VALUES (620, 1, 2026, 7, 166, 1, 1, 1, '2018-04-01', 0, 1, 1)",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, CPF, DTNASC) VALUES (620, 1, 166, 1, 'Ana Sem Rg', '52998224725', '1981-02-03')")
+        Dim destino = Path.Combine(Ambiente.Dados, "prevcomp620")
+        Directory.CreateDirectory(destino)
+        Using f As New PrevidenciaComplementarForm
+            f.Show()
+            C(Of TextBox)(f, "percentualContribuicaoTextBox").Text = "7,5"
+            f.adesaoAutomaticaComboBox.SelectedIndex = 0
+            f.migracaoComboBox.SelectedIndex = 1
+            f.destinoTextBox.Text = destino
+            Assert.Equal({"Arquivos Gerados com Sucesso!"}, Clicar(f, "gerarButton").ToArray())
+        End Using
+        ' The file is removed, since another test looks for the only Leiautes file under Dados.
+        Dim arquivo = Directory.GetFiles(destino, "*Leiautes-*").Single()
+        Dim texto = File.ReadAllText(arquivo)
+        File.Delete(arquivo)
+        Assert.Contains("52998224725", texto)
+    End Sub
+
+    <Fact>
+    Public Sub RPPSListaPessoaSemCPFComoInvalida()
+        Contexto(621, 2026, 8)
+        Executar("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, CGFUNCAO, DTAADMISSAO, ATIVID, TipoPrev) VALUES (621, 1, 2026, 8, 7, 1, 1, 1, '2018-04-01', 0, 2)",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, SEXO, ESTCIVIL, DTNASC) VALUES (621, 1, 7, 1, 'Rui Sem Cpf', 'M', 'S', '1975-03-02')")
+        Dim destino = Path.Combine(Ambiente.Dados, "rpps621")
+        Directory.CreateDirectory(destino)
+        Using f As New RPPSForm
+            f.Show()
+            For Each caixa In C(Of GroupBox)(f, "GroupBox1").Controls.OfType(Of CheckBox)()
+                caixa.Checked = caixa.Name = "pessoasCheckBox"
+            Next
+            C(Of TextBox)(f, "destinoTextBox").Text = destino
+            Assert.Contains("Foram encontrados 1 registros inválidos!  Corrija as informações e gere novamente, Deseja emitir relatório?",
+                            Dialogos.Capturar(Sub() X(f, "gerarButton").PerformClick(), DialogResult.No))
+        End Using
+    End Sub
+
 End Class
