@@ -77,7 +77,6 @@ Partial Public Class Utils
             If funcionario.PensaoJudicial = True Then
                 Return True
             End If
-            Dim idVinculoEmpregaticio As Integer? = funcionario.VinculoRAIS
             Dim ano As String = Mid(funcionario.RegimeJuridico, 1, 2)
             Dim auxBaseINSSPATRONAL As Decimal = 0
             Dim FuncionalComp As Decimal = 0
@@ -123,6 +122,28 @@ Partial Public Class Utils
                 Dim auxFuncionario As Funcionario
                 Dim auxfuncao As Integer
                 Dim auxItem As Item
+                BINSSVERD = 0
+                BVEMPAPROV = 0
+                AuxINSSVERD = 0
+                BPATRESP = 0
+                BVPATROFGTS = 0
+                BVEMPMENOSDEZOITODIAS = 0
+                BVEMPAPOSDEZOITODIAS = 0
+                BVSALFAMRET = 0
+                BVSALMATERRET = 0
+                BVPATRONAL = 0
+                BVEMPINST_PRE = 0
+                BVFGTS = 0
+                BVADMINISTRATIVO = 0
+                AdministrativoRPPS = 0
+                BVNPATRONATUARIAL = 0
+                BVNDEFICITATUARIAL = 0
+                baseINSSRecalculo = 0
+                baseAuxINSSRecalculo = 0
+                baseFGTSRecalculo = 0
+                auxBaseINSSPATRONAL = 0
+                PatronalComp = 0
+                FuncionalComp = 0
                 ' Resolved again for each employee: a fixed firm value takes precedence over
                 ' the firm percentage. A nonzero PAtronal on the employee's function then
                 ' overrides both.
@@ -191,7 +212,7 @@ Partial Public Class Utils
                             End If
                         End If
                     ElseIf (auxItem.CodigoTabela = "20" Or auxItem.CodigoTabela = "23" Or auxItem.CodigoTabela = "93" Or auxItem.CodigoTabela = "94") And IdTipoCalculo <> 20 And IdTipoCalculo <> 21 And IdTipoCalculo <> 22 Then
-                        BVEMPAPOSDEZOITODIAS = itemCalculoFuncionario.Valor
+                        BVEMPAPOSDEZOITODIAS = BVEMPAPOSDEZOITODIAS + itemCalculoFuncionario.Valor
                     ElseIf auxItem.CodigoTabela = "03" Or auxItem.CodigoTabela = "08" Or auxItem.CodigoTabela = "97" Then
                         'SALÁRIO FAMÍLIA
                         BVSALFAMRET = BVSALFAMRET + itemCalculoFuncionario.Valor
@@ -228,7 +249,7 @@ Partial Public Class Utils
                                             BINSSVERD = itemCalculoFuncionario.Valor + BINSSVERD
                                         End If
 
-                                        AuxINSSVERD = itemCalculoFuncionario.Valor + BINSSVERD
+                                        AuxINSSVERD = itemCalculoFuncionario.Valor + AuxINSSVERD
                                         BPATRESP = BPATRESP + itemCalculoFuncionario.Valor
                                     Else
                                         'desconto
@@ -236,7 +257,7 @@ Partial Public Class Utils
                                             If auxItem.CodigoTabela <> "24" And auxItem.CodigoTabela <> "40" And auxItem.CodigoTabela <> "47" Then
                                                 BINSSVERD = BINSSVERD - itemCalculoFuncionario.Valor
                                             End If
-                                            AuxINSSVERD = BINSSVERD - itemCalculoFuncionario.Valor
+                                            AuxINSSVERD = AuxINSSVERD - itemCalculoFuncionario.Valor
                                             BPATRESP = BPATRESP - itemCalculoFuncionario.Valor
                                         End If
 
@@ -353,7 +374,7 @@ Partial Public Class Utils
 
                 Next
 
-                If funcionario.INSS = "2" Then
+                If auxFuncionario.INSS = "2" Then
                     'Não Contribui 
                     BVEMPAPROV = 0
                 End If
@@ -416,7 +437,6 @@ Partial Public Class Utils
                                             vTaxa = empresa.SMTAB_04
                                         End If
 
-                                        vTaxa = empresa.SMTAB_04
                                     Else
                                         'VALOR DA TAXA PATRONAL FIXO
                                         If empresa.Teto_Fmss = 0 Then
@@ -838,9 +858,9 @@ Partial Public Class Utils
                                 End If
 
                                 ' For company 20, regime "01" follows the INSS deduction
-                                ' option and other regimes follow the RPPS options. Each
-                                ' option that applies takes off both the family and the
-                                ' maternity amounts.
+                                ' option and other regimes follow the RPPS options. The INSS
+                                ' option takes off both the family and the maternity amounts;
+                                ' each RPPS option takes off its own amount.
                                 If Business.[Shared].Empresa = 20 Then
                                     If Mid(regimeFuncao, 1, 2) = "01" Or Mid(regimeFuncao, 1, 2) = "1" Then
                                         If firma.INSSDeduzSalarioFamilia = "P" Or firma.INSSDeduzSalarioFamilia = "O" Then
@@ -848,11 +868,11 @@ Partial Public Class Utils
                                         End If
                                     Else
                                         If firma.RPPSDeduzSalarioFamilia = "P" Or firma.RPPSDeduzSalarioFamilia = "O" Then
-                                            BVPATRONAL = BVPATRONAL - BVSALFAMRET - BVSALMATERRET
+                                            BVPATRONAL = BVPATRONAL - BVSALFAMRET
                                         End If
 
                                         If firma.RPPSDeduzSalarioMaternidade = "P" Or firma.RPPSDeduzSalarioMaternidade = "O" Then
-                                            BVPATRONAL = BVPATRONAL - BVSALFAMRET - BVSALMATERRET
+                                            BVPATRONAL = BVPATRONAL - BVSALMATERRET
                                         End If
                                     End If
                                 Else
@@ -873,7 +893,7 @@ Partial Public Class Utils
                                         BVEMPINST_PRE = (BVEMPAPROV * reducaoRescisorio) / 100
                                     End If
                                 End If
-                                If Business.[Shared].Mes = firma.MesFechamento13 And TipoCalculo = "D" And OpcaoPatronalAdiantamentoRPPS = "S" And BVPATRONAL > 0 Then
+                                If Business.[Shared].Mes = firma.MesFechamento13 And TipoCalculo = "D" And optSINDICATOExtra = "S" And BVPATRONAL > 0 Then
                                     Dim valorDescInss13 As Decimal = 0
 
                                     Dim bvValoresList As List(Of Valores) = (New ValoresBusiness).List(True)
@@ -948,10 +968,9 @@ Partial Public Class Utils
 
                     'FGTS
                     If Not auxFuncionario.DataFGTS Is Nothing Then
-                        ' The rate depends on the vinculo of the funcionario passed in, while
-                        ' the base belongs to the employee in the loop. Example: base 2500
-                        ' gives 200 at 8%, or 50 at 2% for vinculo 55.
-                        If idVinculoEmpregaticio <> 55 Then
+                        ' The rate depends on the vinculo of the employee in the loop. Example:
+                        ' base 2500 gives 200 at 8%, or 50 at 2% for vinculo 55.
+                        If auxFuncionario.VinculoRAIS <> 55 Then
                             vFGTS = BVPATROFGTS * 8 / 100
                         Else
                             vFGTS = BVPATROFGTS * 2 / 100
@@ -966,7 +985,7 @@ Partial Public Class Utils
                     End If
 
                     'taxa administrativa
-                    If firma.RPPSTaxaAdministrativa > 0 And funcionario.TipoPrevidencia <> 1 Then
+                    If firma.RPPSTaxaAdministrativa > 0 And auxFuncionario.TipoPrevidencia <> 1 Then
                         BVADMINISTRATIVO = BINSSVERD * firma.RPPSTaxaAdministrativa / 100
                         If TipoCalculo <> "D" Then
                             If BVEMPAPROV > 0 Then
@@ -1147,7 +1166,7 @@ Partial Public Class Utils
                     BVADMINISTRATIVO = Math.Round(BVADMINISTRATIVO, 2, MidpointRounding.AwayFromZero)
                     AdministrativoRPPS = Math.Round(AdministrativoRPPS, 2, MidpointRounding.AwayFromZero)
 
-                    If funcionario.TipoPrevidencia = 1 Then
+                    If auxFuncionario.TipoPrevidencia = 1 Then
                         BVNPATRONATUARIAL = 0
                         BVNDEFICITATUARIAL = 0
                     Else

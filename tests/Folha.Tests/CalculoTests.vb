@@ -106,6 +106,9 @@ Public Class CalculoTests
         ' The employer values (FGTS 8 % of the FGTS base) and the movement of type 10.
         Dim fgts = Dapper.SqlMapper.Query(Of Decimal)((New Connection).banco, "SELECT FGTS FROM VALORES WHERE CHAPA = 1").Single()
         Assert.Equal(141.44D, fgts)
+        ' Both pension bases are the sum of the INSS-incident earnings, each counted once.
+        Assert.Equal(1768D, Valor(Of Decimal)("SELECT BASEPREV FROM VALORES WHERE CODEMP = 43 AND CHAPA = 1"))
+        Assert.Equal(1768D, Valor(Of Decimal)("SELECT BasePrevFunc FROM VALORES WHERE CODEMP = 43 AND CHAPA = 1"))
         Assert.Equal(1, Dapper.SqlMapper.Query(Of Integer)((New Connection).banco, "SELECT COUNT(*) FROM MOVIMENTO WHERE IDTipoCalculo = 10 AND Trabalhadores = 2").Single())
     End Sub
 
