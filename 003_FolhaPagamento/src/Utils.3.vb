@@ -82,7 +82,7 @@ Partial Public Class Utils
             _valores13.BaseIR = BaseIR
             _valores13.BasePrevComplementarFunc = BasePrevComplementarFunc
             _valores13.BaseprevComplementarPatro = BaseprevComplementarPatro
-            _valores13.BaseprevComplementarPatro = BaseprevComplementarPatro
+            _valores13.ValorPrevComplementarFunc = ValorPrevComplementarFunc
             _valores13.ValorPrevComplementarPatro = ValorPrevComplementarPatro
 
             Return _valores13
@@ -389,14 +389,14 @@ Partial Public Class Utils
                     If (number Mod 10 = 0) Then
                         ' Index is the tens digit minus two: 20 maps to "Vinte" and 90 to
                         ' "Noventa". 21 becomes "Vinte e Um ".
-                        Return Tens(Convert.ToInt64(number \ 10 - 2))
+                        Return Tens(Convert.ToInt64(number \ 10 - 2)) & " "
                     Else
                         Return Tens(Convert.ToInt64(number \ 10 - 2)) & " e " & getInteger(number Mod 10)
                     End If
                 ' Exactly 100 is "Cem". From 101 to 199 the word becomes "Cento e ...", so 100
                 ' must stay ahead of that range.
                 Case 100
-                    Return "Cem"
+                    Return "Cem "
                 Case 101 To 999
                     Dim hundreds As String() = _
                     {"Cento", "Duzentos", "Trezentos", _
@@ -447,7 +447,7 @@ Partial Public Class Utils
                 Case 2000000 To 999999999
                     Select Case (number Mod 1000000)
                         Case 0
-                            Return getInteger(number \ 1000000) & " Milhões"
+                            Return getInteger(number \ 1000000) & "Milhões"
                         Case Is <= 100
                             Return getInteger(number \ 1000000) & _
                             "Milhões e " & getInteger(number Mod 1000000)
@@ -470,7 +470,7 @@ Partial Public Class Utils
                 Case Else
                     Select Case (number Mod 1000000000)
                         Case 0
-                            Return getInteger(number \ 1000000000) & " Bilhões"
+                            Return getInteger(number \ 1000000000) & "Bilhões"
                         Case Is <= 100
                             Return getInteger(number \ 1000000000) & _
                             "Bilhões e " & getInteger(number Mod 1000000000)

@@ -84,6 +84,8 @@ Public Class CulturaTests
         ' Each trainee's receipt ends on its own net pay, earnings less deductions, in words.
         Assert.Contains("Novecentos Reais", relatorio)
         Assert.Contains("Quinhentos Reais", relatorio)
+        ' Round tens and a hundred keep their space before "Mil".
+        Assert.Equal({"Vinte Mil, Quinhentos Reais", "Cem Mil Reais"}, {Utils.NumeroToExtenso(20500D), Utils.NumeroToExtenso(100000D)})
     End Sub
 
     <Fact>
