@@ -66,12 +66,14 @@ Partial Public Class Utils
 
                         ' The working directory lets ngen find the DLL from its file name alone,
                         ' and each run is waited for so they happen one at a time.
-                        Dim processStartInfo = New ProcessStartInfo(ngenFileName, String.Concat("Stimulsoft.", assembly, ".dll")) With {
+                        Dim processStartInfo = New ProcessStartInfo(ngenFileName, String.Concat("install Stimulsoft.", assembly, ".dll")) With {
                             .WindowStyle = ProcessWindowStyle.Hidden,
                             .WorkingDirectory = "C:\SyveLio\Folha_Net"
                         }
 
-                        Process.Start(processStartInfo).WaitForExit()
+                        Using ngenProcess = Process.Start(processStartInfo)
+                            ngenProcess.WaitForExit()
+                        End Using
 
 
                     Catch
@@ -187,7 +189,7 @@ Partial Public Class Utils
 
     Public Shared Function ValidaCPF(ByVal CPF As String) As Boolean
 
-        Dim Invalidos(8) As String
+        Dim Invalidos(9) As String
         Dim digitoAposOsDoisPontos As Integer
         Dim multiplicador As Integer
         Dim soma As Integer
@@ -203,6 +205,7 @@ Partial Public Class Utils
         Invalidos(6) = "77777777777"
         Invalidos(7) = "88888888888"
         Invalidos(8) = "99999999999"
+        Invalidos(9) = "00000000000"
 
         CPF = CPF.Trim()
 

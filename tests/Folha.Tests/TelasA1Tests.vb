@@ -475,6 +475,8 @@ Public Class TelasA1Tests
             X(f, "dataNascimentoTextBox").Text = "10/10/2010"
             X(f, "CPFTextBox").Text = "12345678900"
             Assert.Equal({"Campo CPF inválido!"}, Clicar(X(f, "salvarButton")))
+            X(f, "CPFTextBox").Text = "00000000000"
+            Assert.Equal({"Campo CPF inválido!"}, Clicar(X(f, "salvarButton")))
             X(f, "CPFTextBox").Text = "12345678909"
             X(f, "qualificacaoComboBox").SelectedIndex = 2
             X(f, "codigoSecaoTextBox").Text = "4"
