@@ -42,30 +42,30 @@ Public Class ArquivoRetornoBancoForm
                 retornoBancoProgressBar.Properties.Maximum = IO.File.ReadAllLines(arquivo).Length
                 ' Encoding.Default is the system ANSI code page.
                 Using objReader As New System.IO.StreamReader(arquivo, System.Text.Encoding.Default)
-                Dim linha = objReader.ReadLine
-                While linha IsNot Nothing
+                    Dim linha = objReader.ReadLine
+                    While linha IsNot Nothing
 
-                    ' Only records with "A" at offset 13 are read; any line shorter than 14
-                    ' characters throws here.
-                    Select Case linha.Substring(13, 1)
-                        Case "A"
-                            Dim valorPagamento As Decimal
-                            ' The 30-character field keeps its trailing spaces.
-                            retornoBanco.Nome = linha.Substring(43, 30).ToString
-                            ' Integer part and two-digit cents are joined with a comma, so the
-                            ' conversion relies on the current culture using a comma as decimal
-                            ' separator, e.g. "000000012345" and "67" give 12345.67.
-                            valorPagamento = CType(linha.Substring(120, 12) + "," + linha.Substring(132, 2), Decimal)
-                            retornoBanco.ValorPagamento = valorPagamento
-                            retornoBancoList.Add(retornoBanco)
-                            ' The list keeps a reference to each record, so a fresh instance is
-                            ' needed before the next "A" line.
-                            retornoBanco = New ArquivoRetornoBanco
-                    End Select
-                    retornoBancoProgressBar.EditValue += 1
-                    linha = objReader.ReadLine
-                End While
-                objReader.Close()
+                        ' Only records with "A" at offset 13 are read; any line shorter than 14
+                        ' characters throws here.
+                        Select Case linha.Substring(13, 1)
+                            Case "A"
+                                Dim valorPagamento As Decimal
+                                ' The 30-character field keeps its trailing spaces.
+                                retornoBanco.Nome = linha.Substring(43, 30).ToString
+                                ' Integer part and two-digit cents are joined with a comma, so the
+                                ' conversion relies on the current culture using a comma as decimal
+                                ' separator, e.g. "000000012345" and "67" give 12345.67.
+                                valorPagamento = CType(linha.Substring(120, 12) + "," + linha.Substring(132, 2), Decimal)
+                                retornoBanco.ValorPagamento = valorPagamento
+                                retornoBancoList.Add(retornoBanco)
+                                ' The list keeps a reference to each record, so a fresh instance is
+                                ' needed before the next "A" line.
+                                retornoBanco = New ArquivoRetornoBanco
+                        End Select
+                        retornoBancoProgressBar.EditValue += 1
+                        linha = objReader.ReadLine
+                    End While
+                    objReader.Close()
                 End Using
 
                 '/// Atualiza grid.

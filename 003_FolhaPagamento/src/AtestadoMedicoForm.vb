@@ -201,19 +201,19 @@ Public Class AtestadoMedicoForm
         If (Me.codigoCatTextBox.Text = "") Then
             If (e.KeyCode = Keys.Enter) Then
                 Using frm As New PesquisaCATForm
-                Dim resultado As DialogResult = frm.ShowDialog()
-                If (frm.codigo) IsNot Nothing Then
-                    Dim catNegocio As CATBusiness = New CATBusiness()
-                    Me.catAtual = catNegocio.GetCAT(CInt(frm.codigo))
-                    If (Me.catAtual IsNot Nothing) Then
-                        Me.codigoCatTextBox.Text = frm.codigo.ToString()
-                        Me.IDEmitenteTextBox.Text = Me.catAtual.Emitente.ToString()
-                        Me.IDTipoCatTextBox.Text = Me.catAtual.TipoCAT.ToString()
-                        Me.IDEmpregadorTextBox.Text = Me.catAtual.Empregador.ToString()
-                        Me.trabalhadorAcidentadoTextBox.Text = Me.catAtual.Acidentado.ToString()
-                        Me.dataHoraAcidenteTextBox.Text = (Me.catAtual.DataAcidente.ToString("dd/MM/yyyy") & " - " & Me.catAtual.HoraAcidente.ToString())
+                    Dim resultado As DialogResult = frm.ShowDialog()
+                    If (frm.codigo) IsNot Nothing Then
+                        Dim catNegocio As CATBusiness = New CATBusiness()
+                        Me.catAtual = catNegocio.GetCAT(CInt(frm.codigo))
+                        If (Me.catAtual IsNot Nothing) Then
+                            Me.codigoCatTextBox.Text = frm.codigo.ToString()
+                            Me.IDEmitenteTextBox.Text = Me.catAtual.Emitente.ToString()
+                            Me.IDTipoCatTextBox.Text = Me.catAtual.TipoCAT.ToString()
+                            Me.IDEmpregadorTextBox.Text = Me.catAtual.Empregador.ToString()
+                            Me.trabalhadorAcidentadoTextBox.Text = Me.catAtual.Acidentado.ToString()
+                            Me.dataHoraAcidenteTextBox.Text = (Me.catAtual.DataAcidente.ToString("dd/MM/yyyy") & " - " & Me.catAtual.HoraAcidente.ToString())
+                        End If
                     End If
-                End If
                 End Using
             End If
         End If

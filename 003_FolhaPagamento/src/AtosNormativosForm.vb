@@ -420,13 +420,13 @@ Public Class AtosNormativosForm
 
     Private Sub pesquisarButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pesquisarButton.Click
         Using pesquisaForm As New PesquisaAtoNormativoForm
-        Dim resultado As DialogResult = pesquisaForm.ShowDialog()
-        ' codigo is checked rather than the dialog result. Nothing means no record was chosen, and
-        ' the current screen stays as is.
-        If pesquisaForm.codigo IsNot Nothing Then
-            Me.atoNormativo = New Business.AtoNormativoBusiness().GetAtoNormativo(pesquisaForm.codigo)
-            Me.Carregar(Me.atoNormativo)
-        End If
+            Dim resultado As DialogResult = pesquisaForm.ShowDialog()
+            ' codigo is checked rather than the dialog result. Nothing means no record was chosen, and
+            ' the current screen stays as is.
+            If pesquisaForm.codigo IsNot Nothing Then
+                Me.atoNormativo = New Business.AtoNormativoBusiness().GetAtoNormativo(pesquisaForm.codigo)
+                Me.Carregar(Me.atoNormativo)
+            End If
         End Using
     End Sub
 End Class

@@ -90,20 +90,20 @@ Public Class BackupDiarioForm
             Try
                 For Each foundFile As String In Directory.GetFiles(caminhoServidor)
                     Try
-                    Dim wk1() = Split(foundFile, "\")
-                    Dim wkQtd As Int32 = wk1.Count
-                    Dim wkArquivoBackup As String = wk1(wkQtd - 1)
-                    Dim wkArq() = Split(wkArquivoBackup, ".")
-                    ' File names must end in ddMMyyyy before the first dot, so "Folha01022024.bak"
-                    ' gives 01/02/2024, read in the current culture. A name that does not fit
-                    ' is skipped and the cleanup goes on with the next file.
-                    Dim wkDt = Utils.Right(wkArq(0), 8)
-                    Dim wkDtArq As Date = Mid(wkDt, 1, 2) & "/" & Mid(wkDt, 3, 2) & "/" & Mid(wkDt, 5, 4)
-                    Dim wkDiasArq As Integer = DateDiff(DateInterval.Day, wkDtArq, Now)
-                    ' A backup exactly 30 days old is kept.
-                    If wkDiasArq > 30 Then
-                        File.Delete(foundFile)
-                    End If
+                        Dim wk1() = Split(foundFile, "\")
+                        Dim wkQtd As Int32 = wk1.Count
+                        Dim wkArquivoBackup As String = wk1(wkQtd - 1)
+                        Dim wkArq() = Split(wkArquivoBackup, ".")
+                        ' File names must end in ddMMyyyy before the first dot, so "Folha01022024.bak"
+                        ' gives 01/02/2024, read in the current culture. A name that does not fit
+                        ' is skipped and the cleanup goes on with the next file.
+                        Dim wkDt = Utils.Right(wkArq(0), 8)
+                        Dim wkDtArq As Date = Mid(wkDt, 1, 2) & "/" & Mid(wkDt, 3, 2) & "/" & Mid(wkDt, 5, 4)
+                        Dim wkDiasArq As Integer = DateDiff(DateInterval.Day, wkDtArq, Now)
+                        ' A backup exactly 30 days old is kept.
+                        If wkDiasArq > 30 Then
+                            File.Delete(foundFile)
+                        End If
                     Catch exArq As Exception
                     End Try
                 Next

@@ -294,13 +294,13 @@ Partial Public Class FrmLotacao
             ' give 1, 5 and 7 give 2, 3 and 6 give 4. Any other code leaves no selection.
             formaProvimentoComboBox.SelectedIndex = -1
             If Args Is Nothing = False Then
-            If Args.Provimento = 1 Then formaProvimentoComboBox.SelectedIndex = 3       ' Aproveitamento = 1 sefip = 4
-            If Args.Provimento = 2 Then formaProvimentoComboBox.SelectedIndex = 1       ' Designação =2 sefip = 2 
-            If Args.Provimento = 3 Then formaProvimentoComboBox.SelectedIndex = 4       ' Efetivo = 3 sefip = 5 
-            If Args.Provimento = 5 Then formaProvimentoComboBox.SelectedIndex = 2       ' Contrato= 5 sefip = 3
-            If Args.Provimento = 6 Then formaProvimentoComboBox.SelectedIndex = 4       ' Eventual= 6 sefip = 5 
-            If Args.Provimento = 4 Then formaProvimentoComboBox.SelectedIndex = 1       ' Nomeação= 4 sefip = 2
-            If Args.Provimento = 7 Then formaProvimentoComboBox.SelectedIndex = 2       ' Outros= 7 sefip = 3
+                If Args.Provimento = 1 Then formaProvimentoComboBox.SelectedIndex = 3       ' Aproveitamento = 1 sefip = 4
+                If Args.Provimento = 2 Then formaProvimentoComboBox.SelectedIndex = 1       ' Designação =2 sefip = 2 
+                If Args.Provimento = 3 Then formaProvimentoComboBox.SelectedIndex = 4       ' Efetivo = 3 sefip = 5 
+                If Args.Provimento = 5 Then formaProvimentoComboBox.SelectedIndex = 2       ' Contrato= 5 sefip = 3
+                If Args.Provimento = 6 Then formaProvimentoComboBox.SelectedIndex = 4       ' Eventual= 6 sefip = 5 
+                If Args.Provimento = 4 Then formaProvimentoComboBox.SelectedIndex = 1       ' Nomeação= 4 sefip = 2
+                If Args.Provimento = 7 Then formaProvimentoComboBox.SelectedIndex = 2       ' Outros= 7 sefip = 3
             End If
 
             funcaoGovernoComboBox.Focus()

@@ -40,39 +40,39 @@ Public Class RelatorioCNHForm
         End Try
 
         Try
-        If dataTextBox.Text <> "" Then
-            Dim dtCNH As DateTime = (dataTextBox.Text)
-            ' An empty box leaves the filter empty and lists every employee. Otherwise only
-            ' licences with CNHValidade on or before the typed date are kept, and the text is read
-            ' and written back using the current culture.
-            filtro &= " AND A9.CNHValidade <= CONVERT(datetime, '" & dtCNH.ToString("dd/MM/yyyy") & "', 103)"
-        End If
+            If dataTextBox.Text <> "" Then
+                Dim dtCNH As DateTime = (dataTextBox.Text)
+                ' An empty box leaves the filter empty and lists every employee. Otherwise only
+                ' licences with CNHValidade on or before the typed date are kept, and the text is read
+                ' and written back using the current culture.
+                filtro &= " AND A9.CNHValidade <= CONVERT(datetime, '" & dtCNH.ToString("dd/MM/yyyy") & "', 103)"
+            End If
 
-        funcionarioList = New FuncionarioBusiness().ListFuncionarioCNH(filtro)
+            funcionarioList = New FuncionarioBusiness().ListFuncionarioCNH(filtro)
 
-        IMP_RELCNH.Load("C:\SyveLio\Folha_Net\relatorios\relatorio_CNH.mrt")
-        ' Sorting is done here in memory. Code order is the default because codigoRadioButton
-        ' starts checked.
-        If nomeRadioButton.Checked Then
-            IMP_RELCNH.RegData("Funcionario", funcionarioList.OrderBy(Function(x) x.Nome).ToList)
-        Else
-            IMP_RELCNH.RegData("Funcionario", funcionarioList.OrderBy(Function(x) x.Codigo).ToList)
-        End If
+            IMP_RELCNH.Load("C:\SyveLio\Folha_Net\relatorios\relatorio_CNH.mrt")
+            ' Sorting is done here in memory. Code order is the default because codigoRadioButton
+            ' starts checked.
+            If nomeRadioButton.Checked Then
+                IMP_RELCNH.RegData("Funcionario", funcionarioList.OrderBy(Function(x) x.Nome).ToList)
+            Else
+                IMP_RELCNH.RegData("Funcionario", funcionarioList.OrderBy(Function(x) x.Codigo).ToList)
+            End If
 
-        With IMP_RELCNH
-            ' Clears the connections stored in the template, so the report only uses the data
-            ' registered with RegData.
-            .Dictionary.Databases.Clear()
-            .Dictionary.Variables("usuario").Value = [Shared].Usuario
-            .RegData("Firma", Firma)
-        End With
+            With IMP_RELCNH
+                ' Clears the connections stored in the template, so the report only uses the data
+                ' registered with RegData.
+                .Dictionary.Databases.Clear()
+                .Dictionary.Variables("usuario").Value = [Shared].Usuario
+                .RegData("Firma", Firma)
+            End With
 
         Finally
-        Me.Enabled = True
-        Me.Cursor = Cursors.Arrow
-        Application.DoEvents()
-        DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
-        Me.Enabled = True
+            Me.Enabled = True
+            Me.Cursor = Cursors.Arrow
+            Application.DoEvents()
+            DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
+            Me.Enabled = True
         End Try
 
         IMP_RELCNH.Compile()
