@@ -4,7 +4,7 @@ Imports FolhaPagamento
 Imports Xunit
 
 ''' <summary>
-''' The three screens whose layout was written anew (issue 10), opened as the launcher opens them.
+''' The three screens whose layout was written anew, opened as the launcher opens them.
 ''' The fixed entries screen is driven through its buttons and read back through its Business class.
 ''' </summary>
 <Collection("Banco")>
