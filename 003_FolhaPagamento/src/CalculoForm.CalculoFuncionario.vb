@@ -131,7 +131,7 @@ Partial Public Class CalculoForm
                 End If
 
 
-                'JD-93461 - Se Trabalhou =0 não poderá calcular nas demais planilhas da rescisão
+                'Se Trabalhou =0 não poderá calcular nas demais planilhas da rescisão
                 If funcionarioAtual.Atividade = 1 Then
                     If pagamentosRetroativoCheckBox.CheckState = CheckState.Checked Then
                         TRABALHOU = 0
@@ -262,7 +262,6 @@ proximo:
     ''' </summary>
     Public Function CorrigeAtividade(funcionarioAtual As Funcionario) As Integer
         Try
-            'JD-99938
             'Caso tenha noga ocorrencia, não calcula. Rotina para sanar problemas no passado. Hoje isso não sera necessário,
             'porque não sera permitido iniciar a mesma nova ocorrencia sem termino da anterior
             If funcionarioAtual.Atividade = 2 Then
