@@ -13,14 +13,14 @@ Partial Public Class CalculoForm
         If Not (empresa.AuxilioDoenca Is Nothing Or empresa.AuxilioDoenca = "Não" Or empresa.AuxilioDoenca = "") Then
             ' Takes the first table-41 item with code below 500. If several qualify, the order of
             ' itemList decides which one is used.
-            Dim custom2 = itemList.Where(Function(x) x.CodigoTabela = "41" And x.Codigo < 500).FirstOrDefault()
-            If custom2 Is Nothing Then
+            Dim itemAuxilioDoenca = itemList.Where(Function(x) x.CodigoTabela = "41" And x.Codigo < 500).FirstOrDefault()
+            If itemAuxilioDoenca Is Nothing Then
                 ' A missing item is counted as an inconsistency and reported in the text box. The
                 ' employee gets no automatic value.
                 InconsistenciaCalculo += 1
                 calculoTextBox.Text &= vbCrLf & "Funcionário: " & funcionarioAtual.Codigo & " - " & funcionarioAtual.Nome & ". Não foi encontrado nenhum item definido com código de tabela 41 - Auxílio Doença, o cálculo não será efetuado automaticamente!" & vbCrLf
             Else
-                contar = bloqueioList.Where(Function(x) x.Funcionario = funcionarioAtual.Codigo And x.Item = custom2.Codigo).Count
+                contar = bloqueioList.Where(Function(x) x.Funcionario = funcionarioAtual.Codigo And x.Item = itemAuxilioDoenca.Codigo).Count
                 If contar = 0 Then
                     If TipoCalc = "D" Then
                         ' Trab is Int64, so the decimal month count is rounded to a whole number
@@ -35,22 +35,22 @@ Partial Public Class CalculoForm
                     Dim valorAuxilioDoença As Decimal? = New AuxilioDoencaBusiness().GetCalcular(funcionarioAtual.Codigo, Nothing).Where(Function(x) x.Item < 500).Sum(Function(x) x.Valor)
                     If (valorAuxilioDoença > 0) Then
                         If TipoCalc = "D" Then
-                            result = New CalculoBusiness().Insert13(funcionarioAtual, custom2, Trab, valorAuxilioDoença, Nothing)
+                            result = New CalculoBusiness().Insert13(funcionarioAtual, itemAuxilioDoenca, Trab, valorAuxilioDoença, Nothing)
                         Else
-                            contar = New CalculoBusiness().GetCalculoMensalCalcular(funcionarioAtual.Codigo, custom2.Codigo).Count
+                            contar = New CalculoBusiness().GetCalculoMensalCalcular(funcionarioAtual.Codigo, itemAuxilioDoenca.Codigo).Count
                             If contar > 0 Then
                                 ' A monthly run updates the existing row for this item rather than
                                 ' adding a second one. The 13th-salary branch above always
                                 ' inserts.
-                                result = New CalculoBusiness().UpdateCalcular(funcionarioAtual, custom2, Trab, valorAuxilioDoença, 0)
+                                result = New CalculoBusiness().UpdateCalcular(funcionarioAtual, itemAuxilioDoenca, Trab, valorAuxilioDoença, 0)
                             Else
-                                result = New CalculoBusiness().InsertCalcular(funcionarioAtual, custom2, Trab, valorAuxilioDoença, 0)
+                                result = New CalculoBusiness().InsertCalcular(funcionarioAtual, itemAuxilioDoenca, Trab, valorAuxilioDoença, 0)
 
                             End If
                         End If
                         ' The log is written only when an amount was actually recorded, with code
                         ' 10 and the current calculation type.
-                        result = New LogBusiness().GravaTbLog(10, funcionarioAtual.Codigo, funcionarioAtual.Digito, funcionarioAtual.Digito, TipoCalc, custom2.Codigo, Trab, valorAuxilioDoença, 0, gbtela)
+                        result = New LogBusiness().GravaTbLog(10, funcionarioAtual.Codigo, funcionarioAtual.Digito, funcionarioAtual.Digito, TipoCalc, itemAuxilioDoenca.Codigo, Trab, valorAuxilioDoença, 0, gbtela)
                     End If
                 End If
             End If

@@ -105,12 +105,12 @@ Partial Public Class CalculoForm
         Call BuscaDiasLicencaEleicaoPreventivo(funcionarioAtual)
         ' Motives 50, 13 and 70 are excluded from the loop. The list is sorted by Inicio
         ' ascending, so each later leave adjusts the TRABALHOU left by earlier ones.
-        Dim varqh = (From it In afastamentoList
+        Dim afastamentosConsiderados = (From it In afastamentoList
                         Where it.Funcionario = funcionarioAtual.Codigo And it.CodigoMotivo <> "50" _
                     And it.CodigoMotivo <> "13" And it.CodigoMotivo <> "70"
                         Select it).ToList().OrderBy(Function(x) x.Inicio)
 
-        For Each ObjAState In varqh
+        For Each ObjAState In afastamentosConsiderados
             Dim ObjAfastamento = (From it In afastamentoList
                         Where it.Funcionario = funcionarioAtual.Codigo
                         Order By it.Inicio Descending

@@ -346,13 +346,13 @@ Partial Public Class CalculoForm
     ''' minutes; 1.75 is read as 1h75, carried to 2h15, giving 135 minutes.
     ''' </summary>
     Private Function HoraMinutoParaMinutos(ByVal quantidade As Decimal) As Decimal
-        Dim Hxx1 As Integer = Decimal.ToInt32(Decimal.Truncate(quantidade))
-        Dim Hxx2 As Integer = System.Convert.ToInt32(Math.Round((quantidade - Hxx1) * 100, 0))
-        If Hxx2 >= 60 Then
-            Hxx1 = Hxx1 + (Hxx2 \ 60)
-            Hxx2 = Hxx2 Mod 60
+        Dim horasInteiras As Integer = Decimal.ToInt32(Decimal.Truncate(quantidade))
+        Dim minutos As Integer = System.Convert.ToInt32(Math.Round((quantidade - horasInteiras) * 100, 0))
+        If minutos >= 60 Then
+            horasInteiras = horasInteiras + (minutos \ 60)
+            minutos = minutos Mod 60
         End If
-        Return (Hxx1 * 60D) + Hxx2
+        Return (horasInteiras * 60D) + minutos
     End Function
     ''' <summary>
     ''' Inverse of HoraMinutoParaMinutos: 135 minutes gives 2 + 15/100 = 2.15. Minutes are rounded

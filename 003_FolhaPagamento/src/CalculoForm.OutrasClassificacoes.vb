@@ -636,12 +636,12 @@ Partial Public Class CalculoForm
 
                         ' The floor is 10 % of the salary band of function 49. With a band value
                         ' of 1500 the floor is 150. First throws when no function 49 exists.
-                        Dim auxiliarok As Double = faixa.Valor * 10 / 100
+                        Dim valorMinimo As Double = faixa.Valor * 10 / 100
                         BASE_DE_CALCULO(Funcionario, Item)
 
-                        If Base < auxiliarok Then
+                        If Base < valorMinimo Then
 
-                            Dim diferenca As Double = auxiliarok - Base
+                            Dim diferenca As Double = valorMinimo - Base
                             ' This cuts the difference to two decimals by treating it as text, so
                             ' it depends on a comma separator. With 123.4567, "123,4567" has the
                             ' comma at 4, and Mid up to 6 gives "123,45".

@@ -39,16 +39,16 @@ Partial Public Class CalculoForm
             ' cutoff on, days actually worked are added up instead.
             Dim dataAte As Date = DateSerial(2005, 6, 1)
             While dataInicio < dataAte AndAlso DateAdd("d", -1, DateAdd("yyyy", 5, dataInicio)) <= dataFim
-                Dim dataack As Date = DateAdd("yyyy", 5, dataInicio)
-                dataack = DateAdd("d", -1, dataack)
+                Dim fimBloco As Date = DateAdd("yyyy", 5, dataInicio)
+                fimBloco = DateAdd("d", -1, fimBloco)
                 Dim total_afastamento As Integer = 0
-                Dim listAftAnt As Object = New FaltasBusiness().ListFaltasTempoAnterior(funcionarioAtual.Codigo, dataInicio, dataack)
+                Dim listAftAnt As Object = New FaltasBusiness().ListFaltasTempoAnterior(funcionarioAtual.Codigo, dataInicio, fimBloco)
                 For Each lAnt In listAftAnt
                     Dim inicio = lAnt.inicio
                     Dim retorno = lAnt.retorno
                     ' Clips each absence to the current block so days outside it are not counted.
                     If inicio < dataInicio Then inicio = dataInicio
-                    If retorno > dataack Then retorno = dataack
+                    If retorno > fimBloco Then retorno = fimBloco
                     total_afastamento += DateDiff("d", inicio, retorno)
                 Next
                 ' A block earns a quinquennium only with fewer than 12 absence days. DateDiff
@@ -60,10 +60,10 @@ Partial Public Class CalculoForm
             dataAte = dataFim
             While DateAdd("yyyy", 5, dataInicio) < dataAte
                 Dim dt As Nullable(Of Date) = dataInicio
-                Dim dh As Date = DateAdd("yyyy", 5, dataInicio)
-                dh = DateAdd("d", -1, dh)
+                Dim fimBloco As Date = DateAdd("yyyy", 5, dataInicio)
+                fimBloco = DateAdd("d", -1, fimBloco)
                 Dim total_afastamento As Integer = 0
-                Dim listAftAnt As Object = New FaltasBusiness().ListFaltasTempoAnterior(funcionarioAtual.Codigo, dataInicio, dh)
+                Dim listAftAnt As Object = New FaltasBusiness().ListFaltasTempoAnterior(funcionarioAtual.Codigo, dataInicio, fimBloco)
                 For Each lAnt In listAftAnt
                     Dim inicio = lAnt.inicio
                     Dim retorno = lAnt.retorno
@@ -72,8 +72,8 @@ Partial Public Class CalculoForm
                     total_dias += DateDiff("d", dt, inicio)
                     dt = retorno
                 Next
-                ' The +1 counts the block's last day, dh, as worked.
-                total_dias += DateDiff("d", dt, dh) + 1
+                ' The +1 counts the block's last day, fimBloco, as worked.
+                total_dias += DateDiff("d", dt, fimBloco) + 1
                 ' 1825 is 5 × 365 days. The surplus stays in total_dias and carries into the next
                 ' block and the next prior period.
                 If total_dias >= 1825 Then
@@ -97,15 +97,15 @@ Partial Public Class CalculoForm
             total_dias = 0
             Dim dataack As Date = DateSerial(2005, 6, 1)
             While dataInicio < dataack AndAlso dataInicio < dataAte
-                Dim dataak As Date = DateAdd("yyyy", 5, dataInicio)
-                dataak = DateAdd("d", -1, dataak)
+                Dim fimBloco As Date = DateAdd("yyyy", 5, dataInicio)
+                fimBloco = DateAdd("d", -1, fimBloco)
                 Dim total_afastamento As Integer = 0
-                Dim listAftAnt As Object = New FaltasBusiness().ListFaltasTempoAnterior(funcionarioAtual.Codigo, dataInicio, dataak)
+                Dim listAftAnt As Object = New FaltasBusiness().ListFaltasTempoAnterior(funcionarioAtual.Codigo, dataInicio, fimBloco)
                 For Each lAnt In listAftAnt
                     Dim inicio = lAnt.inicio
                     Dim retorno = lAnt.retorno
                     If inicio < dataInicio Then inicio = dataInicio
-                    If retorno > dataak Then retorno = dataak
+                    If retorno > fimBloco Then retorno = fimBloco
                     total_afastamento += DateDiff("d", inicio, retorno)
                 Next
                 If total_afastamento < 12 Then totalQuinquenios += 1
@@ -115,17 +115,17 @@ Partial Public Class CalculoForm
             dataack = DateAdd("d", -1, DateAdd("m", 1, DateSerial(Business.Shared.Ano, Business.Shared.Mes, 1)))
             While DateAdd("yyyy", 5, dataInicio) < dataack
                 Dim dt As Nullable(Of Date) = dataInicio
-                Dim dh As Date = DateAdd("yyyy", 5, dataInicio)
-                dh = DateAdd("d", -1, dh)
+                Dim fimBloco As Date = DateAdd("yyyy", 5, dataInicio)
+                fimBloco = DateAdd("d", -1, fimBloco)
                 Dim total_afastamento As Integer = 0
-                Dim listAftAnt As Object = New FaltasBusiness().ListFaltasTempoAnterior(funcionarioAtual.Codigo, dataInicio, dh)
+                Dim listAftAnt As Object = New FaltasBusiness().ListFaltasTempoAnterior(funcionarioAtual.Codigo, dataInicio, fimBloco)
                 For Each lAnt In listAftAnt
                     Dim inicio = lAnt.inicio
                     Dim retorno = lAnt.retorno
                     total_dias += DateDiff("d", dt, inicio)
                     dt = retorno
                 Next
-                total_dias += DateDiff("d", dt, dh) + 1
+                total_dias += DateDiff("d", dt, fimBloco) + 1
                 If total_dias >= 1825 Then
                     totalQuinquenios += 1
                     total_dias -= 1825

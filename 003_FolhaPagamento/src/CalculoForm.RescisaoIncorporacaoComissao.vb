@@ -68,8 +68,8 @@ Partial Public Class CalculoForm
         Try
 
             Dim Dt1, Dt2 As Date
-            Dim qt0 As Long
-            Dim x1, x2 As String
+            Dim mesesTrabalhados As Long
+            Dim diaInicio, diaFim As String
 
 
             Horas = 0
@@ -82,18 +82,18 @@ Partial Public Class CalculoForm
             End If
             Dt2 = funcionarioAtual.DataDemissao
 
-            qt0 = DateDiff("M", Dt1, Dt2)
+            mesesTrabalhados = DateDiff("M", Dt1, Dt2)
 
             ' Under a day-first culture, the first two characters are the day. A start day up to
             ' 16 and an end day from 15 each add a month, so 10/02 to 20/11 gives 9 - 1 + 1 + 1 =
             ' 10.
-            x1 = Mid(Dt1, 1, 2)
-            x2 = Mid(Dt2, 1, 2)
+            diaInicio = Mid(Dt1, 1, 2)
+            diaFim = Mid(Dt2, 1, 2)
 
-            qt0 = qt0 - 1
-            If x1 <= 16 Then qt0 = qt0 + 1
+            mesesTrabalhados = mesesTrabalhados - 1
+            If diaInicio <= 16 Then mesesTrabalhados = mesesTrabalhados + 1
 
-            If x2 >= 15 Then qt0 = qt0 + 1
+            If diaFim >= 15 Then mesesTrabalhados = mesesTrabalhados + 1
 
 
             CALCULA_MES_AFASTADO_13(WAFAST, WMESAFAST, funcionarioAtual, itemAtual)
@@ -102,7 +102,7 @@ Partial Public Class CalculoForm
             If movimentacaoativaGlobal = True Then
                 Horas = WMESAFAST
             Else
-                Horas = qt0 - WMESAFAST
+                Horas = mesesTrabalhados - WMESAFAST
             End If
 
             'NO CASO DE PROFESSOR EVENTUAL, UTILIZAR O MAIOR NUMERO DE MESES TRABALHADOS DOS DOIS ANOS
