@@ -466,9 +466,9 @@ Partial Public Class ReciboPagamentoForm
             Next
 
             'Aqui termina o GERAR, e coloca os totais nas linhas
-            Dim testeTotal As List(Of Integer) = reciboListTotal.Select(Function(a) a.Codigo).Distinct().ToList()
+            Dim codigosFuncionarios As List(Of Integer) = reciboListTotal.Select(Function(a) a.Codigo).Distinct().ToList()
 
-            For Each codigoFuncionarioTotal As Integer In testeTotal
+            For Each codigoFuncionarioTotal As Integer In codigosFuncionarios
                 relatorio = New RelatorioReciboPagamento
 
                 ' The header fields are copied again from every row of the employee, so the last

@@ -42,7 +42,7 @@ Partial Public Class ReciboPagamentoForm
             Dim CNPJ As String = firmaAtual.CNPJ
             Dim ACap As Decimal
             Dim Yf As Decimal
-            Dim teste As String
+            Dim codigoFormatado As String
             Dim valor_texto As String
             Dim pula_fl As Object
             Dim init As Object
@@ -229,8 +229,8 @@ Partial Public Class ReciboPagamentoForm
                         impressora.Font = New Font("Draft 10cpi", tamanho_fonte, FontStyle.Bold)
                         impressora.PaperSize = 1
                         Dim tipo_prev As String = firmaAtual.TIPO_PREV
-                        Dim aaa As String = ""
-                        Dim bbb As String = ""
+                        Dim ultimoCodigo As String = ""
+                        Dim codigoTopo As String = ""
 
                         For Each holerite In reciboList
 
@@ -254,34 +254,34 @@ Partial Public Class ReciboPagamentoForm
                             Dim base_prolabore As Decimal = 0
                             Dim depart As String
                             depart = ""
-                            If aaa = "" Then
-                                aaa = holerite.Codigo
+                            If ultimoCodigo = "" Then
+                                ultimoCodigo = holerite.Codigo
                             End If
 
                             ' Slips alternate between the top and bottom half of one sheet. The
-                            ' first, third and fifth employees find aaa different from bbb, print
+                            ' first, third and fifth employees find ultimoCodigo different from codigoTopo, print
                             ' at the top and set both to their code. The next employee then finds
-                            ' them equal and prints at the bottom. After that, aaa takes that
+                            ' them equal and prints at the bottom. After that, ultimoCodigo takes that
                             ' employee's code and EndDoc ends the sheet, so each sheet carries two
                             ' employees.
-                            If aaa <> bbb Then
-                                bbb = holerite.Codigo
-                                aaa = holerite.Codigo
+                            If ultimoCodigo <> codigoTopo Then
+                                codigoTopo = holerite.Codigo
+                                ultimoCodigo = holerite.Codigo
                                 ' An employee for whom VerificaHolerithWeb returns Nothing gets no
                                 ' slip.
                                 Dim consultahollerith = New ReciboPagamentoBusiness().VerificaHolerithWeb(holerite.Codigo)
                                 If consultahollerith Is Nothing Then
-                                    bbb = ""
+                                    codigoTopo = ""
                                     GoTo Continua_Matricial
                                 End If
-                                teste = CStr(holerite.Codigo)
+                                codigoFormatado = CStr(holerite.Codigo)
                                 ' Codes are left-padded with zeros to five digits, so 42 prints as
                                 ' "00042 - " followed by the check digit. Longer codes are left as
                                 ' they are.
-                                Do While Len(teste) < 5
-                                    teste = "0" & teste
+                                Do While Len(codigoFormatado) < 5
+                                    codigoFormatado = "0" & codigoFormatado
                                 Loop
-                                teste = teste & " - " & holerite.DIGITO
+                                codigoFormatado = codigoFormatado & " - " & holerite.DIGITO
                                 impressora.ScaleMode = 4
                                 impressora.PaperSize = 1
                                 impressora.FontBold = True
@@ -313,7 +313,7 @@ Partial Public Class ReciboPagamentoForm
                                 impressora.FontBold = True
                                 impressora.CurrentX = 0.2
                                 impressora.CurrentY = 4.2
-                                impressora.Print(teste & "  " & holerite.NOME)
+                                impressora.Print(codigoFormatado & "  " & holerite.NOME)
                                 impressora.FontBold = False
                                 impressora.Font = New Font("Draft 10cpi", tamanho_fonte)
                                 Dim funcao_codigo = ""
@@ -780,12 +780,12 @@ Partial Public Class ReciboPagamentoForm
                                 base_fgts_prolabore = 0
                                 base_inss = 0
                                 depart = ""
-                                teste = holerite.Codigo
-                                Do While Len(teste) < 5
-                                    teste = "0" & teste
+                                codigoFormatado = holerite.Codigo
+                                Do While Len(codigoFormatado) < 5
+                                    codigoFormatado = "0" & codigoFormatado
                                 Loop
 
-                                teste = teste & " - " & holerite.DIGITO
+                                codigoFormatado = codigoFormatado & " - " & holerite.DIGITO
                                 impressora.ScaleMode = 4
                                 impressora.FontBold = True
                                 impressora.Font = New Font("Draft 10cpi", tamanho_fonte, FontStyle.Bold)
@@ -814,7 +814,7 @@ Partial Public Class ReciboPagamentoForm
                                 impressora.FontBold = True
                                 impressora.CurrentX = 0.2
                                 impressora.CurrentY = 37.2
-                                impressora.Print(teste & "  " & holerite.NOME)
+                                impressora.Print(codigoFormatado & "  " & holerite.NOME)
                                 impressora.FontBold = False
                                 impressora.Font = New Font("Draft 10cpi", tamanho_fonte)
                                 Dim funcao_codigo = ""
@@ -1203,11 +1203,11 @@ Partial Public Class ReciboPagamentoForm
                                 Else
                                     impressora.Print(Utils.FormatDecimal(valor_texto, 2))
                                 End If
-                                ' This makes aaa differ from bbb, so the next employee starts the
+                                ' This makes ultimoCodigo differ from codigoTopo, so the next employee starts the
                                 ' top half of a new sheet. That only holds if this code differs
                                 ' from the previous one. If the same code comes twice in a row,
                                 ' the next employee also goes to the lower half.
-                                aaa = holerite.Codigo
+                                ultimoCodigo = holerite.Codigo
                                 ' This EndDoc sends the sheet with both slips, so the next
                                 ' employee starts a new sheet.
                                 impressora.EndDoc()

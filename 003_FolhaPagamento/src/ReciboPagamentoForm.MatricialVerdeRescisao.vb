@@ -58,8 +58,8 @@ Partial Public Class ReciboPagamentoForm
             Y_CEP = Mid$(Firma.CEP, 1, 5) & "-" & Mid$(Firma.CEP, 6, 3)
             Y_CNPJ = Firma.CNPJ
 
-            Dim otr As Object
-            Dim tra As Object
+            Dim descricaoSecao As Object
+            Dim basesPrevidencia As Object
             Dim W_Descr As String = ""
 
 
@@ -301,11 +301,11 @@ Partial Public Class ReciboPagamentoForm
                                             W_salario_1 = Recibo.SalarioFComissao
                                         End If
                                     End If
-                                    otr = (New SecaoBusiness).GetSecaoDescricao(Recibo.SECAO, Ano, Mes)
-                                    If Not IsNothing(otr) Then
+                                    descricaoSecao = (New SecaoBusiness).GetSecaoDescricao(Recibo.SECAO, Ano, Mes)
+                                    If Not IsNothing(descricaoSecao) Then
                                         ' The section description is cut to 30 characters; a
                                         ' missing one prints as "Seção não encontrada".
-                                        W_Descr = Mid$(otr, 1, 30)
+                                        W_Descr = Mid$(descricaoSecao, 1, 30)
                                     Else
                                         W_Descr = "Seção não encontrada"
                                     End If
@@ -419,7 +419,7 @@ Partial Public Class ReciboPagamentoForm
                                             impressoraVB6.CurrentY = Convert.ToSingle(Y)
 
                                             ' Virgula is the position of the comma in the value's
-                                            ' text, or 0 when there is none. jj is 1 only when
+                                            ' text, or 0 when there is none. casasDecimais is 1 only when
                                             ' exactly one decimal digit follows the comma, and it
                                             ' stands in for the missing second digit. 1234,5 gives
                                             ' 30 + 1 + 6 = 37, 1234,56 gives 30 + 0 + 7 = 37, and
@@ -431,14 +431,14 @@ Partial Public Class ReciboPagamentoForm
                                             If Virgula = 0 Then
                                                 impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (30 + Len(itemCalculo.Valor) + 3)
                                             Else
-                                                Dim lll = Len(itemCalculo.Valor)
-                                                Dim jj = lll - Virgula
+                                                Dim tamanhoValor = Len(itemCalculo.Valor)
+                                                Dim casasDecimais = tamanhoValor - Virgula
 
-                                                If jj <> 1 Then
-                                                    jj = 0
+                                                If casasDecimais <> 1 Then
+                                                    casasDecimais = 0
                                                 End If
 
-                                                impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (30 + jj + Len(itemCalculo.Valor))
+                                                impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (30 + casasDecimais + Len(itemCalculo.Valor))
                                             End If
 
                                             impressoraVB6.Print(Utils.FormatDecimal(itemCalculo.Valor, 2))
@@ -453,12 +453,12 @@ Partial Public Class ReciboPagamentoForm
                                             If Virgula = 0 Then
                                                 impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (15 + Len(itemCalculo.Valor) + 3)
                                             Else
-                                                Dim lll = Len(itemCalculo.Valor)
-                                                Dim jj = lll - Virgula
-                                                If jj <> 1 Then
-                                                    jj = 0
+                                                Dim tamanhoValor = Len(itemCalculo.Valor)
+                                                Dim casasDecimais = tamanhoValor - Virgula
+                                                If casasDecimais <> 1 Then
+                                                    casasDecimais = 0
                                                 End If
-                                                impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (15 + jj + Len(itemCalculo.Valor))
+                                                impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (15 + casasDecimais + Len(itemCalculo.Valor))
                                             End If
                                             impressoraVB6.Print(Utils.FormatDecimal(itemCalculo.Valor, 2))
                                             descontos = descontos + itemCalculo.Valor
@@ -485,23 +485,23 @@ prox_item:
                                     ''**************************************************************************************************************************************
                                     ''***************************************************4ª PARTE PREVIDENCIA E O FGTS*********************************************************
                                     ''**************************************************************************************************************************************
-                                    tra = (New ReciboPagamentoBusiness).BUSCA_PREV(Recibo.Codigo, Ano, Mes)
+                                    basesPrevidencia = (New ReciboPagamentoBusiness).BUSCA_PREV(Recibo.Codigo, Ano, Mes)
 
-                                    If Not tra Is Nothing Then
+                                    If Not basesPrevidencia Is Nothing Then
 
                                         ' If the IsDate or IsNumeric test fails, the FGTS base and deposit
                                         ' both print as zero; the INSS base is taken either way.
                                         ' When BUSCA_PREV returns Nothing, all three stay at zero.
-                                        If Not IsDate(tra.DTFGTS) Or Not IsNumeric(tra.BASEFGTS) Then
+                                        If Not IsDate(basesPrevidencia.DTFGTS) Or Not IsNumeric(basesPrevidencia.BASEFGTS) Then
                                             Base_FGTS_P_Imprimir = 0
                                             FGTS_do_Mes_P_Imprimir = 0
                                         Else
                                             ' The month's FGTS is 8% of its base: a base of
                                             ' 2.500,00 gives 200,00.
-                                            FGTS_do_Mes_P_Imprimir = (tra.BASEFGTS * 8) / 100
-                                            Base_FGTS_P_Imprimir = tra.BASEFGTS
+                                            FGTS_do_Mes_P_Imprimir = (basesPrevidencia.BASEFGTS * 8) / 100
+                                            Base_FGTS_P_Imprimir = basesPrevidencia.BASEFGTS
                                         End If
-                                        INSS_P_IMPRIMIR = tra.BASEPREV
+                                        INSS_P_IMPRIMIR = basesPrevidencia.BASEPREV
                                     End If
 
                                     ''**************************************************************************************************************************************
@@ -601,12 +601,12 @@ final_itens:
                                         If Virgula = 0 Then
                                             impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (35 + Len(Proventos) + 3)
                                         Else
-                                            Dim lll = Len(Proventos)
-                                            Dim jj = lll - Virgula
-                                            If jj <> 1 Then
-                                                jj = 0
+                                            Dim tamanhoValor = Len(Proventos)
+                                            Dim casasDecimais = tamanhoValor - Virgula
+                                            If casasDecimais <> 1 Then
+                                                casasDecimais = 0
                                             End If
-                                            impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (35 + jj + Len(Proventos))
+                                            impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (35 + casasDecimais + Len(Proventos))
                                         End If
                                         impressoraVB6.Print(Utils.FormatDecimal(Proventos, 2))
 
@@ -624,12 +624,12 @@ final_itens:
                                         If Virgula = 0 Then
                                             impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (18 + Len(X) + 3)
                                         Else
-                                            Dim lll = Len(X)
-                                            Dim jj = lll - Virgula
-                                            If jj <> 1 Then
-                                                jj = 0
+                                            Dim tamanhoValor = Len(X)
+                                            Dim casasDecimais = tamanhoValor - Virgula
+                                            If casasDecimais <> 1 Then
+                                                casasDecimais = 0
                                             End If
-                                            impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (18 + jj + Len(X))
+                                            impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (18 + casasDecimais + Len(X))
                                         End If
                                         impressoraVB6.Print(Utils.FormatDecimal(descontos, 2))
                                     End If
@@ -666,12 +666,12 @@ final_itens:
                                         If Virgula = 0 Then
                                             impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (18 + Len(VLOrdenado) + 3)
                                         Else
-                                            Dim lll = Len(X)
-                                            Dim jj = lll - Virgula
-                                            If jj <> 1 Then
-                                                jj = 0
+                                            Dim tamanhoValor = Len(X)
+                                            Dim casasDecimais = tamanhoValor - Virgula
+                                            If casasDecimais <> 1 Then
+                                                casasDecimais = 0
                                             End If
-                                            impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (18 + jj + Len(X))
+                                            impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (18 + casasDecimais + Len(X))
                                         End If
                                         impressoraVB6.Print(Utils.FormatDecimal(VLOrdenado, 2))
                                     End If
@@ -824,9 +824,9 @@ final_itens:
                                         W_salario_2 = Recibo.SalarioFComissao
                                     End If
                                 End If
-                                otr = (New SecaoBusiness).GetSecaoDescricao(Recibo.SECAO, Ano, Mes)
-                                If Not IsNothing(otr) Then
-                                    W_Descr = Mid$(otr, 1, 30)
+                                descricaoSecao = (New SecaoBusiness).GetSecaoDescricao(Recibo.SECAO, Ano, Mes)
+                                If Not IsNothing(descricaoSecao) Then
+                                    W_Descr = Mid$(descricaoSecao, 1, 30)
                                 Else
                                     W_Descr = "Seção não encontrada"
                                 End If
@@ -919,14 +919,14 @@ final_itens:
                                         If Virgula = 0 Then
                                             impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (30 + Len(itemCalculo.Valor) + 3)
                                         Else
-                                            Dim lll = Len(itemCalculo.Valor)
-                                            Dim jj = lll - Virgula
+                                            Dim tamanhoValor = Len(itemCalculo.Valor)
+                                            Dim casasDecimais = tamanhoValor - Virgula
 
-                                            If jj <> 1 Then
-                                                jj = 0
+                                            If casasDecimais <> 1 Then
+                                                casasDecimais = 0
                                             End If
 
-                                            impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (30 + jj + Len(itemCalculo.Valor))
+                                            impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (30 + casasDecimais + Len(itemCalculo.Valor))
                                         End If
 
                                         impressoraVB6.Print(Utils.FormatDecimal(itemCalculo.Valor, 2))
@@ -941,12 +941,12 @@ final_itens:
                                         If Virgula = 0 Then
                                             impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (15 + Len(itemCalculo.Valor) + 3)
                                         Else
-                                            Dim lll = Len(itemCalculo.Valor)
-                                            Dim jj = lll - Virgula
-                                            If jj <> 1 Then
-                                                jj = 0
+                                            Dim tamanhoValor = Len(itemCalculo.Valor)
+                                            Dim casasDecimais = tamanhoValor - Virgula
+                                            If casasDecimais <> 1 Then
+                                                casasDecimais = 0
                                             End If
-                                            impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (15 + jj + Len(itemCalculo.Valor))
+                                            impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (15 + casasDecimais + Len(itemCalculo.Valor))
                                         End If
                                         impressoraVB6.Print(Utils.FormatDecimal(itemCalculo.Valor, 2))
                                         descontos = descontos + itemCalculo.Valor
@@ -967,18 +967,18 @@ prox_item_2:
                                     VLOrdenado = VLOrdenado - descontos
                                 End If
 
-                                tra = (New ReciboPagamentoBusiness).BUSCA_PREV(Recibo.Codigo, Ano, Mes)
+                                basesPrevidencia = (New ReciboPagamentoBusiness).BUSCA_PREV(Recibo.Codigo, Ano, Mes)
 
-                                If Not tra Is Nothing Then
+                                If Not basesPrevidencia Is Nothing Then
 
-                                    If Not IsDate(tra.DTFGTS) Or Not IsNumeric(tra.BASEFGTS) Then
+                                    If Not IsDate(basesPrevidencia.DTFGTS) Or Not IsNumeric(basesPrevidencia.BASEFGTS) Then
                                         Base_FGTS_P_Imprimir = 0
                                         FGTS_do_Mes_P_Imprimir = 0
                                     Else
-                                        FGTS_do_Mes_P_Imprimir = (tra.BASEFGTS * 8) / 100
-                                        Base_FGTS_P_Imprimir = tra.BASEFGTS
+                                        FGTS_do_Mes_P_Imprimir = (basesPrevidencia.BASEFGTS * 8) / 100
+                                        Base_FGTS_P_Imprimir = basesPrevidencia.BASEFGTS
                                     End If
-                                    INSS_P_IMPRIMIR = tra.BASEPREV
+                                    INSS_P_IMPRIMIR = basesPrevidencia.BASEPREV
                                 End If
 
                                 itemList = (New ReciboPagamentoBusiness).VerificaItem_REC(Recibo.Codigo, Ano, Mes)
@@ -1051,12 +1051,12 @@ prox_item_2:
                                     If Virgula = 0 Then
                                         impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (35 + Len(Proventos) + 3)
                                     Else
-                                        Dim lll = Len(Proventos)
-                                        Dim jj = lll - Virgula
-                                        If jj <> 1 Then
-                                            jj = 0
+                                        Dim tamanhoValor = Len(Proventos)
+                                        Dim casasDecimais = tamanhoValor - Virgula
+                                        If casasDecimais <> 1 Then
+                                            casasDecimais = 0
                                         End If
-                                        impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (35 + jj + Len(Proventos))
+                                        impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (35 + casasDecimais + Len(Proventos))
                                     End If
                                     impressoraVB6.Print(Utils.FormatDecimal(Proventos, 2))
 
@@ -1078,12 +1078,12 @@ prox_item_2:
                                     If Virgula = 0 Then
                                         impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (18 + Len(X) + 3)
                                     Else
-                                        Dim lll = Len(X)
-                                        Dim jj = lll - Virgula
-                                        If jj <> 1 Then
-                                            jj = 0
+                                        Dim tamanhoValor = Len(X)
+                                        Dim casasDecimais = tamanhoValor - Virgula
+                                        If casasDecimais <> 1 Then
+                                            casasDecimais = 0
                                         End If
-                                        impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (18 + jj + Len(X))
+                                        impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (18 + casasDecimais + Len(X))
                                     End If
                                     impressoraVB6.Print(Utils.FormatDecimal(descontos, 2))
                                 End If
@@ -1116,12 +1116,12 @@ prox_item_2:
                                     If Virgula = 0 Then
                                         impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (18 + Len(VLOrdenado) + 3)
                                     Else
-                                        Dim lll = Len(X)
-                                        Dim jj = lll - Virgula
-                                        If jj <> 1 Then
-                                            jj = 0
+                                        Dim tamanhoValor = Len(X)
+                                        Dim casasDecimais = tamanhoValor - Virgula
+                                        If casasDecimais <> 1 Then
+                                            casasDecimais = 0
                                         End If
-                                        impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (18 + jj + Len(X))
+                                        impressoraVB6.CurrentX = impressoraVB6.ScaleWidth - (18 + casasDecimais + Len(X))
                                     End If
                                     impressoraVB6.Print(Utils.FormatDecimal(VLOrdenado, 2))
                                 End If
