@@ -22,19 +22,19 @@ Partial Public Class ControleFeriasForm
             Exit Sub
         End If
 
-        Dim tmgos As Integer
+        Dim dias As Integer
 
         Dim vpec As Object
-        Dim dfrfew As Integer
-        Dim variab As Object
+        Dim itemTercoSecundario As Integer
+        Dim itemTerco As Object
         Dim char_der As String
         Dim vintegral As Object
 
         Dim cpgto As String = "01" & "/" & competenciaCalculoTextBox.Text
-        Dim dvalow As String = Format(CDate(inicialAquisitivoTextBox.Text), "MM/dd/yyyy")
-        Dim dvalop As String = Format(CDate(finalAquisitivoTextBox.Text), "MM/dd/yyyy")
-        Dim derfio As String = Format(CDate(inicioGozoTextBox.Text), "MM/dd/yyyy")
-        Dim derftw As String = Format(CDate(finalGozoTextBox.Text), "MM/dd/yyyy")
+        Dim aquisitivoInicial As String = Format(CDate(inicialAquisitivoTextBox.Text), "MM/dd/yyyy")
+        Dim aquisitivoFinal As String = Format(CDate(finalAquisitivoTextBox.Text), "MM/dd/yyyy")
+        Dim gozoInicial As String = Format(CDate(inicioGozoTextBox.Text), "MM/dd/yyyy")
+        Dim gozoFinal As String = Format(CDate(finalGozoTextBox.Text), "MM/dd/yyyy")
 
         Dim dpgto As String = Format(CDate(cpgto), "MM/dd/yyyy")
         Dim ddtcom As Object = If(dataComunicacaoTextBox.Text = "", Nothing, Replace(Format(CDate(dataComunicacaoTextBox.Text), "MM/dd/yyyy"), "'", "''"))
@@ -58,8 +58,8 @@ Partial Public Class ControleFeriasForm
                     Dim vincrais = New ValoresBusiness().VerificaVinculoRais(codigo)
 
                     If Empresa = 43 And vincrais = 30 Then
-                        dfrfew = New ItemBusiness().VerificaCODTAB(34)
-                        If dfrfew = Nothing Then
+                        itemTercoSecundario = New ItemBusiness().VerificaCODTAB(34)
+                        If itemTercoSecundario = Nothing Then
                             MsgBox("Não foi encontrado o item com código de tabela (34 - 1/3 de Férias (Secundário)), se já existe o item criado apenas redefina o código de tabela para (34)!", MsgBoxStyle.Information)
                             Exit Sub
                         End If
@@ -76,7 +76,7 @@ Partial Public Class ControleFeriasForm
                             End If
                             Dim inserilancatipo As Boolean = New FeriasLancamentoBusiness().Insert("INSERT INTO TbControleFeriasLancamento" &
                                                                                         "(CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, Item, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS, AFASTADO, GozoInicial, GozoFinal, Gozo, Pecunia, DataPagamento, DataComunicacao, TipoConcessao, Integral,maquina,usuario,datahora,Portaria,Observacao)" &
-                                                                                        " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & dfrfew & ", '" & dvalow & "', '" & dvalop & "', '" & Replace(Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy"), "'", "''") & "', " & 0 & ", " & 0 & ", '" & derfio & "', '" & derftw & "', '" & Replace(gozoTextBox.Text, "'", "''") & "', '" & Replace(pecuniaTextBox.Text, "'", "''") & "', " & "'" & dpgto & "', '" & ddtcom & "', '" & Replace(cbo(0), "'", "''") & "','" & vintegral & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "','" & Replace(portariaTextBox.Text, "'", "''") & "','" & Replace(observacaoTextBox.Text, "'", "''") & "')")
+                                                                                        " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & itemTercoSecundario & ", '" & aquisitivoInicial & "', '" & aquisitivoFinal & "', '" & Replace(Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy"), "'", "''") & "', " & 0 & ", " & 0 & ", '" & gozoInicial & "', '" & gozoFinal & "', '" & Replace(gozoTextBox.Text, "'", "''") & "', '" & Replace(pecuniaTextBox.Text, "'", "''") & "', " & "'" & dpgto & "', '" & ddtcom & "', '" & Replace(cbo(0), "'", "''") & "','" & vintegral & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "','" & Replace(portariaTextBox.Text, "'", "''") & "','" & Replace(observacaoTextBox.Text, "'", "''") & "')")
 
                             If inserilancatipo = False Then
                                 MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
@@ -84,11 +84,11 @@ Partial Public Class ControleFeriasForm
                             End If
                         Else
 
-                            Dim derftwa As DateTime = CDate(limitePagamentoTextBox.Text)
+                            Dim limitePagamento As DateTime = CDate(limitePagamentoTextBox.Text)
                             Dim cbo As String() = Split(tipoComboBox.Text, "-")
-                            Dim atualilanca As Boolean = New FeriasLancamentoBusiness().Update("Update TbControleFeriasLancamento set LimitePagamento = '" & Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy") & "', FALTASINJUSTIFICADAS = " & 0 & ", AFASTADO = " & 0 & ", GozoInicial = '" & derfio & "', GozoFinal = '" & derftw & "', Gozo = '" & Replace(gozoTextBox.Text, "'", "''") & "', Pecunia = '" & Replace(pecuniaTextBox.Text, "'", "''") & "'," _
+                            Dim atualilanca As Boolean = New FeriasLancamentoBusiness().Update("Update TbControleFeriasLancamento set LimitePagamento = '" & Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy") & "', FALTASINJUSTIFICADAS = " & 0 & ", AFASTADO = " & 0 & ", GozoInicial = '" & gozoInicial & "', GozoFinal = '" & gozoFinal & "', Gozo = '" & Replace(gozoTextBox.Text, "'", "''") & "', Pecunia = '" & Replace(pecuniaTextBox.Text, "'", "''") & "'," _
                                                                                              & " DataPagamento = '" & dpgto & "', DataComunicacao = '" & ddtcom & "', TipoConcessao = '" & Replace(cbo(0), "'", "''") & "',maquina='" & Environment.MachineName & "' ,usuario='" & Usuario & "',datahora='" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', Portaria = '" & Replace(portariaTextBox.Text, "'", "''") & "', Observacao = '" & Replace(observacaoTextBox.Text, "'", "''") & "'" _
-                                                                                             & " WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = '" & Replace(codigoTextBox.Text, "'", "''") & "' AND AQUISITIVOINICIAL = '" & dvalow & "' and Item = " & dfrfew & "")
+                                                                                             & " WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = '" & Replace(codigoTextBox.Text, "'", "''") & "' AND AQUISITIVOINICIAL = '" & aquisitivoInicial & "' and Item = " & itemTercoSecundario & "")
 
                             If atualilanca = False Then
                                 MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
@@ -102,7 +102,7 @@ Partial Public Class ControleFeriasForm
                                                                                             " AND ANO = " & varanop &
                                                                                             " AND MES = " & varmesp &
                                                                                             " AND CHAPA = " & codigo &
-                                                                                            " AND CODVENDES = " & dfrfew &
+                                                                                            " AND CODVENDES = " & itemTercoSecundario &
                                                                                             " AND CODTAB = 34")
                         If LancamentoMensalList.Count > 0 Then
                             Dim deletabuscalanc As Boolean = New LancamentoMensalBusiness().DeleteCF("Delete FROM AFTAI10 where CODEMP = " & Empresa & " AND CODFIRMA = " & Firma &
@@ -118,14 +118,14 @@ Partial Public Class ControleFeriasForm
                             End If
                         End If
 
-                        tmgos = CType(gozoTextBox.Text, Integer)
-                        If Not tmgos = 0 Then
+                        dias = CType(gozoTextBox.Text, Integer)
+                        If Not dias = 0 Then
 
-                            Dim cod As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+                            Dim dataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
-                            Dim mmail As Boolean = New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora)" &
-                                                                                           "VALUES(" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & Item & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(tmgos, ",", ".") & ", " & Movimento & ", " & 34 & "," & "'" & Usuario & "', " & "'" & Environment.MachineName & "', " & "'" & cod & "')")
-                            If mmail = False Then
+                            Dim inseriu As Boolean = New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora)" &
+                                                                                           "VALUES(" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & Item & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(dias, ",", ".") & ", " & Movimento & ", " & 34 & "," & "'" & Usuario & "', " & "'" & Environment.MachineName & "', " & "'" & dataHora & "')")
+                            If inseriu = False Then
                                 MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
                                 Exit Sub
                             End If
@@ -138,33 +138,33 @@ Partial Public Class ControleFeriasForm
             End If
 
             If Empresa = 43 Then
-                If Empresa = 43 And dfrfew = 30 Then GoTo PECUNIA
+                If Empresa = 43 And itemTercoSecundario = 30 Then GoTo PECUNIA
             End If
 
-            variab = New ItemBusiness().VerificaCODTAB(29)
-            If variab = 0 Then
+            itemTerco = New ItemBusiness().VerificaCODTAB(29)
+            If itemTerco = 0 Then
                 MsgBox("Não foi encontrado o item com código de tabela (29 - 1/3 de férias), se já existe o item criado apenas redefina o código de tabela para (29)!", MsgBoxStyle.Information)
                 Exit Sub
             End If
-            Item = variab
+            Item = itemTerco
 
             If pagarIntegralCheckBox.CheckState = CheckState.Checked And Not operacao = OperacaoNet.Alteracao Then
-                feriasLancamentoList = New FeriasLancamentoBusiness().FeriasLancamentoList("SELECT * FROM TbControleFeriasLancamento WHERE CODEMP = " & Empresa & " And CODFIRMA = " & Firma & " And chapa = " & codigo & " And AQUISITIVOINICIAL = '" & dvalow & "'")
+                feriasLancamentoList = New FeriasLancamentoBusiness().FeriasLancamentoList("SELECT * FROM TbControleFeriasLancamento WHERE CODEMP = " & Empresa & " And CODFIRMA = " & Firma & " And chapa = " & codigo & " And AQUISITIVOINICIAL = '" & aquisitivoInicial & "'")
                 If feriasLancamentoList.Count > 0 Then
                     Exit Sub
                 End If
             End If
 
             feriasLancamentoList.Clear()
-            feriasLancamentoList = New FeriasLancamentoBusiness().FeriasLancamentoList("SELECT * FROM TbControleFeriasLancamento WHERE CODEMP = " & Empresa & " And CODFIRMA = " & Firma & " And chapa = " & codigo & " And AQUISITIVOINICIAL = '" & dvalow & "' And integral = 'Sim'")
+            feriasLancamentoList = New FeriasLancamentoBusiness().FeriasLancamentoList("SELECT * FROM TbControleFeriasLancamento WHERE CODEMP = " & Empresa & " And CODFIRMA = " & Firma & " And chapa = " & codigo & " And AQUISITIVOINICIAL = '" & aquisitivoInicial & "' And integral = 'Sim'")
             If feriasLancamentoList.Count > 0 And Not operacao = OperacaoNet.Alteracao Then
                 MsgBox("Já foi pago 1/3 de férias integral para esse período aquisitivo. " & vbNewLine & "Não será efetuado lançamento para 1/3 de férias.", MsgBoxStyle.Information)
 
                 Dim listalanca As List(Of FeriasLancamento) = New FeriasLancamentoBusiness().FeriasLancamentoList("SELECT * FROM TbControleFeriasLancamento WHERE CODEMP = " & Empresa &
                                                                                                                   " And CODFIRMA = " & Firma &
                                                                                                                    " And chapa = " & codigo &
-                                                                                                                   " And AQUISITIVOINICIAL = '" & dvalow &
-                                                                                                                   "' and GozoInicial = '" & derfio & "'")
+                                                                                                                   " And AQUISITIVOINICIAL = '" & aquisitivoInicial &
+                                                                                                                   "' and GozoInicial = '" & gozoInicial & "'")
 
                 If listalanca.Count = 0 Then
                     vintegral = ""
@@ -172,7 +172,7 @@ Partial Public Class ControleFeriasForm
 
                     Dim inserilancatipo As Boolean = New FeriasLancamentoBusiness().Insert("INSERT INTO TbControleFeriasLancamento" &
                                                                                     "(CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, Item, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS, AFASTADO, GozoInicial, GozoFinal, Gozo, Pecunia, DataPagamento, DataComunicacao, TipoConcessao, Integral,maquina,usuario,datahora,Portaria,Observacao)" &
-                                                                                    " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & variab & ", '" & dvalow & "', '" & dvalop & "', '" & Replace(Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy"), "'", "''") & "', " & 0 & ", " & 0 & ", '" & derfio & "', '" & derftw & "', '" & Replace(gozoTextBox.Text, "'", "''") & "', '" & Replace(pecuniaTextBox.Text, "'", "''") & "', " & "'" & dpgto & "', '" & ddtcom & "', '" & Replace(cbo(0), "'", "''") & "','" & vintegral & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "','" & Replace(portariaTextBox.Text, "'", "''") & "','" & Replace(observacaoTextBox.Text, "'", "''") & "')")
+                                                                                    " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & itemTerco & ", '" & aquisitivoInicial & "', '" & aquisitivoFinal & "', '" & Replace(Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy"), "'", "''") & "', " & 0 & ", " & 0 & ", '" & gozoInicial & "', '" & gozoFinal & "', '" & Replace(gozoTextBox.Text, "'", "''") & "', '" & Replace(pecuniaTextBox.Text, "'", "''") & "', " & "'" & dpgto & "', '" & ddtcom & "', '" & Replace(cbo(0), "'", "''") & "','" & vintegral & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "','" & Replace(portariaTextBox.Text, "'", "''") & "','" & Replace(observacaoTextBox.Text, "'", "''") & "')")
 
                     If inserilancatipo = False Then
                         MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
@@ -180,12 +180,12 @@ Partial Public Class ControleFeriasForm
                     End If
                 Else
 
-                    Dim derftwa As DateTime = CDate(limitePagamentoTextBox.Text)
+                    Dim limitePagamento As DateTime = CDate(limitePagamentoTextBox.Text)
                     Dim cbo As String() = Split(tipoComboBox.Text, "-")
 
-                    Dim atualilanca As Boolean = New FeriasLancamentoBusiness().Update("Update TbControleFeriasLancamento set LimitePagamento = '" & Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy") & "', FALTASINJUSTIFICADAS = " & 0 & ", AFASTADO = " & 0 & ", GozoInicial = '" & derfio & "', GozoFinal = '" & derftw & "', Gozo = '" & Replace(gozoTextBox.Text, "'", "''") & "', Pecunia = '" & Replace(pecuniaTextBox.Text, "'", "''") & "'," _
+                    Dim atualilanca As Boolean = New FeriasLancamentoBusiness().Update("Update TbControleFeriasLancamento set LimitePagamento = '" & Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy") & "', FALTASINJUSTIFICADAS = " & 0 & ", AFASTADO = " & 0 & ", GozoInicial = '" & gozoInicial & "', GozoFinal = '" & gozoFinal & "', Gozo = '" & Replace(gozoTextBox.Text, "'", "''") & "', Pecunia = '" & Replace(pecuniaTextBox.Text, "'", "''") & "'," _
                                                                                      & " DataPagamento = '" & dpgto & "', DataComunicacao = '" & ddtcom & "', TipoConcessao = '" & Replace(cbo(0), "'", "''") & "', maquina='" & Environment.MachineName & "' ,usuario='" & Usuario & "',datahora='" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', Portaria = '" & Replace(portariaTextBox.Text, "'", "''") & "', Observacao = '" & Replace(observacaoTextBox.Text, "'", "''") & "'" _
-                                                                                     & " WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = '" & Replace(codigoTextBox.Text, "'", "''") & "' AND AQUISITIVOINICIAL = '" & dvalow & "' and Item = " & variab & "")
+                                                                                     & " WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = '" & Replace(codigoTextBox.Text, "'", "''") & "' AND AQUISITIVOINICIAL = '" & aquisitivoInicial & "' and Item = " & itemTerco & "")
 
                     If atualilanca = False Then
                         MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
@@ -204,8 +204,8 @@ Partial Public Class ControleFeriasForm
                                                                                    "WHERE CODEMP = " & Empresa &
                                                                                    " And CODFIRMA = " & Firma &
                                                                                    " And chapa = " & codigo &
-                                                                                   " And AQUISITIVOINICIAL = '" & dvalow &
-                                                                                   "' and GozoInicial = '" & derfio & "'")
+                                                                                   " And AQUISITIVOINICIAL = '" & aquisitivoInicial &
+                                                                                   "' and GozoInicial = '" & gozoInicial & "'")
         If feriasLancamentoList.Count = 0 Then
 
             If pagarIntegralCheckBox.CheckState = CheckState.Checked Then
@@ -218,19 +218,19 @@ Partial Public Class ControleFeriasForm
 
             Dim inserilancatipo As Boolean = New FeriasLancamentoBusiness().Insert("INSERT INTO TbControleFeriasLancamento" &
                                                                                         "(CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, Item, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS, AFASTADO, GozoInicial, GozoFinal, Gozo, Pecunia, DataPagamento, DataComunicacao, TipoConcessao, Integral,maquina,usuario,datahora,Portaria,Observacao)" &
-                                                                                        " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & variab & ", '" & dvalow & "', '" & dvalop & "', '" & Replace(Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy"), "'", "''") & "', " & 0 & ", " & 0 & ", '" & derfio & "', '" & derftw & "', '" & Replace(gozoTextBox.Text, "'", "''") & "', '" & Replace(pecuniaTextBox.Text, "'", "''") & "', " & "'" & dpgto & "', '" & ddtcom & "', '" & Replace(cbo(0), "'", "''") & "','" & vintegral & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "','" & Replace(portariaTextBox.Text, "'", "''") & "','" & Replace(observacaoTextBox.Text, "'", "''") & "')")
+                                                                                        " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & itemTerco & ", '" & aquisitivoInicial & "', '" & aquisitivoFinal & "', '" & Replace(Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy"), "'", "''") & "', " & 0 & ", " & 0 & ", '" & gozoInicial & "', '" & gozoFinal & "', '" & Replace(gozoTextBox.Text, "'", "''") & "', '" & Replace(pecuniaTextBox.Text, "'", "''") & "', " & "'" & dpgto & "', '" & ddtcom & "', '" & Replace(cbo(0), "'", "''") & "','" & vintegral & "','" & Environment.MachineName & "','" & Usuario & "','" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "','" & Replace(portariaTextBox.Text, "'", "''") & "','" & Replace(observacaoTextBox.Text, "'", "''") & "')")
 
             If inserilancatipo = False Then
                 MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
                 Exit Sub
             End If
         Else
-            Dim derftwa As DateTime = CDate(limitePagamentoTextBox.Text)
+            Dim limitePagamento As DateTime = CDate(limitePagamentoTextBox.Text)
             Dim cbo As String() = Split(tipoComboBox.Text, "-")
 
-            Dim atualilanca As Boolean = New FeriasLancamentoBusiness().Update("Update TbControleFeriasLancamento set LimitePagamento = '" & Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy") & "', FALTASINJUSTIFICADAS = " & 0 & ", AFASTADO = " & 0 & ", GozoInicial = '" & derfio & "', GozoFinal = '" & derftw & "', Gozo = '" & Replace(gozoTextBox.Text, "'", "''") & "', Pecunia = '" & Replace(pecuniaTextBox.Text, "'", "''") & "'," _
+            Dim atualilanca As Boolean = New FeriasLancamentoBusiness().Update("Update TbControleFeriasLancamento set LimitePagamento = '" & Format(CDate(limitePagamentoTextBox.Text), "MM/dd/yyyy") & "', FALTASINJUSTIFICADAS = " & 0 & ", AFASTADO = " & 0 & ", GozoInicial = '" & gozoInicial & "', GozoFinal = '" & gozoFinal & "', Gozo = '" & Replace(gozoTextBox.Text, "'", "''") & "', Pecunia = '" & Replace(pecuniaTextBox.Text, "'", "''") & "'," _
                                                                              & " DataPagamento = '" & dpgto & "', DataComunicacao = '" & ddtcom & "', TipoConcessao = '" & Replace(cbo(0), "'", "''") & "',maquina='" & Environment.MachineName & "' ,usuario='" & Usuario & "',datahora='" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', Portaria = '" & Replace(portariaTextBox.Text, "'", "''") & "', Observacao = '" & Replace(observacaoTextBox.Text, "'", "''") & "'" _
-                                                                             & " WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = '" & Replace(codigoTextBox.Text, "'", "''") & "' AND AQUISITIVOINICIAL = '" & dvalow & "' and Item = " & variab & "")
+                                                                             & " WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = '" & Replace(codigoTextBox.Text, "'", "''") & "' AND AQUISITIVOINICIAL = '" & aquisitivoInicial & "' and Item = " & itemTerco & "")
 
             If atualilanca = False Then
                 MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
@@ -272,9 +272,9 @@ Partial Public Class ControleFeriasForm
                         "Exclusão de Lançamento")
 
             If F = MsgBoxResult.Yes Then
-                tmgos = feriasLancamento.Gozo
-                If tmgos > 30 Then
-                    MsgBox("Não foi possível incorporar. Total de " & tmgos & " dias de férias. Não pode ultrapassar 30 dias.", MsgBoxStyle.Information)
+                dias = feriasLancamento.Gozo
+                If dias > 30 Then
+                    MsgBox("Não foi possível incorporar. Total de " & dias & " dias de férias. Não pode ultrapassar 30 dias.", MsgBoxStyle.Information)
                     Exit Sub
                 End If
 
@@ -301,17 +301,17 @@ Partial Public Class ControleFeriasForm
                     MsgBox("Erro ao Deletar!", MsgBoxStyle.Critical)
                     Exit Sub
                 End If
-                tmgos = CType(gozoTextBox.Text, Integer)
+                dias = CType(gozoTextBox.Text, Integer)
             End If
 
-            If Not tmgos = 0 Then
+            If Not dias = 0 Then
 
-                Dim cod As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+                Dim dataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
-                Dim mmail As Boolean = New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora) VALUES (" & Empresa & ", " &
-                                             Firma & ", " & varanop & ", " & varmesp & ", " & Item & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(tmgos, ",", ".") & ", " & Movimento & ", " & 29 & ",'" & Usuario &
-                                              "', '" & Environment.MachineName & "', '" & cod & "')")
-                If mmail = False Then
+                Dim inseriu As Boolean = New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora) VALUES (" & Empresa & ", " &
+                                             Firma & ", " & varanop & ", " & varmesp & ", " & Item & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(dias, ",", ".") & ", " & Movimento & ", " & 29 & ",'" & Usuario &
+                                              "', '" & Environment.MachineName & "', '" & dataHora & "')")
+                If inseriu = False Then
                     MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
                     Exit Sub
                 End If
@@ -325,23 +325,23 @@ Partial Public Class ControleFeriasForm
                 If MsgBox("Tem certeza que deseja efetuar o pagamento integral para 1/3 de férias?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                     If Not pecuniaTextBox.Text = 0 Then
                         AqFim = controleGridView.GetFocusedRowCellValue("Aquisitivofinal")
-                        tmgos = AqFim - pecuniaTextBox.Text
+                        dias = AqFim - pecuniaTextBox.Text
                     Else
-                        tmgos = controleGridView.GetFocusedRowCellValue("Aquisitivofinal")
-                        If tmgos < 30 Then
-                            tmgos = 30
+                        dias = controleGridView.GetFocusedRowCellValue("Aquisitivofinal")
+                        If dias < 30 Then
+                            dias = 30
                         End If
                     End If
                 Else
-                    tmgos = CType(gozoTextBox.Text, Integer)
+                    dias = CType(gozoTextBox.Text, Integer)
                 End If
             Else
-                tmgos = CType(gozoTextBox.Text, Integer)
+                dias = CType(gozoTextBox.Text, Integer)
             End If
 
             varmesp = Mid(dpgto, 1, 2)
             varanop = Year(dpgto)
-            If Not tmgos = 0 And (varmesp >= [Shared].Mes And varanop >= [Shared].Ano) Then
+            If Not dias = 0 And (varmesp >= [Shared].Mes And varanop >= [Shared].Ano) Then
                 LancamentoMensalList.Clear()
                 LancamentoMensalList = New LancamentoMensalBusiness().LancamentoList("Select * from AFTAI10 where codemp = " & Empresa & " and codfirma = " & Firma & " and ano =  " & varanop & " and mes = " & varmesp & " and CodVendes = " & Item & " and chapa = " & codigo & ""
                                                                                    )
@@ -355,9 +355,9 @@ Partial Public Class ControleFeriasForm
                     End If
 
                 End If
-                Dim cod As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+                Dim dataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
                 Dim inclhist As Boolean
-                inclhist = New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora) VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & Item & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(tmgos, ",", ".") & ", " & Movimento & ", " & 29 & ",'" & Usuario & "', '" & Environment.MachineName & "', '" & cod & "')")
+                inclhist = New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora) VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & Item & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(dias, ",", ".") & ", " & Movimento & ", " & 29 & ",'" & Usuario & "', '" & Environment.MachineName & "', '" & dataHora & "')")
                 If inclhist = False Then
                     MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
                     Exit Sub
@@ -403,9 +403,9 @@ PECUNIA:
 
                 If F = MsgBoxResult.Yes Then
                     char_der = "S"
-                    tmgos = feriasLancamento.Pecunia
-                    If tmgos > 30 Then
-                        MsgBox("Não foi possível incorporar. Total de " & tmgos & " dias de pecúnia. Não pode ultrapassar 30 dias.", MsgBoxStyle.Information)
+                    dias = feriasLancamento.Pecunia
+                    If dias > 30 Then
+                        MsgBox("Não foi possível incorporar. Total de " & dias & " dias de pecúnia. Não pode ultrapassar 30 dias.", MsgBoxStyle.Information)
                         Exit Sub
                     End If
 
@@ -432,15 +432,15 @@ PECUNIA:
                         MsgBox("Erro ao Deletar!", MsgBoxStyle.Critical)
                         Exit Sub
                     End If
-                    tmgos = CType(pecuniaTextBox.Text, Integer)
+                    dias = CType(pecuniaTextBox.Text, Integer)
                 End If
-                If Not tmgos = 0 Then
+                If Not dias = 0 Then
 
-                    Dim cod As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim dataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
-                    Dim mmail As Boolean = New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora)" _
-                                                                                   & " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & Item & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(tmgos, ",", ".") & ", " & Movimento & ", " & 30 & ",'" & Usuario & "', '" & Environment.MachineName & "', '" & cod & "')")
-                    If mmail = False Then
+                    Dim inseriu As Boolean = New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora)" _
+                                                                                   & " VALUES (" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & Item & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(dias, ",", ".") & ", " & Movimento & ", " & 30 & ",'" & Usuario & "', '" & Environment.MachineName & "', '" & dataHora & "')")
+                    If inseriu = False Then
                         MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
                         Exit Sub
                     End If
@@ -448,14 +448,14 @@ PECUNIA:
 
             Else
 
-                tmgos = CType(pecuniaTextBox.Text, Integer)
-                If Not tmgos = 0 Then
+                dias = CType(pecuniaTextBox.Text, Integer)
+                If Not dias = 0 Then
 
-                    Dim ssssss As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
-                    Dim mmail As Boolean = New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora) VALUES (" & Empresa & ", " &
-                                                                        Firma & ", " & varanop & ", " & varmesp & ", " & Item & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(tmgos, ",", ".") & ", " & Movimento & ", " & 30 & "," &
-                                                                        "'" & Usuario & "', " & "'" & Environment.MachineName & "', " & "'" & ssssss & "')")
-                    If mmail = False Then
+                    Dim dataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim inseriu As Boolean = New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora) VALUES (" & Empresa & ", " &
+                                                                        Firma & ", " & varanop & ", " & varmesp & ", " & Item & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(dias, ",", ".") & ", " & Movimento & ", " & 30 & "," &
+                                                                        "'" & Usuario & "', " & "'" & Environment.MachineName & "', " & "'" & dataHora & "')")
+                    If inseriu = False Then
                         MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
                         Exit Sub
                     End If
@@ -485,9 +485,9 @@ CPECUNIA:
             If LancamentoMensalList.Count > 0 Then
 
                 If char_der = "S" Then
-                    tmgos = feriasLancamento.Pecunia
-                    If tmgos > 30 Then
-                        MsgBox("Não foi possível incorporar. Total de " & tmgos & " dias de pecúnia. Não pode ultrapassar 30 dias.", MsgBoxStyle.Information)
+                    dias = feriasLancamento.Pecunia
+                    If dias > 30 Then
+                        MsgBox("Não foi possível incorporar. Total de " & dias & " dias de pecúnia. Não pode ultrapassar 30 dias.", MsgBoxStyle.Information)
                         Exit Sub
                     End If
 
@@ -514,33 +514,33 @@ CPECUNIA:
                         MsgBox("Erro ao Deletar!", MsgBoxStyle.Critical)
                         Exit Sub
                     End If
-                    tmgos = CType(pecuniaTextBox.Text, Integer)
+                    dias = CType(pecuniaTextBox.Text, Integer)
                 End If
 
-                If Not tmgos = 0 Then
+                If Not dias = 0 Then
 
-                    Dim cod As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim dataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
-                    Dim mmail As Boolean = New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora) VALUES (" & Empresa &
-                                      ", " & Firma & ", " & varanop & ", " & varmesp & ", " & Item & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(tmgos, ",", ".") & ", " & Movimento & ", " & 31 & "," &
-                                       "'" & Usuario & "', " & "'" & Environment.MachineName & "', " & "'" & cod & "')")
+                    Dim inseriu As Boolean = New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora) VALUES (" & Empresa &
+                                      ", " & Firma & ", " & varanop & ", " & varmesp & ", " & Item & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(dias, ",", ".") & ", " & Movimento & ", " & 31 & "," &
+                                       "'" & Usuario & "', " & "'" & Environment.MachineName & "', " & "'" & dataHora & "')")
 
-                    If mmail = False Then
+                    If inseriu = False Then
                         MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
                         Exit Sub
                     End If
                 End If
 
             Else
-                tmgos = CType(pecuniaTextBox.Text, Integer)
-                If Not tmgos = 0 Then
+                dias = CType(pecuniaTextBox.Text, Integer)
+                If Not dias = 0 Then
 
-                    Dim ssssss As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
-                    Dim mmail As Boolean = New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora) VALUES (" & Empresa & ", " &
-                           Firma & ", " & varanop & ", " & varmesp & ", " & Item & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(tmgos, ",", ".") & ", " & Movimento & ", " & 31 & "," &
-                           "'" & Usuario & "', " & "'" & Environment.MachineName & "', " & "'" & ssssss & "')")
+                    Dim dataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+                    Dim inseriu As Boolean = New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora) VALUES (" & Empresa & ", " &
+                           Firma & ", " & varanop & ", " & varmesp & ", " & Item & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(dias, ",", ".") & ", " & Movimento & ", " & 31 & "," &
+                           "'" & Usuario & "', " & "'" & Environment.MachineName & "', " & "'" & dataHora & "')")
 
-                    If mmail = False Then
+                    If inseriu = False Then
                         MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
                         Exit Sub
                     End If
@@ -558,10 +558,10 @@ foradoif:
 
         If verificadoCheckBox.CheckState = CheckState.Checked Then
 
-            Dim varaa As Integer
+            Dim quantidadeVerificacao As Integer
             Dim conf As Boolean
-            varaa = New ControleFeriasVerificacaoBusiness().VerificaControleFeriasVerificacao(codigo)
-            If varaa > 0 Then
+            quantidadeVerificacao = New ControleFeriasVerificacaoBusiness().VerificaControleFeriasVerificacao(codigo)
+            If quantidadeVerificacao > 0 Then
                 conf = New ControleFeriasVerificacaoBusiness().UpdateCF("update ControleFeriasVerificacao set Verificado =  " & verificadoCheckBox.CheckState & " , DataVerificacao = '" & Replace(dataVerificadoTextBox.Text, "'", "''") & "', maquina='" & Environment.MachineName & "' ,usuario='" & Usuario & "',datahora='" & Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND CHAPA = '" & Replace(codigoTextBox.Text, "'", "''") & "'")
 
             Else
