@@ -26,10 +26,10 @@ Partial Public Class ControleFeriasForm
             TbControleFer = (New TbControleFeriasBusiness()).VerificaSaldoDias("select sum(dias) from tb_controleferias_cc where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & chapa & " and aquisitivoinicial = '" & Format(DataIni, "MM/dd/yyyy") & "'")
 
             Dim faltaa As New AfastamentoBusiness
-            Dim jsChapra As List(Of Business.Afastamento)
+            Dim afastamentos As List(Of Business.Afastamento)
 
             Dim diasAfa As Integer = 0
-            jsChapra = faltaa.VerificaAuxilioControleFerias("SELECT Inicio,Retorno FROM afpai99 WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND CHAPA = " & codigo & " AND Ferias = 2 AND (CODMOT = 10 OR CODMOT = 20 OR CODMOT = 40) AND (( inicio < '" & Format(DataIni, "MM/dd/yyyy") & "' AND retorno > '" & Format(contFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( inicio BETWEEN '" & Format(DataIni, "MM/dd/yyyy") & "' AND '" & Format(contFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( retorno BETWEEN '" & Format(DataIni, "MM/dd/yyyy") & "' AND '" & Format(contFerias.Aquisitivofinal, "MM/dd/yyyy") & "' )) ORDER BY codigo")
+            afastamentos = faltaa.VerificaAuxilioControleFerias("SELECT Inicio,Retorno FROM afpai99 WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND CHAPA = " & codigo & " AND Ferias = 2 AND (CODMOT = 10 OR CODMOT = 20 OR CODMOT = 40) AND (( inicio < '" & Format(DataIni, "MM/dd/yyyy") & "' AND retorno > '" & Format(contFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( inicio BETWEEN '" & Format(DataIni, "MM/dd/yyyy") & "' AND '" & Format(contFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( retorno BETWEEN '" & Format(DataIni, "MM/dd/yyyy") & "' AND '" & Format(contFerias.Aquisitivofinal, "MM/dd/yyyy") & "' )) ORDER BY codigo")
             'define uma variável para receber o total de dias de afastamento
             diasAfa = 0
 
@@ -37,7 +37,7 @@ Partial Public Class ControleFeriasForm
             fim = Format(DataIni, "dd/MM/yyyy")
 
             'percorre a lista d afastamentos
-            For Each faltas As Business.Afastamento In jsChapra
+            For Each faltas As Business.Afastamento In afastamentos
 
                 'verifica se o afastamento ocorre durante o periodo do lancamento de ferias
                 Dim blnP As Boolean? = faltas.Inicio <= contFerias.Aquisitivofinal

@@ -185,15 +185,15 @@ Partial Public Class ControleFeriasForm
                 ' Only type 2 absences that fall entirely inside the period are summed. SQL dates
                 ' are sent as MM/dd/yyyy.
                 Dim bf As Faltas = New FaltasBusiness().BuscaFaltas("SELECT SUM(DIAS) FROM FALTAS" & " WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND CHAPA = " & codigo & " AND TIPOFALTA = 2 AND INICIO >= '" & Format(aqInicial2, "MM/dd/yyyy") & "' AND INICIO < '" & Format(aqFinal2, "MM/dd/yyyy") & "' AND RETORNO <= '" & Format(aqFinal2, "MM/dd/yyyy") & "' AND RETORNO > '" & Format(aqInicial2, "MM/dd/yyyy") & "'")
-                Dim Pe
+                Dim faltasInjustificadas
 
                 If IsNothing(bf.Dias) Then
-                    Pe = 0
+                    faltasInjustificadas = 0
                 Else
-                    Pe = bf.Dias
+                    faltasInjustificadas = bf.Dias
                 End If
 
-                Dim gabi As Integer = 0
+                Dim afastado As Integer = 0
 
                 ' For company 39 the absence count is taken from the stored period row instead, or
                 ' 0 if there is none.
@@ -201,9 +201,9 @@ Partial Public Class ControleFeriasForm
                     Dim Fin As ControleFerias = New ControleFeriasBusiness().VerificaContFerias("SELECT FaltasInjustificadas FROM ControleFerias" & " WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND CHAPA = " & codigo & " AND AquisitivoInicial = '" & Format(aqInicial, "MM/dd/yyyy") & "' AND AquisitivoFinal = '" & Format(aqFinal, "MM/dd/yyyy") & "'")
 
                     If Not Fin Is Nothing Then
-                        Pe = Fin.FaltasInjustificadas
+                        faltasInjustificadas = Fin.FaltasInjustificadas
                     Else
-                        Pe = 0
+                        faltasInjustificadas = 0
                     End If
                 End If
 
@@ -215,11 +215,11 @@ Partial Public Class ControleFeriasForm
                     If PER = 12 Then
 
                         ' Annual periods start with a balance of 30 days.
-                        IDelt = New ControleFeriasBusiness().Insert("INSERT INTO CONTROLEFERIAS(CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS, AFASTADO, SALDO)VALUES(" & [Shared].Empresa & "," & [Shared].Firma & "," & [Shared].Ano & "," & [Shared].Mes & "," & codigo & "," & Val(digitoTextBox.Text) & ",'" & Format(aqInicial, "MM/dd/yyyy") & "','" & Format(aqFinal, "MM/dd/yyyy") & "','" & Format(Limite, "MM/dd/yyyy") & "'," & Pe & "," & gabi & ", " & 30 & ")")
+                        IDelt = New ControleFeriasBusiness().Insert("INSERT INTO CONTROLEFERIAS(CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS, AFASTADO, SALDO)VALUES(" & [Shared].Empresa & "," & [Shared].Firma & "," & [Shared].Ano & "," & [Shared].Mes & "," & codigo & "," & Val(digitoTextBox.Text) & ",'" & Format(aqInicial, "MM/dd/yyyy") & "','" & Format(aqFinal, "MM/dd/yyyy") & "','" & Format(Limite, "MM/dd/yyyy") & "'," & faltasInjustificadas & "," & afastado & ", " & 30 & ")")
                     Else
 
                         ' Semiannual periods start with a balance of 20 days.
-                        IDelt = New ControleFeriasBusiness().Insert("INSERT INTO CONTROLEFERIAS(CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS, AFASTADO, SALDO)VALUES(" & [Shared].Empresa & "," & [Shared].Firma & "," & [Shared].Ano & "," & [Shared].Mes & "," & codigo & "," & Val(digitoTextBox.Text) & ",'" & Format(aqInicial, "MM/dd/yyyy") & "','" & Format(aqFinal, "MM/dd/yyyy") & "','" & Format(Limite, "MM/dd/yyyy") & "'," & Pe & "," & gabi & ", " & 20 & ")")
+                        IDelt = New ControleFeriasBusiness().Insert("INSERT INTO CONTROLEFERIAS(CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS, AFASTADO, SALDO)VALUES(" & [Shared].Empresa & "," & [Shared].Firma & "," & [Shared].Ano & "," & [Shared].Mes & "," & codigo & "," & Val(digitoTextBox.Text) & ",'" & Format(aqInicial, "MM/dd/yyyy") & "','" & Format(aqFinal, "MM/dd/yyyy") & "','" & Format(Limite, "MM/dd/yyyy") & "'," & faltasInjustificadas & "," & afastado & ", " & 20 & ")")
 
                     End If
 
