@@ -290,17 +290,17 @@ Partial Public Class AtuarialBusiness
                 ' end day: from 01/01/2000 to 31/12/2000 it gives 365.
                 Dim t2 As List(Of TempoAnterior) = New TempoAnteriorBusiness().TempoAnteriorAtuarial(CInt(i.Matricula))
 
-                For Each left As TempoAnterior In t2
+                For Each tempo As TempoAnterior In t2
 
                     If i.TempoContribuicaoAntRPPS1 = "" Then
-                        i.TempoContribuicaoAntRPPS1 = DateDiff("d", left.Inicio, left.Fim)
-                        i.CNPJEnteFederativoRPPS1 = left.CNPJ
+                        i.TempoContribuicaoAntRPPS1 = DateDiff("d", tempo.Inicio, tempo.Fim)
+                        i.CNPJEnteFederativoRPPS1 = tempo.CNPJ
                     ElseIf i.TempoContribuicaoAntRPPS2 = "" Then
-                        i.TempoContribuicaoAntRPPS2 = DateDiff("d", left.Inicio, left.Fim)
-                        i.CNPJEnteFederativoRPPS2 = left.CNPJ
+                        i.TempoContribuicaoAntRPPS2 = DateDiff("d", tempo.Inicio, tempo.Fim)
+                        i.CNPJEnteFederativoRPPS2 = tempo.CNPJ
                     ElseIf i.TempoContribuicaoAntRPPS3 = "" Then
-                        i.TempoContribuicaoAntRPPS3 = DateDiff("d", left.Inicio, left.Fim)
-                        i.CNPJEnteFederativoRPPS3 = left.CNPJ
+                        i.TempoContribuicaoAntRPPS3 = DateDiff("d", tempo.Inicio, tempo.Fim)
+                        i.CNPJEnteFederativoRPPS3 = tempo.CNPJ
                     End If
 
                     flag = 1
