@@ -15,7 +15,7 @@ Partial Public Class ItemBusiness
     ''' </summary>
     Function ClonarAFPAI03Manutencao(firmaDestino As Integer, codigo As Integer, descricao As String, descricaoResumida As String, Item As Integer) As Boolean
         Try
-            Dim afpai03 As String = Now().ToString("yyyy/MM/dd HH:mm:ss")
+            Dim dataHora As String = Now().ToString("yyyy/MM/dd HH:mm:ss")
             ' The source row is read from the current Empresa, Firma, Ano and Mes with CODVENDES =
             ' codigo. CODEMP, ANO and MES are copied, so the clone lands in the same period under
             ' CODFIRMA = firmaDestino. Item becomes both CODVENDES and Prioridade, and CODTAB is
