@@ -10,7 +10,7 @@ Partial Public Class FrmLotacao
     ''' </summary>
     Public Function BuscaAquisitivo()
 
-        Dim AT As Object
+        Dim limitePagamento As Object
         Dim Dtadmissao As Object
         Dim DtInicio As Object
         Dim DtRetorno As Object
@@ -19,7 +19,7 @@ Partial Public Class FrmLotacao
         Dim DtRetornoParc As Object
         Dim DtRetornoPremio As Date
         Dim Natureza As Object
-        Dim CODVENDES As Object
+        Dim diasSuspensao As Object
         Dim DIAS_LP As Object
         Dim DIAS_LP0 As Object
         Dim anofinal As Object
@@ -145,7 +145,7 @@ Partial Public Class FrmLotacao
 
                     ' The payment limit is one month before the start date, TEMPO_LP + 1 years on.
                     ' Month 0 rolls back to December of the year before.
-                    AT = DateSerial(ano1 + (oLotacaoHistorico.TEMPO_LP + 1), mes1 - 1, dia1)
+                    limitePagamento = DateSerial(ano1 + (oLotacaoHistorico.TEMPO_LP + 1), mes1 - 1, dia1)
                     Dtadmissao = DtAquisitivoInicial
                     AquisitivoFinal = DtAquisitivoFinal
 
@@ -173,7 +173,7 @@ Partial Public Class FrmLotacao
                     End If
                     DtAquisitivoInicial = DtAquisitivoInicial
                     DtAquisitivoFinal = DtAquisitivoFinal
-                    AT = AT
+                    limitePagamento = limitePagamento
                     DIAS_LP = 0
 
                     ' Only the single record returned here is considered. Rows with an Exclusao
@@ -207,8 +207,8 @@ Partial Public Class FrmLotacao
 
                                 DtAquisitivoInicial = loAfastamentoAuxilio.Retorno
                                 DtAquisitivoFinal = DateSerial(Year(loAfastamentoAuxilio.Retorno) + oLotacaoHistorico.TEMPO_LP, Month(loAfastamentoAuxilio.Retorno), Convert.ToDateTime(loAfastamentoAuxilio.Retorno).Day - 1)
-                                AT = DateSerial(Year(loAfastamentoAuxilio.Retorno) + (oLotacaoHistorico.TEMPO_LP + 1), Month(loAfastamentoAuxilio.Retorno) - 1, Convert.ToDateTime(loAfastamentoAuxilio.Retorno).Day)
-                                AT = AT
+                                limitePagamento = DateSerial(Year(loAfastamentoAuxilio.Retorno) + (oLotacaoHistorico.TEMPO_LP + 1), Month(loAfastamentoAuxilio.Retorno) - 1, Convert.ToDateTime(loAfastamentoAuxilio.Retorno).Day)
+                                limitePagamento = limitePagamento
                             End If
                         ElseIf loAfastamentoAuxilio.Licenca = "3" Then
                             If (IsNothing(loAfastamentoAuxilio.Retorno) Or loAfastamentoAuxilio.Retorno > CDate(DtAquisitivoInicial)) And loAfastamentoAuxilio.Inicio <= CDate(DtAquisitivoFinal) Then
@@ -227,7 +227,7 @@ Partial Public Class FrmLotacao
                                 Saldo = 0
                                 Dim loTbLicencaPremio As Integer = New Business.TbLicencaPremioBusiness().ContarLicencaPremio("select count(*) from tblicencapremio where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & ChapaGlobal & " and AquisitivoInicial = '" & Format(DtAquisitivoInicial, "MM/dd/yyyy") & "'")
 
-                                If loTbLicencaPremio = 0 Then isertok = New Business.TbLicencaPremioBusiness().Insert("INSERT INTO TbLicencaPremio (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS,AFASTADO, Saldo)VALUES(" & [Shared].Empresa & "," & [Shared].Firma & "," & [Shared].Ano & "," & [Shared].Mes & "," & ChapaGlobal & "," & oLotacaoHistorico.Digito & ",'" & Format(DtAquisitivoInicial, "MM/dd/yyyy") & "','" & Format(DtAquisitivoFinal, "MM/dd/yyyy") & "','" & Format(AT, "MM/dd/yyyy") & "'," & diassaldo & "," & DIAS_LP & "," & oLotacaoHistorico.DIAS_LP & ")")
+                                If loTbLicencaPremio = 0 Then isertok = New Business.TbLicencaPremioBusiness().Insert("INSERT INTO TbLicencaPremio (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS,AFASTADO, Saldo)VALUES(" & [Shared].Empresa & "," & [Shared].Firma & "," & [Shared].Ano & "," & [Shared].Mes & "," & ChapaGlobal & "," & oLotacaoHistorico.Digito & ",'" & Format(DtAquisitivoInicial, "MM/dd/yyyy") & "','" & Format(DtAquisitivoFinal, "MM/dd/yyyy") & "','" & Format(limitePagamento, "MM/dd/yyyy") & "'," & diassaldo & "," & DIAS_LP & "," & oLotacaoHistorico.DIAS_LP & ")")
                                 ' This runs whether or not the row was just inserted, so an
                                 ' existing row is also truncated and zeroed.
                                 isertok = New Business.TbLicencaPremioBusiness().Update("update tblicencapremio set Saldo = " & Saldo & ",Afastado = " & DIAS_LP & ",AquisitivoFinal = '" & Format(CDate(DtAquisitivoFinal), "MM/dd/yyyy") & "'" & "  where CHAPA = " & ChapaGlobal & " and aquisitivoinicial =  '" & Format(DtAquisitivoInicial, "MM/dd/yyyy") & "' ")
@@ -256,7 +256,7 @@ Partial Public Class FrmLotacao
                                     ano1 = Convert.ToDateTime(DtInicioPremio).Day
                                     DtRetorno = DateSerial(dia1 + oLotacaoHistorico.TEMPO_LP, mes1, ano1 - 1)
                                     DtAquisitivoFinal = DtRetorno
-                                    AT = DateSerial(dia1 + (oLotacaoHistorico.TEMPO_LP + 1), mes1 - 1, ano1)
+                                    limitePagamento = DateSerial(dia1 + (oLotacaoHistorico.TEMPO_LP + 1), mes1 - 1, ano1)
                                 End If
 
                             End If
@@ -271,16 +271,16 @@ Partial Public Class FrmLotacao
                             ' read as day/month/year.
                             data2020 = "27/05/2020"
                             vdatafinal = "31/12/2021"
-                            CODVENDES = DateDiff(Microsoft.VisualBasic.DateInterval.Day, data2020, vdatafinal)
+                            diasSuspensao = DateDiff(Microsoft.VisualBasic.DateInterval.Day, data2020, vdatafinal)
                         End If
                         ' Dates on or after the suspension start move forward by the length of the
                         ' suspension window in days. The start and the end are checked separately.
                         If DtAquisitivoInicial >= data2020 Then
-                            DtAquisitivoInicial = DateAdd(DateInterval.Day, CODVENDES, DtAquisitivoInicial)
+                            DtAquisitivoInicial = DateAdd(DateInterval.Day, diasSuspensao, DtAquisitivoInicial)
                         End If
                         If DtAquisitivoFinal >= data2020 Then
-                            DtAquisitivoFinal = DateAdd(DateInterval.Day, CODVENDES, DtAquisitivoFinal)
-                            AT = DateAdd(DateInterval.Day, CODVENDES, AT)
+                            DtAquisitivoFinal = DateAdd(DateInterval.Day, diasSuspensao, DtAquisitivoFinal)
+                            limitePagamento = DateAdd(DateInterval.Day, diasSuspensao, limitePagamento)
                         End If
                     End If
                     ' A row is inserted only when none has the same start and end. Reruns
@@ -288,7 +288,7 @@ Partial Public Class FrmLotacao
                     Dim loTbLicencaPremio0 As Integer = New Business.TbLicencaPremioBusiness().ContarLicencaPremio("select count(*) from tblicencapremio where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & ChapaGlobal & " and AquisitivoInicial = '" & Format(DtAquisitivoInicial, "MM/dd/yyyy") & "' and AquisitivoFinal= '" & Format(DtAquisitivoFinal, "MM/dd/yyyy") & "'")
 
                     If loTbLicencaPremio0 = 0 Then
-                        isertok = New Business.TbLicencaPremioBusiness().Insert("INSERT INTO TbLicencaPremio (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS,AFASTADO, Saldo)VALUES(" & [Shared].Empresa & "," & [Shared].Firma & "," & [Shared].Ano & "," & [Shared].Mes & "," & ChapaGlobal & "," & oLotacaoHistorico.Digito & ",'" & Format(DtAquisitivoInicial, "MM/dd/yyyy") & "','" & Format(DtAquisitivoFinal, "MM/dd/yyyy") & "','" & Format(AT, "MM/dd/yyyy") & "'," & diassaldo & "," & DIAS_LP & "," & oLotacaoHistorico.DIAS_LP & ")")
+                        isertok = New Business.TbLicencaPremioBusiness().Insert("INSERT INTO TbLicencaPremio (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, AQUISITIVOINICIAL, AQUISITIVOFINAL, LIMITEPAGAMENTO, FALTASINJUSTIFICADAS,AFASTADO, Saldo)VALUES(" & [Shared].Empresa & "," & [Shared].Firma & "," & [Shared].Ano & "," & [Shared].Mes & "," & ChapaGlobal & "," & oLotacaoHistorico.Digito & ",'" & Format(DtAquisitivoInicial, "MM/dd/yyyy") & "','" & Format(DtAquisitivoFinal, "MM/dd/yyyy") & "','" & Format(limitePagamento, "MM/dd/yyyy") & "'," & diassaldo & "," & DIAS_LP & "," & oLotacaoHistorico.DIAS_LP & ")")
                         ' The covid19 flag is set only on rows inserted in this pass whose end
                         ' falls on or after the suspension start.
                         If ([Shared].Ano = 2020 And [Shared].Mes >= 5 Or [Shared].Ano = 2021) And VariaveisGlobais.Covid19 = 1 Then
