@@ -740,42 +740,42 @@ Partial Public Class ItemForm
             ' reports and returns False. If both lists have rows, it reports the missing columns,
             ' clears the whole table and returns False. If only the first list has rows, the run
             ' succeeds.
-            Dim ItemE12 = (New ItemBusiness).ListItemESocialError(True)
-            Dim ItemE12_2 = (New ItemBusiness).ListItemESocialError(False)
-            If ItemE12.Count <> 0 Then
-                If ItemE12_2.Count > 0 Then
+            Dim itensESocial = (New ItemBusiness).ListItemESocialError(True)
+            Dim itensSemIncidencia = (New ItemBusiness).ListItemESocialError(False)
+            If itensESocial.Count <> 0 Then
+                If itensSemIncidencia.Count > 0 Then
 
                     ' The header built at the start is replaced here, not extended.
                     msg = "ATENÇÃO - OS SEGUINTES ITENS ESTÃO FALTANDO INFORMAÇÕES" & vbCrLf & "APRESENTE ESTE RELATÓRIO PARA O SUPORTE DA VELTRIX!" & vbCrLf
 
                     ' A row missing several columns is listed once for each missing column.
-                    Dim ItemV As List(Of ItemeSocial) = ItemE12_2.Where(Function(x) x.CodIncCP = "").ToList
-                    Dim ItemV2 As List(Of ItemeSocial) = ItemE12_2.Where(Function(x) x.CodIncCPRP = "").ToList
-                    Dim ItemV3 As List(Of ItemeSocial) = ItemE12_2.Where(Function(x) x.CodIncIRRF = "").ToList
-                    Dim ItemV4 As List(Of ItemeSocial) = ItemE12_2.Where(Function(x) x.CodIncFGTS = "").ToList
-                    Dim ItemV5 As List(Of ItemeSocial) = ItemE12_2.Where(Function(x) x.CodIncPisPasep = "").ToList
-                    If ItemV.Count > 0 Then
-                        For Each emp In ItemV
+                    Dim semCodIncCP As List(Of ItemeSocial) = itensSemIncidencia.Where(Function(x) x.CodIncCP = "").ToList
+                    Dim semCodIncCPRP As List(Of ItemeSocial) = itensSemIncidencia.Where(Function(x) x.CodIncCPRP = "").ToList
+                    Dim semCodIncIRRF As List(Of ItemeSocial) = itensSemIncidencia.Where(Function(x) x.CodIncIRRF = "").ToList
+                    Dim semCodIncFGTS As List(Of ItemeSocial) = itensSemIncidencia.Where(Function(x) x.CodIncFGTS = "").ToList
+                    Dim semCodIncPisPasep As List(Of ItemeSocial) = itensSemIncidencia.Where(Function(x) x.CodIncPisPasep = "").ToList
+                    If semCodIncCP.Count > 0 Then
+                        For Each emp In semCodIncCP
                             msg = msg & vbCrLf & "O item " & emp.CodVendes & " está sem informação na coluna CodIncCP da tabela ItemESocial."
                         Next
                     End If
-                    If ItemV2.Count > 0 Then
-                        For Each emp In ItemV2
+                    If semCodIncCPRP.Count > 0 Then
+                        For Each emp In semCodIncCPRP
                             msg = msg & vbCrLf & "O item " & emp.CodVendes & " está sem informação na coluna CodIncCPRP da tabela ItemESocial."
                         Next
                     End If
-                    If ItemV3.Count > 0 Then
-                        For Each emp In ItemV3
+                    If semCodIncIRRF.Count > 0 Then
+                        For Each emp In semCodIncIRRF
                             msg = msg & vbCrLf & "O item " & emp.CodVendes & " está sem informação na coluna CodIncIRRF da tabela ItemESocial."
                         Next
                     End If
-                    If ItemV4.Count > 0 Then
-                        For Each emp In ItemV4
+                    If semCodIncFGTS.Count > 0 Then
+                        For Each emp In semCodIncFGTS
                             msg = msg & vbCrLf & "O item " & emp.CodVendes & " está sem informação na coluna CodIncFGTS da tabela ItemESocial."
                         Next
                     End If
-                    If ItemV5.Count > 0 Then
-                        For Each emp In ItemV5
+                    If semCodIncPisPasep.Count > 0 Then
+                        For Each emp In semCodIncPisPasep
                             msg = msg & vbCrLf & "O item " & emp.CodVendes & " está sem informação na coluna CodIncPisPasep da tabela ItemESocial."
                         Next
                     End If
