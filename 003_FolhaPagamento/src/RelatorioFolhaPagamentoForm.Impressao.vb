@@ -21,10 +21,10 @@ Partial Public Class RelatorioFolhaPagamentoForm
         Dim f As Object
         Dim l As Object
 
-        Dim fi As Business.Firma
+        Dim dadosFirma As Business.Firma
 
 
-        fi = Firma.GetFirma()
+        dadosFirma = Firma.GetFirma()
 
         ' An empty final field means no upper bound, so it is excluded from this check. The same
         ' rule applies to section and função.
@@ -868,7 +868,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
 
         ' Firma is registered after the layout is chosen and before Compile. A Load after this
         ' point would discard it.
-        oReportFF.RegData("Firma", fi)
+        oReportFF.RegData("Firma", dadosFirma)
 
         oReportFF.Compile()
 

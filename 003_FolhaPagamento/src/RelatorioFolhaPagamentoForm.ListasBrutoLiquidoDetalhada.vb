@@ -87,10 +87,10 @@ Partial Public Class RelatorioFolhaPagamentoForm
                         folhaPagamento.TIPMOVTO = itemresult.TIPMOVTO
                         folhaPagamento.TipoMovimento = itemresult.TipoMovimento
                         folhaPagamento.SECAO = itemresult.SECAO
-                        Dim resultdo = New SecaoBusiness().GetSecaoDescricao(itemresult.SECAO, itemresult.Ano, itemresult.Mes)
+                        Dim descricaoSecao = New SecaoBusiness().GetSecaoDescricao(itemresult.SECAO, itemresult.Ano, itemresult.Mes)
 
-                        If resultdo IsNot Nothing Then
-                            folhaPagamento.DESCRICAO = resultdo
+                        If descricaoSecao IsNot Nothing Then
+                            folhaPagamento.DESCRICAO = descricaoSecao
                         Else
                             ' The row is kept with this text when the section has no description
                             ' for that period.
