@@ -83,8 +83,8 @@ Partial Public Class TransparenciaForm
                 If tipo = "8" Then
                     ' Only "E" picks efetivo; anything else picks comissionado. This applies to
                     ' report type 8 only.
-                    Dim ta As String = IIf(padrao.Funcionario = "E", "efetivo", "comissionado")
-                    Dim funcionarioControles() = Me.Controls.Find(ta & "RadioButton", True)
+                    Dim prefixoFuncionario As String = IIf(padrao.Funcionario = "E", "efetivo", "comissionado")
+                    Dim funcionarioControles() = Me.Controls.Find(prefixoFuncionario & "RadioButton", True)
                     If funcionarioControles.Length > 0 Then
                         If TypeOf (funcionarioControles(0)) Is RadioButton Then
                             Dim prb As RadioButton = TryCast(funcionarioControles(0), RadioButton)
@@ -103,8 +103,8 @@ Partial Public Class TransparenciaForm
                 If TypeOf (resumidoControles(0)) Is CheckBox Then
                     Dim cb As CheckBox = TryCast(resumidoControles(0), CheckBox)
                     cb.CheckState = 1
-                    Dim sb As Object = IIf(padrao.Relacao = "N", "relacaoNominal", "relacaoCargoSal")
-                    Dim relacaoControles() = Me.Controls.Find(sb & "RadioButton", True)
+                    Dim prefixoRelacao As Object = IIf(padrao.Relacao = "N", "relacaoNominal", "relacaoCargoSal")
+                    Dim relacaoControles() = Me.Controls.Find(prefixoRelacao & "RadioButton", True)
                     If relacaoControles.Length > 0 Then
                         If TypeOf (relacaoControles(0)) Is RadioButton Then
                             Dim srb As RadioButton = TryCast(relacaoControles(0), RadioButton)
@@ -119,11 +119,11 @@ Partial Public Class TransparenciaForm
     Private Sub AlimentaTipocalculo(Ano As Integer, Mes As Integer)
         ' Any failure while loading leaves the combo unbound and is shown to the user.
         Try
-            Dim cole As Object
-            cole = New RelatorioFolhaPagamentoBusiness().VerificaTipoCalculo(Ano, Mes)
+            Dim tiposCalculo As Object
+            tiposCalculo = New RelatorioFolhaPagamentoBusiness().VerificaTipoCalculo(Ano, Mes)
             Dim descricao As New List(Of String)
             descricao.Clear()
-            For Each item In cole
+            For Each item In tiposCalculo
                 ' Calculation type 30 is never offered in the list.
                 If item.IdTipoCalculo <> 30 Then
                     descricao.Add(item.IdTipoCalculo & " - " & item.Descricao & " (" & item.Id & ")")
@@ -139,7 +139,7 @@ Partial Public Class TransparenciaForm
             Next
             Dim ds As New DataSet
             ds.Tables.Add(dt)
-            If cole IsNot Nothing Then
+            If tiposCalculo IsNot Nothing Then
                 tipoCalculoComboBox.DisplayMember = "descricao"
                 tipoCalculoComboBox.ValueMember = "id"
                 tipoCalculoComboBox.DataSource = ds.Tables(0).DefaultView

@@ -207,21 +207,21 @@ Partial Public Class TransparenciaForm
                                         folhaPagamento.Horas = Nothing
                                     Else
                                         Dim horasSplit() As String
-                                        Dim Str As String
+                                        Dim parteDecimal As String
                                         horasSplit = Split(item6.Horas, ",")
                                         ' A zero fractional part shows only the whole part. For
                                         ' example, "8,0000" shows as 8 and "8,5000" is formatted
                                         ' to two decimals, 8,50 under a comma-decimal culture.
-                                        Str = If(horasSplit.Length > 1, CStr(CInt(horasSplit(1))), "0")
+                                        parteDecimal = If(horasSplit.Length > 1, CStr(CInt(horasSplit(1))), "0")
 
                                         If item6.Item < 500 Then
-                                            If Str <> "0" Then
+                                            If parteDecimal <> "0" Then
                                                 folhaPagamento.HorasVencimento = FormatNumber(item6.Horas, 2)
                                             Else
                                                 folhaPagamento.HorasVencimento = horasSplit(0)
                                             End If
                                         Else
-                                            If Str <> "0" Then
+                                            If parteDecimal <> "0" Then
                                                 folhaPagamento.HorasDesconto = FormatNumber(item6.Horas, 2)
                                             Else
                                                 folhaPagamento.HorasDesconto = horasSplit(0)

@@ -24,13 +24,13 @@ Partial Public Class TransparenciaForm
 
         Dim ret As Boolean
 
-        Dim count1 As Integer
+        Dim qtdPadroes As Integer
 
         ' Zero means no default is stored yet, so the user is offered an Insert. Any other count
         ' leads to a comparison against padrao and, if confirmed, an Update.
-        count1 = New TransparenciaBusiness().VerificaPadraoTransparencia()
+        qtdPadroes = New TransparenciaBusiness().VerificaPadraoTransparencia()
 
-        If count1 = 0 Then
+        If qtdPadroes = 0 Then
 
             If MsgBox("Deseja gravar esta marcação da tela como Padrão?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
@@ -312,15 +312,15 @@ Partial Public Class TransparenciaForm
                 ' The FolPagAlfNum template must contain tituloRelatorioText. A TipoCalc other
                 ' than D or M leaves the title stored in the template. The resumida template's
                 ' title is not changed at all.
-                Dim ano2 As Stimulsoft.Report.Components.StiText = CType(report.GetComponentByName("tituloRelatorioText"), Stimulsoft.Report.Components.StiText)
+                Dim tituloRelatorio As Stimulsoft.Report.Components.StiText = CType(report.GetComponentByName("tituloRelatorioText"), Stimulsoft.Report.Components.StiText)
 
                 If TipoCalc = "D" Then
 
-                    ano2.Text.Value = "Folha de Pagamento - 13º Salário - Portal da Transparência"
+                    tituloRelatorio.Text.Value = "Folha de Pagamento - 13º Salário - Portal da Transparência"
 
                 ElseIf TipoCalc = "M" Then
 
-                    ano2.Text.Value = "Folha de Pagamento - Portal da Transparência"
+                    tituloRelatorio.Text.Value = "Folha de Pagamento - Portal da Transparência"
 
                 End If
 

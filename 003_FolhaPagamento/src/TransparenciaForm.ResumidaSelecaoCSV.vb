@@ -55,17 +55,17 @@ Partial Public Class TransparenciaForm
 
                 Call Application.DoEvents()
 
-                Dim filhaList As New List(Of Transparencia)
+                Dim itensFolhaList As New List(Of Transparencia)
 
                 If TipoCalc = "D" Then
-                    filhaList = New TransparenciaBusiness().VerificaFuncionario13_Resumida(folha.Codigo, folha.Ano, folha.Mes)
+                    itensFolhaList = New TransparenciaBusiness().VerificaFuncionario13_Resumida(folha.Codigo, folha.Ano, folha.Mes)
                 ElseIf TipoCalc = "M" Then
-                    filhaList = New TransparenciaBusiness().VerificaFuncionario_Resumida(folha.Codigo, folha.Ano, folha.Mes)
+                    itensFolhaList = New TransparenciaBusiness().VerificaFuncionario_Resumida(folha.Codigo, folha.Ano, folha.Mes)
                 End If
 
-                If filhaList.Count > 0 Then
+                If itensFolhaList.Count > 0 Then
 
-                    For Each item In filhaList
+                    For Each item In itensFolhaList
                         Call Application.DoEvents()
 
                         If TipoCalc = "D" Then
