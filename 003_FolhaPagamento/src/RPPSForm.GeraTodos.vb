@@ -4,7 +4,7 @@ Imports Business.Data
 Partial Public Class RPPSForm
     Inherits System.Windows.Forms.Form
 
-    ' A line's Status as RPPSForm.3 sets it: 2 when its checks passed and it waits to be sent.
+    ' A line's Status as RPPSForm.Gerar sets it: 2 when its checks passed and it waits to be sent.
     Private Enum EntityStatus
         Integrated_Awaiting = 2
     End Enum
