@@ -351,7 +351,7 @@ Partial Public Class RPPSForm
                 Dim arquivonome As String = "Dependentes-" & MonthName([Shared].Mes) & [Shared].Ano & "-" & Today.ToString("ddMMyyyy") & ".txt"
                 Dim destinoArquivo As String = destino & "\" & arquivonome
                 ' If DependentesLinha fails it throws before the file is created or emptied.
-                Dim ptr = DependentesLinha(ItensList)
+                Dim linhas = DependentesLinha(ItensList)
                 ' File.Create followed by Close empties any file already at this path. A second
                 ' export on the same day replaces the earlier file instead of appending to it,
                 ' even though the writer below opens in append mode.
@@ -363,8 +363,8 @@ Partial Public Class RPPSForm
                         ' StreamWriter with this constructor writes UTF-8 without a byte order
                         ' mark, so accented names reach the file as multi-byte sequences.
                         Using yorFile As System.IO.StreamWriter = New StreamWriter(destinoArquivo, True)
-                            If Not (ptr Is Nothing) Then
-                                For Each str As Object In DirectCast(ptr, IEnumerable)
+                            If Not (linhas Is Nothing) Then
+                                For Each str As Object In DirectCast(linhas, IEnumerable)
                                     If (str <> Nothing) Then
                                         yorFile.WriteLine(str)
                                     End If
@@ -446,7 +446,7 @@ Partial Public Class RPPSForm
             If ItensList.Count > 0 Then
                 Dim arquivonome As String = "Contribuições-" & MonthName([Shared].Mes) & [Shared].Ano & "-" & Today.ToString("ddMMyyyy") & ".txt"
                 Dim destinoArquivo As String = destino & "\" & arquivonome
-                Dim ptr = ContribuicoesLinha(ItensList)
+                Dim linhas = ContribuicoesLinha(ItensList)
                 ' Creating and closing the file empties any same-day export before the append
                 ' below.
                 Dim fs As FileStream = File.Create(destinoArquivo)
@@ -455,8 +455,8 @@ Partial Public Class RPPSForm
                 Try
                     If File.Exists(destinoArquivo) Then
                         Using yorFile As System.IO.StreamWriter = New StreamWriter(destinoArquivo, True)
-                            If Not (ptr Is Nothing) Then
-                                For Each str As Object In DirectCast(ptr, IEnumerable)
+                            If Not (linhas Is Nothing) Then
+                                For Each str As Object In DirectCast(linhas, IEnumerable)
                                     If (str <> Nothing) Then
                                         yorFile.WriteLine(str)
                                     End If
