@@ -203,15 +203,15 @@ Partial Public Class EstagioProbatorioForm
                         ' Uses Fmes. DateSerial turns month 13 into January of the next year, so
                         ' month 12 gives mesf = 1 and the start falls in the current year.
                         mesf = Month(DateSerial(Year(CDate(dataaux)) - 1, Fmes + 1, 1))
-                        ' With month 5 in 2024: data01 = 31/5/2024 and dataf = 01/6/2023. teste1
-                        ' is the end and teste2 is the start, and they are passed to the Verifica
+                        ' With month 5 in 2024: data01 = 31/5/2024 and dataf = 01/6/2023. fimPeriodo
+                        ' is the end and inicioPeriodo is the start, and they are passed to the Verifica
                         ' calls in that order.
                         Dim dataf As String = "01" & "/" & mesf & "/" & Year(DateSerial(Year(CDate(dataaux)) - 1, Fmes + 1, 1))
 
-                        Dim teste1 As String = CDate(data01).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
-                        Dim teste2 As String = CDate(dataf).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+                        Dim fimPeriodo As String = CDate(data01).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+                        Dim inicioPeriodo As String = CDate(dataf).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
-                        Dim QtdAusencias As Object = New Business.EstagioProbatorioBusiness().VerificaHoras(web.Codigo, teste1, teste2)
+                        Dim horasCursos As Object = New Business.EstagioProbatorioBusiness().VerificaHoras(web.Codigo, fimPeriodo, inicioPeriodo)
 
                         web.PONTOSCURSOS = 0
                         web.ADVERTENCIAS = 0
@@ -221,7 +221,7 @@ Partial Public Class EstagioProbatorioForm
                         ' 8–15 → 25, 16–31 → 50, 32–47
                         ' → 75 and 48 or more → 100. Fewer than 8 adds nothing. Late binding on
                         ' Object needs Option Strict Off.
-                        For Each foundx As Object In QtdAusencias
+                        For Each foundx As Object In horasCursos
                             If (foundx.horas >= 8) And (foundx.horas <= 15) Then
                                 web.PONTOSCURSOS += 25
                             ElseIf (foundx.horas >= 16) And (foundx.horas <= 31) Then
@@ -236,11 +236,11 @@ Partial Public Class EstagioProbatorioForm
                         web.PONTOSSEMANA = 0
                         web.horasatual = 0
 
-                        Dim HistSal As Object = New Business.EstagioProbatorioBusiness().VerificaHorasPontos(web.Codigo, teste1, teste2)
+                        Dim horasPontos As Object = New Business.EstagioProbatorioBusiness().VerificaHorasPontos(web.Codigo, fimPeriodo, inicioPeriodo)
 
                         ' Each pass reads found.horas and found.pontos. The score
                         ' is the sum of hours × points, and the hours are summed separately.
-                        For Each found As Object In HistSal
+                        For Each found As Object In horasPontos
 
                             web.PONTOSSEMANA = web.PONTOSSEMANA + (found.horas * found.pontos)
                             web.horasatual = web.horasatual + found.horas
@@ -255,10 +255,10 @@ Partial Public Class EstagioProbatorioForm
                             web.PONTOSSEMANA = 100
                         End If
 
-                        Dim Tipo1 As Integer = New Business.EstagioProbatorioBusiness().VerificaTipo1(web.Codigo, teste1, teste2)
+                        Dim Tipo1 As Integer = New Business.EstagioProbatorioBusiness().VerificaTipo1(web.Codigo, fimPeriodo, inicioPeriodo)
                         web.ADVERTENCIAS = Tipo1 * 30
 
-                        Dim Tipo2 As Integer = New Business.EstagioProbatorioBusiness().VerificaTipo2(web.Codigo, teste1, teste2)
+                        Dim Tipo2 As Integer = New Business.EstagioProbatorioBusiness().VerificaTipo2(web.Codigo, fimPeriodo, inicioPeriodo)
 
                         web.SUSPENSOES = Tipo2 * 70
 

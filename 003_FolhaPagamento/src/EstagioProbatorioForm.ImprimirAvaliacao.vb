@@ -247,30 +247,30 @@ Partial Public Class EstagioProbatorioForm
                                                 End If
 
                                                 'IDENTIFICO SE O MES DE ENTRADA E IGUAL COM ENVIADO PARA PEGAR VALOR
-                                                Dim ans = Now.ToString("yyyy/MM/dd HH:mm:ss")
+                                                Dim dataHora = Now.ToString("yyyy/MM/dd HH:mm:ss")
                                                 ' The day count and the year in dia both come
                                                 ' from the clock.
-                                                Dim aqa = DateTime.DaysInMonth(Year(CDate(ans)), Fmes)
+                                                Dim diasNoMes = DateTime.DaysInMonth(Year(CDate(dataHora)), Fmes)
 
-                                                Dim dia = aqa & "/" & Fmes & "/" & Year(CDate(ans))
+                                                Dim dia = diasNoMes & "/" & Fmes & "/" & Year(CDate(dataHora))
 
                                                 ' Uses Fmes. DateSerial rolls a month of 13 into
                                                 ' January of the next year.
-                                                Dim dtf = Month(DateSerial(Year(CDate(ans)) - 1, CDbl(Fmes) + 1, 1))
-                                                Dim dti = "01/" & dtf & "/" & Year(DateSerial(Year(CDate(ans)) - 1, CDbl(Fmes) + 1, 1))
+                                                Dim dtf = Month(DateSerial(Year(CDate(dataHora)) - 1, CDbl(Fmes) + 1, 1))
+                                                Dim dti = "01/" & dtf & "/" & Year(DateSerial(Year(CDate(dataHora)) - 1, CDbl(Fmes) + 1, 1))
 
                                                 ' CDate reads dia and dti day first under the
                                                 ' current culture. Both are then passed on as
                                                 ' ISO 8601 text, read the same under any date
                                                 ' format.
-                                                Dim epi = CDate(dia).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
-                                                Dim efp = CDate(dti).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+                                                Dim fimPeriodo = CDate(dia).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
+                                                Dim inicioPeriodo = CDate(dti).ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
 
                                                 ' Argument order is the later date first, then the
                                                 ' earlier one. The same order is used by every query
                                                 ' in this block.
-                                                Dim horasc = New EstagioProbatorioBusiness().VerificaHoras(obj.Codigo, epi, efp)
+                                                Dim horasc = New EstagioProbatorioBusiness().VerificaHoras(obj.Codigo, fimPeriodo, inicioPeriodo)
 
                                                 ' Points are reset before summing, since the same
                                                 ' object could hold values from the query.
@@ -297,10 +297,10 @@ Partial Public Class EstagioProbatorioForm
 
                                                 obj.PONTOSSEMANA = 0
                                                 obj.horasatual = 0
-                                                Dim horas10 = New EstagioProbatorioBusiness().VerificaHorasPontos(obj.Codigo, epi, efp)
+                                                Dim horasPontos = New EstagioProbatorioBusiness().VerificaHorasPontos(obj.Codigo, fimPeriodo, inicioPeriodo)
 
 
-                                                For Each pm In horas10
+                                                For Each pm In horasPontos
                                                     ' Weekly points are hours times the points rate of
                                                     ' each row. horasatual keeps the raw hour total and
                                                     ' is not capped.
@@ -319,13 +319,13 @@ Partial Public Class EstagioProbatorioForm
                                                 End If
 
                                                 'VERIFICO AS ADVERTENCIAS
-                                                Dim adv = New EstagioProbatorioBusiness().VerificaTipo1(obj.Codigo, epi, efp)
+                                                Dim adv = New EstagioProbatorioBusiness().VerificaTipo1(obj.Codigo, fimPeriodo, inicioPeriodo)
                                                 ' Each warning costs 30 points.
                                                 obj.ADVERTENCIAS = adv * 30
 
 
                                                 'VERIFICO AS SUSPENSOES
-                                                Dim susp = New EstagioProbatorioBusiness().VerificaTipo2(obj.Codigo, epi, efp)
+                                                Dim susp = New EstagioProbatorioBusiness().VerificaTipo2(obj.Codigo, fimPeriodo, inicioPeriodo)
                                                 ' Each suspension costs 70 points.
                                                 obj.SUSPENSOES = susp * 70
 
