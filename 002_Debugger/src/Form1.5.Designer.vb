@@ -1,4 +1,0 @@
-Partial Class Form1
-    Inherits System.Windows.Forms.Form
-
-End Class
