@@ -45,11 +45,11 @@ Partial Public Class FichaFinanceiraForm
             ' the filter as the type id. Checked "10-..." and "20-..." give " IdTipoCalculo = 10
             ' OR IdTipoCalculo = 20". With nothing checked the filter stays "".
             For Each a As Object In tipoCalculoCheckedListBoxControl.CheckedItems
-                Dim aop() As String = Split(a.ToString, "-")
+                Dim partes() As String = Split(a.ToString, "-")
                 If select2sql = "" Then
-                    select2sql = " IdTipoCalculo = " & aop(0) & ""
+                    select2sql = " IdTipoCalculo = " & partes(0) & ""
                 Else
-                    select2sql = select2sql & " OR IdTipoCalculo = " & aop(0) & ""
+                    select2sql = select2sql & " OR IdTipoCalculo = " & partes(0) & ""
                 End If
             Next
 
@@ -116,8 +116,8 @@ Partial Public Class FichaFinanceiraForm
                     ' nobody is skipped.
                     If afastadosCheckBox.CheckState = CheckState.Checked Then
                         If motivoAfastamentoTextBox.Text <> "" Then
-                            Dim ExtApo = New FichaFinanceiraBusiness().CountAfast(cau.Codigo, motivoAfastamentoTextBox.Text)
-                            If ExtApo = 0 Then
+                            Dim qtdAfastamentos = New FichaFinanceiraBusiness().CountAfast(cau.Codigo, motivoAfastamentoTextBox.Text)
+                            If qtdAfastamentos = 0 Then
                                 Continue For
                             End If
                         End If
@@ -169,8 +169,8 @@ Partial Public Class FichaFinanceiraForm
                             For Each item As FichaFinanceira In consultaCalculoList
                                 ' The item description is looked up for the item's own year. An
                                 ' empty description is shown as "Item excluído" further down.
-                                Dim a02 = New FichaFinanceiraBusiness().GetItem(item.Item, item.Ano)
-                                fichaFinanceira.Descricao = a02
+                                Dim descricao = New FichaFinanceiraBusiness().GetItem(item.Item, item.Ano)
+                                fichaFinanceira.Descricao = descricao
 
                                 If fun.Codigo = 230 Then
                                     Dim DI As Integer = 1
@@ -253,8 +253,8 @@ Partial Public Class FichaFinanceiraForm
                                     fichaFinanceira.FaixaSalarial = VerifAFP.FaixaSalarial & " " & IIf(FaixaSalarialDescricao = "", "", FaixaSalarialDescricao)
                                     fichaFinanceira.SECAO = VerifAFP.SECAO
 
-                                    Dim btb As Object = New SecaoBusiness().GetSecaoDescricao(VerifAFP.SECAO, fun.Ano, fichaFinanceira.Mes)
-                                    fichaFinanceira.DescricaoSecao = btb
+                                    Dim descricaoSecao As Object = New SecaoBusiness().GetSecaoDescricao(VerifAFP.SECAO, fun.Ano, fichaFinanceira.Mes)
+                                    fichaFinanceira.DescricaoSecao = descricaoSecao
 
                                     VerifAFP = New FichaFinanceira
                                 End If
@@ -348,78 +348,78 @@ Partial Public Class FichaFinanceiraForm
                                 ' all. If it returns a row, all twelve hour fields come from it,
                                 ' including months it leaves empty. Otherwise all twelve come from
                                 ' the calculation item. Values always come from the item.
-                                Dim QHML As FichaFinanceira = New FichaFinanceiraBusiness().VerificaParcelas(fun.Codigo, item.Item, fun.Ano)
+                                Dim parcelas As FichaFinanceira = New FichaFinanceiraBusiness().VerificaParcelas(fun.Codigo, item.Item, fun.Ano)
 
-                                If QHML Is Nothing Then
+                                If parcelas Is Nothing Then
                                     fichaFinanceira.HorasJan = item.HorasJan
                                 Else
-                                    fichaFinanceira.HorasJan = QHML.HorasJan
+                                    fichaFinanceira.HorasJan = parcelas.HorasJan
                                 End If
 
-                                If QHML Is Nothing Then
+                                If parcelas Is Nothing Then
                                     fichaFinanceira.HorasFev = item.HorasFev
                                 Else
-                                    fichaFinanceira.HorasFev = QHML.HorasFev
+                                    fichaFinanceira.HorasFev = parcelas.HorasFev
                                 End If
 
-                                If QHML Is Nothing Then
+                                If parcelas Is Nothing Then
                                     fichaFinanceira.HorasMar = item.HorasMar
                                 Else
-                                    fichaFinanceira.HorasMar = QHML.HorasMar
+                                    fichaFinanceira.HorasMar = parcelas.HorasMar
                                 End If
 
-                                If QHML Is Nothing Then
+                                If parcelas Is Nothing Then
                                     fichaFinanceira.HorasAbr = item.HorasAbr
                                 Else
-                                    fichaFinanceira.HorasAbr = QHML.HorasAbr
+                                    fichaFinanceira.HorasAbr = parcelas.HorasAbr
                                 End If
 
-                                If QHML Is Nothing Then
+                                If parcelas Is Nothing Then
                                     fichaFinanceira.HorasMai = item.HorasMai
                                 Else
-                                    fichaFinanceira.HorasMai = QHML.HorasMai
+                                    fichaFinanceira.HorasMai = parcelas.HorasMai
                                 End If
 
-                                If QHML Is Nothing Then
+                                If parcelas Is Nothing Then
                                     fichaFinanceira.HorasJun = item.HorasJun
                                 Else
-                                    fichaFinanceira.HorasJun = QHML.HorasJun
+                                    fichaFinanceira.HorasJun = parcelas.HorasJun
                                 End If
 
-                                If QHML Is Nothing Then
+                                If parcelas Is Nothing Then
                                     fichaFinanceira.HorasJul = item.HorasJul
                                 Else
-                                    fichaFinanceira.HorasJul = QHML.HorasJul
+                                    fichaFinanceira.HorasJul = parcelas.HorasJul
                                 End If
 
-                                If QHML Is Nothing Then
+                                If parcelas Is Nothing Then
                                     fichaFinanceira.HorasAgo = item.HorasAgo
                                 Else
-                                    fichaFinanceira.HorasAgo = QHML.HorasAgo
+                                    fichaFinanceira.HorasAgo = parcelas.HorasAgo
                                 End If
 
-                                If QHML Is Nothing Then
+                                If parcelas Is Nothing Then
                                     fichaFinanceira.HorasSet = item.HorasSet
                                 Else
-                                    fichaFinanceira.HorasSet = QHML.HorasSet
+                                    fichaFinanceira.HorasSet = parcelas.HorasSet
                                 End If
 
-                                If QHML Is Nothing Then
+                                If parcelas Is Nothing Then
                                     fichaFinanceira.HorasOut = item.HorasOut
                                 Else
-                                    fichaFinanceira.HorasOut = QHML.HorasOut
+                                    fichaFinanceira.HorasOut = parcelas.HorasOut
                                 End If
 
-                                If QHML Is Nothing Then
+                                If parcelas Is Nothing Then
                                     fichaFinanceira.HorasNov = item.HorasNov
                                 Else
-                                    fichaFinanceira.HorasNov = QHML.HorasNov
+                                    fichaFinanceira.HorasNov = parcelas.HorasNov
                                 End If
 
-                                If QHML Is Nothing Then
+                                If parcelas Is Nothing Then
                                     fichaFinanceira.HorasDez = item.HorasDez
                                 Else
-                                    fichaFinanceira.HorasDez = QHML.HorasDez
+                                    fichaFinanceira.HorasDez = parcelas.HorasDez
                                 End If
 
                                 Application.DoEvents()
@@ -1005,8 +1005,8 @@ Partial Public Class FichaFinanceiraForm
                                 fichaFinanceira.FaixaSalarial = VerAFPAI07.FaixaSalarial & " " & IIf(FaixaSalarialDescricao = "", "", FaixaSalarialDescricao)
                                 fichaFinanceira.SECAO = VerAFPAI07.SECAO
 
-                                Dim btb As Object = New SecaoBusiness().GetSecaoDescricao(VerAFPAI07.SECAO, cau.Ano, fichaFinanceira.Mes)
-                                fichaFinanceira.DescricaoSecao = btb
+                                Dim descricaoSecao As Object = New SecaoBusiness().GetSecaoDescricao(VerAFPAI07.SECAO, cau.Ano, fichaFinanceira.Mes)
+                                fichaFinanceira.DescricaoSecao = descricaoSecao
 
                                 VerAFPAI07 = New FichaFinanceira
                             End If
