@@ -11,8 +11,8 @@ Partial Public Class LancamentosFaltasForm
     ''' then reloads the saved record and locks back to its initial state.
     ''' </summary>
     Private Sub salvarButton_Click(sender As System.Object, e As System.EventArgs) Handles salvarButton.Click
-        Dim gra As Decimal
-        Dim teste As Decimal
+        Dim totalMinutos As Decimal
+        Dim horaDecimal As Decimal
 
         If Me.codigoTextBox.Text = "" Then
             MsgBox("Campo código do funcionário obrigatório em branco!", vbInformation)
@@ -182,7 +182,7 @@ Partial Public Class LancamentosFaltasForm
                 Dim RetornoFaltasHora = New Business.FaltasBusiness().VerificarFaltasHorasInjus()
 
                 Dim codvendesdia As String
-                Dim empdatahora As String
+                Dim codvendeshora As String
 
                 If RetornoFaltasDias Is Nothing Then
                     codvendesdia = ""
@@ -190,9 +190,9 @@ Partial Public Class LancamentosFaltasForm
                     codvendesdia = RetornoFaltasDias.CODVENDES
                 End If
                 If RetornoFaltasHora Is Nothing Then
-                    empdatahora = ""
+                    codvendeshora = ""
                 Else
-                    empdatahora = RetornoFaltasHora.CODVENDES
+                    codvendeshora = RetornoFaltasHora.CODVENDES
                 End If
 
                 Dim empresaFaltas = New Business.FirmaBusiness().VerificaFaltas
@@ -335,17 +335,17 @@ Partial Public Class LancamentosFaltasForm
                             For Each itemalta In horasmulta
                                 ' Only hour records whose start and return both fall in the
                                 ' current Mes/Ano are summed. Replacing ":" with "," makes "2:30"
-                                ' read as 2,30, and the comma parse depends on culture. gra starts
+                                ' read as 2,30, and the comma parse depends on culture. totalMinutos starts
                                 ' at 0 and accumulates over the loop.
                                 If Month(itemalta.Inicio) = Mes And Year(itemalta.Inicio) = Ano And Month(itemalta.Retorno) = Mes And Year(itemalta.Retorno) = Ano Then
-                                    teste = Replace(itemalta.Horas, ":", ",")
-                                    gra = gra + Int(teste) * 60 + (teste - Int(teste)) * 100
+                                    horaDecimal = Replace(itemalta.Horas, ":", ",")
+                                    totalMinutos = totalMinutos + Int(horaDecimal) * 60 + (horaDecimal - Int(horaDecimal)) * 100
                                 End If
                             Next
-                            Dim horas = Int(gra / 60) + (gra Mod 60) / 100
-                            If gra > 0 Then
+                            Dim horas = Int(totalMinutos / 60) + (totalMinutos Mod 60) / 100
+                            If totalMinutos > 0 Then
                                 ' The summed hours are posted as type 27 under the hour item code.
-                                res = New Business.LancamentoMensalBusiness().InsertFaltas(Me.codigoTextBox.Text, Digito, ano1, mes1, empdatahora, horas, 27)
+                                res = New Business.LancamentoMensalBusiness().InsertFaltas(Me.codigoTextBox.Text, Digito, ano1, mes1, codvendeshora, horas, 27)
                             End If
                         End If
                     Else
