@@ -66,8 +66,8 @@ Partial Public Class LiquidosForm
         ' Any failure while loading leaves the list holding only the items added before it, and
         ' the form still opens.
         Try
-            Dim degustacaoBusiness = New Business.FichaFinanceiraBusiness
-            Dim retorno As Object = degustacaoBusiness.VerificaTipoCalculo
+            Dim fichaFinanceiraBusiness = New Business.FichaFinanceiraBusiness
+            Dim retorno As Object = fichaFinanceiraBusiness.VerificaTipoCalculo
             Dim obj
             ' The return value must be enumerable; an empty result leaves the list empty.
             For Each obj In retorno

@@ -18,7 +18,7 @@ Partial Public Class LiquidosForm
         ' Starts as Nothing, which VB compares equal to "", so account checks run until the user
         ' answers No once. After that, "N" turns them off for the rest of this call only, and each
         ' new call checks again.
-        Dim senhaUp As String
+        Dim verificarContas As String
         Try
             Dim SqlCalculo As String = ""
             Dim SqlMov As String = ""
@@ -233,7 +233,7 @@ Partial Public Class LiquidosForm
                             ' While checks are on, each bank's account pattern is tested. Banks
                             ' other than 104, 001, 237 and 033 are not checked, and neither are
                             ' employees with no account number (held as "0").
-                            If senhaUp <> "N" Then
+                            If verificarContas <> "N" Then
                                 ' Caixa Fed. 104
                                 If periodo.COD_BANCO = "104" Or periodo.COD_BANCO = "001" Then
                                     ' Banks 104 and 001 share one rule: the fifth character is a
@@ -288,7 +288,7 @@ Partial Public Class LiquidosForm
                             ' run so the account can be corrected first, and Gera then returns
                             ' Nothing.
                             If OkCredito = "S" Then
-                                If senhaUp <> "N" Then
+                                If verificarContas <> "N" Then
                                     Me.WindowState = FormWindowState.Normal
                                     Me.Location = New Point((Screen.PrimaryScreen.WorkingArea.Width - Me.Width) / 2, (Screen.PrimaryScreen.WorkingArea.Height - Me.Height) / 2)
                                     Me.Activate()
@@ -297,7 +297,7 @@ Partial Public Class LiquidosForm
                                     ' after No, so the remaining work runs under it.
                                     SplashScreenManager.CloseForm(False, True)
                                     If MsgBox("Existem funcionários com contas fora do padrão." & vbNewLine & "Deverá ser corrigido antes da geração para o banco." & vbNewLine & "Deseja corrigir agora?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = vbNo Then
-                                        senhaUp = "N"
+                                        verificarContas = "N"
                                         Me.WindowState = FormWindowState.Normal
                                         Me.Location = New Point((Screen.PrimaryScreen.WorkingArea.Width - Me.Width) / 2, (Screen.PrimaryScreen.WorkingArea.Height - Me.Height) / 2)
                                         Me.Activate()
