@@ -278,8 +278,8 @@ Partial Public Class CalculoRescisaoForm
 
                 ' Table 42 items at 150 percent feed he_50 and items at 200 percent feed he_100.
                 ' The list is fetched again for every month.
-                Dim HE__ As List(Of Item) = New ItemBusiness().List([Shared].Mes).Where(Function(y) y.CodigoTabela = "42" And (y.Porcentagem = 150 Or y.Porcentagem = 200)).ToList
-                For Each itemH In HE__
+                Dim itensHoraExtra As List(Of Item) = New ItemBusiness().List([Shared].Mes).Where(Function(y) y.CodigoTabela = "42" And (y.Porcentagem = 150 Or y.Porcentagem = 200)).ToList
+                For Each itemH In itensHoraExtra
                     'DSR_50 e 100. Items Obrigatórios na Tabela 42 ####################
                     Dim calcH As Calculo
 
