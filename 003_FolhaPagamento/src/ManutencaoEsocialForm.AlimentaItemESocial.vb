@@ -858,38 +858,38 @@ Partial Public Class ManutencaoEsocialForm
 
                     ' Each column is filtered separately, so an item missing two columns appears
                     ' twice in the report, once per column.
-                    Dim varia As List(Of ItemeSocial) = itemList20.Where(Function(x) x.CodIncCP = "").ToList
-                    Dim varia1 As List(Of ItemeSocial) = itemList20.Where(Function(x) x.CodIncCPRP = "").ToList
-                    Dim varia2 As List(Of ItemeSocial) = itemList20.Where(Function(x) x.CodIncIRRF = "").ToList
-                    Dim varia3 As List(Of ItemeSocial) = itemList20.Where(Function(x) x.CodIncFGTS = "").ToList
-                    Dim varia4 As List(Of ItemeSocial) = itemList20.Where(Function(x) x.CodIncPisPasep = "").ToList
+                    Dim semCodIncCP As List(Of ItemeSocial) = itemList20.Where(Function(x) x.CodIncCP = "").ToList
+                    Dim semCodIncCPRP As List(Of ItemeSocial) = itemList20.Where(Function(x) x.CodIncCPRP = "").ToList
+                    Dim semCodIncIRRF As List(Of ItemeSocial) = itemList20.Where(Function(x) x.CodIncIRRF = "").ToList
+                    Dim semCodIncFGTS As List(Of ItemeSocial) = itemList20.Where(Function(x) x.CodIncFGTS = "").ToList
+                    Dim semCodIncPisPasep As List(Of ItemeSocial) = itemList20.Where(Function(x) x.CodIncPisPasep = "").ToList
 
-                    If varia.Count > 0 Then
-                        For Each Item In varia
+                    If semCodIncCP.Count > 0 Then
+                        For Each Item In semCodIncCP
                             relatorio = relatorio & vbCrLf & "O item " & Item.CodVendes & " está sem informação na coluna CodIncCP da tabela ItemESocial."
                         Next
                     End If
 
-                    If varia1.Count > 0 Then
-                        For Each Item In varia1
+                    If semCodIncCPRP.Count > 0 Then
+                        For Each Item In semCodIncCPRP
                             relatorio = relatorio & vbCrLf & "O item " & Item.CodVendes & " está sem informação na coluna CodIncCPRP da tabela ItemESocial."
                         Next
                     End If
 
-                    If varia2.Count > 0 Then
-                        For Each Item In varia2
+                    If semCodIncIRRF.Count > 0 Then
+                        For Each Item In semCodIncIRRF
                             relatorio = relatorio & vbCrLf & "O item " & Item.CodVendes & " está sem informação na coluna CodIncIRRF da tabela ItemESocial."
                         Next
                     End If
 
-                    If varia3.Count > 0 Then
-                        For Each Item In varia3
+                    If semCodIncFGTS.Count > 0 Then
+                        For Each Item In semCodIncFGTS
                             relatorio = relatorio & vbCrLf & "O item " & Item.CodVendes & " está sem informação na coluna CodIncFGTS da tabela ItemESocial."
                         Next
                     End If
 
-                    If varia4.Count > 0 Then
-                        For Each Item In varia4
+                    If semCodIncPisPasep.Count > 0 Then
+                        For Each Item In semCodIncPisPasep
                             relatorio = relatorio & vbCrLf & "O item " & Item.CodVendes & " está sem informação na coluna CodIncPisPasep da tabela ItemESocial."
                         Next
                     End If
