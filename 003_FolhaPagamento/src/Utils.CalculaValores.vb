@@ -83,7 +83,7 @@ Partial Public Class Utils
             Dim PatronalComp As Decimal = 0
 
             Dim listCalculo As New List(Of Calculo)
-            Dim listNomesFlai As List(Of String)
+            Dim listNomesFuncionario As List(Of String)
             Dim cmd As Boolean
             ' A nonzero Codigo limits the rows to that one employee. Zero loads the rows of
             ' every employee, so the loop below may cover many people even though only one
@@ -115,10 +115,10 @@ Partial Public Class Utils
             ' Calculation rows are grouped by their Funcionario value, which is matched
             ' against Funcionario.Nome below. Distinct makes sure each value is processed only
             ' once.
-            listNomesFlai = (From x As Calculo In listCalculo Select NomeFuncionario = x.Funcionario).Distinct.ToList
+            listNomesFuncionario = (From x As Calculo In listCalculo Select NomeFuncionario = x.Funcionario).Distinct.ToList
 
             'para cada funcionário 
-            For Each itemNomeFlai As String In listNomesFlai
+            For Each itemNomeFuncionario As String In listNomesFuncionario
                 Dim auxFuncionario As Funcionario
                 Dim auxfuncao As Integer
                 Dim auxItem As Item
@@ -153,10 +153,10 @@ Partial Public Class Utils
                     PatronalFirma = firma.RPPSPorcentagemPatronal
                 End If
                 auxFuncionario = (From x As Funcionario In funcionarioList
-                                  Where x.Nome = itemNomeFlai).FirstOrDefault
+                                  Where x.Nome = itemNomeFuncionario).FirstOrDefault
                 If auxFuncionario Is Nothing Then
                     ' Employees not in the list passed in are loaded by name.
-                    auxFuncionario = (New FuncionarioBusiness).GetFuncionario(itemNomeFlai)
+                    auxFuncionario = (New FuncionarioBusiness).GetFuncionario(itemNomeFuncionario)
                 End If
                 If auxFuncionario.CalculaComissionada Then
                     auxfuncao = auxFuncionario.FuncaoComissao
@@ -177,7 +177,7 @@ Partial Public Class Utils
                 Dim listCalculoFuncionario As List(Of Calculo)
                 'filtra calculos deste funcionario em questao
                 listCalculoFuncionario = (From x As Calculo In listCalculo
-                                          Where x.Funcionario = itemNomeFlai Select x).ToList
+                                          Where x.Funcionario = itemNomeFuncionario Select x).ToList
 
 
                 For Each itemCalculoFuncionario As Calculo In listCalculoFuncionario
