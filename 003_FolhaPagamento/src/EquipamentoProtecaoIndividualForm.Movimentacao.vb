@@ -46,7 +46,7 @@ Partial Public Class EquipamentoProtecaoIndividualForm
     End Sub
 
     Private Sub funcionarioTextBox_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles funcionarioTextBox.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             If String.IsNullOrEmpty(funcionarioTextBox.Text.Trim) Then
                 Dim pesquisa As New PesquisaFuncionarioForm
                 Dim dialog As DialogResult = pesquisa.ShowDialog
@@ -110,7 +110,7 @@ Partial Public Class EquipamentoProtecaoIndividualForm
     End Sub
 
     Private Sub equipamentoTextBox_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles equipamentoTextBox.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             ' The item search is filtered by the employee's chapa, so it opens only when an
             ' employee is entered and the item box is empty. Otherwise Enter moves on to quantity.
             If Not String.IsNullOrEmpty(funcionarioTextBox.Text.Trim) And String.IsNullOrEmpty(equipamentoTextBox.Text.Trim) Then
@@ -168,7 +168,7 @@ Partial Public Class EquipamentoProtecaoIndividualForm
         ' Enter opens the search only when the box is empty. With a code already typed, Enter does
         ' nothing here.
         If movimentacaoCodigoEpiTextBox.Text = "" Then
-            If e.KeyCode = 13 Then
+            If e.KeyCode = Keys.Enter Then
                 Dim pesquisa As New PesquisaEPIForm
                 Dim resul As DialogResult = pesquisa.ShowDialog
 
@@ -306,7 +306,7 @@ Partial Public Class EquipamentoProtecaoIndividualForm
     ''' after the current field has something in it.
     ''' </summary>
     Private Sub quantidadeEntradaTextBox_KeyDown(sender As Object, e As KeyEventArgs) Handles quantidadeEntradaTextBox.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             If Not String.IsNullOrEmpty(quantidadeEntradaTextBox.Text) Then
                 fornecedorTextBox.Focus()
             End If
@@ -314,7 +314,7 @@ Partial Public Class EquipamentoProtecaoIndividualForm
     End Sub
 
     Private Sub fornecedorTextBox_KeyDown(sender As Object, e As KeyEventArgs) Handles fornecedorTextBox.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             If Not String.IsNullOrEmpty(fornecedorTextBox.Text) Then
                 notaFiscalTextBox.Focus()
             End If
@@ -322,7 +322,7 @@ Partial Public Class EquipamentoProtecaoIndividualForm
     End Sub
 
     Private Sub notaFiscalTextBox_KeyDown(sender As Object, e As KeyEventArgs) Handles notaFiscalTextBox.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             If Not String.IsNullOrEmpty(notaFiscalTextBox.Text) Then
                 movimentacaoCodigoEpiTextBox.Focus()
             End If

@@ -214,7 +214,7 @@ Public Class FrmManutencaoConvenio
     Private Sub convenioTextBox_KeyDown(sender As Object, e As KeyEventArgs) Handles convenioTextBox.KeyDown
         ' Enter on an empty box opens the search dialog. In every case Enter then moves focus to
         ' Confirma.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             If convenioTextBox.Text = "" Then
                 Dim form = New PesquisaConvenioForm
                 Dim ok = form.ShowDialog
@@ -223,7 +223,7 @@ Public Class FrmManutencaoConvenio
             End If
         End If
 
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             botoesToolStrip.Focus()
             confirmarButton.Select()
         End If

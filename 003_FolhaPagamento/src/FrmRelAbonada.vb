@@ -154,7 +154,7 @@ Public Class FrmRelAbonada
     End Sub
 
     Private Sub localTrabalhoTextBox_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles localTrabalhoTextBox.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             If localTrabalhoTextBox.Text = "" Then
                 Dim f As New PesquisaLocalTrabalhoForm
 
@@ -164,7 +164,7 @@ Public Class FrmRelAbonada
             End If
         End If
 
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
         End If
     End Sub
 
@@ -184,7 +184,7 @@ Public Class FrmRelAbonada
     Private Sub rhControleTextBox_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles rhControleTextBox.KeyDown
         ' Enter on an empty box opens the search dialog and takes the code chosen there. Enter on
         ' a filled box keeps the typed code.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             If rhControleTextBox.Text = "" Then
                 Dim f As New PesquisaRhControleForm
                 Dim dr As DialogResult = f.ShowDialog()
@@ -193,7 +193,7 @@ Public Class FrmRelAbonada
             End If
         End If
 
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             ' After Enter, focus moves to the print button so a second Enter prints.
             botoesToolStrip.Focus()
             imprimirButton.Select()
@@ -213,7 +213,7 @@ Public Class FrmRelAbonada
     End Sub
 
     Private Sub funcionarioTextBox_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles funcionarioTextBox.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             If funcionarioTextBox.Text = "" Then
                 Dim f As New PesquisaFuncionarioForm
                 f.gbtela = "FrmRelAbonada"
@@ -223,7 +223,7 @@ Public Class FrmRelAbonada
             End If
         End If
 
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             botoesToolStrip.Focus()
             imprimirButton.Select()
         End If

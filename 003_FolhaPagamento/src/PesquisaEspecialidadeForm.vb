@@ -31,7 +31,7 @@ Public Class PesquisaEspecialidadeForm
     End Sub
 
     Private Sub especialidadeGridControl_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles especialidadeGridControl.KeyDown
-        If e.KeyCode = 27 Then
+        If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
     End Sub
