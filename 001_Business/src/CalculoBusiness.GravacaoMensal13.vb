@@ -27,7 +27,7 @@ Partial Public Class CalculoBusiness
             ' Rows are matched on item code and table code together, because the same item code
             ' can appear under different tables.
             For Each c As Calculo In calculoAdiantamentoSalarioList.Where(Function(x) x.Item = i.Codigo And x.CodigoTabela = i.CodigoTabela).ToList
-                If ((UCase(i.IncideINSS) = "S" AndAlso funcionarioAtual.TipoPrevidencia = 1) OrElse (UCase(i.IncideRPPS) = "S" AndAlso funcionarioAtual.TipoPrevidencia = 2)) AndAlso (c.Item < 500) Then
+                If ((UCase(i.IncideINSS) = "S" AndAlso funcionarioAtual.TipoPrevidencia = TipoPrevidencia.INSS) OrElse (UCase(i.IncideRPPS) = "S" AndAlso funcionarioAtual.TipoPrevidencia = TipoPrevidencia.RPPS)) AndAlso (c.Item < 500) Then
                     result += c.Valor
                 End If
             Next c
@@ -41,11 +41,11 @@ Partial Public Class CalculoBusiness
             ' The item is loaded for the row's own month, so the incidence flags used are the ones
             ' in force in that month.
             itemAdiantamento = New ItemBusiness().Get(c.Item, c.Mes)
-            If ((UCase(itemAdiantamento.IncideINSS) = "S" AndAlso funcionarioAtual.TipoPrevidencia = 1) OrElse (UCase(itemAdiantamento.IncideRPPS) = "S" AndAlso funcionarioAtual.TipoPrevidencia = 2)) AndAlso (c.Item < 500) Then
+            If ((UCase(itemAdiantamento.IncideINSS) = "S" AndAlso funcionarioAtual.TipoPrevidencia = TipoPrevidencia.INSS) OrElse (UCase(itemAdiantamento.IncideRPPS) = "S" AndAlso funcionarioAtual.TipoPrevidencia = TipoPrevidencia.RPPS)) AndAlso (c.Item < 500) Then
                 result += c.Valor
             Else
                 ' Items of 500 or more in tables 13 and 14 are neither added nor subtracted.
-                If ((UCase(itemAdiantamento.IncideINSS) = "S" AndAlso funcionarioAtual.TipoPrevidencia = 1) OrElse (UCase(itemAdiantamento.IncideRPPS) = "S" AndAlso funcionarioAtual.TipoPrevidencia = 2)) AndAlso itemAdiantamento.CodigoTabela <> "13" AndAlso itemAdiantamento.CodigoTabela <> "14" Then
+                If ((UCase(itemAdiantamento.IncideINSS) = "S" AndAlso funcionarioAtual.TipoPrevidencia = TipoPrevidencia.INSS) OrElse (UCase(itemAdiantamento.IncideRPPS) = "S" AndAlso funcionarioAtual.TipoPrevidencia = TipoPrevidencia.RPPS)) AndAlso itemAdiantamento.CodigoTabela <> "13" AndAlso itemAdiantamento.CodigoTabela <> "14" Then
                     result -= c.Valor
                 End If
             End If

@@ -92,7 +92,7 @@ Partial Public Class CalculoForm
                     dataRetorno = afastamento.Retorno
                 End If
 
-                If afastamento.Tipo = 2 And (afastamento.CodigoMotivo = "40" Or afastamento.CodigoMotivo = "10" Or afastamento.CodigoMotivo = "20" Or afastamento.CodigoMotivo = "30") And funcionarioAtual.TipoPrevidencia = 2 And Business.Shared.Ano = 2019 Then
+                If afastamento.Tipo = 2 And (afastamento.CodigoMotivo = "40" Or afastamento.CodigoMotivo = "10" Or afastamento.CodigoMotivo = "20" Or afastamento.CodigoMotivo = "30") And funcionarioAtual.TipoPrevidencia = TipoPrevidencia.RPPS And Business.Shared.Ano = 2019 Then
                     If dataRetorno > dataFinal Then
                         dataRetorno = "13/11/2019"
                     End If
@@ -116,7 +116,7 @@ Partial Public Class CalculoForm
                     dataRetorno = funcionarioAtual.DataDemissao
                 End If
 
-                If (funcionarioAtual.TipoPrevidencia = 1 Or funcionarioAtual.TipoPrevidencia = 2 And Business.Shared.Empresa = 100 Or funcionarioAtual.TipoPrevidencia = 2 And Business.Shared.Empresa = 110) And afastamento.CodigoMotivo <> 70 Then
+                If (funcionarioAtual.TipoPrevidencia = TipoPrevidencia.INSS Or funcionarioAtual.TipoPrevidencia = TipoPrevidencia.RPPS And Business.Shared.Empresa = 100 Or funcionarioAtual.TipoPrevidencia = TipoPrevidencia.RPPS And Business.Shared.Empresa = 110) And afastamento.CodigoMotivo <> 70 Then
                     ' Waiting days are skipped only when this leave does not begin on the tracked
                     ' return date and the company pays sick leave.
                     If afastamento.Inicio <> ultimoDiaMesAfastadoTotal And empresa.AuxilioDoenca <> "Não" Then
@@ -134,7 +134,7 @@ Partial Public Class CalculoForm
                         ultimoDiaMesAfastadoTotal = dataRetorno
                     End If
                 Else
-                    If funcionarioAtual.TipoPrevidencia = 2 And afastamento.CodigoMotivo <> 70 Then
+                    If funcionarioAtual.TipoPrevidencia = TipoPrevidencia.RPPS And afastamento.CodigoMotivo <> 70 Then
                         If Not (afastamento.Inicio = dataRetorno) Then
                             ' With DiasAuxDoencaRPPS at 15, the start moves 16 days forward.
                             If dataInicio.AddDays(empresa.DiasAuxDoencaRPPS + 1) > dataRetorno Then 'Se os dias somados forem maior que o ultimo dia do mês (Ex: 02/11 + 16 dias para mudar o mês)

@@ -30,7 +30,7 @@ Partial Public Class CalculoForm
 
             ' A base item counts only if it bears INSS for TipoPrevidencia 1 or RPPS for
             ' TipoPrevidencia 2.
-            If ((itemBase.IncideINSS = "S" And funcionarioAtual.TipoPrevidencia = 1) Or (itemBase.IncideRPPS = "S" And funcionarioAtual.TipoPrevidencia = 2)) Then
+            If ((itemBase.IncideINSS = "S" And funcionarioAtual.TipoPrevidencia = TipoPrevidencia.INSS) Or (itemBase.IncideRPPS = "S" And funcionarioAtual.TipoPrevidencia = TipoPrevidencia.RPPS)) Then
                 If TipoCalc = "D" Then
 
                     If anterior = False Then

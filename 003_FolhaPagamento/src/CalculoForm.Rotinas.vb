@@ -254,7 +254,7 @@ Partial Public Class CalculoForm
     ''' <summary>Maternity pay on the "calcular" screen: the maternity item (table 24 INSS, 40 RPPS) in AFPAI12_calcular.</summary>
     Public Sub InseriMaternidade_calcular(ByVal funcionarioAtual As Funcionario)
         If DiasMaternidade = 0 Then Exit Sub
-        Dim sMat As Item = itemList.Where(Function(x) x.Codigo < 500 And x.CodigoTabela = If(funcionarioAtual.TipoPrevidencia = 1, "24", "40")).FirstOrDefault
+        Dim sMat As Item = itemList.Where(Function(x) x.Codigo < 500 And x.CodigoTabela = If(funcionarioAtual.TipoPrevidencia = TipoPrevidencia.INSS, "24", "40")).FirstOrDefault
         If sMat Is Nothing Then Exit Sub
         Dim valorMaternidade As Decimal = New SalarioMaternidadeBusiness().GetCalcular(funcionarioAtual.Codigo).Where(Function(x) x.Item < 500).Sum(Function(x) x.Valor)
         Call New CalculoBusiness().DeleteCalcular(funcionarioAtual, sMat)
@@ -552,7 +552,7 @@ Partial Public Class CalculoForm
     ''' </summary>
     Public Sub CALCULA_PREVIDENCIA(ByVal funcionarioAtual As Funcionario, ByVal itemAtual As Item)
         Dim rpps As Boolean = itemAtual.CodigoTabela = "14" Or itemAtual.CodigoTabela = "20"
-        If rpps <> (funcionarioAtual.TipoPrevidencia = 2) Then Exit Sub
+        If rpps <> (funcionarioAtual.TipoPrevidencia = TipoPrevidencia.RPPS) Then Exit Sub
         Base = BaseIncidente(funcionarioAtual, itemAtual, Function(x) If(rpps, x.IncideRPPS, x.IncideINSS) = "S")
         PREV1 = 0
         If Convert.ToString(funcionarioAtual.MultiploVinculoPREV) = "S" Then MultiploVinculo(funcionarioAtual, itemAtual)

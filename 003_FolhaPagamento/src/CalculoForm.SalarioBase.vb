@@ -445,10 +445,10 @@ Partial Public Class CalculoForm
 
                 ' AndAlso binds tighter than OrElse. The test reads as (RPPS and
                 ' RPPSCalculaMaternidade) or INSS.
-                If (funcionarioAtual.TipoPrevidencia = 2) AndAlso firma.RPPSCalculaMaternidade = "Sim" OrElse
-                    (funcionarioAtual.TipoPrevidencia = 1) Then
+                If (funcionarioAtual.TipoPrevidencia = TipoPrevidencia.RPPS) AndAlso firma.RPPSCalculaMaternidade = "Sim" OrElse
+                    (funcionarioAtual.TipoPrevidencia = TipoPrevidencia.INSS) Then
 
-                    If funcionarioAtual.TipoPrevidencia = 1 Then
+                    If funcionarioAtual.TipoPrevidencia = TipoPrevidencia.INSS Then
                         ' The maternity item must have a code below 500: table 24 for INSS, table
                         ' 40 for RPPS.
                         itemMaternidade = itemList.Where(Function(x) x.Codigo < 500 And x.CodigoTabela = "24").FirstOrDefault
@@ -483,7 +483,7 @@ Partial Public Class CalculoForm
                         Me.FXINSS = 0
                     Else
 
-                        If funcionarioAtual.TipoPrevidencia = 1 Then
+                        If funcionarioAtual.TipoPrevidencia = TipoPrevidencia.INSS Then
                             InconsistenciaCalculo += 1
                             calculoTextBox.Text = calculoTextBox.Text & vbNewLine & "Funcionário: " & funcionarioAtual.Codigo & " - " & funcionarioAtual.Nome & ". Não foi encontrado nenhum item definido com código de tabela 24 - Salário Maternidade (INSS), o cálculo não será efetuado automaticamente!" & vbNewLine
 

@@ -137,7 +137,7 @@ Partial Public Class CalculoRescisaoForm
 
                     'Valida se existe item de Desconto do INSS 13 Salário ou FMSS
                     '#########################################################################
-                    If funcionarioAtual.TipoPrevidencia = 1 Then
+                    If funcionarioAtual.TipoPrevidencia = TipoPrevidencia.INSS Then
                         ' The pension type selects the required 13th-salary deduction: table 23
                         ' for type 1 and table 20 for type 2.
                         Dim inss13 As Integer = itemList.Where(Function(x) x.CodigoTabela = "23" And x.Codigo >= 500 And x.Rescisao <> "Não").Count
@@ -147,7 +147,7 @@ Partial Public Class CalculoRescisaoForm
                             Exit Function
                         End If
 
-                    ElseIf funcionarioAtual.TipoPrevidencia = 2 Then
+                    ElseIf funcionarioAtual.TipoPrevidencia = TipoPrevidencia.RPPS Then
                         Dim inss13 As Integer = itemList.Where(Function(x) x.CodigoTabela = "20" And x.Codigo >= 500 And x.Rescisao <> "Não").Count
 
                         If inss13 = 0 Then

@@ -527,17 +527,17 @@ Partial Public Class ManadForm
                             ' The six branches differ only in the calculation-type group and
                             ' all apply the same add or subtract rule. A new type has to be
                             ' added to one of the groups before its items count at all.
-                            If Item.Codigo < 500 And (Competencia.IDTipoCalculo = 10 Or Competencia.IDTipoCalculo = 11 Or Competencia.IDTipoCalculo = 12 Or Competencia.IDTipoCalculo = 13 Or Competencia.IDTipoCalculo = 40) And ((Item.IncideINSS = "S" And Trabalhador.TipoPrevidencia = 1) Or (Item.IncideRPPS = "S" And Trabalhador.TipoPrevidencia = 2)) Then
+                            If Item.Codigo < 500 And (Competencia.IDTipoCalculo = 10 Or Competencia.IDTipoCalculo = 11 Or Competencia.IDTipoCalculo = 12 Or Competencia.IDTipoCalculo = 13 Or Competencia.IDTipoCalculo = 40) And ((Item.IncideINSS = "S" And Trabalhador.TipoPrevidencia = TipoPrevidencia.INSS) Or (Item.IncideRPPS = "S" And Trabalhador.TipoPrevidencia = TipoPrevidencia.RPPS)) Then
                                 BaseIrrf = BaseIrrf + Item.Valor
-                            ElseIf Item.Codigo > 499 And (Competencia.IDTipoCalculo = 10 Or Competencia.IDTipoCalculo = 11 Or Competencia.IDTipoCalculo = 12 Or Competencia.IDTipoCalculo = 13 Or Competencia.IDTipoCalculo = 40) And ((Item.IncideINSS = "S" And Trabalhador.TipoPrevidencia = 1) Or (Item.IncideRPPS = "S" And Trabalhador.TipoPrevidencia = 2)) Then
+                            ElseIf Item.Codigo > 499 And (Competencia.IDTipoCalculo = 10 Or Competencia.IDTipoCalculo = 11 Or Competencia.IDTipoCalculo = 12 Or Competencia.IDTipoCalculo = 13 Or Competencia.IDTipoCalculo = 40) And ((Item.IncideINSS = "S" And Trabalhador.TipoPrevidencia = TipoPrevidencia.INSS) Or (Item.IncideRPPS = "S" And Trabalhador.TipoPrevidencia = TipoPrevidencia.RPPS)) Then
                                 BaseIrrf = BaseIrrf - Item.Valor
-                            ElseIf Item.Codigo < 500 And (Competencia.IDTipoCalculo = 20 Or Competencia.IDTipoCalculo = 21 Or Competencia.IDTipoCalculo = 22) And ((Item.IncideINSS = "S" And Trabalhador.TipoPrevidencia = 1) Or (Item.IncideRPPS = "S" And Trabalhador.TipoPrevidencia = 2)) Then
+                            ElseIf Item.Codigo < 500 And (Competencia.IDTipoCalculo = 20 Or Competencia.IDTipoCalculo = 21 Or Competencia.IDTipoCalculo = 22) And ((Item.IncideINSS = "S" And Trabalhador.TipoPrevidencia = TipoPrevidencia.INSS) Or (Item.IncideRPPS = "S" And Trabalhador.TipoPrevidencia = TipoPrevidencia.RPPS)) Then
                                 BaseIrrf = BaseIrrf + Item.Valor
-                            ElseIf Item.Codigo > 499 And (Competencia.IDTipoCalculo = 20 Or Competencia.IDTipoCalculo = 21 Or Competencia.IDTipoCalculo = 22) And ((Item.IncideINSS = "S" And Trabalhador.TipoPrevidencia = 1) Or (Item.IncideRPPS = "S" And Trabalhador.TipoPrevidencia = 2)) Then
+                            ElseIf Item.Codigo > 499 And (Competencia.IDTipoCalculo = 20 Or Competencia.IDTipoCalculo = 21 Or Competencia.IDTipoCalculo = 22) And ((Item.IncideINSS = "S" And Trabalhador.TipoPrevidencia = TipoPrevidencia.INSS) Or (Item.IncideRPPS = "S" And Trabalhador.TipoPrevidencia = TipoPrevidencia.RPPS)) Then
                                 BaseIrrf = BaseIrrf - Item.Valor
-                            ElseIf Item.Codigo < 500 And (Competencia.IDTipoCalculo = 30 Or Competencia.IDTipoCalculo = 31) And ((Item.IncideINSS = "S" And Trabalhador.TipoPrevidencia = 1) Or (Item.IncideRPPS = "S" And Trabalhador.TipoPrevidencia = 2)) Then
+                            ElseIf Item.Codigo < 500 And (Competencia.IDTipoCalculo = 30 Or Competencia.IDTipoCalculo = 31) And ((Item.IncideINSS = "S" And Trabalhador.TipoPrevidencia = TipoPrevidencia.INSS) Or (Item.IncideRPPS = "S" And Trabalhador.TipoPrevidencia = TipoPrevidencia.RPPS)) Then
                                 BaseIrrf = BaseIrrf + Item.Valor
-                            ElseIf Item.Codigo > 499 And (Competencia.IDTipoCalculo = 30 Or Competencia.IDTipoCalculo = 31) And ((Item.IncideINSS = "S" And Trabalhador.TipoPrevidencia = 1) Or (Item.IncideRPPS = "S" And Trabalhador.TipoPrevidencia = 2)) Then
+                            ElseIf Item.Codigo > 499 And (Competencia.IDTipoCalculo = 30 Or Competencia.IDTipoCalculo = 31) And ((Item.IncideINSS = "S" And Trabalhador.TipoPrevidencia = TipoPrevidencia.INSS) Or (Item.IncideRPPS = "S" And Trabalhador.TipoPrevidencia = TipoPrevidencia.RPPS)) Then
                                 BaseIrrf = BaseIrrf - Item.Valor
                             End If
                             Application.DoEvents()
@@ -907,16 +907,16 @@ Partial Public Class ManadForm
                         If Item.CodigoTabela = "50" Then
                             ItemCodtabela = 7
                         Else
-                            If ((Trabalhador.TipoPrevidencia = 1 And Item.CodigoTabela = "03") Or (Trabalhador.TipoPrevidencia = 2 And Item.CodigoTabela = "08")) And Item.Codigo < 500 Then
+                            If ((Trabalhador.TipoPrevidencia = TipoPrevidencia.INSS And Item.CodigoTabela = "03") Or (Trabalhador.TipoPrevidencia = TipoPrevidencia.RPPS And Item.CodigoTabela = "08")) And Item.Codigo < 500 Then
                                 ItemCodtabela = 4
                             Else
-                                If ((Trabalhador.TipoPrevidencia = 1 And Item.CodigoTabela = "11") Or (Trabalhador.TipoPrevidencia = 2 And Item.CodigoTabela = "14")) And Item.Codigo > 499 Then
+                                If ((Trabalhador.TipoPrevidencia = TipoPrevidencia.INSS And Item.CodigoTabela = "11") Or (Trabalhador.TipoPrevidencia = TipoPrevidencia.RPPS And Item.CodigoTabela = "14")) And Item.Codigo > 499 Then
                                     ItemCodtabela = 3
                                 Else
-                                    If ((Trabalhador.TipoPrevidencia = 1 And Item.IncideINSS = "S") Or (Trabalhador.TipoPrevidencia = 2 And Item.IncideRPPS = "S")) And (Competencia.IDTipoCalculo = 20 Or Competencia.IDTipoCalculo = 21 Or Competencia.IDTipoCalculo = 22) Then
+                                    If ((Trabalhador.TipoPrevidencia = TipoPrevidencia.INSS And Item.IncideINSS = "S") Or (Trabalhador.TipoPrevidencia = TipoPrevidencia.RPPS And Item.IncideRPPS = "S")) And (Competencia.IDTipoCalculo = 20 Or Competencia.IDTipoCalculo = 21 Or Competencia.IDTipoCalculo = 22) Then
                                         ItemCodtabela = 2
                                     Else
-                                        If ((Trabalhador.TipoPrevidencia = 1 And Item.IncideINSS = "S") Or (Trabalhador.TipoPrevidencia = 2 And Item.IncideRPPS = "S")) And (Competencia.IDTipoCalculo = 10 Or Competencia.IDTipoCalculo = 11 Or Competencia.IDTipoCalculo = 12 Or Competencia.IDTipoCalculo = 13 Or Competencia.IDTipoCalculo = 40 Or Competencia.IDTipoCalculo = 30 Or Competencia.IDTipoCalculo = 31) Then
+                                        If ((Trabalhador.TipoPrevidencia = TipoPrevidencia.INSS And Item.IncideINSS = "S") Or (Trabalhador.TipoPrevidencia = TipoPrevidencia.RPPS And Item.IncideRPPS = "S")) And (Competencia.IDTipoCalculo = 10 Or Competencia.IDTipoCalculo = 11 Or Competencia.IDTipoCalculo = 12 Or Competencia.IDTipoCalculo = 13 Or Competencia.IDTipoCalculo = 40 Or Competencia.IDTipoCalculo = 30 Or Competencia.IDTipoCalculo = 31) Then
                                             ItemCodtabela = 1
                                         Else
                                             ItemCodtabela = 8

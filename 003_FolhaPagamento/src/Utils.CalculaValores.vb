@@ -225,7 +225,7 @@ Partial Public Class Utils
                     ' rows. When no item of those tables exists, each item's incidence is
                     ' checked against the employee's own regime. Otherwise the combined
                     ' incidence rule below applies.
-                    If auxFuncionario.TipoPrevidencia = 1 Then
+                    If auxFuncionario.TipoPrevidencia = TipoPrevidencia.INSS Then
                         quantidadeItens = (From x As Item In itemList
                                            Where x.CodigoTabela = "23" Or x.CodigoTabela = "93").Count
                     Else
@@ -237,7 +237,7 @@ Partial Public Class Utils
                     If auxItem.CodigoTabela <> "11" And auxItem.CodigoTabela <> "13" And auxItem.CodigoTabela <> "14" Then
                         If quantidadeItens = 0 Then
 
-                            If auxFuncionario.TipoPrevidencia = 1 Then
+                            If auxFuncionario.TipoPrevidencia = TipoPrevidencia.INSS Then
 
                                 If auxItem.IncideINSS = "S" Then
                                     ' Item codes below 500 are earnings and add to the bases.
@@ -263,7 +263,7 @@ Partial Public Class Utils
 
                                     End If
                                 End If
-                            ElseIf auxFuncionario.TipoPrevidencia = 2 Then
+                            ElseIf auxFuncionario.TipoPrevidencia = TipoPrevidencia.RPPS Then
                                 'Regime Próprio
                                 If auxItem.IncideRPPS = "S" Then
                                     If auxItem.Codigo < 500 Then
@@ -297,7 +297,7 @@ Partial Public Class Utils
                             ' Tables 04, 82 and 87 count toward the pension base only in a
                             ' 13th-salary calculation. In other calculations they fall to the
                             ' else branch and go into BVEMPAPROV instead.
-                            If (((auxItem.IncideINSS = "S" And auxFuncionario.TipoPrevidencia = 1) Or (auxItem.IncideRPPS = "S" And auxFuncionario.TipoPrevidencia = 2)) And auxItem.CodigoTabela <> "04" And auxItem.CodigoTabela <> "82" And auxItem.CodigoTabela <> "87") Or (((auxItem.IncideINSS = "S" And auxFuncionario.TipoPrevidencia = 1) Or (auxItem.IncideRPPS = "S" And auxFuncionario.TipoPrevidencia = 2)) And (auxItem.CodigoTabela = "04" Or auxItem.CodigoTabela = "82" Or auxItem.CodigoTabela = "87") And TipoCalculo = "D") Then
+                            If (((auxItem.IncideINSS = "S" And auxFuncionario.TipoPrevidencia = TipoPrevidencia.INSS) Or (auxItem.IncideRPPS = "S" And auxFuncionario.TipoPrevidencia = TipoPrevidencia.RPPS)) And auxItem.CodigoTabela <> "04" And auxItem.CodigoTabela <> "82" And auxItem.CodigoTabela <> "87") Or (((auxItem.IncideINSS = "S" And auxFuncionario.TipoPrevidencia = TipoPrevidencia.INSS) Or (auxItem.IncideRPPS = "S" And auxFuncionario.TipoPrevidencia = TipoPrevidencia.RPPS)) And (auxItem.CodigoTabela = "04" Or auxItem.CodigoTabela = "82" Or auxItem.CodigoTabela = "87") And TipoCalculo = "D") Then
 
                                 If auxItem.Codigo < 500 Then
                                     If auxItem.CodigoTabela <> "24" And auxItem.CodigoTabela <> "47" Then
@@ -336,7 +336,7 @@ Partial Public Class Utils
                                     End If
                                 End If
                             Else
-                                If (auxItem.IncideINSS = "S" And auxFuncionario.TipoPrevidencia = 1) Or ((auxItem.IncideRPPS = "S" And auxFuncionario.TipoPrevidencia = 2) And (auxItem.CodigoTabela = "04" Or auxItem.CodigoTabela = "82" Or auxItem.CodigoTabela = "87")) Then
+                                If (auxItem.IncideINSS = "S" And auxFuncionario.TipoPrevidencia = TipoPrevidencia.INSS) Or ((auxItem.IncideRPPS = "S" And auxFuncionario.TipoPrevidencia = TipoPrevidencia.RPPS) And (auxItem.CodigoTabela = "04" Or auxItem.CodigoTabela = "82" Or auxItem.CodigoTabela = "87")) Then
                                     If auxItem.Codigo < 500 Then
                                         BVEMPAPROV = itemCalculoFuncionario.Valor + BVEMPAPROV
                                     Else
@@ -382,7 +382,7 @@ Partial Public Class Utils
                 ' In a 13th-salary calculation with the advance option for the employee's
                 ' regime, the amount returned by DescontaAdiantamento is taken off the
                 ' employer base, and only when it is positive.
-                If ((PatronalAdiantadoRPPS = True And auxFuncionario.TipoPrevidencia = 2) Or (PatronalAdiantadoINSS = True And auxFuncionario.TipoPrevidencia = 1)) And TipoCalculo = "D" Then
+                If ((PatronalAdiantadoRPPS = True And auxFuncionario.TipoPrevidencia = TipoPrevidencia.RPPS) Or (PatronalAdiantadoINSS = True And auxFuncionario.TipoPrevidencia = TipoPrevidencia.INSS)) And TipoCalculo = "D" Then
                     Dim totalRefundidoSalarioMaternidade As Decimal = (New CalculoBusiness).DescontaAdiantamento(auxFuncionario, itemList)
                     If totalRefundidoSalarioMaternidade > 0 Then
                         BINSSVERD = BINSSVERD - totalRefundidoSalarioMaternidade
@@ -412,7 +412,7 @@ Partial Public Class Utils
                     ' amounts, or only the base in a termination.
                     If auxFuncionario.INSS <> "2" Then
 
-                        If auxFuncionario.TipoPrevidencia = 2 Then
+                        If auxFuncionario.TipoPrevidencia = TipoPrevidencia.RPPS Then
 
                             ' With Patronal = "N" no employer amount is produced and the
                             ' employer base is zeroed. Only the employee base AuxINSSVERD is
@@ -672,7 +672,7 @@ Partial Public Class Utils
 
                                     If PatronalFirma <> 0 Then
                                         Dim vValorTetoIntegraFMSS As Decimal = empresa.TetoFMSS
-                                        If auxFuncionario.TipoPrevidencia = 2 Then
+                                        If auxFuncionario.TipoPrevidencia = TipoPrevidencia.RPPS Then
                                             ' A second cap, this time at TetoFMSS. This
                                             ' comparison trims and ignores case, unlike the
                                             ' exact "Sim" test above.
@@ -699,7 +699,7 @@ Partial Public Class Utils
                                         Else
                                             BVPATRONAL = (BINSSVERD * PatronalFirma / 100)
                                         End If
-                                        If auxFuncionario.TipoPrevidencia = 2 Then
+                                        If auxFuncionario.TipoPrevidencia = TipoPrevidencia.RPPS Then
                                             ' "O" and "P" both take the family and maternity
                                             ' amounts paid off the employer amount. There is no
                                             ' floor, so the result can go below zero.
@@ -708,7 +708,7 @@ Partial Public Class Utils
                                             End If
                                         End If
 
-                                        If auxFuncionario.TipoPrevidencia = 2 Then
+                                        If auxFuncionario.TipoPrevidencia = TipoPrevidencia.RPPS Then
                                             If firma.RPPSDeduzSalarioMaternidade = "O" Or firma.RPPSDeduzSalarioMaternidade = "P" Then
                                                 BVPATRONAL = BVPATRONAL - BVSALMATERRET
                                             End If
@@ -985,7 +985,7 @@ Partial Public Class Utils
                     End If
 
                     'taxa administrativa
-                    If firma.RPPSTaxaAdministrativa > 0 And auxFuncionario.TipoPrevidencia <> 1 Then
+                    If firma.RPPSTaxaAdministrativa > 0 And auxFuncionario.TipoPrevidencia <> TipoPrevidencia.INSS Then
                         BVADMINISTRATIVO = BINSSVERD * firma.RPPSTaxaAdministrativa / 100
                         If TipoCalculo <> "D" Then
                             If BVEMPAPROV > 0 Then
@@ -1021,7 +1021,7 @@ Partial Public Class Utils
                             End If
                         End If
                     Else
-                        If auxFuncionario.TipoPrevidencia = 1 Then
+                        If auxFuncionario.TipoPrevidencia = TipoPrevidencia.INSS Then
                             BVADMINISTRATIVO = 0
                             AdministrativoRPPS = 0
                         End If
@@ -1053,7 +1053,7 @@ Partial Public Class Utils
                         ' INSS employees use optSINDICATOExtra, which holds
                         ' firma.INSSPatronalAdiantamento. RPPS employees use the RPPS advance
                         ' option.
-                        If Business.[Shared].Mes = firma.MesFechamento13 And TipoCalculo = "D" And ((OpcaoPatronalAdiantamentoRPPS = "S" And auxFuncionario.TipoPrevidencia <> 1) Or (optSINDICATOExtra = "S" And auxFuncionario.TipoPrevidencia = 1)) And BVPATRONAL > 0 Then
+                        If Business.[Shared].Mes = firma.MesFechamento13 And TipoCalculo = "D" And ((OpcaoPatronalAdiantamentoRPPS = "S" And auxFuncionario.TipoPrevidencia <> TipoPrevidencia.INSS) Or (optSINDICATOExtra = "S" And auxFuncionario.TipoPrevidencia = TipoPrevidencia.INSS)) And BVPATRONAL > 0 Then
                             Dim valorAtuarial13 As Decimal = 0
 
                             Dim bvValoresList As List(Of Valores) = (New ValoresBusiness).List(True)
@@ -1100,7 +1100,7 @@ Partial Public Class Utils
                             BVNDEFICITATUARIAL = 0
                         End If
 
-                        If Business.[Shared].Mes = firma.MesFechamento13 And TipoCalculo = "D" And ((OpcaoPatronalAdiantamentoRPPS = "S" And auxFuncionario.TipoPrevidencia <> 1) Or (optSINDICATOExtra = "S" And auxFuncionario.TipoPrevidencia = 1)) And BVPATRONAL > 0 Then
+                        If Business.[Shared].Mes = firma.MesFechamento13 And TipoCalculo = "D" And ((OpcaoPatronalAdiantamentoRPPS = "S" And auxFuncionario.TipoPrevidencia <> TipoPrevidencia.INSS) Or (optSINDICATOExtra = "S" And auxFuncionario.TipoPrevidencia = TipoPrevidencia.INSS)) And BVPATRONAL > 0 Then
                             Dim valorAtuarial13 As Decimal = 0
 
                             Dim bvValoresList As List(Of Valores) = (New ValoresBusiness).List(True)
@@ -1166,7 +1166,7 @@ Partial Public Class Utils
                     BVADMINISTRATIVO = Math.Round(BVADMINISTRATIVO, 2, MidpointRounding.AwayFromZero)
                     AdministrativoRPPS = Math.Round(AdministrativoRPPS, 2, MidpointRounding.AwayFromZero)
 
-                    If auxFuncionario.TipoPrevidencia = 1 Then
+                    If auxFuncionario.TipoPrevidencia = TipoPrevidencia.INSS Then
                         BVNPATRONATUARIAL = 0
                         BVNDEFICITATUARIAL = 0
                     Else
@@ -1188,7 +1188,7 @@ Partial Public Class Utils
 
                     ' Missing firm options are Nothing, which is not equal to "N". In that
                     ' case the amounts are counted as included.
-                    If auxFuncionario.TipoPrevidencia = 1 Then
+                    If auxFuncionario.TipoPrevidencia = TipoPrevidencia.INSS Then
                         If Not firma.INSSDeduzSalarioFamilia = "N" Then
                             InclusoFAU = BVSALFAMRET + BVSALMATERRET
                         End If

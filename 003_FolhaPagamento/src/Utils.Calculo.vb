@@ -11,7 +11,7 @@ Partial Public Class Utils
     Public Shared Function PrevidenciaVerifica(ByVal funcionario As Funcionario, ByVal baseFGTS As Decimal, ByVal empresa As Empresa, ByVal TipoCalculo As String, ByVal itemList As List(Of Item)) As Boolean
         Dim erros As New List(Of String)
         If funcionario IsNot Nothing AndAlso funcionario.Codigo <> 0 Then
-            Dim tabela As String = If(funcionario.TipoPrevidencia = 2, "14", "11")
+            Dim tabela As String = If(funcionario.TipoPrevidencia = TipoPrevidencia.RPPS, "14", "11")
             If Not itemList.Any(Function(x) x.CodigoTabela = tabela) Then erros.Add("Não há item de contribuição previdenciária (tabela " & tabela & ").")
         End If
         If baseFGTS > 0 AndAlso [Shared].Firma = 0 Then erros.Add("Base de FGTS sem firma.")

@@ -169,10 +169,10 @@ Public Class CalculoTests
         Assert.Equal(Date.MinValue, "".PrimeiraDataCompetencia())
         ' An INSS employee with no contribution item (table 11) fails the final check.
         Dim itens As New List(Of Item) From {New Item With {.Codigo = 1, .CodigoTabela = "01"}}
-        Assert.False(Utils.PrevidenciaVerifica(New Funcionario With {.Codigo = 1, .TipoPrevidencia = 1}, 0, Nothing, "", itens))
+        Assert.False(Utils.PrevidenciaVerifica(New Funcionario With {.Codigo = 1, .TipoPrevidencia = TipoPrevidencia.INSS}, 0, Nothing, "", itens))
         Assert.Contains("tabela 11", VariaveisGlobais.PrevVerificaErro)
         itens.Add(New Item With {.Codigo = 501, .CodigoTabela = "11"})
-        Assert.True(Utils.PrevidenciaVerifica(New Funcionario With {.Codigo = 1, .TipoPrevidencia = 1}, 0, Nothing, "", itens))
+        Assert.True(Utils.PrevidenciaVerifica(New Funcionario With {.Codigo = 1, .TipoPrevidencia = TipoPrevidencia.INSS}, 0, Nothing, "", itens))
     End Sub
 
     ''' <summary>
