@@ -290,12 +290,12 @@ Public Class FourPrevForm
                     ' when the result lacks name, sex, marital status or CPF, or when it has no
                     ' birth date.
                     If Not (dados IsNot Nothing AndAlso dados.NOME <> "" AndAlso dados.Sexo IsNot Nothing AndAlso dados.EstadoCivil IsNot Nothing AndAlso dados.CPF <> "") OrElse dados.DataNascimento Is Nothing Then
-                        xx.Status = 0
+                        xx.Status = EnumHelper.Status.Invalido
                         xx.StatusDescricao = EnumHelper.Status.Invalido.ToString
                         PessoasPrevList.Add(xx)
                         xx = New Business.PessoasPrev
                     Else
-                        xx.Status = 2
+                        xx.Status = EnumHelper.Status.Pendente
                         xx.StatusDescricao = EnumHelper.Status.Pendente.ToString
                         PessoasPrevList.Add(xx)
                         xx = New Business.PessoasPrev
@@ -311,7 +311,7 @@ Public Class FourPrevForm
                 ' cleared and the method exits before servidores.txt is written and before
                 ' contributions or composition are processed.
                 invalido = (From i In PessoasPrevList
-                              Where i.Status = 0 Select i).Count
+                              Where i.Status = EnumHelper.Status.Invalido Select i).Count
 
                 If invalido = 0 Then
                     pessoasCheckBox.Image = My.Resources.ok
@@ -342,7 +342,7 @@ Public Class FourPrevForm
                         report.RegData("Firma", firma)
 
                         ' Only invalid records (Status 0) go into the report.
-                        report.RegData("Servidores", PessoasPrevList.Where(Function(x) x.Status = 0).ToList)
+                        report.RegData("Servidores", PessoasPrevList.Where(Function(x) x.Status = EnumHelper.Status.Invalido).ToList)
 
                         report.Compile()
                         report.Show()
@@ -447,7 +447,7 @@ Public Class FourPrevForm
                                 c.ContribuicaoAdicional = Utils.FormatDecimal(outros.ContribuicaoAdicional, 2)
                                 c.BaseFuncional = Utils.FormatDecimal(outros.BaseFuncional, 2)
                                 c.ValorFuncional = Utils.FormatDecimal(outros.ValorFuncional, 2)
-                                c.Status = 0
+                                c.Status = EnumHelper.Status.Invalido
                                 c.StatusDescricao = EnumHelper.Status.Invalido.ToString
                                 ContribuicoesPrevList.Add(c)
                                 c = New Business.ContribuicoesPrev
@@ -476,7 +476,7 @@ Public Class FourPrevForm
                                 c.ContribuicaoAdicional = Utils.FormatDecimal(outros.ContribuicaoAdicional, 2)
                                 c.BaseFuncional = Utils.FormatDecimal(outros.BaseFuncional, 2)
                                 c.ValorFuncional = Utils.FormatDecimal(outros.ValorFuncional, 2)
-                                c.Status = 2
+                                c.Status = EnumHelper.Status.Pendente
                                 c.StatusDescricao = EnumHelper.Status.Pendente.ToString
                                 ContribuicoesPrevList.Add(c)
                                 c = New Business.ContribuicoesPrev
@@ -526,7 +526,7 @@ Public Class FourPrevForm
                                 c.ContribuicaoAdicional = Utils.FormatDecimal(outros.ContribuicaoAdicional, 2)
                                 c.BaseFuncional = Utils.FormatDecimal(outros.BaseFuncional, 2)
                                 c.ValorFuncional = Utils.FormatDecimal(outros.ValorFuncional, 2)
-                                c.Status = 0
+                                c.Status = EnumHelper.Status.Invalido
                                 c.StatusDescricao = EnumHelper.Status.Invalido.ToString
                                 ContribuicoesPrevList.Add(c)
                                 c = New Business.ContribuicoesPrev
@@ -555,7 +555,7 @@ Public Class FourPrevForm
                                 c.ContribuicaoAdicional = Utils.FormatDecimal(outros.ContribuicaoAdicional, 2)
                                 c.BaseFuncional = Utils.FormatDecimal(outros.BaseFuncional, 2)
                                 c.ValorFuncional = Utils.FormatDecimal(outros.ValorFuncional, 2)
-                                c.Status = 2
+                                c.Status = EnumHelper.Status.Pendente
                                 c.StatusDescricao = EnumHelper.Status.Pendente.ToString
                                 ContribuicoesPrevList.Add(c)
                                 c = New Business.ContribuicoesPrev
@@ -604,7 +604,7 @@ Public Class FourPrevForm
                                 c.ContribuicaoAdicional = Utils.FormatDecimal(outros.ContribuicaoAdicional, 2)
                                 c.BaseFuncional = Utils.FormatDecimal(outros.BaseFuncional, 2)
                                 c.ValorFuncional = Utils.FormatDecimal(outros.ValorFuncional, 2)
-                                c.Status = 0
+                                c.Status = EnumHelper.Status.Invalido
                                 c.StatusDescricao = EnumHelper.Status.Invalido.ToString
                                 ContribuicoesPrevList.Add(c)
                                 ' Same reset as in the other branch. The 13th-salary record below
@@ -635,7 +635,7 @@ Public Class FourPrevForm
                                 c.ContribuicaoAdicional = Utils.FormatDecimal(outros.ContribuicaoAdicional, 2)
                                 c.BaseFuncional = Utils.FormatDecimal(outros.BaseFuncional, 2)
                                 c.ValorFuncional = Utils.FormatDecimal(outros.ValorFuncional, 2)
-                                c.Status = 2
+                                c.Status = EnumHelper.Status.Pendente
                                 c.StatusDescricao = EnumHelper.Status.Pendente.ToString
                                 ContribuicoesPrevList.Add(c)
                                 ' This reset keeps the extra 13th-salary record below separate.
@@ -675,7 +675,7 @@ Public Class FourPrevForm
                                 c.ContribuicaoAdicional = Utils.FormatDecimal(outros.ContribuicaoAdicional13, 2)
                                 c.BaseFuncional = Utils.FormatDecimal(outros.BasePatronal13, 2)
                                 c.ValorFuncional = Utils.FormatDecimal(outros.ValorFuncional13, 2)
-                                c.Status = 2
+                                c.Status = EnumHelper.Status.Pendente
                                 c.StatusDescricao = EnumHelper.Status.Pendente.ToString
                                 ContribuicoesPrevList.Add(c)
                                 c = New Business.ContribuicoesPrev
@@ -691,7 +691,7 @@ Public Class FourPrevForm
                 ' servidores.txt has already been written by this point.
                 Dim valInv As Integer
                 For Each inv As Business.ContribuicoesPrev In ContribuicoesPrevList
-                    If inv.Status = 0 Then
+                    If inv.Status = EnumHelper.Status.Invalido Then
                         valInv = valInv + 1
                     End If
                 Next
@@ -718,7 +718,7 @@ Public Class FourPrevForm
                         report.Dictionary.Variables("usuario").Value = Business.[Shared].Usuario
                         report.RegData("Firma", firma)
 
-                        report.RegData("Contribuicoes", ContribuicoesPrevList.Where(Function(x) x.Status = 0).ToList)
+                        report.RegData("Contribuicoes", ContribuicoesPrevList.Where(Function(x) x.Status = EnumHelper.Status.Invalido).ToList)
 
                         report.Compile()
                         report.Show()
@@ -811,7 +811,7 @@ Public Class FourPrevForm
                                 c.RPPS = t.RPPS
                                 c.Referencia = t.Referencia
                                 c.Valor = Utils.FormatDecimal(t.Valor, 2)
-                                c.Status = 0
+                                c.Status = EnumHelper.Status.Invalido
                                 c.StatusDescricao = EnumHelper.Status.Invalido.ToString
                                 ComposicaoContribuicoesPrevList.Add(c)
                                 c = New Business.ComposicaoContribuicoesPrev
@@ -862,7 +862,7 @@ Public Class FourPrevForm
                                     End If
                                 End If
                                 c.Valor = Utils.FormatDecimal(t.Valor, 2)
-                                c.Status = 2
+                                c.Status = EnumHelper.Status.Pendente
                                 c.StatusDescricao = EnumHelper.Status.Pendente.ToString
                                 ComposicaoContribuicoesPrevList.Add(c)
                                 c = New Business.ComposicaoContribuicoesPrev
@@ -910,7 +910,7 @@ Public Class FourPrevForm
                                 c.RPPS = t.RPPS
                                 c.Referencia = t.Referencia
                                 c.Valor = Utils.FormatDecimal(t.Valor, 2)
-                                c.Status = 0
+                                c.Status = EnumHelper.Status.Invalido
                                 c.StatusDescricao = EnumHelper.Status.Invalido.ToString
                                 ComposicaoContribuicoesPrevList.Add(c)
                                 c = New Business.ComposicaoContribuicoesPrev
@@ -957,7 +957,7 @@ Public Class FourPrevForm
                                     End If
                                 End If
                                 c.Valor = Utils.FormatDecimal(t.Valor, 2)
-                                c.Status = 2
+                                c.Status = EnumHelper.Status.Pendente
                                 c.StatusDescricao = EnumHelper.Status.Pendente.ToString
                                 ComposicaoContribuicoesPrevList.Add(c)
                                 c = New Business.ComposicaoContribuicoesPrev
@@ -999,7 +999,7 @@ Public Class FourPrevForm
                                 c.DescricaoEvento = t.DescricaoEvento
                                 c.Referencia = t.Referencia
                                 c.Valor = Utils.FormatDecimal(t.Valor, 2)
-                                c.Status = 0
+                                c.Status = EnumHelper.Status.Invalido
                                 c.StatusDescricao = EnumHelper.Status.Invalido.ToString
                                 ComposicaoContribuicoesPrevList.Add(c)
                                 c = New Business.ComposicaoContribuicoesPrev
@@ -1046,7 +1046,7 @@ Public Class FourPrevForm
                                     End If
                                 End If
                                 c.Valor = Utils.FormatDecimal(t.Valor, 2)
-                                c.Status = 2
+                                c.Status = EnumHelper.Status.Pendente
                                 c.StatusDescricao = EnumHelper.Status.Pendente.ToString
                                 ComposicaoContribuicoesPrevList.Add(c)
                                 c = New Business.ComposicaoContribuicoesPrev
@@ -1070,7 +1070,7 @@ Public Class FourPrevForm
                 ComposicaoContribuicoesCheckBox.Image = My.Resources.pendencia
             Else
                 For Each pendente As Business.ComposicaoContribuicoesPrev In ComposicaoContribuicoesPrevList
-                    If pendente.Status = 0 Then
+                    If pendente.Status = EnumHelper.Status.Invalido Then
                         pen = pen + 1
                     End If
                 Next
@@ -1098,7 +1098,7 @@ Public Class FourPrevForm
                     report.Dictionary.Variables("usuario").Value = Business.[Shared].Usuario
                     report.RegData("Firma", firma)
 
-                    report.RegData("Remuneracao", ComposicaoContribuicoesPrevList.Where(Function(x) x.Status = 0).ToList)
+                    report.RegData("Remuneracao", ComposicaoContribuicoesPrevList.Where(Function(x) x.Status = EnumHelper.Status.Invalido).ToList)
 
                     report.Compile()
                     report.Show()
@@ -1257,7 +1257,7 @@ Public Class FourPrevForm
             Dim dtComposicao As List(Of Business.ComposicaoContribuicoesPrev)
             ' Only Pendente records (Status 2) are written. Invalid ones never reach this point,
             ' because the run stops before this method is called.
-            dtContribuicao = ContribuicoesPrevList.Where(Function(x) x.Status = 2).ToList
+            dtContribuicao = ContribuicoesPrevList.Where(Function(x) x.Status = EnumHelper.Status.Pendente).ToList
 
             If dtContribuicao.Count > 0 Then
                 Dim linhaContribuicao As Object = ContribuicoesLinha(dtContribuicao)
@@ -1283,7 +1283,7 @@ Public Class FourPrevForm
 
             ' Composition lines are appended after all contribution lines, so in the file every
             ' contribution comes before any composition record.
-            dtComposicao = ComposicaoContribuicoesPrevList.Where(Function(x) x.Status = 2).ToList
+            dtComposicao = ComposicaoContribuicoesPrevList.Where(Function(x) x.Status = EnumHelper.Status.Pendente).ToList
 
             If dtComposicao.Count > 0 Then
                 Dim linhaComposicao As Object = ComposicaoContribuicoesLinha(dtComposicao)

@@ -105,7 +105,7 @@ Partial Public Class RPPSForm
       End If
 
       ' Only records with Status 2 are exported; all others are skipped.
-      Dim DadosOrgao = Me.orgaoRPPSList.Where(Function(x) x.Status = 2).ToList
+      Dim DadosOrgao = Me.orgaoRPPSList.Where(Function(x) x.Status = EnumHelper.Status.Pendente).ToList
 
       Dim Result As String = ""
 
@@ -240,7 +240,7 @@ Partial Public Class RPPSForm
         Directory.CreateDirectory(Destino)
       End If
 
-      Dim DadosSecoes = Me.SecoesRPPSList.Where(Function(x) x.Status = 2).ToList
+      Dim DadosSecoes = Me.SecoesRPPSList.Where(Function(x) x.Status = EnumHelper.Status.Pendente).ToList
       Dim Result As String = ""
 
       If DadosSecoes.Count > 0 Then
@@ -334,7 +334,7 @@ Partial Public Class RPPSForm
         Directory.CreateDirectory(Destino)
       End If
 
-      Dim DadosBeneficios = Me.BeneficioRPPSList.Where(Function(x) x.Status = 2).ToList
+      Dim DadosBeneficios = Me.BeneficioRPPSList.Where(Function(x) x.Status = EnumHelper.Status.Pendente).ToList
       Dim Result As String = ""
 
       If DadosBeneficios.Count > 0 Then
@@ -583,7 +583,7 @@ Partial Public Class RPPSForm
         Directory.CreateDirectory(Destino)
       End If
 
-      Dim DadosCargos = Me.CargosRPPSList.Where(Function(x) x.Status = 2).ToList
+      Dim DadosCargos = Me.CargosRPPSList.Where(Function(x) x.Status = EnumHelper.Status.Pendente).ToList
       Dim Result As String = ""
 
       If DadosCargos.Count > 0 Then
@@ -717,7 +717,7 @@ Partial Public Class RPPSForm
         Directory.CreateDirectory(Destino)
       End If
 
-      Dim DadosAtoNormativo = Me.AtoNormativoRPPSList.Where(Function(x) x.Status = 2).ToList
+      Dim DadosAtoNormativo = Me.AtoNormativoRPPSList.Where(Function(x) x.Status = EnumHelper.Status.Pendente).ToList
       Dim Result As String = ""
 
       If DadosAtoNormativo.Count > 0 Then

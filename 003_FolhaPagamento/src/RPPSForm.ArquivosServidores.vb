@@ -343,7 +343,7 @@ Partial Public Class RPPSForm
 
             ' Only dependents with Status = 2 are exported. When none match, no file is created at
             ' all.
-            Dim ItensList As List(Of DependentesRPPS) = DependentesRPPSList.Where(Function(x) x.Status = 2).ToList()
+            Dim ItensList As List(Of DependentesRPPS) = DependentesRPPSList.Where(Function(x) x.Status = EnumHelper.Status.Pendente).ToList()
             Dim conteudo As String = ""
             If ItensList.Count > 0 Then
                 ' MonthName and the date follow the current culture, so the file name can contain
@@ -441,7 +441,7 @@ Partial Public Class RPPSForm
 
             ' Only contributions with Status = 2 are exported. When none match, no file is
             ' created.
-            Dim ItensList As List(Of ContribuicoesRPPS) = ContribuicoesRPPSList.Where(Function(x) x.Status = 2).ToList()
+            Dim ItensList As List(Of ContribuicoesRPPS) = ContribuicoesRPPSList.Where(Function(x) x.Status = EnumHelper.Status.Pendente).ToList()
             Dim conteudo As String = ""
             If ItensList.Count > 0 Then
                 Dim arquivonome As String = "Contribuições-" & MonthName([Shared].Mes) & [Shared].Ano & "-" & Today.ToString("ddMMyyyy") & ".txt"

@@ -154,7 +154,7 @@ Partial Public Class RPPSForm
                         ' Status 0 goes with Status.Invalido and 2 with Status.Pendente. The
                         ' counters and reports test only the number 0, so the number and the
                         ' description must be kept in step on every row.
-                        _OrgaoRPPS.Status = 0
+                        _OrgaoRPPS.Status = EnumHelper.Status.Invalido
                         _OrgaoRPPS.StatusDescricao = Status.Invalido.ToString
 
                         orgaoRPPSList.Add(_OrgaoRPPS)
@@ -181,7 +181,7 @@ Partial Public Class RPPSForm
                         _OrgaoRPPS.Telefone = item.Telefone
                         _OrgaoRPPS.Celular = item.Celular
                         _OrgaoRPPS.Email = item.Email
-                        _OrgaoRPPS.Status = 2
+                        _OrgaoRPPS.Status = EnumHelper.Status.Pendente
                         _OrgaoRPPS.StatusDescricao = Status.Pendente.ToString
 
                         orgaoRPPSList.Add(_OrgaoRPPS)
@@ -197,7 +197,7 @@ Partial Public Class RPPSForm
                 ' The count covers only this run because the form-level list was cleared at the
                 ' start of the stage.
                 For Each orgaoRPPS As OrgaoRPPS In orgaoRPPSList
-                    If orgaoRPPS.Status = 0 Then
+                    If orgaoRPPS.Status = EnumHelper.Status.Invalido Then
                         orgaoInvalido = orgaoInvalido + 1
                     End If
                 Next
@@ -240,7 +240,7 @@ Partial Public Class RPPSForm
                     ' clearing the form-level list below does not change the data already given to
                     ' the report.
                     report.RegData("Orgao", (From x In orgaoRPPSList
-                                             Where x.Status = 0).ToList)
+                                             Where x.Status = EnumHelper.Status.Invalido).ToList)
 
                     report.Compile()
                     report.Show()
@@ -297,7 +297,7 @@ Partial Public Class RPPSForm
                         AtoRPPS.DataRevogacao = item.DataRevogacao
                         AtoRPPS.ResumoEmenta = item.ResumoEmenta
                         AtoRPPS.Ementa = item.Ementa
-                        AtoRPPS.Status = 0
+                        AtoRPPS.Status = EnumHelper.Status.Invalido
                         AtoRPPS.StatusDescricao = Status.Invalido.ToString
 
                         AtoNormativoRPPSList.Add(AtoRPPS)
@@ -324,7 +324,7 @@ Partial Public Class RPPSForm
                         End If
 
                         AtoRPPS.Ementa = item.Ementa
-                        AtoRPPS.Status = 2
+                        AtoRPPS.Status = EnumHelper.Status.Pendente
                         AtoRPPS.StatusDescricao = Status.Pendente.ToString
 
                         AtoNormativoRPPSList.Add(AtoRPPS)
@@ -336,7 +336,7 @@ Partial Public Class RPPSForm
                 Next
 
                 For Each atoNormativoRPPS As AtoNormativoRPPS In AtoNormativoRPPSList
-                    If atoNormativoRPPS.Status = 0 Then
+                    If atoNormativoRPPS.Status = EnumHelper.Status.Invalido Then
                         atoInvalido = atoInvalido + 1
                     End If
                 Next
@@ -368,7 +368,7 @@ Partial Public Class RPPSForm
 
                     report.RegData("Firma", objFirma)
                     report.RegData("AtoNormativo", (From x In AtoNormativoRPPSList
-                                                    Where x.Status = 0).ToList)
+                                                    Where x.Status = EnumHelper.Status.Invalido).ToList)
 
                     report.Compile()
                     report.Show()
@@ -434,7 +434,7 @@ Partial Public Class RPPSForm
                         _CargosRPPS.Especial = item.Especial
                         _CargosRPPS.Acumulavel = item.Acumulavel
                         _CargosRPPS.JornadaTrabalhoSemanal = item.JornadaTrabalhoSemanal
-                        _CargosRPPS.Status = 0
+                        _CargosRPPS.Status = EnumHelper.Status.Invalido
                         _CargosRPPS.StatusDescricao = Status.Invalido.ToString
 
                         CargosRPPSList.Add(_CargosRPPS)
@@ -459,7 +459,7 @@ Partial Public Class RPPSForm
                             _CargosRPPS.RegimeJuridico = item.RegimeJuridico
                         End If
                         _CargosRPPS.DedicacaoExclusiva = 0
-                        _CargosRPPS.Status = 2
+                        _CargosRPPS.Status = EnumHelper.Status.Pendente
                         _CargosRPPS.StatusDescricao = Status.Pendente.ToString
 
                         CargosRPPSList.Add(_CargosRPPS)
@@ -471,7 +471,7 @@ Partial Public Class RPPSForm
                 Next
 
                 For Each cargoRPPS As CargosRPPS In CargosRPPSList
-                    If cargoRPPS.Status = 0 Then
+                    If cargoRPPS.Status = EnumHelper.Status.Invalido Then
                         cargoInvalido = cargoInvalido + 1
                     End If
                 Next
@@ -503,7 +503,7 @@ Partial Public Class RPPSForm
 
                     report.RegData("Firma", objFirma)
                     report.RegData("Cargos", (From x In CargosRPPSList
-                                              Where x.Status = 0).ToList)
+                                              Where x.Status = EnumHelper.Status.Invalido).ToList)
 
                     report.Compile()
                     report.Show()
@@ -625,7 +625,7 @@ Partial Public Class RPPSForm
                         _PessoasRPPS.DDDCelular = item.DDDCelular
                         _PessoasRPPS.Celular = item.Celular
                         _PessoasRPPS.Email = item.Email
-                        _PessoasRPPS.Status = 0
+                        _PessoasRPPS.Status = EnumHelper.Status.Invalido
                         _PessoasRPPS.StatusDescricao = Status.Invalido.ToString
 
                         PessoasRPPSList.Add(_PessoasRPPS)
@@ -697,7 +697,7 @@ Partial Public Class RPPSForm
                         ' PaisNacionalidade and TipoLogradouro are filled only on Pendente rows.
                         _PessoasRPPS.PaisNacionalidade = item.PaisNacionalidade
                         _PessoasRPPS.TipoLogradouro = item.TipoLogradouro
-                        _PessoasRPPS.Status = 2
+                        _PessoasRPPS.Status = EnumHelper.Status.Pendente
                         _PessoasRPPS.StatusDescricao = Status.Pendente.ToString
 
                         PessoasRPPSList.Add(_PessoasRPPS)
@@ -709,7 +709,7 @@ Partial Public Class RPPSForm
                 Next
 
                 For Each pessoaRPPS As PessoasRPPS In PessoasRPPSList
-                    If pessoaRPPS.Status = 0 Then
+                    If pessoaRPPS.Status = EnumHelper.Status.Invalido Then
                         pessoasInvalido = pessoasInvalido + 1
                     End If
                 Next
@@ -742,7 +742,7 @@ Partial Public Class RPPSForm
 
                     report.RegData("Firma", objFirma)
                     report.RegData("Servidores", (From x In PessoasRPPSList
-                                                  Where x.Status = 0).ToList)
+                                                  Where x.Status = EnumHelper.Status.Invalido).ToList)
 
                     report.Compile()
                     report.Show()
@@ -836,7 +836,7 @@ Partial Public Class RPPSForm
                         _PessoasRPPS.Telefone = item.Telefone
                         _PessoasRPPS.Celular = item.Celular
                         _PessoasRPPS.Email = item.Email
-                        _PessoasRPPS.Status = 0
+                        _PessoasRPPS.Status = EnumHelper.Status.Invalido
                         _PessoasRPPS.StatusDescricao = Status.Invalido.ToString
 
                         PessoasRPPSList.Add(_PessoasRPPS)
@@ -902,7 +902,7 @@ Partial Public Class RPPSForm
                         _PessoasRPPS.Telefone = item.Telefone
                         _PessoasRPPS.Celular = item.Celular
                         _PessoasRPPS.Email = item.Email
-                        _PessoasRPPS.Status = 2
+                        _PessoasRPPS.Status = EnumHelper.Status.Pendente
                         _PessoasRPPS.StatusDescricao = Status.Pendente.ToString
 
                         PessoasRPPSList.Add(_PessoasRPPS)
@@ -919,7 +919,7 @@ Partial Public Class RPPSForm
                 ' ended the click before dependants were read. The total is therefore the number
                 ' of invalid dependant rows.
                 For Each pessoaRPPS As PessoasRPPS In PessoasRPPSList
-                    If pessoaRPPS.Status = 0 Then
+                    If pessoaRPPS.Status = EnumHelper.Status.Invalido Then
                         dependentesInvalido = dependentesInvalido + 1
                     End If
                 Next
@@ -954,7 +954,7 @@ Partial Public Class RPPSForm
 
                     report.RegData("Firma", objFirma)
                     report.RegData("Servidores", (From x In PessoasRPPSList
-                                                  Where x.Status = 0).ToList)
+                                                  Where x.Status = EnumHelper.Status.Invalido).ToList)
 
                     report.Compile()
                     report.Show()
@@ -1068,10 +1068,10 @@ Partial Public Class RPPSForm
                     ' before the termination split below, so the two rows built from one
                     ' terminated record start with the same status.
                     If Not (Not temp Is Nothing AndAlso Not temp.CodigoNaEntidade Is Nothing AndAlso Not temp.CPFSegurado Is Nothing AndAlso Not temp.DataIngressoServicoPublico Is Nothing AndAlso Not temp.RegimePrevidenciario Is Nothing AndAlso Not temp.CNPJEntidade Is Nothing AndAlso Not temp.CodigoSecao Is Nothing AndAlso Not temp.CodigoCargo Is Nothing AndAlso temp.CodigoCargo <> 0 AndAlso Not temp.DataPosseCargo Is Nothing AndAlso Not temp.SituacaoFuncional Is Nothing AndAlso Not temp.DataMovimentacao Is Nothing AndAlso Not temp.CodigoNaEntidadeMovFun Is Nothing AndAlso Not temp.SituacaoFuncionalMovFun Is Nothing AndAlso Not temp.CodigoSecaoMovFun Is Nothing AndAlso Not temp.CodigoCargoMovFun Is Nothing AndAlso temp.CodigoCargoMovFun <> 0) OrElse temp.DataPosseCargoMovFun Is Nothing Then
-                        _HistoricoFuncionalRPPS.Status = 0
+                        _HistoricoFuncionalRPPS.Status = EnumHelper.Status.Invalido
                         _HistoricoFuncionalRPPS.StatusDescricao = Status.Invalido.ToString
                     Else
-                        _HistoricoFuncionalRPPS.Status = 2
+                        _HistoricoFuncionalRPPS.Status = EnumHelper.Status.Pendente
                         _HistoricoFuncionalRPPS.StatusDescricao = Status.Pendente.ToString
                     End If
 
@@ -1279,7 +1279,7 @@ Partial Public Class RPPSForm
                 ' of each terminated record.
                 historicofuncionalInvalido = 0
                 For Each historico In HistoricoFuncionaRPPSList
-                    If historico.Status = 0 Then
+                    If historico.Status = EnumHelper.Status.Invalido Then
                         historicofuncionalInvalido = historicofuncionalInvalido + 1
                     End If
                 Next
@@ -1311,7 +1311,7 @@ Partial Public Class RPPSForm
 
                     report.RegData("Firma", objFirma)
                     report.RegData("VinculoFuncional", (From x In HistoricoFuncionaRPPSList
-                                                        Where x.Status = 0).ToList)
+                                                        Where x.Status = EnumHelper.Status.Invalido).ToList)
 
                     report.Compile()
                     report.Show()
@@ -1378,7 +1378,7 @@ Partial Public Class RPPSForm
                         End If
                         _dependesRGPS.DataNascimento = item.DataNascimento
                         _dependesRGPS.TipoDependente = item.TipoDependente
-                        _dependesRGPS.Status = 0
+                        _dependesRGPS.Status = EnumHelper.Status.Invalido
                         _dependesRGPS.StatusDescricao = Status.Invalido.ToString()
 
                         DependentesRPPSList.Add(_dependesRGPS)
@@ -1404,7 +1404,7 @@ Partial Public Class RPPSForm
                         _dependesRGPS.SalarioFamilia = item.SalarioFamilia
                         _dependesRGPS.Previdenciario = item.Previdenciario
                         _dependesRGPS.Trabalha = item.Trabalha
-                        _dependesRGPS.Status = 2
+                        _dependesRGPS.Status = EnumHelper.Status.Pendente
                         _dependesRGPS.StatusDescricao = Status.Pendente.ToString()
 
                         DependentesRPPSList.Add(_dependesRGPS)
@@ -1414,7 +1414,7 @@ Partial Public Class RPPSForm
                 Next
 
                 For Each item As DependentesRPPS In DependentesRPPSList
-                    If item.Status = 0 Then
+                    If item.Status = EnumHelper.Status.Invalido Then
                         dependenteInvalido = dependenteInvalido + 1
                     End If
                 Next
@@ -1446,7 +1446,7 @@ Partial Public Class RPPSForm
 
                     report.RegData("Firma", objFirma)
                     report.RegData("Dependentes", (From x In DependentesRPPSList
-                                                   Where x.Status = 0).ToList)
+                                                   Where x.Status = EnumHelper.Status.Invalido).ToList)
 
                     report.Compile()
                     report.Show()
@@ -1530,7 +1530,7 @@ Partial Public Class RPPSForm
                         _BeneficioRPPS1.Prorrogacao = 0
                         _BeneficioRPPS1.ValorBeneficio = item.ValorBeneficio
                         _BeneficioRPPS1.IdPlanoBeneficio = item.IdPlanoBeneficio
-                        _BeneficioRPPS1.Status = 0
+                        _BeneficioRPPS1.Status = EnumHelper.Status.Invalido
                         _BeneficioRPPS1.StatusDescricao = Status.Invalido.ToString()
 
                         BeneficioRPPSList.Add(_BeneficioRPPS1)
@@ -1555,7 +1555,7 @@ Partial Public Class RPPSForm
                         _BeneficioRPPS1.Prorrogacao = 0
                         _BeneficioRPPS1.ValorBeneficio = item.ValorBeneficio
                         _BeneficioRPPS1.IdPlanoBeneficio = item.IdPlanoBeneficio
-                        _BeneficioRPPS1.Status = 2
+                        _BeneficioRPPS1.Status = EnumHelper.Status.Pendente
                         _BeneficioRPPS1.StatusDescricao = Status.Pendente.ToString()
 
                         BeneficioRPPSList.Add(_BeneficioRPPS1)
@@ -1608,7 +1608,7 @@ Partial Public Class RPPSForm
                         _BeneficioRPPS1.Prorrogacao = 0
                         _BeneficioRPPS1.ValorBeneficio = item.ValorBeneficio
                         _BeneficioRPPS1.IdPlanoBeneficio = item.IdPlanoBeneficio
-                        _BeneficioRPPS1.Status = 0
+                        _BeneficioRPPS1.Status = EnumHelper.Status.Invalido
                         _BeneficioRPPS1.StatusDescricao = Status.Invalido.ToString()
 
                         BeneficioRPPSList.Add(_BeneficioRPPS1)
@@ -1630,7 +1630,7 @@ Partial Public Class RPPSForm
                         _BeneficioRPPS1.Prorrogacao = 0
                         _BeneficioRPPS1.ValorBeneficio = item.ValorBeneficio
                         _BeneficioRPPS1.IdPlanoBeneficio = item.IdPlanoBeneficio
-                        _BeneficioRPPS1.Status = 2
+                        _BeneficioRPPS1.Status = EnumHelper.Status.Pendente
                         _BeneficioRPPS1.StatusDescricao = Status.Pendente.ToString()
 
                         BeneficioRPPSList.Add(_BeneficioRPPS1)
@@ -1680,7 +1680,7 @@ Partial Public Class RPPSForm
                         _BeneficioRPPS1.ValorBeneficio = item.ValorBeneficio
                         If item.DataNascimentoPencionista Is Nothing Then _BeneficioRPPS1.DataNascimentoPencionista = Nothing : Else: _BeneficioRPPS1.DataNascimentoPencionista = item.DataNascimentoPencionista
                         _BeneficioRPPS1.IdPlanoBeneficio = item.IdPlanoBeneficio
-                        _BeneficioRPPS1.Status = 0
+                        _BeneficioRPPS1.Status = EnumHelper.Status.Invalido
                         _BeneficioRPPS1.StatusDescricao = Status.Invalido.ToString()
 
                         BeneficioRPPSList.Add(_BeneficioRPPS1)
@@ -1703,7 +1703,7 @@ Partial Public Class RPPSForm
                         _BeneficioRPPS1.ValorBeneficio = item.ValorBeneficio
                         If item.DataNascimentoPencionista Is Nothing Then _BeneficioRPPS1.DataNascimentoPencionista = Nothing : Else: _BeneficioRPPS1.DataNascimentoPencionista = item.DataNascimentoPencionista
                         _BeneficioRPPS1.IdPlanoBeneficio = item.IdPlanoBeneficio
-                        _BeneficioRPPS1.Status = 2
+                        _BeneficioRPPS1.Status = EnumHelper.Status.Pendente
                         _BeneficioRPPS1.StatusDescricao = Status.Pendente.ToString()
 
                         BeneficioRPPSList.Add(_BeneficioRPPS1)
@@ -1718,7 +1718,7 @@ Partial Public Class RPPSForm
             ' One count covers all three benefit kinds, followed by a single report and a single
             ' abort.
             For Each item In BeneficioRPPSList
-                If item.Status = 0 Then
+                If item.Status = EnumHelper.Status.Invalido Then
                     beneficioInvalido = beneficioInvalido + 1
                 End If
             Next
@@ -1747,7 +1747,7 @@ Partial Public Class RPPSForm
 
                     report.RegData("Firma", objFirma)
                     report.RegData("Beneficio", (From x In BeneficioRPPSList
-                                                 Where x.Status = 0).ToList)
+                                                 Where x.Status = EnumHelper.Status.Invalido).ToList)
 
                     report.Compile()
                     report.Show()
@@ -1854,7 +1854,7 @@ Partial Public Class RPPSForm
                                 _ContribuicaoRPPS1.BaseFuncional = FormatDecimal(temp.BaseFuncional, 2)
                                 _ContribuicaoRPPS1.ValorFuncional = FormatDecimal(temp.ValorFuncional, 2)
 
-                                _ContribuicaoRPPS1.Status = 0
+                                _ContribuicaoRPPS1.Status = EnumHelper.Status.Invalido
                                 _ContribuicaoRPPS1.StatusDescricao = Status.Invalido.ToString
 
                                 ContribuicoesRPPSList.Add(_ContribuicaoRPPS1)
@@ -1885,7 +1885,7 @@ Partial Public Class RPPSForm
                                 _ContribuicaoRPPS1.ContribuicaoAdicional = FormatDecimal(temp.ContribuicaoAdicional, 2)
                                 _ContribuicaoRPPS1.BaseFuncional = FormatDecimal(temp.BaseFuncional, 2)
                                 _ContribuicaoRPPS1.ValorFuncional = FormatDecimal(temp.ValorFuncional, 2)
-                                _ContribuicaoRPPS1.Status = 2
+                                _ContribuicaoRPPS1.Status = EnumHelper.Status.Pendente
                                 _ContribuicaoRPPS1.StatusDescricao = Status.Pendente.ToString
 
                                 ContribuicoesRPPSList.Add(_ContribuicaoRPPS1)
@@ -1940,7 +1940,7 @@ Partial Public Class RPPSForm
                                 _ContribuicaoRPPS1.BaseFuncional = FormatDecimal(temp.BaseFuncional, 2)
                                 _ContribuicaoRPPS1.ValorFuncional = FormatDecimal(temp.ValorFuncional, 2)
 
-                                _ContribuicaoRPPS1.Status = 0
+                                _ContribuicaoRPPS1.Status = EnumHelper.Status.Invalido
                                 _ContribuicaoRPPS1.StatusDescricao = Status.Invalido.ToString
 
                                 ContribuicoesRPPSList.Add(_ContribuicaoRPPS1)
@@ -1970,7 +1970,7 @@ Partial Public Class RPPSForm
                                 _ContribuicaoRPPS1.ContribuicaoAdicional = FormatDecimal(temp.ContribuicaoAdicional, 2)
                                 _ContribuicaoRPPS1.BaseFuncional = FormatDecimal(temp.BaseFuncional, 2)
                                 _ContribuicaoRPPS1.ValorFuncional = FormatDecimal(temp.ValorFuncional, 2)
-                                _ContribuicaoRPPS1.Status = 2
+                                _ContribuicaoRPPS1.Status = EnumHelper.Status.Pendente
                                 _ContribuicaoRPPS1.StatusDescricao = Status.Pendente.ToString
 
                                 ContribuicoesRPPSList.Add(_ContribuicaoRPPS1)
@@ -2024,7 +2024,7 @@ Partial Public Class RPPSForm
                                 _ContribuicaoRPPS1.ContribuicaoAdicional = FormatDecimal(temp.ContribuicaoAdicional, 2)
                                 _ContribuicaoRPPS1.BaseFuncional = FormatDecimal(temp.BaseFuncional, 2)
                                 _ContribuicaoRPPS1.ValorFuncional = FormatDecimal(temp.ValorFuncional, 2)
-                                _ContribuicaoRPPS1.Status = 0
+                                _ContribuicaoRPPS1.Status = EnumHelper.Status.Invalido
                                 _ContribuicaoRPPS1.StatusDescricao = Status.Invalido.ToString
 
                                 ContribuicoesRPPSList.Add(_ContribuicaoRPPS1)
@@ -2057,7 +2057,7 @@ Partial Public Class RPPSForm
                                 _ContribuicaoRPPS1.ContribuicaoAdicional = FormatDecimal(temp.ContribuicaoAdicional, 2)
                                 _ContribuicaoRPPS1.BaseFuncional = FormatDecimal(temp.BaseFuncional, 2)
                                 _ContribuicaoRPPS1.ValorFuncional = FormatDecimal(temp.ValorFuncional, 2)
-                                _ContribuicaoRPPS1.Status = 2
+                                _ContribuicaoRPPS1.Status = EnumHelper.Status.Pendente
                                 _ContribuicaoRPPS1.StatusDescricao = Status.Pendente.ToString
 
                                 ContribuicoesRPPSList.Add(_ContribuicaoRPPS1)
@@ -2099,7 +2099,7 @@ Partial Public Class RPPSForm
                                 _ContribuicaoRPPS1.ContribuicaoAdicional = FormatDecimal(temp.ContribuicaoAdicional13, 2)
                                 _ContribuicaoRPPS1.BaseFuncional = FormatDecimal(temp.BaseFuncional13, 2)
                                 _ContribuicaoRPPS1.ValorFuncional = FormatDecimal(temp.ValorFuncional13, 2)
-                                _ContribuicaoRPPS1.Status = 2
+                                _ContribuicaoRPPS1.Status = EnumHelper.Status.Pendente
                                 _ContribuicaoRPPS1.StatusDescricao = Status.Pendente.ToString
 
                                 ContribuicoesRPPSList.Add(_ContribuicaoRPPS1)
@@ -2116,7 +2116,7 @@ Partial Public Class RPPSForm
                 ' Counting happens only when there were movements, so a period with none leaves
                 ' this stage silent.
                 For Each item In ContribuicoesRPPSList
-                    If item.Status = 0 Then
+                    If item.Status = EnumHelper.Status.Invalido Then
                         contribuicaoInvalido = contribuicaoInvalido + 1
                     End If
                 Next
@@ -2147,7 +2147,7 @@ Partial Public Class RPPSForm
 
                         report.RegData("Firma", objFirma)
                         report.RegData("Contribuicoes", (From x In ContribuicoesRPPSList
-                                                         Where x.Status = 0).ToList)
+                                                         Where x.Status = EnumHelper.Status.Invalido).ToList)
 
                         report.Compile()
                         report.Show()
@@ -2236,7 +2236,7 @@ Partial Public Class RPPSForm
                                 _ComposicaoContribuicaoRPPS1.Referencia = item2.Referencia
                                 _ComposicaoContribuicaoRPPS1.Valor = FormatDecimal(item2.Valor, 2)
 
-                                _ComposicaoContribuicaoRPPS1.Status = 0
+                                _ComposicaoContribuicaoRPPS1.Status = EnumHelper.Status.Invalido
                                 _ComposicaoContribuicaoRPPS1.StatusDescricao = Status.Invalido.ToString
 
                                 ComposicaoContribuicoesRPPSList.Add(_ComposicaoContribuicaoRPPS1)
@@ -2292,7 +2292,7 @@ Partial Public Class RPPSForm
                                     End If
                                 End If
                                 _ComposicaoContribuicaoRPPS1.Valor = FormatDecimal(item2.Valor, 2)
-                                _ComposicaoContribuicaoRPPS1.Status = 2
+                                _ComposicaoContribuicaoRPPS1.Status = EnumHelper.Status.Pendente
                                 _ComposicaoContribuicaoRPPS1.StatusDescricao = Status.Pendente.ToString
 
                                 ComposicaoContribuicoesRPPSList.Add(_ComposicaoContribuicaoRPPS1)
@@ -2344,7 +2344,7 @@ Partial Public Class RPPSForm
                                 _ComposicaoContribuicaoRPPS1.Referencia = item2.Referencia
                                 _ComposicaoContribuicaoRPPS1.Valor = FormatDecimal(item2.Valor, 2)
 
-                                _ComposicaoContribuicaoRPPS1.Status = 0
+                                _ComposicaoContribuicaoRPPS1.Status = EnumHelper.Status.Invalido
                                 _ComposicaoContribuicaoRPPS1.StatusDescricao = Status.Invalido.ToString
 
                                 ComposicaoContribuicoesRPPSList.Add(_ComposicaoContribuicaoRPPS1)
@@ -2392,7 +2392,7 @@ Partial Public Class RPPSForm
                                     End If
                                 End If
                                 _ComposicaoContribuicaoRPPS1.Valor = FormatDecimal(item2.Valor, 2)
-                                _ComposicaoContribuicaoRPPS1.Status = 2
+                                _ComposicaoContribuicaoRPPS1.Status = EnumHelper.Status.Pendente
                                 _ComposicaoContribuicaoRPPS1.StatusDescricao = Status.Pendente.ToString
 
                                 ComposicaoContribuicoesRPPSList.Add(_ComposicaoContribuicaoRPPS1)
@@ -2441,7 +2441,7 @@ Partial Public Class RPPSForm
                                 _ComposicaoContribuicaoRPPS1.Valor = FormatDecimal(item2.Valor, 2)
 
 
-                                _ComposicaoContribuicaoRPPS1.Status = 0
+                                _ComposicaoContribuicaoRPPS1.Status = EnumHelper.Status.Invalido
                                 _ComposicaoContribuicaoRPPS1.StatusDescricao = Status.Invalido.ToString
 
                                 ComposicaoContribuicoesRPPSList.Add(_ComposicaoContribuicaoRPPS1)
@@ -2491,7 +2491,7 @@ Partial Public Class RPPSForm
 
                                 End If
                                 _ComposicaoContribuicaoRPPS1.Valor = FormatDecimal(item2.Valor, 2)
-                                _ComposicaoContribuicaoRPPS1.Status = 2
+                                _ComposicaoContribuicaoRPPS1.Status = EnumHelper.Status.Pendente
                                 _ComposicaoContribuicaoRPPS1.StatusDescricao = Status.Pendente.ToString
 
                                 ComposicaoContribuicoesRPPSList.Add(_ComposicaoContribuicaoRPPS1)
@@ -2514,7 +2514,7 @@ Partial Public Class RPPSForm
             Else
 
                 For Each item As ComposicaoContribuicoesRPPS In ComposicaoContribuicoesRPPSList
-                    If item.Status = 0 Then
+                    If item.Status = EnumHelper.Status.Invalido Then
                         composicaocontribuicaoInvalido = composicaocontribuicaoInvalido + 1
                     End If
                 Next
@@ -2547,7 +2547,7 @@ Partial Public Class RPPSForm
 
                     report.RegData("Firma", objFirma)
                     report.RegData("Remuneracao", (From x In ComposicaoContribuicoesRPPSList
-                                                   Where x.Status = 0).ToList)
+                                                   Where x.Status = EnumHelper.Status.Invalido).ToList)
 
                     report.Compile()
                     report.Show()
@@ -2644,7 +2644,7 @@ Partial Public Class RPPSForm
                         _DeducaoTempoContribuicaoRPPS1.TempoServicoPublico = True
                         _DeducaoTempoContribuicaoRPPS1.TempoCarreira = True
 
-                        _DeducaoTempoContribuicaoRPPS1.Status = 0
+                        _DeducaoTempoContribuicaoRPPS1.Status = EnumHelper.Status.Invalido
                         _DeducaoTempoContribuicaoRPPS1.StatusDescricao = Status.Invalido.ToString
 
                         DeducaoTempoContribuicaoRPPSList.Add(_DeducaoTempoContribuicaoRPPS1)
@@ -2677,7 +2677,7 @@ Partial Public Class RPPSForm
                         _DeducaoTempoContribuicaoRPPS1.TempoCargo = True
                         _DeducaoTempoContribuicaoRPPS1.TempoServicoPublico = True
                         _DeducaoTempoContribuicaoRPPS1.TempoCarreira = True
-                        _DeducaoTempoContribuicaoRPPS1.Status = 2
+                        _DeducaoTempoContribuicaoRPPS1.Status = EnumHelper.Status.Pendente
                         _DeducaoTempoContribuicaoRPPS1.StatusDescricao = Status.Pendente.ToString
 
                         DeducaoTempoContribuicaoRPPSList.Add(_DeducaoTempoContribuicaoRPPS1)
@@ -2686,7 +2686,7 @@ Partial Public Class RPPSForm
                 Next
 
                 For Each item In DeducaoTempoContribuicaoRPPSList
-                    If item.Status = 0 Then
+                    If item.Status = EnumHelper.Status.Invalido Then
                         deducaotempoInvalido = deducaotempoInvalido + 1
                     End If
                 Next
@@ -2718,7 +2718,7 @@ Partial Public Class RPPSForm
 
                     report.RegData("Firma", objFirma)
                     report.RegData("DeducaoTempo", (From x In DeducaoTempoContribuicaoRPPSList
-                                                    Where x.Status = 0).ToList)
+                                                    Where x.Status = EnumHelper.Status.Invalido).ToList)
 
                     report.Compile()
                     report.Show()

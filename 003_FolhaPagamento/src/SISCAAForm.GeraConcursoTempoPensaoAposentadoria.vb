@@ -30,7 +30,7 @@ Partial Public Class SISCAAForm
                 Directory.CreateDirectory(destino)
             End If
 
-            Dim concurso As List(Of ConcursoPublicoSISCAA) = concursoPublicoSISCAAList.Where(Function(x) x.Status = 2).ToList()  'APENAS ATIVO
+            Dim concurso As List(Of ConcursoPublicoSISCAA) = concursoPublicoSISCAAList.Where(Function(x) x.Status = Valores.Pendente).ToList()  'APENAS ATIVO
 
             Dim Texto As String = ""
             ' When no record has Status 2, no file is written, and an earlier file of the same
@@ -173,7 +173,7 @@ Partial Public Class SISCAAForm
                 Directory.CreateDirectory(destino)
             End If
 
-            Dim Tempo As List(Of TempoDeterminadoSISCAA) = tempoDeterminadoSISCAAList.Where(Function(x) x.Status = 2).ToList() 'APENAS ATIVO
+            Dim Tempo As List(Of TempoDeterminadoSISCAA) = tempoDeterminadoSISCAAList.Where(Function(x) x.Status = Valores.Pendente).ToList() 'APENAS ATIVO
 
             Dim Texto As String = ""
             If Tempo.Count > 0 Then
@@ -292,7 +292,7 @@ Partial Public Class SISCAAForm
                 Directory.CreateDirectory(destino)
             End If
 
-            Dim Pensao As List(Of PensaoSISCAA) = pensaoSISCAAList.Where(Function(x) x.Status = 2).ToList() 'APENAS ATIVO
+            Dim Pensao As List(Of PensaoSISCAA) = pensaoSISCAAList.Where(Function(x) x.Status = Valores.Pendente).ToList() 'APENAS ATIVO
 
             Dim Texto As String = ""
             If Pensao.Count > 0 Then
@@ -404,7 +404,7 @@ Partial Public Class SISCAAForm
                 Directory.CreateDirectory(destino)
             End If
 
-            Dim aposentadoria As List(Of AposentadoriaSISCAA) = aposentadoriaSiSCAAList.Where(Function(x) x.Status = 2).ToList() 'APENAS ATIVO
+            Dim aposentadoria As List(Of AposentadoriaSISCAA) = aposentadoriaSiSCAAList.Where(Function(x) x.Status = Valores.Pendente).ToList() 'APENAS ATIVO
 
             Dim Texto As String = ""
             If aposentadoria.Count > 0 Then

@@ -17,7 +17,7 @@ Partial Public Class SISCAAForm
                 Directory.CreateDirectory(diretorio)
             End If
 
-            Dim dt As List(Of ReformaTransferanciaSISCAA) = reformaTransfrenciaSISCAAList.Where(Function(x) x.Status = 2).ToList
+            Dim dt As List(Of ReformaTransferanciaSISCAA) = reformaTransfrenciaSISCAAList.Where(Function(x) x.Status = Valores.Pendente).ToList
 
             Dim texto As String = ""
 
@@ -174,7 +174,7 @@ Partial Public Class SISCAAForm
                 Directory.CreateDirectory(diretorio)
             End If
 
-            Dim dt As List(Of BaixaTempoDeterminadoSISCAA) = baixaTempoDeterminadoSISCAAList.Where(Function(x) x.Status = 2).ToList
+            Dim dt As List(Of BaixaTempoDeterminadoSISCAA) = baixaTempoDeterminadoSISCAAList.Where(Function(x) x.Status = Valores.Pendente).ToList
 
             Dim texto As String = ""
 
@@ -324,7 +324,7 @@ Partial Public Class SISCAAForm
                 Directory.CreateDirectory(diretorio)
             End If
 
-            Dim dt As List(Of BaixaConcursoPublicoSISCAA) = baixaConcursoPublicoSISCAAList.Where(Function(x) x.Status = 2).ToList
+            Dim dt As List(Of BaixaConcursoPublicoSISCAA) = baixaConcursoPublicoSISCAAList.Where(Function(x) x.Status = Valores.Pendente).ToList
 
             Dim texto As String = ""
 
