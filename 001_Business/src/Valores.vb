@@ -3,9 +3,6 @@
 ''' totals such as TotalArrecadacao are never computed here and must be set by the caller.
 ''' </summary>
 Public Class Valores
-    ' Line status values the SISCAA screen reads as Valores.X (same as EnumHelper.Status).
-    Public Const Invalido As Integer = EnumHelper.Status.Invalido
-    Public Const Pendente As Integer = EnumHelper.Status.Pendente
     Public Property Funcionario As Int32?
     Public Property Codigo As Integer
     Public Property Nome As String
