@@ -48,7 +48,7 @@ Partial Public Class Utils
     ''' (case-sensitive) selects the narrower set without space, º, ª, / or |; any other flag uses
     ''' the wider one.
     ''' </summary>
-    Public Shared Function ThugLife(text As String, flag As String) As String
+    Public Shared Function FiltraCaracteres(text As String, flag As String) As String
         Dim mascaraNome As String = ""
         If flag = "file" Then
             mascaraNome = "0123456789ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz-_ÄÅÁÂÀÃäáâàãÉÊËÈéêëèÍÎÏÌíîïìÖÓÔÒÕöóôòõÜÚÛüúûùÇç."
@@ -58,8 +58,8 @@ Partial Public Class Utils
 
         Dim insertCaracteres As String = ""
         For index = 0 To text.Length - 1
-            For Focus = 0 To mascaraNome.Length - 1
-                If text(index) = mascaraNome(Focus) Then
+            For posicao = 0 To mascaraNome.Length - 1
+                If text(index) = mascaraNome(posicao) Then
                     insertCaracteres += text(index).ToString()
                     GoTo Proximo
                 End If
