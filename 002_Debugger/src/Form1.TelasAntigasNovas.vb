@@ -211,7 +211,7 @@ Partial Public Class Form1
     ''' is bound to TrabalhadorReintegracaoButton and opens TrabalhadorReintegracaoForm, so search
     ''' by the Handles clause when tracing a button.
     ''' </summary>
-    Private Sub PCMSOExamesComplementaresButton_Click(sender As Object, e As EventArgs) Handles TrabalhadorReintegracaoButton.Click
+    Private Sub TrabalhadorReintegracaoButton_Click(sender As Object, e As EventArgs) Handles TrabalhadorReintegracaoButton.Click
         Dim u As New Utils()
         u.AlimentaShared(20, 1, 2020, 9, "BW", False, 99)
         Dim trabalhadorReintegracaoForm As New TrabalhadorReintegracaoForm
@@ -354,7 +354,7 @@ Partial Public Class Form1
     ''' The Handles clause binds this handler to RelatorioFolhaPagamentoFormButton; renaming the
     ''' method does not change the wiring.
     ''' </summary>
-    Private Sub relarotioFolhaPagamentoFormButton_Click(sender As Object, e As EventArgs) Handles RelatorioFolhaPagamentoFormButton.Click
+    Private Sub relatorioFolhaPagamentoFormButton_Click(sender As Object, e As EventArgs) Handles RelatorioFolhaPagamentoFormButton.Click
         Dim u As New Utils()
         u.AlimentaShared(17, 1, 2024, 10, "BW", False, 99)
         Dim relatoriofolhapagamentoForm As New RelatorioFolhaPagamentoForm
@@ -376,7 +376,7 @@ Partial Public Class Form1
     ''' This handler is bound to atuarial2021Button through its Handles clause and opens
     ''' Atuarial2021Form, whatever the method name says.
     ''' </summary>
-    Private Sub atuarial2020Button_Click(sender As Object, e As EventArgs) Handles atuarial2021Button.Click
+    Private Sub atuarial2021Button_Click(sender As Object, e As EventArgs) Handles atuarial2021Button.Click
         Dim u As New Utils()
         u.AlimentaShared(38, 1, 2025, 11, "BW", False, 99)
         Dim atuarial2021Form As New Atuarial2021Form
@@ -594,8 +594,8 @@ Partial Public Class Form1
     Private Sub SituacaoFeriasFormButton_Click(sender As Object, e As EventArgs) Handles SituacaoFeriasFormButton.Click
         Dim u As New Utils()
         u.AlimentaShared(43, 1, 2023, 6, "BW", False, 99)
-        Dim situacaoFeriasFomr As New SituacaoFeriasForm
-        situacaoFeriasFomr.Show()
+        Dim situacaoFeriasForm As New SituacaoFeriasForm
+        situacaoFeriasForm.Show()
     End Sub
 
     Private Sub ManutencaoGeralFormButton_Click(sender As Object, e As EventArgs) Handles ManutencaoGeralFormButton.Click
