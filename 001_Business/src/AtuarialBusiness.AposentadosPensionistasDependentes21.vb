@@ -490,9 +490,9 @@ Partial Public Class AtuarialBusiness
 
                     ' TipoMovimento 1 or 2 gives identification "1". Every other value gives "2".
                     If f.TipoMovimento = 1 Or f.TipoMovimento = 2 Then
-                        i.IndentificacaoInstituidorA1 = CStr(1)
+                        i.IndentificacaoInstituidorA1 = "1"
                     Else
-                        i.IndentificacaoInstituidorA1 = CStr(2)
+                        i.IndentificacaoInstituidorA1 = "2"
                     End If
 
                     i.InstituidorMatricula = i.InstituidorMatricula
@@ -509,13 +509,13 @@ Partial Public Class AtuarialBusiness
 
                 ' A Qualificacao outside 1 to 6 leaves TipoRelacaoPenSeg unchanged.
                 If i.Qualificacao = 1 Or i.Qualificacao = 2 Then
-                    i.TipoRelacaoPenSeg = CStr(1)
+                    i.TipoRelacaoPenSeg = "1"
                 ElseIf i.Qualificacao = 3 Then
-                    i.TipoRelacaoPenSeg = CStr(2)
+                    i.TipoRelacaoPenSeg = "2"
                 ElseIf i.Qualificacao = 4 Or i.Qualificacao = 5 Then
-                    i.TipoRelacaoPenSeg = CStr(4)
+                    i.TipoRelacaoPenSeg = "4"
                 ElseIf i.Qualificacao = 6 Then
-                    i.TipoRelacaoPenSeg = CStr(6)
+                    i.TipoRelacaoPenSeg = "6"
                 End If
 
                 ' DateDiff "yyyy" counts calendar-year boundaries crossed, not full years. From

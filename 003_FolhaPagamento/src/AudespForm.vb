@@ -96,15 +96,15 @@ Public Class AudespForm
         novoAudesp.NomeEntidade = Me.nomeEntidadeTextBox.Text
 
         If geraCargoFirmaCheckBox.CheckState = CheckState.Checked Then
-            novoAudesp.GeraFirma = CStr(1)
+            novoAudesp.GeraFirma = "1"
         Else
-            novoAudesp.GeraFirma = CStr(0)
+            novoAudesp.GeraFirma = "0"
         End If
 
         If geraVerbaFirmaCheckBox.CheckState = CheckState.Checked Then
-            novoAudesp.GeraFirmaVerba = CStr(1)
+            novoAudesp.GeraFirmaVerba = "1"
         Else
-            novoAudesp.GeraFirmaVerba = CStr(0)
+            novoAudesp.GeraFirmaVerba = "0"
         End If
 
         If historicoLotacaoAtivoCheckBox.CheckState = CheckState.Checked Then

@@ -5,7 +5,7 @@ Partial Public Class CalculoForm
 
     Private Sub itemAdiantamentoTextBox_LostFocus(sender As Object, e As System.EventArgs) Handles itemAdiantamentoTextBox.LostFocus
         If Me.itemAdiantamentoTextBox.Text <> "" And Me.itemAdiantamentoDescricaoTextBox.Text <> "" Then
-            Dim itemEncontrado As Object = CObj(New ItemBusiness().verificaIncidencias(itemAdiantamentoTextBox.Text))
+            Dim itemEncontrado As Object = New ItemBusiness().verificaIncidencias(itemAdiantamentoTextBox.Text)
             If Not itemEncontrado Is Nothing Then
                 Dim incidencia As String = ""
 

@@ -214,9 +214,9 @@ Public Class ConvenioForm
 
         ' Stored as the text "1" or "0", which Carregar reads back through CBool.
         If geraCreditoCheckBox.CheckState = CheckState.Checked Then
-            registro.GeraCreditosBancarios = CStr(1)
+            registro.GeraCreditosBancarios = "1"
         Else
-            registro.GeraCreditosBancarios = CStr(0)
+            registro.GeraCreditosBancarios = "0"
         End If
 
         Return registro

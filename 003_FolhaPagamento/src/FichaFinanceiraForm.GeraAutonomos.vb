@@ -108,7 +108,7 @@ Partial Public Class FichaFinanceiraForm
                         ' which is 1. The INSS and IRRF lines build their text from Item instead.
                         ' The "" fallback of If never applies, because the concatenation is never
                         ' Nothing.
-                        fichaFinanceira.DescricaoItem = If(CStr(1000) & " - " & "REMUNERAÇÃO", "")
+                        fichaFinanceira.DescricaoItem = If("1000" & " - " & "REMUNERAÇÃO", "")
 
                         ' "RENDIMENTO" is passed as the item key exactly as written. A Nothing
                         ' result throws on the next line and ends the run through the Catch.

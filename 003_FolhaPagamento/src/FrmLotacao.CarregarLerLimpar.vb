@@ -368,7 +368,7 @@ Partial Public Class FrmLotacao
         ' override the "0" assigned next.
         faixaSalarialTextBox.Text = ""
 
-        valorTextBox.Text = CStr(0)
+        valorTextBox.Text = "0"
 
         FuncaoConfiancaAtualCheckBox.CheckState = System.Windows.Forms.CheckState.Unchecked
 

@@ -55,7 +55,7 @@ Partial Public Class RPPSForm
                     str += row.Deficiente.ToString
                     str += "|"
                     ' Constant column; it keeps the later fields in their positions.
-                    str += CStr(1)
+                    str += "1"
                     str += "|"
                     str += row.CPF.ToString
                     str += "|"
