@@ -122,9 +122,9 @@ Public Class ControleFeriasBusiness
             Return 0
         End Try
     End Function
-    Public Function Delete(sql As String) As Boolean
+    Public Function Delete(sql As String, Optional parametros As Object = Nothing) As Boolean
         Try
-            Banco.Execute(sql)
+            Banco.Execute(sql, parametros)
             Return True
         Catch ex As Exception
             Return False

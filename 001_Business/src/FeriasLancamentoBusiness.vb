@@ -49,9 +49,9 @@ Public Class FeriasLancamentoBusiness
     ''' <summary>
     ''' This runs caller-built SQL. Columns fill FeriasLancamento properties by name.
     ''' </summary>
-    Public Function FeriasLancamentoList(ByVal quer As String) As List(Of FeriasLancamento)
+    Public Function FeriasLancamentoList(ByVal quer As String, Optional parametros As Object = Nothing) As List(Of FeriasLancamento)
         Try
-            Dim obj = banco.Query(Of FeriasLancamento)(quer).ToList()
+            Dim obj = banco.Query(Of FeriasLancamento)(quer, parametros).ToList()
             Return obj
         Catch ex As Exception
             MsgBox("Erro ao listar lançamentos de Férias!", MsgBoxStyle.Critical, "FeriasLancamentoList")
@@ -203,9 +203,9 @@ Public Class FeriasLancamentoBusiness
         End Try
     End Function
 
-    Public Function Delete(ByVal sql As String) As Boolean
+    Public Function Delete(ByVal sql As String, Optional parametros As Object = Nothing) As Boolean
         Try
-            banco.Execute(sql)
+            banco.Execute(sql, parametros)
             Return True
         Catch ex As Exception
             Return False

@@ -83,9 +83,9 @@ Public Class LancamentoMensalBusiness
         End Try
     End Function
 
-    Public Function DeleteCF(sql As String) As Boolean
+    Public Function DeleteCF(sql As String, Optional parametros As Object = Nothing) As Boolean
         Try
-            banco.Execute(sql, Nothing, Nothing, Nothing, Nothing)
+            banco.Execute(sql, parametros, Nothing, Nothing, Nothing)
             Return True
         Catch ex As Exception
             Return False

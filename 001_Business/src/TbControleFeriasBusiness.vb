@@ -45,9 +45,9 @@ Public Class TbControleFeriasBusiness
             Return False
         End Try
     End Function
-    Public Function Delete(ByVal sql As String) As Boolean
+    Public Function Delete(ByVal sql As String, Optional parametros As Object = Nothing) As Boolean
         Try
-            banco.Execute(sql)
+            banco.Execute(sql, parametros)
             Return True
         Catch x As Exception
             Return False

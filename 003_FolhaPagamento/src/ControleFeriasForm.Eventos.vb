@@ -10,7 +10,7 @@ Partial Public Class ControleFeriasForm
 
         If MsgBox("Tem certeza que deseja excluir o lançamento selecionado?", vbQuestion + vbYesNo, "Exclusão de Lançamento") = vbYes Then
             DataIni = CDate(inicialAquisitivoTextBox.Text)
-            feriasLancamentoList = New FeriasLancamentoBusiness().FeriasLancamentoList("Select * from TbcontroleFeriasLancamento where  codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = " & codigoTextBox.Text & " and aquisitivoinicial = '" & Format(DataIni, "MM/dd/yyyy") & "' and Item = " & Item)
+            feriasLancamentoList = New FeriasLancamentoBusiness().FeriasLancamentoList("Select * from TbcontroleFeriasLancamento where  codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = @Chapa and aquisitivoinicial = '" & Format(DataIni, "MM/dd/yyyy") & "' and Item = " & Item, New With {.Chapa = CInt(codigoTextBox.Text)})
             If feriasLancamentoList.Count = 0 Then
                 MsgBox("Selecione um registro para excluir.", vbInformation)
                 Exit Sub
@@ -27,9 +27,9 @@ Partial Public Class ControleFeriasForm
             End If
 
             inicioGozoDate = CDate(inicioGozoTextBox.Text)
-            blnExcluiu = New FeriasLancamentoBusiness().Delete("DELETE FROM TbControleFeriasLancamento where codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = " & codigoTextBox.Text & " and aquisitivoinicial = '" & Format(DataIni, "MM/dd/yyyy") & "' and Item = " & Item & " and gozoinicial = '" & Format(inicioGozoDate, "MM/dd/yyyy") & "'")
-            blnExcluiu = New TbControleFeriasBusiness().Delete("DELETE FROM Tb_ControleFerias_cc where codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = " & codigoTextBox.Text & " and aquisitivoinicial = '" & Format(DataIni, "MM/dd/yyyy") & "'")
-            blnExcluiu = New LancamentoMensalBusiness().DeleteCF("DELETE FROM AFTAI10 WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND ANO = " & ano & " AND MES = " & mes & " AND CHAPA = " & codigoTextBox.Text & " AND MOVTO = " & Movimento & " AND (CODTAB = 29 OR CODTAB = 30 OR CODTAB = 31)")
+            blnExcluiu = New FeriasLancamentoBusiness().Delete("DELETE FROM TbControleFeriasLancamento where codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = @Chapa and aquisitivoinicial = '" & Format(DataIni, "MM/dd/yyyy") & "' and Item = " & Item & " and gozoinicial = '" & Format(inicioGozoDate, "MM/dd/yyyy") & "'", New With {.Chapa = CInt(codigoTextBox.Text)})
+            blnExcluiu = New TbControleFeriasBusiness().Delete("DELETE FROM Tb_ControleFerias_cc where codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = @Chapa and aquisitivoinicial = '" & Format(DataIni, "MM/dd/yyyy") & "'", New With {.Chapa = CInt(codigoTextBox.Text)})
+            blnExcluiu = New LancamentoMensalBusiness().DeleteCF("DELETE FROM AFTAI10 WHERE CODEMP = " & Empresa & " AND CODFIRMA = " & Firma & " AND ANO = " & ano & " AND MES = " & mes & " AND CHAPA = @Chapa AND MOVTO = " & Movimento & " AND (CODTAB = 29 OR CODTAB = 30 OR CODTAB = 31)", New With {.Chapa = CInt(codigoTextBox.Text)})
 
             If Not blnExcluiu Then
                 MsgBox("Erro ao Deletar!", vbCritical)
@@ -117,14 +117,14 @@ Partial Public Class ControleFeriasForm
 
         If Me.codigoTextBox.Text <> "" Then
             If MsgBox("Tem certeza que deseja excluir esse período aquisitivo do funcionário?", vbQuestion + vbYesNo + vbDefaultButton2, "Exclusão do Período Aquisitivo") = vbYes Then
-                lista = New FeriasLancamentoBusiness().FeriasLancamentoList("Select * from TbcontroleFeriasLancamento where  codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = " & Me.codigoTextBox.Text)
+                lista = New FeriasLancamentoBusiness().FeriasLancamentoList("Select * from TbcontroleFeriasLancamento where  codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = @Chapa", New With {.Chapa = CInt(Me.codigoTextBox.Text)})
                 If lista.Count > 0 Then
                     If MsgBox("Os lançamentos feitos para o período aquisitivo serão perdidos. " & vbCrLf & "Deseja excluir o período aquisitivo?", vbQuestion + vbYesNo + vbDefaultButton2, "Exclusão do Período Aquisitivo") = vbNo Then
                         Exit Sub
                     End If
                 End If
-                Deletou = New ControleFeriasBusiness().Delete("delete from ControleFerias where chapa = " & Me.codigoTextBox.Text & " and day(aquisitivoinicial) = " & Convert.ToDateTime(Me.inicialAquisitivoTextBox.Text).Day & " and month(aquisitivoinicial) = " & Month(CDate(Me.inicialAquisitivoTextBox.Text)) & " and year(aquisitivoinicial) = " & Year(CDate(Me.inicialAquisitivoTextBox.Text)) & " and day(aquisitivofinal) = " & Convert.ToDateTime(Me.finalAquisitivoTextBox.Text).Day & " and month(aquisitivofinal) = " & Month(CDate(Me.finalAquisitivoTextBox.Text)) & " and year(aquisitivofinal) = " & Year(CDate(Me.finalAquisitivoTextBox.Text)))
-                Deletou = New FeriasLancamentoBusiness().Delete("Delete from TbControleFeriasLancamento where codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = " & Me.codigoTextBox.Text & " and aquisitivoinicial = '" & Format(CDate(Me.inicialAquisitivoTextBox.Text), "MM/dd/yyyy") & "' and day(aquisitivofinal) = " & Convert.ToDateTime(Me.finalAquisitivoTextBox.Text).Day & " and month(aquisitivofinal) = " & Month(CDate(Me.finalAquisitivoTextBox.Text)) & " and year(aquisitivofinal) = " & Year(CDate(Me.finalAquisitivoTextBox.Text)))
+                Deletou = New ControleFeriasBusiness().Delete("delete from ControleFerias where chapa = @Chapa and day(aquisitivoinicial) = " & Convert.ToDateTime(Me.inicialAquisitivoTextBox.Text).Day & " and month(aquisitivoinicial) = " & Month(CDate(Me.inicialAquisitivoTextBox.Text)) & " and year(aquisitivoinicial) = " & Year(CDate(Me.inicialAquisitivoTextBox.Text)) & " and day(aquisitivofinal) = " & Convert.ToDateTime(Me.finalAquisitivoTextBox.Text).Day & " and month(aquisitivofinal) = " & Month(CDate(Me.finalAquisitivoTextBox.Text)) & " and year(aquisitivofinal) = " & Year(CDate(Me.finalAquisitivoTextBox.Text)), New With {.Chapa = CInt(Me.codigoTextBox.Text)})
+                Deletou = New FeriasLancamentoBusiness().Delete("Delete from TbControleFeriasLancamento where codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = @Chapa and aquisitivoinicial = '" & Format(CDate(Me.inicialAquisitivoTextBox.Text), "MM/dd/yyyy") & "' and day(aquisitivofinal) = " & Convert.ToDateTime(Me.finalAquisitivoTextBox.Text).Day & " and month(aquisitivofinal) = " & Month(CDate(Me.finalAquisitivoTextBox.Text)) & " and year(aquisitivofinal) = " & Year(CDate(Me.finalAquisitivoTextBox.Text)), New With {.Chapa = CInt(Me.codigoTextBox.Text)})
                 If Not Deletou Then
                     MsgBox("Erro ao Deletar!", vbCritical)
                     Exit Sub
@@ -158,14 +158,14 @@ Partial Public Class ControleFeriasForm
 
         If Me.codigoTextBox.Text <> "" Then
             If MsgBox("Tem certeza que deseja excluir todos os períodos aquisitivos do funcionário?", vbQuestion + vbYesNo + vbDefaultButton2, "Exclusão do Período Aquisitivo") = vbYes Then
-                lista = New FeriasLancamentoBusiness().FeriasLancamentoList("Select * from TbcontroleFeriasLancamento where  codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = " & Me.codigoTextBox.Text)
+                lista = New FeriasLancamentoBusiness().FeriasLancamentoList("Select * from TbcontroleFeriasLancamento where  codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = @Chapa", New With {.Chapa = CInt(Me.codigoTextBox.Text)})
                 If lista.Count > 0 Then
                     If MsgBox("Todos os períodos e todos os lançamentos feitos para o funcionário serão perdidos. " & vbCrLf & "Deseja excluir os períodos aquisitivos?", vbQuestion + vbYesNo + vbDefaultButton2, "Exclusão do Período Aquisitivo") = vbNo Then
                         Exit Sub
                     End If
                 End If
-                Deletou = New ControleFeriasBusiness().Delete("delete from controleferias where codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = " & Me.codigoTextBox.Text)
-                Deletou = New FeriasLancamentoBusiness().Delete("Delete from TbControleFeriasLancamento where codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = " & Me.codigoTextBox.Text)
+                Deletou = New ControleFeriasBusiness().Delete("delete from controleferias where codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = @Chapa", New With {.Chapa = CInt(Me.codigoTextBox.Text)})
+                Deletou = New FeriasLancamentoBusiness().Delete("Delete from TbControleFeriasLancamento where codemp = " & Empresa & " and codfirma = " & Firma & " and chapa = @Chapa", New With {.Chapa = CInt(Me.codigoTextBox.Text)})
                 If Not Deletou Then
                     MsgBox("Erro ao Deletar!", vbCritical)
                     Exit Sub
