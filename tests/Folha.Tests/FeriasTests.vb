@@ -124,6 +124,10 @@ Public Class FeriasTests
         Dim p = Periodos().Single()
         Assert.Equal(New Date(2023, 2, 1), p.AquisitivoInicial.Value)
         Assert.Equal(30, p.Saldo)
+        ' Excluding it leaves firm 2's employee 1, whose period has the same dates.
+        Executar("INSERT INTO ControleFerias (CODEMP, CODFIRMA, CHAPA, DIGITO, AquisitivoInicial, Aquisitivofinal, LimitePagamento, Saldo) VALUES (45, 2, 1, 1, '2023-02-01', '2024-01-31', '2024-12-31', 30)")
+        Abre(Sub(f) Clicar(X(f, "ExcluirAquisitivoButton")))
+        Assert.Equal({2}, Dapper.SqlMapper.Query(Of Integer)((New Connection).banco, "SELECT CODFIRMA FROM ControleFerias WHERE CODEMP = 45 AND CHAPA = 1"))
     End Sub
 
     ''' <summary>
