@@ -18,9 +18,9 @@ Public Class ControleFeriasVerificacaoBusiness
 
     Public Function VerificaControleFeriasVerificacao(codigo As Integer) As Integer
         Try
-            ' Counts by chapa alone, across all companies; a query error also returns 0, the same
-            ' as no record.
-            Return banco.Query(Of Integer)("SELECT COUNT(*) FROM ControleFeriasVerificacao WHERE CHAPA = " & codigo & "").SingleOrDefault
+            ' Counts the employee's record in the current company and firm; a query error also
+            ' returns 0, the same as no record.
+            Return banco.Query(Of Integer)("SELECT COUNT(*) FROM ControleFeriasVerificacao WHERE CodEmp = @Empresa AND CodFirma = @Firma AND CHAPA = @Codigo", New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Codigo = codigo}).SingleOrDefault
         Catch ex As Exception
             MsgBox("Erro ao verificar registro!", MsgBoxStyle.Critical)
             Return 0
