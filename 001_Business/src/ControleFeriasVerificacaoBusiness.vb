@@ -30,18 +30,18 @@ Public Class ControleFeriasVerificacaoBusiness
     ''' <summary>
     ''' Runs the given SQL unchanged; any exception becomes False with no message.
     ''' </summary>
-    Public Function UpdateCF(sql As String) As Boolean
+    Public Function UpdateCF(sql As String, Optional parametros As Object = Nothing) As Boolean
         Try
-            banco.Execute(sql)
+            banco.Execute(sql, parametros)
             Return True
         Catch ex As Exception
             Return False
         End Try
     End Function
 
-    Public Function InsertCF(sql As String) As Boolean
+    Public Function InsertCF(sql As String, Optional parametros As Object = Nothing) As Boolean
         Try
-            banco.Execute(sql)
+            banco.Execute(sql, parametros)
             Return True
         Catch ex As Exception
             Return False

@@ -59,7 +59,15 @@ Public Class FaltasFeriasVerificadosTests
             ' The list's options stand in the flyout's own window.
             X(f, "naoVerificadosCheckBox").Checked = False
             Assert.Empty(Clicar(X(f, "imprimirVerificadoButton")))
+            ' Bruno is verified on 05/03/2023; firm 2's own employee 2 was verified before.
+            Executar("UPDATE AFPAI07 SET TipMovto = 1 WHERE CODEMP = 241",
+                     "INSERT INTO ControleFeriasVerificacao (CODEMP, CODFIRMA, CHAPA, DIGITO, Verificado, DataVerificacao) VALUES (241, 2, 2, 1, 1, '2023-03-09')")
+            Clicar(X(f, "primeiroButton")) : Clicar(X(f, "proximoButton"))
+            f.verificadoCheckBox.Checked = True
+            f.dataVerificadoTextBox.Text = "05/03/2023"
+            Assert.Equal({"Data gravada com sucesso."}, Clicar(X(f, "GravarDataVerificacaoButton")))
         End Using
+        Assert.Equal(#3/5/2023#, Valor(Of Date)("SELECT DataVerificacao FROM ControleFeriasVerificacao WHERE CODEMP = 241 AND CODFIRMA = 1 AND CHAPA = 2"))
         Dim texto = File.ReadAllText(arquivo)
         Assert.Contains("Dados FolPagResumida (2 linhas)", texto)
         Assert.Contains("ANA VERIFICADA", texto)
