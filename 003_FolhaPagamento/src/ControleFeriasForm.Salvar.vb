@@ -29,6 +29,7 @@ Partial Public Class ControleFeriasForm
         Dim itemTerco As Object
         Dim char_der As String
         Dim vintegral As Object
+        Dim vincrais As Integer
 
         Dim cpgto As String = "01" & "/" & competenciaCalculoTextBox.Text
         Dim aquisitivoInicial As String = Format(CDate(inicialAquisitivoTextBox.Text), "MM/dd/yyyy")
@@ -55,7 +56,7 @@ Partial Public Class ControleFeriasForm
 
             If Not gozoTextBox.Text = 0 Then
                 If Empresa = 43 Then
-                    Dim vincrais = New ValoresBusiness().VerificaVinculoRais(codigo)
+                    vincrais = New ValoresBusiness().VerificaVinculoRais(codigo)
 
                     If Empresa = 43 And vincrais = 30 Then
                         itemTercoSecundario = New ItemBusiness().VerificaCODTAB(34)
@@ -124,7 +125,7 @@ Partial Public Class ControleFeriasForm
                             Dim dataHora As String = Now.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)
 
                             Dim inseriu As Boolean = New LancamentoMensalBusiness().InsertCF("INSERT INTO AFTAI10(CODEMP, CODFIRMA, ANO, MES, CODVENDES, CHAPA, DIGITO, HVENDES, MOVTO, CODTAB, Usuario, Maquina, Datahora)" &
-                                                                                           "VALUES(" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & Item & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(dias, ",", ".") & ", " & Movimento & ", " & 34 & "," & "'" & Usuario & "', " & "'" & Environment.MachineName & "', " & "'" & dataHora & "')")
+                                                                                           "VALUES(" & Empresa & ", " & Firma & ", " & varanop & ", " & varmesp & ", " & itemTercoSecundario & ", " & codigo & ", '" & Replace(digitoTextBox.Text, "'", "''") & "', " & Replace(dias, ",", ".") & ", " & Movimento & ", " & 34 & "," & "'" & Usuario & "', " & "'" & Environment.MachineName & "', " & "'" & dataHora & "')")
                             If inseriu = False Then
                                 MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
                                 Exit Sub
@@ -138,7 +139,7 @@ Partial Public Class ControleFeriasForm
             End If
 
             If Empresa = 43 Then
-                If Empresa = 43 And itemTercoSecundario = 30 Then GoTo PECUNIA
+                If Empresa = 43 And vincrais = 30 Then GoTo PECUNIA
             End If
 
             itemTerco = New ItemBusiness().VerificaCODTAB(29)

@@ -74,6 +74,19 @@ Public Class FeriasTests
         ' The 30 days go to the month's entries under the 1/3 item (table code 29).
         Dim horas = Dapper.SqlMapper.Query(Of Double)((New Connection).banco, "SELECT HVENDES FROM AFTAI10 WHERE CODEMP = 45 AND CHAPA = 1 AND CODVENDES = 7 AND CODTAB = 29 AND ANO = 2023 AND MES = 3").Single()
         Assert.Equal(30.0, horas)
+        ' Company 43 pays an employee with employment link 30 the secondary 1/3 (table code 34, item 9)
+        ' in place of the ordinary one.
+        Call New Utils().AlimentaShared(43, 1, 2023, 3, "BW", False, 99)
+        Executar({"AFPAI02", "AFPAI03", "AFPAI07", "VALORES", "AFTAI10"}.Select(Function(t) "DELETE FROM " & t & " WHERE CODEMP = 43 AND ANO = 2023").Concat({"AFPAI09", "ControleFerias", "TbControleFeriasLancamento"}.Select(Function(t) "DELETE FROM " & t & " WHERE CODEMP = 43 AND CHAPA = 1")).ToArray())
+        Executar("INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA, feriasaut) VALUES (43, 1, 2023, 3, 'PREFEITURA', 1)",
+                 "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, DESDET, CodTab, LANC, Geral, Ativo) VALUES (43, 1, 2023, 3, 7, '1/3 FERIAS', '1/3 FERIAS', '29', 'H', 'V', 1), (43, 1, 2023, 3, 9, '1/3 SECUNDARIO', '1/3 SECUNDARIO', '34', 'H', 'V', 1)",
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, DTAADMISSAO, ATIVID, TipMovto) VALUES (43, 1, 2023, 3, 1, 1, '2022-02-01', 0, 1)",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (43, 1, 1, 1, 'ANA FERIAS')",
+                 "INSERT INTO ControleFerias (CODEMP, CODFIRMA, CHAPA, DIGITO, AquisitivoInicial, Aquisitivofinal, LimitePagamento, FaltasInjustificadas, Afastado, Gozo, Pecunia, Saldo) VALUES (43, 1, 1, 1, '2022-02-01', '2023-01-31', '2023-12-31', 0, 0, 0, 0, 30)",
+                 "INSERT INTO VALORES (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, VINCRAIS, MOVTO) VALUES (43, 1, 2023, 3, 1, 1, 30, 99)")
+        Abre(Sub(f) Assert.Empty(Salva(f)))
+        Assert.Equal({34}, Dapper.SqlMapper.Query(Of Integer)((New Connection).banco, "SELECT CODTAB FROM AFTAI10 WHERE CODEMP = 43 AND ANO = 2023"))
+        Assert.Equal(9, Valor(Of Integer)("SELECT CODVENDES FROM AFTAI10 WHERE CODEMP = 43 AND ANO = 2023"))
     End Sub
 
     <Fact>
