@@ -51,9 +51,9 @@ Partial Public Class ControleFeriasForm
                     ' The variable fim holds the period start, so a leave that began earlier is
                     ' counted from the period start.
                     If faltas.Inicio < Format(fim, "dd/MM/yyyy") Then
-                        inicio = faltas.Inicio
-                    Else
                         inicio = fim
+                    Else
+                        inicio = faltas.Inicio
                     End If
                     Dim dtf As Boolean? = faltas.Retorno > contFerias.Aquisitivofinal
                     ' An open leave, or one returning after the period end, is counted only up to

@@ -105,6 +105,9 @@ Public Class FeriasTests
     <Fact>
     Public Sub SaldoDoPeriodoAposSalvarEExcluir()
         Prepara(1)
+        ' A sick-pay leave from 01/07/2021 to 11/02/2022 lies 10 days in the period: the days before
+        ' the period do not count towards the 180 that take the vacation away.
+        Executar("INSERT INTO AFPAI99 (CODEMP, CODFIRMA, CHAPA, DIGITO, Codigo, CODMOT, INICIO, retorno, Tipo, FERIAS) VALUES (45, 1, 1, 1, 1, 40, '2021-07-01', '2022-02-11', 2, 2)")
         Abre(Sub(f)
                  Dim g = f.controleGridControl.Controls.OfType(Of DataGridView)().First()
                  Dim col = g.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Name = "colSaldo").Index
