@@ -34,7 +34,7 @@ Partial Public Class ControleFeriasForm
 
             Dim FeriasLanc As FeriasLancamento = (New FeriasLancamentoBusiness).VerificaSaldoGozoPecunia("select sum(Gozo) ,sum(Pecunia) from TbControleFeriaslancamento where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & Chapa & " and aquisitivoinicial = '" & dti & "' and item <> " & ItemLanc & "")
             Dim ObjControleFerias As ControleFerias = (New ControleFeriasBusiness).VerificaContFerias("select FaltasInjustificadas, Afastado, Saldo, AquisitivoFinal from ControleFerias where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & Chapa & " and aquisitivoinicial = '" & dti & "'")
-            Dim ListaAfastamentoControleFerias As List(Of Afastamento) = (New AfastamentoBusiness).VerificaAuxilioControleFerias("SELECT * FROM afpai99 WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND CHAPA = " & codigo & " AND Ferias = 2 AND ( CODMOT = 10 OR CODMOT = 20 OR CODMOT = 40 ) AND (( inicio < '" & dti & "' AND retorno > '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( inicio BETWEEN '" & dti & "' AND '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( retorno BETWEEN '" & dti & "' AND '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' )) ORDER BY codigo")
+            Dim ListaAfastamentoControleFerias As List(Of Afastamento) = If(ObjControleFerias Is Nothing, New List(Of Afastamento), (New AfastamentoBusiness).VerificaAuxilioControleFerias("SELECT * FROM afpai99 WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND CHAPA = " & codigo & " AND Ferias = 2 AND ( CODMOT = 10 OR CODMOT = 20 OR CODMOT = 40 ) AND (( inicio < '" & dti & "' AND retorno > '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( inicio BETWEEN '" & dti & "' AND '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( retorno BETWEEN '" & dti & "' AND '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' )) ORDER BY codigo"))
 
             Dim SomaDias As Integer = 0
             Dim DataFixaDeInicio As Date = Format(DataIni, "dd/MM/yyyy")
@@ -173,7 +173,7 @@ Partial Public Class ControleFeriasForm
             Dim FeriasLanc As FeriasLancamento = (New FeriasLancamentoBusiness).VerificaSaldoGozoPecunia("select sum(Gozo) ,sum(Pecunia) from TbControleFeriaslancamento where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & Chapa & " and aquisitivoinicial = '" & dti & "' and item <> " & ItemLanc & "")
             Dim ObjControleFerias As ControleFerias = (New ControleFeriasBusiness).VerificaContFerias("select FaltasInjustificadas, Afastado, Saldo, AquisitivoFinal from ControleFerias where codemp = " & [Shared].Empresa & " and codfirma = " & [Shared].Firma & " and chapa = " & Chapa & " and aquisitivoinicial = '" & dti & "'")
 
-            Dim ListaAfastamentoControleFerias As List(Of Afastamento) = (New AfastamentoBusiness).VerificaAuxilioControleFerias("SELECT * FROM afpai99 WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND CHAPA = " & codigo & " AND Ferias = 2 AND ( CODMOT = 10 OR CODMOT = 20 OR CODMOT = 40 ) AND (( inicio < '" & dti & "' AND retorno > '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( inicio BETWEEN '" & dti & "' AND '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( retorno BETWEEN '" & dti & "' AND '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' )) ORDER BY codigo")
+            Dim ListaAfastamentoControleFerias As List(Of Afastamento) = If(ObjControleFerias Is Nothing, New List(Of Afastamento), (New AfastamentoBusiness).VerificaAuxilioControleFerias("SELECT * FROM afpai99 WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND CHAPA = " & codigo & " AND Ferias = 2 AND ( CODMOT = 10 OR CODMOT = 20 OR CODMOT = 40 ) AND (( inicio < '" & dti & "' AND retorno > '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( inicio BETWEEN '" & dti & "' AND '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' ) OR ( retorno BETWEEN '" & dti & "' AND '" & Format(ObjControleFerias.Aquisitivofinal, "MM/dd/yyyy") & "' )) ORDER BY codigo"))
 
             Dim SomaDias As Integer = 0
             Dim DataFixaDeInicio As Date = Format(DataIni, "dd/MM/yyyy")
@@ -182,7 +182,7 @@ Partial Public Class ControleFeriasForm
             Dim Afastamento
             For Each Afastamento In ListaAfastamentoControleFerias
 
-                If Afastamento("Inicio") <= ObjControleFerias.Aquisitivofinal And (IsNothing(Afastamento("Retorno")) Or Afastamento("Retorno") > DataFixaDeInicio) Then
+                If Afastamento.Inicio <= ObjControleFerias.Aquisitivofinal And (IsNothing(Afastamento.Retorno) Or Afastamento.Retorno > DataFixaDeInicio) Then
                     If CDate(Afastamento.Inicio) < Format(DataFixaDeInicio, "dd/MM/yyyy") Then
                         DI = DataFixaDeInicio
                     Else
@@ -192,7 +192,7 @@ Partial Public Class ControleFeriasForm
                     If IsNothing(Afastamento.Retorno) Or Afastamento.Retorno > ObjControleFerias.Aquisitivofinal Then
                         DF = ObjControleFerias.Aquisitivofinal
                     Else
-                        DF = Afastamento("Retorno")
+                        DF = Afastamento.Retorno
                     End If
 
                     SomaDias = SomaDias + DateDiff("d", DI, DF)

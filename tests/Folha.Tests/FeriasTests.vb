@@ -158,7 +158,8 @@ Public Class FeriasTests
                  "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (45, 1, 2, 2, 'BRUNO FERIAS')",
                  "UPDATE AFPAI07 SET CGFUNCAO = 3 WHERE CODEMP = 45",
                  "INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, Periodicidade) VALUES (45, 1, 2023, 3, 3, 'AUXILIAR', 12)",
-                 "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, DESDET, CodTab, LANC, Geral, Ativo) VALUES (45, 1, 2023, 3, 8, 'FALTA', 'FALTA', '27', 'H', 'D', 1)")
+                 "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, DESDET, CodTab, LANC, Geral, Ativo) VALUES (45, 1, 2023, 3, 8, 'FALTA', 'FALTA', '27', 'H', 'D', 1)",
+                 "INSERT INTO AFPAI99 (CODEMP, CODFIRMA, CHAPA, DIGITO, Codigo, CODMOT, INICIO, retorno, Tipo, FERIAS) VALUES (45, 1, 1, 1, 1, 40, '2022-06-01', '2022-06-11', 2, 2)")
         Dim textos As New List(Of String)
         Abre(Sub(f)
                  f.TabPrincipal.SelectedIndex = 1
@@ -168,6 +169,14 @@ Public Class FeriasTests
                  f.gozoColetivoTextBox.Text = "30"
                  f.pecuniaColetivoTextBox.Text = "0"
                  f.tipoColetivoComboBox.SelectedIndex = 0
+                 ' The balance before the entry is the full 30 days, with a sick-pay leave in the period
+                 ' and with no period starting 01/02/2021.
+                 Dim saldo = Function(n As String) CInt(GetType(ControleFeriasForm).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
+                 f.VerificaSaldoN("02/01/2022", "01/31/2023", 1)
+                 Assert.Equal(30, saldo("SaldoN"))
+                 f.VerificaSaldoC("02/01/2021", "01/31/2022", 1)
+                 f.VerificaSaldoN("02/01/2021", "01/31/2022", 1)
+                 Assert.Equal({30, 30}, {saldo("SaldoC"), saldo("SaldoN")})
                  textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "salvarButton").PerformClick()))
                  Assert.Equal("1", f.codigoTextBox.Text)
              End Sub)
