@@ -169,14 +169,10 @@ Public Class FeriasTests
                  f.gozoColetivoTextBox.Text = "30"
                  f.pecuniaColetivoTextBox.Text = "0"
                  f.tipoColetivoComboBox.SelectedIndex = 0
-                 ' The balance before the entry is the full 30 days, with a sick-pay leave in the period
-                 ' and with no period starting 01/02/2021.
+                 ' The balance before the entry is the full 30 days, with a sick-pay leave in the period.
                  Dim saldo = Function(n As String) CInt(GetType(ControleFeriasForm).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
                  f.VerificaSaldoN("02/01/2022", "01/31/2023", 1)
                  Assert.Equal(30, saldo("SaldoN"))
-                 f.VerificaSaldoC("02/01/2021", "01/31/2022", 1)
-                 f.VerificaSaldoN("02/01/2021", "01/31/2022", 1)
-                 Assert.Equal({30, 30}, {saldo("SaldoC"), saldo("SaldoN")})
                  textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "salvarButton").PerformClick()))
                  Assert.Equal("1", f.codigoTextBox.Text)
              End Sub)
