@@ -185,7 +185,7 @@ Public Class AfastamentoBusiness
     End Function
 
     ''' <summary>
-    ''' Matches on chapa and an exact retorno date only, across every company and firm. chapa and
+    ''' Matches on chapa and an exact retorno date within the current company and firm. chapa and
     ''' digito are not aliased, so they do not fill Funcionario or FuncionarioDigito.
     ''' </summary>
     Public Function VerificaAfastamentoData(Codigo As Integer, diaafast As Date?) As Afastamento
@@ -194,7 +194,7 @@ Public Class AfastamentoBusiness
                 Dim dia As String = Format(diaafast, "MM/dd/yyyy").ToString()
 
                 Dim pai99 = (From a In banco.Query(Of Afastamento)("SELECT codemp as Empresa, codfirma as Firma, codigo, chapa, digito, inicio, retorno, SAL13, Tipo, exclusao, CODMOT as CodigoMotivo, Ferias, ats as AdicionalTempoServico " &
-                " FROM afpai99 WHERE CHAPA = " & Codigo & " AND retorno = '" & dia & "' AND exclusao IS NULL ")).FirstOrDefault()
+                " FROM afpai99 WHERE codemp = @Empresa AND codfirma = @Firma AND CHAPA = " & Codigo & " AND retorno = '" & dia & "' AND exclusao IS NULL ", New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma})).FirstOrDefault()
 
                 Return pai99
             End With

@@ -110,6 +110,12 @@ Public Class CalculoTests
         Assert.Equal(1768D, Valor(Of Decimal)("SELECT BASEPREV FROM VALORES WHERE CODEMP = 43 AND CHAPA = 1"))
         Assert.Equal(1768D, Valor(Of Decimal)("SELECT BasePrevFunc FROM VALORES WHERE CODEMP = 43 AND CHAPA = 1"))
         Assert.Equal(1, Dapper.SqlMapper.Query(Of Integer)((New Connection).banco, "SELECT COUNT(*) FROM MOVIMENTO WHERE IDTipoCalculo = 10 AND Trabalhadores = 2").Single())
+        ' The absence returning on 15/06/2026 is found for its own firm, not for firm 2's employee 1.
+        Dim afastamento As Afastamento = Nothing
+        Assert.Empty(Dialogos.Capturar(Sub() afastamento = (New AfastamentoBusiness).VerificaAfastamentoData(1, #6/15/2026#)))
+        Assert.Equal(#6/11/2026#, afastamento.Inicio)
+        Call New Utils().AlimentaShared(43, 2, 2026, 6, "BW", False, 99)
+        Assert.Null((New AfastamentoBusiness).VerificaAfastamentoData(1, #6/15/2026#))
     End Sub
 
     ''' <summary>
