@@ -74,18 +74,18 @@ Partial Public Class CalculoBusiness
         End Try
     End Function
 
-    Public Function VerificaHVENDES(ByVal codigoItem As String)
+    Public Function VerificaHVENDES(ByVal codigo As String, ByVal codigoItem As String)
         Try
-            Dim result As List(Of Object) = banco.Query("Select HVENDES As Horas FROM AFPAI12 WHERE CODEMP = @Empresa And CODFIRMA = @Firma And ANO = @Ano And MES = @Mes And CHAPA = @Codigo And CODVENDES = @codigoItem ", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes, .codigoItem = codigoItem}).ToList()
+            Dim result As List(Of Object) = banco.Query("Select HVENDES As Horas FROM AFPAI12 WHERE CODEMP = @Empresa And CODFIRMA = @Firma And ANO = @Ano And MES = @Mes And CHAPA = @Codigo And CODVENDES = @codigoItem ", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes, .Codigo = codigo, .codigoItem = codigoItem}).ToList()
             Return result
         Catch ex As Exception
             Return Nothing
         End Try
     End Function
 
-    Public Function VerificaHVENDESRec(ByVal codigoItem As String)
+    Public Function VerificaHVENDESRec(ByVal codigo As String, ByVal codigoItem As String)
         Try
-            Dim result As List(Of Object) = banco.Query("Select HVENDES As Horas FROM AFPAI20 WHERE CODEMP = @Empresa And CODFIRMA = @Firma And ANO = @Ano And MES = @Mes And CHAPA = @Codigo And CODVENDES = @codigoItem ", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes, .codigoItem = codigoItem}).ToList()
+            Dim result As List(Of Object) = banco.Query("Select HVENDES As Horas FROM AFPAI20 WHERE CODEMP = @Empresa And CODFIRMA = @Firma And ANO = @Ano And MES = @Mes And CHAPA = @Codigo And CODVENDES = @codigoItem ", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes, .Codigo = codigo, .codigoItem = codigoItem}).ToList()
             Return result
         Catch ex As Exception
             Return Nothing
@@ -101,9 +101,9 @@ Partial Public Class CalculoBusiness
         End Try
     End Function
 
-    Public Function VerificaHVENDES_13(ByVal codigoItem As String)
+    Public Function VerificaHVENDES_13(ByVal codigo As String, ByVal codigoItem As String)
         Try
-            Dim result As List(Of Object) = banco.Query("Select HVENDES As Horas FROM AFPAI16 WHERE CODEMP = @Empresa And CODFIRMA = @Firma And ANO = @Ano And MES = @Mes And CHAPA = @Codigo And CODVENDES = @codigoItem ", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes, .codigoItem = codigoItem}).ToList()
+            Dim result As List(Of Object) = banco.Query("Select HVENDES As Horas FROM AFPAI16 WHERE CODEMP = @Empresa And CODFIRMA = @Firma And ANO = @Ano And MES = @Mes And CHAPA = @Codigo And CODVENDES = @codigoItem ", New With {.Empresa = Empresa, .Firma = Firma, .Ano = Ano, .Mes = Mes, .Codigo = codigo, .codigoItem = codigoItem}).ToList()
             Return result
         Catch ex As Exception
             Return Nothing
