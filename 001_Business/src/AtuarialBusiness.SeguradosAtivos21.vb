@@ -151,7 +151,7 @@ Partial Public Class AtuarialBusiness
 
             GetSeguradosAtivos21 = seguradosAtivos
         Catch e As Exception
-            MsgBox(e)
+            MsgBox(e.Message)
             GetSeguradosAtivos21 = Nothing
         End Try
     End Function
