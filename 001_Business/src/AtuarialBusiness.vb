@@ -85,11 +85,12 @@ Partial Public Class AtuarialBusiness
 
                 End If
 
-                ' Empty strings are skipped because Convert.ToDateTime("") throws.
-                ' ToShortDateString writes the date in the current culture's short format.
-                If Not item.DataNascimento = "" Then item.DataNascimento = Convert.ToDateTime(item.DataNascimento).ToShortDateString
-                If Not item.DataIngressoEnte = "" Then item.DataIngressoEnte = Convert.ToDateTime(item.DataIngressoEnte).ToShortDateString
-                If Not item.DataNascimentoConjuge = "" Then item.DataNascimentoConjuge = Convert.ToDateTime(item.DataNascimentoConjuge).ToShortDateString
+                ' Empty strings are skipped because Convert.ToDateTime("") throws. Dapper hands the
+                ' query's dates over as invariant text; ToShortDateString writes the date in the
+                ' current culture's short format.
+                If Not item.DataNascimento = "" Then item.DataNascimento = Convert.ToDateTime(item.DataNascimento, Globalization.CultureInfo.InvariantCulture).ToShortDateString
+                If Not item.DataIngressoEnte = "" Then item.DataIngressoEnte = Convert.ToDateTime(item.DataIngressoEnte, Globalization.CultureInfo.InvariantCulture).ToShortDateString
+                If Not item.DataNascimentoConjuge = "" Then item.DataNascimentoConjuge = Convert.ToDateTime(item.DataNascimentoConjuge, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 ' Default condition 1 is set before the dependent loop, so a spouse dependent can
                 ' still overwrite it.
                 If item.CondicaoConjuge Is Nothing OrElse item.CondicaoConjuge = "" Then item.CondicaoConjuge = 1
@@ -213,11 +214,11 @@ Partial Public Class AtuarialBusiness
 
             For Each aposentado In lista
 
-                If Not aposentado.DataNascimento = "" Then aposentado.DataNascimento = Convert.ToDateTime(aposentado.DataNascimento).ToShortDateString
+                If Not aposentado.DataNascimento = "" Then aposentado.DataNascimento = Convert.ToDateTime(aposentado.DataNascimento, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 ' The query does not select DataNascimentoConjuge, so any value here comes from
                 ' the mapped type, not from this query.
                 If Not aposentado.DataNascimentoConjuge = "" Then aposentado.DataNascimentoConjuge = Convert.ToDateTime(aposentado.DataNascimentoConjuge).ToShortDateString
-                If Not aposentado.DataAposentadoria = "" Then aposentado.DataAposentadoria = Convert.ToDateTime(aposentado.DataAposentadoria).ToShortDateString
+                If Not aposentado.DataAposentadoria = "" Then aposentado.DataAposentadoria = Convert.ToDateTime(aposentado.DataAposentadoria, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 aposentado.ValorAposentadoria = New CalculoBusiness().ValorAposentadoria(aposentado.Matricula)
                 aposentado.ValorContribuicao = New CalculoBusiness().ValorContribuicao(aposentado.Matricula)
                 ' Compensation is always written as "0,00".
@@ -312,8 +313,8 @@ Partial Public Class AtuarialBusiness
             progressBar.Properties.Maximum = (lista.Count)
 
             For Each pensionista In lista
-                If Not pensionista.PensionistaNascimento = "" Then pensionista.PensionistaNascimento = Convert.ToDateTime(pensionista.PensionistaNascimento).ToShortDateString
-                If Not pensionista.InicioPensao = "" Then pensionista.InicioPensao = Convert.ToDateTime(pensionista.InicioPensao).ToShortDateString
+                If Not pensionista.PensionistaNascimento = "" Then pensionista.PensionistaNascimento = Convert.ToDateTime(pensionista.PensionistaNascimento, Globalization.CultureInfo.InvariantCulture).ToShortDateString
+                If Not pensionista.InicioPensao = "" Then pensionista.InicioPensao = Convert.ToDateTime(pensionista.InicioPensao, Globalization.CultureInfo.InvariantCulture).ToShortDateString
 
                 ' Only rows with a provider registration look up the provider. Otherwise
                 ' InstituidorCPF and InstituidorPIS stay unset.

@@ -68,6 +68,16 @@ Public Class AtuarialTests
         Assert.Contains(";705;444.555.666-02;;1;;25/05/1960;13;10/12/2024;;16/10/1995;16/10/1995;;PROFESSOR;", linha("5.SERV_FALEC_EXON.csv"))
         Assert.Contains(";706;555.666.777-03;;1;;11/02/1940;13;03/11/2024;18/04/1985;18/04/1985;18/04/1985;2500,00;", linha("6.APOS_FALEC.csv"))
         Assert.Contains(";707;666.777.888-04;1;19/08/1945;13;21/09/2024;1;13/01/2021;1500,00;", linha("7.PENS_FALEC.csv"))
+        ' The 2019 census reads the same dates, which Dapper hands over as invariant text.
+        Dim ativos As List(Of AtuarialAtivos) = Nothing, aposentados As List(Of AtuarialAposentados) = Nothing, pensionistas As List(Of AtuarialPensionista) = Nothing
+        Assert.Empty(Dialogos.Capturar(Sub()
+                                           ativos = New AtuarialBusiness().GetSeguradosAtivos(New DevExpress.XtraEditors.ProgressBarControl)
+                                           aposentados = New AtuarialBusiness().GetAposentados(New DevExpress.XtraEditors.ProgressBarControl)
+                                           pensionistas = New AtuarialBusiness().GetPensionistas(New DevExpress.XtraEditors.ProgressBarControl)
+                                       End Sub))
+        Assert.Equal({"20/04/1975", "25/08/2003"}, {ativos.Single().DataNascimento, ativos.Single().DataIngressoEnte})
+        Assert.Equal({"22/01/1950", "05/03/1990"}, {aposentados.Single().DataNascimento, aposentados.Single().DataAposentadoria})
+        Assert.Equal({"14/09/1955", "15/06/2020"}, {pensionistas.Single().PensionistaNascimento, pensionistas.Single().InicioPensao})
     End Sub
 
     <Fact>
