@@ -215,11 +215,11 @@ Public Class CadastroCursoBusiness
 
     End Function
 
-    Public Function DeleteUpDate() As Boolean
+    Public Function DeleteUpDate(curso As CadastroCurso) As Boolean
 
         Try
 
-            banco.Execute("DELETE FROM tbcadcurso WHERE codemp = " & [Shared].Empresa & " AND codfirma = " & [Shared].Firma & " AND chapa = @Codigo AND digito = @Digito AND cod = @cod")
+            banco.Execute("DELETE FROM tbcadcurso WHERE codemp = " & [Shared].Empresa & " AND codfirma = " & [Shared].Firma & " AND chapa = @Codigo AND digito = @Digito AND cod = @cod", curso)
             Return True
 
         Catch ex As Exception
