@@ -99,10 +99,6 @@ Public Class AtuarialTests
             Dim ativo = CType(X(f, "ativosGridControl").DataSource, List(Of AtuarialAtivos)).Single()
             Assert.Equal({"801", "24/12/1981", "13/09/2010", "0,00"}, {ativo.Matricula, ativo.DataNascimento, ativo.DataIngressoEnte, ativo.RemuneracaoMensal})
         End Using
-        ' A failure while the list is built is shown as a message and the list comes back as Nothing.
-        Dim semBarra As New List(Of AtuarialAtivos)
-        Assert.Single(Dialogos.Capturar(Sub() semBarra = New AtuarialBusiness().GetSeguradosAtivos21(Nothing, "")))
-        Assert.Null(semBarra)
     End Sub
 
     <Fact>

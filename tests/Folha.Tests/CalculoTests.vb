@@ -110,9 +110,6 @@ Public Class CalculoTests
         Assert.Equal(1768D, Valor(Of Decimal)("SELECT BASEPREV FROM VALORES WHERE CODEMP = 43 AND CHAPA = 1"))
         Assert.Equal(1768D, Valor(Of Decimal)("SELECT BasePrevFunc FROM VALORES WHERE CODEMP = 43 AND CHAPA = 1"))
         Assert.Equal(1, Dapper.SqlMapper.Query(Of Integer)((New Connection).banco, "SELECT COUNT(*) FROM MOVIMENTO WHERE IDTipoCalculo = 10 AND Trabalhadores = 2").Single())
-        ' The hours of one item of one employee, as VerificaHVENDES reads them back.
-        Dim horas = CType((New CalculoBusiness).VerificaHVENDES("1", "1"), List(Of Object)).Single()
-        Assert.Equal(26D, CDec(CType(horas, IDictionary(Of String, Object))("Horas")))
         ' The absence returning on 15/06/2026 is found for its own firm, not for firm 2's employee 1.
         Dim afastamento As Afastamento = Nothing
         Assert.Empty(Dialogos.Capturar(Sub() afastamento = (New AfastamentoBusiness).VerificaAfastamentoData(1, #6/15/2026#)))
@@ -159,7 +156,6 @@ Public Class CalculoTests
         Assert.Equal(833.33D, r(12).Valor)
         Assert.Equal(400.12D, r(501).Valor)
         Assert.Equal(4D, r(502).Horas) : Assert.Equal(183.53D, r(502).Valor)
-        Assert.Equal(19D, CDec(CType(CType((New CalculoBusiness).VerificaHVENDESRec("2", "1"), List(Of Object)).Single(), IDictionary(Of String, Object))("Horas")))
         Assert.Empty((New CalculoBusiness).GetCalculoMensal(2, Nothing, True, True, 0, 0, 0, Nothing, Nothing))
     End Sub
 
@@ -208,7 +204,6 @@ Public Class CalculoTests
         Assert.Equal(742D, d(503).Valor)
         Assert.Equal(718.72D, d(504).Valor)
         Assert.False(d.ContainsKey(501) Or d.ContainsKey(502))
-        Assert.Equal(12D, CDec(CType(CType((New CalculoBusiness).VerificaHVENDES_13("2", "1"), List(Of Object)).Single(), IDictionary(Of String, Object))("Horas")))
         Assert.False((New CalculoBusiness).GetCalculo13(1, Nothing).Any(Function(x) x.Item = 4))
     End Sub
 

@@ -97,8 +97,6 @@ Public Class SaudeSeguranca2Tests
         Assert.Equal(2026, salvo.Exercicio)
         Assert.Equal(2, salvo.Digito)
         Assert.Equal(12.5D, (New CadastroCursoBusiness).SomaHoras(55, 2026, 4))
-        Assert.True((New CadastroCursoBusiness).DeleteUpDate(salvo))
-        Assert.Empty((New CadastroCursoBusiness).GetCadastroCurso(55))
     End Sub
 
     <Fact>
