@@ -4,9 +4,9 @@ Public Class ItemSubElementoBusiness : Inherits Connection
 
     ''' <summary>
     ''' Copies the origin period's subelements into the destination period for the current company
-    ''' and branch. Rows are matched by item only. Items that already exist in the destination are
-    ''' overwritten, and missing ones are added. The two statements run separately, so if the insert
-    ''' fails the update stays applied and False is returned.
+    ''' and branch. Rows are matched by item, subelement and movement type. Rows that already exist
+    ''' in the destination are overwritten, and missing ones are added. The two statements run
+    ''' separately, so if the insert fails the update stays applied and False is returned.
     ''' </summary>
     Public Function ManutencaoContabil(ByVal anoDestino As String, ByVal mesDestino As String, ByVal anoOrigem As String, ByVal mesOrigem As String) As Boolean
         Try
@@ -17,7 +17,7 @@ Public Class ItemSubElementoBusiness : Inherits Connection
                             d.Subelemento = o.Subelemento, d.Descricao = o.Descricao, d.TipMovto = o.TipMovto
                             from ItemSubelemento o left join ItemSubelemento d ON
                              o.codemp = d.codemp and o.codfirma = d.codfirma and 
-                             d.ano = @anoDestino and d.mes = @mesDestino and o.item = d.item 
+                             d.ano = @anoDestino and d.mes = @mesDestino and o.item = d.item and o.subelemento = d.subelemento and o.tipmovto = d.tipmovto 
                             where o.codemp = @empresa and o.codfirma = @firma and o.ano = @anoOrigem and o.mes = @mesOrigem",
                           New With {.anoDestino = anoDestino, _
                                     .mesDestino = mesDestino, _
@@ -26,14 +26,14 @@ Public Class ItemSubElementoBusiness : Inherits Connection
                                     .anoOrigem = anoOrigem, _
                                     .mesOrigem = mesOrigem})
 
-            ' Inserts only origin items that have no row in the destination period. For example,
-            ' with origin items 10 and 20 and destination item 10, item 10 was updated above and
-            ' only 20 is inserted.
+            ' Inserts only origin rows that have no match in the destination period. For example,
+            ' with origin subelements 1 and 2 of item 10 and destination subelement 1, subelement 1
+            ' was updated above and only 2 is inserted.
             banco.Execute("INSERT INTO ItemSubElemento (CODEMP, CODFIRMA, ANO, MES, Item, Subelemento, Descricao, TipMovto)
                             Select o.codemp, o.codfirma, @anoDestino, @mesDestino, o.Item, o.Subelemento, o.Descricao, o.TipMovto
                             From ItemSubelemento o left Join ItemSubelemento d ON
             		         o.codemp = d.codemp And o.codfirma = d.codfirma And
-                             d.ano = @anoDestino And d.mes = @mesDestino And o.item = d.item 
+                             d.ano = @anoDestino And d.mes = @mesDestino And o.item = d.item And o.subelemento = d.subelemento And o.tipmovto = d.tipmovto 
             		        where o.codemp = @empresa And o.codfirma = @firma And o.ano = @anoOrigem And o.mes = @mesOrigem And d.item Is null",
                           New With {.anoDestino = anoDestino, _
                                     .mesDestino = mesDestino, _

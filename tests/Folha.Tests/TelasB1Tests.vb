@@ -112,7 +112,11 @@ Public Class TelasB1Tests
         Executar("INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA) VALUES (20, 1, 2021, 8, 'PREF')",
                  "INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA) VALUES (20, 1, 2021, 9, 'PREF')",
                  "INSERT INTO AFPAI35 (CODEMP, CODFIRMA, ANO, MES, SECAO, DESCRICAO, FICHA_FIXO) VALUES (20, 1, 2021, 8, 3, 'Saude', 77)",
-                 "INSERT INTO AFPAI35 (CODEMP, CODFIRMA, ANO, MES, SECAO, DESCRICAO, FICHA_FIXO) VALUES (20, 1, 2021, 9, 3, 'Saude', 0)")
+                 "INSERT INTO AFPAI35 (CODEMP, CODFIRMA, ANO, MES, SECAO, DESCRICAO, FICHA_FIXO) VALUES (20, 1, 2021, 9, 3, 'Saude', 0)",
+                 "INSERT INTO ItemSubelemento (CODEMP, CODFIRMA, ANO, MES, Item, Subelemento, Descricao, TipMovto) VALUES (20, 1, 2021, 8, 10, 1, 'Vencimentos', 'F')",
+                 "INSERT INTO ItemSubelemento (CODEMP, CODFIRMA, ANO, MES, Item, Subelemento, Descricao, TipMovto) VALUES (20, 1, 2021, 8, 10, 2, 'Obrigacoes', 'V')",
+                 "INSERT INTO ItemSubelemento (CODEMP, CODFIRMA, ANO, MES, Item, Subelemento, Descricao, TipMovto) VALUES (20, 1, 2021, 9, 10, 1, 'Antigo', 'F')",
+                 "INSERT INTO ItemSubelemento (CODEMP, CODFIRMA, ANO, MES, Item, Subelemento, Descricao, TipMovto) VALUES (20, 1, 2021, 9, 10, 2, 'Antigo', 'V')")
         Using f As New ManutencaoContabilForm
             f.Show()
             Assert.Contains("Favor selecionar o tipo de manutenção desejada!", Clicar(f, "confirmaButton"))
@@ -123,8 +127,12 @@ Public Class TelasB1Tests
             C(Of TextBox)(f, "mesDestinoTextBox").Text = "9"
             Assert.Contains("Competência de origem não encontrada!", Clicar(f, "confirmaButton"))
             C(Of TextBox)(f, "mesOrigemTextBox").Text = "8"
+            C(Of CheckBox)(f, "itemCheckBox").Checked = True
             Assert.Contains("Manutenção efetuada com sucesso!", Clicar(f, "confirmaButton"))
             Assert.Equal(77, CInt(Valor("SELECT FICHA_FIXO FROM AFPAI35 WHERE CODEMP = 20 AND ANO = 2021 AND MES = 9 AND SECAO = 3")))
+            ' Each subelement of the item takes its own row of the origin.
+            Assert.Equal({"1 Vencimentos F", "2 Obrigacoes V"},
+                         (New ItemSubElementoBusiness).ListSubElemento(10).Select(Function(s) $"{s.SubElemento} {s.Descricao} {s.TipMovto}").OrderBy(Function(s) s))
         End Using
     End Sub
 
