@@ -36,6 +36,17 @@ Public Class LayoutsTests
             Assert.Equal("Rosa", f.nomeTextBox.Text)
             Assert.Equal(2, f.lancamentoGridView.RowCount)
 
+            ' The pensioner's name on the report is the one of this company, though the number
+            ' stands in another company as well.
+            Executar("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (116, 1, 502, 1, 'Outra')",
+                     "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (115, 1, 502, 1, 'Lia')",
+                     "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESDET) VALUES (116, 1, 2025, 5, 90, 'Outro')",
+                     "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESDET) VALUES (115, 1, 2025, 5, 90, 'Pensao')",
+                     "UPDATE AFWAI07 SET PENSAO = 502, CODPENSAO = 90 WHERE CODEMP = 115 AND CHAPA = 501 AND CODVENDES = 40")
+            Dim pensao = negocio.RelatorioList().Single(Function(x) x.Item = 40)
+            Assert.Equal("Lia", pensao.NomePencionista)
+            Assert.Equal("Pensao", pensao.DescricaoPencao)
+
             ' A required field left empty saves nothing.
             f.novoButton.PerformClick()
             f.codvendesTextBox.Text = "42"
