@@ -48,7 +48,7 @@ Public Class OcorrenciaBusiness
 
         Try
 
-            Dim Incidencias As Incidencias = banco.Query(Of Incidencias)("SELECT COUNT(*) FROM OCORRENCIA WHERE CODIGO = @Codigo", New With {.Codigo = codigo}).SingleOrDefault
+            Dim Incidencias As Integer = banco.Query(Of Integer)("SELECT COUNT(*) FROM OCORRENCIA WHERE CODIGO = @Codigo", New With {.Codigo = codigo}).SingleOrDefault
 
             Return Incidencias
         Catch ex As Exception
