@@ -31,8 +31,7 @@ Public Class EspecialidadeBusiness
 
     Public Function Getlast() As Especialidade
         Try
-            ' Ordered by funcao only, so which row wins among ties is not fixed.
-            Dim Result = banco.Query(Of Especialidade)("SELECT FUNCAO,ESPECIALIDADE,NOME,VAGAS,INATIVA,CBO FROM ESPECIALIDADE ORDER BY funcao DESC ").FirstOrDefault()
+            Dim Result = banco.Query(Of Especialidade)("SELECT FUNCAO,ESPECIALIDADE,NOME,VAGAS,INATIVA,CBO FROM ESPECIALIDADE ORDER BY funcao DESC, especialidade DESC ").FirstOrDefault()
             Return Result
         Catch ex As Exception
             MsgBox("Erro ao carregar último registro!", vbInformation)
@@ -115,7 +114,7 @@ Public Class EspecialidadeBusiness
 
     Public Function GetFirst() As Especialidade
         Try
-            Dim result = banco.Query(Of Especialidade)("SELECT FUNCAO,ESPECIALIDADE,NOME,VAGAS,INATIVA,CBO FROM ESPECIALIDADE ORDER BY funcao ASC ").FirstOrDefault
+            Dim result = banco.Query(Of Especialidade)("SELECT FUNCAO,ESPECIALIDADE,NOME,VAGAS,INATIVA,CBO FROM ESPECIALIDADE ORDER BY funcao ASC, especialidade ASC ").FirstOrDefault
             Return result
         Catch ex As Exception
             MsgBox("Erro ao carregar o primeiro Registro!", vbInformation)
@@ -123,11 +122,11 @@ Public Class EspecialidadeBusiness
         End Try
     End Function
 
-    Public Function GetPrevious(funcao As String) As Especialidade
+    Public Function GetPrevious(funcao As String, Optional especialidade As String = Nothing) As Especialidade
         Try
-            ' Compares funcao only, so this steps to the nearest distinct funcao. Among rows
-            ' sharing that funcao, which one comes back is not fixed by the ORDER BY.
-            Dim Result = banco.Query(Of Especialidade)("SELECT FUNCAO,ESPECIALIDADE,NOME,VAGAS,INATIVA,CBO FROM ESPECIALIDADE WHERE funcao < @funcao ORDER BY funcao DESC", New With {funcao}).FirstOrDefault
+            ' Steps by funcao and then especialidade, so the other specialties of the same funcao
+            ' are reached too. Without especialidade it steps to the nearest distinct funcao.
+            Dim Result = banco.Query(Of Especialidade)("SELECT FUNCAO,ESPECIALIDADE,NOME,VAGAS,INATIVA,CBO FROM ESPECIALIDADE WHERE funcao < @funcao OR (funcao = @funcao AND especialidade < @especialidade) ORDER BY funcao DESC, especialidade DESC", New With {funcao, especialidade}).FirstOrDefault
             Return Result
         Catch ex As Exception
             MsgBox("Erro ao carregar o registro anterior!", vbInformation)
@@ -135,9 +134,9 @@ Public Class EspecialidadeBusiness
         End Try
     End Function
 
-    Public Function GetNext(funcao As String) As Especialidade
+    Public Function GetNext(funcao As String, Optional especialidade As String = Nothing) As Especialidade
         Try
-            Dim Result = banco.Query(Of Especialidade)("SELECT FUNCAO,ESPECIALIDADE,NOME,VAGAS,INATIVA,CBO FROM especialidade WHERE funcao > @funcao  ORDER BY funcao ASC", New With {funcao}).FirstOrDefault
+            Dim Result = banco.Query(Of Especialidade)("SELECT FUNCAO,ESPECIALIDADE,NOME,VAGAS,INATIVA,CBO FROM especialidade WHERE funcao > @funcao OR (funcao = @funcao AND especialidade > @especialidade) ORDER BY funcao ASC, especialidade ASC", New With {funcao, especialidade}).FirstOrDefault
             Return Result
         Catch ex As Exception
             MsgBox("Erro ao carregar o próximo registro!", vbInformation)
