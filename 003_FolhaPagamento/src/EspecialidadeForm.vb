@@ -370,13 +370,13 @@ Public Class EspecialidadeForm
     End Sub
 
     ''' <summary>
-    ''' Stepping is keyed on the function code alone, so a function must already be loaded. If
-    ''' nothing comes back at either end, the current record stays on screen.
+    ''' Stepping is keyed on the function code and then the specialty code, so a function must
+    ''' already be loaded. If nothing comes back at either end, the current record stays on screen.
     ''' </summary>
     Private Sub anteriorButton_Click(sender As Object, e As EventArgs) Handles anteriorButton.Click
         If funcaoTextBox.Text = "" Then Exit Sub
         Dim especialidade As Especialidade
-        especialidade = New EspecialidadeBusiness().GetPrevious(funcaoTextBox.Text)
+        especialidade = New EspecialidadeBusiness().GetPrevious(funcaoTextBox.Text, codigoEspecialidadeTextBox.Text)
         If especialidade IsNot Nothing Then
             Carregar(especialidade)
 
@@ -386,7 +386,7 @@ Public Class EspecialidadeForm
     Private Sub proximoButton_Click(sender As Object, e As EventArgs) Handles proximoButton.Click
         If funcaoTextBox.Text = "" Then Exit Sub
         Dim especialidade As Especialidade
-        especialidade = New EspecialidadeBusiness().GetNext(funcaoTextBox.Text)
+        especialidade = New EspecialidadeBusiness().GetNext(funcaoTextBox.Text, codigoEspecialidadeTextBox.Text)
         If especialidade IsNot Nothing Then
             Carregar(especialidade)
 

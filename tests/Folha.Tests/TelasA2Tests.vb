@@ -80,8 +80,10 @@ Public Class TelasA2Tests
             Assert.Equal("Matemática", e.Nome)
             ' Another specialty of the same function comes next, and this one before it.
             Executar("INSERT INTO ESPECIALIDADE (FUNCAO, ESPECIALIDADE, NOME) VALUES ('41', 8, 'Física')")
-            Assert.Equal(8, (New EspecialidadeBusiness).GetNext("41", "7").Especialidade)
-            Assert.Equal(7, (New EspecialidadeBusiness).GetPrevious("41", "8").Especialidade)
+            X(f, "proximoButton").PerformClick()
+            Assert.Equal({"8", "Física"}, {X(f, "codigoEspecialidadeTextBox").Text, X(f, "descricaoEspecialidadeTextBox").Text})
+            X(f, "anteriorButton").PerformClick()
+            Assert.Equal({"7", "Matemática"}, {X(f, "codigoEspecialidadeTextBox").Text, X(f, "descricaoEspecialidadeTextBox").Text})
             Assert.Contains("Matemática", Imprimir(X(f, "imprimirButton"), "relatorio_Especialidade"))
         End Using
     End Sub
