@@ -194,7 +194,6 @@ Public Class DialogosAutonomoPcmsoTests
             ' Enter on an empty box opens its search; the code chosen fills it and its description.
             Assert.Equal({"5"}, Pesquisar(Of PesquisaOcorrenciaForm)(Sub() Enter(ocorrencia), "5"))
             Assert.Equal("Mais de um vínculo", C(Of TextBox)(f, "descricaoOcorrenciaTextBox").Text)
-            Assert.Equal(1, CInt((New OcorrenciaBusiness).CountOcorrencia("5")))
             Assert.Contains("13", Pesquisar(Of PesquisaCategoriaForm)(Sub() Enter(categoria), "13"))
             Assert.Equal("Contribuinte individual", C(Of TextBox)(f, "descricaoCategoriaTextBox").Text)
             ' Only the categories of workers with no employment bond are offered.

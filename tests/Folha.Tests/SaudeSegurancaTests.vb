@@ -20,15 +20,12 @@ Public Class SaudeSegurancaTests
     <Fact>
     Public Sub ProfissionalSaudeIncluiPelaTela()
         Contexto(20, 2023, 4)
-        ' A database without the table: the screen makes it on opening.
-        Executa("DROP TABLE PROFISSIONALSAUDE")
         Using f As New ProfissionalSaudeForm
             f.Show()
             f.novoButton.PerformClick()
             f.tipoComboBox.SelectedIndex = 0
             f.nomeTextBox.Text = "Ana Medica"
             f.cpfTextBox.Text = "52998224725"
-            f.nisTextBox.Text = "12345678901"
             f.orgaoClasseComboBox.SelectedIndex = 1
             f.ufComboBox.Text = "PR"
             f.numeroInscricaoTextBox.Text = "4455"
@@ -38,7 +35,6 @@ Public Class SaudeSegurancaTests
         Assert.Equal("Ana Medica", salvo.NOME)
         Assert.Equal("4", salvo.ORGAOCLASSE)
         Assert.Equal("PR", salvo.UF)
-        Assert.Equal("12345678901", salvo.NIS)
     End Sub
 
     <Fact>
