@@ -69,6 +69,9 @@ Public Class CadastroRiscoForm
             End If
             ' The scope radio must be checked before this assignment, because it fires
             ' TextChanged, which looks up the description in the table for the checked scope.
+            ' Clearing first makes it fire even when the code equals the one shown, whose
+            ' description may come from another scope's table.
+            CodigoAtuacaoTextBox.Text = ""
             CodigoAtuacaoTextBox.Text = registro.Cod_Atuacao
             CodigoTextBox.Text = registro.Codigo
             DescricaoTextBox.Text = registro.Descricao

@@ -233,6 +233,18 @@ Public Class TelasA1Tests
             Assert.Equal(X(f, "FuncaoRadioButton").Text, r.Atuacao)
             Assert.Equal("Fumos metalicos", r.Descricao)
             Assert.Equal("Solda", r.Fonte)
+
+            Executa("INSERT INTO AFPAI35 (CODEMP, CODFIRMA, ANO, MES, SECAO, DESCRICAO) VALUES (16, 1, 2019, 9, 33, 'CALDEIRARIA')")
+            X(f, "novoButton").PerformClick()
+            X(f, "SecaoRadioButton").PerformClick()
+            X(f, "CodigoAtuacaoTextBox").Text = "33"
+            X(f, "DescricaoTextBox").Text = "Ruido"
+            X(f, "TipoComboBox").SelectedIndex = 0
+            Assert.Equal({"Cadastro de Risco Realizado com SUCESSO!"}, Clicar(X(f, "salvarButton")))
+            Assert.Equal("CALDEIRARIA", X(f, "AtuacaoDescricaoTextBox").Text)
+            X(f, "anteriorButton").PerformClick()
+            Assert.Equal(CStr(codigo), X(f, "CodigoTextBox").Text)
+            Assert.Equal("SOLDADOR", X(f, "AtuacaoDescricaoTextBox").Text)
         End Using
     End Sub
 
