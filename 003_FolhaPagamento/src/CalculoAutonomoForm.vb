@@ -485,7 +485,7 @@ Public Class CalculoAutonomoForm
             ' INSS is charged only up to the ceiling SMTAB_04, counting what other companies
             ' already used as a base. Example: ceiling 8000, other companies 6000, income 3000
             ' gives a total of 9000. That is 1000 over the ceiling, so the base becomes 2000.
-            outrasEmpresas = New Business.CalculoAutonomoBusiness().SomaBaseInssOutrasEmpresa(codigo)
+            outrasEmpresas = New Business.CalculoAutonomoBusiness().SomaBaseInssOutrasEmpresa(codigoTextBox.Text)
 
             If outrasEmpresas > 0 Then
                 ' When other companies already reached the ceiling, nothing is left to charge here

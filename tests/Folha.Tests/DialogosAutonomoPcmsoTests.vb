@@ -141,8 +141,16 @@ Public Class DialogosAutonomoPcmsoTests
             ' Classification 80 pays 20% of the base and no employer's part.
             Assert.Equal("695,11", C(Of TextBox)(f, "funcionalTextBox").Text)
             Assert.Equal("0,00", C(Of TextBox)(f, "patronalTextBox").Text)
+            ' Worker 502, loaded through Pesquisar, has no base in other companies: the whole 6000.
+            Executar("INSERT INTO AFPAI09A (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, PorcISS, Ativo, GeraSefip, NaoGerarEsocial) VALUES (56, 1, 502, 1, 'Ivo Pedreiro', 5, 1, 'False', 0)",
+                     "INSERT INTO AFPAI07A (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, NOME, RENDIMENTO) VALUES (56, 1, 2026, 7, 502, 1, 'Ivo Pedreiro', 1000)")
+            Clicar(f, "cancelarButton")
+            Assert.Contains("502", Pesquisar(Of PesquisaCalculoAutonomoForm)(Sub() Clicar(f, "pesquisarButton"), "502"))
+            Clicar(f, "alterarButton")
+            C(Of TextBox)(f, "rendimentoTextBox").Text = "6000"
+            Assert.Equal("1.200,00", C(Of TextBox)(f, "funcionalTextBox").Text)
         End Using
-        Executar("DELETE FROM InformacaoEmpregador")
+        Executar("DELETE FROM InformacaoEmpregador", "DELETE FROM AFPAI09A WHERE CODEMP = 56 AND CHAPA = 502", "DELETE FROM AFPAI07A WHERE CODEMP = 56 AND CHAPA = 502")
     End Sub
 
     <Fact>
