@@ -43,9 +43,8 @@ Partial Public Class CalculoForm
                         ' For a partial annual bonus on table code 42, only certain base items are
                         ' grossed up to twelve months. For example, 500 / 6 * 12 gives 1000.
                         If mesesProporcional13 IsNot Nothing AndAlso mesesProporcional13 <> 12 AndAlso itemAtual.CodigoTabela = "42" Then
-                            ' An item with CodTabelaOriginal "41" must exist in itemList, or this
-                            ' line throws.
-                            Dim CodItemBase = itemList.Where(Function(i) i.CodigoTabela = "41").FirstOrDefault.CodigoTabela
+                            ' The base item's own table code decides, as in BASE_DE_CALCULO_calcular.
+                            Dim CodItemBase = itemBase.CodigoTabela
                             If bc.Proporcional = 2 Then
                                 ' Proporcional = 2 scales the value to 30 hours. For example, 600
                                 ' * 30 / 20 gives 900. Zero Horas throws DivideByZeroException.

@@ -190,6 +190,14 @@ Public Class CalculoTests
         Prepara()
         Item(503, "INSS 13", "23", "F", "D", "S", incide:="N")
         Item(504, "IRRF 13", "21", "F", "D", "S", incide:="N")
+        ' Item 6 (table 42) is 10 % of its base, the salary's 13th taken for 12 months: employee 3,
+        ' hired on 10/03/2026, has 10 months (5000), counted as 6000.
+        Item(6, "13 SALARIO INTEGRAL", "42", "F", "D", "S", incide:="N")
+        Executa("INSERT INTO AFWAI09 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, OPERADOR, QTD, PORC) VALUES (@e, @f, @a, @m, 6, '2', 'V', 10)", P)
+        Executa("INSERT INTO AFPAI50 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, Item, Proporcional) VALUES (@e, @f, @a, @m, 6, 1, 0)", P)
+        Executa("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, DTNASC, Qualificacao, SEXO) VALUES (@e, @f, 3, 3, 'CAIO', '1990-01-01', 1, 'M')", P)
+        Executa("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, DTAADMISSAO, CGFUNCAO, FUNCDESCR, FXSAL, SALARIO, TipSal, JORESP, CATEGORIA, TIPOPREV, CALCULO, CALC_AFAST, VINCRAIS, DTFGTS) " &
+                "VALUES (@e, @f, @a, @m, 3, 3, 0, '2026-03-10', '12', 'PROFESSOR', '61', 6000, '1', 200, '01', 1, 'S', 'S', 10, '2026-03-10')", P)
         Using f As New CalculoForm
             f.Show()
             f.tipoCalculoTextBox.Text = "20"
@@ -205,6 +213,9 @@ Public Class CalculoTests
         Assert.Equal(718.72D, d(504).Valor)
         Assert.False(d.ContainsKey(501) Or d.ContainsKey(502))
         Assert.False((New CalculoBusiness).GetCalculo13(1, Nothing).Any(Function(x) x.Item = 4))
+        Dim e = (New CalculoBusiness).GetCalculo13(3, Nothing).ToDictionary(Function(x) x.Item)
+        Assert.Equal(5000D, e(1).Valor)
+        Assert.Equal(600D, e(6).Valor)
     End Sub
 
     ''' <summary>
