@@ -18,9 +18,9 @@ Public Class ControleFeriasVerificacaoBusiness
 
     Public Function VerificaControleFeriasVerificacao(codigo As Integer) As Integer
         Try
-            ' Counts by chapa alone, across all companies; a query error also returns 0, the same
-            ' as no record.
-            Return banco.Query(Of Integer)("SELECT COUNT(*) FROM ControleFeriasVerificacao WHERE CHAPA = " & codigo & "").SingleOrDefault
+            ' Counts the employee's record in the current company and firm; a query error also
+            ' returns 0, the same as no record.
+            Return banco.Query(Of Integer)("SELECT COUNT(*) FROM ControleFeriasVerificacao WHERE CodEmp = @Empresa AND CodFirma = @Firma AND CHAPA = @Codigo", New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Codigo = codigo}).SingleOrDefault
         Catch ex As Exception
             MsgBox("Erro ao verificar registro!", MsgBoxStyle.Critical)
             Return 0
@@ -30,18 +30,18 @@ Public Class ControleFeriasVerificacaoBusiness
     ''' <summary>
     ''' Runs the given SQL unchanged; any exception becomes False with no message.
     ''' </summary>
-    Public Function UpdateCF(sql As String) As Boolean
+    Public Function UpdateCF(sql As String, Optional parametros As Object = Nothing) As Boolean
         Try
-            banco.Execute(sql)
+            banco.Execute(sql, parametros)
             Return True
         Catch ex As Exception
             Return False
         End Try
     End Function
 
-    Public Function InsertCF(sql As String) As Boolean
+    Public Function InsertCF(sql As String, Optional parametros As Object = Nothing) As Boolean
         Try
-            banco.Execute(sql)
+            banco.Execute(sql, parametros)
             Return True
         Catch ex As Exception
             Return False

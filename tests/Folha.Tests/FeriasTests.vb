@@ -74,6 +74,19 @@ Public Class FeriasTests
         ' The 30 days go to the month's entries under the 1/3 item (table code 29).
         Dim horas = Dapper.SqlMapper.Query(Of Double)((New Connection).banco, "SELECT HVENDES FROM AFTAI10 WHERE CODEMP = 45 AND CHAPA = 1 AND CODVENDES = 7 AND CODTAB = 29 AND ANO = 2023 AND MES = 3").Single()
         Assert.Equal(30.0, horas)
+        ' Company 43 pays an employee with employment link 30 the secondary 1/3 (table code 34, item 9)
+        ' in place of the ordinary one.
+        Call New Utils().AlimentaShared(43, 1, 2023, 3, "BW", False, 99)
+        Executar({"AFPAI02", "AFPAI03", "AFPAI07", "VALORES", "AFTAI10"}.Select(Function(t) "DELETE FROM " & t & " WHERE CODEMP = 43 AND ANO = 2023").Concat({"AFPAI09", "ControleFerias", "TbControleFeriasLancamento"}.Select(Function(t) "DELETE FROM " & t & " WHERE CODEMP = 43 AND CHAPA = 1")).ToArray())
+        Executar("INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA, feriasaut) VALUES (43, 1, 2023, 3, 'PREFEITURA', 1)",
+                 "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, DESDET, CodTab, LANC, Geral, Ativo) VALUES (43, 1, 2023, 3, 7, '1/3 FERIAS', '1/3 FERIAS', '29', 'H', 'V', 1), (43, 1, 2023, 3, 9, '1/3 SECUNDARIO', '1/3 SECUNDARIO', '34', 'H', 'V', 1)",
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, DTAADMISSAO, ATIVID, TipMovto) VALUES (43, 1, 2023, 3, 1, 1, '2022-02-01', 0, 1)",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (43, 1, 1, 1, 'ANA FERIAS')",
+                 "INSERT INTO ControleFerias (CODEMP, CODFIRMA, CHAPA, DIGITO, AquisitivoInicial, Aquisitivofinal, LimitePagamento, FaltasInjustificadas, Afastado, Gozo, Pecunia, Saldo) VALUES (43, 1, 1, 1, '2022-02-01', '2023-01-31', '2023-12-31', 0, 0, 0, 0, 30)",
+                 "INSERT INTO VALORES (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, VINCRAIS, MOVTO) VALUES (43, 1, 2023, 3, 1, 1, 30, 99)")
+        Abre(Sub(f) Assert.Empty(Salva(f)))
+        Assert.Equal({34}, Dapper.SqlMapper.Query(Of Integer)((New Connection).banco, "SELECT CODTAB FROM AFTAI10 WHERE CODEMP = 43 AND ANO = 2023"))
+        Assert.Equal(9, Valor(Of Integer)("SELECT CODVENDES FROM AFTAI10 WHERE CODEMP = 43 AND ANO = 2023"))
     End Sub
 
     <Fact>
@@ -92,6 +105,9 @@ Public Class FeriasTests
     <Fact>
     Public Sub SaldoDoPeriodoAposSalvarEExcluir()
         Prepara(1)
+        ' A sick-pay leave from 01/07/2021 to 11/02/2022 lies 10 days in the period: the days before
+        ' the period do not count towards the 180 that take the vacation away.
+        Executar("INSERT INTO AFPAI99 (CODEMP, CODFIRMA, CHAPA, DIGITO, Codigo, CODMOT, INICIO, retorno, Tipo, FERIAS) VALUES (45, 1, 1, 1, 1, 40, '2021-07-01', '2022-02-11', 2, 2)")
         Abre(Sub(f)
                  Dim g = f.controleGridControl.Controls.OfType(Of DataGridView)().First()
                  Dim col = g.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Name = "colSaldo").Index
@@ -124,6 +140,10 @@ Public Class FeriasTests
         Dim p = Periodos().Single()
         Assert.Equal(New Date(2023, 2, 1), p.AquisitivoInicial.Value)
         Assert.Equal(30, p.Saldo)
+        ' Excluding it leaves firm 2's employee 1, whose period has the same dates.
+        Executar("INSERT INTO ControleFerias (CODEMP, CODFIRMA, CHAPA, DIGITO, AquisitivoInicial, Aquisitivofinal, LimitePagamento, Saldo) VALUES (45, 2, 1, 1, '2023-02-01', '2024-01-31', '2024-12-31', 30)")
+        Abre(Sub(f) Clicar(X(f, "ExcluirAquisitivoButton")))
+        Assert.Equal({2}, Dapper.SqlMapper.Query(Of Integer)((New Connection).banco, "SELECT CODFIRMA FROM ControleFerias WHERE CODEMP = 45 AND CHAPA = 1"))
     End Sub
 
     ''' <summary>
@@ -138,7 +158,8 @@ Public Class FeriasTests
                  "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (45, 1, 2, 2, 'BRUNO FERIAS')",
                  "UPDATE AFPAI07 SET CGFUNCAO = 3 WHERE CODEMP = 45",
                  "INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, Periodicidade) VALUES (45, 1, 2023, 3, 3, 'AUXILIAR', 12)",
-                 "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, DESDET, CodTab, LANC, Geral, Ativo) VALUES (45, 1, 2023, 3, 8, 'FALTA', 'FALTA', '27', 'H', 'D', 1)")
+                 "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, DESDET, CodTab, LANC, Geral, Ativo) VALUES (45, 1, 2023, 3, 8, 'FALTA', 'FALTA', '27', 'H', 'D', 1)",
+                 "INSERT INTO AFPAI99 (CODEMP, CODFIRMA, CHAPA, DIGITO, Codigo, CODMOT, INICIO, retorno, Tipo, FERIAS) VALUES (45, 1, 1, 1, 1, 40, '2022-06-01', '2022-06-11', 2, 2)")
         Dim textos As New List(Of String)
         Abre(Sub(f)
                  f.TabPrincipal.SelectedIndex = 1
@@ -148,6 +169,10 @@ Public Class FeriasTests
                  f.gozoColetivoTextBox.Text = "30"
                  f.pecuniaColetivoTextBox.Text = "0"
                  f.tipoColetivoComboBox.SelectedIndex = 0
+                 ' The balance before the entry is the full 30 days, with a sick-pay leave in the period.
+                 Dim saldo = Function(n As String) CInt(GetType(ControleFeriasForm).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
+                 f.VerificaSaldoN("02/01/2022", "01/31/2023", 1)
+                 Assert.Equal(30, saldo("SaldoN"))
                  textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "salvarButton").PerformClick()))
                  Assert.Equal("1", f.codigoTextBox.Text)
              End Sub)

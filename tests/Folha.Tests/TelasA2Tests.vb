@@ -78,6 +78,12 @@ Public Class TelasA2Tests
             Assert.Empty(Clicar(X(f, "salvarButton")))
             Dim e = (New EspecialidadeBusiness).GetEspecialidade("41", "7")
             Assert.Equal("Matemática", e.Nome)
+            ' Another specialty of the same function comes next, and this one before it.
+            Executar("INSERT INTO ESPECIALIDADE (FUNCAO, ESPECIALIDADE, NOME) VALUES ('41', 8, 'Física')")
+            X(f, "proximoButton").PerformClick()
+            Assert.Equal({"8", "Física"}, {X(f, "codigoEspecialidadeTextBox").Text, X(f, "descricaoEspecialidadeTextBox").Text})
+            X(f, "anteriorButton").PerformClick()
+            Assert.Equal({"7", "Matemática"}, {X(f, "codigoEspecialidadeTextBox").Text, X(f, "descricaoEspecialidadeTextBox").Text})
             Assert.Contains("Matemática", Imprimir(X(f, "imprimirButton"), "relatorio_Especialidade"))
         End Using
     End Sub
