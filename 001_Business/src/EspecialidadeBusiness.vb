@@ -122,10 +122,10 @@ Public Class EspecialidadeBusiness
         End Try
     End Function
 
-    Public Function GetPrevious(funcao As String, Optional especialidade As String = Nothing) As Especialidade
+    Public Function GetPrevious(funcao As String, especialidade As String) As Especialidade
         Try
             ' Steps by funcao and then especialidade, so the other specialties of the same funcao
-            ' are reached too. Without especialidade it steps to the nearest distinct funcao.
+            ' are reached too.
             Dim Result = banco.Query(Of Especialidade)("SELECT FUNCAO,ESPECIALIDADE,NOME,VAGAS,INATIVA,CBO FROM ESPECIALIDADE WHERE funcao < @funcao OR (funcao = @funcao AND especialidade < @especialidade) ORDER BY funcao DESC, especialidade DESC", New With {funcao, especialidade}).FirstOrDefault
             Return Result
         Catch ex As Exception
@@ -134,7 +134,7 @@ Public Class EspecialidadeBusiness
         End Try
     End Function
 
-    Public Function GetNext(funcao As String, Optional especialidade As String = Nothing) As Especialidade
+    Public Function GetNext(funcao As String, especialidade As String) As Especialidade
         Try
             Dim Result = banco.Query(Of Especialidade)("SELECT FUNCAO,ESPECIALIDADE,NOME,VAGAS,INATIVA,CBO FROM especialidade WHERE funcao > @funcao OR (funcao = @funcao AND especialidade > @especialidade) ORDER BY funcao ASC, especialidade ASC", New With {funcao, especialidade}).FirstOrDefault
             Return Result
