@@ -892,8 +892,8 @@ Public Class FuncionarioBusiness
 
     Public Function VerificaDtaAdmissaoEstagioProbatorio(ByVal codigo As String) As String
         Try
-            Dim Valor = banco.Query(Of Date)("Select DtaAdmissao FROM AFPAI07 WHERE CODEMP = @EMPRESA AND CODFIRMA = @FIRMA AND ANO = @ANO AND MES = @MES AND (Ativid = 0 or Ativid = 2) and chapa = @Codigo", New With {Empresa, Firma, Ano, Mes, codigo}).SingleOrDefault
-            Return Valor
+            Dim Valor = banco.Query(Of Date?)("Select DtaAdmissao FROM AFPAI07 WHERE CODEMP = @EMPRESA AND CODFIRMA = @FIRMA AND ANO = @ANO AND MES = @MES AND (Ativid = 0 or Ativid = 2) and chapa = @Codigo", New With {Empresa, Firma, Ano, Mes, codigo}).SingleOrDefault
+            Return If(Valor.HasValue, CStr(Valor.Value), Nothing)
         Catch ex As Exception
             MsgBox("Erro ao verificar Data Admissão!", MsgBoxStyle.Critical)
             Return 1

@@ -127,7 +127,7 @@ Partial Public Class EstagioProbatorioForm
                                 'VERIFICO A DATA ADMISSÃO E GRAVO NO OBJETO
                                 Dim data = New FuncionarioBusiness().VerificaDtaAdmissaoEstagioProbatorio(obj.Codigo)
                                 If data Is Nothing Then
-                                    obj.DataAdmissao = CDate("")
+                                    obj.DataAdmissao = Nothing
                                 Else
                                     obj.DataAdmissao = CDate(data)
                                 End If

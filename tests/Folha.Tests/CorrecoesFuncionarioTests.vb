@@ -93,7 +93,9 @@ Public Class CorrecoesFuncionarioTests
         Executar("INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, PROVIMENTO) VALUES (69, 1, 2023, 6, 41, 'PROFESSOR', 3)",
                  "INSERT INTO AFPAI19 (CODEMP, CODFIRMA, ANO, MES, FAIXA, Valor) VALUES (69, 1, 2023, 6, 10, 1000)",
                  "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (69, 1, 50, 1, 'BEATRIZ PARCIAL')",
-                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, DTAADMISSAO, CGFUNCAO, FXSAL) VALUES (69, 1, 2023, 6, 50, 1, 0, '2022-12-15', 41, '10')")
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, DTAADMISSAO, CGFUNCAO, FXSAL) VALUES (69, 1, 2023, 6, 50, 1, 0, '2022-12-15', 41, '10')",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (69, 1, 51, 1, 'CAIO SEM ADMISSAO')",
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, CGFUNCAO, FXSAL) VALUES (69, 1, 2023, 6, 51, 1, 0, 41, '10')")
         Dim relatorio = Path.Combine(Ambiente.Dados, "relatorio_Mod05ConferenciaParcialProbatorio.txt")
         File.Delete(relatorio)
         Using f As New EstagioProbatorioForm
@@ -106,6 +108,8 @@ Public Class CorrecoesFuncionarioTests
             Assert.Empty(Clicar(f, "imprimirAvaliacaoButton"))
         End Using
         Assert.Contains("BEATRIZ PARCIAL", File.ReadAllText(relatorio))
+        ' An employee with no admission date on record is left out, not a crash.
+        Assert.DoesNotContain("CAIO SEM ADMISSAO", File.ReadAllText(relatorio))
     End Sub
 
     <Fact>
