@@ -337,7 +337,7 @@ Public Class EstagioProbatorioBusiness
         Try
             Dim Query As String
             Query = "select count(*) from avaliacao where codemp = @Empresa and codfirma = @Firma and chapa = @Codigo and dtfim <= @UltimoDia and tipo = 2 and promovido = 'S' and data_progressao is null"
-            Return banco.Query(Of Integer)(Query, New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Codigo = Codigo, .UltimoDia = Format(ultimoDia, "mm/dd/yyyy")}).FirstOrDefault
+            Return banco.Query(Of Integer)(Query, New With {.Empresa = [Shared].Empresa, .Firma = [Shared].Firma, .Codigo = Codigo, .UltimoDia = CDate(ultimoDia)}).FirstOrDefault
         Catch ex As Exception
             Return 0
         End Try

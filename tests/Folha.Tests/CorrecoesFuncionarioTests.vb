@@ -136,6 +136,26 @@ Public Class CorrecoesFuncionarioTests
         End Using
         Assert.Equal("22", Valor(Of String)("SELECT FXSAL FROM AFPAI07 WHERE CODEMP = 69 AND CHAPA = 60"))
         Assert.Equal(1200D, Valor(Of Decimal)("SELECT salario_atual FROM PROGRESSAO WHERE CODEMP = 69 AND CHAPA = 60 AND faixa_atual = '22'"))
+
+        ' A probation (Tipo 2) employee qualifies once six promoted evaluations end by the last day
+        ' of the reference month; one whose sixth ends in July does not yet.
+        For Each chapa In {61, 62}
+            Dim fim6 = If(chapa = 61, "2023-05-31", "2023-07-31")
+            Executar("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (69, 1, " & chapa & ", 1, 'PROBATORIO " & chapa & "')",
+                     "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, DTAADMISSAO, CGFUNCAO, FXSAL) VALUES (69, 1, 2023, 6, " & chapa & ", 1, 0, '2020-06-01', 42, '21')",
+                     "INSERT INTO Avaliacao (CODEMP, CODFIRMA, CHAPA, DIGITO, Seq, Tipo, dtini, DTFIM, Promovido) VALUES (69, 1, " & chapa & ", 1, 1, 2, '2020-06-01', '2020-11-30', 'S'), (69, 1, " & chapa & ", 1, 2, 2, '2020-12-01', '2021-05-31', 'S'), (69, 1, " & chapa & ", 1, 3, 2, '2021-06-01', '2021-11-30', 'S'), (69, 1, " & chapa & ", 1, 4, 2, '2021-12-01', '2022-05-31', 'S'), (69, 1, " & chapa & ", 1, 5, 2, '2022-06-01', '2022-11-30', 'S'), (69, 1, " & chapa & ", 1, 6, 2, '2022-12-01', '" & fim6 & "', 'S')")
+        Next
+        Using f As New EstagioProbatorioForm
+            Dialogos.Capturar(Sub() f.Show())
+            C(Of TabControl)(f, "tabEstagioProbatorio").SelectedTab = CType(X(f, "TabProgressao"), TabPage)
+            C(Of TextBox)(f, "dataTextBox").Text = "01/06/2023"
+            C(Of TextBox)(f, "mesProgressaoTextBox").Text = "6"
+            C(Of TextBox)(f, "anoProgressaoTextBox").Text = "2023"
+            Assert.Empty(Clicar(f, "buscaFuncionariosButton"))
+            Dim linhas = CType(C(Of DevExpress.XtraGrid.GridControl)(f, "funcionarioGridControl").DataSource, List(Of FuncionarioEstagioProbatorio))
+            Assert.Equal("22", linhas.Single(Function(l) l.Codigo = 61).ProximaFaixaSalarial)
+            Assert.Null(linhas.Single(Function(l) l.Codigo = 62).ProximaFaixaSalarial)
+        End Using
     End Sub
 
 #End Region
