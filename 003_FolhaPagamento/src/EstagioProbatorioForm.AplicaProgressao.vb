@@ -164,6 +164,8 @@ prox:
 
         funcionario.Codigo = funcionarioGridView.GetFocusedRowCellValue("Codigo")
         funcionario.FaixaSalarial = funcionarioGridView.GetFocusedRowCellValue("ProximaFaixaSalarial")
+        ' The evaluation type of the row being applied decides which evaluations are closed.
+        funcionario.Tipo = Me.funcionario.Tipo
 
         Return funcionario
     End Function
@@ -284,8 +286,8 @@ prox:
                         MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
                         Exit Sub
                     End If
-                    ' This replaces the loop object. From here on, funcionario carries only Codigo
-                    ' and the next band read from the grid.
+                    ' This replaces the loop object. From here on, funcionario carries only Codigo,
+                    ' the next band read from the grid and the evaluation type.
                     Me.funcionario = AlimentaFuncionario()
                     resposta = (New FuncionarioBusiness).UpdateFaixaSalarial(funcionario)
                     If resposta = False Then

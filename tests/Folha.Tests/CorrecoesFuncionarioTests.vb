@@ -155,7 +155,11 @@ Public Class CorrecoesFuncionarioTests
             Dim linhas = CType(C(Of DevExpress.XtraGrid.GridControl)(f, "funcionarioGridControl").DataSource, List(Of FuncionarioEstagioProbatorio))
             Assert.Equal("22", linhas.Single(Function(l) l.Codigo = 61).ProximaFaixaSalarial)
             Assert.Null(linhas.Single(Function(l) l.Codigo = 62).ProximaFaixaSalarial)
+            ' Applying it closes its sixth probation evaluation, so it is not offered again.
+            ClicarLinha(C(Of DevExpress.XtraGrid.GridControl)(f, "funcionarioGridControl"), CType(X(f, "funcionarioGridView"), DevExpress.XtraGrid.Views.Grid.GridView), linhas.FindIndex(Function(l) l.Codigo = 61))
+            Assert.Contains("Progressão aplicada com sucesso para 1 funcionário(s).", Clicar(f, "aplicaProgressaoButton"))
         End Using
+        Assert.Equal(1, Valor(Of Integer)("SELECT COUNT(*) FROM Avaliacao WHERE CODEMP = 69 AND CHAPA = 61 AND Seq = 6 AND data_progressao IS NOT NULL"))
     End Sub
 
 #End Region
