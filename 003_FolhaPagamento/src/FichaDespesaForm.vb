@@ -245,10 +245,10 @@ Public Class FichaDespesaForm
         Else
             sucesso = New FichaDespesaBusiness().Update(fichaDespesa)
         End If
-        ' On failure the fields are cleared, but the toolbar is left in its editing state.
+        ' On failure the screen stays in edit mode with what was typed, so the user can correct
+        ' the entry and save again.
         If Not sucesso Then
             MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
-            Limpar()
             Return
         End If
         Trava(EnumHelper.Botoes.Inicio)
