@@ -121,7 +121,7 @@ Partial Public Class FrmLotacao
         End If
     End Sub
 
-    Private Sub FrmLotacao_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub FrmLotacao_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         If codigoTextBox.Text <> "" Then
             ' The self-join pairs each current assignment (TPREGISTRO = 1) with a history row
@@ -142,6 +142,7 @@ Partial Public Class FrmLotacao
 
             If lotacaoExistente IsNot Nothing Then
                 If MsgBox("Foi encontrada uma lotação sem histórico no funcionário atual, essa inconsistência causará erros no XML. Deseja sair mesmo assim?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
+                    eventArgs.Cancel = True
                 End If
             End If
         End If

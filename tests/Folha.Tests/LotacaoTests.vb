@@ -62,6 +62,10 @@ Public Class LotacaoTests
     Public Sub HistoricoDeLotacaoGravaASituacaoEscolhida()
         Executar("INSERT INTO LOTACAOAGP (CODEMP, CODFIRMA, CHAPA, FUNCAO, TPREGISTRO, DTEXERCICIO, DTLOTACAO) VALUES (16, 1, 233, 41, 1, '2020-02-03', '2020-02-03')")
         Using f = Abrir(233)
+            ' The lotação has no history yet: answering No to leaving keeps the screen open.
+            Assert.Equal({"Foi encontrada uma lotação sem histórico no funcionário atual, essa inconsistência causará erros no XML. Deseja sair mesmo assim?"},
+                         Dialogos.Capturar(Sub() f.Close(), DialogResult.No))
+            Assert.True(f.Visible)
             Preencher(f, 1, "03/02/2020", "03/02/2020")
             Assert.Empty(Dialogos.Capturar(Sub() f.continuarButton.PerformClick()))
             f.situacaoComboBox.SelectedIndex = 9
