@@ -54,8 +54,13 @@ Public Class ImportarFaixaSalarialExcelForm
                 Dim filePath As String = caminhoTextBox.Text
 
                 Dim excelSheetNames() As String = GetExcelSheetNames(filePath)
-                ' Only the first sheet is read. Both helpers return Nothing on any exception, and
-                ' the indexing and Rows.Count below do not check for that.
+                ' A workbook that cannot be opened has been reported and gives Nothing, which ends
+                ' the import. Only the first sheet is read. ReadExcelFile also returns Nothing on
+                ' any exception, and Rows.Count below does not check for that.
+                If excelSheetNames Is Nothing Then
+                    Me.Cursor = Cursors.Arrow
+                    Exit Sub
+                End If
                 Dim tabelaDados As DataTable = ReadExcelFile(excelSheetNames(0), filePath, progressBar)
                 Dim faixaSalarialDetailsBusiness As New FaixaSalarialBusiness
 
@@ -223,8 +228,8 @@ Public Class ImportarFaixaSalarialExcelForm
     End Sub
 
     ''' <summary>
-    ''' Starts its own Excel instance to list sheet names in workbook order. It returns Nothing if
-    ''' opening or listing fails.
+    ''' Starts its own Excel instance to list sheet names in workbook order. If opening or listing
+    ''' fails, it shows the error and returns Nothing.
     ''' </summary>
     Private Function GetExcelSheetNames(ByVal excelFile As String) As String()
         Dim objExcel As Microsoft.Office.Interop.Excel.Application = Nothing
@@ -241,6 +246,7 @@ Public Class ImportarFaixaSalarialExcelForm
             Next
             Return sheets.ToArray()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
             Return Nothing
         Finally
             If objBook IsNot Nothing Then

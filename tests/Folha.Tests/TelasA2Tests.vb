@@ -276,6 +276,11 @@ Public Class TelasA2Tests
         Using i As New ImportarFaixaSalarialExcelForm
             i.Show()
             Assert.Contains("Favor informar o Caminho do Arquivo!", Dialogos.Capturar(Sub() X(i, "gerarButton").PerformClick()))
+            ' A mistyped path is reported and imports nothing.
+            X(i, "caminhoTextBox").Text = Path.Combine(Ambiente.Dados, "faixa.xlsx")
+            Dim msgs = Dialogos.Capturar(Sub() X(i, "gerarButton").PerformClick())
+            Assert.Equal(2, msgs.Count)
+            Assert.Contains("faixa.xlsx", msgs(1))
             X(i, "caminhoTextBox").Text = arquivo
             Assert.Contains("Manutenção concluída com sucesso!", Dialogos.Capturar(Sub() X(i, "gerarButton").PerformClick()))
         End Using
