@@ -148,9 +148,9 @@ Public Class FichaReceitaForm
 
         If Me.operacao = EnumHelper.OperacaoNet.Novo Then
 
-            ' After a new record is cancelled, the last record in the list is shown. An empty list
-            ' throws here.
-            Carregar(fReceita.Last)
+            ' After a new record is cancelled, the last record in the list is shown. With an empty
+            ' list Carregar gets Nothing and leaves the blank fields.
+            Carregar(fReceita.LastOrDefault)
 
         Else
 

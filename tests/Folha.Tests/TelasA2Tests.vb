@@ -184,6 +184,10 @@ Public Class TelasA2Tests
         Contexto(95, 2018, 12)
         Using f As New FichaReceitaForm
             f.Show()
+            ' With no record yet, cancelling a new one leaves the screen blank.
+            X(f, "novoButton").PerformClick()
+            Assert.Empty(Clicar(X(f, "cancelarButton")))
+            Assert.Equal("", X(f, "codigoTextBox").Text)
             For i = 1 To 2
                 X(f, "novoButton").PerformClick()
                 X(f, "codigoTextBox").Text = "1234"
