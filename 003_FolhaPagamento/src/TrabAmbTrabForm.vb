@@ -223,7 +223,7 @@ Public Class TrabAmbTrabForm
 
                 trabalhadorList = ambienteGridControl.DataSource
                 'Localiza o trabalhador
-                trabalhador = (From x In trabalhadorList Where x.IDAmbienteTrabalho = codigoAmbienteTextBox.Text).First
+                trabalhador = (From x In trabalhadorList Where x.ID = ambienteGridView.GetFocusedRowCellValue("ID")).First
 
                 'Operações para excluir e atualizar a visão.
                 trabalhadorList.Remove(trabalhador)
