@@ -28,8 +28,8 @@ Public Class ManutencaoLancamentosVariaveisForm
     End Sub
     Private Sub AlimentaMovimento()
 
-        ' Any exception is swallowed, and the combo then keeps its designer items "2025" and
-        ' "2026".
+        ' Any exception is shown, and the combo then keeps its designer items "2025" and "2026",
+        ' none of them selected.
         Try
             Dim verificaMovimento = New MovimentoCadastroBusiness().VerificaMovimentoID([Shared].Ano, [Shared].Mes, [Shared].Movimento)
 
@@ -61,7 +61,7 @@ Public Class ManutencaoLancamentosVariaveisForm
                 Me.movimentoComboBox.ValueMember = "id"
             End If
         Catch ex As Exception
-
+            MsgBox("Erro ao carregar os movimentos." & vbNewLine & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
     Private Sub manutencaoButton_Click(sender As Object, e As EventArgs) Handles manutencaoButton.Click
