@@ -66,7 +66,12 @@ Public Class ManutencaoLancamentosVariaveisForm
     End Sub
     Private Sub manutencaoButton_Click(sender As Object, e As EventArgs) Handles manutencaoButton.Click
 
-        ' SelectedValue is that code, converted to Integer on assignment.
+        ' SelectedValue is that code, converted to Integer on assignment. With no movement listed
+        ' it is Nothing, which would copy into movement 0.
+        If Me.movimentoComboBox.SelectedValue Is Nothing Then
+            MsgBox("Nenhum movimento de destino selecionado.", MsgBoxStyle.Information)
+            Exit Sub
+        End If
         Movimento = Me.movimentoComboBox.SelectedValue
 
         Dim objBusiness As LancamentosVariaveisBusiness = New LancamentosVariaveisBusiness()

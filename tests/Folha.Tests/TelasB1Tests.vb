@@ -274,6 +274,16 @@ Public Class TelasB1Tests
             Assert.Contains(msgs, Function(m) m.StartsWith("Já existem lançamentos gerados para este movimento."))
         End Using
         Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM AFTAI10 WHERE CODEMP = 100 AND ANO = 2021 AND MES = 12 AND MOVTO = 41 AND CHAPA = 901 AND VALVENDES = 150")))
+        ' A month with no other movement offers none to copy to, and nothing is copied.
+        Contexto(100, 2021, 11)
+        Executar("INSERT INTO MovimentoCadastro (CODEMP, CODFIRMA, ANO, MES, MOVIMENTO, DESCRICAO) VALUES (100, 1, 2021, 11, 99, 'Mensal')",
+                 "INSERT INTO AFTAI10 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES, MOVTO) VALUES (100, 1, 2021, 11, 901, 1, 5, 0, 150, 99)")
+        Using f As New ManutencaoLancamentosVariaveisForm
+            f.Show()
+            Dim msgs = Clicar(f, "manutencaoButton")
+            Assert.DoesNotContain("A manutenção dos lançamentos variáveis foi concluída com sucesso.", msgs)
+        End Using
+        Assert.Equal({99}, Dapper.SqlMapper.Query(Of Integer)((New Connection).banco, "SELECT MOVTO FROM AFTAI10 WHERE CODEMP = 100 AND ANO = 2021 AND MES = 11"))
     End Sub
 
     <Fact>
