@@ -13,8 +13,8 @@ Partial Public Class RelatorioFolhaPagamentoForm
 
     Function GeraResBrutoLiq(Sql, Sqlano)
       
-        ' Any exception ends the run silently, and rows already moved into reciboListTotal stay
-        ' there.
+        ' Any exception ends the run with its message, and rows already moved into reciboListTotal
+        ' stay there.
         Try
             secoesSelecionadas = Nothing
             funcionariosSelecionados = Nothing
@@ -148,7 +148,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
             Next
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Relatório", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
        
     End Function
@@ -257,7 +257,7 @@ Partial Public Class RelatorioFolhaPagamentoForm
                 reciboList = New List(Of RelatorioFolhaPagamento)()
             Next
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Relatório", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         Return Nothing
     End Function
