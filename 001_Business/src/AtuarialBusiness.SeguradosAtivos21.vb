@@ -7,8 +7,8 @@ Partial Public Class AtuarialBusiness
 
     ''' <summary>
     ''' Maps the reason code of the servant's current leave to the census status code. With no
-    ''' current leave the servant counts as active (1). Any exception during the lookup returns
-    ''' -1.
+    ''' current leave, or a reason code not listed, the servant counts as active (1). Any
+    ''' exception during the lookup returns -1.
     ''' </summary>
     Public Function SituacaoFuncional(funcionario As String) As Integer
         Try
@@ -33,6 +33,8 @@ Partial Public Class AtuarialBusiness
                     Return 0 'Exonerado
                 Case "12", "133", "22", "23"
                     Return 9 'Recadastrar
+                Case Else
+                    Return 1 'Ativo
             End Select
         Catch ex As Exception
             Return -1

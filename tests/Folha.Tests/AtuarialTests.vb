@@ -13,7 +13,7 @@ Public Class AtuarialTests
 
     ''' <summary>Company 38 at 12/2024 is also where TelasA1Tests expects no census rows.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        BancoTeste.Executar({"AFPAI07", "AFPAI08", "AFPAI09", "AFPAI12", "TbAtuario"}.Select(Function(t) $"DELETE FROM {t} WHERE CODEMP = 38 AND CHAPA BETWEEN 701 AND 901").ToArray())
+        BancoTeste.Executar({"AFPAI07", "AFPAI08", "AFPAI09", "AFPAI12", "AFPAI99", "TbAtuario"}.Select(Function(t) $"DELETE FROM {t} WHERE CODEMP = 38 AND CHAPA BETWEEN 701 AND 901").ToArray())
         BancoTeste.Executar({"AFPAI01", "AFPAI07", "AFPAI08", "AFPAI09"}.Select(Function(t) $"DELETE FROM {t} WHERE CODEMP = 310").ToArray())
     End Sub
 
@@ -47,6 +47,8 @@ Public Class AtuarialTests
         Pessoa(2024, 12, 706, "Fia Aposentada Falecida", "55566677703", "1940-02-11", 1, 9, "1985-04-18", "2500", 1, ", DTDEMISSAO, DEMRAIS", ", '2024-11-03', 60")
         Pessoa(2024, 12, 707, "Gina Pensionista Falecida", "66677788804", "1945-08-19", 1, 6, "2021-01-13", "1500", 70, ", DTDEMISSAO, DEMRAIS, ProvedorPensao, EncerraPensao", ", '2024-09-21', 60, 703, '2024-09-21'")
         BancoTeste.Executar("INSERT INTO AFPAI08 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, CODIGO, NOMDEP, DTNASC, TipoDependente, SEXO, DEPDEFFIS, CPF) VALUES (38, 1, 2024, 12, 701, 1, 1, 'Filho Dependente', '2010-11-30', 3, 'M', 'N', '98765432100')")
+        ' Ana is on a leave whose reason (15) the census status list does not name: she stays active (1).
+        BancoTeste.Executar("INSERT INTO AFPAI99 (CODEMP, CODFIRMA, CHAPA, DIGITO, Codigo, CODMOT, INICIO, retorno, Tipo, FERIAS) VALUES (38, 1, 701, 1, 1, '15', '2024-12-20', '2025-01-10', 2, 0)")
         Dim pasta = Path.Combine(Ambiente.Dados, "atuarial38")
         Directory.CreateDirectory(pasta)
         Using f As New Atuarial2021Form
