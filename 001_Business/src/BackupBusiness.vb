@@ -197,24 +197,30 @@ Public Class BackupBusiness : Inherits Connection
 
     ''' <summary>
     ''' Returns one late-bound row with dataLogicalName and logLogicalName read from the backup
-    ''' file, or Nothing on any error. RESTORE FILELISTONLY reaches a table only through INSERT ...
-    ''' EXEC, so the declared columns must match what the server returns. The path goes into dynamic
-    ''' SQL, so its single quotes are doubled first. Each SET takes a single value, so a backup with
-    ''' more than one data or log file raises an error and also ends as Nothing.
+    ''' file, or Nothing on any error. RESTORE FILELISTONLY reaches a table only
+    ''' through INSERT ... EXEC, so the declared columns must match what the server returns:
+    ''' SnapshotUrl from version 13 (SQL Server 2016) on, the first 21 columns before it. The path
+    ''' goes into dynamic SQL, so its single quotes are doubled first. Each SET takes a single
+    ''' value, so a backup with more than one data or log file raises an error and also ends as
+    ''' Nothing.
     ''' </summary>
     Public Function GetLogicalNames(ByVal master As SqlConnection, ByVal caminhoServidor As String, ByVal nomeArquivo As String)
         Try
             Dim LogicalNames = (master.Query("DECLARE @Table TABLE (LogicalName varchar(128),[PhysicalName] varchar(128), [Type] varchar, [FileGroupName] varchar(128), [Size] varchar(128), 
             [MaxSize] varchar(128), [FileId]varchar(128), [CreateLSN]varchar(128), [DropLSN]varchar(128), [UniqueId]varchar(128), [ReadOnlyLSN]varchar(128), [ReadWriteLSN]varchar(128), 
-            [BackupSizeInBytes]varchar(128), [SourceBlockSize]varchar(128), [FileGroupId]varchar(128), [LogGroupGUID]varchar(128), [DifferentialBaseLSN]varchar(128), [DifferentialBaseGUID]varchar(128), [IsReadOnly]varchar(128), [IsPresent]varchar(128), [TDEThumbprint]varchar(128)
+            [BackupSizeInBytes]varchar(128), [SourceBlockSize]varchar(128), [FileGroupId]varchar(128), [LogGroupGUID]varchar(128), [DifferentialBaseLSN]varchar(128), [DifferentialBaseGUID]varchar(128), [IsReadOnly]varchar(128), [IsPresent]varchar(128), [TDEThumbprint]varchar(128), [SnapshotUrl]nvarchar(360)
             )
             DECLARE @Path varchar(1000)=REPLACE(@caminho, '''', '''''')
             DECLARE @LogicalNameData varchar(128),@LogicalNameLog varchar(128)
+            IF CAST(PARSENAME(CONVERT(varchar(32), SERVERPROPERTY('ProductVersion')), 4) AS int) >= 13
             INSERT INTO @table
             EXEC('
             RESTORE FILELISTONLY 
                FROM DISK=''' +@Path+ '''
                ')
+            ELSE
+            INSERT INTO @table (LogicalName, PhysicalName, Type, FileGroupName, Size, MaxSize, FileId, CreateLSN, DropLSN, UniqueId, ReadOnlyLSN, ReadWriteLSN, BackupSizeInBytes, SourceBlockSize, FileGroupId, LogGroupGUID, DifferentialBaseLSN, DifferentialBaseGUID, IsReadOnly, IsPresent, TDEThumbprint)
+            EXEC('RESTORE FILELISTONLY FROM DISK=''' +@Path+ '''')
 
                SET @LogicalNameData=(SELECT LogicalName FROM @Table WHERE Type='D')
                SET @LogicalNameLog=(SELECT LogicalName FROM @Table WHERE Type='L')
