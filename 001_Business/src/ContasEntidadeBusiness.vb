@@ -90,17 +90,19 @@ Public Class ContasEntidadeBusiness : Inherits Connection
             Dim parametros As New DynamicParameters(entidade)
             parametros.Add("USUARIOREGISTRO", Usuario)
             parametros.Add("MAQUINAREGISTRO", System.Environment.MachineName)
-            ' ID is not listed because the IDENTITY column assigns it. CODEMP comes from the
-            ' current company, not from the entity.
+            parametros.Add("FIRMA", Firma)
+            ' ID is not listed because the IDENTITY column assigns it. CODEMP and CODFIRMA come
+            ' from the current company and firm, not from the entity.
             banco.Execute("INSERT INTO ContasEntidade ( " &
                 "CODEMP, " & _
+                "CODFIRMA, " & _
                 "CODBANCO, " & _
                 "OPERACAO, " & _
                 "CONTA, " & _
                 "ContaDV, " & _
                 "Usuario, " & _
                 "Maquina, " & _
-                "DataHora ) VALUES ( " & Empresa & ", @CODBANCO, @OPERACAO, @CONTA, @ContaDV, @USUARIOREGISTRO, @MAQUINAREGISTRO, '" & Data & "')", parametros)
+                "DataHora ) VALUES ( " & Empresa & ", @FIRMA, @CODBANCO, @OPERACAO, @CONTA, @ContaDV, @USUARIOREGISTRO, @MAQUINAREGISTRO, '" & Data & "')", parametros)
             Return True
         Catch ex As Exception
             Return False

@@ -92,6 +92,8 @@ Public Class RegistrosGerais2Tests
             Dim c = (New ContasEntidadeBusiness).GetContasEntidade(f.codigoTextBox.Text)
             Assert.Equal("12345", c.Conta)
             Assert.Equal("BANCO TESTE", c.NomeBanco)
+            ' The account is saved under the firm as well as the company.
+            Assert.Equal(New Integer?(1), Valor(Of Integer?)("SELECT CODFIRMA FROM ContasEntidade WHERE ID = " & c.Id))
         End Using
     End Sub
 
