@@ -157,7 +157,7 @@ Partial Public Class CalculoForm
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
