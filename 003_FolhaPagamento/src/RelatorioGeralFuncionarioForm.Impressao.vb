@@ -435,7 +435,10 @@ Partial Public Class RelatorioGeralFuncionarioForm
             report.Compile()
             report.Show()
         Catch ex As Exception
-
+            Enabled = True
+            Cursor = Cursors.Arrow
+            SplashScreenManager.CloseForm(False, True)
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
