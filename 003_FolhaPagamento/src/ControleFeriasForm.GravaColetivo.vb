@@ -224,7 +224,7 @@ ProxFeriasColetivo:
             End If
             MsgBox("Lançamento de férias coletivo efetuado com sucesso!", vbInformation)
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         Finally
             ' The routines above read the employee from codigo; the screen's own one comes back.
             codigo = Val(codigoTextBox.Text)

@@ -173,6 +173,11 @@ Public Class FeriasTests
                  Dim saldo = Function(n As String) CInt(GetType(ControleFeriasForm).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
                  f.VerificaSaldoN("02/01/2022", "01/31/2023", 1)
                  Assert.Equal(30, saldo("SaldoN"))
+                 ' Days typed with a letter O stop the entry with the error shown, and nothing is written.
+                 f.gozoColetivoTextBox.Text = "3O"
+                 Assert.Contains("3O", Dialogos.Capturar(Sub() Botao(f, "salvarButton").PerformClick()).Single())
+                 Assert.Empty(Lancamentos())
+                 f.gozoColetivoTextBox.Text = "30"
                  textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "salvarButton").PerformClick()))
                  Assert.Equal("1", f.codigoTextBox.Text)
              End Sub)
