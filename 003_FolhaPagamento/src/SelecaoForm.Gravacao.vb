@@ -309,7 +309,9 @@ Partial Public Class SelecaoForm
                 Else
                     'não salvando no banco coloca a lista dos desmarcados
                     'so armazena os desmarcados pois na importacao da lista, caso nenhum esteja marcado, significa que todos estao selecionados
-                    Me.RHControleNaoSelecionadosList = Me.rhResponsavelList.Where(Function(x) x.Selecionado = False).Select(Function(x) x.Codigo).ToList
+                    Me.RHResponsavelNaoSelecionadosList = Me.rhResponsavelList.Where(Function(x) x.Selecionado = False).Select(Function(x) x.Codigo).ToList
+                    ' As with items, no unchecked row leaves the field as Nothing: all are selected.
+                    If Me.RHResponsavelNaoSelecionadosList.Count = 0 Then Me.RHResponsavelNaoSelecionadosList = Nothing
 
                 End If
 

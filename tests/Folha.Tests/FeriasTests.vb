@@ -191,6 +191,31 @@ Public Class FeriasTests
         Assert.Equal({New Date(2022, 2, 15), New Date(2023, 2, 14), New Date(2024, 1, 15)}, {p(2).AquisitivoInicial.Value, p(2).Aquisitivofinal.Value, p(2).LimitePagamento.Value})
         Assert.Equal({1, 2}, Dapper.SqlMapper.Query(Of Integer)(c, "SELECT CHAPA FROM TbControleFeriasLancamento WHERE CODEMP = 45 AND Gozo = 30 ORDER BY CHAPA"))
         Assert.Equal({1, 2}, Dapper.SqlMapper.Query(Of Integer)(c, "SELECT CHAPA FROM AFTAI10 WHERE CODEMP = 45 AND CODVENDES = 7 AND CODTAB = 29 AND HVENDES = 30 ORDER BY CHAPA"))
+        ' A selection kept without saving, with Bruno's person in charge unchecked, leaves him out of
+        ' the next collective entry: only Ana takes 30 days of her second period.
+        Executar("DELETE FROM RHResp WHERE RHResp IN (4501, 4502)",
+                 "INSERT INTO RHResp (RHResp, NOME) VALUES (4501, 'RESP ANA'), (4502, 'RESP BRUNO')",
+                 "UPDATE AFPAI07 SET RHResp = 4500 + CHAPA WHERE CODEMP = 45")
+        textos.Clear()
+        Abre(Sub(f)
+                 f.TabPrincipal.SelectedIndex = 1
+                 NoDialogo(Of SelecaoForm)(Sub() Clicar(f, "selecaoButton", "coletivoToolStrip"),
+                                           Sub(d)
+                                               d.selecaoTabControl.SelectedTabPage = d.rhResponsavelTabPage
+                                               Dim i = d.rhResponsavelList.FindIndex(Function(r) r.Codigo = 4502)
+                                               d.RHResponsavelGridView.SetRowCellValue(i, "Selecionado", False)
+                                               X(d, "salvarButton").PerformClick()
+                                           End Sub)
+                 textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "novoButton").PerformClick()))
+                 f.inicioGozoColetivoTextBox.Text = "01/03/2023"
+                 f.finalGozoColetivoTextBox.Text = "30/03/2023"
+                 f.gozoColetivoTextBox.Text = "30"
+                 f.pecuniaColetivoTextBox.Text = "0"
+                 f.tipoColetivoComboBox.SelectedIndex = 0
+                 textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "salvarButton").PerformClick()))
+             End Sub)
+        Assert.Equal({"Lançamento de férias coletivo efetuado com sucesso!"}, textos)
+        Assert.Equal({1, 1, 2}, Dapper.SqlMapper.Query(Of Integer)(c, "SELECT CHAPA FROM TbControleFeriasLancamento WHERE CODEMP = 45 AND Gozo = 30 ORDER BY CHAPA"))
     End Sub
 
     ''' <summary>
