@@ -276,6 +276,8 @@ Partial Public Class SelecaoForm
                     'não salvando no banco coloca a lista dos desmarcados
                     'so armazena os desmarcados pois na importacao da lista, caso nenhum esteja marcado, significa que todos estao selecionados
                     Me.RHControleNaoSelecionadosList = Me.rhControleList.Where(Function(x) x.Selecionado = False).Select(Function(x) x.Codigo).ToList
+                    ' As with items, no unchecked row leaves the field as Nothing: all are selected.
+                    If Me.RHControleNaoSelecionadosList.Count = 0 Then Me.RHControleNaoSelecionadosList = Nothing
 
                 End If
 
