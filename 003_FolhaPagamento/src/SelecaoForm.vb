@@ -53,9 +53,9 @@ Partial Public Class SelecaoForm
     Private selecaoVinculoList As IEnumerable(Of Integer)
 
     ''' <summary>
-    ''' Each list holds the Integer codes of one tab's entries that were left unselected. An empty
-    ''' list means nothing was excluded, which is different from a list still Nothing because it was
-    ''' never filled.
+    ''' Each list holds the Integer codes of one tab's entries that were left unselected (for
+    ''' sections, functions and employees, the checked ones). For items, workplaces, HR controls and
+    ''' people in charge, a save with nothing unchecked leaves the list Nothing, as if never filled.
     ''' </summary>
     Public secoesNaoSelecionadosList As List(Of Integer)
     Public fucaoNaoSelecionadosList As List(Of Integer)
