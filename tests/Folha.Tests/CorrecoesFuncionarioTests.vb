@@ -93,7 +93,9 @@ Public Class CorrecoesFuncionarioTests
         Executar("INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, PROVIMENTO) VALUES (69, 1, 2023, 6, 41, 'PROFESSOR', 3)",
                  "INSERT INTO AFPAI19 (CODEMP, CODFIRMA, ANO, MES, FAIXA, Valor) VALUES (69, 1, 2023, 6, 10, 1000)",
                  "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (69, 1, 50, 1, 'BEATRIZ PARCIAL')",
-                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, DTAADMISSAO, CGFUNCAO, FXSAL) VALUES (69, 1, 2023, 6, 50, 1, 0, '2022-12-15', 41, '10')")
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, DTAADMISSAO, CGFUNCAO, FXSAL) VALUES (69, 1, 2023, 6, 50, 1, 0, '2022-12-15', 41, '10')",
+                 "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (69, 1, 51, 1, 'CAIO SEM ADMISSAO')",
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, CGFUNCAO, FXSAL) VALUES (69, 1, 2023, 6, 51, 1, 0, 41, '10')")
         Dim relatorio = Path.Combine(Ambiente.Dados, "relatorio_Mod05ConferenciaParcialProbatorio.txt")
         File.Delete(relatorio)
         Using f As New EstagioProbatorioForm
@@ -106,6 +108,8 @@ Public Class CorrecoesFuncionarioTests
             Assert.Empty(Clicar(f, "imprimirAvaliacaoButton"))
         End Using
         Assert.Contains("BEATRIZ PARCIAL", File.ReadAllText(relatorio))
+        ' An employee with no admission date on record is left out, not a crash.
+        Assert.DoesNotContain("CAIO SEM ADMISSAO", File.ReadAllText(relatorio))
     End Sub
 
     <Fact>
@@ -132,6 +136,30 @@ Public Class CorrecoesFuncionarioTests
         End Using
         Assert.Equal("22", Valor(Of String)("SELECT FXSAL FROM AFPAI07 WHERE CODEMP = 69 AND CHAPA = 60"))
         Assert.Equal(1200D, Valor(Of Decimal)("SELECT salario_atual FROM PROGRESSAO WHERE CODEMP = 69 AND CHAPA = 60 AND faixa_atual = '22'"))
+
+        ' A probation (Tipo 2) employee qualifies once six promoted evaluations end by the last day
+        ' of the reference month; one whose sixth ends in July does not yet.
+        For Each chapa In {61, 62}
+            Dim fim6 = If(chapa = 61, "2023-05-31", "2023-07-31")
+            Executar("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (69, 1, " & chapa & ", 1, 'PROBATORIO " & chapa & "')",
+                     "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, DTAADMISSAO, CGFUNCAO, FXSAL) VALUES (69, 1, 2023, 6, " & chapa & ", 1, 0, '2020-06-01', 42, '21')",
+                     "INSERT INTO Avaliacao (CODEMP, CODFIRMA, CHAPA, DIGITO, Seq, Tipo, dtini, DTFIM, Promovido) VALUES (69, 1, " & chapa & ", 1, 1, 2, '2020-06-01', '2020-11-30', 'S'), (69, 1, " & chapa & ", 1, 2, 2, '2020-12-01', '2021-05-31', 'S'), (69, 1, " & chapa & ", 1, 3, 2, '2021-06-01', '2021-11-30', 'S'), (69, 1, " & chapa & ", 1, 4, 2, '2021-12-01', '2022-05-31', 'S'), (69, 1, " & chapa & ", 1, 5, 2, '2022-06-01', '2022-11-30', 'S'), (69, 1, " & chapa & ", 1, 6, 2, '2022-12-01', '" & fim6 & "', 'S')")
+        Next
+        Using f As New EstagioProbatorioForm
+            Dialogos.Capturar(Sub() f.Show())
+            C(Of TabControl)(f, "tabEstagioProbatorio").SelectedTab = CType(X(f, "TabProgressao"), TabPage)
+            C(Of TextBox)(f, "dataTextBox").Text = "01/06/2023"
+            C(Of TextBox)(f, "mesProgressaoTextBox").Text = "6"
+            C(Of TextBox)(f, "anoProgressaoTextBox").Text = "2023"
+            Assert.Empty(Clicar(f, "buscaFuncionariosButton"))
+            Dim linhas = CType(C(Of DevExpress.XtraGrid.GridControl)(f, "funcionarioGridControl").DataSource, List(Of FuncionarioEstagioProbatorio))
+            Assert.Equal("22", linhas.Single(Function(l) l.Codigo = 61).ProximaFaixaSalarial)
+            Assert.Null(linhas.Single(Function(l) l.Codigo = 62).ProximaFaixaSalarial)
+            ' Applying it closes its sixth probation evaluation, so it is not offered again.
+            ClicarLinha(C(Of DevExpress.XtraGrid.GridControl)(f, "funcionarioGridControl"), CType(X(f, "funcionarioGridView"), DevExpress.XtraGrid.Views.Grid.GridView), linhas.FindIndex(Function(l) l.Codigo = 61))
+            Assert.Contains("Progressão aplicada com sucesso para 1 funcionário(s).", Clicar(f, "aplicaProgressaoButton"))
+        End Using
+        Assert.Equal(1, Valor(Of Integer)("SELECT COUNT(*) FROM Avaliacao WHERE CODEMP = 69 AND CHAPA = 61 AND Seq = 6 AND data_progressao IS NOT NULL"))
     End Sub
 
 #End Region

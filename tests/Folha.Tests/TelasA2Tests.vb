@@ -184,6 +184,10 @@ Public Class TelasA2Tests
         Contexto(95, 2018, 12)
         Using f As New FichaReceitaForm
             f.Show()
+            ' With no record yet, cancelling a new one leaves the screen blank.
+            X(f, "novoButton").PerformClick()
+            Assert.Empty(Clicar(X(f, "cancelarButton")))
+            Assert.Equal("", X(f, "codigoTextBox").Text)
             For i = 1 To 2
                 X(f, "novoButton").PerformClick()
                 X(f, "codigoTextBox").Text = "1234"
@@ -276,6 +280,11 @@ Public Class TelasA2Tests
         Using i As New ImportarFaixaSalarialExcelForm
             i.Show()
             Assert.Contains("Favor informar o Caminho do Arquivo!", Dialogos.Capturar(Sub() X(i, "gerarButton").PerformClick()))
+            ' A mistyped path is reported and imports nothing.
+            X(i, "caminhoTextBox").Text = Path.Combine(Ambiente.Dados, "faixa.xlsx")
+            Dim msgs = Dialogos.Capturar(Sub() X(i, "gerarButton").PerformClick())
+            Assert.Equal(2, msgs.Count)
+            Assert.Contains("faixa.xlsx", msgs(1))
             X(i, "caminhoTextBox").Text = arquivo
             Assert.Contains("Manutenção concluída com sucesso!", Dialogos.Capturar(Sub() X(i, "gerarButton").PerformClick()))
         End Using
