@@ -197,12 +197,11 @@ Public Class BackupBusiness : Inherits Connection
 
     ''' <summary>
     ''' Returns one late-bound row with dataLogicalName and logLogicalName read from the backup
-    ''' file, or Nothing on any error. RESTORE FILELISTONLY reaches a table only
-    ''' through INSERT ... EXEC, so the declared columns must match what the server returns:
-    ''' SnapshotUrl from version 13 (SQL Server 2016) on, the first 21 columns before it. The path
-    ''' goes into dynamic SQL, so its single quotes are doubled first. Each SET takes a single
-    ''' value, so a backup with more than one data or log file raises an error and also ends as
-    ''' Nothing.
+    ''' file, or Nothing on any error. RESTORE FILELISTONLY reaches a table only through INSERT ...
+    ''' EXEC, so the declared columns must match what the server returns: SnapshotUrl from version
+    ''' 13 (SQL Server 2016) on, the first 21 columns before it. The path goes into dynamic SQL, so
+    ''' its single quotes are doubled first. Each SET takes a single value, so a backup with more
+    ''' than one data or log file raises an error and also ends as Nothing.
     ''' </summary>
     Public Function GetLogicalNames(ByVal master As SqlConnection, ByVal caminhoServidor As String, ByVal nomeArquivo As String)
         Try
