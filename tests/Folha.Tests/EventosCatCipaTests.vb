@@ -245,6 +245,20 @@ Public Class EventosCatCipaTests
         Dim texto = IO.File.ReadAllText(arquivo)
         Assert.Contains("Rita Contribuinte", texto)
         Assert.Contains("Dados valores (1 linhas)", texto)
+
+        ' The 13th base paid with the month is the employer's 13th base, not the employee's.
+        Executar("UPDATE VALORES SET BasePrev13 = 1500 WHERE CODEMP = 57 AND CHAPA = 8803")
+        Using f As New FPPE96
+            f.Show()
+            f.tipoCalculoCheckedListBoxControl.Items.Add("99 - 13º Folha Mensal", CheckState.Checked)
+            f.FederalCheckBox.Checked = True
+            Assert.Empty(Clicar(f, "imprimirButton"))
+        End Using
+        Dim linhas = IO.File.ReadAllLines(arquivo)
+        Dim nomes = linhas(Array.FindIndex(linhas, Function(l) l.StartsWith("Dados valores")) + 1).Split({" | "}, StringSplitOptions.None)
+        Dim rita = linhas.First(Function(l) l.Contains("Rita Contribuinte")).Split({" | "}, StringSplitOptions.None)
+        Assert.Equal(1500D, CDec(rita(Array.IndexOf(nomes, "BasePrevidencia13"))))
+        Assert.Equal("", rita(Array.IndexOf(nomes, "BasePrevidenciaFunc13")))
     End Sub
 
     <Fact>
