@@ -61,7 +61,7 @@ Public Class ValoresBusiness
 
         Try
 
-            Dim valores = banco.Query(Of Valores)("select baseprev,valor_func from valores where codfirma = @Firma and ano = @Ano and mes=@mes and movto <> @Movimento and chapa = @Funcionario", New With {[Shared].Firma, [Shared].Ano, [Shared].Mes, [Shared].Movimento, .Funcionario = codigoFuncionario}).FirstOrDefault()
+            Dim valores = banco.Query(Of Valores)("select baseprev AS BasePrevidencia,valor_func AS ValorFuncional from valores where codemp = @Empresa and codfirma = @Firma and ano = @Ano and mes=@mes and movto <> @Movimento and chapa = @Funcionario", New With {[Shared].Empresa, [Shared].Firma, [Shared].Ano, [Shared].Mes, [Shared].Movimento, .Funcionario = codigoFuncionario}).FirstOrDefault()
 
             Return valores
 

@@ -259,6 +259,13 @@ Public Class EventosCatCipaTests
         Dim rita = linhas.First(Function(l) l.Contains("Rita Contribuinte")).Split({" | "}, StringSplitOptions.None)
         Assert.Equal(1500D, CDec(rita(Array.IndexOf(nomes, "BasePrevidencia13"))))
         Assert.Equal("", rita(Array.IndexOf(nomes, "BasePrevidenciaFunc13")))
+
+        ' The bases of the employee's other calculation of the month are those of this company.
+        Executar("INSERT INTO VALORES (CODEMP, CODFIRMA, ANO, MES, CHAPA, SECAO, TIPOPREV, BasePrev, VALOR_FUNC, MOVTO) VALUES (58, 1, 2026, 4, 8803, 1, 1, 9000, 810, 1)",
+                 "INSERT INTO VALORES (CODEMP, CODFIRMA, ANO, MES, CHAPA, SECAO, TIPOPREV, BasePrev, VALOR_FUNC, MOVTO) VALUES (57, 1, 2026, 4, 8803, 1, 1, 1000, 90, 1)")
+        Dim outro = (New ValoresBusiness).Get2(8803)
+        Assert.Equal(1000D, outro.BasePrevidencia.Value)
+        Assert.Equal(90D, outro.ValorFuncional.Value)
     End Sub
 
     <Fact>
