@@ -115,7 +115,7 @@ Public Class FuncionarioBusiness
                                     "A7.TIPSAL, A7.DescricaoTarefa, A7.HSEMRAIS, A7.JORESP, A7.CALCULO, A7.CALC_AFAST, A7.qtd_proc, A7.TIPOPREV, " &
                                     "A7.INSS, A7.Patronal, A7.InssOutraEmpresa, A7.MultiploVinculoPREV, A7.RecebeAposentadoria, A7.IRRF, " &
                                     "A7.MultiploVinculoIRRF, A7.Retencao, A7.DtExameMedico, A7.ValExameMedico, A7.Seg, " &
-                                    "A7.TipoAvisoPrevio, A7.DataAvisoPrevio, A7.RecebendoSeguro, A7.RequereuSeguro,F, A7.DEMFGTS, A7.OCORRENCIA, A7.DTFGTS, " &
+                                    "A7.TipoAvisoPrevio, A7.DataAvisoPrevio, A7.RecebendoSeguro, A7.RequereuSeguro, A7.CATEGORIA, A7.DEMFGTS, A7.OCORRENCIA, A7.DTFGTS, " &
                                     "A7.IdTomador, A7.VINCRAIS AS VinculoRAIS, A7.TIPOADM, A7.DEMRAIS, A7.TURNOTRAB, A7.GeraCaged, A7.TipoAdmissao, " &
                                     "A7.MotivoDesligamento, A7.Aprendiz, A7.MotivoRenuncia, A7.NaoGeraAposentado, A7.TETOCONSTITUCIONAL, " &
                                     "A7.PROCESSO, A7.CargoOrigem, A7.NrProcessoSisCAA, A7.NrRegistroSisCAA, " &

@@ -40,6 +40,11 @@ Public Class FuncionarioTests
         Assert.Equal("B2", salvo.FxsAL)
         Assert.Equal(3100.0, Val(Replace(salvo.Salario, ",", ".")))
         Assert.Equal(1, salvo.PrevidenciaComplementar)
+        ' The full register of one employee carries the SEFIP category.
+        Executa("UPDATE AFPAI07 SET CATEGORIA = 13 WHERE CODEMP = 16 AND CHAPA = 99001")
+        Dim registro As Funcionario = Nothing
+        Assert.Empty(Capturar(Sub() registro = (New FuncionarioBusiness).GetFunc("99001")))
+        Assert.Equal("13", registro.Categoria)
     End Sub
 
     <Fact>
