@@ -222,7 +222,7 @@ Public Class ProcessoBusiness
     ''' Soft-deleted rows are counted, so a number used by a deleted process still reports as taken.
     ''' -1 means the query failed, which is distinct from 0, meaning not found.
     ''' </summary>
-    Function VerificaProcesso(numero As Integer) As Integer
+    Function VerificaProcesso(numero As String) As Integer
         Try
             Dim result As Integer = banco.Query(Of Integer)("SELECT COUNT(*) FROM Processo WHERE CODEMP = " & [Shared].Empresa & " AND CODFIRMA = " & [Shared].Firma & " AND NumeroProcesso = @NumeroProcesso", New With {Key .NumeroProcesso = numero}).SingleOrDefault
             Return result
