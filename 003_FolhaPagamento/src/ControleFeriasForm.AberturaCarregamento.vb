@@ -214,17 +214,17 @@ Partial Public Class ControleFeriasForm
         End If
 
         'aquisitivo
-        Dim gozoInicial = New FeriasLancamentoBusiness().VerificaGozoInicial(controleFerias.AquisitivoInicial)
+        Dim gozoInicial = New FeriasLancamentoBusiness().VerificaGozoInicial(AquisitivoInicial)
 
         If gozoInicial IsNot Nothing Then
 
             ' LerLancamento1 runs before LerLancamento. The text boxes are filled only while
             ' empty, so the entry found from the first leave start date wins for those fields.
-            LerLancamento1(Codigo, controleFerias.AquisitivoInicial, gozoInicial.GozoInicial)
+            LerLancamento1(Codigo, AquisitivoInicial, gozoInicial.GozoInicial)
 
         End If
 
-        LerLancamento(Codigo, controleFerias.AquisitivoInicial, controleFerias.Aquisitivofinal)
+        LerLancamento(Codigo, AquisitivoInicial, Aquisitivofinal)
 
     End Sub
     Public Sub Limpar()

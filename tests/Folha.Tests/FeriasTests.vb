@@ -123,6 +123,17 @@ Public Class FeriasTests
         Assert.Equal({0, 0, 30}, {q.Gozo, q.Pecunia, q.Saldo})
         Assert.Empty(Lancamentos())
         Assert.Equal(0, Dapper.SqlMapper.Query(Of Integer)((New Connection).banco, "SELECT COUNT(*) FROM AFTAI10 WHERE CODEMP = 45").Single())
+        ' Another workstation excludes the period and its entries while the screen still lists it:
+        ' picking it in the grid then shows no entry.
+        Abre(Sub(f)
+                 Assert.Empty(Salva(f, 20))
+                 Executar("DELETE FROM ControleFerias WHERE CODEMP = 45", "DELETE FROM TbControleFeriasLancamento WHERE CODEMP = 45")
+                 Dim g = f.controleGridControl.Controls.OfType(Of DataGridView)().First()
+                 Dim col = g.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Name = "colSaldo").Index
+                 g.CurrentCell = g(col, 0)
+                 GetType(DataGridView).GetMethod("OnCellMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New DataGridViewCellMouseEventArgs(col, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+                 Assert.Equal({"", "0"}, {f.gozoTextBox.Text, f.lancamentoGridView.RowCount.ToString()})
+             End Sub)
     End Sub
 
     ''' <summary>The screen opens on an employee with no acquisition period yet, and one can be included with 30 days.</summary>
