@@ -49,7 +49,7 @@ Partial Public Class ControleFeriasForm
             If gozoColetivoTextBox.Text = "0" And inicioGozoColetivoTextBox.Text <> "" Then
                 finalGozoColetivoTextBox.Text = inicioGozoColetivoTextBox.Text
             End If
-            If gozoColetivoTextBox.Text = 0 And pecuniaColetivoTextBox.Text = 0 Then
+            If gozoColetivoTextBox.Text = 0 And Val(pecuniaColetivoTextBox.Text) = 0 Then
                 MsgBox("Dias de gozo e pecúnia inválido!", vbInformation)
                 msg = "S"
                 gozoColetivoTextBox.Focus()

@@ -189,6 +189,8 @@ Public Class FeriasTests
                  Assert.Contains("3O", Dialogos.Capturar(Sub() Botao(f, "salvarButton").PerformClick()).Single())
                  Assert.Empty(Lancamentos())
                  f.gozoColetivoTextBox.Text = "30"
+                 ' With the pecúnia left empty only the gozo days are booked.
+                 f.pecuniaColetivoTextBox.Text = ""
                  textos.AddRange(Dialogos.Capturar(Sub() Botao(f, "salvarButton").PerformClick()))
                  Assert.Equal("1", f.codigoTextBox.Text)
              End Sub)
