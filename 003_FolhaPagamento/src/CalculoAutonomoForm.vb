@@ -305,6 +305,8 @@ Public Class CalculoAutonomoForm
                     If Not ret Then
                         MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
                     Else
+                        ' The worker now has a saved calculation, so Alterar keeps what was saved.
+                        Ocorrencia = 0
                         Trava(EnumHelper.Botoes.Inicio)
                     End If
                 End If
@@ -423,10 +425,12 @@ Public Class CalculoAutonomoForm
 
         result = frm.ShowDialog
 
-        ' Nothing is loaded when the search closes without a code.
+        ' Nothing is loaded when the search closes without a code. The search lists saved
+        ' calculations only, so Alterar keeps the one loaded.
         If frm.codigo IsNot Nothing Then
             autonomo = New Business.CalculoAutonomoBusiness().GetCalculoAutonomo(frm.codigo)
             Carregar(autonomo)
+            Ocorrencia = 0
         End If
         frm.Dispose()
 

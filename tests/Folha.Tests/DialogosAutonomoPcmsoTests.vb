@@ -112,7 +112,11 @@ Public Class DialogosAutonomoPcmsoTests
             Assert.Equal("380,02", C(Of TextBox)(f, "IRRFTextBox").Text)
             Assert.Equal("300,00", C(Of TextBox)(f, "ISSTextBox").Text)
             Assert.Equal("4.659,98", C(Of TextBox)(f, "TotalTextBox").Text)
+            C(Of TextBox)(f, "ocorrenciaTextBox").Text = "01"
             Assert.Empty(Clicar(f, "salvarButton"))
+            ' Edited again after the save, it keeps the occurrence just saved.
+            Clicar(f, "alterarButton")
+            Assert.Equal("01", C(Of TextBox)(f, "ocorrenciaTextBox").Text)
         End Using
         Dim salvo = (New CalculoAutonomoBusiness).GetCalculoAutonomo(501)
         Assert.Equal(New Date(2026, 7, 15), salvo.DATA.Value)
@@ -143,10 +147,12 @@ Public Class DialogosAutonomoPcmsoTests
             Assert.Equal("0,00", C(Of TextBox)(f, "patronalTextBox").Text)
             ' Worker 502, loaded through Pesquisar, has no base in other companies: the whole 6000.
             Executar("INSERT INTO AFPAI09A (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, PorcISS, Ativo, GeraSefip, NaoGerarEsocial) VALUES (56, 1, 502, 1, 'Ivo Pedreiro', 5, 1, 'False', 0)",
-                     "INSERT INTO AFPAI07A (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, NOME, RENDIMENTO) VALUES (56, 1, 2026, 7, 502, 1, 'Ivo Pedreiro', 1000)")
+                     "INSERT INTO AFPAI07A (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, NOME, RENDIMENTO, OCORRENCIA) VALUES (56, 1, 2026, 7, 502, 1, 'Ivo Pedreiro', 1000, '01')")
             Clicar(f, "cancelarButton")
             Assert.Contains("502", Pesquisar(Of PesquisaCalculoAutonomoForm)(Sub() Clicar(f, "pesquisarButton"), "502"))
             Clicar(f, "alterarButton")
+            ' A saved calculation loaded through Pesquisar keeps its occurrence, not the default 05.
+            Assert.Equal("01", C(Of TextBox)(f, "ocorrenciaTextBox").Text)
             C(Of TextBox)(f, "rendimentoTextBox").Text = "6000"
             Assert.Equal("1.200,00", C(Of TextBox)(f, "funcionalTextBox").Text)
         End Using
