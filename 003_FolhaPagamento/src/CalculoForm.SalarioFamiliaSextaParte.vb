@@ -9,10 +9,10 @@ Partial Public Class CalculoForm
         If firma.INSSGeraSalarioFamiliaSEFIP = "" OrElse firma.INSSGeraSalarioFamiliaSEFIP <> "Não" Then
             contar = itemList.Where(Function(x) x.CodigoTabela = "03").Count
             If contar > 0 Then
-                Dim firmas = (New FirmaBusiness()).List()
-                ' The class field firma is the loop variable, so afterwards it refers to the last
-                ' firm listed.
-                For Each firma In firmas
+                Dim firmas = (New FirmaBusiness()).List().Where(Function(x) x.Codigo = [Shared].Firma)
+                ' Only the session's firm is summed, and the loop has its own variable, so the class
+                ' field firma stays the firm read for the calculation.
+                For Each firmaAtual In firmas
                     Dim itens = itemList.Where(Function(x) x.CodigoTabela = "03").ToList()
                     For Each itemSalario As Item In itens
                         Dim calculos = (New CalculoBusiness()).GetCalculoMensal(funcionarioAtual.Codigo, itemSalario.Codigo, True, True, 0, 0, 0, Nothing, Nothing)

@@ -110,6 +110,20 @@ Public Class CalculoTests
         Assert.Equal(1768D, Valor(Of Decimal)("SELECT BASEPREV FROM VALORES WHERE CODEMP = 43 AND CHAPA = 1"))
         Assert.Equal(1768D, Valor(Of Decimal)("SELECT BasePrevFunc FROM VALORES WHERE CODEMP = 43 AND CHAPA = 1"))
         Assert.Equal(1, Dapper.SqlMapper.Query(Of Integer)((New Connection).banco, "SELECT COUNT(*) FROM MOVIMENTO WHERE IDTipoCalculo = 10 AND Trabalhadores = 2").Single())
+        ' The family allowance paid (table 03) is summed for the session's firm alone, however many
+        ' firms the company has, and the firm read for the calculation stays in place.
+        Using f As New CalculoForm
+            Dim firma = (New FirmaBusiness).GetFirma
+            GetType(CalculoForm).GetField("firma", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, firma)
+            GetType(CalculoForm).GetField("itemList", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, New List(Of Item) From {New Item With {.Codigo = 4, .CodigoTabela = "03"}})
+            f.SalarioFamilia(New Funcionario With {.Codigo = 1}, Nothing)
+            Dim umaFirma = CDec(X(f, "SalarioF"))
+            Assert.True(umaFirma > 0)
+            Executa("INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA) VALUES (@e, 2, @a, @m, 'CAMARA')", P)
+            f.SalarioFamilia(New Funcionario With {.Codigo = 1}, Nothing)
+            Assert.Equal(umaFirma, CDec(X(f, "SalarioF")))
+            Assert.Same(firma, X(f, "firma"))
+        End Using
         ' The absence returning on 15/06/2026 is found for its own firm, not for firm 2's employee 1.
         Dim afastamento As Afastamento = Nothing
         Assert.Empty(Dialogos.Capturar(Sub() afastamento = (New AfastamentoBusiness).VerificaAfastamentoData(1, #6/15/2026#)))
