@@ -40,7 +40,8 @@ Partial Public Class CalculoForm
                             If Me.mesesProporcional13 <> 12 And itemAtual.CodigoTabela = "42" Then ' 13° Salario
                                 If linhaBC.Proporcional = 2 Then ' Sim Dia
                                     ' Scales to 30 days. For example, 1500 over 45 hours gives
-                                    ' 1000. A Horas of zero raises, and the function returns 0.
+                                    ' 1000. A Horas of zero raises, and the error goes to the
+                                    ' caller.
                                     Valor = (CalculoMensal13.Valor * 30) / CalculoMensal13.Horas
                                 Else
                                     Valor = CalculoMensal13.Valor
@@ -214,8 +215,8 @@ Partial Public Class CalculoForm
                                 Valor = TotalAD
                             Else
                                 ' Scales the total to 30 days. For example, 2000 over 20 hours
-                                ' gives 3000. A Horas30 of zero raises, and the function returns
-                                ' 0.
+                                ' gives 3000. A Horas30 of zero raises, and the error goes to
+                                ' the caller.
                                 Valor = TotalAD / Horas30 * 30
                             End If
 
@@ -266,8 +267,8 @@ Partial Public Class CalculoForm
 
                             ElseIf x.StartsWith("valor", StringComparison.Ordinal) Then
                                 ' Strips "valor(" and the last character. For example, "valor(12)"
-                                ' reads item 12. A non-numeric code raises, and the function
-                                ' returns 0.
+                                ' reads item 12. A non-numeric code raises, and the error goes to
+                                ' the caller.
                                 valor_aux = ValorItem(funcionarioAtual.Codigo, CInt(Mid(x, 7, Len(x) - 7)))
                             ElseIf x.StartsWith("horas", StringComparison.Ordinal) Then
                                 valor_aux = HorasItem(funcionarioAtual.Codigo, CInt(Mid(x, 7, Len(x) - 7)))
@@ -317,8 +318,9 @@ Partial Public Class CalculoForm
 
             Return Base
         Catch ex As Exception
-            ' Any error gives 0, which cannot be told apart from a real zero base.
-            Return 0
+            ' An error goes to the caller, as in RecalcularBase_De_Calculo, so the item's failure
+            ' is reported instead of a wrong base being used.
+            Throw
         End Try
 
 

@@ -124,6 +124,14 @@ Public Class CalculoTests
             Assert.Equal(umaFirma, CDec(X(f, "SalarioF")))
             Assert.Same(firma, X(f, "firma"))
         End Using
+        ' Recalculated for another screen (as Estágio Probatório's back pay does), an item whose base
+        ' names an item missing from the competence is reported, not posted on a partial base.
+        Executa("INSERT INTO AFPAI50 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, Item, Proporcional) VALUES (@e, @f, @a, @m, 5, 7, 0)", P)
+        Using f As New CalculoForm
+            f.tipoCalculoTextBox.Text = "10"
+            Dialogos.Capturar(Sub() f.calcular(2026, 6, 1))
+            Assert.Contains("item 5:", f.calculoTextBox.Text)
+        End Using
         ' The absence returning on 15/06/2026 is found for its own firm, not for firm 2's employee 1.
         Dim afastamento As Afastamento = Nothing
         Assert.Empty(Dialogos.Capturar(Sub() afastamento = (New AfastamentoBusiness).VerificaAfastamentoData(1, #6/15/2026#)))
