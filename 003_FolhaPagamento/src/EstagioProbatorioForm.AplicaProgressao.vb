@@ -199,32 +199,34 @@ prox:
         Return novaProgressao
     End Function
     ''' <summary>
-    ''' This runs only when the reference month differs from the system month. It requires items
-    ''' with table codes 64 and 65 to exist.
+    ''' This runs only when the reference year or month differs from the system's, as the back pay
+    ''' does. It requires items with table codes 64 and 65 to exist, and returns False, so that
+    ''' nothing is applied, when one is missing.
     ''' </summary>
-    Sub verifica_aplicar()
+    Function verifica_aplicar() As Boolean
         Try
-            If mesProgressaoTextBox.Text <> [Shared].Mes Then
+            If anoProgressaoTextBox.Text <> [Shared].Ano Or mesProgressaoTextBox.Text <> [Shared].Mes Then
                 Dim BuscaItemRetroativo As Object = (New ItemBusiness).EstagioProbatorioProgressãoAvaliação
                 If BuscaItemRetroativo.Count = 0 Then
                     MsgBox("Para lançamentos retroativos é necessário criar um item com código de tabela 64 (Pagamento Retroativo de Progressão por Avaliação).", MsgBoxStyle.Critical)
-                    Exit Sub
+                    Return False
                 End If
 
                 Dim BuscaItemRetroativo2 As List(Of String) = (New ItemBusiness).EstagioProbatorioProgressãoAvaliaçãoPrevidência
                 If BuscaItemRetroativo2.Count = 0 Then
                     MsgBox("Para lançamentos retroativos é necessário criar um item com código de tabela 65 (Pagamento Retroativo de Progressão por Avaliação-Previdência).", MsgBoxStyle.Critical)
-                    Exit Sub
+                    Return False
                 End If
             End If
         Catch ex As Exception
 
         End Try
-    End Sub
+        Return True
+    End Function
 
     Private Sub aplicaProgressaoButton_Click(sender As Object, e As EventArgs) Handles aplicaProgressaoButton.Click
         Dim codigo As Integer = 0
-        verifica_aplicar()
+        If Not verifica_aplicar() Then Exit Sub
 
         Dim codigo2 = funcionarioGridView.GetFocusedRowCellValue("Codigo")
         Dim Nome = funcionarioGridView.GetFocusedRowCellValue("Nome")

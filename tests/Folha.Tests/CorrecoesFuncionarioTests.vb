@@ -160,6 +160,27 @@ Public Class CorrecoesFuncionarioTests
             Assert.Contains("Progressão aplicada com sucesso para 1 funcionário(s).", Clicar(f, "aplicaProgressaoButton"))
         End Using
         Assert.Equal(1, Valor(Of Integer)("SELECT COUNT(*) FROM Avaliacao WHERE CODEMP = 69 AND CHAPA = 61 AND Seq = 6 AND data_progressao IS NOT NULL"))
+
+        ' Applied in July, or in June of the next year, for June 2023, it would pay the months back:
+        ' with no back pay item (table 64) in the competence, it says so and applies nothing.
+        Executar("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (69, 1, 63, 1, 'ELISA RETROATIVO')",
+                 "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, DTAADMISSAO, CGFUNCAO, FXSAL) VALUES (69, 1, 2023, 6, 63, 1, 0, '2020-06-01', 42, '21')",
+                 "INSERT INTO Avaliacao (CODEMP, CODFIRMA, CHAPA, DIGITO, Seq, Tipo, dtini, DTFIM, Promovido) VALUES (69, 1, 63, 1, 1, 1, '2022-06-01', '2023-05-31', 'S')")
+        For Each sessao In {(2023, 7), (2024, 6)}
+            Contexto(69, sessao.Item1, sessao.Item2)
+            Using f As New EstagioProbatorioForm
+                Dialogos.Capturar(Sub() f.Show())
+                C(Of TabControl)(f, "tabEstagioProbatorio").SelectedTab = CType(X(f, "TabProgressao"), TabPage)
+                C(Of TextBox)(f, "dataTextBox").Text = "01/06/2023"
+                C(Of TextBox)(f, "mesProgressaoTextBox").Text = "6"
+                C(Of TextBox)(f, "anoProgressaoTextBox").Text = "2023"
+                Assert.Empty(Clicar(f, "buscaFuncionariosButton"))
+                Dim grade = C(Of DevExpress.XtraGrid.GridControl)(f, "funcionarioGridControl")
+                ClicarLinha(grade, CType(X(f, "funcionarioGridView"), DevExpress.XtraGrid.Views.Grid.GridView), CType(grade.DataSource, List(Of FuncionarioEstagioProbatorio)).FindIndex(Function(l) l.Codigo = 63))
+                Assert.Equal({"Para lançamentos retroativos é necessário criar um item com código de tabela 64 (Pagamento Retroativo de Progressão por Avaliação)."}, Clicar(f, "aplicaProgressaoButton"))
+            End Using
+            Assert.Equal("21", Valor(Of String)("SELECT FXSAL FROM AFPAI07 WHERE CODEMP = 69 AND CHAPA = 63"))
+        Next
     End Sub
 
 #End Region
