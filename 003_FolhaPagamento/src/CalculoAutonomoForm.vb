@@ -810,7 +810,9 @@ Public Class CalculoAutonomoForm
     End Sub
     ''' <summary>
     ''' Reformatting at the end re-enters this handler, but the text is then unchanged, so it stops.
-    ''' The total is recomputed only when there is income.
+    ''' It reformats only a value written by the code: while the user types in the box, the text
+    ''' stays as typed and Validating formats it on leaving. The total is recomputed only when
+    ''' there is income.
     ''' </summary>
     Private Sub funcionalTextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles funcionalTextBox.TextChanged
 
@@ -829,7 +831,7 @@ Public Class CalculoAutonomoForm
         If rendimentoTextBox.Text <> 0 Then
             TotalTextBox.Text = FormatNumber(rendimentoTextBox.Text - funcionalTextBox.Text - IRRFTextBox.Text - ISSTextBox.Text, 2)
         End If
-        funcionalTextBox.Text = FormatNumber(funcionalTextBox.Text, 2)
+        If Not funcionalTextBox.Focused Then funcionalTextBox.Text = FormatNumber(funcionalTextBox.Text, 2)
     End Sub
     Private Sub patronalTextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles patronalTextBox.TextChanged
         If rendimentoTextBox.Text = "" Then
