@@ -268,8 +268,8 @@ Partial Public Class ManadForm
         '*********************************************************************************
         For Each Competencia In CompetenciaList
             ' Maps IDTipoCalculo to tipodecalculo: 10 gives "1", 21 gives "2", 40 gives "3",
-            ' 12 gives "4", 22 gives "5", and 11, 20, 30 and 31 give "6". Any other ID, 13 for
-            ' example, leaves the form field with the value set for the previous competência.
+            ' 12 gives "4", 22 gives "5", and 11, 13, 20, 30 and 31 give "6". Any other ID
+            ' leaves the form field with the value set for the previous competência.
             ' The same mapping is repeated for the K300 pass, and both must stay equal.
             If Competencia.IDTipoCalculo = 10 Then
                 tipodecalculo = "1"
@@ -286,7 +286,7 @@ Partial Public Class ManadForm
                             If Competencia.IDTipoCalculo = 22 Then
                                 tipodecalculo = "5"
                             Else
-                                If Competencia.IDTipoCalculo = 11 Then
+                                If Competencia.IDTipoCalculo = 11 Or Competencia.IDTipoCalculo = 13 Then
                                     tipodecalculo = "6"
                                 Else
                                     If Competencia.IDTipoCalculo = 20 Then
@@ -601,7 +601,7 @@ Partial Public Class ManadForm
                             If Competencia.IDTipoCalculo = 22 Then
                                 tipodecalculo = "5"
                             Else
-                                If Competencia.IDTipoCalculo = 11 Then
+                                If Competencia.IDTipoCalculo = 11 Or Competencia.IDTipoCalculo = 13 Then
                                     tipodecalculo = "6"
                                 Else
                                     If Competencia.IDTipoCalculo = 20 Then

@@ -159,6 +159,10 @@ Public Class FolhaProcessosTests
         Empregado(34, 2025, 3, 11, "EVA MANAD")
         Empregado(34, 2025, 3, 12, "FABIO MANAD")
         Movimento(34, 2025, 3, "S")
+        ' A second calculation of the period, of type 13, holding EVA's salary.
+        Item(34, 2025, 3, 1, "SALARIO", "01")
+        Executa("INSERT INTO MOVIMENTO (CODEMP, CODFIRMA, ANO, MES, ENCERRADO, MOVTO, IDTipoCalculo, FECHAMENTO, PAGAMENTO) VALUES (34, 1, 2025, 3, 'S', 98, 13, '2025-03-28', '2025-03-28')")
+        Executa("INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES, CodTab) VALUES (34, 1, 2025, 3, 98, 11, 1, 1, 30, 2000, 1)")
         Contexto(34, 2025, 3)
         Dim pasta = Path.Combine(Ambiente.Dados, "manad")
         Using f As New ManadForm
@@ -181,6 +185,8 @@ Public Class FolhaProcessosTests
         Assert.Contains("|EVA MANAD|", k050(0))
         Assert.Contains("|11144477735|12345678900|", k050(0))
         Assert.Contains("|FABIO MANAD|", k050(1))
+        ' EVA's K250 line for the type 13 calculation is marked as another payroll (6).
+        Assert.Equal("6", linhas.Single(Function(l) l.StartsWith("K250|")).Split("|"c)(2))
     End Sub
     ''' <summary>The deductions file has a line per imported instalment with the amount the calculation deducted.</summary>
     <Fact>
