@@ -56,15 +56,16 @@ Partial Public Class RelatorioFolhaPagamentoForm
         End If
 
         ' A date is accepted only if IsDate passes and the text is exactly 10 characters.
-        ' "05/03/2024" passes, while "5/3/2024" is rejected even though IsDate accepts it.
-        If dataInicialTextBox.Text <> "" And (Not IsDate(dataInicialTextBox.Text) Or Not dataInicialTextBox.Text.Length = 10) Then
+        ' "05/03/2024" passes, while "5/3/2024" is rejected even though IsDate accepts it. An
+        ' empty date is accepted only while the admission-date box is unchecked.
+        If (dataInicialTextBox.Text <> "" Or dataAdmissaoCheckBox.CheckState = CheckState.Checked) And (Not IsDate(dataInicialTextBox.Text) Or Not dataInicialTextBox.Text.Length = 10) Then
             MsgBox("Campo Data Inicial invalido!", MsgBoxStyle.Information)
             dataInicialTextBox.Focus()
             Return
         End If
 
 
-        If dataFinalTextBox.Text <> "" And (Not IsDate(dataFinalTextBox.Text) Or Not dataFinalTextBox.Text.Length = 10) Then
+        If (dataFinalTextBox.Text <> "" Or dataAdmissaoCheckBox.CheckState = CheckState.Checked) And (Not IsDate(dataFinalTextBox.Text) Or Not dataFinalTextBox.Text.Length = 10) Then
             MsgBox("Campo Data Final invalido!", MsgBoxStyle.Information)
             dataFinalTextBox.Focus()
             Return

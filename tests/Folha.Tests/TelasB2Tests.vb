@@ -455,6 +455,10 @@ Public Class TelasB2Tests
             Assert.Contains("Funcionário final deve ser maior que o funcionário inicial", Clicar(f, "imprimirButton"))
             T(f, "funcionarioInicialTextBox").Text = "9"
             T(f, "funcionarioFinalTextBox").Text = "10"
+            ' The admission-date filter checked with its dates left empty is reported.
+            C(Of CheckBox)(f, "dataAdmissaoCheckBox").Checked = True
+            Assert.Contains("Campo Data Inicial invalido!", Clicar(f, "imprimirButton"))
+            C(Of CheckBox)(f, "dataAdmissaoCheckBox").Checked = False
             ComLayout("relatorio_FolPagAlfNum", Sub() C(Of ToolStrip)(f, "botoesToolStrip").Items("imprimirButton").PerformClick())
         End Using
         Dim texto = Relatorio("relatorio_FolPagAlfNum")
