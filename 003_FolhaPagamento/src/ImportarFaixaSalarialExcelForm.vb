@@ -55,13 +55,17 @@ Public Class ImportarFaixaSalarialExcelForm
 
                 Dim excelSheetNames() As String = GetExcelSheetNames(filePath)
                 ' A workbook that cannot be opened has been reported and gives Nothing, which ends
-                ' the import. Only the first sheet is read. ReadExcelFile also returns Nothing on
-                ' any exception, and Rows.Count below does not check for that.
+                ' the import. Only the first sheet is read. A sheet that cannot be read is reported
+                ' by ReadExcelFile the same way and ends the import too.
                 If excelSheetNames Is Nothing Then
                     Me.Cursor = Cursors.Arrow
                     Exit Sub
                 End If
                 Dim tabelaDados As DataTable = ReadExcelFile(excelSheetNames(0), filePath, progressBar)
+                If tabelaDados Is Nothing Then
+                    Me.Cursor = Cursors.Arrow
+                    Exit Sub
+                End If
                 Dim faixaSalarialDetailsBusiness As New FaixaSalarialBusiness
 
                 Dim returnId
@@ -262,7 +266,8 @@ Public Class ImportarFaixaSalarialExcelForm
 
     ''' <summary>
     ''' Copies the sheet into a DataTable with columns Col1..ColN, holding raw cell values. It
-    ''' reports progress first per column, then per row, on the bar passed in.
+    ''' reports progress first per column, then per row, on the bar passed in. If reading fails, it
+    ''' shows the error and returns Nothing.
     ''' </summary>
     Private Function ReadExcelFile(ByVal sheetName As String, ByVal excelFile As String, ByVal barraProgresso As Windows.Forms.ProgressBar) As DataTable
         Dim objExcel As Microsoft.Office.Interop.Excel.Application = Nothing
@@ -300,6 +305,7 @@ Public Class ImportarFaixaSalarialExcelForm
 
             Return dt
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
             Return Nothing
         Finally
             If objBook IsNot Nothing Then
