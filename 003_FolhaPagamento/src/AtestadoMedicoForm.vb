@@ -211,7 +211,7 @@ Public Class AtestadoMedicoForm
                             Me.IDTipoCatTextBox.Text = Me.catAtual.TipoCAT.ToString()
                             Me.IDEmpregadorTextBox.Text = Me.catAtual.Empregador.ToString()
                             Me.trabalhadorAcidentadoTextBox.Text = Me.catAtual.Acidentado.ToString()
-                            Me.dataHoraAcidenteTextBox.Text = (Me.catAtual.DataAcidente.ToString("dd/MM/yyyy") & " - " & Me.catAtual.HoraAcidente.ToString())
+                            Me.dataHoraAcidenteTextBox.Text = (Me.catAtual.DataAcidente.Value.ToString("dd/MM/yyyy") & " - " & Me.catAtual.HoraAcidente.ToString())
                         End If
                     End If
                 End Using
@@ -240,7 +240,7 @@ Public Class AtestadoMedicoForm
                 Me.IDTipoCatTextBox.Text = Me.catAtual.TipoCAT.ToString()
                 Me.IDEmpregadorTextBox.Text = Me.catAtual.Empregador.ToString()
                 Me.trabalhadorAcidentadoTextBox.Text = Me.catAtual.Acidentado.ToString()
-                Me.dataHoraAcidenteTextBox.Text = (Me.catAtual.DataAcidente.ToString("dd/MM/yyyy") & " - " & Me.catAtual.HoraAcidente.ToString())
+                Me.dataHoraAcidenteTextBox.Text = (Me.catAtual.DataAcidente.Value.ToString("dd/MM/yyyy") & " - " & Me.catAtual.HoraAcidente.ToString())
             Else
                 Me.IDEmitenteTextBox.Text = ""
                 Me.IDTipoCatTextBox.Text = ""

@@ -462,6 +462,13 @@ Public Class TelasA1Tests
         Assert.Equal("Dra. Lia", a.Medico)
         Assert.Equal("Rui Acidentado", a.Servidor)
         Assert.Equal("S620", a.Cid)
+        ' The certificate screen that takes the CAT by its code shows the accident's date and time.
+        Using f As New AtestadoMedicoForm
+            f.Show()
+            X(f, "codigoCatTextBox").Text = "31"
+            Assert.Equal("Rui Acidentado", X(f, "nomeTrabalhadorAcidentadoTextBox").Text)
+            Assert.Equal("02/03/2022 - 0930", X(f, "dataHoraAcidenteTextBox").Text)
+        End Using
     End Sub
 
     <Fact>
