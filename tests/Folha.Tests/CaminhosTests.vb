@@ -82,10 +82,11 @@ Public Class CaminhosTests
     <Fact>
     Public Sub EstagioProbatorioRetroativoGravaAPlanilhaNaPastaDaGeracao()
         Contexto(50, 2023, 7)
-        For Each t In {"AFPAI06", "AFPAI07", "AFPAI09", "AFPAI19", "Avaliacao", "PROGRESSAO", "HistoricoFaixa"}
+        For Each t In {"AFPAI03", "AFPAI06", "AFPAI07", "AFPAI09", "AFPAI19", "Avaliacao", "PROGRESSAO", "HistoricoFaixa"}
             Executa("DELETE FROM " & t & " WHERE CODEMP = 50")
         Next
-        Executar("INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, PROVIMENTO, Faixa1, Faixa2) VALUES (50, 1, 2023, 6, 42, 'AGENTE', 3, '21', '22')",
+        Executar("INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, DESRES, CodTab) VALUES (50, 1, 2023, 7, 64, 'RETROATIVO PROGRESSAO', '64'), (50, 1, 2023, 7, 65, 'RETROATIVO PROGRESSAO PREV', '65')",
+                 "INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, PROVIMENTO, Faixa1, Faixa2) VALUES (50, 1, 2023, 6, 42, 'AGENTE', 3, '21', '22')",
                  "INSERT INTO AFPAI19 (CODEMP, CODFIRMA, ANO, MES, FAIXA, Valor) VALUES (50, 1, 2023, 6, 21, 1000), (50, 1, 2023, 6, 22, 1200)",
                  "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME) VALUES (50, 1, 60, 1, 'DIEGO RETROATIVO')",
                  "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, DTAADMISSAO, CGFUNCAO, FXSAL) VALUES (50, 1, 2023, 6, 60, 1, 0, '2020-06-01', 42, '21')",
