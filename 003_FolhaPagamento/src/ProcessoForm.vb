@@ -144,8 +144,7 @@ Public Class ProcessoForm
 
         Dim resultado As Boolean
         If operacao = OperacaoNet.Novo Then
-            ' VerificaProcesso takes the number as an Integer, so only numbers that fit one are checked.
-            If Len(numeroProcessoTextBox.Text) <= 9 AndAlso (New ProcessoBusiness).VerificaProcesso(CInt(numeroProcessoTextBox.Text)) > 0 Then
+            If (New ProcessoBusiness).VerificaProcesso(numeroProcessoTextBox.Text) > 0 Then
                 MsgBox("Número de Processo já existente!", MsgBoxStyle.Information)
                 numeroProcessoTextBox.Focus()
                 Exit Sub

@@ -45,10 +45,11 @@ Public Class RegistrosGerais2Tests
             f.indAutoriaComboBox.SelectedIndex = 0
             f.indMateriaComboBox.SelectedIndex = 0
             Assert.Equal({"Número de Processo já existente!"}, Clicar(f.salvarButton))
+            ' A judicial number has twenty digits, and is found as it is kept.
+            Executa("INSERT INTO PROCESSO (CODEMP, CODFIRMA, TipoProcesso, NumeroProcesso, IndAutoria, IndMateria, UF, CodigoMunicipio, IdVara, MAQUINA, USUARIO) VALUES (22, 1, 2, '00012345620218260100', 1, 99, 'SP', 3550308, 12, 'M', 'U')")
+            f.numeroProcessoTextBox.Text = "00012345620218260100"
+            Assert.Equal({"Número de Processo já existente!"}, Clicar(f.salvarButton))
         End Using
-        ' A judicial number has twenty digits, and is found as it is kept.
-        Executa("INSERT INTO PROCESSO (CODEMP, CODFIRMA, TipoProcesso, NumeroProcesso, IndAutoria, IndMateria, UF, CodigoMunicipio, IdVara, MAQUINA, USUARIO) VALUES (22, 1, 2, '00012345620218260100', 1, 99, 'SP', 3550308, 12, 'M', 'U')")
-        Assert.Equal(1, (New ProcessoBusiness).VerificaProcesso("00012345620218260100"))
     End Sub
 
     <Fact>
