@@ -247,7 +247,7 @@ Public Class EventosCatCipaTests
         Assert.Contains("Dados valores (1 linhas)", texto)
 
         ' The 13th base paid with the month is the employer's 13th base, not the employee's.
-        Executar("UPDATE VALORES SET BasePrev13 = 1500 WHERE CODEMP = 57 AND CHAPA = 8803")
+        Executar("UPDATE VALORES SET BasePrev13 = 1500, BasePrev13Func = 1400 WHERE CODEMP = 57 AND CHAPA = 8803")
         Using f As New FPPE96
             f.Show()
             f.tipoCalculoCheckedListBoxControl.Items.Add("99 - 13º Folha Mensal", CheckState.Checked)
@@ -258,7 +258,7 @@ Public Class EventosCatCipaTests
         Dim nomes = linhas(Array.FindIndex(linhas, Function(l) l.StartsWith("Dados valores")) + 1).Split({" | "}, StringSplitOptions.None)
         Dim rita = linhas.First(Function(l) l.Contains("Rita Contribuinte")).Split({" | "}, StringSplitOptions.None)
         Assert.Equal(1500D, CDec(rita(Array.IndexOf(nomes, "BasePrevidencia13"))))
-        Assert.Equal("", rita(Array.IndexOf(nomes, "BasePrevidenciaFunc13")))
+        Assert.Equal(1400D, CDec(rita(Array.IndexOf(nomes, "BasePrevidenciaFunc13"))))
 
         ' The bases of the employee's other calculation of the month are those of this company.
         Executar("INSERT INTO VALORES (CODEMP, CODFIRMA, ANO, MES, CHAPA, SECAO, TIPOPREV, BasePrev, VALOR_FUNC, MOVTO) VALUES (58, 1, 2026, 4, 8803, 1, 1, 9000, 810, 1)",
