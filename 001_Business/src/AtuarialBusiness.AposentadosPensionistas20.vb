@@ -89,7 +89,7 @@ Partial Public Class AtuarialBusiness
                 ' ToShortDateString uses the current culture, so the output format depends on the
                 ' machine's regional settings.
                 If aposentado.DataNascimento <> "" Then
-                    aposentado.DataNascimento = Convert.ToDateTime(aposentado.DataNascimento).ToShortDateString()
+                    aposentado.DataNascimento = Convert.ToDateTime(aposentado.DataNascimento, Globalization.CultureInfo.InvariantCulture).ToShortDateString()
                 End If
 
                 If aposentado.DataNascimentoConjuge <> "" Then
@@ -97,11 +97,11 @@ Partial Public Class AtuarialBusiness
                 End If
 
                 If aposentado.DataAposentadoria <> "" Then
-                    aposentado.DataAposentadoria = Convert.ToDateTime(aposentado.DataAposentadoria).ToShortDateString()
+                    aposentado.DataAposentadoria = Convert.ToDateTime(aposentado.DataAposentadoria, Globalization.CultureInfo.InvariantCulture).ToShortDateString()
                 End If
 
                 If aposentado.DataIngressoEnte <> "" Then
-                    aposentado.DataIngressoEnte = Convert.ToDateTime(aposentado.DataIngressoEnte).ToShortDateString()
+                    aposentado.DataIngressoEnte = Convert.ToDateTime(aposentado.DataIngressoEnte, Globalization.CultureInfo.InvariantCulture).ToShortDateString()
                 End If
 
                 aposentado.ValorAposentadoria = New CalculoBusiness().ValorAposentadoria(aposentado.Matricula)
@@ -408,11 +408,11 @@ Partial Public Class AtuarialBusiness
                 Application.DoEvents()
 
                 If pensionista.PensionistaNascimento <> "" Then
-                    pensionista.PensionistaNascimento = Convert.ToDateTime(pensionista.PensionistaNascimento).ToShortDateString()
+                    pensionista.PensionistaNascimento = Convert.ToDateTime(pensionista.PensionistaNascimento, Globalization.CultureInfo.InvariantCulture).ToShortDateString()
                 End If
 
                 If pensionista.InicioPensao <> "" Then
-                    pensionista.InicioPensao = Convert.ToDateTime(pensionista.InicioPensao).ToShortDateString()
+                    pensionista.InicioPensao = Convert.ToDateTime(pensionista.InicioPensao, Globalization.CultureInfo.InvariantCulture).ToShortDateString()
                 End If
 
                 Dim instituidor As Funcionario
@@ -476,7 +476,7 @@ Partial Public Class AtuarialBusiness
                     ' This runs after InicioPensao was reformatted, so the text is parsed back
                     ' with the current culture. "yyyy" counts year boundaries crossed, not full
                     ' years: 30/12/2020 to 02/01/2021 gives 1.
-                    pensionista.TempoDeducaoBeneficio = CStr(DateDiff("yyyy", pensionista.InicioPensao, pensionista.EncerraPensao))
+                    pensionista.TempoDeducaoBeneficio = CStr(DateDiff("yyyy", pensionista.InicioPensao, Convert.ToDateTime(pensionista.EncerraPensao, Globalization.CultureInfo.InvariantCulture)))
 
                 End If
 

@@ -129,11 +129,11 @@ Partial Public Class AtuarialBusiness
                 ' formats with the machine's current culture, so the output date layout follows
                 ' the locale.
                 If item.DataSituacao <> "" Then
-                    item.DataSituacao = Convert.ToDateTime(item.DataSituacao).ToShortDateString
+                    item.DataSituacao = Convert.ToDateTime(item.DataSituacao, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
 
                 If item.DataNascimento <> "" Then
-                    item.DataNascimento = Convert.ToDateTime(item.DataNascimento).ToShortDateString
+                    item.DataNascimento = Convert.ToDateTime(item.DataNascimento, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
 
                 ' DataNascimentoConjuge is not selected by the query, so it keeps whatever value
@@ -143,11 +143,11 @@ Partial Public Class AtuarialBusiness
                 End If
 
                 If item.DataAposentadoria <> "" Then
-                    item.DataAposentadoria = Convert.ToDateTime(item.DataAposentadoria).ToShortDateString
+                    item.DataAposentadoria = Convert.ToDateTime(item.DataAposentadoria, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
 
                 If item.DataIngressoEnte <> "" Then
-                    item.DataIngressoEnte = Convert.ToDateTime(item.DataIngressoEnte).ToShortDateString
+                    item.DataIngressoEnte = Convert.ToDateTime(item.DataIngressoEnte, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
 
                 item.ValorAposentadoria = New CalculoBusiness().ValorAposentadoria(item.Matricula)
@@ -373,11 +373,11 @@ Partial Public Class AtuarialBusiness
                 Application.DoEvents()
 
                 If item.PensionistaNascimento <> "" Then
-                    item.PensionistaNascimento = Convert.ToDateTime(item.PensionistaNascimento).ToShortDateString
+                    item.PensionistaNascimento = Convert.ToDateTime(item.PensionistaNascimento, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
 
                 If item.InicioPensao <> "" Then
-                    item.InicioPensao = Convert.ToDateTime(item.InicioPensao).ToShortDateString
+                    item.InicioPensao = Convert.ToDateTime(item.InicioPensao, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 End If
 
                 ' Pensions with no ProvedorPensao leave every Instituidor field unset. When a
@@ -419,7 +419,7 @@ Partial Public Class AtuarialBusiness
                     ' calendar-year boundaries, not whole years: 15/12/2020 to 01/01/2021 gives 1.
                     ' InicioPensao is already a short date string at this point, so it is parsed
                     ' back using the current culture.
-                    item.TempoDeducaoBeneficio = DateDiff("yyyy", item.InicioPensao, item.EncerraPensao)
+                    item.TempoDeducaoBeneficio = DateDiff("yyyy", item.InicioPensao, Convert.ToDateTime(item.EncerraPensao, Globalization.CultureInfo.InvariantCulture))
                 End If
 
                 If item.Demrais = "10" Or item.Demrais = "11" Or item.Demrais = "12" Or item.Demrais = "20" Or item.Demrais = "21" Then item.Situacao = 12

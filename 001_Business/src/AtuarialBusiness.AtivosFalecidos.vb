@@ -142,13 +142,13 @@ Partial Public Class AtuarialBusiness
                     End If
                 End If
 
-                ' The "" check also skips Nothing. Convert.ToDateTime parses with the current
-                ' culture, and ToShortDateString writes with it too. A string that cannot be
-                ' parsed throws and aborts the entire list.
-                If dic.DataNascimento <> "" Then dic.DataNascimento = Convert.ToDateTime(dic.DataNascimento).ToShortDateString
-                If dic.DataSituacaoAtual <> "" Then dic.DataSituacaoAtual = Convert.ToDateTime(dic.DataSituacaoAtual).ToShortDateString
-                If dic.DataIngressoEnte <> "" Then dic.DataIngressoEnte = Convert.ToDateTime(dic.DataIngressoEnte).ToShortDateString
-                If dic.DataNascimentoConjuge <> "" Then dic.DataNascimentoConjuge = Convert.ToDateTime(dic.DataNascimentoConjuge).ToShortDateString
+                ' The "" check also skips Nothing. Convert.ToDateTime reads the invariant text
+                ' Dapper hands the query's dates over as, and ToShortDateString writes with the
+                ' current culture. A string that cannot be parsed throws and aborts the entire list.
+                If dic.DataNascimento <> "" Then dic.DataNascimento = Convert.ToDateTime(dic.DataNascimento, Globalization.CultureInfo.InvariantCulture).ToShortDateString
+                If dic.DataSituacaoAtual <> "" Then dic.DataSituacaoAtual = Convert.ToDateTime(dic.DataSituacaoAtual, Globalization.CultureInfo.InvariantCulture).ToShortDateString
+                If dic.DataIngressoEnte <> "" Then dic.DataIngressoEnte = Convert.ToDateTime(dic.DataIngressoEnte, Globalization.CultureInfo.InvariantCulture).ToShortDateString
+                If dic.DataNascimentoConjuge <> "" Then dic.DataNascimentoConjuge = Convert.ToDateTime(dic.DataNascimentoConjuge, Globalization.CultureInfo.InvariantCulture).ToShortDateString
                 ' A spouse condition that comes back empty or as Nothing defaults to 1.
                 If dic.CondicaoConjuge Is Nothing OrElse dic.CondicaoConjuge = "" Then dic.CondicaoConjuge = 1
 

@@ -134,13 +134,13 @@ Partial Public Class AtuarialBusiness
                 ' Dates are reformatted only when not empty. VB treats a Nothing string as equal
                 ' to "", so Nothing is skipped too.
                 If item.DataNascimento <> "" Then
-                    item.DataNascimento = Convert.ToDateTime(item.DataNascimento).ToShortDateString()
+                    item.DataNascimento = Convert.ToDateTime(item.DataNascimento, Globalization.CultureInfo.InvariantCulture).ToShortDateString()
                 End If
                 If item.DataIngressoEnte <> "" Then
-                    item.DataIngressoEnte = Convert.ToDateTime(item.DataIngressoEnte).ToShortDateString()
+                    item.DataIngressoEnte = Convert.ToDateTime(item.DataIngressoEnte, Globalization.CultureInfo.InvariantCulture).ToShortDateString()
                 End If
                 If item.DataNascimentoConjuge <> "" Then
-                    item.DataNascimentoConjuge = Convert.ToDateTime(item.DataNascimentoConjuge).ToShortDateString()
+                    item.DataNascimentoConjuge = Convert.ToDateTime(item.DataNascimentoConjuge, Globalization.CultureInfo.InvariantCulture).ToShortDateString()
                 End If
                 ' CondicaoConjuge defaults to 1 when nothing was loaded.
                 If item.CondicaoConjuge Is Nothing OrElse item.CondicaoConjuge = "" Then

@@ -80,6 +80,24 @@ Public Class AtuarialTests
         Assert.Equal({"20/04/1975", "25/08/2003"}, {ativos.Single().DataNascimento, ativos.Single().DataIngressoEnte})
         Assert.Equal({"22/01/1950", "05/03/1990"}, {aposentados.Single().DataNascimento, aposentados.Single().DataAposentadoria})
         Assert.Equal({"14/09/1955", "15/06/2020"}, {pensionistas.Single().PensionistaNascimento, pensionistas.Single().InicioPensao})
+        ' So does the 2020 census, and the pension ends it counts years to.
+        Dim ativos20 As List(Of AtuarialAtivos) = Nothing, aposentados20 As List(Of AtuarialAposentados) = Nothing, pensionistas20 As List(Of AtuarialPensionista) = Nothing
+        Dim ativosFalecidos As List(Of AtuarialAtivosFalecidosExonerados) = Nothing, aposentadosFalecidos As List(Of AtuarialAposentadosFalecidos) = Nothing, pensionistasFalecidos As List(Of AtuarialPensionistaFalecidos) = Nothing
+        Assert.Empty(Dialogos.Capturar(Sub()
+                                           ativos20 = New AtuarialBusiness().GetSeguradosAtivos20(New DevExpress.XtraEditors.ProgressBarControl)
+                                           aposentados20 = New AtuarialBusiness().GetAposentados20(New DevExpress.XtraEditors.ProgressBarControl)
+                                           pensionistas20 = New AtuarialBusiness().GetPensionistas20(New DevExpress.XtraEditors.ProgressBarControl)
+                                           ativosFalecidos = New AtuarialBusiness().GetAtivosFalecidos(New DevExpress.XtraEditors.ProgressBarControl)
+                                           aposentadosFalecidos = New AtuarialBusiness().GetAposentadosFalecidos(New DevExpress.XtraEditors.ProgressBarControl)
+                                           pensionistasFalecidos = New AtuarialBusiness().GetPensionistasFalecidos(New DevExpress.XtraEditors.ProgressBarControl)
+                                       End Sub))
+        Dim ana = ativos20.Single()
+        Assert.Equal({"20/04/1975", "25/08/2003"}, {ana.DataNascimento, ana.DataIngressoEnte})
+        Assert.Equal({"22/01/1950", "05/03/1990", "05/03/1990"}, {aposentados20.Single().DataNascimento, aposentados20.Single().DataAposentadoria, aposentados20.Single().DataIngressoEnte})
+        Assert.Equal({"14/09/1955", "15/06/2020", "10"}, {pensionistas20.Single().PensionistaNascimento, pensionistas20.Single().InicioPensao, pensionistas20.Single().TempoDeducaoBeneficio})
+        Assert.Equal({"25/05/1960", "10/12/2024", "16/10/1995"}, {ativosFalecidos.Single().DataNascimento, ativosFalecidos.Single().DataSituacaoAtual, ativosFalecidos.Single().DataIngressoEnte})
+        Assert.Equal({"11/02/1940", "03/11/2024", "18/04/1985"}, {aposentadosFalecidos.Single().DataNascimento, aposentadosFalecidos.Single().DataSituacao, aposentadosFalecidos.Single().DataAposentadoria})
+        Assert.Equal({"19/08/1945", "13/01/2021", "3"}, {pensionistasFalecidos.Single().PensionistaNascimento, pensionistasFalecidos.Single().InicioPensao, pensionistasFalecidos.Single().TempoDeducaoBeneficio})
     End Sub
 
     <Fact>
@@ -119,7 +137,7 @@ Public Class AtuarialTests
 
     ''' <summary>
     ''' Company 310: a retiree of 2024 (TIPMOVTO 9) whose only dependent has no birth date. The
-    ''' retiree's own dates stay empty, since this query hands them back as invariant text.
+    ''' retiree's own dates stay empty.
     ''' </summary>
     <Fact>
     Public Sub Aposentados2020ComDependenteSemNascimento()
