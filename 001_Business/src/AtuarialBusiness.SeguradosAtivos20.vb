@@ -166,9 +166,10 @@ Partial Public Class AtuarialBusiness
                 ' Verifica Tempo Anterior
                 Dim Tempos As List(Of TempoAnterior) = New TempoAnteriorBusiness().TempoAnteriorAtuarial(item.Matricula)
                 ' Earlier periods fill RPPS slots 1 to 3 in list order, and any beyond the third
-                ' are dropped. A slot is free only while it is empty, so a value already loaded by
-                ' the query into TempoContribuicaoAntRPPS1 sends the first period to slot 2.
+                ' are dropped. A slot is free only while it is empty, so the sum the query loaded
+                ' into TempoContribuicaoAntRPPS1 is cleared first when there are periods to place.
                 ' DateDiff("d") counts day boundaries, so 01/01 to 31/01 gives 30.
+                If Tempos.Count > 0 Then item.TempoContribuicaoAntRPPS1 = ""
                 For Each lista2 In Tempos
                     If item.TempoContribuicaoAntRPPS1 = "" Then
                         item.TempoContribuicaoAntRPPS1 = DateDiff("d", lista2.Inicio, lista2.Fim)

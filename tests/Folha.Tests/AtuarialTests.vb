@@ -80,7 +80,9 @@ Public Class AtuarialTests
         Assert.Equal({"20/04/1975", "25/08/2003"}, {ativos.Single().DataNascimento, ativos.Single().DataIngressoEnte})
         Assert.Equal({"22/01/1950", "05/03/1990"}, {aposentados.Single().DataNascimento, aposentados.Single().DataAposentadoria})
         Assert.Equal({"14/09/1955", "15/06/2020"}, {pensionistas.Single().PensionistaNascimento, pensionistas.Single().InicioPensao})
-        ' So does the 2020 census, and the pension ends it counts years to.
+        ' So does the 2020 census, and the pension ends it counts years to. Its servant takes her
+        ' three earlier RPPS periods in order.
+        BancoTeste.Executar("INSERT INTO TempoAnterior (CODEMP, CODFIRMA, CHAPA, ANO, MES, DIA, DTINI, DTFIM, Previdencia, CNPJ) VALUES (38, 1, 701, 1, 0, 0, '1990-01-01', '1991-01-01', 3, '11111111000111'), (38, 1, 701, 2, 0, 0, '1992-01-01', '1994-01-01', 3, '22222222000122'), (38, 1, 701, 0, 6, 0, '1995-01-01', '1995-07-01', 3, '33333333000133')")
         Dim ativos20 As List(Of AtuarialAtivos) = Nothing, aposentados20 As List(Of AtuarialAposentados) = Nothing, pensionistas20 As List(Of AtuarialPensionista) = Nothing
         Dim ativosFalecidos As List(Of AtuarialAtivosFalecidosExonerados) = Nothing, aposentadosFalecidos As List(Of AtuarialAposentadosFalecidos) = Nothing, pensionistasFalecidos As List(Of AtuarialPensionistaFalecidos) = Nothing
         Assert.Empty(Dialogos.Capturar(Sub()
@@ -91,8 +93,10 @@ Public Class AtuarialTests
                                            aposentadosFalecidos = New AtuarialBusiness().GetAposentadosFalecidos(New DevExpress.XtraEditors.ProgressBarControl)
                                            pensionistasFalecidos = New AtuarialBusiness().GetPensionistasFalecidos(New DevExpress.XtraEditors.ProgressBarControl)
                                        End Sub))
+        BancoTeste.Executar("DELETE FROM TempoAnterior WHERE CODEMP = 38 AND CHAPA = 701")
         Dim ana = ativos20.Single()
         Assert.Equal({"20/04/1975", "25/08/2003"}, {ana.DataNascimento, ana.DataIngressoEnte})
+        Assert.Equal({"365", "11111111000111", "731", "22222222000122", "181", "33333333000133"}, {ana.TempoContribuicaoAntRPPS1, ana.CNPJEnteFederativoRPPS1, ana.TempoContribuicaoAntRPPS2, ana.CNPJEnteFederativoRPPS2, ana.TempoContribuicaoAntRPPS3, ana.CNPJEnteFederativoRPPS3})
         Assert.Equal({"22/01/1950", "05/03/1990", "05/03/1990"}, {aposentados20.Single().DataNascimento, aposentados20.Single().DataAposentadoria, aposentados20.Single().DataIngressoEnte})
         Assert.Equal({"14/09/1955", "15/06/2020", "10"}, {pensionistas20.Single().PensionistaNascimento, pensionistas20.Single().InicioPensao, pensionistas20.Single().TempoDeducaoBeneficio})
         Assert.Equal({"25/05/1960", "10/12/2024", "16/10/1995"}, {ativosFalecidos.Single().DataNascimento, ativosFalecidos.Single().DataSituacaoAtual, ativosFalecidos.Single().DataIngressoEnte})
