@@ -194,10 +194,10 @@ Partial Public Class AtuarialBusiness
             Dim lista As List(Of AtuarialAposentados)
             Dim dependenteLista As List(Of Dependente)
             ' TbAudesp is a LEFT JOIN here, so a missing row gives poder 1 and Tipo 1. Codes not
-            ' listed in the populacaoCobertaC CASE give ''. DataAposentadoria is read from
-            ' dtaadmissao.
+            ' listed in the populacaoCobertaC CASE give NULL, left empty. DataAposentadoria is
+            ' read from dtaadmissao.
             lista = banco.Query(Of AtuarialAposentados)("SELECT 1 AS composicaoMassa, 1 AS ComposicaoMassa2, a9.NOME AS NomeAposentado, a2.cgc AS CNPJ, a2.NOMFIRMA AS NomeEntidade, CASE A.TipoEntidade WHEN 1 THEN 1 WHEN 2 THEN 2 ELSE 1 END AS poder, CASE A.TipoEntidade " _
-                                                        & "WHEN 3 THEN 2 ELSE 1 END AS Tipo, 5 AS populacaoCobertaA, CASE a6.TipoCargo WHEN 2 THEN 2 ELSE 3 END AS populacaoCobertaB, CASE a7.tipmovto WHEN 9 THEN 5 WHEN 17 THEN 1 WHEN 18 THEN 3 WHEN 19 THEN 4 WHEN 21 THEN 2 ELSE '' " _
+                                                        & "WHEN 3 THEN 2 ELSE 1 END AS Tipo, 5 AS populacaoCobertaA, CASE a6.TipoCargo WHEN 2 THEN 2 ELSE 3 END AS populacaoCobertaB, CASE a7.tipmovto WHEN 9 THEN 5 WHEN 17 THEN 1 WHEN 18 THEN 3 WHEN 19 THEN 4 WHEN 21 THEN 2 ELSE NULL " _
                                                         & "END AS populacaoCobertaC, a7.chapa AS matricula, a9.cpf, a9.PIS AS PISPASEP, CASE a9.sexo WHEN 'F' THEN 1 ELSE 2 END AS Sexo, CASE a9.estcivil WHEN 'S' THEN 1 WHEN 'C' THEN 2 WHEN 'M' THEN 6 WHEN 'V' THEN 3 WHEN 'D' " _
                                                         & "THEN 5 WHEN 'E' THEN 4 WHEN 'I' THEN 5 END AS estadoCivil, CONVERT (DATE, a9.dtnasc, 103) AS dataNascimento, a7.dtaadmissao AS DataAposentadoria, CASE a9.tipodeficiencia WHEN 0 THEN 1 ELSE 2 END AS condicaoAposentado, '' " _
                                                         & "AS identificadorParidade FROM afpai07 a7 LEFT JOIN afpai09 a9 ON a7.codemp = a9.codemp AND a7.codfirma = a9.codfirma AND a7.chapa = a9.chapa LEFT JOIN afpai02 a2 ON a7.codemp = a2.codemp AND a7.codfirma = a2.codfirma " _

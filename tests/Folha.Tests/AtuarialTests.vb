@@ -102,6 +102,10 @@ Public Class AtuarialTests
         Assert.Equal({"25/05/1960", "10/12/2024", "16/10/1995"}, {ativosFalecidos.Single().DataNascimento, ativosFalecidos.Single().DataSituacaoAtual, ativosFalecidos.Single().DataIngressoEnte})
         Assert.Equal({"11/02/1940", "03/11/2024", "18/04/1985"}, {aposentadosFalecidos.Single().DataNascimento, aposentadosFalecidos.Single().DataSituacao, aposentadosFalecidos.Single().DataAposentadoria})
         Assert.Equal({"19/08/1945", "13/01/2021", "3"}, {pensionistasFalecidos.Single().PensionistaNascimento, pensionistasFalecidos.Single().InicioPensao, pensionistasFalecidos.Single().TempoDeducaoBeneficio})
+        ' A retiree whose movement code the 2019 census does not map gets no population code.
+        Pessoa(2024, 12, 708, "Hilda Aposentada", "88899900011", "1952-03-14", 0, 7, "1988-05-02", "2800", 1)
+        Assert.Empty(Dialogos.Capturar(Sub() aposentados = New AtuarialBusiness().GetAposentados(New DevExpress.XtraEditors.ProgressBarControl)))
+        Assert.Equal({"5", Nothing}, aposentados.OrderBy(Function(a) a.Matricula).Select(Function(a) a.PopulacaoCobertaC))
     End Sub
 
     <Fact>
