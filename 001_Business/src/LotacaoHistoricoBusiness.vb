@@ -41,6 +41,8 @@ Public Class LotacaoHistoricoBusiness
                                                     "LEFT JOIN lotacaoagp H " &
                                                     "ON L.codemp = H.codemp " &
                                                     "AND l.codfirma = h.codfirma " &
+                                                    "AND l.chapa = h.chapa " &
+                                                    "AND l.funcao = h.funcao " &
                                                     "AND l.tpregistro = h.tpregistro - 1 " &
                                                     "AND l.dtexercicio = h.dtexercicio " &
                                                     "AND l.dtlotacao = h.dtlotacao " &

@@ -106,6 +106,12 @@ Public Class AtuarialTests
         Pessoa(2024, 12, 708, "Hilda Aposentada", "88899900011", "1952-03-14", 0, 7, "1988-05-02", "2800", 1)
         Assert.Empty(Dialogos.Capturar(Sub() aposentados = New AtuarialBusiness().GetAposentados(New DevExpress.XtraEditors.ProgressBarControl)))
         Assert.Equal({"5", Nothing}, aposentados.OrderBy(Function(a) a.Matricula).Select(Function(a) a.PopulacaoCobertaC))
+        ' A servant's current lotação is the one with her own latest history, whatever another
+        ' employee's history on the same dates holds.
+        BancoTeste.Executar("INSERT INTO LOTACAOAGP (CODEMP, CODFIRMA, CHAPA, FUNCAO, TPREGISTRO, DTEXERCICIO, DTLOTACAO, DTHISTORICO, SITUACAO) VALUES (38, 1, 701, 5, 1, '2003-08-25', '2003-08-25', NULL, NULL), (38, 1, 701, 5, 2, '2003-08-25', '2003-08-25', '2003-08-25', 1), (38, 1, 701, 5, 1, '2015-03-02', '2015-03-02', NULL, NULL), (38, 1, 701, 5, 2, '2015-03-02', '2015-03-02', '2015-03-02', 1), (38, 1, 702, 5, 2, '2003-08-25', '2003-08-25', '2024-06-03', 7)")
+        Dim atual = New LotacaoHistoricoBusiness().GetLotacaoHistoricoAtual("701", "5")
+        BancoTeste.Executar("DELETE FROM LOTACAOAGP WHERE CODEMP = 38 AND CHAPA IN (701, 702)")
+        Assert.Equal((#3/2/2015#, "1"), (atual.DataLotacao.Value, atual.Situacao))
     End Sub
 
     <Fact>
