@@ -144,7 +144,7 @@ Partial Public Class FrmLotacao
             ret = New FuncionarioBusiness().UpdateString("UPDATE AFPAI07 set FuncaoConfianca = null, DtNomeacao = null where  CodEmp = " & Empresa & " and Codfirma = " & Firma & " and ano = " & Ano & " and mes = " & Mes & " and Chapa = " & Val(codigoTextBox.Text) & "")
         End If
         If FUNCAOReadaptadaAtual <> funcaoReadaptadaCheckBox.CheckState Then
-            ret = New FuncionarioBusiness().UpdateString("UPDATE AFPAI07 set codfunr = null, FUNCDESCR = null, dtini = null where  CodEmp = " & Empresa & " and Codfirma = " & Firma & " and ano = " & Ano & " and mes = " & Mes & " and Chapa = " & Val(codigoTextBox.Text) & "")
+            ret = New FuncionarioBusiness().UpdateString("UPDATE AFPAI07 set codfunr = null, descfunr = null, dtini = null where  CodEmp = " & Empresa & " and Codfirma = " & Firma & " and ano = " & Ano & " and mes = " & Mes & " and Chapa = " & Val(codigoTextBox.Text) & "")
         End If
     End Sub
 

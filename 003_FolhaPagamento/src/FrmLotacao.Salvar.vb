@@ -445,9 +445,9 @@ Partial Public Class FrmLotacao
                     End If
 
                     If FUNCAOReadaptadaAtual <> funcaoReadaptadaCheckBox.CheckState Then
-                        ' FUNCDESCR is also cleared with the principal function, so changing
-                        ' either checkbox blanks the same description.
-                        Resultado2 = New FuncionarioBusiness().UpdateString("UPDATE AFPAI07 set codfunr = NULL, FUNCDESCR = NULL, dtini = NULL where CodEmp = " & [Shared].Empresa & " and Codfirma = " & [Shared].Firma & " and ano = " & [Shared].Ano & " and mes = " & [Shared].Mes & " and Chapa = " & CInt(codigoTextBox.Text))
+                        ' descfunr is the readapted description GravaFuncaoAtual writes; the
+                        ' principal function's FUNCDESCR stays.
+                        Resultado2 = New FuncionarioBusiness().UpdateString("UPDATE AFPAI07 set codfunr = NULL, descfunr = NULL, dtini = NULL where CodEmp = " & [Shared].Empresa & " and Codfirma = " & [Shared].Firma & " and ano = " & [Shared].Ano & " and mes = " & [Shared].Mes & " and Chapa = " & CInt(codigoTextBox.Text))
 
                     End If
 

@@ -94,6 +94,18 @@ Public Class LotacaoTests
             Assert.Single(CType(f.lotacaoGridControl.DataSource, List(Of LotacaoHistorico)))
         End Using
         Assert.Equal(0, Valor(Of Integer)("SELECT COUNT(*) FROM LOTACAOAGP WHERE ID = " & id))
+        ' Unchecking the readapted function clears the employee's readapted function, and the
+        ' principal function's description stays.
+        Executar("INSERT INTO LOTACAOAGP (CODEMP, CODFIRMA, CHAPA, FUNCAO, TPREGISTRO, DTEXERCICIO, DTLOTACAO, FUNCAOReadaptadaAtual) VALUES (16, 1, 234, 41, 1, '2020-02-03', '2020-02-03', 1)")
+        Dim readaptada = Valor(Of Integer)("SELECT ID FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 234")
+        Using f = Abrir(234)
+            Executar("UPDATE AFPAI07 SET CGFUNCAO = 40, FUNCDESCR = 'MOTORISTA', CODFUNR = 41, DESCFUNR = 'PROFESSOR', DTINI = '2020-02-03' WHERE CODEMP = 16 AND CHAPA = 234")
+            Clicar(f, readaptada)
+            X(f, "alterarButton").PerformClick()
+            f.funcaoReadaptadaCheckBox.Checked = False
+            Assert.Empty(Dialogos.Capturar(Sub() X(f, "salvarButton").PerformClick()))
+        End Using
+        Assert.Equal({"MOTORISTA", Nothing}, {Valor(Of String)("SELECT FUNCDESCR FROM AFPAI07 WHERE CODEMP = 16 AND CHAPA = 234"), Valor(Of String)("SELECT DESCFUNR FROM AFPAI07 WHERE CODEMP = 16 AND CHAPA = 234")})
     End Sub
 
     <Fact>
