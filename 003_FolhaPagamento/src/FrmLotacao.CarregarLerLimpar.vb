@@ -449,7 +449,7 @@ Partial Public Class FrmLotacao
 
             dataLotacaoTextBox.Text = CStr(lotacao.DataLotacao.Value)
 
-            DtExercicioAnt = lotacao.DataExercicio.Value
+            DtExercicioAnt = lotacao.DataExercicio.GetValueOrDefault()
             If Not IsDate(lotacao.DataLotacao) Then
                 DtLotacaoAnt = DateTime.MinValue
             Else

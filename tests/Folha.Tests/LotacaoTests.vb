@@ -142,6 +142,12 @@ Public Class LotacaoTests
             Dim id = Valor(Of Integer)("SELECT ID FROM LOTACAOAGP WHERE CODEMP = 602 AND CHAPA = 600")
             Assert.Empty(Dialogos.Capturar(Sub() Clicar(f, id)))
             Assert.Equal({"6001", "VALINHOS", "6002", "CAMARA DE VALINHOS"}, {f.codigoMunTextBox.Text, f.nomeMunicipioTextBox.Text, f.codigoEntTextBox.Text, f.nomeEntidadeTextBox.Text})
+            ' A record without exercise date opens with that field empty.
+            Executar("INSERT INTO LOTACAOAGP (CODEMP, CODFIRMA, CHAPA, FUNCAO, TPREGISTRO, DTEXERCICIO, DTLOTACAO, DTHISTORICO, SITUACAO) VALUES (602, 1, 600, 41, 2, NULL, '2020-02-03', '2023-03-01', 1)")
+            Dim semExercicio = Valor(Of Integer)("SELECT ID FROM LOTACAOAGP WHERE CODEMP = 602 AND CHAPA = 600 AND DTEXERCICIO IS NULL")
+            f.historicoRadioButton.Checked = True
+            Assert.Empty(Dialogos.Capturar(Sub() Clicar(f, semExercicio)))
+            Assert.Equal({CStr(semExercicio), "", "03/02/2020"}, {f.LBLID.Text, f.dataExercicioTextBox.Text, f.dataLotacaoTextBox.Text})
         End Using
     End Sub
 
