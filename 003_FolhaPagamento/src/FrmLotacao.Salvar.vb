@@ -394,8 +394,8 @@ Partial Public Class FrmLotacao
 
                 Dim Resultado As Boolean = New LotacaoHistoricoBusiness().InsertLotacao(Lotacao)
 
-                ' For a new record, a history type or a No answer exits here. That skips
-                ' GravaFuncaoAtual, EncerraLotacao and the form reset and reload at the end.
+                ' For a new cargo record, a No answer exits here. That skips GravaFuncaoAtual and
+                ' the form reset and reload at the end.
                 If tipoCadastroComboBox.SelectedIndex = 0 Then
 
                     If MsgBox("Deseja criar um histórico de lotação 'ATIVO' para esta lotação?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Folha de Pagamento") = MsgBoxResult.Yes Then
@@ -409,8 +409,6 @@ Partial Public Class FrmLotacao
                         Exit Sub
                     End If
 
-                Else
-                    Exit Sub
                 End If
 
 

@@ -74,8 +74,20 @@ Public Class LotacaoTests
             X(f, "cancelarButton").PerformClick()
             f.historicoRadioButton.Checked = True
             Assert.Equal("10 - Licença sem vencimento", CType(f.lotacaoGridControl.DataSource, List(Of LotacaoHistorico)).Single().Situacao)
+            ' An exoneration whose function removal the user confirms takes the commission off the
+            ' employee and clears the screen, so saving again adds nothing.
+            Executar("UPDATE LOTACAOAGP SET FUNCAOCOMISSAOATUAL = 1 WHERE CODEMP = 16 AND CHAPA = 233 AND TPREGISTRO = 1",
+                     "UPDATE AFPAI07 SET FUNCAOCOMISSAO = 41, DATA_COMISSIONADA = '2020-02-03' WHERE CODEMP = 16 AND CHAPA = 233")
+            Preencher(f, 1, "03/02/2020", "03/02/2020")
+            Assert.Empty(Dialogos.Capturar(Sub() f.continuarButton.PerformClick()))
+            f.situacaoComboBox.SelectedIndex = 6
+            f.dataHistoricoTextBox.Text = "30/06/2023"
+            Assert.StartsWith("Função está como comissionada do funcionário", Dialogos.Capturar(Sub() X(f, "salvarButton").PerformClick()).Single())
+            Dialogos.Capturar(Sub() X(f, "salvarButton").PerformClick())
         End Using
         Assert.Equal(10, Valor(Of Integer)("SELECT SITUACAO FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 233 AND TPREGISTRO = 2 AND DTHISTORICO = '2023-06-01'"))
+        Assert.Equal(1, Valor(Of Integer)("SELECT COUNT(*) FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 233 AND TPREGISTRO = 2 AND SITUACAO = 7"))
+        Assert.Equal(1, Valor(Of Integer)("SELECT COUNT(*) FROM AFPAI07 WHERE CODEMP = 16 AND CHAPA = 233 AND FUNCAOCOMISSAO IS NULL AND DATA_COMISSIONADA IS NULL"))
     End Sub
 
     <Fact>
