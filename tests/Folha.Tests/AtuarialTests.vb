@@ -80,6 +80,38 @@ Public Class AtuarialTests
         Assert.Equal({"20/04/1975", "25/08/2003"}, {ativos.Single().DataNascimento, ativos.Single().DataIngressoEnte})
         Assert.Equal({"22/01/1950", "05/03/1990"}, {aposentados.Single().DataNascimento, aposentados.Single().DataAposentadoria})
         Assert.Equal({"14/09/1955", "15/06/2020"}, {pensionistas.Single().PensionistaNascimento, pensionistas.Single().InicioPensao})
+        ' So does the 2020 census, and the pension ends it counts years to. Its servant takes her
+        ' three earlier RPPS periods in order.
+        BancoTeste.Executar("INSERT INTO TempoAnterior (CODEMP, CODFIRMA, CHAPA, ANO, MES, DIA, DTINI, DTFIM, Previdencia, CNPJ) VALUES (38, 1, 701, 1, 0, 0, '1990-01-01', '1991-01-01', 3, '11111111000111'), (38, 1, 701, 2, 0, 0, '1992-01-01', '1994-01-01', 3, '22222222000122'), (38, 1, 701, 0, 6, 0, '1995-01-01', '1995-07-01', 3, '33333333000133')")
+        Dim ativos20 As List(Of AtuarialAtivos) = Nothing, aposentados20 As List(Of AtuarialAposentados) = Nothing, pensionistas20 As List(Of AtuarialPensionista) = Nothing
+        Dim ativosFalecidos As List(Of AtuarialAtivosFalecidosExonerados) = Nothing, aposentadosFalecidos As List(Of AtuarialAposentadosFalecidos) = Nothing, pensionistasFalecidos As List(Of AtuarialPensionistaFalecidos) = Nothing
+        Assert.Empty(Dialogos.Capturar(Sub()
+                                           ativos20 = New AtuarialBusiness().GetSeguradosAtivos20(New DevExpress.XtraEditors.ProgressBarControl)
+                                           aposentados20 = New AtuarialBusiness().GetAposentados20(New DevExpress.XtraEditors.ProgressBarControl)
+                                           pensionistas20 = New AtuarialBusiness().GetPensionistas20(New DevExpress.XtraEditors.ProgressBarControl)
+                                           ativosFalecidos = New AtuarialBusiness().GetAtivosFalecidos(New DevExpress.XtraEditors.ProgressBarControl)
+                                           aposentadosFalecidos = New AtuarialBusiness().GetAposentadosFalecidos(New DevExpress.XtraEditors.ProgressBarControl)
+                                           pensionistasFalecidos = New AtuarialBusiness().GetPensionistasFalecidos(New DevExpress.XtraEditors.ProgressBarControl)
+                                       End Sub))
+        BancoTeste.Executar("DELETE FROM TempoAnterior WHERE CODEMP = 38 AND CHAPA = 701")
+        Dim ana = ativos20.Single()
+        Assert.Equal({"20/04/1975", "25/08/2003"}, {ana.DataNascimento, ana.DataIngressoEnte})
+        Assert.Equal({"365", "11111111000111", "731", "22222222000122", "181", "33333333000133"}, {ana.TempoContribuicaoAntRPPS1, ana.CNPJEnteFederativoRPPS1, ana.TempoContribuicaoAntRPPS2, ana.CNPJEnteFederativoRPPS2, ana.TempoContribuicaoAntRPPS3, ana.CNPJEnteFederativoRPPS3})
+        Assert.Equal({"22/01/1950", "05/03/1990", "05/03/1990"}, {aposentados20.Single().DataNascimento, aposentados20.Single().DataAposentadoria, aposentados20.Single().DataIngressoEnte})
+        Assert.Equal({"14/09/1955", "15/06/2020", "10"}, {pensionistas20.Single().PensionistaNascimento, pensionistas20.Single().InicioPensao, pensionistas20.Single().TempoDeducaoBeneficio})
+        Assert.Equal({"25/05/1960", "10/12/2024", "16/10/1995"}, {ativosFalecidos.Single().DataNascimento, ativosFalecidos.Single().DataSituacaoAtual, ativosFalecidos.Single().DataIngressoEnte})
+        Assert.Equal({"11/02/1940", "03/11/2024", "18/04/1985"}, {aposentadosFalecidos.Single().DataNascimento, aposentadosFalecidos.Single().DataSituacao, aposentadosFalecidos.Single().DataAposentadoria})
+        Assert.Equal({"19/08/1945", "13/01/2021", "3"}, {pensionistasFalecidos.Single().PensionistaNascimento, pensionistasFalecidos.Single().InicioPensao, pensionistasFalecidos.Single().TempoDeducaoBeneficio})
+        ' A retiree whose movement code the 2019 census does not map gets no population code.
+        Pessoa(2024, 12, 708, "Hilda Aposentada", "88899900011", "1952-03-14", 0, 7, "1988-05-02", "2800", 1)
+        Assert.Empty(Dialogos.Capturar(Sub() aposentados = New AtuarialBusiness().GetAposentados(New DevExpress.XtraEditors.ProgressBarControl)))
+        Assert.Equal({"5", Nothing}, aposentados.OrderBy(Function(a) a.Matricula).Select(Function(a) a.PopulacaoCobertaC))
+        ' A servant's current lotação is the one with her own latest history, whatever another
+        ' employee's history on the same dates holds.
+        BancoTeste.Executar("INSERT INTO LOTACAOAGP (CODEMP, CODFIRMA, CHAPA, FUNCAO, TPREGISTRO, DTEXERCICIO, DTLOTACAO, DTHISTORICO, SITUACAO) VALUES (38, 1, 701, 5, 1, '2003-08-25', '2003-08-25', NULL, NULL), (38, 1, 701, 5, 2, '2003-08-25', '2003-08-25', '2003-08-25', 1), (38, 1, 701, 5, 1, '2015-03-02', '2015-03-02', NULL, NULL), (38, 1, 701, 5, 2, '2015-03-02', '2015-03-02', '2015-03-02', 1), (38, 1, 702, 5, 2, '2003-08-25', '2003-08-25', '2024-06-03', 7)")
+        Dim atual = New LotacaoHistoricoBusiness().GetLotacaoHistoricoAtual("701", "5")
+        BancoTeste.Executar("DELETE FROM LOTACAOAGP WHERE CODEMP = 38 AND CHAPA IN (701, 702)")
+        Assert.Equal((#3/2/2015#, "1"), (atual.DataLotacao.Value, atual.Situacao))
     End Sub
 
     <Fact>
@@ -119,7 +151,7 @@ Public Class AtuarialTests
 
     ''' <summary>
     ''' Company 310: a retiree of 2024 (TIPMOVTO 9) whose only dependent has no birth date. The
-    ''' retiree's own dates stay empty, since this query hands them back as invariant text.
+    ''' retiree's own dates stay empty.
     ''' </summary>
     <Fact>
     Public Sub Aposentados2020ComDependenteSemNascimento()

@@ -74,8 +74,20 @@ Public Class LotacaoTests
             X(f, "cancelarButton").PerformClick()
             f.historicoRadioButton.Checked = True
             Assert.Equal("10 - Licença sem vencimento", CType(f.lotacaoGridControl.DataSource, List(Of LotacaoHistorico)).Single().Situacao)
+            ' An exoneration whose function removal the user confirms takes the commission off the
+            ' employee and clears the screen, so saving again adds nothing.
+            Executar("UPDATE LOTACAOAGP SET FUNCAOCOMISSAOATUAL = 1 WHERE CODEMP = 16 AND CHAPA = 233 AND TPREGISTRO = 1",
+                     "UPDATE AFPAI07 SET FUNCAOCOMISSAO = 41, DATA_COMISSIONADA = '2020-02-03' WHERE CODEMP = 16 AND CHAPA = 233")
+            Preencher(f, 1, "03/02/2020", "03/02/2020")
+            Assert.Empty(Dialogos.Capturar(Sub() f.continuarButton.PerformClick()))
+            f.situacaoComboBox.SelectedIndex = 6
+            f.dataHistoricoTextBox.Text = "30/06/2023"
+            Assert.StartsWith("Função está como comissionada do funcionário", Dialogos.Capturar(Sub() X(f, "salvarButton").PerformClick()).Single())
+            Dialogos.Capturar(Sub() X(f, "salvarButton").PerformClick())
         End Using
         Assert.Equal(10, Valor(Of Integer)("SELECT SITUACAO FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 233 AND TPREGISTRO = 2 AND DTHISTORICO = '2023-06-01'"))
+        Assert.Equal(1, Valor(Of Integer)("SELECT COUNT(*) FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 233 AND TPREGISTRO = 2 AND SITUACAO = 7"))
+        Assert.Equal(1, Valor(Of Integer)("SELECT COUNT(*) FROM AFPAI07 WHERE CODEMP = 16 AND CHAPA = 233 AND FUNCAOCOMISSAO IS NULL AND DATA_COMISSIONADA IS NULL"))
     End Sub
 
     <Fact>
@@ -94,6 +106,18 @@ Public Class LotacaoTests
             Assert.Single(CType(f.lotacaoGridControl.DataSource, List(Of LotacaoHistorico)))
         End Using
         Assert.Equal(0, Valor(Of Integer)("SELECT COUNT(*) FROM LOTACAOAGP WHERE ID = " & id))
+        ' Unchecking the readapted function clears the employee's readapted function, and the
+        ' principal function's description stays.
+        Executar("INSERT INTO LOTACAOAGP (CODEMP, CODFIRMA, CHAPA, FUNCAO, TPREGISTRO, DTEXERCICIO, DTLOTACAO, FUNCAOReadaptadaAtual) VALUES (16, 1, 234, 41, 1, '2020-02-03', '2020-02-03', 1)")
+        Dim readaptada = Valor(Of Integer)("SELECT ID FROM LOTACAOAGP WHERE CODEMP = 16 AND CHAPA = 234")
+        Using f = Abrir(234)
+            Executar("UPDATE AFPAI07 SET CGFUNCAO = 40, FUNCDESCR = 'MOTORISTA', CODFUNR = 41, DESCFUNR = 'PROFESSOR', DTINI = '2020-02-03' WHERE CODEMP = 16 AND CHAPA = 234")
+            Clicar(f, readaptada)
+            X(f, "alterarButton").PerformClick()
+            f.funcaoReadaptadaCheckBox.Checked = False
+            Assert.Empty(Dialogos.Capturar(Sub() X(f, "salvarButton").PerformClick()))
+        End Using
+        Assert.Equal({"MOTORISTA", Nothing}, {Valor(Of String)("SELECT FUNCDESCR FROM AFPAI07 WHERE CODEMP = 16 AND CHAPA = 234"), Valor(Of String)("SELECT DESCFUNR FROM AFPAI07 WHERE CODEMP = 16 AND CHAPA = 234")})
     End Sub
 
     <Fact>
@@ -130,6 +154,12 @@ Public Class LotacaoTests
             Dim id = Valor(Of Integer)("SELECT ID FROM LOTACAOAGP WHERE CODEMP = 602 AND CHAPA = 600")
             Assert.Empty(Dialogos.Capturar(Sub() Clicar(f, id)))
             Assert.Equal({"6001", "VALINHOS", "6002", "CAMARA DE VALINHOS"}, {f.codigoMunTextBox.Text, f.nomeMunicipioTextBox.Text, f.codigoEntTextBox.Text, f.nomeEntidadeTextBox.Text})
+            ' A record without exercise date opens with that field empty.
+            Executar("INSERT INTO LOTACAOAGP (CODEMP, CODFIRMA, CHAPA, FUNCAO, TPREGISTRO, DTEXERCICIO, DTLOTACAO, DTHISTORICO, SITUACAO) VALUES (602, 1, 600, 41, 2, NULL, '2020-02-03', '2023-03-01', 1)")
+            Dim semExercicio = Valor(Of Integer)("SELECT ID FROM LOTACAOAGP WHERE CODEMP = 602 AND CHAPA = 600 AND DTEXERCICIO IS NULL")
+            f.historicoRadioButton.Checked = True
+            Assert.Empty(Dialogos.Capturar(Sub() Clicar(f, semExercicio)))
+            Assert.Equal({CStr(semExercicio), "", "03/02/2020"}, {f.LBLID.Text, f.dataExercicioTextBox.Text, f.dataLotacaoTextBox.Text})
         End Using
     End Sub
 
