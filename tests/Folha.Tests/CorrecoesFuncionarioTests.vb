@@ -115,6 +115,15 @@ Public Class CorrecoesFuncionarioTests
     <Fact>
     Public Sub ProgressaoMostraEAplicaAProximaFaixaDaFuncao()
         Contexto(69, 2023, 6)
+        ' Opens the progression tab and lists who may progress for June 2023.
+        Dim buscaProgressao = Sub(f As EstagioProbatorioForm)
+                                  Dialogos.Capturar(Sub() f.Show())
+                                  C(Of TabControl)(f, "tabEstagioProbatorio").SelectedTab = CType(X(f, "TabProgressao"), TabPage)
+                                  C(Of TextBox)(f, "dataTextBox").Text = "01/06/2023"
+                                  C(Of TextBox)(f, "mesProgressaoTextBox").Text = "6"
+                                  C(Of TextBox)(f, "anoProgressaoTextBox").Text = "2023"
+                                  Assert.Empty(Clicar(f, "buscaFuncionariosButton"))
+                              End Sub
         Limpar(69, "AFPAI06", "AFPAI07", "AFPAI09", "AFPAI19", "Avaliacao", "PROGRESSAO", "HistoricoFaixa")
         Executar("INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, PROVIMENTO, Faixa1, Faixa2, Faixa3) VALUES (69, 1, 2023, 6, 42, 'AGENTE', 3, '20', '21', '22')",
                  "INSERT INTO AFPAI19 (CODEMP, CODFIRMA, ANO, MES, FAIXA, Valor) VALUES (69, 1, 2023, 6, 21, 1000), (69, 1, 2023, 6, 22, 1200)",
@@ -122,12 +131,7 @@ Public Class CorrecoesFuncionarioTests
                  "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, ATIVID, DTAADMISSAO, CGFUNCAO, FXSAL) VALUES (69, 1, 2023, 6, 60, 1, 0, '2020-06-01', 42, '21')",
                  "INSERT INTO Avaliacao (CODEMP, CODFIRMA, CHAPA, DIGITO, Seq, Tipo, dtini, DTFIM, Promovido) VALUES (69, 1, 60, 1, 1, 1, '2022-06-01', '2023-05-31', 'S')")
         Using f As New EstagioProbatorioForm
-            Dialogos.Capturar(Sub() f.Show())
-            C(Of TabControl)(f, "tabEstagioProbatorio").SelectedTab = CType(X(f, "TabProgressao"), TabPage)
-            C(Of TextBox)(f, "dataTextBox").Text = "01/06/2023"
-            C(Of TextBox)(f, "mesProgressaoTextBox").Text = "6"
-            C(Of TextBox)(f, "anoProgressaoTextBox").Text = "2023"
-            Assert.Empty(Clicar(f, "buscaFuncionariosButton"))
+            buscaProgressao(f)
             Dim grade = C(Of DevExpress.XtraGrid.GridControl)(f, "funcionarioGridControl")
             Dim linha = CType(grade.DataSource, List(Of FuncionarioEstagioProbatorio)).Single()
             Assert.Equal(("22", "1200,00"), (linha.ProximaFaixaSalarial, linha.ProximoSalario))
@@ -146,12 +150,7 @@ Public Class CorrecoesFuncionarioTests
                      "INSERT INTO Avaliacao (CODEMP, CODFIRMA, CHAPA, DIGITO, Seq, Tipo, dtini, DTFIM, Promovido) VALUES (69, 1, " & chapa & ", 1, 1, 2, '2020-06-01', '2020-11-30', 'S'), (69, 1, " & chapa & ", 1, 2, 2, '2020-12-01', '2021-05-31', 'S'), (69, 1, " & chapa & ", 1, 3, 2, '2021-06-01', '2021-11-30', 'S'), (69, 1, " & chapa & ", 1, 4, 2, '2021-12-01', '2022-05-31', 'S'), (69, 1, " & chapa & ", 1, 5, 2, '2022-06-01', '2022-11-30', 'S'), (69, 1, " & chapa & ", 1, 6, 2, '2022-12-01', '" & fim6 & "', 'S')")
         Next
         Using f As New EstagioProbatorioForm
-            Dialogos.Capturar(Sub() f.Show())
-            C(Of TabControl)(f, "tabEstagioProbatorio").SelectedTab = CType(X(f, "TabProgressao"), TabPage)
-            C(Of TextBox)(f, "dataTextBox").Text = "01/06/2023"
-            C(Of TextBox)(f, "mesProgressaoTextBox").Text = "6"
-            C(Of TextBox)(f, "anoProgressaoTextBox").Text = "2023"
-            Assert.Empty(Clicar(f, "buscaFuncionariosButton"))
+            buscaProgressao(f)
             Dim linhas = CType(C(Of DevExpress.XtraGrid.GridControl)(f, "funcionarioGridControl").DataSource, List(Of FuncionarioEstagioProbatorio))
             Assert.Equal("22", linhas.Single(Function(l) l.Codigo = 61).ProximaFaixaSalarial)
             Assert.Null(linhas.Single(Function(l) l.Codigo = 62).ProximaFaixaSalarial)
@@ -169,12 +168,7 @@ Public Class CorrecoesFuncionarioTests
         For Each sessao In {(2023, 7), (2024, 6)}
             Contexto(69, sessao.Item1, sessao.Item2)
             Using f As New EstagioProbatorioForm
-                Dialogos.Capturar(Sub() f.Show())
-                C(Of TabControl)(f, "tabEstagioProbatorio").SelectedTab = CType(X(f, "TabProgressao"), TabPage)
-                C(Of TextBox)(f, "dataTextBox").Text = "01/06/2023"
-                C(Of TextBox)(f, "mesProgressaoTextBox").Text = "6"
-                C(Of TextBox)(f, "anoProgressaoTextBox").Text = "2023"
-                Assert.Empty(Clicar(f, "buscaFuncionariosButton"))
+                buscaProgressao(f)
                 Dim grade = C(Of DevExpress.XtraGrid.GridControl)(f, "funcionarioGridControl")
                 ClicarLinha(grade, CType(X(f, "funcionarioGridView"), DevExpress.XtraGrid.Views.Grid.GridView), CType(grade.DataSource, List(Of FuncionarioEstagioProbatorio)).FindIndex(Function(l) l.Codigo = 63))
                 Assert.Equal({"Para lançamentos retroativos é necessário criar um item com código de tabela 64 (Pagamento Retroativo de Progressão por Avaliação)."}, Clicar(f, "aplicaProgressaoButton"))
