@@ -139,7 +139,7 @@ Partial Public Class ControleFeriasForm
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Function

@@ -133,6 +133,9 @@ Public Class FeriasTests
                  g.CurrentCell = g(col, 0)
                  GetType(DataGridView).GetMethod("OnCellMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New DataGridViewCellMouseEventArgs(col, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
                  Assert.Equal({"", "0"}, {f.gozoTextBox.Text, f.lancamentoGridView.RowCount.ToString()})
+                 ' Saving there again cannot update the balance of the period that is gone: the error is
+                 ' shown after the question on the earlier entry.
+                 Assert.Equal(2, Salva(f, 20).Count)
              End Sub)
     End Sub
 
