@@ -372,7 +372,7 @@ Partial Public Class ControleFeriasForm
 
             ' ai1 is set only when ai is a date whose text form doesn't start with "00". Otherwise
             ' it stays Nothing and is still used in both queries and in the update.
-            If IsDate(ai) And Mid(ai.Value, 1, 2) <> "00" Then
+            If IsDate(ai) AndAlso Mid(ai.Value, 1, 2) <> "00" Then
                 ai1 = ai
             End If
 
