@@ -261,6 +261,8 @@ Partial Public Class CalculoForm
             If Total = 0 Then Exit Sub
             Grava12(funcionarioAtual, itemAtual)
         Catch ex As Exception
+            InconsistenciaCalculo += 1
+            calculoTextBox.Text &= vbCrLf & "Funcionário: " & funcionarioAtual.Codigo & " - " & funcionarioAtual.Nome & ". Erro ao calcular o item " & itemAtual.Codigo & ": " & ex.Message & vbCrLf
         End Try
     End Sub
     Public Sub Anuenio(ByVal funcionarioAtual As Funcionario, ByVal itemAtual As Item)

@@ -132,6 +132,16 @@ Public Class CalculoTests
             Dialogos.Capturar(Sub() f.calcular(2026, 6, 1))
             Assert.Contains("item 5:", f.calculoTextBox.Text)
         End Using
+        ' The statutory family allowance reports its failure (here a base naming a missing item)
+        ' in the calculation text instead of leaving the allowance out unseen.
+        Executa("INSERT INTO AFPAI50 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, Item, Proporcional) VALUES (@e, @f, @a, @m, 4, 7, 0)", P)
+        Using f As New CalculoForm
+            f.empresa = New Empresa With {.SalarioFamiliaEstatutario1 = 5000, .ReferenciaSalarioFamilia = 50}
+            f.baseCalculoList = (New BaseCalculoreciBusiness).List
+            GetType(CalculoForm).GetField("itemList", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, (New ItemBusiness).List())
+            f.SalarioFamiliaEstatuto(New Funcionario With {.Codigo = 1, .Nome = "ANA"}, New Item With {.Codigo = 4, .CodigoTabela = "03"})
+            Assert.Contains("item 4:", f.calculoTextBox.Text)
+        End Using
         ' The absence returning on 15/06/2026 is found for its own firm, not for firm 2's employee 1.
         Dim afastamento As Afastamento = Nothing
         Assert.Empty(Dialogos.Capturar(Sub() afastamento = (New AfastamentoBusiness).VerificaAfastamentoData(1, #6/15/2026#)))
