@@ -202,12 +202,17 @@ Partial Public Class CalculoForm
             Dim dependentes = (New DependenteBusiness()).List(funcionarioAtual.Codigo, 0)
             For Each dependente In dependentes
                 If dependente.SalarioFamilia <> "N" Then
-                    mes = Month(dependente.DataNascimento)
-                    ano = Year(dependente.DataNascimento)
+                    ' Without a birth date IDADE stays Nothing, so no age test below passes and
+                    ' only a permanent ("P") dependant counts, where the rule ignores age.
+                    Dim IDADE As Integer? = Nothing
+                    If dependente.DataNascimento IsNot Nothing Then
+                        mes = Month(dependente.DataNascimento)
+                        ano = Year(dependente.DataNascimento)
+                        ' Age drops by one unless the competence month is after the birth month.
+                        ' Born in month 5 with Mes = 5 and a 10-year gap, IDADE is 9.
+                        IDADE = (([Shared].Ano - ano)) - IIf([Shared].Mes > mes, 0, 1)
+                    End If
                     Dim EstudanteSubstituto = dependente.Estudante
-                    ' Age drops by one unless the competence month is after the birth month. Born
-                    ' in month 5 with Mes = 5 and a 10-year gap, IDADE is 9.
-                    Dim IDADE = (([Shared].Ano - ano)) - IIf([Shared].Mes > mes, 0, 1)
                     ' A positive firm age limit wins over the company-specific rules and is
                     ' inclusive.
                     If firma.IdadeSalarioFamilia IsNot Nothing AndAlso firma.IdadeSalarioFamilia > 0 AndAlso firma.IdadeSalarioFamilia >= IDADE Then

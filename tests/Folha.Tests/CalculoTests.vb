@@ -142,6 +142,15 @@ Public Class CalculoTests
             f.SalarioFamiliaEstatuto(New Funcionario With {.Codigo = 1, .Nome = "ANA"}, New Item With {.Codigo = 4, .CodigoTabela = "03"})
             Assert.Contains("item 4:", f.calculoTextBox.Text)
         End Using
+        ' A dependant registered without a birth date is not counted by age, and the child born in
+        ' 2020 still is: one share of 50,00.
+        Executa("INSERT INTO AFPAI08 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, Codigo, NOMDEP, SEXO, DEPENIR, DEPENSF, TipoDependente) VALUES (@e, @f, @a, @m, 1, 1, 2, 'CAIO', 'M', 'S', 'S', 3)", P)
+        Using f As New CalculoForm
+            f.empresa = New Empresa With {.ReferenciaSalarioFamilia = 50}
+            f.SalarioFamiliaEstatuto(New Funcionario With {.Codigo = 1, .Digito = 1, .Nome = "ANA", .VinculoRAIS = 30}, New Item With {.Codigo = 4, .CodigoTabela = "03", .Proporcional = 1})
+            Assert.Equal("", f.calculoTextBox.Text)
+            Assert.Equal(1D, Calculados(1)(4).Horas) : Assert.Equal(50D, Calculados(1)(4).Valor)
+        End Using
         ' The absence returning on 15/06/2026 is found for its own firm, not for firm 2's employee 1.
         Dim afastamento As Afastamento = Nothing
         Assert.Empty(Dialogos.Capturar(Sub() afastamento = (New AfastamentoBusiness).VerificaAfastamentoData(1, #6/15/2026#)))
