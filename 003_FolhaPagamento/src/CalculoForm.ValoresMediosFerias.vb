@@ -83,8 +83,8 @@ Partial Public Class CalculoForm
 
                         calculoLista = New CalculoBusiness().GetCalculoMensal(funcionarioAtual.Codigo, item.Codigo, False, False, 0, 0, 0, Nothing, Nothing)
                         Dim SalBaseVariavel = (From x In New CalculoBusiness().GetCalculoMensal(funcionarioAtual.Codigo, item.Codigo, False, False, 0, 0, 0, Nothing, Nothing)
-                                    Where Year(x.Date) & Format(Month(x.Date), "00") >= AnoInicialAqu & Format(MesInicialAqu, "00") _
-                                    And Year(x.Date) & Format(Month(x.Date), "00") <= AnoFinalAqu & Format(MesFinalAqu, "00")).Sum(Function(x) x.Valor)
+                                    Where x.Ano & Format(x.Mes, "00") >= AnoInicialAqu & Format(MesInicialAqu, "00") _
+                                    And x.Ano & Format(x.Mes, "00") <= AnoFinalAqu & Format(MesFinalAqu, "00")).Sum(Function(x) x.Valor)
 
                         If SalBaseVariavel > 0 Then
 
@@ -123,8 +123,8 @@ Partial Public Class CalculoForm
 
                             calculoLista = New CalculoBusiness().GetCalculoMensal(funcionarioAtual.Codigo, item.Codigo, False, False, 0, 0, 0, Nothing, Nothing)
                             HorasBase = (From x In calculoLista
-                                        Where Year(x.Date) & Format(Month(x.Date), "00") >= AnoInicialAqu & Format(MesInicialAqu, "00") _
-                                        And Year(x.Date) & Format(Month(x.Date), "00") <= AV).Sum(Function(x) x.Horas)
+                                        Where x.Ano & Format(x.Mes, "00") >= AnoInicialAqu & Format(MesInicialAqu, "00") _
+                                        And x.Ano & Format(x.Mes, "00") <= AV).Sum(Function(x) x.Horas)
 
 
                             AuxDo = (From x In New AuxilioDoencaBusiness().Get(funcionarioAtual.Codigo, item.Codigo, False, False)
@@ -151,7 +151,7 @@ Partial Public Class CalculoForm
                             ' path.
                             If itemValorBase > 0 Or item.VariavelFerias = "P" Then
                                 calculoLista = (From x In New CalculoBusiness().GetCalculoMensal(funcionarioAtual.Codigo, item.Codigo, False, False, 0, 0, 0, Nothing, Nothing)
-                                                            Where Year(x.Date) = itemMovimento.Movimento).ToList
+                                                            Where x.Ano = itemMovimento.Movimento).ToList
 
                                 If item.VariavelFerias = "P" Then
                                     If calculoLista.Count > 0 Then
@@ -167,8 +167,8 @@ Partial Public Class CalculoForm
 
                                 'pega-se o valor do item no mês correspondente
                                 Dim CalCalculoLista = (From x In New CalculoBusiness().GetCalculoMensal(funcionarioAtual.Codigo, item.Codigo, False, False, 0, 0, 0, Nothing, Nothing)
-                                                Where Year(x.Date) & Format(Month(x.Date), "00") >= AnoInicialAqu & Format(MesInicialAqu, "00") _
-                                                And Year(x.Date) & Format(Month(x.Date), "00") <= AnoFinalAqu & Format(MesFinalAqu, "00")).ToList
+                                                Where x.Ano & Format(x.Mes, "00") >= AnoInicialAqu & Format(MesInicialAqu, "00") _
+                                                And x.Ano & Format(x.Mes, "00") <= AnoFinalAqu & Format(MesFinalAqu, "00")).ToList
 
 
                                 Qte_Linhas = CalCalculoLista.Count
@@ -202,11 +202,11 @@ Partial Public Class CalculoForm
                             If item.CodigoTabela = "48" Then
                                 'pega-se o valor do item no mês correspondente
                                 calculoLista = (From x In New CalculoBusiness().GetCalculoMensal(funcionarioAtual.Codigo, item.Codigo, False, False, 0, 0, 0, Nothing, Nothing)
-                                            Where Year(x.Date) = itemMovimento.Movimento).ToList
+                                            Where x.Ano = itemMovimento.Movimento).ToList
 
                                 'Retornar a ultima competencia com valor
                                 Dim feriasAteData = (From x In New CalculoBusiness().GetCalculoMensal(funcionarioAtual.Codigo, item.Codigo, False, False, 0, 0, 0, Nothing, Nothing)
-                                         Where Year(x.Date) & Format(Month(x.Date), "00") <= AnoFinalAqu & Format(MesFinalAqu, "00") _
+                                         Where x.Ano & Format(x.Mes, "00") <= AnoFinalAqu & Format(MesFinalAqu, "00") _
                                          ).ToList
 
 
@@ -237,8 +237,8 @@ Partial Public Class CalculoForm
 
                                 'Pega as horas das bases de calculo das férias
                                 calculoLista = (From x In New CalculoBusiness().GetCalculoMensal(funcionarioAtual.Codigo, item.Codigo, False, False, 0, 0, 0, Nothing, Nothing)
-                                                Where Year(x.Date) & Format(Month(x.Date), "00") >= AnoInicialAqu & Format(MesInicialAqu, "00") _
-                                                And Year(x.Date) & Format(Month(x.Date), "00") <= AnoFinalAqu & Format(MesFinalAqu, "00")).ToList
+                                                Where x.Ano & Format(x.Mes, "00") >= AnoInicialAqu & Format(MesInicialAqu, "00") _
+                                                And x.Ano & Format(x.Mes, "00") <= AnoFinalAqu & Format(MesFinalAqu, "00")).ToList
 
                                 HorasBase = calculoLista.Sum(Function(x) x.Horas)
 
@@ -307,15 +307,15 @@ Partial Public Class CalculoForm
                         If MesParaCompararItem062 > 0 Then
                             'Soma os meses até dezembro
                             HorasExt_6_Meses = (From x In calculoLista
-                                    Where Year(x.Date) & Format(Month(x.Date), "00") >= (Ano & Format(MesParaCompararItem062, "00")).ToString _
-                                    And Year(x.Date) & Format(Month(x.Date), "00") < Ano & Format(Mes, "00")).Sum(Function(x) x.Valor)
+                                    Where x.Ano & Format(x.Mes, "00") >= (Ano & Format(MesParaCompararItem062, "00")).ToString _
+                                    And x.Ano & Format(x.Mes, "00") < Ano & Format(Mes, "00")).Sum(Function(x) x.Valor)
                         Else
                             'Inverter o ano.
                             MesParaCompararItem062 = 12 + MesParaCompararItem062
                             'Soma os meses a partir do ano anterior
                             HorasExt_6_Meses = (From x In calculoLista
-                        Where Year(x.Date) & Format(Month(x.Date), "00") >= ((Ano - 1) & Format(MesParaCompararItem062, "00")).ToString _
-                        And Year(x.Date) & Format(Month(x.Date), "00") < Ano & Format(Mes, "00")).Sum(Function(x) x.Valor)
+                        Where x.Ano & Format(x.Mes, "00") >= ((Ano - 1) & Format(MesParaCompararItem062, "00")).ToString _
+                        And x.Ano & Format(x.Mes, "00") < Ano & Format(Mes, "00")).Sum(Function(x) x.Valor)
                         End If
 
                         Dim Media_Ultimos6Meses As Decimal = 0

@@ -151,6 +151,24 @@ Public Class CalculoTests
             Assert.Equal("", f.calculoTextBox.Text)
             Assert.Equal(1D, Calculados(1)(4).Horas) : Assert.Equal(50D, Calculados(1)(4).Valor)
         End Using
+        ' The vacation paid in June averages the hours items of the acquisition period 10/01/2025
+        ' to 09/01/2026: item 2's 12 hours of March 2025, at 1300 / 200 an hour, add 6,50.
+        Executa("DELETE FROM MovimentoCadastro WHERE CODEMP = 43")
+        Executa("DELETE FROM TbControleFeriasLancamento WHERE CODEMP = 43")
+        Executa("INSERT INTO MovimentoCadastro (CODEMP, CODFIRMA, ANO, MES, MOVIMENTO, DESCRICAO) VALUES (@e, @f, @a, @m, 99, 'MENSAL')", P)
+        Executa("INSERT INTO TbControleFeriasLancamento (CODEMP, CODFIRMA, CHAPA, DIGITO, AquisitivoInicial, Aquisitivofinal, DataPagamento) VALUES (@e, @f, 1, 1, '2025-01-10', '2026-01-09', '2026-06-20')", P)
+        For Each i In {2, 3}
+            Executa("INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES) VALUES (43, 1, 2025, 3, 99, 1, 1, @i, 12, 100)", New With {i})
+        Next
+        Using f As New CalculoForm
+            f.empresa = New Empresa With {.HorasMensais = 200}
+            f.baseCalculoList = (New BaseCalculoreciBusiness).List
+            Dim itens As New List(Of Item) From {New Item With {.Codigo = 1, .IncideINSS = "S"}, New Item With {.Codigo = 2, .VariavelFerias = "H", .Divisor = "M"}}
+            GetType(CalculoForm).GetField("itemList", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(f, itens)
+            Dim funcionario = (New FuncionarioBusiness).GetFuncionario("1")
+            f.ValoresMediosFerias(funcionario, New Item With {.Codigo = 9})
+            Assert.Equal(6.5D, CDec(X(f, "ValorMediaFerias")))
+        End Using
         ' The absence returning on 15/06/2026 is found for its own firm, not for firm 2's employee 1.
         Dim afastamento As Afastamento = Nothing
         Assert.Empty(Dialogos.Capturar(Sub() afastamento = (New AfastamentoBusiness).VerificaAfastamentoData(1, #6/15/2026#)))
