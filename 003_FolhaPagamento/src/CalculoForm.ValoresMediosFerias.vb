@@ -275,7 +275,8 @@ Partial Public Class CalculoForm
                             ' This is the hourly rate Base / HRAS, using the fields as they stand
                             ' after the two calls above, times the average hours. For example,
                             ' 2200 / 220 = 10 per hour, and 10 × 150 = 1500. When HRAS is 0, Total
-                            ' keeps its earlier value and is still added.
+                            ' is 0 and the item adds nothing.
+                            Total = 0
                             If HRAS <> 0 Then
                                 Total = (Base / HRAS) * ValorBaseHora
                             End If

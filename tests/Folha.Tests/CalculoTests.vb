@@ -168,6 +168,10 @@ Public Class CalculoTests
             Dim funcionario = (New FuncionarioBusiness).GetFuncionario("1")
             f.ValoresMediosFerias(funcionario, New Item With {.Codigo = 9})
             Assert.Equal(6.5D, CDec(X(f, "ValorMediaFerias")))
+            ' Item 3 has hours but no divisor: it adds nothing, not item 2's 6,50 again.
+            itens.Add(New Item With {.Codigo = 3, .VariavelFerias = "H"})
+            f.ValoresMediosFerias(funcionario, New Item With {.Codigo = 9})
+            Assert.Equal(6.5D, CDec(X(f, "ValorMediaFerias")))
         End Using
         ' The absence returning on 15/06/2026 is found for its own firm, not for firm 2's employee 1.
         Dim afastamento As Afastamento = Nothing
