@@ -261,7 +261,7 @@ Partial Public Class CalculoRescisaoForm
 
     ''' <summary>
     ''' Builds the paid weekly rest on overtime for months 1 to [Shared].Mes and leaves the result
-    ''' in Total. Exceptions are swallowed, so Total keeps whatever value it had reached.
+    ''' in Total. An error is shown in a message, and Total keeps whatever value it had reached.
     ''' </summary>
     Public Sub DSRResc(funcionarioAtual As Funcionario, itemAtual As Item)
 
@@ -389,7 +389,7 @@ Partial Public Class CalculoRescisaoForm
                 HRAS = JORESP
             Else
                 ' FirstOrDefault gives Nothing when the function code is not in funcaoList.
-                ' Reading HorasMensais then throws, and the empty Catch absorbs it with Total
+                ' Reading HorasMensais then throws, and the Catch shows it with Total
                 ' unchanged.
                 Dim horasMensais As Decimal = funcaoList.Where(Function(y) y.Codigo = funcionarioAtual.CodigoFuncao).FirstOrDefault.HorasMensais
 
@@ -416,7 +416,7 @@ Partial Public Class CalculoRescisaoForm
             baseH = (DSR_50 + DSR_100)
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub

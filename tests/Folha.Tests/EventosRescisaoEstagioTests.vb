@@ -84,6 +84,9 @@ Public Class EventosRescisaoEstagioTests
             File.Delete(relatorio)
             Dialogos.Capturar(Sub() f.termoRescisaoToolStripMenuItem.PerformClick())
             Assert.Contains("13 SALARIO PROPORCIONAL", File.ReadAllText(relatorio))
+            ' The paid rest on overtime of an employee whose function is not among the company's
+            ' (so no monthly hours) shows its error instead of dropping it.
+            Assert.NotEmpty(Dialogos.Capturar(Sub() f.DSRResc(New Funcionario With {.Codigo = 9502, .JORESP = 0, .CodigoFuncao = 99}, New Item With {.Codigo = 1})))
         End Using
     End Sub
 
