@@ -673,7 +673,7 @@ Public Class FourPrevForm
                                 c.ValorPatronal = Utils.FormatDecimal(outros.ValorPatronal13, 2)
                                 c.TaxaAdministrativa = Utils.FormatDecimal(outros.TaxaAdministrativa13, 2)
                                 c.ContribuicaoAdicional = Utils.FormatDecimal(outros.ContribuicaoAdicional13, 2)
-                                c.BaseFuncional = Utils.FormatDecimal(outros.BasePatronal13, 2)
+                                c.BaseFuncional = Utils.FormatDecimal(outros.BaseFuncional13, 2)
                                 c.ValorFuncional = Utils.FormatDecimal(outros.ValorFuncional13, 2)
                                 c.Status = EnumHelper.Status.Pendente
                                 c.StatusDescricao = EnumHelper.Status.Pendente.ToString

@@ -139,6 +139,17 @@ Public Class TelasA3Tests
         Assert.Contains(linhas.Take(3), Function(l) l.StartsWith("contribuicao;11222333000181;11144477735;15/06/1980;701;1;2023;5;1;10;"))
         Assert.Equal(6, linhas.Skip(3).Count(Function(l) l.StartsWith("composicaocontribuicao;11222333000181;")))
         Assert.Equal(9, linhas.Length)
+        ' A rescission run carrying 13th-salary bases adds a type-23 record with the employee's own base.
+        Executar("INSERT INTO Movimento (CODEMP, CODFIRMA, ANO, MES, MOVTO, IDTipoCalculo, ENCERRADO) VALUES (233, 2, 2023, 5, 98, 30, 'S')",
+                 "INSERT INTO AFPAI20 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, VALVENDES) VALUES (233, 2, 2023, 5, 98, 701, 1, 1, 1000)",
+                 "INSERT INTO VALORES (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, Rescisao, BasePrev13, Valor_Patro13, Valor_Func13, valor_TXADM13, TaxaAtuarial13, BasePrev13Func) VALUES (233, 2, 2023, 5, 98, 701, 'Sim', 1000, 200, 88, 4, 2, 800)")
+        Using f As New FourPrevForm
+            Dialogos.Capturar(Sub() f.Show())
+            X(f, "pessoasCheckBox").Checked = False
+            X(f, "ComposicaoContribuicoesCheckBox").Checked = False
+            Assert.Equal({"Arquivos Gerados com Sucesso!"}, Dialogos.Capturar(Sub() X(f, "gerarButton").PerformClick()).ToArray())
+        End Using
+        Assert.Contains(File.ReadAllLines(Path.Combine(pasta, "mmaaaa.txt")), Function(l) l.StartsWith("contribuicao;11222333000181;11144477735;15/06/1980;701;1;2023;5;1;23;") AndAlso l.EndsWith(";1000,00;200,00;4,00;2,00;800,00;88,00;"))
     End Sub
 
     <Fact>
