@@ -99,9 +99,8 @@ Public Class ImportarFaixaSalarialExcelForm
                             Dim sequencialSI As String = filas.ItemArray(0).ToString.Trim
 
                             Dim valor1 As String = filas.ItemArray(1).ToString.Trim
-                            ' A blank first grade cell skips the whole row. Columns 2 to 20 have
-                            ' no blank check, so their Decimal conversion runs on whatever text
-                            ' the cell holds.
+                            ' A blank first grade cell skips the whole row. A blank later grade
+                            ' cell ends the row there: the grades before it stay saved.
                             If valor1 = "" Then Continue For
                             ' The Decimal is formatted with the current culture and the two
                             ' Replace calls then assume "." groups thousands and "," marks
@@ -115,78 +114,97 @@ Public Class ImportarFaixaSalarialExcelForm
                             returnId = faixaSalarialDetailsBusiness.UpdateFaixa(sequencialSI.PadLeft(2, "0"c) & "A", valor1.Replace(".", "").Replace(",", "."))
 
                             Dim valor2 As String = filas.ItemArray(2).ToString.Trim
+                            If valor2 = "" Then Continue For
                             valor2 = CType(valor2, Decimal).ToString("N2")
                             returnId = faixaSalarialDetailsBusiness.UpdateFaixa(sequencialSI.PadLeft(2, "0"c) & "B", valor2.Replace(".", "").Replace(",", "."))
 
                             Dim valor3 As String = filas.ItemArray(3).ToString.Trim
+                            If valor3 = "" Then Continue For
                             valor3 = CType(valor3, Decimal).ToString("N2")
                             returnId = faixaSalarialDetailsBusiness.UpdateFaixa(sequencialSI.PadLeft(2, "0"c) & "C", valor3.Replace(".", "").Replace(",", "."))
 
                             Dim valor4 As String = filas.ItemArray(4).ToString.Trim
+                            If valor4 = "" Then Continue For
                             valor4 = CType(valor4, Decimal).ToString("N2")
                             returnId = faixaSalarialDetailsBusiness.UpdateFaixa(sequencialSI.PadLeft(2, "0"c) & "D", valor4.Replace(".", "").Replace(",", "."))
 
                             Dim valor5 As String = filas.ItemArray(5).ToString.Trim
+                            If valor5 = "" Then Continue For
                             valor5 = CType(valor5, Decimal).ToString("N2")
                             returnId = faixaSalarialDetailsBusiness.UpdateFaixa(sequencialSI.PadLeft(2, "0"c) & "E", valor5.Replace(".", "").Replace(",", "."))
 
                             Dim valor6 As String = filas.ItemArray(6).ToString.Trim
+                            If valor6 = "" Then Continue For
                             valor6 = CType(valor6, Decimal).ToString("N2")
                             returnId = faixaSalarialDetailsBusiness.UpdateFaixa(sequencialSI.PadLeft(2, "0"c) & "F", valor6.Replace(".", "").Replace(",", "."))
 
                             Dim valor7 As String = filas.ItemArray(7).ToString.Trim
+                            If valor7 = "" Then Continue For
                             valor7 = CType(valor7, Decimal).ToString("N2")
                             returnId = faixaSalarialDetailsBusiness.UpdateFaixa(sequencialSI.PadLeft(2, "0"c) & "G", valor7.Replace(".", "").Replace(",", "."))
 
                             Dim valor8 As String = filas.ItemArray(8).ToString.Trim
+                            If valor8 = "" Then Continue For
                             valor8 = CType(valor8, Decimal).ToString("N2")
                             returnId = faixaSalarialDetailsBusiness.UpdateFaixa(sequencialSI.PadLeft(2, "0"c) & "H", valor8.Replace(".", "").Replace(",", "."))
 
                             Dim valor9 As String = filas.ItemArray(9).ToString.Trim
+                            If valor9 = "" Then Continue For
                             valor9 = CType(valor9, Decimal).ToString("N2")
                             returnId = faixaSalarialDetailsBusiness.UpdateFaixa(sequencialSI.PadLeft(2, "0"c) & "I", valor9.Replace(".", "").Replace(",", "."))
 
                             Dim valor10 As String = filas.ItemArray(10).ToString.Trim
+                            If valor10 = "" Then Continue For
                             valor10 = CType(valor10, Decimal).ToString("N2")
                             returnId = faixaSalarialDetailsBusiness.UpdateFaixa(sequencialSI.PadLeft(2, "0"c) & "J", valor10.Replace(".", "").Replace(",", "."))
 
                             Dim valor11 As String = filas.ItemArray(11).ToString.Trim
+                            If valor11 = "" Then Continue For
                             valor11 = CType(valor11, Decimal).ToString("N2")
                             returnId = faixaSalarialDetailsBusiness.UpdateFaixa(sequencialSI.PadLeft(2, "0"c) & "K", valor11.Replace(".", "").Replace(",", "."))
 
                             Dim valor12 As String = filas.ItemArray(12).ToString.Trim
+                            If valor12 = "" Then Continue For
                             valor12 = CType(valor12, Decimal).ToString("N2")
                             returnId = faixaSalarialDetailsBusiness.UpdateFaixa(sequencialSI.PadLeft(2, "0"c) & "L", valor12.Replace(".", "").Replace(",", "."))
 
                             Dim valor13 As String = filas.ItemArray(13).ToString.Trim
+                            If valor13 = "" Then Continue For
                             valor13 = CType(valor13, Decimal).ToString("N2")
                             returnId = faixaSalarialDetailsBusiness.UpdateFaixa(sequencialSI.PadLeft(2, "0"c) & "M", valor13.Replace(".", "").Replace(",", "."))
 
                             Dim valor14 As String = filas.ItemArray(14).ToString.Trim
+                            If valor14 = "" Then Continue For
                             valor14 = CType(valor14, Decimal).ToString("N2")
                             returnId = faixaSalarialDetailsBusiness.UpdateFaixa(sequencialSI.PadLeft(2, "0"c) & "N", valor14.Replace(".", "").Replace(",", "."))
 
                             Dim valor15 As String = filas.ItemArray(15).ToString.Trim
+                            If valor15 = "" Then Continue For
                             valor15 = CType(valor15, Decimal).ToString("N2")
                             returnId = faixaSalarialDetailsBusiness.UpdateFaixa(sequencialSI.PadLeft(2, "0"c) & "O", valor15.Replace(".", "").Replace(",", "."))
 
                             Dim valor16 As String = filas.ItemArray(16).ToString.Trim
+                            If valor16 = "" Then Continue For
                             valor16 = CType(valor16, Decimal).ToString("N2")
                             returnId = faixaSalarialDetailsBusiness.UpdateFaixa(sequencialSI.PadLeft(2, "0"c) & "P", valor16.Replace(".", "").Replace(",", "."))
 
                             Dim valor17 As String = filas.ItemArray(17).ToString.Trim
+                            If valor17 = "" Then Continue For
                             valor17 = CType(valor17, Decimal).ToString("N2")
                             returnId = faixaSalarialDetailsBusiness.UpdateFaixa(sequencialSI.PadLeft(2, "0"c) & "Q", valor17.Replace(".", "").Replace(",", "."))
 
                             Dim valor18 As String = filas.ItemArray(18).ToString.Trim
+                            If valor18 = "" Then Continue For
                             valor18 = CType(valor18, Decimal).ToString("N2")
                             returnId = faixaSalarialDetailsBusiness.UpdateFaixa(sequencialSI.PadLeft(2, "0"c) & "R", valor18.Replace(".", "").Replace(",", "."))
 
                             Dim valor19 As String = filas.ItemArray(19).ToString.Trim
+                            If valor19 = "" Then Continue For
                             valor19 = CType(valor19, Decimal).ToString("N2")
                             returnId = faixaSalarialDetailsBusiness.UpdateFaixa(sequencialSI.PadLeft(2, "0"c) & "S", valor19.Replace(".", "").Replace(",", "."))
 
                             Dim valor20 As String = filas.ItemArray(20).ToString.Trim
+                            If valor20 = "" Then Continue For
                             valor20 = CType(valor20, Decimal).ToString("N2")
                             returnId = faixaSalarialDetailsBusiness.UpdateFaixa(sequencialSI.PadLeft(2, "0"c) & "T", valor20.Replace(".", "").Replace(",", "."))
                             'fim

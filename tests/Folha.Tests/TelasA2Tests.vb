@@ -275,6 +275,11 @@ Public Class TelasA2Tests
         For coluna = 2 To 21
             folha.Cells(1, coluna).Value = 2000.5 + coluna
         Next
+        ' Band 8 has three grades only; its empty grade cells end the row.
+        folha.Cells(2, 1).Value = "8"
+        For coluna = 2 To 4
+            folha.Cells(2, coluna).Value = 1800 + coluna
+        Next
         livro.SaveAs(arquivo)
         livro.Close()
         Using i As New ImportarFaixaSalarialExcelForm
