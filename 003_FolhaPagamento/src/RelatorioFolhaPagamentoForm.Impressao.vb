@@ -234,8 +234,9 @@ Partial Public Class RelatorioFolhaPagamentoForm
         End Try
 
         ' The saved selection is keyed by Me.Name, so renaming the form changes which selection is
-        ' read.
-        itemSelecionados = (New SelecaoItemBusiness).List(Me.Name).Select(Function(x) x.Item).ToList
+        ' read. A failed read (Nothing, already reported by List) leaves it Nothing, and the run goes
+        ' on to the end, where the form, cursor and wait screen are restored.
+        itemSelecionados = (New SelecaoItemBusiness).List(Me.Name)?.Select(Function(x) x.Item).ToList
 
         ' Precedence when several boxes are checked: resumida, then educação, then either
         ' bruto/líquido variant, then the general load. Everything below reads reciboListTotal
