@@ -471,13 +471,15 @@ Public Class CalculoAutonomoForm
         Dim outrasEmpresas As Decimal
 
         ' Writing "0" here re-enters this handler once. On that nested pass the text is already
-        ' "0", so nothing further changes.
+        ' "0", so nothing further changes. The "0" is left selected, so the next digit typed
+        ' replaces it instead of going in before it.
         If rendimentoTextBox.Text = "" Or rendimentoTextBox.Text = "0" Then
             funcionalTextBox.Text = 0
             patronalTextBox.Text = 0
             IRRFTextBox.Text = 0
             TotalTextBox.Text = 0
             rendimentoTextBox.Text = 0
+            rendimentoTextBox.SelectAll()
         End If
 
         ' Comparing the text with 0 converts it to a number. Every step below assumes the text

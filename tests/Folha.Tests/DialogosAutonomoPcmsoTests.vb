@@ -104,7 +104,9 @@ Public Class DialogosAutonomoPcmsoTests
             Clicar(f, "alterarButton")
             Assert.Equal("Contribuinte individual - Autônomo em geral", C(Of TextBox)(f, "descricaoCategoriaeSocialTextBox").Text)
             C(Of TextBox)(f, "dataPagamentoTextBox").Text = "15072026"
-            C(Of TextBox)(f, "rendimentoTextBox").Text = "6000"
+            ' Erased and typed key by key: each digit goes in at the caret, over any selection.
+            C(Of TextBox)(f, "rendimentoTextBox").Text = ""
+            For Each tecla In "6000" : C(Of TextBox)(f, "rendimentoTextBox").SelectedText = tecla : Next
             ' INSS 11% of 6000; employer 20%; IRRF (6000 - 660) × 27,5% - 908,73 = 559,77, less the
             ' 2026 reduction 978,62 - 0,133145 × 6000 = 179,75; ISS 5%.
             Assert.Equal("660,00", C(Of TextBox)(f, "funcionalTextBox").Text)
