@@ -583,10 +583,14 @@ Public Class IntegracaoSIAMCForm
                     integracao.CPF = item.CPF
                     integracaoGrid.CPF = item.CPF
 
-                    ' The name is padded to 120 characters. Space throws on a negative count, so a
-                    ' longer name ends the run in the outer Catch.
-                    Dim lerr As Integer = 120 - item.Nome.Length
-                    integracao.Nome = item.Nome & Space(lerr)
+                    ' The name field is exactly 35 characters, as in the margin generation: longer
+                    ' names are cut and shorter ones are padded with spaces.
+                    Dim lerr As Integer = 35 - item.Nome.Length
+                    If lerr < 0 Then
+                        integracao.Nome = Mid(item.Nome, 1, 35)
+                    Else
+                        integracao.Nome = item.Nome & Space(lerr)
+                    End If
                     integracaoGrid.Nome = item.Nome
 
                     ' Keeps the first 10 characters and drops the slashes, so a value like

@@ -322,6 +322,8 @@ Public Class TelasB1Tests
             Dim linhas = CType(f.integracaoGridControl.DataSource, IList)
             Assert.Equal(1, linhas.Count)
             Assert.Equal("Vera Consignada", CStr(CObj(linhas(0)).Nome))
+            ' The record for the file holds the name in its 35-character field.
+            Assert.Equal(35, CStr(CObj(X(f, "integracaoIList"))(0).Nome).Length)
         End Using
     End Sub
 
