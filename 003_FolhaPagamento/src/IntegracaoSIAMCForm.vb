@@ -648,6 +648,7 @@ Public Class IntegracaoSIAMCForm
                     ' Both operands are strings. The subtraction converts them to numbers with the
                     ' current culture, so their decimal comma must be that culture's separator.
                     integracao.ValorMargem = integracao.ValorProventosBase - integracao.ValorDescontoBase
+                    integracao.ValorMargem = FormatNumber(integracao.ValorMargem, 2)
                     integracao.ValorDescontoCalculo = "0,00".PadLeft(15, "0")
 
                     integracaoIList.Add(integracao)

@@ -313,7 +313,8 @@ Public Class TelasB1Tests
                  "INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, PROVIMENTO) VALUES (41, 1, 2025, 4, 3, 'Motorista', 2)",
                  "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, CGFUNCAO, DTAADMISSAO, ATIVID) VALUES (41, 1, 2025, 4, 1201, 1, 1, 3, '2019-08-01', 0)",
                  "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, CPF, DTNASC) VALUES (41, 1, 1201, 1, 'Vera Consignada', '52998224725', '1985-02-03')",
-                 "INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES) VALUES (41, 1, 2025, 4, 99, 1201, 1, 1, 0, 3000)")
+                 "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, MargemCons) VALUES (41, 1, 2025, 4, 1, 1), (41, 1, 2025, 4, 501, 1)",
+                 "INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES) VALUES (41, 1, 2025, 4, 99, 1201, 1, 1, 0, 3000), (41, 1, 2025, 4, 99, 1201, 1, 501, 0, 500)")
         Using f As New IntegracaoSIAMCForm
             f.Show()
             Assert.Contains("Não é possivel Gerar Dados com a competência ainda aberta!", Dialogos.Capturar(Sub() f.GerarDadosCadastraisButton.PerformClick()))
@@ -324,6 +325,8 @@ Public Class TelasB1Tests
             Assert.Equal("Vera Consignada", CStr(CObj(linhas(0)).Nome))
             ' The record for the file holds the name in its 35-character field.
             Assert.Equal(35, CStr(CObj(X(f, "integracaoIList"))(0).Nome).Length)
+            ' Its detail line (no convênio typed yet) carries the margin of 3.000,00 less 500,00 with its cents.
+            Assert.Equal("2000000001201Vera Consignada" & Space(20) & "000000000250000" & "52998224725" & Space(70), CStr(f.IntegracaoLayout_I(X(f, "integracaoIList"))(0)))
         End Using
     End Sub
 
