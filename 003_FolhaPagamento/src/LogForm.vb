@@ -595,7 +595,7 @@ Public Class LogForm
                     .Status = c.Status
                 }
 
-                listGrid02 = New LogBusiness().LogValoresList(c.TipoCalculo, anoInicialComboBox.Text, Mid(mesComboBox.Text, 1, 2), c.Codigo.ToString)
+                listGrid02 = New LogBusiness().LogValoresList(c.TipoCalculo, If(anoInicialComboBox.Text <> "", anoInicialComboBox.Text, CStr(Business.Shared.Ano)), If(mesComboBox.Text <> "", Mid(mesComboBox.Text, 1, 2), CStr(Business.Shared.Mes)), c.Codigo.ToString)
 
                 ' Verifica se existe ao menos um item com STATUS = "VALOR ALTERADO"
                 Dim temValorAlterado = listGrid02.Where(Function(x) x.Status?.ToUpper() = "VALOR ALTERADO").ToList()

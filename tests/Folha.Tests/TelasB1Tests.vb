@@ -244,7 +244,8 @@ Public Class TelasB1Tests
         Contexto(96, 2025, 6)
         Executar("INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA) VALUES (96, 1, 2025, 6, 'PREF LOG')",
                  "INSERT INTO TbLog (CODEMP, CODFIRMA, Movimento, ANO, MES, DATA, Hora, CHAPA, DIGITO, NOME, TipoCalculo, CODVENDES, ItemDescricao, VALVENDES, Valor, USUARIO, NomeMaquina) VALUES (96, 1, 99, 2025, 6, '2025-06-20', '10:00:00', 701, 1, 'Lia Log', 'Mensal', 1, 'Salario', 1000, 900, 'BW', 'PC1')",
-                 "INSERT INTO TbLog (CODEMP, CODFIRMA, Movimento, ANO, MES, DATA, Hora, CHAPA, DIGITO, NOME, TipoCalculo, CODVENDES, ItemDescricao, VALVENDES, Valor, USUARIO, NomeMaquina) VALUES (96, 1, 99, 2025, 6, '2025-06-21', '11:00:00', 701, 1, 'Lia Log', 'Mensal', 1, 'Salario', 1200, 1100, 'BW', 'PC1')")
+                 "INSERT INTO TbLog (CODEMP, CODFIRMA, Movimento, ANO, MES, DATA, Hora, CHAPA, DIGITO, NOME, TipoCalculo, CODVENDES, ItemDescricao, VALVENDES, Valor, USUARIO, NomeMaquina) VALUES (96, 1, 99, 2025, 6, '2025-06-21', '11:00:00', 701, 1, 'Lia Log', 'Mensal', 1, 'Salario', 1200, 1100, 'BW', 'PC1')",
+                 "INSERT INTO TbLog (CODEMP, CODFIRMA, Movimento, ANO, MES, DATA, Hora, CHAPA, DIGITO, NOME, TipoCalculo, CODVENDES, ItemDescricao, VALVENDES, Valor, USUARIO, NomeMaquina) VALUES (96, 1, 99, 2025, 5, '2025-05-20', '10:00:00', 701, 1, 'Lia Log', 'Mensal', 1, 'Salario', 1200, 1100, 'BW', 'PC1')")
         ' Earlier months of the year have their own logs, so the month list runs January to June.
         Executar(Enumerable.Range(1, 5).Select(Function(m) "INSERT INTO TbLog (CODEMP, CODFIRMA, Movimento, ANO, MES, CHAPA, NOME) VALUES (96, 1, 99, 2025, " & m & ", 0, '')").ToArray())
         Using f As New LogForm
@@ -255,6 +256,14 @@ Public Class TelasB1Tests
             Assert.Equal("VALOR ALTERADO", CStr(CObj(dados(0)).Status))
             Dim msgs = Clicar(f, "imprimirButton")
             Assert.Empty(msgs)
+            ' With no month chosen, the employee's details keep to the session's month as his row does.
+            ' (A bound list empties on the second clearing, as when Delete is pressed twice.)
+            f.mesComboBox.SelectedIndex = -1
+            f.mesComboBox.SelectedIndex = -1
+            C(Of TextBox)(f, "funcionarioTextBox").Text = "701"
+            Assert.Empty(Clicar(f, "consultarButton"))
+            dados = CType(C(Of DevExpress.XtraGrid.GridControl)(f, "logGridControl").DataSource, IList)
+            Assert.Equal(2, CType(CObj(dados(0)).DetalheView, IList).Count)
         End Using
         Assert.Contains("Lia Log", File.ReadAllText(Path.Combine(Ambiente.Dados, "relatorio_Log.txt")))
     End Sub
