@@ -207,9 +207,7 @@ Public Class PrevidenciaComplementarBusiness
     'LISTAR OS DEPENDENTES
 
 
-    Public Function PessoasDependente() As List(Of PrevidenciaComplementar)
-        Dim dtIni As Object
-        Dim dtFim As Object
+    Public Function PessoasDependente(dtIni As String, dtFim As String) As List(Of PrevidenciaComplementar)
         Try
 
             Dim objList As List(Of PrevidenciaComplementar) = banco.Query(Of PrevidenciaComplementar)("SELECT TB1.*," +
@@ -255,7 +253,7 @@ Public Class PrevidenciaComplementarBusiness
                                                                                                           " AND A9.CHAPA = A8.CHAPA" +
                                                                                                           " WHERE A8.CODEMP = @Empresa" +
                                                                                                           " AND A8.CODFIRMA = @Firma" +
-                                                                                                          " AND CONVERT ( DATETIME, CONVERT (VARCHAR(4), A8.ANO) + '-' + CONVERT (VARCHAR(4), A8.MES) + '-01' ) BETWEEN '" & dtIni & "' AND '" & dtFim & "'" +
+                                                                                                          " AND CONVERT ( DATETIME, CONVERT (VARCHAR(4), A8.ANO) + '-' + CONVERT (VARCHAR(4), A8.MES) + '-01' ) BETWEEN @DtIni AND @DtFim" +
                                                                                                           " GROUP BY A8.CHAPA" +
                                                                                                           " , A9.CPF" +
                                                                                                           " , A8.CODIGO" +
@@ -274,7 +272,7 @@ Public Class PrevidenciaComplementarBusiness
                                                                                                           " AND A8.DTNASC IS NOT NULL" +
                                                                                                           " AND (A8.CPF IS NOT NULL AND A8.CPF <> '')" +
                                                                                                           " AND A8.SEXO <> ''" +
-                                                                                                          " ORDER BY TB1.ANO DESC, TB1.MES DESC", New With {.empresa = [Shared].Empresa, .firma = [Shared].Firma}, buffered:=True).ToList()
+                                                                                                          " ORDER BY TB1.ANO DESC, TB1.MES DESC", New With {.empresa = [Shared].Empresa, .firma = [Shared].Firma, .DtIni = dtIni, .DtFim = dtFim}, buffered:=True).ToList()
 
             Return objList
 

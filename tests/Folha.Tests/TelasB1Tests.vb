@@ -346,6 +346,9 @@ Public Class TelasB1Tests
         Executar("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, CGFUNCAO, DTAADMISSAO, ATIVID, TipoPrev, PrevidenciaComplementar) VALUES (11, 1, 2026, 6, 165, 1, 1, 1, '2018-04-01', 0, 1, 1)",
                  "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, CPF, DTNASC, RG) VALUES (11, 1, 165, 1, 'Otto Previdente', '39053344705', '1979-09-09', '12.345.678-9')")
         Assert.Single(New PrevidenciaComplementarBusiness().Pessoas())
+        ' The dependents' listing takes those registered in the period it is given.
+        Executar("INSERT INTO AFPAI08 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, Codigo, NOMDEP, CPF, DTNASC, SEXO, TipoDependente, DepDefFis) VALUES (11, 1, 2026, 6, 165, 1, 1, 'Ana Previdente', '11144477735', '2012-03-04', 'F', '3', 'N')")
+        Assert.Equal("Ana Previdente", New PrevidenciaComplementarBusiness().PessoasDependente("2026-06-01", "2026-06-28").Single().NOME)
         Dim destino = Path.Combine(Ambiente.Dados, "prevcomp")
         Directory.CreateDirectory(destino)
         Using f As New PrevidenciaComplementarForm
