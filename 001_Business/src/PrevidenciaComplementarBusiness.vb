@@ -240,6 +240,7 @@ Public Class PrevidenciaComplementarBusiness
                                                                                                           " WHERE A.CHAPA = TB.Codigo" +
                                                                                                           " AND A.CODIGO = TB.CodigoDependente" +
                                                                                                           " AND A.ANO = TB.ANO" +
+                                                                                                          " AND A.CODEMP = @Empresa AND A.CODFIRMA = @Firma" +
                                                                                                           " ) AS MES" +
                                                                                                           " FROM" +
                                                                                                           " (" +
@@ -263,6 +264,7 @@ Public Class PrevidenciaComplementarBusiness
                                                                                                           " AND A8.MES = TB1.MES" +
                                                                                                           " AND A8.CHAPA = TB1.Codigo" +
                                                                                                           " AND A8.CODIGO = TB1.CodigoDependente" +
+                                                                                                          " AND A8.CODEMP = @Empresa AND A8.CODFIRMA = @Firma" +
                                                                                                           " INNER JOIN AFPAI09 A9 ON A9.CODEMP = A8.CODEMP" +
                                                                                                           " AND A9.CODFIRMA = A8.CODFIRMA" +
                                                                                                           " AND A9.CHAPA = A8.CHAPA  " +

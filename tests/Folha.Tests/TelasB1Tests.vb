@@ -348,6 +348,9 @@ Public Class TelasB1Tests
         Assert.Single(New PrevidenciaComplementarBusiness().Pessoas())
         ' The dependents' listing takes those registered in the period it is given.
         Executar("INSERT INTO AFPAI08 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, Codigo, NOMDEP, CPF, DTNASC, SEXO, TipoDependente, DepDefFis) VALUES (11, 1, 2026, 6, 165, 1, 1, 'Ana Previdente', '11144477735', '2012-03-04', 'F', '3', 'N')")
+        ' Another company's employee of the same number has a dependent of the same code; hers stays out.
+        Executar("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, CPF) VALUES (12, 1, 165, 1, 'Outro Previdente', '11144477735')",
+                 "INSERT INTO AFPAI08 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, Codigo, NOMDEP, CPF, DTNASC, SEXO, TipoDependente, DepDefFis) VALUES (12, 1, 2026, 6, 165, 1, 1, 'Bia Outra', '52998224725', '2013-03-04', 'F', '3', 'N')")
         Assert.Equal("Ana Previdente", New PrevidenciaComplementarBusiness().PessoasDependente("2026-06-01", "2026-06-28").Single().NOME)
         Dim destino = Path.Combine(Ambiente.Dados, "prevcomp")
         Directory.CreateDirectory(destino)
