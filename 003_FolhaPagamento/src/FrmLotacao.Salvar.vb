@@ -394,8 +394,8 @@ Partial Public Class FrmLotacao
 
                 Dim Resultado As Boolean = New LotacaoHistoricoBusiness().InsertLotacao(Lotacao)
 
-                ' For a new cargo record, a No answer exits here. That skips GravaFuncaoAtual and
-                ' the form reset and reload at the end.
+                ' For a new cargo record, a No answer creates no ATIVO history; GravaFuncaoAtual
+                ' and the form reset and reload at the end still run.
                 If tipoCadastroComboBox.SelectedIndex = 0 Then
 
                     If MsgBox("Deseja criar um histórico de lotação 'ATIVO' para esta lotação?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Folha de Pagamento") = MsgBoxResult.Yes Then
@@ -405,8 +405,6 @@ Partial Public Class FrmLotacao
                             ' was created.
                             VerificaPeriodosAquisitivos()
                         End If
-                    Else
-                        Exit Sub
                     End If
 
                 End If

@@ -56,6 +56,19 @@ Public Class LotacaoTests
         Assert.Equal(1, Valor(Of Integer)("SELECT COUNT(*) FROM AFPAI07 WHERE CODEMP = 16 AND ANO = 2023 AND MES = 7 AND CHAPA = 230 AND CGFUNCAO = 41 AND DataLotacao = '2020-02-14'"))
         ' The principal function builds the employee's first vacation period from the admission.
         Assert.Equal(#2/3/2020#, Valor(Of Date)("SELECT MIN(AQUISITIVOINICIAL) FROM CONTROLEFERIAS WHERE CODEMP = 16 AND CHAPA = 230"))
+        ' Answering No to the 'ATIVO' history still makes it the employee's function and clears the screen.
+        Using f = Abrir(235)
+            Preencher(f, 0, "03/02/2020", "14/02/2020")
+            Assert.Empty(Dialogos.Capturar(Sub() f.continuarButton.PerformClick()))
+            f.cargoFuncaoPrincipalCheckBox.Checked = True
+            Dim respostas As New Queue(Of DialogResult)({DialogResult.Yes, DialogResult.No})
+            Using relogio As New Timer With {.Interval = 30, .Enabled = True}
+                AddHandler relogio.Tick, Sub() Application.OpenForms.Cast(Of Form)().Where(Function(j) j.Visible AndAlso j.GetType().Name.Contains("MessageBox")).ToList().ForEach(Sub(j) j.DialogResult = respostas.Dequeue())
+                X(f, "salvarButton").PerformClick()
+            End Using
+            Assert.Equal({"", 0}, {f.funcaoTextBox.Text, respostas.Count})
+        End Using
+        Assert.Equal(1, Valor(Of Integer)("SELECT COUNT(*) FROM AFPAI07 WHERE CODEMP = 16 AND CHAPA = 235 AND CGFUNCAO = 41 AND DataLotacao = '2020-02-14'"))
     End Sub
 
     <Fact>
