@@ -1109,6 +1109,7 @@ Public Class FuncionarioBusiness
                                 "A6.DESCRICAO AS FUNCDESCR " +
                                 "FROM AFPAI07 A7 " +
                                 "INNER JOIN AFPAI06 A6 ON " +
+                                "A6.CODEMP = A7.CODEMP AND " +
                                 "A6.CODFUN = A7.CGFUNCAO AND " +
                                 "A6.CODFIRMA = A7.CODFIRMA AND " +
                                 "A6.ANO = A7.ANO AND " +

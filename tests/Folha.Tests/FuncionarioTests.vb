@@ -45,6 +45,9 @@ Public Class FuncionarioTests
         Dim registro As Funcionario = Nothing
         Assert.Empty(Capturar(Sub() registro = (New FuncionarioBusiness).GetFunc("99001")))
         Assert.Equal("13", registro.Categoria)
+        ' The MANAD list reads the function of the employee's own company, where another company shares its code.
+        Executa("INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, CBO) VALUES (16, 1, 2023, 8, 12, 'PROFESSOR', '231205'), (17, 1, 2023, 8, 12, 'MOTORISTA', '782305')")
+        Assert.Equal("231205", (New FuncionarioBusiness).GetFuncionarioManad(1, 2023, 8).Single(Function(m) m.Codigo = 99001).CBO)
     End Sub
 
     <Fact>
