@@ -260,6 +260,7 @@ prox:
 
                     ' The date must parse and be exactly 10 characters, as in dd/MM/yyyy.
                     If dataTextBox.Text = "" Or (Not IsDate(dataTextBox.Text) Or Not dataTextBox.TextLength = 10) Then
+                        Me.Enabled = True : Me.Cursor = Cursors.Arrow
                         MsgBox("Data invalida !", MsgBoxStyle.Information)
                         dataTextBox.Focus()
                         Exit Sub
@@ -277,6 +278,7 @@ prox:
                         progressao = AlimentaProgressao(funcionario.Funcao)
                         resposta = (New ProgressaoBusiness).Insert(progressao)
                         If resposta = False Then
+                            Me.Enabled = True : Me.Cursor = Cursors.Arrow
                             MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
                             Return
                         End If
@@ -285,6 +287,7 @@ prox:
                     historicoFaixa = AlimentaHistoricoFaixa()
                     resposta = (New HistoricoFaixaBusiness).InsertEstagio(historicoFaixa)
                     If Not resposta Then
+                        Me.Enabled = True : Me.Cursor = Cursors.Arrow
                         MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
                         Exit Sub
                     End If
@@ -293,6 +296,7 @@ prox:
                     Me.funcionario = AlimentaFuncionario()
                     resposta = (New FuncionarioBusiness).UpdateFaixaSalarial(funcionario)
                     If resposta = False Then
+                        Me.Enabled = True : Me.Cursor = Cursors.Arrow
                         MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
                         Return
                     End If

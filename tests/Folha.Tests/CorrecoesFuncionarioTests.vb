@@ -136,6 +136,11 @@ Public Class CorrecoesFuncionarioTests
             Dim linha = CType(grade.DataSource, List(Of FuncionarioEstagioProbatorio)).Single()
             Assert.Equal(("22", "1200,00"), (linha.ProximaFaixaSalarial, linha.ProximoSalario))
             ClicarLinha(grade, CType(X(f, "funcionarioGridView"), DevExpress.XtraGrid.Views.Grid.GridView), 0)
+            ' Searched with an incomplete date, the apply refuses it and leaves the screen usable.
+            C(Of TextBox)(f, "dataTextBox").Text = "1/6/2023"
+            Assert.Contains("Data invalida !", Clicar(f, "aplicaProgressaoButton"))
+            Assert.True(f.Enabled)
+            C(Of TextBox)(f, "dataTextBox").Text = "01/06/2023"
             Assert.Contains("Progressão aplicada com sucesso para 1 funcionário(s).", Clicar(f, "aplicaProgressaoButton"))
         End Using
         Assert.Equal("22", Valor(Of String)("SELECT FXSAL FROM AFPAI07 WHERE CODEMP = 69 AND CHAPA = 60"))
