@@ -207,9 +207,7 @@ Public Class PrevidenciaComplementarBusiness
     'LISTAR OS DEPENDENTES
 
 
-    Public Function PessoasDependente() As List(Of PrevidenciaComplementar)
-        Dim dtIni As Object
-        Dim dtFim As Object
+    Public Function PessoasDependente(dtIni As String, dtFim As String) As List(Of PrevidenciaComplementar)
         Try
 
             Dim objList As List(Of PrevidenciaComplementar) = banco.Query(Of PrevidenciaComplementar)("SELECT TB1.*," +
@@ -242,6 +240,7 @@ Public Class PrevidenciaComplementarBusiness
                                                                                                           " WHERE A.CHAPA = TB.Codigo" +
                                                                                                           " AND A.CODIGO = TB.CodigoDependente" +
                                                                                                           " AND A.ANO = TB.ANO" +
+                                                                                                          " AND A.CODEMP = @Empresa AND A.CODFIRMA = @Firma" +
                                                                                                           " ) AS MES" +
                                                                                                           " FROM" +
                                                                                                           " (" +
@@ -255,7 +254,7 @@ Public Class PrevidenciaComplementarBusiness
                                                                                                           " AND A9.CHAPA = A8.CHAPA" +
                                                                                                           " WHERE A8.CODEMP = @Empresa" +
                                                                                                           " AND A8.CODFIRMA = @Firma" +
-                                                                                                          " AND CONVERT ( DATETIME, CONVERT (VARCHAR(4), A8.ANO) + '-' + CONVERT (VARCHAR(4), A8.MES) + '-01' ) BETWEEN '" & dtIni & "' AND '" & dtFim & "'" +
+                                                                                                          " AND CONVERT ( DATETIME, CONVERT (VARCHAR(4), A8.ANO) + '-' + CONVERT (VARCHAR(4), A8.MES) + '-01' ) BETWEEN @DtIni AND @DtFim" +
                                                                                                           " GROUP BY A8.CHAPA" +
                                                                                                           " , A9.CPF" +
                                                                                                           " , A8.CODIGO" +
@@ -265,6 +264,7 @@ Public Class PrevidenciaComplementarBusiness
                                                                                                           " AND A8.MES = TB1.MES" +
                                                                                                           " AND A8.CHAPA = TB1.Codigo" +
                                                                                                           " AND A8.CODIGO = TB1.CodigoDependente" +
+                                                                                                          " AND A8.CODEMP = @Empresa AND A8.CODFIRMA = @Firma" +
                                                                                                           " INNER JOIN AFPAI09 A9 ON A9.CODEMP = A8.CODEMP" +
                                                                                                           " AND A9.CODFIRMA = A8.CODFIRMA" +
                                                                                                           " AND A9.CHAPA = A8.CHAPA  " +
@@ -274,7 +274,7 @@ Public Class PrevidenciaComplementarBusiness
                                                                                                           " AND A8.DTNASC IS NOT NULL" +
                                                                                                           " AND (A8.CPF IS NOT NULL AND A8.CPF <> '')" +
                                                                                                           " AND A8.SEXO <> ''" +
-                                                                                                          " ORDER BY TB1.ANO DESC, TB1.MES DESC", New With {.empresa = [Shared].Empresa, .firma = [Shared].Firma}, buffered:=True).ToList()
+                                                                                                          " ORDER BY TB1.ANO DESC, TB1.MES DESC", New With {.empresa = [Shared].Empresa, .firma = [Shared].Firma, .DtIni = dtIni, .DtFim = dtFim}, buffered:=True).ToList()
 
             Return objList
 

@@ -244,7 +244,8 @@ Public Class TelasB1Tests
         Contexto(96, 2025, 6)
         Executar("INSERT INTO AFPAI02 (CODEMP, CODFIRMA, ANO, MES, NOMFIRMA) VALUES (96, 1, 2025, 6, 'PREF LOG')",
                  "INSERT INTO TbLog (CODEMP, CODFIRMA, Movimento, ANO, MES, DATA, Hora, CHAPA, DIGITO, NOME, TipoCalculo, CODVENDES, ItemDescricao, VALVENDES, Valor, USUARIO, NomeMaquina) VALUES (96, 1, 99, 2025, 6, '2025-06-20', '10:00:00', 701, 1, 'Lia Log', 'Mensal', 1, 'Salario', 1000, 900, 'BW', 'PC1')",
-                 "INSERT INTO TbLog (CODEMP, CODFIRMA, Movimento, ANO, MES, DATA, Hora, CHAPA, DIGITO, NOME, TipoCalculo, CODVENDES, ItemDescricao, VALVENDES, Valor, USUARIO, NomeMaquina) VALUES (96, 1, 99, 2025, 6, '2025-06-21', '11:00:00', 701, 1, 'Lia Log', 'Mensal', 1, 'Salario', 1200, 1100, 'BW', 'PC1')")
+                 "INSERT INTO TbLog (CODEMP, CODFIRMA, Movimento, ANO, MES, DATA, Hora, CHAPA, DIGITO, NOME, TipoCalculo, CODVENDES, ItemDescricao, VALVENDES, Valor, USUARIO, NomeMaquina) VALUES (96, 1, 99, 2025, 6, '2025-06-21', '11:00:00', 701, 1, 'Lia Log', 'Mensal', 1, 'Salario', 1200, 1100, 'BW', 'PC1')",
+                 "INSERT INTO TbLog (CODEMP, CODFIRMA, Movimento, ANO, MES, DATA, Hora, CHAPA, DIGITO, NOME, TipoCalculo, CODVENDES, ItemDescricao, VALVENDES, Valor, USUARIO, NomeMaquina) VALUES (96, 1, 99, 2025, 5, '2025-05-20', '10:00:00', 701, 1, 'Lia Log', 'Mensal', 1, 'Salario', 1200, 1100, 'BW', 'PC1')")
         ' Earlier months of the year have their own logs, so the month list runs January to June.
         Executar(Enumerable.Range(1, 5).Select(Function(m) "INSERT INTO TbLog (CODEMP, CODFIRMA, Movimento, ANO, MES, CHAPA, NOME) VALUES (96, 1, 99, 2025, " & m & ", 0, '')").ToArray())
         Using f As New LogForm
@@ -255,6 +256,14 @@ Public Class TelasB1Tests
             Assert.Equal("VALOR ALTERADO", CStr(CObj(dados(0)).Status))
             Dim msgs = Clicar(f, "imprimirButton")
             Assert.Empty(msgs)
+            ' With no month chosen, the employee's details keep to the session's month as his row does.
+            ' (A bound list empties on the second clearing, as when Delete is pressed twice.)
+            f.mesComboBox.SelectedIndex = -1
+            f.mesComboBox.SelectedIndex = -1
+            C(Of TextBox)(f, "funcionarioTextBox").Text = "701"
+            Assert.Empty(Clicar(f, "consultarButton"))
+            dados = CType(C(Of DevExpress.XtraGrid.GridControl)(f, "logGridControl").DataSource, IList)
+            Assert.Equal(2, CType(CObj(dados(0)).DetalheView, IList).Count)
         End Using
         Assert.Contains("Lia Log", File.ReadAllText(Path.Combine(Ambiente.Dados, "relatorio_Log.txt")))
     End Sub
@@ -313,7 +322,8 @@ Public Class TelasB1Tests
                  "INSERT INTO AFPAI06 (CODEMP, CODFIRMA, ANO, MES, CODFUN, DESCRICAO, PROVIMENTO) VALUES (41, 1, 2025, 4, 3, 'Motorista', 2)",
                  "INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, CGFUNCAO, DTAADMISSAO, ATIVID) VALUES (41, 1, 2025, 4, 1201, 1, 1, 3, '2019-08-01', 0)",
                  "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, CPF, DTNASC) VALUES (41, 1, 1201, 1, 'Vera Consignada', '52998224725', '1985-02-03')",
-                 "INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES) VALUES (41, 1, 2025, 4, 99, 1201, 1, 1, 0, 3000)")
+                 "INSERT INTO AFPAI03 (CODEMP, CODFIRMA, ANO, MES, CODVENDES, MargemCons) VALUES (41, 1, 2025, 4, 1, 1), (41, 1, 2025, 4, 501, 1)",
+                 "INSERT INTO AFPAI12 (CODEMP, CODFIRMA, ANO, MES, MOVTO, CHAPA, DIGITO, CODVENDES, HVENDES, VALVENDES) VALUES (41, 1, 2025, 4, 99, 1201, 1, 1, 0, 3000), (41, 1, 2025, 4, 99, 1201, 1, 501, 0, 500)")
         Using f As New IntegracaoSIAMCForm
             f.Show()
             Assert.Contains("Não é possivel Gerar Dados com a competência ainda aberta!", Dialogos.Capturar(Sub() f.GerarDadosCadastraisButton.PerformClick()))
@@ -322,6 +332,10 @@ Public Class TelasB1Tests
             Dim linhas = CType(f.integracaoGridControl.DataSource, IList)
             Assert.Equal(1, linhas.Count)
             Assert.Equal("Vera Consignada", CStr(CObj(linhas(0)).Nome))
+            ' The record for the file holds the name in its 35-character field.
+            Assert.Equal(35, CStr(CObj(X(f, "integracaoIList"))(0).Nome).Length)
+            ' Its detail line (no convênio typed yet) carries the margin of 3.000,00 less 500,00 with its cents.
+            Assert.Equal("2000000001201Vera Consignada" & Space(20) & "000000000250000" & "52998224725" & Space(70), CStr(f.IntegracaoLayout_I(X(f, "integracaoIList"))(0)))
         End Using
     End Sub
 
@@ -332,6 +346,12 @@ Public Class TelasB1Tests
         Executar("INSERT INTO AFPAI07 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, SECAO, CGFUNCAO, DTAADMISSAO, ATIVID, TipoPrev, PrevidenciaComplementar) VALUES (11, 1, 2026, 6, 165, 1, 1, 1, '2018-04-01', 0, 1, 1)",
                  "INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, CPF, DTNASC, RG) VALUES (11, 1, 165, 1, 'Otto Previdente', '39053344705', '1979-09-09', '12.345.678-9')")
         Assert.Single(New PrevidenciaComplementarBusiness().Pessoas())
+        ' The dependents' listing takes those registered in the period it is given.
+        Executar("INSERT INTO AFPAI08 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, Codigo, NOMDEP, CPF, DTNASC, SEXO, TipoDependente, DepDefFis) VALUES (11, 1, 2026, 6, 165, 1, 1, 'Ana Previdente', '11144477735', '2012-03-04', 'F', '3', 'N')")
+        ' Another company's employee of the same number has a dependent of the same code; hers stays out.
+        Executar("INSERT INTO AFPAI09 (CODEMP, CODFIRMA, CHAPA, DIGITO, NOME, CPF) VALUES (12, 1, 165, 1, 'Outro Previdente', '11144477735')",
+                 "INSERT INTO AFPAI08 (CODEMP, CODFIRMA, ANO, MES, CHAPA, DIGITO, Codigo, NOMDEP, CPF, DTNASC, SEXO, TipoDependente, DepDefFis) VALUES (12, 1, 2026, 6, 165, 1, 1, 'Bia Outra', '52998224725', '2013-03-04', 'F', '3', 'N')")
+        Assert.Equal("Ana Previdente", New PrevidenciaComplementarBusiness().PessoasDependente("2026-06-01", "2026-06-28").Single().NOME)
         Dim destino = Path.Combine(Ambiente.Dados, "prevcomp")
         Directory.CreateDirectory(destino)
         Using f As New PrevidenciaComplementarForm
