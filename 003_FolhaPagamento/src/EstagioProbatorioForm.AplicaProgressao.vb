@@ -260,7 +260,8 @@ prox:
 
                     ' The date must parse and be exactly 10 characters, as in dd/MM/yyyy.
                     If dataTextBox.Text = "" Or (Not IsDate(dataTextBox.Text) Or Not dataTextBox.TextLength = 10) Then
-                        Me.Enabled = True : Me.Cursor = Cursors.Arrow
+                        Me.Enabled = True
+                        Me.Cursor = Cursors.Arrow
                         MsgBox("Data invalida !", MsgBoxStyle.Information)
                         dataTextBox.Focus()
                         Exit Sub
@@ -278,7 +279,8 @@ prox:
                         progressao = AlimentaProgressao(funcionario.Funcao)
                         resposta = (New ProgressaoBusiness).Insert(progressao)
                         If resposta = False Then
-                            Me.Enabled = True : Me.Cursor = Cursors.Arrow
+                            Me.Enabled = True
+                            Me.Cursor = Cursors.Arrow
                             MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
                             Return
                         End If
@@ -287,7 +289,8 @@ prox:
                     historicoFaixa = AlimentaHistoricoFaixa()
                     resposta = (New HistoricoFaixaBusiness).InsertEstagio(historicoFaixa)
                     If Not resposta Then
-                        Me.Enabled = True : Me.Cursor = Cursors.Arrow
+                        Me.Enabled = True
+                        Me.Cursor = Cursors.Arrow
                         MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
                         Exit Sub
                     End If
@@ -296,7 +299,8 @@ prox:
                     Me.funcionario = AlimentaFuncionario()
                     resposta = (New FuncionarioBusiness).UpdateFaixaSalarial(funcionario)
                     If resposta = False Then
-                        Me.Enabled = True : Me.Cursor = Cursors.Arrow
+                        Me.Enabled = True
+                        Me.Cursor = Cursors.Arrow
                         MsgBox("Erro ao salvar!", MsgBoxStyle.Critical)
                         Return
                     End If
